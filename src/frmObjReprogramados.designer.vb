@@ -1,0 +1,1673 @@
+Partial Class frmObjReprogramados
+    Inherits System.Windows.Forms.Form
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmObjReprogramados))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim ChartArea1 As System.Windows.Forms.DataVisualization.Charting.ChartArea = New System.Windows.Forms.DataVisualization.Charting.ChartArea()
+        Dim Legend1 As System.Windows.Forms.DataVisualization.Charting.Legend = New System.Windows.Forms.DataVisualization.Charting.Legend()
+        Dim Series1 As System.Windows.Forms.DataVisualization.Charting.Series = New System.Windows.Forms.DataVisualization.Charting.Series()
+        Dim DataPoint6 As System.Windows.Forms.DataVisualization.Charting.DataPoint = New System.Windows.Forms.DataVisualization.Charting.DataPoint(0R, "50,0,0,0,0")
+        Dim DataPoint7 As System.Windows.Forms.DataVisualization.Charting.DataPoint = New System.Windows.Forms.DataVisualization.Charting.DataPoint(0R, "40,0,0,0,0")
+        Dim DataPoint8 As System.Windows.Forms.DataVisualization.Charting.DataPoint = New System.Windows.Forms.DataVisualization.Charting.DataPoint(0R, "30,0,0,0,0")
+        Dim DataPoint9 As System.Windows.Forms.DataVisualization.Charting.DataPoint = New System.Windows.Forms.DataVisualization.Charting.DataPoint(0R, "20,0,0,0,0")
+        Dim DataPoint10 As System.Windows.Forms.DataVisualization.Charting.DataPoint = New System.Windows.Forms.DataVisualization.Charting.DataPoint(0R, "10,0,0,0,0")
+        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
+        Me.FrameConsultas = New System.Windows.Forms.GroupBox()
+        Me.chkConsolidado = New System.Windows.Forms.CheckBox()
+        Me.ChkRegiones = New System.Windows.Forms.CheckBox()
+        Me.ChkSucursales = New System.Windows.Forms.CheckBox()
+        Me.ChkZonas = New System.Windows.Forms.CheckBox()
+        Me.lbCanales = New System.Windows.Forms.ListBox()
+        Me.lbSegmentos = New System.Windows.Forms.ListBox()
+        Me.lbRegion = New System.Windows.Forms.ListBox()
+        Me.lbZonas = New System.Windows.Forms.ListBox()
+        Me.ChkSegmentos = New System.Windows.Forms.CheckBox()
+        Me.ChkCanales = New System.Windows.Forms.CheckBox()
+        Me.CboMoneda = New System.Windows.Forms.ComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.CmdSalir = New System.Windows.Forms.Button()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.DpFechaFin = New System.Windows.Forms.DateTimePicker()
+        Me.DpFechaIni = New System.Windows.Forms.DateTimePicker()
+        Me.BtnExporta_a_Excel = New System.Windows.Forms.Button()
+        Me.cmdRefrescar = New System.Windows.Forms.Button()
+        Me.lbSucursales = New System.Windows.Forms.ListBox()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.dgGral = New System.Windows.Forms.DataGridView()
+        Me.ColSucursal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPorVencer = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCobranzaNormal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColNCR = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColTotalCobrado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColSaldoPendiente = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEficiencia = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCtasVencidas = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCtasReprogramadas = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCtasSinReprogramar = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPromDiasVencidos = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPor7D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPor15D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPor30D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPor45D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPorMayor45D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObj7D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObj15D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObj30D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObj45D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObjMayor45D = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TBP_Base = New System.Windows.Forms.TableLayoutPanel()
+        Me.pnlCabeceraGrid = New System.Windows.Forms.Panel()
+        Me.TLP_MenuSuperior = New System.Windows.Forms.TableLayoutPanel()
+        Me.pnlTotales_Gral = New System.Windows.Forms.Panel()
+        Me.txtTotalCobrado = New System.Windows.Forms.TextBox()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.txtNCR = New System.Windows.Forms.TextBox()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.txtCobranzaVencidaPendiente = New System.Windows.Forms.TextBox()
+        Me.txtCobranzaVencida = New System.Windows.Forms.TextBox()
+        Me.txtObjVencidos = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.pnlTotales_Gral2 = New System.Windows.Forms.Panel()
+        Me.txtPromDiasVencidos = New System.Windows.Forms.TextBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.txtCuentasSinReprogramación = New System.Windows.Forms.TextBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.txtCuentasReprogramadas = New System.Windows.Forms.TextBox()
+        Me.txtCuentasVencidas = New System.Windows.Forms.TextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.pnlGrafica_Gral = New System.Windows.Forms.Panel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.SSTab = New System.Windows.Forms.TabControl()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.dgDetalle = New System.Windows.Forms.DataGridView()
+        Me.ColIdCliente = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEstatusComercial = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColDocumento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColFechaFactura = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColFechaVence = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColFechaPago = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEstatusDias = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColResponsable = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColAgente = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColDV = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColDC = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColTotalFactura = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColSaldoVencido = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCobradoD = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColNCRD = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColTotalCobradoD = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColSaldoPendienteD = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColObservaciones = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TLP_MenuSuperiorDet = New System.Windows.Forms.TableLayoutPanel()
+        Me.ChartHighSaldoCli = New System.Windows.Forms.DataVisualization.Charting.Chart()
+        Me.pnlDet1 = New System.Windows.Forms.Panel()
+        Me.txtTotalCobradoDet = New System.Windows.Forms.TextBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.txtNCRDet = New System.Windows.Forms.TextBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.txtCobranzaVencidaPendienteDet = New System.Windows.Forms.TextBox()
+        Me.txtCobranzaVencidaDet = New System.Windows.Forms.TextBox()
+        Me.txtObjVencidosDet = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.pnlDet2 = New System.Windows.Forms.Panel()
+        Me.txtPromDiasVencidosDet = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtCuentasSinReprogramaciónDet = New System.Windows.Forms.TextBox()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.txtCuentasReprogramadasDet = New System.Windows.Forms.TextBox()
+        Me.txtCuentasVencidasDet = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.pnlGrafica_Det = New System.Windows.Forms.Panel()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.pnlDet = New System.Windows.Forms.Panel()
+        Me.Btn_ExportaDet_Excel = New System.Windows.Forms.Button()
+        Me.CmdRegresar = New System.Windows.Forms.Button()
+        Me.tbpDet = New System.Windows.Forms.TableLayoutPanel()
+        Me.FrameConsultas.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        CType(Me.dgGral, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TBP_Base.SuspendLayout()
+        Me.TLP_MenuSuperior.SuspendLayout()
+        Me.pnlTotales_Gral.SuspendLayout()
+        Me.pnlTotales_Gral2.SuspendLayout()
+        Me.pnlGrafica_Gral.SuspendLayout()
+        Me.SSTab.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        CType(Me.dgDetalle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TLP_MenuSuperiorDet.SuspendLayout()
+        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnlDet1.SuspendLayout()
+        Me.pnlDet2.SuspendLayout()
+        Me.pnlGrafica_Det.SuspendLayout()
+        Me.pnlDet.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'BackgroundWorker1
+        '
+        Me.BackgroundWorker1.WorkerReportsProgress = True
+        Me.BackgroundWorker1.WorkerSupportsCancellation = True
+        '
+        'FrameConsultas
+        '
+        Me.FrameConsultas.Controls.Add(Me.chkConsolidado)
+        Me.FrameConsultas.Controls.Add(Me.ChkRegiones)
+        Me.FrameConsultas.Controls.Add(Me.ChkSucursales)
+        Me.FrameConsultas.Controls.Add(Me.ChkZonas)
+        Me.FrameConsultas.Controls.Add(Me.lbCanales)
+        Me.FrameConsultas.Controls.Add(Me.lbSegmentos)
+        Me.FrameConsultas.Controls.Add(Me.lbRegion)
+        Me.FrameConsultas.Controls.Add(Me.lbZonas)
+        Me.FrameConsultas.Controls.Add(Me.ChkSegmentos)
+        Me.FrameConsultas.Controls.Add(Me.ChkCanales)
+        Me.FrameConsultas.Controls.Add(Me.CboMoneda)
+        Me.FrameConsultas.Controls.Add(Me.Label1)
+        Me.FrameConsultas.Controls.Add(Me.CmdSalir)
+        Me.FrameConsultas.Controls.Add(Me.Label14)
+        Me.FrameConsultas.Controls.Add(Me.Label6)
+        Me.FrameConsultas.Controls.Add(Me.DpFechaFin)
+        Me.FrameConsultas.Controls.Add(Me.DpFechaIni)
+        Me.FrameConsultas.Controls.Add(Me.BtnExporta_a_Excel)
+        Me.FrameConsultas.Controls.Add(Me.cmdRefrescar)
+        Me.FrameConsultas.Controls.Add(Me.lbSucursales)
+        Me.FrameConsultas.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.FrameConsultas.Location = New System.Drawing.Point(4, 458)
+        Me.FrameConsultas.Margin = New System.Windows.Forms.Padding(4)
+        Me.FrameConsultas.Name = "FrameConsultas"
+        Me.FrameConsultas.Padding = New System.Windows.Forms.Padding(4)
+        Me.FrameConsultas.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.FrameConsultas.Size = New System.Drawing.Size(1576, 163)
+        Me.FrameConsultas.TabIndex = 3
+        Me.FrameConsultas.TabStop = False
+        '
+        'chkConsolidado
+        '
+        Me.chkConsolidado.AutoSize = True
+        Me.chkConsolidado.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.chkConsolidado.Location = New System.Drawing.Point(826, 34)
+        Me.chkConsolidado.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.chkConsolidado.Name = "chkConsolidado"
+        Me.chkConsolidado.Size = New System.Drawing.Size(151, 22)
+        Me.chkConsolidado.TabIndex = 672
+        Me.chkConsolidado.Text = "Ver Consolidado"
+        Me.chkConsolidado.UseVisualStyleBackColor = True
+        '
+        'ChkRegiones
+        '
+        Me.ChkRegiones.AutoSize = True
+        Me.ChkRegiones.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.ChkRegiones.Location = New System.Drawing.Point(270, 9)
+        Me.ChkRegiones.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.ChkRegiones.Name = "ChkRegiones"
+        Me.ChkRegiones.Size = New System.Drawing.Size(92, 25)
+        Me.ChkRegiones.TabIndex = 670
+        Me.ChkRegiones.Text = "Region"
+        Me.ChkRegiones.UseVisualStyleBackColor = True
+        '
+        'ChkSucursales
+        '
+        Me.ChkSucursales.AutoSize = True
+        Me.ChkSucursales.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.ChkSucursales.Location = New System.Drawing.Point(535, 12)
+        Me.ChkSucursales.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.ChkSucursales.Name = "ChkSucursales"
+        Me.ChkSucursales.Size = New System.Drawing.Size(95, 22)
+        Me.ChkSucursales.TabIndex = 669
+        Me.ChkSucursales.Text = "Sucursal"
+        Me.ChkSucursales.UseVisualStyleBackColor = True
+        '
+        'ChkZonas
+        '
+        Me.ChkZonas.AutoSize = True
+        Me.ChkZonas.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.ChkZonas.Location = New System.Drawing.Point(403, 12)
+        Me.ChkZonas.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.ChkZonas.Name = "ChkZonas"
+        Me.ChkZonas.Size = New System.Drawing.Size(66, 22)
+        Me.ChkZonas.TabIndex = 668
+        Me.ChkZonas.Text = "Zona"
+        Me.ChkZonas.UseVisualStyleBackColor = True
+        '
+        'lbCanales
+        '
+        Me.lbCanales.FormattingEnabled = True
+        Me.lbCanales.ItemHeight = 16
+        Me.lbCanales.Location = New System.Drawing.Point(139, 35)
+        Me.lbCanales.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.lbCanales.Name = "lbCanales"
+        Me.lbCanales.ScrollAlwaysVisible = True
+        Me.lbCanales.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lbCanales.Size = New System.Drawing.Size(125, 116)
+        Me.lbCanales.TabIndex = 666
+        '
+        'lbSegmentos
+        '
+        Me.lbSegmentos.FormattingEnabled = True
+        Me.lbSegmentos.ItemHeight = 16
+        Me.lbSegmentos.Location = New System.Drawing.Point(7, 35)
+        Me.lbSegmentos.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.lbSegmentos.Name = "lbSegmentos"
+        Me.lbSegmentos.ScrollAlwaysVisible = True
+        Me.lbSegmentos.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lbSegmentos.Size = New System.Drawing.Size(125, 116)
+        Me.lbSegmentos.TabIndex = 664
+        '
+        'lbRegion
+        '
+        Me.lbRegion.FormattingEnabled = True
+        Me.lbRegion.ItemHeight = 16
+        Me.lbRegion.Location = New System.Drawing.Point(271, 35)
+        Me.lbRegion.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.lbRegion.Name = "lbRegion"
+        Me.lbRegion.ScrollAlwaysVisible = True
+        Me.lbRegion.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lbRegion.Size = New System.Drawing.Size(125, 116)
+        Me.lbRegion.TabIndex = 662
+        '
+        'lbZonas
+        '
+        Me.lbZonas.FormattingEnabled = True
+        Me.lbZonas.ItemHeight = 16
+        Me.lbZonas.Location = New System.Drawing.Point(403, 35)
+        Me.lbZonas.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.lbZonas.Name = "lbZonas"
+        Me.lbZonas.ScrollAlwaysVisible = True
+        Me.lbZonas.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lbZonas.Size = New System.Drawing.Size(125, 116)
+        Me.lbZonas.TabIndex = 658
+        '
+        'ChkSegmentos
+        '
+        Me.ChkSegmentos.AutoSize = True
+        Me.ChkSegmentos.BackColor = System.Drawing.Color.Transparent
+        Me.ChkSegmentos.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.ChkSegmentos.Location = New System.Drawing.Point(7, 10)
+        Me.ChkSegmentos.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.ChkSegmentos.Name = "ChkSegmentos"
+        Me.ChkSegmentos.Size = New System.Drawing.Size(119, 25)
+        Me.ChkSegmentos.TabIndex = 665
+        Me.ChkSegmentos.Text = "Segmento"
+        Me.ChkSegmentos.UseVisualStyleBackColor = False
+        '
+        'ChkCanales
+        '
+        Me.ChkCanales.AutoSize = True
+        Me.ChkCanales.BackColor = System.Drawing.Color.Transparent
+        Me.ChkCanales.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.ChkCanales.Location = New System.Drawing.Point(142, 11)
+        Me.ChkCanales.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.ChkCanales.Name = "ChkCanales"
+        Me.ChkCanales.Size = New System.Drawing.Size(79, 25)
+        Me.ChkCanales.TabIndex = 667
+        Me.ChkCanales.Text = "Canal"
+        Me.ChkCanales.UseVisualStyleBackColor = False
+        '
+        'CboMoneda
+        '
+        Me.CboMoneda.BackColor = System.Drawing.Color.Khaki
+        Me.CboMoneda.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CboMoneda.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CboMoneda.FormattingEnabled = True
+        Me.CboMoneda.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.CboMoneda.Location = New System.Drawing.Point(683, 123)
+        Me.CboMoneda.Margin = New System.Windows.Forms.Padding(4)
+        Me.CboMoneda.MaxLength = 20
+        Me.CboMoneda.Name = "CboMoneda"
+        Me.CboMoneda.Size = New System.Drawing.Size(135, 25)
+        Me.CboMoneda.TabIndex = 506
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(680, 102)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(56, 17)
+        Me.Label1.TabIndex = 467
+        Me.Label1.Text = "Moneda"
+        '
+        'CmdSalir
+        '
+        Me.CmdSalir.BackColor = System.Drawing.Color.White
+        Me.CmdSalir.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.CmdSalir.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.CmdSalir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.CmdSalir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdSalir.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmdSalir.ForeColor = System.Drawing.Color.Black
+        Me.CmdSalir.Image = CType(resources.GetObject("CmdSalir.Image"), System.Drawing.Image)
+        Me.CmdSalir.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.CmdSalir.Location = New System.Drawing.Point(1207, 96)
+        Me.CmdSalir.Margin = New System.Windows.Forms.Padding(4)
+        Me.CmdSalir.Name = "CmdSalir"
+        Me.CmdSalir.Size = New System.Drawing.Size(114, 55)
+        Me.CmdSalir.TabIndex = 458
+        Me.CmdSalir.Text = "Salir"
+        Me.CmdSalir.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.CmdSalir.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.CmdSalir.UseVisualStyleBackColor = False
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = True
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        Me.Label14.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label14.Location = New System.Drawing.Point(680, 55)
+        Me.Label14.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label14.Name = "Label14"
+        Me.Label14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label14.Size = New System.Drawing.Size(74, 17)
+        Me.Label14.TabIndex = 453
+        Me.Label14.Text = "Fecha Fin :"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label6.Location = New System.Drawing.Point(680, 13)
+        Me.Label6.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label6.Name = "Label6"
+        Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label6.Size = New System.Drawing.Size(71, 17)
+        Me.Label6.TabIndex = 452
+        Me.Label6.Text = "Fecha Ini :"
+        '
+        'DpFechaFin
+        '
+        Me.DpFechaFin.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DpFechaFin.Location = New System.Drawing.Point(683, 76)
+        Me.DpFechaFin.Margin = New System.Windows.Forms.Padding(4)
+        Me.DpFechaFin.Name = "DpFechaFin"
+        Me.DpFechaFin.Size = New System.Drawing.Size(125, 22)
+        Me.DpFechaFin.TabIndex = 451
+        '
+        'DpFechaIni
+        '
+        Me.DpFechaIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DpFechaIni.Location = New System.Drawing.Point(683, 34)
+        Me.DpFechaIni.Margin = New System.Windows.Forms.Padding(4)
+        Me.DpFechaIni.Name = "DpFechaIni"
+        Me.DpFechaIni.Size = New System.Drawing.Size(125, 22)
+        Me.DpFechaIni.TabIndex = 450
+        '
+        'BtnExporta_a_Excel
+        '
+        Me.BtnExporta_a_Excel.BackColor = System.Drawing.Color.Honeydew
+        Me.BtnExporta_a_Excel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.BtnExporta_a_Excel.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.BtnExporta_a_Excel.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.BtnExporta_a_Excel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnExporta_a_Excel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnExporta_a_Excel.Image = CType(resources.GetObject("BtnExporta_a_Excel.Image"), System.Drawing.Image)
+        Me.BtnExporta_a_Excel.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnExporta_a_Excel.Location = New System.Drawing.Point(964, 96)
+        Me.BtnExporta_a_Excel.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnExporta_a_Excel.Name = "BtnExporta_a_Excel"
+        Me.BtnExporta_a_Excel.Size = New System.Drawing.Size(114, 55)
+        Me.BtnExporta_a_Excel.TabIndex = 449
+        Me.BtnExporta_a_Excel.Text = "&Exportar Excel"
+        Me.BtnExporta_a_Excel.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnExporta_a_Excel.UseVisualStyleBackColor = False
+        '
+        'cmdRefrescar
+        '
+        Me.cmdRefrescar.BackColor = System.Drawing.Color.White
+        Me.cmdRefrescar.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.cmdRefrescar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdRefrescar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdRefrescar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdRefrescar.Image = CType(resources.GetObject("cmdRefrescar.Image"), System.Drawing.Image)
+        Me.cmdRefrescar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.cmdRefrescar.Location = New System.Drawing.Point(826, 96)
+        Me.cmdRefrescar.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmdRefrescar.Name = "cmdRefrescar"
+        Me.cmdRefrescar.Size = New System.Drawing.Size(114, 55)
+        Me.cmdRefrescar.TabIndex = 9
+        Me.cmdRefrescar.Text = "&Refrescar"
+        Me.cmdRefrescar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmdRefrescar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.cmdRefrescar.UseVisualStyleBackColor = False
+        '
+        'lbSucursales
+        '
+        Me.lbSucursales.FormattingEnabled = True
+        Me.lbSucursales.ItemHeight = 16
+        Me.lbSucursales.Location = New System.Drawing.Point(535, 35)
+        Me.lbSucursales.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
+        Me.lbSucursales.Name = "lbSucursales"
+        Me.lbSucursales.ScrollAlwaysVisible = True
+        Me.lbSucursales.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lbSucursales.Size = New System.Drawing.Size(125, 116)
+        Me.lbSucursales.TabIndex = 660
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.dgGral)
+        Me.TabPage1.Controls.Add(Me.FrameConsultas)
+        Me.TabPage1.Controls.Add(Me.TBP_Base)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 25)
+        Me.TabPage1.Margin = New System.Windows.Forms.Padding(4)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(4)
+        Me.TabPage1.Size = New System.Drawing.Size(1584, 625)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'dgGral
+        '
+        Me.dgGral.AllowUserToAddRows = False
+        Me.dgGral.AllowUserToDeleteRows = False
+        Me.dgGral.BackgroundColor = System.Drawing.Color.White
+        Me.dgGral.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.dgGral.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgGral.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgGral.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgGral.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColSucursal, Me.ColPorVencer, Me.ColCobranzaNormal, Me.ColNCR, Me.ColTotalCobrado, Me.ColSaldoPendiente, Me.ColEficiencia, Me.ColCtasVencidas, Me.ColCtasReprogramadas, Me.ColCtasSinReprogramar, Me.ColPromDiasVencidos, Me.ColPor7D, Me.ColPor15D, Me.ColPor30D, Me.ColPor45D, Me.ColPorMayor45D, Me.ColObj7D, Me.ColObj15D, Me.ColObj30D, Me.ColObj45D, Me.ColObjMayor45D})
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.LightGray
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgGral.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgGral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgGral.EnableHeadersVisualStyles = False
+        Me.dgGral.GridColor = System.Drawing.Color.White
+        Me.dgGral.Location = New System.Drawing.Point(4, 183)
+        Me.dgGral.Margin = New System.Windows.Forms.Padding(4)
+        Me.dgGral.Name = "dgGral"
+        Me.dgGral.ReadOnly = True
+        Me.dgGral.RowHeadersVisible = False
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgGral.RowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgGral.RowTemplate.Height = 32
+        Me.dgGral.Size = New System.Drawing.Size(1576, 275)
+        Me.dgGral.TabIndex = 675
+        '
+        'ColSucursal
+        '
+        Me.ColSucursal.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColSucursal.DataPropertyName = "Sucursal"
+        Me.ColSucursal.HeaderText = "Sucursal"
+        Me.ColSucursal.Name = "ColSucursal"
+        Me.ColSucursal.ReadOnly = True
+        Me.ColSucursal.Width = 94
+        '
+        'ColPorVencer
+        '
+        Me.ColPorVencer.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPorVencer.DataPropertyName = "SaldoVencido"
+        Me.ColPorVencer.HeaderText = "$ Vencido"
+        Me.ColPorVencer.Name = "ColPorVencer"
+        Me.ColPorVencer.ReadOnly = True
+        Me.ColPorVencer.Width = 96
+        '
+        'ColCobranzaNormal
+        '
+        Me.ColCobranzaNormal.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColCobranzaNormal.DataPropertyName = "CobranzaNormal"
+        Me.ColCobranzaNormal.HeaderText = "$ Cobranza Normal"
+        Me.ColCobranzaNormal.Name = "ColCobranzaNormal"
+        Me.ColCobranzaNormal.ReadOnly = True
+        Me.ColCobranzaNormal.Width = 154
+        '
+        'ColNCR
+        '
+        Me.ColNCR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColNCR.DataPropertyName = "NCR"
+        Me.ColNCR.HeaderText = "$ NCR"
+        Me.ColNCR.Name = "ColNCR"
+        Me.ColNCR.ReadOnly = True
+        Me.ColNCR.Width = 74
+        '
+        'ColTotalCobrado
+        '
+        Me.ColTotalCobrado.DataPropertyName = "TotalCobrado"
+        Me.ColTotalCobrado.HeaderText = "$ Total Cobrado"
+        Me.ColTotalCobrado.Name = "ColTotalCobrado"
+        Me.ColTotalCobrado.ReadOnly = True
+        '
+        'ColSaldoPendiente
+        '
+        Me.ColSaldoPendiente.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColSaldoPendiente.DataPropertyName = "SaldoPendiente"
+        Me.ColSaldoPendiente.HeaderText = "$ Saldo Pendiente"
+        Me.ColSaldoPendiente.Name = "ColSaldoPendiente"
+        Me.ColSaldoPendiente.ReadOnly = True
+        Me.ColSaldoPendiente.Width = 146
+        '
+        'ColEficiencia
+        '
+        Me.ColEficiencia.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColEficiencia.DataPropertyName = "Eficiencia"
+        Me.ColEficiencia.HeaderText = "Eficiencia"
+        Me.ColEficiencia.Name = "ColEficiencia"
+        Me.ColEficiencia.ReadOnly = True
+        Me.ColEficiencia.Width = 98
+        '
+        'ColCtasVencidas
+        '
+        Me.ColCtasVencidas.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColCtasVencidas.DataPropertyName = "CuentasVencidas"
+        Me.ColCtasVencidas.HeaderText = "Cuentas Vencidas"
+        Me.ColCtasVencidas.Name = "ColCtasVencidas"
+        Me.ColCtasVencidas.ReadOnly = True
+        Me.ColCtasVencidas.Width = 144
+        '
+        'ColCtasReprogramadas
+        '
+        Me.ColCtasReprogramadas.DataPropertyName = "CuentasReprogramadas"
+        Me.ColCtasReprogramadas.HeaderText = "Cuentas Reprogramadas"
+        Me.ColCtasReprogramadas.Name = "ColCtasReprogramadas"
+        Me.ColCtasReprogramadas.ReadOnly = True
+        '
+        'ColCtasSinReprogramar
+        '
+        Me.ColCtasSinReprogramar.DataPropertyName = "CuentasSinReprogramar"
+        Me.ColCtasSinReprogramar.HeaderText = "Cuentas Sin Reprogramar"
+        Me.ColCtasSinReprogramar.Name = "ColCtasSinReprogramar"
+        Me.ColCtasSinReprogramar.ReadOnly = True
+        '
+        'ColPromDiasVencidos
+        '
+        Me.ColPromDiasVencidos.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPromDiasVencidos.DataPropertyName = "PromDiasVencidos"
+        Me.ColPromDiasVencidos.HeaderText = "Prom Dias Vencidos"
+        Me.ColPromDiasVencidos.Name = "ColPromDiasVencidos"
+        Me.ColPromDiasVencidos.ReadOnly = True
+        Me.ColPromDiasVencidos.Width = 156
+        '
+        'ColPor7D
+        '
+        Me.ColPor7D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPor7D.DataPropertyName = "Por7D"
+        Me.ColPor7D.HeaderText = "7-D"
+        Me.ColPor7D.Name = "ColPor7D"
+        Me.ColPor7D.ReadOnly = True
+        Me.ColPor7D.Width = 61
+        '
+        'ColPor15D
+        '
+        Me.ColPor15D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPor15D.DataPropertyName = "Por15D"
+        Me.ColPor15D.HeaderText = "15-D"
+        Me.ColPor15D.Name = "ColPor15D"
+        Me.ColPor15D.ReadOnly = True
+        Me.ColPor15D.Width = 70
+        '
+        'ColPor30D
+        '
+        Me.ColPor30D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPor30D.DataPropertyName = "Por30D"
+        Me.ColPor30D.HeaderText = "30-D"
+        Me.ColPor30D.Name = "ColPor30D"
+        Me.ColPor30D.ReadOnly = True
+        Me.ColPor30D.Width = 70
+        '
+        'ColPor45D
+        '
+        Me.ColPor45D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPor45D.DataPropertyName = "Por45D"
+        Me.ColPor45D.HeaderText = "45-D"
+        Me.ColPor45D.Name = "ColPor45D"
+        Me.ColPor45D.ReadOnly = True
+        Me.ColPor45D.Width = 70
+        '
+        'ColPorMayor45D
+        '
+        Me.ColPorMayor45D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColPorMayor45D.DataPropertyName = "PorMayor45D"
+        Me.ColPorMayor45D.HeaderText = "Mayor 45 D"
+        Me.ColPorMayor45D.Name = "ColPorMayor45D"
+        Me.ColPorMayor45D.ReadOnly = True
+        Me.ColPorMayor45D.Width = 97
+        '
+        'ColObj7D
+        '
+        Me.ColObj7D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColObj7D.DataPropertyName = "Obj7D"
+        Me.ColObj7D.HeaderText = "7-D"
+        Me.ColObj7D.Name = "ColObj7D"
+        Me.ColObj7D.ReadOnly = True
+        Me.ColObj7D.Width = 61
+        '
+        'ColObj15D
+        '
+        Me.ColObj15D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColObj15D.DataPropertyName = "Obj15D"
+        Me.ColObj15D.HeaderText = "15-D"
+        Me.ColObj15D.Name = "ColObj15D"
+        Me.ColObj15D.ReadOnly = True
+        Me.ColObj15D.Width = 70
+        '
+        'ColObj30D
+        '
+        Me.ColObj30D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColObj30D.DataPropertyName = "Obj30D"
+        Me.ColObj30D.HeaderText = "30-D"
+        Me.ColObj30D.Name = "ColObj30D"
+        Me.ColObj30D.ReadOnly = True
+        Me.ColObj30D.Width = 70
+        '
+        'ColObj45D
+        '
+        Me.ColObj45D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColObj45D.DataPropertyName = "Obj45D"
+        Me.ColObj45D.HeaderText = "45-D"
+        Me.ColObj45D.Name = "ColObj45D"
+        Me.ColObj45D.ReadOnly = True
+        Me.ColObj45D.Width = 70
+        '
+        'ColObjMayor45D
+        '
+        Me.ColObjMayor45D.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColObjMayor45D.DataPropertyName = "ObjMayor45D"
+        Me.ColObjMayor45D.HeaderText = "Mayor 45 D"
+        Me.ColObjMayor45D.Name = "ColObjMayor45D"
+        Me.ColObjMayor45D.ReadOnly = True
+        Me.ColObjMayor45D.Width = 97
+        '
+        'TBP_Base
+        '
+        Me.TBP_Base.AutoSize = True
+        Me.TBP_Base.BackColor = System.Drawing.Color.White
+        Me.TBP_Base.ColumnCount = 1
+        Me.TBP_Base.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TBP_Base.Controls.Add(Me.pnlCabeceraGrid, 0, 1)
+        Me.TBP_Base.Controls.Add(Me.TLP_MenuSuperior, 0, 0)
+        Me.TBP_Base.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TBP_Base.Location = New System.Drawing.Point(4, 4)
+        Me.TBP_Base.Margin = New System.Windows.Forms.Padding(4)
+        Me.TBP_Base.Name = "TBP_Base"
+        Me.TBP_Base.RowCount = 2
+        Me.TBP_Base.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TBP_Base.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TBP_Base.Size = New System.Drawing.Size(1576, 179)
+        Me.TBP_Base.TabIndex = 1
+        '
+        'pnlCabeceraGrid
+        '
+        Me.pnlCabeceraGrid.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlCabeceraGrid.Location = New System.Drawing.Point(3, 161)
+        Me.pnlCabeceraGrid.Name = "pnlCabeceraGrid"
+        Me.pnlCabeceraGrid.Size = New System.Drawing.Size(1570, 15)
+        Me.pnlCabeceraGrid.TabIndex = 673
+        '
+        'TLP_MenuSuperior
+        '
+        Me.TLP_MenuSuperior.BackColor = System.Drawing.Color.LavenderBlush
+        Me.TLP_MenuSuperior.ColumnCount = 3
+        Me.TLP_MenuSuperior.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TLP_MenuSuperior.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TLP_MenuSuperior.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TLP_MenuSuperior.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TLP_MenuSuperior.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TLP_MenuSuperior.Controls.Add(Me.pnlTotales_Gral, 0, 0)
+        Me.TLP_MenuSuperior.Controls.Add(Me.pnlTotales_Gral2, 2, 0)
+        Me.TLP_MenuSuperior.Controls.Add(Me.pnlGrafica_Gral, 1, 0)
+        Me.TLP_MenuSuperior.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TLP_MenuSuperior.Location = New System.Drawing.Point(4, 4)
+        Me.TLP_MenuSuperior.Margin = New System.Windows.Forms.Padding(4)
+        Me.TLP_MenuSuperior.Name = "TLP_MenuSuperior"
+        Me.TLP_MenuSuperior.RowCount = 1
+        Me.TLP_MenuSuperior.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TLP_MenuSuperior.Size = New System.Drawing.Size(1568, 150)
+        Me.TLP_MenuSuperior.TabIndex = 1
+        '
+        'pnlTotales_Gral
+        '
+        Me.pnlTotales_Gral.Controls.Add(Me.txtTotalCobrado)
+        Me.pnlTotales_Gral.Controls.Add(Me.Label22)
+        Me.pnlTotales_Gral.Controls.Add(Me.txtNCR)
+        Me.pnlTotales_Gral.Controls.Add(Me.Label20)
+        Me.pnlTotales_Gral.Controls.Add(Me.txtCobranzaVencidaPendiente)
+        Me.pnlTotales_Gral.Controls.Add(Me.txtCobranzaVencida)
+        Me.pnlTotales_Gral.Controls.Add(Me.txtObjVencidos)
+        Me.pnlTotales_Gral.Controls.Add(Me.Label11)
+        Me.pnlTotales_Gral.Controls.Add(Me.Label8)
+        Me.pnlTotales_Gral.Controls.Add(Me.Label7)
+        Me.pnlTotales_Gral.Location = New System.Drawing.Point(3, 3)
+        Me.pnlTotales_Gral.Name = "pnlTotales_Gral"
+        Me.pnlTotales_Gral.Size = New System.Drawing.Size(552, 140)
+        Me.pnlTotales_Gral.TabIndex = 2
+        '
+        'txtTotalCobrado
+        '
+        Me.txtTotalCobrado.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtTotalCobrado.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtTotalCobrado.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTotalCobrado.Location = New System.Drawing.Point(257, 88)
+        Me.txtTotalCobrado.Name = "txtTotalCobrado"
+        Me.txtTotalCobrado.Size = New System.Drawing.Size(183, 22)
+        Me.txtTotalCobrado.TabIndex = 11
+        Me.txtTotalCobrado.Text = "0.00"
+        Me.txtTotalCobrado.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label22
+        '
+        Me.Label22.AutoSize = True
+        Me.Label22.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label22.Location = New System.Drawing.Point(201, 93)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(41, 18)
+        Me.Label22.TabIndex = 10
+        Me.Label22.Text = "Total"
+        '
+        'txtNCR
+        '
+        Me.txtNCR.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtNCR.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtNCR.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNCR.Location = New System.Drawing.Point(257, 62)
+        Me.txtNCR.Name = "txtNCR"
+        Me.txtNCR.Size = New System.Drawing.Size(183, 22)
+        Me.txtNCR.TabIndex = 9
+        Me.txtNCR.Text = "0.00"
+        Me.txtNCR.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label20
+        '
+        Me.Label20.AutoSize = True
+        Me.Label20.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label20.Location = New System.Drawing.Point(201, 65)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(36, 18)
+        Me.Label20.TabIndex = 8
+        Me.Label20.Text = "NCR"
+        '
+        'txtCobranzaVencidaPendiente
+        '
+        Me.txtCobranzaVencidaPendiente.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCobranzaVencidaPendiente.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCobranzaVencidaPendiente.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCobranzaVencidaPendiente.Location = New System.Drawing.Point(257, 115)
+        Me.txtCobranzaVencidaPendiente.Name = "txtCobranzaVencidaPendiente"
+        Me.txtCobranzaVencidaPendiente.Size = New System.Drawing.Size(183, 22)
+        Me.txtCobranzaVencidaPendiente.TabIndex = 7
+        Me.txtCobranzaVencidaPendiente.Text = "0.00"
+        Me.txtCobranzaVencidaPendiente.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtCobranzaVencida
+        '
+        Me.txtCobranzaVencida.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCobranzaVencida.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCobranzaVencida.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCobranzaVencida.Location = New System.Drawing.Point(257, 33)
+        Me.txtCobranzaVencida.Name = "txtCobranzaVencida"
+        Me.txtCobranzaVencida.Size = New System.Drawing.Size(183, 22)
+        Me.txtCobranzaVencida.TabIndex = 6
+        Me.txtCobranzaVencida.Text = "0.00"
+        Me.txtCobranzaVencida.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtObjVencidos
+        '
+        Me.txtObjVencidos.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtObjVencidos.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtObjVencidos.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtObjVencidos.Location = New System.Drawing.Point(257, 5)
+        Me.txtObjVencidos.Name = "txtObjVencidos"
+        Me.txtObjVencidos.Size = New System.Drawing.Size(183, 22)
+        Me.txtObjVencidos.TabIndex = 5
+        Me.txtObjVencidos.Text = "0.00"
+        Me.txtObjVencidos.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.Location = New System.Drawing.Point(60, 115)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(192, 18)
+        Me.Label11.TabIndex = 2
+        Me.Label11.Text = "Cobranza Vencida Pendiente"
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(60, 34)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(177, 18)
+        Me.Label8.TabIndex = 1
+        Me.Label8.Text = "Cobranza Saldos Vencidos"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(60, 8)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(206, 18)
+        Me.Label7.TabIndex = 0
+        Me.Label7.Text = "Objetivo de Facturas Vencidas"
+        '
+        'pnlTotales_Gral2
+        '
+        Me.pnlTotales_Gral2.Controls.Add(Me.txtPromDiasVencidos)
+        Me.pnlTotales_Gral2.Controls.Add(Me.Label17)
+        Me.pnlTotales_Gral2.Controls.Add(Me.txtCuentasSinReprogramación)
+        Me.pnlTotales_Gral2.Controls.Add(Me.Label16)
+        Me.pnlTotales_Gral2.Controls.Add(Me.txtCuentasReprogramadas)
+        Me.pnlTotales_Gral2.Controls.Add(Me.txtCuentasVencidas)
+        Me.pnlTotales_Gral2.Controls.Add(Me.Label9)
+        Me.pnlTotales_Gral2.Controls.Add(Me.Label12)
+        Me.pnlTotales_Gral2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlTotales_Gral2.Location = New System.Drawing.Point(1119, 3)
+        Me.pnlTotales_Gral2.Name = "pnlTotales_Gral2"
+        Me.pnlTotales_Gral2.Size = New System.Drawing.Size(446, 144)
+        Me.pnlTotales_Gral2.TabIndex = 7
+        '
+        'txtPromDiasVencidos
+        '
+        Me.txtPromDiasVencidos.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtPromDiasVencidos.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtPromDiasVencidos.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPromDiasVencidos.Location = New System.Drawing.Point(241, 104)
+        Me.txtPromDiasVencidos.Name = "txtPromDiasVencidos"
+        Me.txtPromDiasVencidos.Size = New System.Drawing.Size(129, 22)
+        Me.txtPromDiasVencidos.TabIndex = 9
+        Me.txtPromDiasVencidos.Text = "0.00"
+        Me.txtPromDiasVencidos.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = True
+        Me.Label17.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.Location = New System.Drawing.Point(42, 108)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(162, 18)
+        Me.Label17.TabIndex = 8
+        Me.Label17.Text = "Promedio Dias Vencidos"
+        '
+        'txtCuentasSinReprogramación
+        '
+        Me.txtCuentasSinReprogramación.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasSinReprogramación.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasSinReprogramación.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasSinReprogramación.Location = New System.Drawing.Point(251, 73)
+        Me.txtCuentasSinReprogramación.Name = "txtCuentasSinReprogramación"
+        Me.txtCuentasSinReprogramación.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasSinReprogramación.TabIndex = 11
+        Me.txtCuentasSinReprogramación.Text = "0.00"
+        Me.txtCuentasSinReprogramación.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label16.Location = New System.Drawing.Point(42, 77)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(173, 18)
+        Me.Label16.TabIndex = 10
+        Me.Label16.Text = "Cuentas sin Reprogramar"
+        '
+        'txtCuentasReprogramadas
+        '
+        Me.txtCuentasReprogramadas.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasReprogramadas.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasReprogramadas.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasReprogramadas.Location = New System.Drawing.Point(251, 43)
+        Me.txtCuentasReprogramadas.Name = "txtCuentasReprogramadas"
+        Me.txtCuentasReprogramadas.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasReprogramadas.TabIndex = 9
+        Me.txtCuentasReprogramadas.Text = "0.00"
+        Me.txtCuentasReprogramadas.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtCuentasVencidas
+        '
+        Me.txtCuentasVencidas.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasVencidas.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasVencidas.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasVencidas.Location = New System.Drawing.Point(251, 11)
+        Me.txtCuentasVencidas.Name = "txtCuentasVencidas"
+        Me.txtCuentasVencidas.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasVencidas.TabIndex = 8
+        Me.txtCuentasVencidas.Text = "0.00"
+        Me.txtCuentasVencidas.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.Location = New System.Drawing.Point(42, 11)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(123, 18)
+        Me.Label9.TabIndex = 3
+        Me.Label9.Text = "Cuentas Vencidas"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.Location = New System.Drawing.Point(42, 43)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(169, 18)
+        Me.Label12.TabIndex = 4
+        Me.Label12.Text = "Cuentas Reprogramadas"
+        '
+        'pnlGrafica_Gral
+        '
+        Me.pnlGrafica_Gral.Controls.Add(Me.Label2)
+        Me.pnlGrafica_Gral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlGrafica_Gral.Location = New System.Drawing.Point(561, 3)
+        Me.pnlGrafica_Gral.Name = "pnlGrafica_Gral"
+        Me.pnlGrafica_Gral.Size = New System.Drawing.Size(552, 144)
+        Me.pnlGrafica_Gral.TabIndex = 6
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(3, 55)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(101, 23)
+        Me.Label2.TabIndex = 10
+        Me.Label2.Text = "Eficiencia"
+        '
+        'SSTab
+        '
+        Me.SSTab.Controls.Add(Me.TabPage1)
+        Me.SSTab.Controls.Add(Me.TabPage2)
+        Me.SSTab.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SSTab.Location = New System.Drawing.Point(0, 0)
+        Me.SSTab.Margin = New System.Windows.Forms.Padding(4)
+        Me.SSTab.Name = "SSTab"
+        Me.SSTab.SelectedIndex = 0
+        Me.SSTab.Size = New System.Drawing.Size(1592, 654)
+        Me.SSTab.TabIndex = 2
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.dgDetalle)
+        Me.TabPage2.Controls.Add(Me.TLP_MenuSuperiorDet)
+        Me.TabPage2.Controls.Add(Me.pnlDet)
+        Me.TabPage2.Controls.Add(Me.tbpDet)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 25)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(1584, 625)
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'dgDetalle
+        '
+        Me.dgDetalle.AllowUserToAddRows = False
+        Me.dgDetalle.AllowUserToDeleteRows = False
+        Me.dgDetalle.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.dgDetalle.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
+        Me.dgDetalle.BackgroundColor = System.Drawing.Color.White
+        Me.dgDetalle.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetalle.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        Me.dgDetalle.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgDetalle.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetalle.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColIdCliente, Me.ColNombre, Me.ColEstatusComercial, Me.ColDocumento, Me.ColFechaFactura, Me.ColFechaVence, Me.ColFechaPago, Me.ColEstatusDias, Me.ColResponsable, Me.ColAgente, Me.ColDV, Me.ColDC, Me.ColTotalFactura, Me.ColSaldoVencido, Me.ColCobradoD, Me.ColNCRD, Me.ColTotalCobradoD, Me.ColSaldoPendienteD, Me.ColObservaciones})
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle5.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.LightGray
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgDetalle.DefaultCellStyle = DataGridViewCellStyle5
+        Me.dgDetalle.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgDetalle.EnableHeadersVisualStyles = False
+        Me.dgDetalle.GridColor = System.Drawing.Color.White
+        Me.dgDetalle.Location = New System.Drawing.Point(3, 173)
+        Me.dgDetalle.Margin = New System.Windows.Forms.Padding(4)
+        Me.dgDetalle.Name = "dgDetalle"
+        Me.dgDetalle.ReadOnly = True
+        Me.dgDetalle.RowHeadersVisible = False
+        Me.dgDetalle.RowTemplate.Height = 32
+        Me.dgDetalle.Size = New System.Drawing.Size(1578, 397)
+        Me.dgDetalle.TabIndex = 675
+        '
+        'ColIdCliente
+        '
+        Me.ColIdCliente.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColIdCliente.DataPropertyName = "IdCliente"
+        Me.ColIdCliente.HeaderText = "Id Cliente"
+        Me.ColIdCliente.Name = "ColIdCliente"
+        Me.ColIdCliente.ReadOnly = True
+        Me.ColIdCliente.Width = 103
+        '
+        'ColNombre
+        '
+        Me.ColNombre.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColNombre.DataPropertyName = "Nombre"
+        Me.ColNombre.HeaderText = "Nombre"
+        Me.ColNombre.Name = "ColNombre"
+        Me.ColNombre.ReadOnly = True
+        Me.ColNombre.Width = 92
+        '
+        'ColEstatusComercial
+        '
+        Me.ColEstatusComercial.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColEstatusComercial.DataPropertyName = "EstatusComercial"
+        Me.ColEstatusComercial.HeaderText = "Estatus Comercial"
+        Me.ColEstatusComercial.Name = "ColEstatusComercial"
+        Me.ColEstatusComercial.ReadOnly = True
+        Me.ColEstatusComercial.Width = 159
+        '
+        'ColDocumento
+        '
+        Me.ColDocumento.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColDocumento.DataPropertyName = "Documento"
+        Me.ColDocumento.HeaderText = "Documento"
+        Me.ColDocumento.Name = "ColDocumento"
+        Me.ColDocumento.ReadOnly = True
+        Me.ColDocumento.Width = 116
+        '
+        'ColFechaFactura
+        '
+        Me.ColFechaFactura.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColFechaFactura.DataPropertyName = "FechaFactura"
+        Me.ColFechaFactura.HeaderText = "Fecha Factura"
+        Me.ColFechaFactura.Name = "ColFechaFactura"
+        Me.ColFechaFactura.ReadOnly = True
+        Me.ColFechaFactura.Width = 132
+        '
+        'ColFechaVence
+        '
+        Me.ColFechaVence.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColFechaVence.DataPropertyName = "FechaVence"
+        Me.ColFechaVence.HeaderText = "Fecha Vence"
+        Me.ColFechaVence.Name = "ColFechaVence"
+        Me.ColFechaVence.ReadOnly = True
+        Me.ColFechaVence.Width = 122
+        '
+        'ColFechaPago
+        '
+        Me.ColFechaPago.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColFechaPago.DataPropertyName = "FehcaPago"
+        Me.ColFechaPago.HeaderText = "Fecha Pago"
+        Me.ColFechaPago.Name = "ColFechaPago"
+        Me.ColFechaPago.ReadOnly = True
+        Me.ColFechaPago.Width = 115
+        '
+        'ColEstatusDias
+        '
+        Me.ColEstatusDias.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColEstatusDias.DataPropertyName = "EstatusDias"
+        Me.ColEstatusDias.HeaderText = "Estatus Dias"
+        Me.ColEstatusDias.Name = "ColEstatusDias"
+        Me.ColEstatusDias.ReadOnly = True
+        Me.ColEstatusDias.Width = 120
+        '
+        'ColResponsable
+        '
+        Me.ColResponsable.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColResponsable.DataPropertyName = "Responsable"
+        Me.ColResponsable.HeaderText = "Responsable"
+        Me.ColResponsable.Name = "ColResponsable"
+        Me.ColResponsable.ReadOnly = True
+        Me.ColResponsable.Width = 123
+        '
+        'ColAgente
+        '
+        Me.ColAgente.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColAgente.DataPropertyName = "Agente"
+        Me.ColAgente.HeaderText = "Agente"
+        Me.ColAgente.Name = "ColAgente"
+        Me.ColAgente.ReadOnly = True
+        Me.ColAgente.Width = 86
+        '
+        'ColDV
+        '
+        Me.ColDV.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColDV.DataPropertyName = "DV"
+        Me.ColDV.HeaderText = "DV"
+        Me.ColDV.Name = "ColDV"
+        Me.ColDV.ReadOnly = True
+        Me.ColDV.Width = 56
+        '
+        'ColDC
+        '
+        Me.ColDC.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColDC.DataPropertyName = "DC"
+        Me.ColDC.HeaderText = "DC"
+        Me.ColDC.Name = "ColDC"
+        Me.ColDC.ReadOnly = True
+        Me.ColDC.Width = 56
+        '
+        'ColTotalFactura
+        '
+        Me.ColTotalFactura.DataPropertyName = "TotalFactura"
+        Me.ColTotalFactura.HeaderText = "Total Factura"
+        Me.ColTotalFactura.Name = "ColTotalFactura"
+        Me.ColTotalFactura.ReadOnly = True
+        Me.ColTotalFactura.Width = 127
+        '
+        'ColSaldoVencido
+        '
+        Me.ColSaldoVencido.DataPropertyName = "SaldoVencido"
+        Me.ColSaldoVencido.HeaderText = "Saldo Vencido"
+        Me.ColSaldoVencido.Name = "ColSaldoVencido"
+        Me.ColSaldoVencido.ReadOnly = True
+        Me.ColSaldoVencido.Width = 133
+        '
+        'ColCobradoD
+        '
+        Me.ColCobradoD.DataPropertyName = "CobradoD"
+        Me.ColCobradoD.HeaderText = "Cobrado"
+        Me.ColCobradoD.Name = "ColCobradoD"
+        Me.ColCobradoD.ReadOnly = True
+        Me.ColCobradoD.Width = 96
+        '
+        'ColNCRD
+        '
+        Me.ColNCRD.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColNCRD.DataPropertyName = "NCRD"
+        Me.ColNCRD.HeaderText = "NCR"
+        Me.ColNCRD.Name = "ColNCRD"
+        Me.ColNCRD.ReadOnly = True
+        Me.ColNCRD.Width = 67
+        '
+        'ColTotalCobradoD
+        '
+        Me.ColTotalCobradoD.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColTotalCobradoD.DataPropertyName = "TotalCobradoD"
+        Me.ColTotalCobradoD.HeaderText = "Total Cobrado"
+        Me.ColTotalCobradoD.Name = "ColTotalCobradoD"
+        Me.ColTotalCobradoD.ReadOnly = True
+        Me.ColTotalCobradoD.Width = 135
+        '
+        'ColSaldoPendienteD
+        '
+        Me.ColSaldoPendienteD.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.ColSaldoPendienteD.DataPropertyName = "SaldoPendienteD"
+        Me.ColSaldoPendienteD.HeaderText = "Saldo Pendiente"
+        Me.ColSaldoPendienteD.Name = "ColSaldoPendienteD"
+        Me.ColSaldoPendienteD.ReadOnly = True
+        Me.ColSaldoPendienteD.Width = 147
+        '
+        'ColObservaciones
+        '
+        Me.ColObservaciones.DataPropertyName = "Observaciones"
+        Me.ColObservaciones.HeaderText = "Observaciones"
+        Me.ColObservaciones.Name = "ColObservaciones"
+        Me.ColObservaciones.ReadOnly = True
+        Me.ColObservaciones.Width = 136
+        '
+        'TLP_MenuSuperiorDet
+        '
+        Me.TLP_MenuSuperiorDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.TLP_MenuSuperiorDet.ColumnCount = 4
+        Me.TLP_MenuSuperiorDet.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 393.0!))
+        Me.TLP_MenuSuperiorDet.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 550.0!))
+        Me.TLP_MenuSuperiorDet.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 350.0!))
+        Me.TLP_MenuSuperiorDet.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 285.0!))
+        Me.TLP_MenuSuperiorDet.Controls.Add(Me.ChartHighSaldoCli, 0, 0)
+        Me.TLP_MenuSuperiorDet.Controls.Add(Me.pnlDet1, 0, 0)
+        Me.TLP_MenuSuperiorDet.Controls.Add(Me.pnlDet2, 2, 0)
+        Me.TLP_MenuSuperiorDet.Controls.Add(Me.pnlGrafica_Det, 3, 0)
+        Me.TLP_MenuSuperiorDet.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TLP_MenuSuperiorDet.Location = New System.Drawing.Point(3, 3)
+        Me.TLP_MenuSuperiorDet.Margin = New System.Windows.Forms.Padding(4)
+        Me.TLP_MenuSuperiorDet.Name = "TLP_MenuSuperiorDet"
+        Me.TLP_MenuSuperiorDet.RowCount = 1
+        Me.TLP_MenuSuperiorDet.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TLP_MenuSuperiorDet.Size = New System.Drawing.Size(1578, 170)
+        Me.TLP_MenuSuperiorDet.TabIndex = 678
+        '
+        'ChartHighSaldoCli
+        '
+        Me.ChartHighSaldoCli.BackColor = System.Drawing.Color.LavenderBlush
+        Me.ChartHighSaldoCli.BorderlineWidth = 0
+        ChartArea1.AlignmentOrientation = System.Windows.Forms.DataVisualization.Charting.AreaAlignmentOrientations.Horizontal
+        ChartArea1.AxisX.IsLabelAutoFit = False
+        ChartArea1.AxisX.LineDashStyle = System.Windows.Forms.DataVisualization.Charting.ChartDashStyle.NotSet
+        ChartArea1.AxisX.MajorGrid.Enabled = False
+        ChartArea1.AxisX.MajorTickMark.Enabled = False
+        ChartArea1.AxisX.ScaleBreakStyle.LineDashStyle = System.Windows.Forms.DataVisualization.Charting.ChartDashStyle.NotSet
+        ChartArea1.AxisX2.MajorGrid.Enabled = False
+        ChartArea1.AxisX2.MajorTickMark.Enabled = False
+        ChartArea1.AxisY.LineDashStyle = System.Windows.Forms.DataVisualization.Charting.ChartDashStyle.NotSet
+        ChartArea1.AxisY.MajorGrid.Enabled = False
+        ChartArea1.AxisY.MajorTickMark.Enabled = False
+        ChartArea1.AxisY2.MajorGrid.Enabled = False
+        ChartArea1.AxisY2.MajorTickMark.Enabled = False
+        ChartArea1.BackColor = System.Drawing.Color.LavenderBlush
+        ChartArea1.BackImageAlignment = System.Windows.Forms.DataVisualization.Charting.ChartImageAlignmentStyle.TopRight
+        ChartArea1.BorderColor = System.Drawing.Color.Transparent
+        ChartArea1.CursorX.AxisType = System.Windows.Forms.DataVisualization.Charting.AxisType.Secondary
+        ChartArea1.CursorY.AxisType = System.Windows.Forms.DataVisualization.Charting.AxisType.Secondary
+        ChartArea1.Name = "ChartArea1"
+        ChartArea1.Position.Auto = False
+        ChartArea1.Position.Height = 65.19966!
+        ChartArea1.Position.Width = 90.0!
+        ChartArea1.Position.Y = 17.85694!
+        Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1)
+        Me.ChartHighSaldoCli.Dock = System.Windows.Forms.DockStyle.Fill
+        Legend1.BackColor = System.Drawing.Color.White
+        Legend1.Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom
+        Legend1.LegendStyle = System.Windows.Forms.DataVisualization.Charting.LegendStyle.Column
+        Legend1.Name = "Legend1"
+        Me.ChartHighSaldoCli.Legends.Add(Legend1)
+        Me.ChartHighSaldoCli.Location = New System.Drawing.Point(394, 1)
+        Me.ChartHighSaldoCli.Margin = New System.Windows.Forms.Padding(1)
+        Me.ChartHighSaldoCli.Name = "ChartHighSaldoCli"
+        Series1.BackImageTransparentColor = System.Drawing.Color.Transparent
+        Series1.ChartArea = "ChartArea1"
+        Series1.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Bar
+        Series1.CustomProperties = "PyramidLabelStyle=Outside, PyramidValueType=Surface, LabelStyle=TopRight, Pyramid" &
+    "OutsideLabelPlacement=Left, FunnelStyle=YIsWidth"
+        Series1.IsVisibleInLegend = False
+        Series1.Legend = "Legend1"
+        Series1.Name = "Series1"
+        DataPoint6.CustomProperties = "FunnelLabelStyle=Inside"
+        DataPoint6.IsValueShownAsLabel = False
+        DataPoint6.IsVisibleInLegend = False
+        DataPoint7.CustomProperties = "FunnelLabelStyle=Inside"
+        DataPoint7.IsValueShownAsLabel = False
+        DataPoint7.IsVisibleInLegend = False
+        DataPoint8.CustomProperties = "FunnelLabelStyle=Inside"
+        DataPoint8.IsValueShownAsLabel = False
+        DataPoint8.IsVisibleInLegend = False
+        DataPoint9.CustomProperties = "FunnelLabelStyle=Inside"
+        DataPoint9.IsValueShownAsLabel = False
+        DataPoint9.IsVisibleInLegend = False
+        DataPoint10.CustomProperties = "FunnelLabelStyle=Inside"
+        DataPoint10.IsValueShownAsLabel = False
+        DataPoint10.IsVisibleInLegend = False
+        Series1.Points.Add(DataPoint6)
+        Series1.Points.Add(DataPoint7)
+        Series1.Points.Add(DataPoint8)
+        Series1.Points.Add(DataPoint9)
+        Series1.Points.Add(DataPoint10)
+        Series1.YValuesPerPoint = 5
+        Me.ChartHighSaldoCli.Series.Add(Series1)
+        Me.ChartHighSaldoCli.Size = New System.Drawing.Size(548, 168)
+        Me.ChartHighSaldoCli.TabIndex = 35
+        '
+        'pnlDet1
+        '
+        Me.pnlDet1.Controls.Add(Me.txtTotalCobradoDet)
+        Me.pnlDet1.Controls.Add(Me.Label23)
+        Me.pnlDet1.Controls.Add(Me.txtNCRDet)
+        Me.pnlDet1.Controls.Add(Me.Label21)
+        Me.pnlDet1.Controls.Add(Me.txtCobranzaVencidaPendienteDet)
+        Me.pnlDet1.Controls.Add(Me.txtCobranzaVencidaDet)
+        Me.pnlDet1.Controls.Add(Me.txtObjVencidosDet)
+        Me.pnlDet1.Controls.Add(Me.Label4)
+        Me.pnlDet1.Controls.Add(Me.Label5)
+        Me.pnlDet1.Controls.Add(Me.Label10)
+        Me.pnlDet1.Location = New System.Drawing.Point(3, 3)
+        Me.pnlDet1.Name = "pnlDet1"
+        Me.pnlDet1.Size = New System.Drawing.Size(387, 136)
+        Me.pnlDet1.TabIndex = 2
+        '
+        'txtTotalCobradoDet
+        '
+        Me.txtTotalCobradoDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtTotalCobradoDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtTotalCobradoDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTotalCobradoDet.Location = New System.Drawing.Point(202, 85)
+        Me.txtTotalCobradoDet.Name = "txtTotalCobradoDet"
+        Me.txtTotalCobradoDet.Size = New System.Drawing.Size(183, 22)
+        Me.txtTotalCobradoDet.TabIndex = 13
+        Me.txtTotalCobradoDet.Text = "0.00"
+        Me.txtTotalCobradoDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label23
+        '
+        Me.Label23.AutoSize = True
+        Me.Label23.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label23.Location = New System.Drawing.Point(146, 90)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(41, 18)
+        Me.Label23.TabIndex = 12
+        Me.Label23.Text = "Total"
+        '
+        'txtNCRDet
+        '
+        Me.txtNCRDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtNCRDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtNCRDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNCRDet.Location = New System.Drawing.Point(202, 60)
+        Me.txtNCRDet.Name = "txtNCRDet"
+        Me.txtNCRDet.Size = New System.Drawing.Size(183, 22)
+        Me.txtNCRDet.TabIndex = 9
+        Me.txtNCRDet.Text = "0.00"
+        Me.txtNCRDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label21
+        '
+        Me.Label21.AutoSize = True
+        Me.Label21.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label21.Location = New System.Drawing.Point(146, 60)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(36, 18)
+        Me.Label21.TabIndex = 8
+        Me.Label21.Text = "NCR"
+        '
+        'txtCobranzaVencidaPendienteDet
+        '
+        Me.txtCobranzaVencidaPendienteDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCobranzaVencidaPendienteDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCobranzaVencidaPendienteDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCobranzaVencidaPendienteDet.Location = New System.Drawing.Point(202, 109)
+        Me.txtCobranzaVencidaPendienteDet.Name = "txtCobranzaVencidaPendienteDet"
+        Me.txtCobranzaVencidaPendienteDet.Size = New System.Drawing.Size(183, 22)
+        Me.txtCobranzaVencidaPendienteDet.TabIndex = 7
+        Me.txtCobranzaVencidaPendienteDet.Text = "0.00"
+        Me.txtCobranzaVencidaPendienteDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtCobranzaVencidaDet
+        '
+        Me.txtCobranzaVencidaDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCobranzaVencidaDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCobranzaVencidaDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCobranzaVencidaDet.Location = New System.Drawing.Point(202, 34)
+        Me.txtCobranzaVencidaDet.Name = "txtCobranzaVencidaDet"
+        Me.txtCobranzaVencidaDet.Size = New System.Drawing.Size(183, 22)
+        Me.txtCobranzaVencidaDet.TabIndex = 6
+        Me.txtCobranzaVencidaDet.Text = "0.00"
+        Me.txtCobranzaVencidaDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtObjVencidosDet
+        '
+        Me.txtObjVencidosDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtObjVencidosDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtObjVencidosDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtObjVencidosDet.Location = New System.Drawing.Point(202, 5)
+        Me.txtObjVencidosDet.Name = "txtObjVencidosDet"
+        Me.txtObjVencidosDet.Size = New System.Drawing.Size(183, 22)
+        Me.txtObjVencidosDet.TabIndex = 5
+        Me.txtObjVencidosDet.Text = "0.00"
+        Me.txtObjVencidosDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(5, 113)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(192, 18)
+        Me.Label4.TabIndex = 2
+        Me.Label4.Text = "Cobranza Vencida Pendiente"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(5, 34)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(177, 18)
+        Me.Label5.TabIndex = 1
+        Me.Label5.Text = "Cobranza Saldos Vencidos"
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(5, 8)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(206, 18)
+        Me.Label10.TabIndex = 0
+        Me.Label10.Text = "Objetivo de Facturas Vencidas"
+        '
+        'pnlDet2
+        '
+        Me.pnlDet2.Controls.Add(Me.txtPromDiasVencidosDet)
+        Me.pnlDet2.Controls.Add(Me.Label3)
+        Me.pnlDet2.Controls.Add(Me.txtCuentasSinReprogramaciónDet)
+        Me.pnlDet2.Controls.Add(Me.Label13)
+        Me.pnlDet2.Controls.Add(Me.txtCuentasReprogramadasDet)
+        Me.pnlDet2.Controls.Add(Me.txtCuentasVencidasDet)
+        Me.pnlDet2.Controls.Add(Me.Label15)
+        Me.pnlDet2.Controls.Add(Me.Label18)
+        Me.pnlDet2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDet2.Location = New System.Drawing.Point(946, 3)
+        Me.pnlDet2.Name = "pnlDet2"
+        Me.pnlDet2.Size = New System.Drawing.Size(344, 164)
+        Me.pnlDet2.TabIndex = 7
+        '
+        'txtPromDiasVencidosDet
+        '
+        Me.txtPromDiasVencidosDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtPromDiasVencidosDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtPromDiasVencidosDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPromDiasVencidosDet.Location = New System.Drawing.Point(177, 104)
+        Me.txtPromDiasVencidosDet.Name = "txtPromDiasVencidosDet"
+        Me.txtPromDiasVencidosDet.Size = New System.Drawing.Size(155, 22)
+        Me.txtPromDiasVencidosDet.TabIndex = 9
+        Me.txtPromDiasVencidosDet.Text = "0.00"
+        Me.txtPromDiasVencidosDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(9, 107)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(162, 18)
+        Me.Label3.TabIndex = 8
+        Me.Label3.Text = "Promedio Dias Vencidos"
+        '
+        'txtCuentasSinReprogramaciónDet
+        '
+        Me.txtCuentasSinReprogramaciónDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasSinReprogramaciónDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasSinReprogramaciónDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasSinReprogramaciónDet.Location = New System.Drawing.Point(213, 72)
+        Me.txtCuentasSinReprogramaciónDet.Name = "txtCuentasSinReprogramaciónDet"
+        Me.txtCuentasSinReprogramaciónDet.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasSinReprogramaciónDet.TabIndex = 11
+        Me.txtCuentasSinReprogramaciónDet.Text = "0.00"
+        Me.txtCuentasSinReprogramaciónDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.Location = New System.Drawing.Point(4, 76)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(173, 18)
+        Me.Label13.TabIndex = 10
+        Me.Label13.Text = "Cuentas sin Reprogramar"
+        '
+        'txtCuentasReprogramadasDet
+        '
+        Me.txtCuentasReprogramadasDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasReprogramadasDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasReprogramadasDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasReprogramadasDet.Location = New System.Drawing.Point(213, 42)
+        Me.txtCuentasReprogramadasDet.Name = "txtCuentasReprogramadasDet"
+        Me.txtCuentasReprogramadasDet.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasReprogramadasDet.TabIndex = 9
+        Me.txtCuentasReprogramadasDet.Text = "0.00"
+        Me.txtCuentasReprogramadasDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtCuentasVencidasDet
+        '
+        Me.txtCuentasVencidasDet.BackColor = System.Drawing.Color.LavenderBlush
+        Me.txtCuentasVencidasDet.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCuentasVencidasDet.Font = New System.Drawing.Font("Tahoma", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCuentasVencidasDet.Location = New System.Drawing.Point(213, 10)
+        Me.txtCuentasVencidasDet.Name = "txtCuentasVencidasDet"
+        Me.txtCuentasVencidasDet.Size = New System.Drawing.Size(119, 22)
+        Me.txtCuentasVencidasDet.TabIndex = 8
+        Me.txtCuentasVencidasDet.Text = "0.00"
+        Me.txtCuentasVencidasDet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = True
+        Me.Label15.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label15.Location = New System.Drawing.Point(4, 10)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(123, 18)
+        Me.Label15.TabIndex = 3
+        Me.Label15.Text = "Cuentas Vencidas"
+        '
+        'Label18
+        '
+        Me.Label18.AutoSize = True
+        Me.Label18.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label18.Location = New System.Drawing.Point(4, 42)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(169, 18)
+        Me.Label18.TabIndex = 4
+        Me.Label18.Text = "Cuentas Reprogramadas"
+        '
+        'pnlGrafica_Det
+        '
+        Me.pnlGrafica_Det.Controls.Add(Me.Label19)
+        Me.pnlGrafica_Det.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlGrafica_Det.Location = New System.Drawing.Point(1296, 3)
+        Me.pnlGrafica_Det.Name = "pnlGrafica_Det"
+        Me.pnlGrafica_Det.Size = New System.Drawing.Size(279, 164)
+        Me.pnlGrafica_Det.TabIndex = 6
+        '
+        'Label19
+        '
+        Me.Label19.AutoSize = True
+        Me.Label19.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.Label19.Location = New System.Drawing.Point(0, 5)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(70, 17)
+        Me.Label19.TabIndex = 10
+        Me.Label19.Text = "Eficiencia"
+        '
+        'pnlDet
+        '
+        Me.pnlDet.Controls.Add(Me.Btn_ExportaDet_Excel)
+        Me.pnlDet.Controls.Add(Me.CmdRegresar)
+        Me.pnlDet.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlDet.Location = New System.Drawing.Point(3, 570)
+        Me.pnlDet.Name = "pnlDet"
+        Me.pnlDet.Size = New System.Drawing.Size(1578, 52)
+        Me.pnlDet.TabIndex = 677
+        '
+        'Btn_ExportaDet_Excel
+        '
+        Me.Btn_ExportaDet_Excel.BackColor = System.Drawing.Color.Honeydew
+        Me.Btn_ExportaDet_Excel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.Btn_ExportaDet_Excel.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.Btn_ExportaDet_Excel.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Btn_ExportaDet_Excel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Btn_ExportaDet_Excel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Btn_ExportaDet_Excel.Image = CType(resources.GetObject("Btn_ExportaDet_Excel.Image"), System.Drawing.Image)
+        Me.Btn_ExportaDet_Excel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Btn_ExportaDet_Excel.Location = New System.Drawing.Point(1108, 8)
+        Me.Btn_ExportaDet_Excel.Margin = New System.Windows.Forms.Padding(4)
+        Me.Btn_ExportaDet_Excel.Name = "Btn_ExportaDet_Excel"
+        Me.Btn_ExportaDet_Excel.Size = New System.Drawing.Size(130, 37)
+        Me.Btn_ExportaDet_Excel.TabIndex = 586
+        Me.Btn_ExportaDet_Excel.Text = "&Exportar Excel"
+        Me.Btn_ExportaDet_Excel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Btn_ExportaDet_Excel.UseVisualStyleBackColor = False
+        '
+        'CmdRegresar
+        '
+        Me.CmdRegresar.BackColor = System.Drawing.Color.White
+        Me.CmdRegresar.FlatAppearance.BorderSize = 0
+        Me.CmdRegresar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdRegresar.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmdRegresar.ForeColor = System.Drawing.Color.Black
+        Me.CmdRegresar.Image = CType(resources.GetObject("CmdRegresar.Image"), System.Drawing.Image)
+        Me.CmdRegresar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.CmdRegresar.Location = New System.Drawing.Point(1258, 3)
+        Me.CmdRegresar.Name = "CmdRegresar"
+        Me.CmdRegresar.Size = New System.Drawing.Size(130, 37)
+        Me.CmdRegresar.TabIndex = 584
+        Me.CmdRegresar.Text = "Regresar"
+        Me.CmdRegresar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.CmdRegresar.UseVisualStyleBackColor = False
+        '
+        'tbpDet
+        '
+        Me.tbpDet.AutoSize = True
+        Me.tbpDet.BackColor = System.Drawing.Color.White
+        Me.tbpDet.ColumnCount = 1
+        Me.tbpDet.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tbpDet.Dock = System.Windows.Forms.DockStyle.Top
+        Me.tbpDet.Location = New System.Drawing.Point(3, 3)
+        Me.tbpDet.Margin = New System.Windows.Forms.Padding(4)
+        Me.tbpDet.Name = "tbpDet"
+        Me.tbpDet.RowCount = 1
+        Me.tbpDet.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.tbpDet.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 1.0!))
+        Me.tbpDet.Size = New System.Drawing.Size(1578, 0)
+        Me.tbpDet.TabIndex = 2
+        '
+        'frmObjReprogramados
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1592, 654)
+        Me.Controls.Add(Me.SSTab)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "frmObjReprogramados"
+        Me.Text = "Objetivos Reprogamados pos Sucursal"
+        Me.FrameConsultas.ResumeLayout(False)
+        Me.FrameConsultas.PerformLayout()
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        CType(Me.dgGral, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TBP_Base.ResumeLayout(False)
+        Me.TLP_MenuSuperior.ResumeLayout(False)
+        Me.pnlTotales_Gral.ResumeLayout(False)
+        Me.pnlTotales_Gral.PerformLayout()
+        Me.pnlTotales_Gral2.ResumeLayout(False)
+        Me.pnlTotales_Gral2.PerformLayout()
+        Me.pnlGrafica_Gral.ResumeLayout(False)
+        Me.pnlGrafica_Gral.PerformLayout()
+        Me.SSTab.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
+        Me.TabPage2.PerformLayout()
+        CType(Me.dgDetalle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TLP_MenuSuperiorDet.ResumeLayout(False)
+        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlDet1.ResumeLayout(False)
+        Me.pnlDet1.PerformLayout()
+        Me.pnlDet2.ResumeLayout(False)
+        Me.pnlDet2.PerformLayout()
+        Me.pnlGrafica_Det.ResumeLayout(False)
+        Me.pnlGrafica_Det.PerformLayout()
+        Me.pnlDet.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmReFacturacion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FrameAcciones As System.Windows.Forms.GroupBox
+    Private WithEvents CmdSalir As System.Windows.Forms.Button
+    Private WithEvents CmdCancela As System.Windows.Forms.Button
+    Private WithEvents CmdAceptar As System.Windows.Forms.Button
+    Private WithEvents cmdEliminar As System.Windows.Forms.Button
+    Private WithEvents cmdConsultar As System.Windows.Forms.Button
+    Private WithEvents cmdModificar As System.Windows.Forms.Button
+    Private WithEvents cmdNuevo As System.Windows.Forms.Button
+    Friend WithEvents SSTab As System.Windows.Forms.TabControl
+    Friend WithEvents TabConsulta As System.Windows.Forms.TabPage
+    Friend WithEvents FrameConsultas As System.Windows.Forms.GroupBox
+    Private WithEvents BtnExporta_a_Excel As System.Windows.Forms.Button
+    Friend WithEvents CboEstatusConsulta As System.Windows.Forms.ComboBox
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CboTipoCreditoConsulta As System.Windows.Forms.ComboBox
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents cmdRefrescar As System.Windows.Forms.Button
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents DpFechaFin As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DpFechaIni As System.Windows.Forms.DateTimePicker
+    Private WithEvents CmdReporte As System.Windows.Forms.Button
+    Friend WithEvents CboVendedorConsulta As System.Windows.Forms.ComboBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnBuscaClienteConsulta As System.Windows.Forms.Button
+    Friend WithEvents TabCaptura As System.Windows.Forms.TabPage
+    Friend WithEvents FrameVenta As System.Windows.Forms.GroupBox
+    Public WithEvents Label40 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Private WithEvents BtnBuscarCliente As System.Windows.Forms.Button
+    Friend WithEvents TxtCliente As System.Windows.Forms.TextBox
+    Friend WithEvents DpFecha As System.Windows.Forms.DateTimePicker
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents CboMetodoPago As System.Windows.Forms.ComboBox
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents Label43 As System.Windows.Forms.Label
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents Label45 As System.Windows.Forms.Label
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Reporte As CrystalDecisions.CrystalReports.Engine.ReportDocument
+    Public WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents CboMoneda As System.Windows.Forms.ComboBox
+    Public WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents CboFormaPago As System.Windows.Forms.ComboBox
+    Public WithEvents Label31 As System.Windows.Forms.Label
+End Class

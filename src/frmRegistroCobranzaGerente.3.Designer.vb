@@ -1,0 +1,67 @@
+Partial Class frmRegistroCobranzaGerente
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SSTab As System.Windows.Forms.TabControl
+    Friend WithEvents TabConsulta As System.Windows.Forms.TabPage
+    Friend WithEvents Grid As System.Windows.Forms.DataGridView
+    Friend WithEvents FrameConsultas As System.Windows.Forms.GroupBox
+    Friend WithEvents cboMonedaConsulta As System.Windows.Forms.ComboBox
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents BtnBuscaClienteConsulta As System.Windows.Forms.Button
+    Friend WithEvents TxtNombreClienteConsulta As System.Windows.Forms.TextBox
+    Friend WithEvents TxtClienteConsulta As System.Windows.Forms.TextBox
+    Friend WithEvents Barra As System.Windows.Forms.ProgressBar
+    Friend WithEvents DpFechaFin As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DpFechaIni As System.Windows.Forms.DateTimePicker
+    Private WithEvents BtnExporta_a_Excel As System.Windows.Forms.Button
+    Friend WithEvents CboEstatusConsulta As System.Windows.Forms.ComboBox
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Private WithEvents cmdRefrescar As System.Windows.Forms.Button
+    Friend WithEvents TabCaptura As System.Windows.Forms.TabPage
+    Friend WithEvents FrameVenta As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtConcepto As System.Windows.Forms.TextBox
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents cboSucursal As System.Windows.Forms.ComboBox
+    Friend WithEvents txtRfcBanco As System.Windows.Forms.TextBox
+    Friend WithEvents CboBancos As System.Windows.Forms.ComboBox
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents CboCuentas As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtTotalDepositoPesos As System.Windows.Forms.TextBox
+    Friend WithEvents txtEstatusCliente As System.Windows.Forms.TextBox
+    Friend WithEvents txtMovimiento As System.Windows.Forms.TextBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TxtRfcCliente As System.Windows.Forms.TextBox
+    Friend WithEvents TxtNombreCliente As System.Windows.Forms.TextBox
+    Private WithEvents BtnBuscarCliente As System.Windows.Forms.Button
+    Friend WithEvents TxtCliente As System.Windows.Forms.TextBox
+    Friend WithEvents DpFecha As System.Windows.Forms.DateTimePicker
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents FrameAcciones As System.Windows.Forms.GroupBox
+    Private WithEvents CmdSalir As System.Windows.Forms.Button
+    Private WithEvents CmdCancela As System.Windows.Forms.Button
+    Private WithEvents CmdAceptar As System.Windows.Forms.Button
+    Private WithEvents cmdEliminar As System.Windows.Forms.Button
+    Private WithEvents cmdConsultar As System.Windows.Forms.Button
+    Private WithEvents cmdModificar As System.Windows.Forms.Button
+    Private WithEvents cmdNuevo As System.Windows.Forms.Button
+    Friend WithEvents txtTipoCambio As System.Windows.Forms.TextBox
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents CboCuentasConsultas As System.Windows.Forms.ComboBox
+    Friend WithEvents CboSucursalesConsultas As System.Windows.Forms.ComboBox
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TxtImporteAplicado As System.Windows.Forms.TextBox
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TxtImporteXaplicar As System.Windows.Forms.TextBox
+    Friend WithEvents txtEstatus As System.Windows.Forms.TextBox
+    Friend WithEvents FrameEncabezados As System.Windows.Forms.GroupBox
+    Friend WithEvents FrameArticulos As System.Windows.Forms.GroupBox
+    Public WithEvents lblPoliza As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,228 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSelVendedor
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSelVendedor))
+        Me.Grid = New System.Windows.Forms.DataGridView()
+        Me.FrameOpciones = New System.Windows.Forms.GroupBox()
+        Me.Barra = New System.Windows.Forms.ProgressBar()
+        Me.cmbEstatus = New System.Windows.Forms.ComboBox()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.cmdAceptar = New System.Windows.Forms.Button()
+        Me.cmdRefrescar = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtFiltro = New System.Windows.Forms.TextBox()
+        Me.ColClave = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.col_Empr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEmail = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEstatus = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.Grid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.FrameOpciones.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Grid
+        '
+        Me.Grid.AllowUserToAddRows = False
+        Me.Grid.AllowUserToDeleteRows = False
+        Me.Grid.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.Grid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColClave, Me.ColNombre, Me.col_Empr, Me.ColEmail, Me.ColEstatus})
+        Me.Grid.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Grid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.Grid.Location = New System.Drawing.Point(0, 0)
+        Me.Grid.Name = "Grid"
+        Me.Grid.ReadOnly = True
+        Me.Grid.Size = New System.Drawing.Size(764, 286)
+        Me.Grid.TabIndex = 10
+        '
+        'FrameOpciones
+        '
+        Me.FrameOpciones.Controls.Add(Me.Barra)
+        Me.FrameOpciones.Controls.Add(Me.cmbEstatus)
+        Me.FrameOpciones.Controls.Add(Me.cmdCancelar)
+        Me.FrameOpciones.Controls.Add(Me.cmdAceptar)
+        Me.FrameOpciones.Controls.Add(Me.cmdRefrescar)
+        Me.FrameOpciones.Controls.Add(Me.Label1)
+        Me.FrameOpciones.Controls.Add(Me.txtFiltro)
+        Me.FrameOpciones.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.FrameOpciones.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FrameOpciones.Location = New System.Drawing.Point(0, 292)
+        Me.FrameOpciones.Name = "FrameOpciones"
+        Me.FrameOpciones.Size = New System.Drawing.Size(764, 90)
+        Me.FrameOpciones.TabIndex = 2
+        Me.FrameOpciones.TabStop = False
+        Me.FrameOpciones.Text = "Busqueda de Vendedores"
+        '
+        'Barra
+        '
+        Me.Barra.Location = New System.Drawing.Point(6, 17)
+        Me.Barra.Name = "Barra"
+        Me.Barra.Size = New System.Drawing.Size(752, 22)
+        Me.Barra.TabIndex = 21
+        '
+        'cmbEstatus
+        '
+        Me.cmbEstatus.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbEstatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbEstatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbEstatus.FormattingEnabled = True
+        Me.cmbEstatus.Items.AddRange(New Object() {"TODOS", "ACTIVO", "INACTIVO"})
+        Me.cmbEstatus.Location = New System.Drawing.Point(302, 63)
+        Me.cmbEstatus.Name = "cmbEstatus"
+        Me.cmbEstatus.Size = New System.Drawing.Size(110, 21)
+        Me.cmbEstatus.TabIndex = 20
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.BackColor = System.Drawing.Color.White
+        Me.cmdCancelar.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.cmdCancelar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdCancelar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCancelar.Image = CType(resources.GetObject("cmdCancelar.Image"), System.Drawing.Image)
+        Me.cmdCancelar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.cmdCancelar.Location = New System.Drawing.Point(657, 44)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(100, 40)
+        Me.cmdCancelar.TabIndex = 19
+        Me.cmdCancelar.Text = "Cancelar"
+        Me.cmdCancelar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmdCancelar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.cmdCancelar.UseVisualStyleBackColor = False
+        '
+        'cmdAceptar
+        '
+        Me.cmdAceptar.BackColor = System.Drawing.Color.White
+        Me.cmdAceptar.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.cmdAceptar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdAceptar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdAceptar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAceptar.Image = CType(resources.GetObject("cmdAceptar.Image"), System.Drawing.Image)
+        Me.cmdAceptar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.cmdAceptar.Location = New System.Drawing.Point(553, 44)
+        Me.cmdAceptar.Name = "cmdAceptar"
+        Me.cmdAceptar.Size = New System.Drawing.Size(100, 40)
+        Me.cmdAceptar.TabIndex = 18
+        Me.cmdAceptar.Text = "Aceptar"
+        Me.cmdAceptar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmdAceptar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.cmdAceptar.UseVisualStyleBackColor = False
+        '
+        'cmdRefrescar
+        '
+        Me.cmdRefrescar.BackColor = System.Drawing.Color.White
+        Me.cmdRefrescar.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.cmdRefrescar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdRefrescar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdRefrescar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdRefrescar.Image = CType(resources.GetObject("cmdRefrescar.Image"), System.Drawing.Image)
+        Me.cmdRefrescar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.cmdRefrescar.Location = New System.Drawing.Point(447, 44)
+        Me.cmdRefrescar.Name = "cmdRefrescar"
+        Me.cmdRefrescar.Size = New System.Drawing.Size(100, 40)
+        Me.cmdRefrescar.TabIndex = 17
+        Me.cmdRefrescar.Text = "Consultar"
+        Me.cmdRefrescar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmdRefrescar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.cmdRefrescar.UseVisualStyleBackColor = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(9, 48)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(338, 13)
+        Me.Label1.TabIndex = 3
+        Me.Label1.Text = "Vendedor a Buscar (Nombre o RFC) :                                     Estatus :"
+        '
+        'txtFiltro
+        '
+        Me.txtFiltro.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtFiltro.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFiltro.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFiltro.Location = New System.Drawing.Point(6, 63)
+        Me.txtFiltro.Name = "txtFiltro"
+        Me.txtFiltro.Size = New System.Drawing.Size(290, 20)
+        Me.txtFiltro.TabIndex = 1
+        '
+        'ColClave
+        '
+        Me.ColClave.HeaderText = "Clave"
+        Me.ColClave.Name = "ColClave"
+        '
+        'ColNombre
+        '
+        Me.ColNombre.HeaderText = "Nombre del Vendedor"
+        Me.ColNombre.Name = "ColNombre"
+        '
+        'col_Empr
+        '
+        Me.col_Empr.HeaderText = "Empresa"
+        Me.col_Empr.Name = "col_Empr"
+        '
+        'ColEmail
+        '
+        Me.ColEmail.HeaderText = "Email"
+        Me.ColEmail.Name = "ColEmail"
+        '
+        'ColEstatus
+        '
+        Me.ColEstatus.HeaderText = "Estatus"
+        Me.ColEstatus.Name = "ColEstatus"
+        '
+        'frmSelVendedor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(764, 382)
+        Me.Controls.Add(Me.FrameOpciones)
+        Me.Controls.Add(Me.Grid)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmSelVendedor"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frmSelProveedor"
+        CType(Me.Grid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.FrameOpciones.ResumeLayout(False)
+        Me.FrameOpciones.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents Grid As DataGridView
+    Friend WithEvents FrameOpciones As GroupBox
+    Friend WithEvents cmbEstatus As ComboBox
+    Private WithEvents cmdCancelar As Button
+    Private WithEvents cmdAceptar As Button
+    Private WithEvents cmdRefrescar As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtFiltro As TextBox
+    Friend WithEvents Barra As ProgressBar
+    Friend WithEvents ColClave As DataGridViewTextBoxColumn
+    Friend WithEvents ColNombre As DataGridViewTextBoxColumn
+    Friend WithEvents col_Empr As DataGridViewTextBoxColumn
+    Friend WithEvents ColEmail As DataGridViewTextBoxColumn
+    Friend WithEvents ColEstatus As DataGridViewTextBoxColumn
+End Class
