@@ -1,0 +1,35 @@
+''' <summary>
+''' The program's main window: an MDI container whose menu opens each form of the program as a
+''' child, grouped by area. Dialogs that other forms open are not menu entries.
+''' </summary>
+Public Class MdiPrincipal
+
+    Private Sub MdiPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        AgregarOpciones()
+        Try
+            NetVariables.IniciarVariablesGlobales()
+            LblEstado.Text = NetVariables.Glb_Usuario
+        Catch ex As Exception
+            LblEstado.Text = ex.Message
+        End Try
+        LblEmpresa.Text = NetVariables.GLb_NombreEmpresa
+    End Sub
+
+    ''' <summary>Shows a form as a child of this window.</summary>
+    Public Sub AbrirForma(Forma As Form)
+        Forma.MdiParent = Me
+        Forma.Show()
+        Forma.BringToFront()
+    End Sub
+
+    Private Sub Agregar(Menu As ToolStripMenuItem, Texto As String, Crear As Func(Of Form))
+        Dim Opcion As New ToolStripMenuItem(Texto)
+        AddHandler Opcion.Click, Sub() AbrirForma(Crear())
+        Menu.DropDownItems.Add(Opcion)
+    End Sub
+
+    ''' <summary>One entry for each form of the program, under its area.</summary>
+    Private Sub AgregarOpciones()
+        Agregar(MnuCatalogos, "Parámetros del sistema", Function() New frmParametrosSistema)
+    End Sub
+End Class
