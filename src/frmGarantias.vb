@@ -46,15 +46,7 @@ Partial Public Class frmGarantias
     Dim RowTemDetalle As DataRow
     Dim rowTempCredito As DataRow
 
-    Dim sConceptoAutorizacion As String
-    Dim iTienePrecioAutorizado As Integer
     Dim iSelectTab As Integer
-
-    Dim iCambiaCliente As Integer
-    ''' <summary>
-    ''' In VB.NET both names are String, because the As clause applies to every name in the list.
-    ''' </summary>
-    Dim sAutorizado, sAccion As String
 
 #End Region
 

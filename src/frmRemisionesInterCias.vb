@@ -56,7 +56,6 @@ Partial Class frmRemisionesInterCias
 	''' </summary>
 	Private rowTempCredito As DataRow
 
-	Private iOpcCbos As Integer
 
 	Private iSelectTab As Integer
 

@@ -6,3 +6,4 @@ Imports System.Runtime.InteropServices
 <Assembly: AssemblyVersion("1.0.0.0")>
 <Assembly: AssemblyFileVersion("1.0.0.0")>
 <Assembly: ComVisible(False)>
+<Assembly: Runtime.CompilerServices.InternalsVisibleTo("torreVio.Tests")>

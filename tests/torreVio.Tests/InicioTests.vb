@@ -1,0 +1,23 @@
+''' <summary>The start: the program opens its main window, and its menu opens the forms.</summary>
+<Collection("Ventanas")>
+Public Class InicioTests
+
+    <Fact>
+    Public Sub ElInicioAbreMdiPrincipalYSuMenuAbreUnaForma()
+        Servidor.LimpiarRegistro()
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Try
+            Assert.True(Principal.IsMdiContainer)
+            Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("LOGIN torreVio"))
+            Dim Opcion = Principal.MnuCatalogos.DropDownItems(0)
+            Opcion.PerformClick()
+            Assert.Equal(1, Principal.MdiChildren.Length)
+            Assert.True(Principal.MdiChildren(0).Visible)
+        Finally
+            For Each Hija In Principal.MdiChildren
+                Hija.Close()
+            Next
+        End Try
+    End Sub
+End Class
