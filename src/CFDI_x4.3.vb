@@ -277,10 +277,10 @@ Partial Public Class CFDI_x4
         End If
         Dim wri As New System.Xml.XmlTextWriter(Directorio, System.Text.Encoding.UTF8)
 
-        Dim ns As New Xml.Serialization.XmlSerializerNamespaces()
+        Dim ns As New System.Xml.Serialization.XmlSerializerNamespaces()
         ns.Add("donat", "http://www.sat.gob.mx/donat")
 
-        Dim ser As Xml.Serialization.XmlSerializer = New Xml.Serialization.XmlSerializer(GetType(Donatarias))
+        Dim ser As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(Donatarias))
         ser.Serialize(wri, donataria, ns)
 
         ' The writer must be closed before returning, since the caller loads the file from this
@@ -321,8 +321,8 @@ Partial Public Class CFDI_x4
 
         ' Every member of T needs an XmlEnumAttribute; one without it makes the (0) index throw.
         retVal = CType(pEnumVal.GetType().GetField(System.Enum.GetName(GetType(T), pEnumVal)). _
-                GetCustomAttributes(GetType(Xml.Serialization.XmlEnumAttribute), _
-                False)(0), Xml.Serialization.XmlEnumAttribute).Name
+                GetCustomAttributes(GetType(System.Xml.Serialization.XmlEnumAttribute), _
+                False)(0), System.Xml.Serialization.XmlEnumAttribute).Name
         Return retVal
     End Function
 
