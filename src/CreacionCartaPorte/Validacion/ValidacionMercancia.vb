@@ -10,7 +10,7 @@ Public Class ValidacionMercancia
   Implements IValidador
 
   Private _parametros As DataTable
-  Private _llave As Mercancia
+  Private _llave As Identificadores.Mercancia
 
   Public Sub New(ByVal parametros As DataTable)
     _parametros = parametros
@@ -34,7 +34,7 @@ Public Class ValidacionMercancia
 
   Public Function Validar(ByRef diccionarioValores As Dictionary(Of String, String), ByRef sb As StringBuilder) As Boolean Implements IValidador.Validar
 
-    _llave = New Mercancia()
+    _llave = New Identificadores.Mercancia()
     ' Boolean.Parse accepts only true or false text and throws otherwise; a key missing from
     ' diccionarioValores throws KeyNotFoundException.
     Dim valArticuloCatalogo As Boolean = Boolean.Parse(diccionarioValores.Item(_llave.ArticuloEnCatalogo))
