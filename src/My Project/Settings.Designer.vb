@@ -21,7 +21,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=localhost,14330;Initial Catalog=torreVio;User ID=torreVio;Password=torreVio;Connect Timeout=15")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=localhost,14330;Initial Catalog=torreVio;User ID=torreVio;Password=torreVio;Connect Timeout=15;MultipleActiveResultSets=True")>
         Public ReadOnly Property ConexionBD() As String
             Get
                 Return CType(Me("ConexionBD"), String)

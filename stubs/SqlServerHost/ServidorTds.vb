@@ -1,6 +1,6 @@
 ' Stand-in for the SQL Server host of torreVio (not SQL Server): a small TDS listener on this machine
 ' that Mono's System.Data.SqlClient connects to with an ordinary connection string. It takes
-' pre-login (no encryption), login, SQL batches, remote procedure calls (stored procedures and
+' pre-login (no encryption), login (with MARS or without), SQL batches, remote procedure calls (stored procedures and
 ' sp_executesql, with table-valued parameters), transaction requests and attention; it records each
 ' statement and call with its parameters, one line each, and answers each one plainly: one empty
 ' result set, or the rows and output values that whoever runs it handed in for that procedure or
@@ -209,6 +209,14 @@ Public Class ServidorTds
     End Function
 
     Private Shared Sub EnviarMensaje(Flujo As Stream, Datos As Byte())
+        For Each Paquete In Paquetes(Datos)
+            Flujo.Write(Paquete, 0, Paquete.Length)
+        Next
+        Flujo.Flush()
+    End Sub
+
+    ''' <summary>A response message cut into TDS packets of at most the negotiated size.</summary>
+    Private Shared Iterator Function Paquetes(Datos As Byte()) As IEnumerable(Of Byte())
         Dim Pos = 0
         Dim Id As Byte = 1
         Do
@@ -220,12 +228,11 @@ Public Class ServidorTds
             Paquete(3) = CByte((Parte + 8) And &HFF)
             Paquete(6) = Id
             Buffer.BlockCopy(Datos, Pos, Paquete, 8, Parte)
-            Flujo.Write(Paquete, 0, Paquete.Length)
+            Yield Paquete
             Pos += Parte
             Id = CByte((Id + 1) Mod 256)
         Loop While Pos < Datos.Length
-        Flujo.Flush()
-    End Sub
+    End Function
 
 #End Region
 
@@ -234,49 +241,143 @@ Public Class ServidorTds
     Private Sub Atender(Cliente As TcpClient)
         Using Cliente
             Dim Flujo = Cliente.GetStream()
-            Dim Transaccion As Long = 0
+            Dim Conexion As New EstadoConexion
             Try
-                Do
-                    Dim Tipo As Byte
-                    Dim Datos = LeerMensaje(Flujo, Tipo)
-                    If Datos Is Nothing Then Exit Do
-                    Dim R As New Escritor
-                    Select Case Tipo
-                        Case TipoPreLogin
-                            EnviarMensaje(Flujo, RespuestaPreLogin())
-                            Continue Do
-                        Case TipoLogin
-                            ResponderLogin(Datos, R)
-                        Case TipoLote
-                            Dim Lector As New Lector(Datos)
-                            Lector.SaltarEncabezados()
-                            Dim Texto = Lector.Texto((Datos.Length - Lector.Posicion) \ 2)
-                            Anotar("SQL " & Texto.Trim())
-                            Dim Resp = BuscarTabla(Texto)
-                            EscribirResultados(R, Resp, False)
-                            R.Done(&HFD, 0, 0, 0)
-                        Case TipoRpc
-                            AtenderRpc(Datos, R)
-                        Case TipoTransaccion
-                            Transaccion = AtenderTransaccion(Datos, R, Transaccion)
-                        Case TipoAtencion
-                            Anotar("ATTENTION")
-                            R.Done(&HFD, &H20, 0, 0)
-                        Case Else
-                            Anotar("UNKNOWN message type " & Tipo)
-                            R.Done(&HFD, 0, 0, 0)
-                    End Select
-                    EnviarMensaje(Flujo, R.ToArray())
-                Loop
+                Dim Tipo As Byte
+                Dim Datos = LeerMensaje(Flujo, Tipo)
+                If Datos Is Nothing Then Return
+                If Tipo = TipoPreLogin Then
+                    Dim Mars = PideMars(Datos)
+                    EnviarMensaje(Flujo, RespuestaPreLogin(Mars))
+                    Datos = LeerMensaje(Flujo, Tipo)
+                    If Mars AndAlso Datos IsNot Nothing Then
+                        'The client turns MARS on once its login is answered.
+                        EnviarMensaje(Flujo, Procesar(Tipo, Datos, Conexion))
+                        AtenderMars(Flujo, Conexion)
+                        Return
+                    End If
+                End If
+                While Datos IsNot Nothing
+                    EnviarMensaje(Flujo, Procesar(Tipo, Datos, Conexion))
+                    Datos = LeerMensaje(Flujo, Tipo)
+                End While
             Catch ex As IOException
             Catch ex As ObjectDisposedException
             End Try
         End Using
     End Sub
 
-    Private Shared Function RespuestaPreLogin() As Byte()
-        'VERSION (6 bytes), ENCRYPTION = not supported, INSTOPT, THREADID, MARS = off.
-        Dim Opciones As Byte()() = {New Byte() {15, 0, 0, 0, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {0, 0, 0, 0}, New Byte() {0}}
+    ''' <summary>What one connection keeps between requests: its open transaction.</summary>
+    Private Class EstadoConexion
+        Public Transaccion As Long
+    End Class
+
+    ''' <summary>The answer to one request message.</summary>
+    Private Function Procesar(Tipo As Byte, Datos As Byte(), Conexion As EstadoConexion) As Byte()
+        Dim R As New Escritor
+        Select Case Tipo
+            Case TipoLogin
+                ResponderLogin(Datos, R)
+            Case TipoLote
+                Dim Lector As New Lector(Datos)
+                Lector.SaltarEncabezados()
+                Dim Texto = Lector.Texto((Datos.Length - Lector.Posicion) \ 2)
+                Anotar("SQL " & Texto.Trim())
+                Dim Resp = BuscarTabla(Texto)
+                EscribirResultados(R, Resp, False)
+                R.Done(&HFD, 0, 0, 0)
+            Case TipoRpc
+                AtenderRpc(Datos, R)
+            Case TipoTransaccion
+                SyncLock Conexion
+                    Conexion.Transaccion = AtenderTransaccion(Datos, R, Conexion.Transaccion)
+                End SyncLock
+            Case TipoAtencion
+                Anotar("ATTENTION")
+                R.Done(&HFD, &H20, 0, 0)
+            Case Else
+                Anotar("UNKNOWN message type " & Tipo)
+                R.Done(&HFD, 0, 0, 0)
+        End Select
+        Return R.ToArray()
+    End Function
+
+    ''' <summary>Whether the client's PRELOGIN asks for MARS (option 4 set to 1).</summary>
+    Private Shared Function PideMars(Datos As Byte()) As Boolean
+        Dim i = 0
+        While i + 4 < Datos.Length AndAlso Datos(i) <> &HFF
+            If Datos(i) = 4 Then
+                Dim Pos = (CInt(Datos(i + 1)) << 8) Or Datos(i + 2)
+                Return Pos < Datos.Length AndAlso Datos(Pos) = 1
+            End If
+            i += 5
+        End While
+        Return False
+    End Function
+
+#Region "MARS"
+
+    'Session Multiplex Protocol: each MARS session's TDS packets travel in SMP DATA packets.
+    Private Const SmpAck As Byte = &H2
+    Private Const SmpFin As Byte = &H4
+    Private Const SmpDatos As Byte = &H8
+
+    Private Class SesionMars
+        Public Recibido As Integer
+        Public Enviado As Integer
+        Public ReadOnly Mensaje As New MemoryStream
+    End Class
+
+    Private Sub AtenderMars(Flujo As Stream, Conexion As EstadoConexion)
+        Dim Sesiones As New Dictionary(Of Integer, SesionMars)
+        Dim Encabezado(15) As Byte
+        While LeerExacto(Flujo, Encabezado, 16)
+            Dim Banderas = Encabezado(1)
+            Dim Id As Integer = BitConverter.ToUInt16(Encabezado, 2)
+            Dim Largo = BitConverter.ToInt32(Encabezado, 4)
+            Dim Cuerpo(Math.Max(Largo - 17, 0)) As Byte
+            If Largo > 16 AndAlso Not LeerExacto(Flujo, Cuerpo, Largo - 16) Then Return
+            Dim Sesion As SesionMars = Nothing
+            If Not Sesiones.TryGetValue(Id, Sesion) Then
+                Sesion = New SesionMars
+                Sesiones(Id) = Sesion
+            End If
+            If (Banderas And SmpFin) <> 0 Then
+                Sesiones.Remove(Id)
+                Continue While
+            End If
+            If (Banderas And SmpDatos) = 0 Then Continue While
+            Sesion.Recibido = BitConverter.ToInt32(Encabezado, 8)
+            EnviarSmp(Flujo, SmpAck, Id, Sesion, Nothing)
+            Sesion.Mensaje.Write(Cuerpo, 8, Largo - 24)
+            If (Cuerpo(1) And 1) = 0 Then Continue While
+            Dim Datos = Sesion.Mensaje.ToArray()
+            Sesion.Mensaje.SetLength(0)
+            For Each Paquete In Paquetes(Procesar(Cuerpo(0), Datos, Conexion))
+                Sesion.Enviado += 1
+                EnviarSmp(Flujo, SmpDatos, Id, Sesion, Paquete)
+            Next
+        End While
+    End Sub
+
+    Private Shared Sub EnviarSmp(Flujo As Stream, Banderas As Byte, Id As Integer, Sesion As SesionMars, Datos As Byte())
+        Dim Largo = 16 + If(Datos Is Nothing, 0, Datos.Length)
+        Dim P(Largo - 1) As Byte
+        P(0) = &H53 : P(1) = Banderas
+        BitConverter.GetBytes(CUShort(Id)).CopyTo(P, 2)
+        BitConverter.GetBytes(Largo).CopyTo(P, 4)
+        BitConverter.GetBytes(Sesion.Enviado).CopyTo(P, 8)
+        BitConverter.GetBytes(Sesion.Recibido + 1000).CopyTo(P, 12)
+        If Datos IsNot Nothing Then Datos.CopyTo(P, 16)
+        Flujo.Write(P, 0, P.Length)
+        Flujo.Flush()
+    End Sub
+
+#End Region
+
+    Private Shared Function RespuestaPreLogin(Mars As Boolean) As Byte()
+        'VERSION (6 bytes), ENCRYPTION = not supported, INSTOPT, THREADID, MARS as the client asked.
+        Dim Opciones As Byte()() = {New Byte() {15, 0, 0, 0, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {0, 0, 0, 0}, New Byte() {CByte(If(Mars, 1, 0))}}
         Dim Inicio = Opciones.Length * 5 + 1
         Dim M As New MemoryStream
         Dim Pos = Inicio

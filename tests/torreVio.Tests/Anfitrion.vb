@@ -9,7 +9,7 @@ Public Module Anfitrion
     Private Function Iniciar() As SqlServerHost.ServidorTds
         Dim S As New SqlServerHost.ServidorTds(0) With {.Salida = Nothing}
         S.Iniciar()
-        torreVio.My.MySettings.Default("ConexionBD") = "Data Source=localhost," & S.Puerto & ";Initial Catalog=torreVio;User ID=torreVio;Password=torreVio;Connect Timeout=5"
+        torreVio.My.MySettings.Default("ConexionBD") = "Data Source=localhost," & S.Puerto & ";Initial Catalog=torreVio;User ID=torreVio;Password=torreVio;Connect Timeout=5;MultipleActiveResultSets=True"
         Return S
     End Function
 
