@@ -3,16 +3,6 @@ Imports System.Text
 Partial Public Class frmFacturacionMargenDemo
     Inherits System.Windows.Forms.Form
 
-    ' Datos fijos del encabezado de la factura de muestra.
-    Private Const CLI_NOMBRE As String = "FLETES EJEMPLO"
-    Private Const CLI_RFC As String = "FEJ010101AB1"
-    Private Const CLI_CP As String = "99990"
-    Private Const EMP_NOMBRE As String = "DISTRIBUIDORA MUESTRA"
-    Private Const EMP_RFC As String = "DMU000101AB2"
-    Private Const EMP_DIR As String = "AV. PRINCIPAL 100, COL. EJEMPLO"
-    Private Const EMP_DIR2 As String = "CIUDAD MUESTRA, ESTADO MUESTRA, C.P. 99999 - Regimen 601"
-    Private Const VENDEDOR As String = "V150 - VENDEDOR EJEMPLO"
-
     ' Construye el texto explicito de la autorizacion: que fue, de donde se
     ' tomo cada precio y POR QUE se autoriza o se frena cada renglon.
     Private Function ArmarSnapshot(ByVal r As RenglonDemo, ByVal v As Evaluacion) As String

@@ -63,7 +63,7 @@ Partial Public Class frmRemisiones
             cboUsoCfdi.SelectedValue = IIf(Trim(Glb_c_UsoCFDI) = "", 0, Glb_c_UsoCFDI)
             ' The due date is the document date plus the term in days. A 30-day term gives the
             ' date 30 days after DpFecha.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
 
             iPrecioxCliente = GLB_ListaPrecioCliente
             TxtLimiteCreditoCliente.Text = FormatNumber((Glb_LimiteCreditoCliente), 2)
@@ -420,7 +420,7 @@ Salir:
                     CboMetodoPago.SelectedValue = "PUE"
                 End If
 
-                txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+                txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             End If
 
         End If
@@ -430,7 +430,7 @@ Salir:
 
         If iOpcEx1 = 1 Then
             ' The due date follows the document date only while iOpcEx1 is 1.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
     End Sub
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click

@@ -1,7 +1,7 @@
 Partial Class frmRemisionesInterCias
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents Barra As System.Windows.Forms.Panel
+    Friend WithEvents Barra As System.Windows.Forms.ProgressBar
     Friend WithEvents DpFechaFin As System.Windows.Forms.DateTimePicker
     Friend WithEvents DpFechaIni As System.Windows.Forms.DateTimePicker
     Friend WithEvents CboEstatusConsulta As System.Windows.Forms.ComboBox
@@ -27,14 +27,14 @@ Partial Class frmRemisionesInterCias
     Friend WithEvents txtCiudadCli As System.Windows.Forms.TextBox
     Friend WithEvents txtColoniaCli As System.Windows.Forms.TextBox
     Friend WithEvents cboTipoDoctoConsulta As System.Windows.Forms.ComboBox
-    Friend WithEvents ColAccion As DataGridViewTextBoxColumn
+    Friend WithEvents ColAccion As DataGridViewButtonColumn
     Friend WithEvents ColTipoDocto As DataGridViewTextBoxColumn
     Friend WithEvents Col_solAut As DataGridViewTextBoxColumn
     Friend WithEvents ColSucursal As DataGridViewTextBoxColumn
     Friend WithEvents ColEntrega As DataGridViewTextBoxColumn
     Friend WithEvents ColTipoServicio As DataGridViewTextBoxColumn
     Friend WithEvents ColServicio As DataGridViewTextBoxColumn
-    Friend WithEvents ColReferencia As DataGridViewTextBoxColumn
+    Friend WithEvents ColReferencia As DataGridViewButtonColumn
     Friend WithEvents ColVenta As DataGridViewTextBoxColumn
     Friend WithEvents ColUUID As DataGridViewTextBoxColumn
     Friend WithEvents ColEstatus As DataGridViewTextBoxColumn
@@ -43,8 +43,8 @@ Partial Class frmRemisionesInterCias
     Friend WithEvents ColAcuseCANC As DataGridViewTextBoxColumn
     Friend WithEvents ColFecha As DataGridViewTextBoxColumn
     Friend WithEvents ColCotizacion As DataGridViewTextBoxColumn
-    Friend WithEvents ColPoliza As DataGridViewTextBoxColumn
-    Friend WithEvents ColCPoliza As DataGridViewTextBoxColumn
+    Friend WithEvents ColPoliza As DataGridViewButtonColumn
+    Friend WithEvents ColCPoliza As DataGridViewButtonColumn
     Friend WithEvents ColCliente As DataGridViewTextBoxColumn
     Friend WithEvents ColNombreCliente As DataGridViewTextBoxColumn
     Friend WithEvents ColConcepto As DataGridViewTextBoxColumn
@@ -63,7 +63,7 @@ Partial Class frmRemisionesInterCias
     Friend WithEvents ColcMotivoCANC As DataGridViewTextBoxColumn
     Friend WithEvents ColMotivoCANC As DataGridViewTextBoxColumn
     Friend WithEvents ColUUID_RelCANC As DataGridViewTextBoxColumn
-    Friend WithEvents ColSobrePedido As DataGridViewTextBoxColumn
+    Friend WithEvents ColSobrePedido As DataGridViewCheckBoxColumn
     Friend WithEvents ColEmpresaExistencia As DataGridViewTextBoxColumn
     Friend WithEvents CodigoArticulo As DataGridViewTextBoxColumn
     Friend WithEvents Descripcion As DataGridViewTextBoxColumn

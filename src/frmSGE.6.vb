@@ -276,7 +276,7 @@ Partial Public Class frmSGE
 
             ' The due date is the document date plus the term in days. For example, a term of 30
             ' gives a due date 30 days after DpFecha.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             iPrecioxCliente = RecRegresa(19)
 
             TxtLimiteCreditoCliente.Text = FormatNumber(CDbl(RecRegresa(20)), 2)

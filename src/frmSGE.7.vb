@@ -32,7 +32,7 @@ Partial Public Class frmSGE
                 ' Due date is the picked date plus the term in days, e.g. a term of 30 gives the
                 ' date 30 days after DpFecha. A non-numeric term never reaches here because of the
                 ' IsNumeric check.
-                txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+                txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             End If
         End If
     End Sub
@@ -41,7 +41,7 @@ Partial Public Class frmSGE
         If iOpcEx1 = 1 Then
             ' Keeps the due date in step when the date changes. This relies on txtPlazo holding a
             ' number, since there is no error handler here.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
     End Sub
 
