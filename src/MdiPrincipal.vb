@@ -31,5 +31,15 @@ Public Class MdiPrincipal
     ''' <summary>One entry for each form of the program, under its area.</summary>
     Private Sub AgregarOpciones()
         Agregar(MnuCatalogos, "Parámetros del sistema", Function() New frmParametrosSistema)
+        ' Remisiones, pedidos SGE y precios
+        Agregar(MnuFacturacion, "Remisiones", Function() New frmRemisiones)
+        Agregar(MnuFacturacion, "Remisiones InterCompañías", Function() New frmRemisionesInterCias)
+        Agregar(MnuFacturacion, "Pedidos SGE", Function() New frmSGE)
+        Agregar(MnuFacturacion, "Facturación - Demo Margen y Autorización", Function() New frmFacturacionMargenDemo)
+        Agregar(MnuFacturacion, "Contratos de Servicios Taller", Function() New FrmServiciosContrato)
+        Agregar(MnuCatalogos, "Precios de Venta", Function() New frmPreciosArticulos)
+        Agregar(MnuCatalogos, "Modificar Lista de Precios", Function() New frmModificarListaPrecio)
+        Agregar(MnuCatalogos, "Autorización de Precios Especiales", Function() New frmAutorizaPrecioCliente)
+        Agregar(MnuCatalogos, "Autorización de Precios de Ventas", Function() New frmAutorizaPreciosVtas)
     End Sub
 End Class
