@@ -783,6 +783,7 @@ Partial Class frmSGE
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart2()
+        Me.InitializeComponentPart5()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRemisiones))
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
@@ -2869,7 +2870,6 @@ Partial Class frmSGE
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart4()
-        Me.InitializeComponentPart5()
         Me.tabRefacciones.Controls.Add(Me.BtnBuscarArticulo)
         Me.tabRefacciones.Controls.Add(Me.CboTipoFactorArt)
         Me.tabRefacciones.Controls.Add(Me.Label10)
