@@ -379,8 +379,8 @@ L0:
     End Sub
 
     Private Sub btnCtaBancaria_Click(sender As Object, e As EventArgs) Handles btnCtaBancaria.Click
-        ' The account can only be picked when iAccion is 1 or 2.
-        If iAccion = 1 Or iAccion = 2 Then
+        ' The account can only be picked when AccionPedidoVenta is 1 or 2.
+        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             FrmSelCliCtasBancarias.txtId_Cliente.Text = TxtCliente.Text.Trim
             FrmSelCliCtasBancarias.ShowDialog()
             ' The chosen account is read from Glb_CliCtaBancaria after the modal dialog closes.
