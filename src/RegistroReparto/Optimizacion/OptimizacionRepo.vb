@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Imports Newtonsoft.Json
 
 Namespace RegistroReparto.Optimizacion
@@ -383,15 +383,16 @@ Public Class OptimizacionRepo
                 drStep("load") = JsonConvert.SerializeObject(kStep.load)
 
                 renglonStep += 1
-                totalCosto += rutaActual.cost
-                totalSetup += rutaActual.setup
-                totalService += rutaActual.service
-                totalDuration += rutaActual.duration
-                totalWaitingTime += rutaActual.waiting_time
-
-                totalPriority = 0
                 dtStep.Rows.Add(drStep)
             Next
+            ' The summary totals are the sums over the routes, once a route.
+            totalCosto += rutaActual.cost
+            totalSetup += rutaActual.setup
+            totalService += rutaActual.service
+            totalDuration += rutaActual.duration
+            totalWaitingTime += rutaActual.waiting_time
+
+            totalPriority = 0
             dtRoute.Rows.Add(dr)
             renglonRuta += 1
         Next
