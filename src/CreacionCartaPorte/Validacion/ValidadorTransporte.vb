@@ -103,9 +103,8 @@ Namespace CreacionCartaPorte.Validacion
             Dim mesajeTipoRemolque As String = EncuentraParametroPorLlave("INGRESE_TIPOREM")
             Dim mensajePlacaRemolque As String = EncuentraParametroPorLlave("INGRESE_PLACASREM")
 
-            ' Trailer 1 is checked only when the count is above 1, and trailer 2 only when it is
-            ' exactly 2. A count of 1 checks neither, 2 checks both, and 3 checks only trailer 1.
-            If cantidadRemolques > 1 Then
+            ' Trailer 1 is checked when there is at least one, and trailer 2 when there are two.
+            If cantidadRemolques >= 1 Then
                 VerificaPlaca(placaRemolque1, mensajePlacaRemolque, 1, sb)
                 VerificaRemolques(propietario1, mensajePropietarioRemolque, 1, sb)
                 VerificaRemolques(tipoRemolque1, mesajeTipoRemolque, 1, sb)

@@ -1,0 +1,186 @@
+Imports torreVio.CreacionCartaPorte
+
+''' <summary>Carta porte: a waybill's tabs are filled in as typed, checked by their validators and
+''' saved to the stand-in host.</summary>
+<Collection("Ventanas")>
+Public Class CartaPorteTests
+
+    Private Shared ReadOnly Numericos As New Dictionary(Of String, String) From {
+        {"MAXLON_NOMBRE", "40"}, {"MAXLON_APPS", "40"}, {"MAXLON_CALLE", "100"}, {"MAXLON_REFERENCIA", "100"},
+        {"LONGMAX_DESCART", "100"}, {"MAX_NOMRAZ", "100"}, {"MAX_APPATERNO", "40"}, {"MAX_APMATERNO", "40"},
+        {"MAX_CALLE", "100"}, {"MAX_REFERENCIA", "100"},
+        {"REGEXP_RFC", "^[A-Z&Ñ]{3,4}[0-9]{6}[A-Z0-9]{3}$"}, {"REGEXP_CARACTERES_NOVALIDOS", "[|]"}}
+
+    Private Shared ReadOnly Claves As String() = {
+        "INCORRECTO_APELLIDO", "INCORRECTO_NOMBRE", "INCORRECTO_REFERENCIA", "INGRESE_APELLIDOS", "INGRESE_ANIO",
+        "INGRESE_ASEGURADORA", "INGRESE_CADPRODSERV", "INGRESE_CALLE", "INGRESE_CANTIDAD", "INGRESE_COLONIA",
+        "INGRESE_CONVEH", "INGRESE_CP", "INGRESE_CVEEMB", "INGRESE_CVEMATPEL", "INGRESE_CVEUNIDAD", "INGRESE_DATOSMEDAMB",
+        "INGRESE_DESC_ART", "INGRESE_ESTADO", "INGRESE_FRA", "INGRESE_MUNLOC", "INGRESE_NOEXTINT", "INGRESE_NUMLICENCIA",
+        "INGRESE_NUMPERM", "INGRESE_NUMREGIDTRIB", "INGRESE_PAIS", "INGRESE_PED", "INGRESE_PESO", "INGRESE_PLACA",
+        "INGRESE_PLACASREM", "INGRESE_POLIZA", "INGRESE_PRIMA", "INGRESE_PROPREM", "INGRESE_RFC", "INGRESE_TIPOFIGURA",
+        "INGRESE_TIPOPERM", "INGRESE_TIPOREM", "INGRESE_VALOR", "IMPORTE_ART", "PESO_VEHICULAR"}
+
+    Public Sub New()
+        Servidor.OlvidarRespuestas()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Show()
+        'The validators' parameters (ccp.Parametros): limits and patterns, and each message as
+        '"Falta <clave>" ({0} kept where the message takes one).
+        Dim P As New DataTable
+        P.Columns.Add("clave") : P.Columns.Add("valor")
+        For Each N In Numericos
+            P.Rows.Add(N.Key, N.Value)
+        Next
+        For Each C In Claves
+            P.Rows.Add(C, "Falta " & C & If(C = "INGRESE_PLACASREM" OrElse C = "INGRESE_PROPREM" OrElse C = "INGRESE_TIPOREM", " {0}", ""))
+        Next
+        Servidor.Responder("Parametros", P)
+        Servidor.Responder("CatalogoLugares", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"MEX", "MÉXICO"}))
+        Servidor.Responder("TiposFigura", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"01;1", "01 - Operador"}))
+        Servidor.Responder("CargaDatosGeneralesCartaPorte", RepartoTests.Tabla({"puedeEditar"}, {"S"}))
+        Servidor.ResponderSalida("DescripcionItemCatalogo", "@ParCadDescripcion", "Descripción SAT")
+        Servidor.LimpiarRegistro()
+    End Sub
+
+    ''' <summary>Places a tab in a window as frmPrincipalCartaPorte places it in its panel.</summary>
+    Private Shared Function Pestana(F As Form) As Form
+        Dim Marco As New Form With {.Width = 1200, .Height = 800}
+        F.TopLevel = False
+        F.Dock = DockStyle.Fill
+        Marco.Controls.Add(F)
+        Marco.Show()
+        F.Show()
+        Return Marco
+    End Function
+
+    ''' <summary>A control of the form by its field's name (the forms' fields are Friend).</summary>
+    Friend Shared Function Ctl(Of T As Control)(F As Form, Nombre As String) As T
+        Return CType(F.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(F), T)
+    End Function
+
+    Private Shared Function Controlador() As CartaPorteController
+        Return New CartaPorteController("TR-1", "CP-1")
+    End Function
+
+    <Fact>
+    Public Sub ElOperadorTecleadoSeValidaYSeGuarda()
+        RepartoTests.Exito("OperadorGuarda", True, "Operador guardado")
+        Dim F As New torreVio.frmOperador(Controlador())
+        Using Pestana(F)
+            Ctl(Of RadioButton)(F, "rbOperadorMexicano").Checked = True
+            Ctl(Of TextBox)(F, "txtRfcOperador").Text = "PEGJ800101AB1"
+            Ctl(Of TextBox)(F, "txtNombreOperador").Text = "JUAN"
+            Ctl(Of TextBox)(F, "txtApPaternoOperador").Text = "PEREZ"
+            Ctl(Of ComboBox)(F, "cbTipoFiguraOperador").SelectedValue = "01;1"
+            Ctl(Of TextBox)(F, "txtNumLicenciaOperador").Text = "LIC-778"
+            For Each Nivel In {"cbPaisOperador", "cbEstadoOperador", "cbMunicipioOperador", "cbLocalidadOperador", "cbCP", "cbColoniaOperador"}
+                Ctl(Of ComboBox)(F, Nivel).SelectedValue = "MEX"
+            Next
+            Ctl(Of TextBox)(F, "txtCalleOperador").Text = "HIDALGO"
+            Ctl(Of TextBox)(F, "txtNoExtOperador").Text = "12"
+            Ctl(Of CheckBox)(F, "cbxNoIntSn").Checked = True
+
+            Using A As New Avisos(DialogResult.OK)
+                F.Guardar()
+                Assert.Equal({"Operador guardado"}, A.Mensajes)
+            End Using
+            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.OperadorGuarda"))
+            Assert.StartsWith("RPC ccp.OperadorGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadTipoFigura='01;1', @ParCadRfcFiguraTransporte='PEGJ800101AB1', @ParCadNumLicencia='LIC-778', @ParBitEsTransportistaExtranjero=0, @ParBitEsTransportistaNacional=1", Linea)
+            Assert.Contains("@ParCadNombre='JUAN', @ParCadApPaterno='PEREZ', @ParCadApMaterno=''", Linea)
+            Assert.Contains("@ParCadCalle='HIDALGO', @ParCadNumeroExterior='12', @ParBitSinNumeroExterior=0, @ParCadNumeroInterior='SN', @ParBitSinNumeroInterior=1, @ParCadPais='MEX'", Linea)
+
+            'An empty required field is refused with its message, and nothing is saved.
+            Servidor.LimpiarRegistro()
+            Ctl(Of TextBox)(F, "txtNombreOperador").Text = ""
+            Using A As New Avisos(DialogResult.OK)
+                F.Guardar()
+                Assert.Equal({"Errores al validar: " & Environment.NewLine & "Falta INCORRECTO_NOMBRE" & Environment.NewLine}, A.Mensajes)
+            End Using
+            Assert.Empty(RepartoTests.Llamadas("ccp.OperadorGuarda"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaMercanciaTecleadaSeValidaYSeGuarda()
+        RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
+        Dim F As New torreVio.frmMercancia(Controlador())
+        Using Pestana(F)
+            Ctl(Of Button)(F, "btnNuevo").PerformClick()
+            Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked = True
+            Ctl(Of TextBox)(F, "txtArticulo").Text = "TUBO PVC|2"
+            Ctl(Of TextBox)(F, "txtClaveProdServ").Text = "40142000"
+            Ctl(Of TextBox)(F, "txtClaveUnidad").Text = "H87"
+            Ctl(Of TextBox)(F, "txtPeso").Text = "25"
+            Ctl(Of TextBox)(F, "txtValor").Text = "1500"
+            Assert.Equal("Descripción SAT", Ctl(Of TextBox)(F, "txtFamiliaSat").Text)
+
+            'Without a quantity the validator refuses it.
+            Using A As New Avisos(DialogResult.OK)
+                Ctl(Of Button)(F, "btnGuardar").PerformClick()
+                Assert.Equal({"Errores al validar: Falta INGRESE_CANTIDAD" & Environment.NewLine}, A.Mensajes)
+            End Using
+            Assert.Empty(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+
+            Ctl(Of TextBox)(F, "txtCantidad").Text = "10"
+            Using A As New Avisos(DialogResult.OK)
+                Ctl(Of Button)(F, "btnGuardar").PerformClick()
+                Assert.Equal({"Mercancía guardada"}, A.Mensajes)
+            End Using
+            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+            Assert.Contains("@ParCadLlaveGeneradaCartaPorte='CP-1', @ParNumIdInterno=0, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='TUBO PVC2', @ParNumCantidad=10", Linea)
+            Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0'", Linea)
+            Assert.Contains("@ParNumPesoEnKg=25, @ParNumValorMercancia=1500", Linea)
+            'After the save the panel is cleared for the next good.
+            Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElVehiculoTecleadoSeValidaYSeGuarda()
+        RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
+        Servidor.Responder("TotalMercanciasPeligrosas", RepartoTests.Tabla({"total"}, {0}))
+        Dim F As New torreVio.frmTransporte(Controlador())
+        Using Pestana(F)
+            Ctl(Of TextBox)(F, "txtTipoPermSCT").Text = "TPAF01"
+            Ctl(Of TextBox)(F, "txtNumPermSCT").Text = "PERM123"
+            Ctl(Of TextBox)(F, "txtConfigVehicular").Text = "C2"
+            Ctl(Of TextBox)(F, "txtAnioModelo").Text = "2020"
+            Ctl(Of TextBox)(F, "txtPlaca").Text = "ABC1234"
+            Ctl(Of TextBox)(F, "txtPesoVehicular").Text = "3500"
+            Ctl(Of TextBox)(F, "txtAseguradora").Text = "SEGUROS DEL NORTE"
+            Ctl(Of TextBox)(F, "txtPoliza").Text = "POL-55"
+            Ctl(Of TextBox)(F, "txtPrima").Text = "1200"
+            Using A As New Avisos(DialogResult.OK)
+                F.Guarda()
+                Assert.Equal({"Transporte guardado"}, A.Mensajes)
+            End Using
+            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.TransporteGuarda"))
+            Assert.StartsWith("RPC ccp.TransporteGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadPermSCT='TPAF01', @ParCadNumPermisoSCT='PERM123', @ParCadConfigVehicular='C2', @ParCadPlacaVM='ABC1234', @ParCadAnioModelo='2020', @ParCadAseguraRespCivil='SEGUROS DEL NORTE', @ParCadPolizaRespCivil='POL-55'", Linea)
+            Assert.Contains("@ParNumPrimaSeguro=1200, @ParBitRemolque1=0", Linea)
+            Assert.Contains("@ParNumPesoVehicular=3500", Linea)
+            Assert.Single(RepartoTests.Llamadas("ccp.Parametros"), "RPC ccp.Parametros @ParCadPestana='TRANSPORTE'")
+        End Using
+    End Sub
+
+    ''' <summary>With one trailer, the trailer's plate, owner and subtype are required; with
+    ''' dangerous goods on board, the environmental insurance is.</summary>
+    <Fact>
+    Public Sub ElValidadorDeTransportePideLosDatosDelRemolqueYDelSeguroAmbiental()
+        Dim Validador = Controlador().ObtenValidador("TRANSPORTE")
+        Dim Id As New Identificadores.Transporte
+        Dim Valores As New Dictionary(Of String, String) From {
+            {Id.TipoPermSCT, "TPAF01"}, {Id.NumPermSCT, "PERM123"}, {Id.ConfVehicular, "C2"}, {Id.AnioModelo, "2020"},
+            {Id.Placa, "ABC1234"}, {Id.Aseguradora, "SEGUROS"}, {Id.Poliza, "POL-55"}, {Id.Prima, "1200"},
+            {Id.CantidadMaterialPeligroso, "0"}, {Id.AseguradoraMedioAmbiente, ""}, {Id.PolizaMedioAmbiente, ""},
+            {Id.NoRemolques, "1"}, {Id.PropRemolque1, ""}, {Id.SubtipoRemolque1, ""}, {Id.PlacaRemolque1, ""},
+            {Id.PropRemolque2, ""}, {Id.SubtipoRemolque2, ""}, {Id.PlacaRemolque2, ""}, {Id.PesoVehicular, "3500"}}
+        Dim Sb As New Text.StringBuilder
+        Assert.False(Validador.Validar(Valores, Sb))
+        Assert.Equal("Falta INGRESE_PLACASREM 1|Falta INGRESE_PROPREM 1|Falta INGRESE_TIPOREM 1|", Sb.ToString().Replace(Environment.NewLine, "|"))
+
+        Valores(Id.NoRemolques) = "0"
+        Valores(Id.CantidadMaterialPeligroso) = "2"
+        Sb.Clear()
+        Assert.False(Validador.Validar(Valores, Sb))
+        Assert.Equal("Falta INGRESE_DATOSMEDAMB|", Sb.ToString().Replace(Environment.NewLine, "|"))
+    End Sub
+End Class
