@@ -264,7 +264,7 @@ Partial Public Class frmFact_Cli_Indirectos
 
             ' The due date is the picked date plus the term in days, so a term of 30 gives a
             ' date 30 days later.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             iPrecioxCliente = GLB_ListaPrecioCliente
             TxtLimiteCreditoCliente.Text = FormatNumber(Glb_LimiteCreditoCliente, 2)
             ' Available credit is the limit minus the balance, for example 50,000 - 12,500 =

@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Runtime.Remoting
 Imports Microsoft.SqlServer
-Imports Microsoft.SqlServer.Server
 Imports System.Data.OleDb
 Imports CrystalDecisions
 Imports CrystalDecisions.CrystalReports

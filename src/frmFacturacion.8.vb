@@ -48,7 +48,7 @@ Partial Public Class frmFacturacion
             cboUsoCfdi.SelectedValue = IIf(Trim(Glb_c_UsoCFDI) = "", 0, Glb_c_UsoCFDI)
             ' Due date is the document date plus the plazo in days, e.g. 30 days of plazo gives a
             ' date 30 days after DpFecha.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
 
             iPrecioxCliente = GLB_ListaPrecioCliente
             TxtLimiteCreditoCliente.Text = FormatNumber(Glb_LimiteCreditoCliente, 2)
@@ -363,7 +363,7 @@ Err:
                     CmbTipoVenta.Text = "CONTADO"
                     CboMetodoPago.SelectedValue = "PUE"
                 End If
-                txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+                txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             End If
 
         End If
@@ -375,7 +375,7 @@ Err:
     ''' </summary>
     Private Sub DpFecha_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DpFecha.ValueChanged
         If iOpcEx1 = 1 Then
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
 
     End Sub

@@ -54,7 +54,7 @@ Partial Public Class frmFacturacionInterCias
 
             ' The due date is the invoice date plus the term in days; a term of 0 gives the
             ' invoice date itself.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             iPrecioxCliente = GLB_ListaPrecioCliente
             TxtLimiteCreditoCliente.Text = FormatNumber(CDbl(Glb_LimiteCreditoCliente), 2)
             ' Shows the credit still free, which is the limit minus the current balance. Example:
