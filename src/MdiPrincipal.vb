@@ -31,5 +31,11 @@ Public Class MdiPrincipal
     ''' <summary>One entry for each form of the program, under its area.</summary>
     Private Sub AgregarOpciones()
         Agregar(MnuCatalogos, "Parámetros del sistema", Function() New frmParametrosSistema)
+        ' Facturación
+        Agregar(MnuFacturacion, "Facturación", Function() New frmFacturacion)
+        Agregar(MnuFacturacion, "Facturación Inter Compañías", Function() New frmFacturacionInterCias)
+        Agregar(MnuFacturacion, "Facturación Clientes Indirectos", Function() New frmFact_Cli_Indirectos)
+        Agregar(MnuFacturacion, "Refacturación", Function() New frmReFacturacion)
+        Agregar(MnuFacturacion, "Facturas con artículos en tránsito", Function() New FrmFacturasConArticulosTransito)
     End Sub
 End Class
