@@ -12,13 +12,13 @@ Public Class FacturacionTests
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()
         Try
-            Dim Opciones = Principal.MnuFacturacion.DropDownItems
-            Assert.True(Opciones.Count >= 5)
-            For Each Opcion As ToolStripItem In Opciones
+            Dim Titulos = {"Facturación", "Facturación Inter Compañías", "Facturación Clientes Indirectos", "Refacturación", "Facturas con artículos en tránsito"}
+            For Each Titulo In Titulos
+                Dim Opcion = Principal.MnuFacturacion.DropDownItems.Cast(Of ToolStripItem)().Single(Function(O) O.Text = Titulo)
                 Opcion.PerformClick()
                 Dim Forma = Principal.ActiveMdiChild
                 Assert.NotNull(Forma)
-                Assert.True(Forma.Visible, Opcion.Text)
+                Assert.True(Forma.Visible, Titulo)
                 Forma.Close()
             Next
         Finally
