@@ -25,6 +25,8 @@ Public Class FacturacionTests
             For Each Hija In Principal.MdiChildren
                 Hija.Close()
             Next
+            ' The main window is closed too, so the next test that opens it starts it anew.
+            Principal.Close()
         End Try
     End Sub
 
