@@ -41,5 +41,11 @@ Public Class MdiPrincipal
         Agregar(MnuCatalogos, "Modificar Lista de Precios", Function() New frmModificarListaPrecio)
         Agregar(MnuCatalogos, "Autorización de Precios Especiales", Function() New frmAutorizaPrecioCliente)
         Agregar(MnuCatalogos, "Autorización de Precios de Ventas", Function() New frmAutorizaPreciosVtas)
+        ' Facturación
+        Agregar(MnuFacturacion, "Facturación", Function() New frmFacturacion)
+        Agregar(MnuFacturacion, "Facturación Inter Compañías", Function() New frmFacturacionInterCias)
+        Agregar(MnuFacturacion, "Facturación Clientes Indirectos", Function() New frmFact_Cli_Indirectos)
+        Agregar(MnuFacturacion, "Refacturación", Function() New frmReFacturacion)
+        Agregar(MnuFacturacion, "Facturas con artículos en tránsito", Function() New FrmFacturasConArticulosTransito)
     End Sub
 End Class
