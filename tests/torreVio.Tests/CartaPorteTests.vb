@@ -4,6 +4,7 @@ Imports torreVio.CreacionCartaPorte
 ''' saved to the stand-in host.</summary>
 <Collection("Ventanas")>
 Public Class CartaPorteTests
+    Implements IDisposable
 
     Private Shared ReadOnly Numericos As New Dictionary(Of String, String) From {
         {"MAXLON_NOMBRE", "40"}, {"MAXLON_APPS", "40"}, {"MAXLON_CALLE", "100"}, {"MAXLON_REFERENCIA", "100"},
@@ -182,5 +183,9 @@ Public Class CartaPorteTests
         Sb.Clear()
         Assert.False(Validador.Validar(Valores, Sb))
         Assert.Equal("Falta INGRESE_DATOSMEDAMB|", Sb.ToString().Replace(Environment.NewLine, "|"))
+    End Sub
+    'The main window is closed after each test, so the next test opens it anew.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
     End Sub
 End Class

@@ -4,6 +4,10 @@ Public Class InicioTests
 
     <Fact>
     Public Sub ElInicioAbreMdiPrincipalYSuMenuAbreUnaForma()
+        'The start is taken anew: the window and the pooled connection that earlier tests left go.
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        torreVio.Conexiones.Glb_cnnServer.Close()
+        Data.SqlClient.SqlConnection.ClearAllPools()
         Servidor.LimpiarRegistro()
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()

@@ -6,6 +6,7 @@ Imports torreVio.RegistroReparto.Autorizacion
 ''' stand-in host on the program's own connection.</summary>
 <Collection("Ventanas")>
 Public Class RepartoTests
+    Implements IDisposable
 
     Public Sub New()
         Servidor.OlvidarRespuestas()
@@ -159,5 +160,9 @@ Public Class RepartoTests
         Assert.Single(Llamadas("regrep.ProblemaRegistra"), "RPC regrep.ProblemaRegistra @ParCadMovimiento='FAC-10', @ParCadComentarios='Cliente cerrado', @ParCadUsuario='ADMIN', @ParBitOpExitosa=NULL OUTPUT, @ParCadMsg=NULL OUTPUT")
         Dim Ex = Assert.Throws(Of Exception)(Sub() Repo.ProblemaCarga(9))
         Assert.Equal("CARGA_PROBLEMA", Ex.Message)
+    End Sub
+    'The main window is closed after each test, so the next test opens it anew.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
     End Sub
 End Class
