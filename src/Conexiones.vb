@@ -6,12 +6,17 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Module Conexiones
 
-    Public Glb_cnnServer As New SqlConnection
+    Private ReadOnly Conexion As New SqlConnection
+
+    ''' <summary>The program's one shared connection, opened at start.</summary>
+    Public Function Glb_cnnServer() As SqlConnection
+        Return Conexion
+    End Function
 
     ''' <summary>Opens the shared connection with the connection string of My.Settings.</summary>
     Public Sub AbrirConexion()
-        If Glb_cnnServer.State <> ConnectionState.Closed Then Glb_cnnServer.Close()
-        Glb_cnnServer.ConnectionString = My.Settings.ConexionBD
-        Glb_cnnServer.Open()
+        If Conexion.State <> ConnectionState.Closed Then Conexion.Close()
+        Conexion.ConnectionString = My.Settings.ConexionBD
+        Conexion.Open()
     End Sub
 End Module

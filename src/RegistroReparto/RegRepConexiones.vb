@@ -93,7 +93,7 @@ Public Class RegRepConexiones
    End Sub
 
    Private Function ObtenConexion() As SqlConnection
-      Return Conexiones.Glb_cnnServer
+      Return Conexiones.Glb_cnnServer()
    End Function
 
    Protected Sub CreaSp(ByRef nombreSp As String)
