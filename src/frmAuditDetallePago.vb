@@ -17,7 +17,7 @@ Public Class frmAuditDetallePago
 
         ' A blank payment closes the form without querying.
         If String.IsNullOrWhiteSpace(Pago) Then
-            MsgBox("No se especificó el pago.", vbInformation, Caption:="Detalle de Pago")
+            MsgBox("No se especificó el pago.", vbInformation, Title:="Detalle de Pago")
             Me.Close()
             Exit Sub
         End If

@@ -243,7 +243,7 @@ Partial Public Class frmGarantias
 
             txtPlazo.Text = iPlazo
             ' A term of 30 sets the due date 30 days after the document date.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             iPrecioxCliente = datos(19)
             TxtLimiteCreditoCliente.Text = FormatNumber(CDbl(datos(20)), 2)
             ''--Ahora calculamos el credito disponible de este cliente
@@ -347,7 +347,7 @@ MErr:
 
 
         If Len(Trim(TxtCodigoArticulo.Text)) <= 0 Then Exit Sub
-        tiposucursal = TipoSucursal(Trim(Glb_Id_Empresa), cboSucursal.Text.Trim())
+        tiposucursal = Conexiones.TipoSucursal(Trim(Glb_Id_Empresa), cboSucursal.Text.Trim())
         claveSucursal = pubTraerClaveSucursal(cboSucursal.Text)
         'Ahora Traemos los datos del Articulo deseado
 

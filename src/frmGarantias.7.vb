@@ -43,7 +43,7 @@ Partial Public Class frmGarantias
         If iOpcEx1 = 1 Then
             ' A change of sale date moves the due date by the current term so the two stay
             ' consistent.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, txtPlazo.Text, DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
 
     End Sub

@@ -1,0 +1,21 @@
+Partial Public Class frmNCGarantias
+
+    ''' <summary>
+    ''' The form's action modes, as AccionNCRGarantias holds them: the New, Modify, Consult and
+    ''' Delete buttons set 1, 2, 3 and 4, and 0 is no action. Any of the four opens the capture tab.
+    ''' </summary>
+    Private Enum evTipoAccionNCRGarantias
+        NuevaNCRGarantias = 1
+        NCRGarantias_Mod = 2
+        InicioNCRGarantias = 3
+        NCRGarantias_Eli = 4
+    End Enum
+
+    ''' <summary>
+    ''' The value of AccionClientes for which ResetTABS shows the consult tab: 0, no client
+    ''' action pending, as the sibling note forms test it.
+    ''' </summary>
+    Private Enum evTipoAccionClientes
+        ConClientes_con = 0
+    End Enum
+End Class
