@@ -31,5 +31,17 @@ Public Class MdiPrincipal
     ''' <summary>One entry for each form of the program, under its area.</summary>
     Private Sub AgregarOpciones()
         Agregar(MnuCatalogos, "Parámetros del sistema", Function() New frmParametrosSistema)
+        ' Notas: notas de crédito y cargo, devoluciones, anticipos, garantías; estatus CFDI en Reportes
+        Agregar(MnuNotas, "Nota de Crédito", Function() New frmNotaCredito)
+        Agregar(MnuNotas, "Nota de Crédito Clientes Indirectos", Function() New frmNotaCredito_Indirecta)
+        Agregar(MnuNotas, "Nota de Cargo", Function() New frmNotaCargo)
+        Agregar(MnuNotas, "Nota de Crédito Devolución en Efectivo", Function() New frmNotaCredDevEfec)
+        Agregar(MnuNotas, "NC Cheque Devuelto", Function() New frmNC_ChequeDevuelto)
+        Agregar(MnuNotas, "Nota de Credito por Garantias", Function() New frmNCGarantias)
+        Agregar(MnuNotas, "Devoluciones", Function() New frmDevoluciones)
+        Agregar(MnuNotas, "Anticipos", Function() New frmAnticipos)
+        Agregar(MnuNotas, "Garantías", Function() New frmGarantias)
+        Agregar(MnuReportes, "Auditoría / Análisis InterCia", Function() New frmAuditoriaInterCia)
+        Agregar(MnuReportes, "Consulta de Saldos de Clientes", Function() New frmFlujoFacturasInterCia)
     End Sub
 End Class
