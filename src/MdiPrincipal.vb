@@ -31,5 +31,17 @@ Public Class MdiPrincipal
     ''' <summary>One entry for each form of the program, under its area.</summary>
     Private Sub AgregarOpciones()
         Agregar(MnuCatalogos, "Parámetros del sistema", Function() New frmParametrosSistema)
+        ' Clientes y catálogos
+        Agregar(MnuClientes, "Catálogo de clientes", Function() New frmAbcClientes)
+        Agregar(MnuClientes, "Clientes indirectos", Function() New frmAbcClientesIndirectos)
+        Agregar(MnuClientes, "Análisis de cliente", Function() New frmAnalisisCliente)
+        Agregar(MnuClientes, "Historial de documentos y movimientos por cliente", Function() New frmHistorialCliente)
+        Agregar(MnuClientes, "Autorización de movimientos de clientes", Function() New FrmAutorizacionesCli)
+        Agregar(MnuClientes, "Clientes suspendidos", Function() New frmClientesSuspendidos)
+        Agregar(MnuClientes, "Relación vendedor - clientes", Function() New FrmRelacionVendedor_Clientes)
+        Agregar(MnuClientes, "Medición de cobertura de contactos", Function() New frmMedicionCobertura)
+        Agregar(MnuClientes, "Descarga de XML del SAT", Function() New FrmXMLDescargas)
+        Agregar(MnuCatalogos, "Catálogo de parámetros generales", Function() New frmAbcTablas)
+        Agregar(MnuCatalogos, "Catálogo de códigos postales", Function() New frmAbc_CPostales)
     End Sub
 End Class

@@ -5,6 +5,7 @@ Public Class frmAbc_CPostales
     Dim iID As Integer
     Dim sOpcion As String
     Dim sArticulo As String
+    Dim BtnCancelar As Boolean
 
     Private Sub frmAbc_CPostales_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
