@@ -91,9 +91,9 @@ Partial Public Class frmAbcClientes
 
 #End Region
 #Region "Condiciones de Pago"
-        ' Term, limit and price list open only when iAccion is 5. ActivaAccionesCreditos and
+        ' Term, limit and price list open only when AccionClientes is 5. ActivaAccionesCreditos and
         ' DesactivaAccionesCreditos toggle the same three controls on their own.
-        If iAccion = 5 Then
+        If AccionClientes = 5 Then
             TxtPlazo.Enabled = True
             txtLimite.Enabled = True
             CboLista.Enabled = True

@@ -2,8 +2,8 @@ Partial Public Class frmAbcClientes
     Inherits System.Windows.Forms.Form
 
     Private Sub btnCtaBancaria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCtaBancaria.Click
-        ' The account is only picked when iAccion is 2. In any other state the click does nothing.
-        If iAccion = 2 Then
+        ' The account is only picked when AccionClientes is 2. In any other state the click does nothing.
+        If AccionClientes = 2 Then
             FrmSelCliCtasBancarias.txtId_Cliente.Text = txtCliente.Text.Trim
             FrmSelCliCtasBancarias.ShowDialog()
             ' ShowDialog blocks until the selector closes, so the global holds whatever account
