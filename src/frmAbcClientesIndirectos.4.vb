@@ -505,8 +505,8 @@ Errtrap:
     End Sub
 
     Private Sub btnCtaBancaria_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCtaBancaria.Click
-        ' This acts only when iAccion is 2. Otherwise the click does nothing.
-        If iAccion = 2 Then
+        ' This acts only when AccionClientes is 2. Otherwise the click does nothing.
+        If AccionClientes = 2 Then
             FrmSelCliCtasBancarias.txtId_Cliente.Text = txtCliente.Text.Trim
             FrmSelCliCtasBancarias.ShowDialog()
             txtCtaBancaria.Text = Glb_CliCtaBancaria
