@@ -395,7 +395,7 @@ Partial Public Class SolicitudDeGastos
         ' This uses the shared connection, which must already be open. The reader is closed on
         ' both exit paths because SqlClient allows only one open reader per connection unless MARS
         ' is enabled.
-        Dim cmd As New SqlCommand(sSQL, Sucursales_CnnServer)
+        Dim cmd As New SqlCommand(sSQL, Glb_cnnServer)
         cmd.Parameters.AddWithValue("@Solicitud", Solicitud)
         Dim dr As SqlDataReader = cmd.ExecuteReader()
         Dim MontoComprobado As Decimal = 0

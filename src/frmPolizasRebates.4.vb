@@ -87,7 +87,7 @@ Error_Renamed:
         SQL = "select fechainicio,fechafin from rbt.RbtRebates where NumeroContrato=@NumeroContrato and id_empresa =@Id_Empresa"
         Dim cmdBusca As New SqlCommand(SQL, Conexiones.Glb_cnnServer)
         cmdBusca.Parameters.AddWithValue("@NumeroContrato", If(NumeroContrato, ""))
-        cmdBusca.Parameters.AddWithValue("@Id_Empresa", If(Globales.NetVariables.Glb_Id_Empresa, ""))
+        cmdBusca.Parameters.AddWithValue("@Id_Empresa", If(NetVariables.Glb_Id_Empresa, ""))
         Dim drBusca As SqlDataReader = cmdBusca.ExecuteReader
 
         Cursor = Cursors.WaitCursor
@@ -535,7 +535,7 @@ Error_Renamed:
         CmdGeneral.CommandType = CommandType.StoredProcedure
         'Parametros------------------------------------------------------ 
         CmdGeneral.Parameters.Add("@Id_Empresa", SqlDbType.NVarChar, 15)
-        CmdGeneral.Parameters("@Id_Empresa").Value = Globales.NetVariables.Glb_Id_Empresa
+        CmdGeneral.Parameters("@Id_Empresa").Value = NetVariables.Glb_Id_Empresa
         CmdGeneral.Parameters("@Id_Empresa").Direction = ParameterDirection.Input
         '---------------------------------------------------------------- 
         CmdGeneral.Parameters.Add("@sXml", SqlDbType.Xml)
@@ -547,7 +547,7 @@ Error_Renamed:
         CmdGeneral.Parameters("@NumeroContrato").Direction = ParameterDirection.Input
         '---------------------------------------------------------------- 
         CmdGeneral.Parameters.Add("@Id_Usuario", SqlDbType.NVarChar, 25)
-        CmdGeneral.Parameters("@Id_Usuario").Value = Globales.NetVariables.Glb_Usuario
+        CmdGeneral.Parameters("@Id_Usuario").Value = NetVariables.Glb_Usuario
         CmdGeneral.Parameters("@Id_Usuario").Direction = ParameterDirection.Input
         '----------------------------------------------------------------- 
         CmdGeneral.Parameters.Add("@iError", SqlDbType.Int)
