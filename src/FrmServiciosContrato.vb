@@ -133,7 +133,7 @@ Err_Renamed:
     Private Sub FrmPedidosServicioTaller_Load(ByVal sender As System.Object,
                                               ByVal e As System.EventArgs) Handles MyBase.Load
         ' This call runs before On Error is set, so an error here is not caught by Err_Renamed.
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Name, CmdNuevo, CmdModificar, CmdConsultar, CmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Name, CmdNuevo, CmdModificar, CmdConsultar, CmdEliminar)
         On Error GoTo Err_Renamed
         iChange = 0
         ' The screen opens with only the services tab showing.

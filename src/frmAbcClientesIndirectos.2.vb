@@ -33,7 +33,7 @@ L0:
     Private Sub frmAbcClientes_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The profile test ignores case and surrounding spaces. The same check runs again at the
         ' end of Load through NetFunciones.
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
 
         AccionClientes = 0
 

@@ -88,7 +88,7 @@ Partial Public Class frmAnticipos
             ' Permissions are evaluated only when the trimmed, uppercased profile equals
             ' INCLUYENTE. Any other profile leaves the four action buttons in the state the
             ' designer set.
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
 

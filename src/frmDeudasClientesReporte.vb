@@ -14,7 +14,7 @@ Public Class frmDeudasClientesReporte
 
     Private Sub frmAbcClientes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
         CmbEstatusPago.SelectedIndex = 0
         CboEstatus.SelectedIndex = 1

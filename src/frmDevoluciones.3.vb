@@ -104,7 +104,7 @@ Partial Public Class frmDevoluciones
     Private Sub frmDevoluciones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Action buttons are evaluated against permissions only for the INCLUYENTE profile.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
         VOficina.btnMostrar(cmdRefrescar)
 

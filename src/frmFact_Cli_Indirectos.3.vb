@@ -268,7 +268,7 @@ Partial Public Class frmFact_Cli_Indirectos
     ''' evaluation runs again at the end of the handler, after every combo is filled.
     ''' </summary>
     Private Sub frmFacturacion_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         VOficina.btnMostrar(cmdRefrescar)
 
         FormateaGrid()

@@ -307,7 +307,7 @@ Partial Public Class frmFacturacion
     Private Sub frmFacturacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The profile check trims and upper-cases Glb_TipoPerfil, so " incluyente " also matches.
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
 
         btnMostrar(cmdRefrescar)
         FormateaGrid()

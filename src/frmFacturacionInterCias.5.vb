@@ -294,7 +294,7 @@ Partial Public Class frmFacturacionInterCias
         ' Permissions are evaluated only for the INCLUYENTE profile, compared after trimming and
         ' uppercasing.
         If UCase(Trim(NetVariables.Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         VOficina.btnMostrar(cmdRefrescar)

@@ -195,7 +195,7 @@ Partial Public Class frmGarantias
         ' The comparison ignores case and surrounding spaces; other profiles keep the buttons as
         ' designed.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         btnMostrar(cmdRefrescar)

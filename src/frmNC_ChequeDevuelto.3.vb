@@ -117,7 +117,7 @@ Partial Public Class frmNC_ChequeDevuelto
     Private Sub frmNC_ChequeDevuelto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         Call VOficina.btnMostrar(cmdRefrescar)

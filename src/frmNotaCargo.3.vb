@@ -78,7 +78,7 @@ Partial Public Class frmNotaCargo
 
         ''PERFILES
         If UCase(Trim(NetVariables.Glb_TipoPerfil)) = "INCLUYENTE" Then
-            Call VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            Call NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
         btnMostrar(cmdRefrescar)
         FormateaGrid()

@@ -22,7 +22,7 @@ Partial Public Class frmNotaCredDevEfec
 
     Private Sub frmNotaCredDevEfec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         VOficina.btnMostrar(cmdRefrescar)
@@ -74,7 +74,7 @@ Partial Public Class frmNotaCredDevEfec
         CboTasaImpArt.Text = aCatArtxUsoCfdi(5)
 
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
 

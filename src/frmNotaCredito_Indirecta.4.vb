@@ -13,7 +13,7 @@ Partial Public Class frmNotaCredito_Indirecta
     Private Sub frmNotaCredito_Indirecta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only the INCLUYENTE profile has its action buttons passed through EvaluarAcciones.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
         End If
         VOficina.btnMostrar(Me.cmdRefrescar)
         FormateaGrid()

@@ -190,7 +190,7 @@ Partial Public Class frmReFacturacion
         ' The profile is compared trimmed and upper-cased, so case and surrounding spaces do not
         ' matter.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         btnMostrar(cmdRefrescar)

@@ -88,7 +88,7 @@ Partial Public Class frmRegistroCobranza
         ' for the INCLUYENTE profile. UCase and Trim make the match ignore case and surrounding
         ' spaces.
         If UCase(Trim(NetVariables.Glb_TipoPerfil)) = "INCLUYENTE" Then _
-        VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+        NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
 
         VOficina.btnMostrar(cmdRefrescar)
         ' Dar formato al grid externo

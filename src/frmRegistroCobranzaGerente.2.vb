@@ -100,7 +100,7 @@ Partial Public Class frmRegistroCobranzaGerente
 
         ' The profile check trims and uppercases first, so spacing and letter case in
         ' Glb_TipoPerfil do not change the result.
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
 
         VOficina.btnMostrar(cmdRefrescar)
 

@@ -63,7 +63,7 @@ Partial Public Class frmRegistroCompensasion
     Private Sub frmRegistroCompensasion_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' Only the INCLUYENTE profile has its buttons evaluated here. For any other profile they
         ' keep the state set at design time.
-        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then VOficina.EvaluarAcciones(Me.Name(), Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
+        If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Me.Name(), Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
         FormateaGrid()
 
         Me.CboEstatusConsulta.Text = "CAPTURA"

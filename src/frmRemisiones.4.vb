@@ -311,7 +311,7 @@ Partial Public Class frmRemisiones
     ''' </summary>
     Private Sub frmRemisionesNvo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         btnMostrar(cmdRefrescar)

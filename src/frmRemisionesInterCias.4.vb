@@ -305,7 +305,7 @@ Partial Public Class frmRemisionesInterCias
         ' The action buttons are evaluated only for the "INCLUYENTE" profile. The same check runs
         ' again at the end of the catalog loads.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, Me.cmdNuevo, Me.cmdModificar, Me.cmdConsultar, Me.cmdEliminar)
         End If
 
         VOficina.btnMostrar(cmdRefrescar) 'refrescar

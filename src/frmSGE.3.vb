@@ -203,7 +203,7 @@ Partial Public Class frmSGE
         ' For the "INCLUYENTE" profile, the four action buttons are passed for evaluation, both at
         ' the start of Load and again at its end.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         VOficina.btnMostrar(cmdRefrescar)

@@ -33,10 +33,10 @@ Public Class frmbitacoraCobranza
 
     Private Sub frmAbcClientes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Only the INCLUYENTE profile has its buttons passed to VOficina.EvaluarAcciones. Other
+        ' Only the INCLUYENTE profile has its buttons passed to NetFunciones.EvaluarAcciones. Other
         ' profiles keep the designer's enabled state.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
-            VOficina.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
+            NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
         AccionClientes = 0

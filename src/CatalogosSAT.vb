@@ -1,0 +1,92 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' The SAT catalogues of CFDI 4.0 (schema sat: c_Moneda, c_FormaPago, c_UsoCFDI ...) for the
+''' combos of the documents. A catalogue name with a suffix (USO_CFDI_PAGO, METODOPAGO_ANTICIPO,
+''' TIPO_RELACION_CFDI_FACT ...) lists the keys of XmlTablas whose Tabla is that name, or the whole
+''' catalogue when XmlTablas has none.
+''' </summary>
+Public Module CatalogosSAT
+
+    ' Catalogue name -> table, key column, and the condition that belongs to the catalogue.
+    Private ReadOnly Catalogos As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase) From {
+        {"MONEDA", {"sat.c_Moneda", "c_Moneda", ""}},
+        {"FORMAPAGO", {"sat.c_FormaPago", "c_FormaPago", ""}},
+        {"METODOPAGO", {"sat.c_MetodoPago", "c_MetodoPago", ""}},
+        {"PAIS", {"sat.c_Pais", "c_Pais", ""}},
+        {"REGIMEN_FISCAL", {"sat.c_RegimenFiscal", "c_RegimenFiscal", ""}},
+        {"TIPOFACTOR", {"sat.c_TipoFactor", "c_TipoFactor", ""}},
+        {"IMPUESTOS_TRASLADOS", {"sat.c_Impuesto", "c_Impuesto", "Traslado = 'Sí'"}},
+        {"TASA_IVA", {"sat.c_TasaOCuota", "ValorMaximo", "Impuesto = 'IVA' And Traslado = 'Sí'"}},
+        {"TIPO_RELACION_CFDI", {"sat.c_TipoRelacion", "c_TipoRelacion", ""}},
+        {"USO_CFDI", {"sat.c_UsoCFDI", "c_UsoCFDI", ""}},
+        {"MOTIVOCANCELACION", {"sat.c_MotivosCancelacion", "c_clave", ""}}
+    }
+
+    ''' <summary>
+    ''' Fills a combo with a SAT catalogue: ValueMember the SAT key, DisplayMember "key - text".
+    ''' bTodos adds the row (0, TODAS).
+    ''' </summary>
+    Public Sub pubRellenarCboCatalogos(ByVal Cbo As ComboBox, ByVal Catalogo As String, ByVal bTodos As Boolean)
+        Dim nombre As String = UCase(Trim(Catalogo))
+        Dim base As String = Nothing
+        For Each k As String In Catalogos.Keys
+            If nombre = k OrElse nombre.StartsWith(k & "_") Then
+                If base Is Nothing OrElse k.Length > base.Length Then base = k
+            End If
+        Next
+        If base Is Nothing Then Throw New ArgumentException("Catálogo SAT desconocido: " & Catalogo)
+        Dim t() As String = Catalogos(base)
+        Dim Sql As String = "Select " & t(1) & " As Clave, RTrim(Cast(" & t(1) & " As Varchar(20))) + ' - ' + RTrim(Descripcion) As Descripcion From " & t(0) & " Where 1 = 1"
+        If t(2) <> "" Then Sql &= " And " & t(2)
+        If nombre <> base Then
+            Sql &= " And (Not Exists (Select 1 From XmlTablas Where Tabla = @Tabla)" &
+                   " Or RTrim(Cast(" & t(1) & " As Varchar(20))) In (Select RTrim(Valor) From XmlTablas Where Tabla = @Tabla))"
+        End If
+        Dim cmd As New SqlCommand(Sql & " Order By 1", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Tabla", nombre)
+        LlenarCombo(Cbo, cmd, bTodos)
+    End Sub
+
+    ''' <summary>The CFDI uses (sat.c_UsoCFDI) allowed for a receiver's tax regime.</summary>
+    Public Sub pubRellenarCboUsoCFDI(ByVal Cbo As ComboBox, ByVal RegimenFiscal As String)
+        Dim Sql As String = "Select c_UsoCFDI As Clave, RTrim(c_UsoCFDI) + ' - ' + RTrim(Descripcion) As Descripcion From sat.c_UsoCFDI"
+        If Trim(RegimenFiscal) <> "" Then Sql &= " Where RegimenFiscalReceptor Like '%' + @Regimen + '%'"
+        Dim cmd As New SqlCommand(Sql & " Order By 1", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Regimen", Trim(RegimenFiscal))
+        LlenarCombo(Cbo, cmd, False)
+    End Sub
+
+    ''' <summary>
+    ''' The concept that payments and advances carry by SAT rule: key 84111506 (servicios de
+    ''' facturación), its description, and unit ACT. Returns {c_ClaveProdServ, Descripcion,
+    ''' c_ClaveUnidad}.
+    ''' </summary>
+    Public Function pubTraerArticuloActividad() As String()
+        Dim cmd As New SqlCommand("Select RTrim(c_ClaveProdServ), RTrim(Descripcion) From sat.c_ClaveProdServ Where c_ClaveProdServ = @Clave", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Clave", "84111506")
+        Dim r() As String = {"84111506", "", "ACT"}
+        Using dr As SqlDataReader = cmd.ExecuteReader()
+            If dr.Read() Then r(1) = dr.GetString(1)
+        End Using
+        Return r
+    End Function
+
+    Private Sub LlenarCombo(ByVal Cbo As ComboBox, ByVal cmd As SqlCommand, ByVal bTodos As Boolean)
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(cmd)
+            da.Fill(dt)
+        End Using
+        If bTodos Then
+            Dim dr As DataRow = dt.NewRow
+            dr(0) = 0
+            dr(1) = "TODAS"
+            dt.Rows.InsertAt(dr, 0)
+        End If
+        Cbo.DataSource = Nothing
+        Cbo.ValueMember = dt.Columns(0).ColumnName
+        Cbo.DisplayMember = dt.Columns(1).ColumnName
+        Cbo.DataSource = dt
+    End Sub
+
+End Module
