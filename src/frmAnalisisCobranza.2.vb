@@ -141,6 +141,7 @@ End Class
 'Detalle de un documento CxC: encabezado + facturas pagadas (pago) o
 'pagos aplicados (factura). El encabezado se etiqueta según si es pago o factura.
 Public Class frmDocumentoCxCDet
+    Inherits Form
 
     Private ReadOnly _folio As String
     Private ReadOnly _empresa As String

@@ -44,7 +44,7 @@ Partial Class frmCobranzaEficienciaSemanal
         Me.FrameConsultas.SuspendLayout()
         Me.SSTab.SuspendLayout()
         Me.TabPage1.SuspendLayout()
-        CType(Me.ChartCumplimiento, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.ChartCumplimiento, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         Me.TabPage2.SuspendLayout()
         CType(Me.dgGral, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -453,7 +453,7 @@ Partial Class frmCobranzaEficienciaSemanal
         Me.FrameConsultas.PerformLayout()
         Me.SSTab.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
-        CType(Me.ChartCumplimiento, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.ChartCumplimiento, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         Me.TabPage2.ResumeLayout(False)
         CType(Me.dgGral, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -242,7 +242,7 @@ Salir:
         ' Definir ejes
         chartControl.ChartAreas(0).AxisX.Title = "Semana"
         chartControl.ChartAreas(0).AxisY.Title = "Eficiencia (%)"
-        chartControl.ChartAreas(0).RecalculateAxesScale()
+        Try : chartControl.ChartAreas(0).RecalculateAxesScale() : Catch ex As NotImplementedException : End Try ' Mono's Chart neither scales nor plots
 
         ' Para cada fila (Sucursal), creamos una serie
         For Each row As DataRow In dt.Rows
@@ -265,7 +265,7 @@ Salir:
                 Dim valor As String = row(i).ToString().Replace("%", "").Trim()
                 Dim porcentaje As Double = 0
                 Double.TryParse(valor, porcentaje)
-                serie.Points.AddXY(semanaNombre, porcentaje)
+                Try : serie.Points.AddXY(semanaNombre, porcentaje) : Catch ex As NotImplementedException : End Try
             Next
 
             chartControl.Series.Add(serie)

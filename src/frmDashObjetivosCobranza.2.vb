@@ -67,4 +67,17 @@ Partial Public Class frmDashObjetivosCobranza
     Private Sub Label4_Click(sender As Object, e As EventArgs) Handles Label4.Click
 
     End Sub
+
+    ''' <summary>Appends one row per selected item to dt (column "valor"; cut to nLen characters when
+    ''' nLen is over 0, left unset when opt is not 0). False when nothing is selected.</summary>
+    Private Function ValoresSelecciones(dt As DataTable, lista As ListBox, opt As Integer, Optional nLen As Integer = 0) As Boolean
+        Dim HayAlgunoSeleccionado As Boolean = False
+        For Each item As String In lista.SelectedItems
+            RowTemDetalle = dt.NewRow
+            If opt = 0 Then RowTemDetalle("valor") = If(nLen > 0, Mid(item, 1, nLen), item)
+            dt.Rows.Add(RowTemDetalle)
+            HayAlgunoSeleccionado = True
+        Next
+        Return HayAlgunoSeleccionado
+    End Function
 End Class
