@@ -81,9 +81,9 @@ Partial Class frmAnalisisCobranza
         Me.FrameConsultas.SuspendLayout()
         Me.pnlContent.SuspendLayout()
         Me.pnlTend.SuspendLayout()
-        CType(Me.ChartTendencia, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.ChartTendencia, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         Me.pnlFormas.SuspendLayout()
-        CType(Me.ChartFormas, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.ChartFormas, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         CType(Me.GridFormas, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlCC.SuspendLayout()
         CType(Me.GridCC, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -290,10 +290,10 @@ Partial Class frmAnalisisCobranza
         'ChartTendencia
         '
         ChartArea2.Name = "ChartArea1"
-        Me.ChartTendencia.ChartAreas.Add(ChartArea2)
+        Try : Me.ChartTendencia.ChartAreas.Add(ChartArea2) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.ChartTendencia.Dock = System.Windows.Forms.DockStyle.Fill
         Legend2.Name = "Legend1"
-        Me.ChartTendencia.Legends.Add(Legend2)
+        If Me.ChartTendencia.Legends IsNot Nothing Then Me.ChartTendencia.Legends.Add(Legend2) ' Mono's Chart has no Legends
         Me.ChartTendencia.Location = New System.Drawing.Point(0, 24)
         Me.ChartTendencia.Name = "ChartTendencia"
         Me.ChartTendencia.Size = New System.Drawing.Size(1167, 216)
@@ -313,17 +313,17 @@ Partial Class frmAnalisisCobranza
         'ChartFormas
         '
         ChartArea1.Name = "ChartArea1"
-        Me.ChartFormas.ChartAreas.Add(ChartArea1)
+        Try : Me.ChartFormas.ChartAreas.Add(ChartArea1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.ChartFormas.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.Name = "Legend1"
-        Me.ChartFormas.Legends.Add(Legend1)
+        If Me.ChartFormas.Legends IsNot Nothing Then Me.ChartFormas.Legends.Add(Legend1) ' Mono's Chart has no Legends
         Me.ChartFormas.Location = New System.Drawing.Point(700, 24)
         Me.ChartFormas.Name = "ChartFormas"
         Series1.ChartArea = "ChartArea1"
         Series1.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Doughnut
         Series1.Legend = "Legend1"
         Series1.Name = "Distribución"
-        Me.ChartFormas.Series.Add(Series1)
+        Try : Me.ChartFormas.Series.Add(Series1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no Series
         Me.ChartFormas.Size = New System.Drawing.Size(467, 266)
         Me.ChartFormas.TabIndex = 2
         '
@@ -613,9 +613,9 @@ Partial Class frmAnalisisCobranza
         Me.FrameConsultas.PerformLayout()
         Me.pnlContent.ResumeLayout(False)
         Me.pnlTend.ResumeLayout(False)
-        CType(Me.ChartTendencia, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.ChartTendencia, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         Me.pnlFormas.ResumeLayout(False)
-        CType(Me.ChartFormas, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.ChartFormas, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         CType(Me.GridFormas, System.ComponentModel.ISupportInitialize).EndInit()
         Me.pnlCC.ResumeLayout(False)
         CType(Me.GridCC, System.ComponentModel.ISupportInitialize).EndInit()

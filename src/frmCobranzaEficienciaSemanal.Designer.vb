@@ -363,10 +363,10 @@ Partial Class frmCobranzaEficienciaSemanal
         'ChartCumplimiento
         '
         ChartArea1.Name = "ChartArea1"
-        Me.ChartCumplimiento.ChartAreas.Add(ChartArea1)
+        Try : Me.ChartCumplimiento.ChartAreas.Add(ChartArea1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no chart area
         Me.ChartCumplimiento.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.Name = "Legend1"
-        Me.ChartCumplimiento.Legends.Add(Legend1)
+        If Me.ChartCumplimiento.Legends IsNot Nothing Then Me.ChartCumplimiento.Legends.Add(Legend1) ' Mono's Chart has no Legends
         Me.ChartCumplimiento.Location = New System.Drawing.Point(3, 3)
         Me.ChartCumplimiento.Margin = New System.Windows.Forms.Padding(4)
         Me.ChartCumplimiento.Name = "ChartCumplimiento"
@@ -375,7 +375,7 @@ Partial Class frmCobranzaEficienciaSemanal
         Me.ChartCumplimiento.Text = "% CUMPLIMIENTO SOBRE COBRANZA OBJETIVO SEMANAL"
         Title1.Name = "Title1"
         Title1.Text = "% DE CUMPLIMIENTO SOBRE COBRANZA OBJETIVO SEMANAL"
-        Me.ChartCumplimiento.Titles.Add(Title1)
+        If Me.ChartCumplimiento.Titles IsNot Nothing Then Me.ChartCumplimiento.Titles.Add(Title1) ' Mono's Chart has no Titles
         '
         'TabPage2
         '

@@ -237,12 +237,13 @@ Salir:
     ''' the X axis.
     ''' </summary>
     Public Sub LlenarGraficaLineal(chartControl As System.Windows.Forms.DataVisualization.Charting.Chart, dt As DataTable)
+        If chartControl.ChartAreas.Count = 0 Then Exit Sub ' Mono's Chart takes no chart area (its Add is not implemented): nothing to plot there
         chartControl.Series.Clear()
 
         ' Definir ejes
         chartControl.ChartAreas(0).AxisX.Title = "Semana"
         chartControl.ChartAreas(0).AxisY.Title = "Eficiencia (%)"
-        Try : chartControl.ChartAreas(0).RecalculateAxesScale() : Catch ex As NotImplementedException : End Try ' Mono's Chart neither scales nor plots
+        chartControl.ChartAreas(0).RecalculateAxesScale()
 
         ' Para cada fila (Sucursal), creamos una serie
         For Each row As DataRow In dt.Rows
@@ -265,7 +266,7 @@ Salir:
                 Dim valor As String = row(i).ToString().Replace("%", "").Trim()
                 Dim porcentaje As Double = 0
                 Double.TryParse(valor, porcentaje)
-                Try : serie.Points.AddXY(semanaNombre, porcentaje) : Catch ex As NotImplementedException : End Try
+                serie.Points.AddXY(semanaNombre, porcentaje)
             Next
 
             chartControl.Series.Add(serie)

@@ -167,7 +167,7 @@ Partial Class frmObjPorVencer
         Me.TLP_MenuSuperiorDet.SuspendLayout()
         Me.pnlGrafica_Efi_Det.SuspendLayout()
         Me.pnlGraficaCli.SuspendLayout()
-        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         Me.pnlInfoDet.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -1474,13 +1474,13 @@ Partial Class frmObjPorVencer
         ChartArea1.Position.Height = 65.19966!
         ChartArea1.Position.Width = 90.0!
         ChartArea1.Position.Y = 17.85694!
-        Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1)
+        Try : Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.ChartHighSaldoCli.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.BackColor = System.Drawing.Color.White
         Legend1.Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom
         Legend1.LegendStyle = System.Windows.Forms.DataVisualization.Charting.LegendStyle.Column
         Legend1.Name = "Legend1"
-        Me.ChartHighSaldoCli.Legends.Add(Legend1)
+        If Me.ChartHighSaldoCli.Legends IsNot Nothing Then Me.ChartHighSaldoCli.Legends.Add(Legend1) ' Mono's Chart has no Legends
         Me.ChartHighSaldoCli.Location = New System.Drawing.Point(0, 0)
         Me.ChartHighSaldoCli.Margin = New System.Windows.Forms.Padding(5)
         Me.ChartHighSaldoCli.Name = "ChartHighSaldoCli"
@@ -1512,7 +1512,7 @@ Partial Class frmObjPorVencer
         Series1.Points.Add(DataPoint4)
         Series1.Points.Add(DataPoint5)
         Series1.YValuesPerPoint = 5
-        Me.ChartHighSaldoCli.Series.Add(Series1)
+        Try : Me.ChartHighSaldoCli.Series.Add(Series1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no Series
         Me.ChartHighSaldoCli.Size = New System.Drawing.Size(550, 170)
         Me.ChartHighSaldoCli.TabIndex = 34
         '
@@ -1786,7 +1786,7 @@ Partial Class frmObjPorVencer
         Me.pnlGrafica_Efi_Det.ResumeLayout(False)
         Me.pnlGrafica_Efi_Det.PerformLayout()
         Me.pnlGraficaCli.ResumeLayout(False)
-        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         Me.pnlInfoDet.ResumeLayout(False)
         Me.pnlInfoDet.PerformLayout()
         Me.ResumeLayout(False)

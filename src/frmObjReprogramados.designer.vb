@@ -152,7 +152,7 @@ Partial Class frmObjReprogramados
         Me.TabPage2.SuspendLayout()
         CType(Me.dgDetalle, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TLP_MenuSuperiorDet.SuspendLayout()
-        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         Me.pnlDet1.SuspendLayout()
         Me.pnlDet2.SuspendLayout()
         Me.pnlGrafica_Det.SuspendLayout()
@@ -1276,13 +1276,13 @@ Partial Class frmObjReprogramados
         ChartArea1.Position.Height = 65.19966!
         ChartArea1.Position.Width = 90.0!
         ChartArea1.Position.Y = 17.85694!
-        Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1)
+        Try : Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.ChartHighSaldoCli.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.BackColor = System.Drawing.Color.White
         Legend1.Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom
         Legend1.LegendStyle = System.Windows.Forms.DataVisualization.Charting.LegendStyle.Column
         Legend1.Name = "Legend1"
-        Me.ChartHighSaldoCli.Legends.Add(Legend1)
+        If Me.ChartHighSaldoCli.Legends IsNot Nothing Then Me.ChartHighSaldoCli.Legends.Add(Legend1) ' Mono's Chart has no Legends
         Me.ChartHighSaldoCli.Location = New System.Drawing.Point(394, 1)
         Me.ChartHighSaldoCli.Margin = New System.Windows.Forms.Padding(1)
         Me.ChartHighSaldoCli.Name = "ChartHighSaldoCli"
@@ -1315,7 +1315,7 @@ Partial Class frmObjReprogramados
         Series1.Points.Add(DataPoint9)
         Series1.Points.Add(DataPoint10)
         Series1.YValuesPerPoint = 5
-        Me.ChartHighSaldoCli.Series.Add(Series1)
+        Try : Me.ChartHighSaldoCli.Series.Add(Series1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no Series
         Me.ChartHighSaldoCli.Size = New System.Drawing.Size(548, 168)
         Me.ChartHighSaldoCli.TabIndex = 35
         '
@@ -1659,7 +1659,7 @@ Partial Class frmObjReprogramados
         Me.TabPage2.PerformLayout()
         CType(Me.dgDetalle, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TLP_MenuSuperiorDet.ResumeLayout(False)
-        CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.ChartHighSaldoCli, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         Me.pnlDet1.ResumeLayout(False)
         Me.pnlDet1.PerformLayout()
         Me.pnlDet2.ResumeLayout(False)
