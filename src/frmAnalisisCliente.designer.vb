@@ -244,7 +244,7 @@ Partial Class frmAnalisisCliente
         CType(Me.dgvDiasPago, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.PanelGrafica.SuspendLayout()
-        CType(Me.GraficaDiasPago, System.ComponentModel.ISupportInitialize).BeginInit()
+        Try : CType(Me.GraficaDiasPago, System.ComponentModel.ISupportInitialize).BeginInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no BeginInit
         Me.Panel3.SuspendLayout()
         Me.Panel5.SuspendLayout()
         Me.Panel7.SuspendLayout()
@@ -657,12 +657,12 @@ Partial Class frmAnalisisCliente
         'GraficaDiasPago
         '
         Me.GraficaDiasPago.BorderlineWidth = 0
-        ChartArea4.AxisX.MajorGrid.LineWidth = 0
+        If ChartArea4.AxisX IsNot Nothing Then ChartArea4.AxisX.MajorGrid.LineWidth = 0 ' Mono's ChartArea has no AxisX
         ChartArea4.Name = "ChartArea1"
-        Me.GraficaDiasPago.ChartAreas.Add(ChartArea4)
+        Try : Me.GraficaDiasPago.ChartAreas.Add(ChartArea4) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.GraficaDiasPago.Dock = System.Windows.Forms.DockStyle.Fill
         Legend4.Name = "Legend1"
-        Me.GraficaDiasPago.Legends.Add(Legend4)
+        If Me.GraficaDiasPago.Legends IsNot Nothing Then Me.GraficaDiasPago.Legends.Add(Legend4) ' Mono's Chart has no Legends
         Me.GraficaDiasPago.Location = New System.Drawing.Point(0, 0)
         Me.GraficaDiasPago.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.GraficaDiasPago.Name = "GraficaDiasPago"
@@ -678,8 +678,8 @@ Partial Class frmAnalisisCliente
         Series6.Color = System.Drawing.Color.SteelBlue
         Series6.Legend = "Legend1"
         Series6.Name = "DiasPago"
-        Me.GraficaDiasPago.Series.Add(Series5)
-        Me.GraficaDiasPago.Series.Add(Series6)
+        Try : Me.GraficaDiasPago.Series.Add(Series5) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no Series
+        Try : Me.GraficaDiasPago.Series.Add(Series6) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no Series
         Me.GraficaDiasPago.Size = New System.Drawing.Size(608, 176)
         Me.GraficaDiasPago.TabIndex = 0
         Me.GraficaDiasPago.Text = "Chart1"
@@ -2179,7 +2179,7 @@ Partial Class frmAnalisisCliente
         CType(Me.dgvDiasPago, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.PanelGrafica.ResumeLayout(False)
-        CType(Me.GraficaDiasPago, System.ComponentModel.ISupportInitialize).EndInit()
+        Try : CType(Me.GraficaDiasPago, System.ComponentModel.ISupportInitialize).EndInit() : Catch ex As NotImplementedException : End Try ' Mono's Chart has no EndInit
         Me.Panel3.ResumeLayout(False)
         Me.Panel5.ResumeLayout(False)
         Me.Panel7.ResumeLayout(False)
