@@ -95,7 +95,7 @@ Partial Module CfdiTimbrar
         ' Starts as False so every early exit reports failure.
         CancelacionFiscalV4 = False
         If Pruebas = True Then
-            NetVariables.Glb_host_PAC = " https://pruebas.comercio-digital.mx/cancela4/cancelarUuid HTTP/1.1"
+            NetVariables.Glb_host_PAC = My.Settings.HostPruebasPAC
             x_usr = "AAA010101AAA"
             x_pwdC = "PWD"
             NetVariables.Glb_Rfc_E_Cfdi = "CACX7605101P8"

@@ -120,7 +120,7 @@ Partial Module CfdiTimbrar
             statusCode = 200
             xmlMsg = ""
             cdrStatusCode = ""
-            HostWebServices = "pruebas.comercio-digital.mx"
+            HostWebServices = My.Settings.HostPruebasPAC
             server_path = String.Format("/timbre/timbrarV5.aspx?rfc={0}&pwd={1}", User, Pwd)
         Else
             'Productivo

@@ -24,6 +24,7 @@ Partial Module CfdiTimbrar
         Dim passprivada As String = ""
 
         Dim sFechaComp As Date
+        Dim sFechaEmision As String
 
         Dim sFormaPago As String = ""
         Dim sLugarExpedicion As String = ""

@@ -142,6 +142,8 @@ Public Class ComercioDigitalCFDIv4
         Dim http1 As String = "https://"
         If host.Contains("10.1.1.") Then
             http1 = "http://"
+        ElseIf host.Contains("://") Then
+            http1 = "" ' a host given with its scheme (the test host setting HostPruebasPAC)
         Else
             If Not host.Contains("comercio-digital.mx") Then
                 host = host & ".comercio-digital.mx"

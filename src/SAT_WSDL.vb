@@ -57,6 +57,8 @@ Public Class SAT_WSDL
             res.EstatusCancelacion = LeeNodo(doc, "EstatusCancelacion")
             res.ValidacionEFOS = LeeNodo(doc, "ValidacionEFOS")
         Catch ex As Exception
+            ' A refused call still holds its response open: close it so the connection is freed.
+            If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then CType(ex, WebException).Response.Close()
             res.CodigoEstatus = ex.Message
         End Try
         Return res
@@ -77,7 +79,7 @@ Namespace My
     Partial Friend NotInheritable Class MySettings
         ''' <summary>Dirección del servicio de consulta de estatus de CFDI (el SAT, o su sustituto local).</summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8089/ConsultaCFDIService.svc")>
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:14380/ConsultaCFDIService.svc")>
         Public ReadOnly Property UrlConsultaCFDI_SAT() As String
             Get
                 Return CType(Me("UrlConsultaCFDI_SAT"), String)
