@@ -30,10 +30,11 @@ Public Class CfdiTests
         Return C
     End Function
 
-    ''' <summary>An invoice of two lines with IVA 16 %, typed as a form's data would give it.</summary>
+    ''' <summary>An invoice of two lines with IVA 16 %, typed as a form's data would give it; the
+    ''' date as the code gives it (FormatDateTime of now, to the second).</summary>
     Private Shared Function Factura() As torreVio.CFDI_x4
         Dim C As New torreVio.CFDI_x4
-        C.Comprobante("A", "123", Date.Now, "01", 300, 348, "I", "PUE", "26015", "01", 0, "", 0, "MXN", "")
+        C.Comprobante("A", "123", CDate(FormatDateTime(Date.Now, DateFormat.GeneralDate)), "01", 300, 348, "I", "PUE", "26015", "01", 0, "", 0, "MXN", "")
         C.AgregaEmisor(RfcEmisor, "ESCUELA KEMPER URGATE", "601", "")
         C.AgregaReceptor("G03", RfcReceptor, "PUBLICO EN GENERAL", "26015", "616", "", "")
         C.AgregaImpuestoTrasladoDelProducto("002", 100, 16, 0.16, "Tasa")
@@ -75,7 +76,7 @@ Public Class CfdiTests
         Dim Cadena = New torreVio.CFDI_x4().GetCadenaOriginal(Doc, Xslt())
         Assert.StartsWith("||4.0|A|123|", Cadena)
         Assert.Contains("|" & RfcEmisor & "|ESCUELA KEMPER URGATE|601|" & RfcReceptor & "|", Cadena)
-        Assert.Contains("|01010101|ART-2|2|H87|PZA|Tuerca|100.00|200.00|02|", Cadena)
+        Assert.Contains("|01010101|ART-2|2|H87|PZA|Tuerca|100|200|02|200|002|Tasa|0.160000|32|", Cadena)
         Assert.EndsWith("||", Cadena.Trim())
     End Sub
 
@@ -109,7 +110,10 @@ Public Class CfdiTests
         Dim Uuid = XElement.Parse(Timbre).Attribute("UUID").Value
         Assert.Equal(Uuid, XDocument.Load(Ruta).Descendants(NsTfd + "TimbreFiscalDigital").Single().Attribute("UUID").Value)
 
+        ' The program's start opens its database connection, where the form stores the status.
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Anfitrion.Servidor.LimpiarRegistro()
+        Principal.Show()
         Using Forma As New torreVio.FrmMsgEstatusCFDI
             Forma.txtMovimiento.Text = "F124C1" : Forma.txtUUID.Text = Uuid
             Forma.txtRFC_E.Text = RfcEmisor : Forma.txtRFC_R.Text = RfcReceptor : Forma.txtTotal.Text = "348"
@@ -119,8 +123,8 @@ Public Class CfdiTests
             Assert.StartsWith("S - Comprobante obtenido", Forma.lblMsgWSDL.Text)
         End Using
         Dim Guardado = Anfitrion.Servidor.Registro().Single(Function(L) L.Contains("Update CLI_EdoCta"))
-        Assert.Contains("@sat_Estado=Vigente", Guardado)
-        Assert.Contains("@Cve_Documento=F124C1", Guardado)
+        Assert.Contains("@sat_Estado='Vigente'", Guardado)
+        Assert.Contains("@Cve_Documento='F124C1'", Guardado)
 
         Anfitrion.Servidor.LimpiarRegistro()
         Using Forma As New torreVio.FrmMsgEstatusCFDI
@@ -131,6 +135,68 @@ Public Class CfdiTests
             Assert.Equal("No se pudo recuperar la informacion ... ", Forma.lblMsgWSDL.Text)
         End Using
         Assert.DoesNotContain(Anfitrion.Servidor.Registro(), Function(L) L.Contains("Update CLI_EdoCta"))
+        Principal.Close()
+    End Sub
+
+    Private Shared Function Tabla(Columnas As String, ParamArray Filas()() As Object) As DataTable
+        Dim T As New DataTable
+        For Each C In Columnas.Split(","c)
+            T.Columns.Add(C.Trim(), GetType(Object))
+        Next
+        For Each F In Filas
+            T.Rows.Add(F)
+        Next
+        Return T
+    End Function
+
+    ''' <summary>GeneraXML_Factura_v40 makes the invoice of a sale from its row of the account
+    ''' statement (key: sale and client) and its FacturasDet lines; CFDI_x4 writes it and the
+    ''' sealing is refused by Chilkat, whose message is shown. A header whose subtotal the lines do
+    ''' not add up to is refused before any XML is written.</summary>
+    <Fact>
+    Public Sub LaFacturaDeUnaVentaSeArmaDeSuCuentaYSusArticulosYChilkatNiegaElSello()
+        Dim Dir = Carpeta()
+        Dim Csd = EscribeCsdDePrueba(Path.Combine(Dir, "SAT", torreVio.NetVariables.Glb_Id_Empresa.ToString().Trim()), "12345678a")
+        torreVio.NetVariables.Glb_URL_COMPROBANTES = Path.Combine(Dir, "CFDI")
+        torreVio.NetVariables.GlbRUTA_ARCHIVOS_SAT = Path.Combine(Dir, "SAT")
+        torreVio.NetVariables.Glb_Archivo_cer = Path.GetFileName(Csd.Cer)
+        torreVio.NetVariables.Glb_Archivo_key = Path.GetFileName(Csd.Key)
+        torreVio.NetVariables.Glb_pass_Key = "12345678a"
+        Dim Encabezado = "Cve_Documento,c_TipoDeComprobante,folio,fecha,c_FormaPago,c_MetodoPago,subtotal,total,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,tcambio,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R,c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia"
+        Dim Lineas = Tabla("articulo,concepto,unidadvta,cantidad,precioventa,importe,descuento,impuesto,impretencion,c_ClaveUnidad,c_ClaveProdServ,c_Impuesto,c_TipoFactor,c_Tasa,c_ImpuestoR,c_TipoFactorR,c_TasaR",
+            New Object() {"ART-1", "Tornillo", "PZA", 1D, 100D, 100D, 0D, 16D, 0D, "H87", "31161500", "002", "Tasa", 0.16D, "X", "X", 0D},
+            New Object() {"ART-2", "Tuerca", "PZA", 2D, 100D, 200D, 0D, 32D, 0D, "H87", "31161700", "002", "Tasa", 0.16D, "X", "X", 0D})
+        Try
+            Anfitrion.Servidor.Responder("FacturasDet", Lineas)
+            Anfitrion.Servidor.Responder("CLI_EdoCta", Tabla(Encabezado,
+                New Object() {"V100C7", "I", "100", Date.Today, "03", "PUE", 300D, 348D, "26015", "601", "A", 1D, "MXN", RfcEmisor, "ESCUELA KEMPER URGATE", RfcReceptor, "PUBLICO EN GENERAL", "616", "G03", "26015", 2026, 12, 14}))
+            Anfitrion.Servidor.LimpiarRegistro()
+            Using A As New Avisos(DialogResult.OK)
+                Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V100", "C7", False))
+                Assert.StartsWith("Se encontraron los siguientes Errores:", A.Mensajes.Single())
+                Assert.Contains("Chilkat no está instalado", A.Mensajes.Single())
+            End Using
+            Dim Registro = Anfitrion.Servidor.Registro()
+            Assert.Contains(Registro, Function(L) L.Contains("From CLI_EdoCta") AndAlso L.Contains("@Cve_Documento='V100C7'"))
+            Assert.Contains(Registro, Function(L) L.Contains("from FacturasDet") AndAlso L.Contains("@Movimiento='V100'"))
+            Dim Doc = XDocument.Load(Directory.GetFiles(Path.Combine(Dir, "CFDI"), "V100C7.XML", SearchOption.AllDirectories).Single())
+            Assert.Equal("A", Doc.Root.Attribute("Serie").Value)
+            Assert.Equal("348.00", Doc.Root.Attribute("Total").Value)
+            Assert.Equal(RfcReceptor, Doc.Root.Element(NsCfdi + "Receptor").Attribute("Rfc").Value)
+            Assert.Equal({"31161500", "31161700"}, Doc.Root.Element(NsCfdi + "Conceptos").Elements().Select(Function(C) C.Attribute("ClaveProdServ").Value))
+            Assert.Equal("48.00", Doc.Root.Element(NsCfdi + "Impuestos").Attribute("TotalImpuestosTrasladados").Value)
+
+            Anfitrion.Servidor.Responder("CLI_EdoCta", Tabla(Encabezado,
+                New Object() {"V101C7", "I", "101", Date.Today, "03", "PUE", 250D, 290D, "26015", "601", "A", 1D, "MXN", RfcEmisor, "ESCUELA KEMPER URGATE", RfcReceptor, "PUBLICO EN GENERAL", "616", "G03", "26015", 2026, 12, 14}))
+            Using A As New Avisos(DialogResult.OK)
+                Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V101", "C7", False))
+                Assert.Contains("El detalle por articulo suma 300.00 y el documento tiene subtotal 250.00", A.Mensajes.Single())
+            End Using
+            Assert.Empty(Directory.GetFiles(Path.Combine(Dir, "CFDI"), "V101C7.XML", SearchOption.AllDirectories))
+        Finally
+            Anfitrion.Servidor.Responder("FacturasDet")
+            Anfitrion.Servidor.Responder("CLI_EdoCta")
+        End Try
     End Sub
 
 End Class
