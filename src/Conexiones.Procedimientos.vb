@@ -432,17 +432,6 @@ Partial Public Module Conexiones
 
 #Region "Catálogos en combos"
 
-    Public Sub CargaEmpleadosTaller(ByVal Combo As ComboBox, ByVal Todos As Boolean, ByVal Puesto As String)
-        Dim Cmd As SqlCommand = NuevoComandoSP("CargaEmpleadosTaller")
-        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
-        AgregaParametro(Cmd, "@Puesto", Puesto)
-        LlenaComboSP(Combo, Cmd, Todos)
-    End Sub
-
-    Public Sub CargaEmpresas(ByVal Combo As ComboBox, ByVal Todos As Boolean)
-        LlenaComboSP(Combo, NuevoComandoSP("CargaEmpresas"), Todos)
-    End Sub
-
     Public Sub CargaDivisiones(ByVal Combo As ComboBox, ByVal Todos As Boolean)
         Dim Cmd As SqlCommand = NuevoComandoSP("CargaDivisiones")
         AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
@@ -523,19 +512,6 @@ Partial Public Module Conexiones
         AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
         AgregaParametro(Cmd, "@Solicitante", Solicitante)
         AgregaParametro(Cmd, "@Empleado", Empleado)
-        LlenaComboSP(Combo, Cmd, Todos)
-    End Sub
-
-    Public Sub CargarBancos(ByVal Combo As ComboBox)
-        Dim Cmd As SqlCommand = NuevoComandoSP("CargarBancos")
-        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
-        LlenaComboSP(Combo, Cmd, False)
-    End Sub
-
-    Public Sub CargarCuentaBancarias(ByVal Combo As ComboBox, ByVal Empresa As Object, ByVal Moneda As String, ByVal Todos As Boolean)
-        Dim Cmd As SqlCommand = NuevoComandoSP("CargarCuentaBancarias")
-        AgregaParametro(Cmd, "@Id_Empresa", Empresa)
-        AgregaParametro(Cmd, "@Moneda", Moneda)
         LlenaComboSP(Combo, Cmd, Todos)
     End Sub
 

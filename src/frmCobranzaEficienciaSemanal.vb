@@ -237,6 +237,7 @@ Salir:
     ''' the X axis.
     ''' </summary>
     Public Sub LlenarGraficaLineal(chartControl As System.Windows.Forms.DataVisualization.Charting.Chart, dt As DataTable)
+        If chartControl.ChartAreas.Count = 0 Then Exit Sub ' Mono's Chart takes no chart area (its Add is not implemented): nothing to plot there
         chartControl.Series.Clear()
 
         ' Definir ejes
