@@ -145,7 +145,7 @@ Public Class RepartoTests
         Assert.Equal("JUAN PEREZ", T.Rows(0)("descripcion"))
         Assert.Equal("NP300 ABC123", Catalogo.CatalogoClaveDescripcion("ADMIN", CatalogosRegistroReparto.Vehiculos, "21"))
         Dim Empresa = torreVio.NetVariables.Glb_Id_Empresa
-        Assert.Single(Llamadas("regrep.Catalogos"), $"RPC regrep.Catalogos @ParCadUsuario='ADMIN', @ParNumOpcion=2, @ParCadClaveUno='S01', @ParCadSugerencia='JUAN', @ParCadEmpresa={Empresa}")
+        Assert.Single(Llamadas("regrep.Catalogos"), $"RPC regrep.Catalogos @ParCadUsuario='ADMIN', @ParNumOpcion=2, @ParCadClaveUno='S01', @ParCadSugerencia='JUAN', @ParCadEmpresa='{Empresa}'")
         Assert.Single(Llamadas("regrep.CatalogoClave"), "RPC regrep.CatalogoClave @ParCadUsuario='ADMIN', @ParCadOpcion=3, @ParCadClave='21', @ParCadDescripcion=NULL OUTPUT")
     End Sub
 
