@@ -15,8 +15,8 @@ Partial Public Class frmAbcClientesIndirectos
 
         With Grid
             .Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns("ColPlazo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns("ColLimiteCredito").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("colPlazo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .Columns("colLimiteCredito").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
             ' 8.25! is a Single literal, the type the Font constructor takes for the size.
             .DefaultCellStyle.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)

@@ -116,8 +116,7 @@ Public Class frmAbcTablas
             Do While Rs.Read
                 Grid.Rows.Add(Trim(Rs.Item("Tabla")),
                               Trim(Rs.Item("Valor")),
-                              Trim(Rs.Item("Descripcion")),
-                              Trim(Rs.Item("Id_usuario")))
+                              Trim(Rs.Item("Descripcion"))) ' The grid has no user column: .NET drops a value past the last column, Mono throws
                 Contador = Contador + 1
             Loop
         End If

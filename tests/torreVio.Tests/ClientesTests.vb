@@ -1,14 +1,47 @@
-''' <summary>Clientes y catálogos: their forms are reached from the main window's menu.</summary>
+''' <summary>Clientes y catálogos: their forms are reached from the main window's menu and run
+''' their jobs against the stand-in host.</summary>
 <Collection("Ventanas")>
 Public Class ClientesTests
     Implements IDisposable
 
+    Private ReadOnly Principal As torreVio.MdiPrincipal
+
+    Public Sub New()
+        Servidor.OlvidarRespuestas()
+        'The fillers of the forms' combos read a key and a text column, as the server gives them.
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}, {2, "GDL"}))
+        Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX - México"}))
+        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "LISTA 1"}))
+        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "EFECTIVO"}))
+        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - Peso Mexicano"}))
+        Servidor.Responder("CPostales", Tabla({"Id", "TipoAsenta"}, {"COLONIA", "COLONIA"}))
+        Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Servidor.LimpiarRegistro()
+    End Sub
+
     ''' <summary>Each test leaves the program as a fresh start finds it: the main window closed and
     ''' no pooled connection left, so the next opening logs in again.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        For Each Hija In Principal.MdiChildren
+            Hija.Close()
+        Next
+        Principal.Close()
+        Servidor.OlvidarRespuestas()
         SqlClient.SqlConnection.ClearAllPools()
     End Sub
+
+    ''' <summary>A table of the host: column names, then one array of values a row.</summary>
+    Private Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
+        Dim T As New DataTable
+        For i = 0 To Columnas.Length - 1
+            T.Columns.Add(Columnas(i), If(Filas.Length > 0 AndAlso Filas(0)(i) IsNot Nothing, Filas(0)(i).GetType(), GetType(String)))
+        Next
+        For Each F In Filas
+            T.Rows.Add(F.Select(Function(V) If(V, DBNull.Value)).ToArray())
+        Next
+        Return T
+    End Function
 
     Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
         For Each Item As ToolStripItem In Menu.DropDownItems
@@ -17,38 +50,242 @@ Public Class ClientesTests
         Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
     End Function
 
-    Private Shared Sub CerrarHijas(Principal As torreVio.MdiPrincipal)
-        For Each Hija In Principal.MdiChildren
-            Hija.Close()
-        Next
+    ''' <summary>Opens a menu entry and gives the child form it shows; no message box may come up.</summary>
+    Private Function Abrir(Menu As ToolStripMenuItem, Texto As String) As Form
+        Using A As New Avisos(DialogResult.OK)
+            Opcion(Menu, Texto).PerformClick()
+            Application.DoEvents()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Return Principal.MdiChildren.Last()
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(Forma As Control, Nombre As String) As T
+        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    Private Shared Sub Clic(Forma As Control, Boton As String)
+        Ctl(Of Button)(Forma, Boton).PerformClick()
     End Sub
 
-    ''' <summary>frmAnalisisCliente is left out: its designer makes a DataVisualization Chart, which
-    ''' Mono does not implement.</summary>
+    Private Shared Function Lineas(Inicio As String) As List(Of String)
+        Return Servidor.Registro().Where(Function(L) L.StartsWith(Inicio)).ToList()
+    End Function
+
+    Private Shared Function Celdas(Grid As DataGridView, Columna As String) As List(Of String)
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(R) Convert.ToString(R.Cells(Columna).Value)).ToList()
+    End Function
+
+    ''' <summary>Every entry of the area opens its form against the host, with no error box.</summary>
     <Fact>
     Public Sub CadaOpcionDelAreaAbreSuForma()
-        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
-        Principal.Show()
         Dim Casos As New List(Of Tuple(Of ToolStripMenuItem, String, Type)) From {
             Tuple.Create(Principal.MnuClientes, "Catálogo de clientes", GetType(torreVio.frmAbcClientes)),
             Tuple.Create(Principal.MnuClientes, "Clientes indirectos", GetType(torreVio.frmAbcClientesIndirectos)),
+            Tuple.Create(Principal.MnuClientes, "Análisis de cliente", GetType(torreVio.frmAnalisisCliente)),
             Tuple.Create(Principal.MnuClientes, "Historial de documentos y movimientos por cliente", GetType(torreVio.frmHistorialCliente)),
             Tuple.Create(Principal.MnuClientes, "Autorización de movimientos de clientes", GetType(torreVio.FrmAutorizacionesCli)),
             Tuple.Create(Principal.MnuClientes, "Clientes suspendidos", GetType(torreVio.frmClientesSuspendidos)),
             Tuple.Create(Principal.MnuClientes, "Relación vendedor - clientes", GetType(torreVio.FrmRelacionVendedor_Clientes)),
             Tuple.Create(Principal.MnuClientes, "Medición de cobertura de contactos", GetType(torreVio.frmMedicionCobertura)),
             Tuple.Create(Principal.MnuClientes, "Descarga de XML del SAT", GetType(torreVio.FrmXMLDescargas)),
+            Tuple.Create(Principal.MnuCatalogos, "Parámetros del sistema", GetType(torreVio.frmParametrosSistema)),
             Tuple.Create(Principal.MnuCatalogos, "Catálogo de parámetros generales", GetType(torreVio.frmAbcTablas)),
             Tuple.Create(Principal.MnuCatalogos, "Catálogo de códigos postales", GetType(torreVio.frmAbc_CPostales))}
         For Each Caso In Casos
             Try
-                Using New Avisos(DialogResult.OK)
-                    Opcion(Caso.Item1, Caso.Item2).PerformClick()
-                End Using
-                Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3 AndAlso F.Visible)
+                Dim Forma = Abrir(Caso.Item1, Caso.Item2)
+                Assert.True(Forma IsNot Nothing AndAlso Forma.GetType() Is Caso.Item3 AndAlso Forma.Visible, Caso.Item2)
+            Catch ex As Exception
+                Throw New Exception(Caso.Item2, ex)
             Finally
-                CerrarHijas(Principal)
+                For Each Hija In Principal.MdiChildren
+                    Hija.Close()
+                Next
             End Try
         Next
+    End Sub
+
+    ''' <summary>The general parameters list only the chosen table, and a new parameter is saved
+    ''' under the session's user.</summary>
+    <Fact>
+    Public Sub LosParametrosGeneralesSeListanPorTablaYSeDanDeAlta()
+        Servidor.Responder("XmlTablas", Tabla({"Tabla", "Valor", "Descripcion", "Id_Usuario"},
+                                              {"MONEDA", "MXN", "PESO MEXICANO", "ADMIN"}, {"MONEDA", "USD", "DOLAR", "ADMIN"}))
+        Servidor.Responder("CargaTablasParametros", Tabla({"Tabla", "Descripcion"}, {"MONEDA", "MONEDA"}, {"PLAZOS", "PLAZOS"}))
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Catálogo de parámetros generales")
+        Ctl(Of ComboBox)(Forma, "CmbTablaConsulta").SelectedValue = "MONEDA"
+        Clic(Forma, "CmdRefrescar")
+        Assert.Single(Lineas("SQL Select Tabla,"), Function(L) L.Contains("And Tabla = @Tabla") AndAlso L.EndsWith("| @Tabla='MONEDA'"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"MXN", "USD", ""}, Celdas(Grid, "ColValor"))
+
+        Servidor.LimpiarRegistro()
+        Clic(Forma, "cmdNuevo")
+        Assert.Equal("MONEDA", Ctl(Of ComboBox)(Forma, "CmbTabla").Text)
+        Ctl(Of TextBox)(Forma, "TxtValor").Text = "EUR"
+        Ctl(Of TextBox)(Forma, "TxtDescripcion").Text = "EURO"
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "CmdAceptar")
+            Assert.Equal({"El Parametro Con Clave : EUR Se Registro Correctamente"}, A.Mensajes)
+        End Using
+        Dim Alta = Assert.Single(Lineas("SQL Insert into XmlTablas"))
+        Assert.EndsWith("| @Tabla='MONEDA', @Valor='EUR', @Descripcion='EURO', @IdUsuario='ADMIN'", Alta)
+    End Sub
+
+    ''' <summary>A parameter is deleted only after frmSupervisor hands back "SI": with the dialog
+    ''' cancelled nothing is deleted.</summary>
+    <Fact>
+    Public Sub UnParametroNoSeEliminaSinAutorizacionDelSupervisor()
+        Servidor.Responder("XmlTablas", Tabla({"Tabla", "Valor", "Descripcion", "Id_Usuario"}, {"MONEDA", "MXN", "PESO MEXICANO", "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Catálogo de parámetros generales")
+        Clic(Forma, "CmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColValor")
+        Clic(Forma, "cmdEliminar")
+        Servidor.LimpiarRegistro()
+        Dim Dialogo As Form = Nothing
+        Using A As New Avisos(DialogResult.Yes, Sub(F)
+                                                   Dialogo = F
+                                                   Clic(F, "cmdCancelar")
+                                               End Sub)
+            Clic(Forma, "CmdAceptar")
+            Assert.Equal({"No Tienes Permiso de Realizar Esta Operacion (Eliminar Parametros de Tablas) "}, A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.frmSupervisor)(Dialogo)
+        Assert.Equal("NO", torreVio.NetVariables.Supervisor)
+        Assert.Empty(Lineas("SQL Delete XmlTablas"))
+    End Sub
+
+    ''' <summary>The postal codes are listed by country, state and city; deleting one asks
+    ''' frmSupervisor, which checks the supervisor's user and password and then his permission
+    ''' against the host and hands back "SI": the code is then deleted by its id.</summary>
+    <Fact>
+    Public Sub UnCodigoPostalSeEliminaConLaAutorizacionDelSupervisor()
+        Servidor.Responder("CPostales", Tabla({"id", "d_codigo", "d_pais", "d_estado", "d_mnpio", "d_tipo_asenta", "d_asenta", "id_usuario", "fum"},
+                                              {41, "64000", "MEX", "NUEVO LEON", "MONTERREY", "COLONIA", "CENTRO", "ADMIN", New Date(2024, 1, 2)}))
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Catálogo de códigos postales")
+        Ctl(Of ComboBox)(Forma, "CboEstadoC").Text = "NUEVO LEON"
+        Ctl(Of ComboBox)(Forma, "CboCiudadC").Text = "MONTERREY"
+        Clic(Forma, "cmdRefrescar")
+        Assert.EndsWith("| @pais='MEX', @estado='NUEVO LEON', @mnpio='MONTERREY', @cp='', @filtro=''", Assert.Single(Lineas("SQL select id,d_codigo")))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"CENTRO"}, Celdas(Grid, "ColAsenta"))
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColCodigo")
+        Servidor.ResponderSalida("GRAL_SP_EliminaCPostales", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                  'The session's user has no permission; the supervisor has.
+                                                  Servidor.Responder("Usuarios", Tabla({"n"}, {1}))
+                                                  Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+                                                  Ctl(Of TextBox)(F, "txtUsuario").Text = "SUPER"
+                                                  Ctl(Of TextBox)(F, "txtPassword").Text = "clave"
+                                                  Clic(F, "cmdAceptar")
+                                              End Sub)
+            Clic(Forma, "cmdEliminar")
+            Assert.Equal({"El Registro Ha Sido Dado De baja Correctamente"}, A.Mensajes)
+        End Using
+        Dim Registro = Servidor.Registro()
+        Assert.Contains(Registro, Function(L) L.Contains("From XmlParametros") AndAlso L.EndsWith("@Id_Usuario='ADMIN', @Parametro='ELIMINA_CPOSTAL'"))
+        Assert.Contains(Registro, Function(L) L.Contains("From Usuarios") AndAlso L.EndsWith("@Usuario='SUPER', @Password='clave'"))
+        Assert.Contains(Registro, Function(L) L.Contains("From XmlParametros") AndAlso L.EndsWith("@Id_Usuario='SUPER', @Parametro='ELIMINA_CPOSTAL'"))
+        Assert.Equal("SI", torreVio.NetVariables.Supervisor)
+        Assert.Single(Lineas("RPC GRAL_SP_EliminaCPostales"), Function(L) L.StartsWith("RPC GRAL_SP_EliminaCPostales @Id_Empresa='1', @Id=41, @Usuario='ADMIN'"))
+    End Sub
+
+    ''' <summary>The system parameters of the session's user are listed at opening and saved one by
+    ''' one in a single transaction.</summary>
+    <Fact>
+    Public Sub LosParametrosDelSistemaSeGuardanEnUnaTransaccion()
+        Servidor.Responder("XmlParametros", Tabla({"Parametro", "Valor", "Descripcion", "id_usuario"},
+                                                  {"DIAS_CREDITO", "30", "Plazo", "ADMIN"}, {"SERIE", "A", "Serie", "ADMIN"}))
+        Servidor.ResponderSalida("ActualizaParametrosUsuario", "@iError", 0)
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Parámetros del sistema")
+        Assert.Single(Lineas("SQL Select Parametro,"), Function(L) L.EndsWith("| @IdUsuario='ADMIN'"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"30", "A", ""}, Celdas(Grid, "ColValor"))
+        Clic(Forma, "BtnActivarEdicion")
+        Grid.Rows(0).Cells("ColValor").Value = "45"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Clic(Forma, "BtnGuardar")
+            Assert.Equal("Los Cambios en la Configuracion de Parametros Se Actualizaron Correctamente", A.Mensajes.Last())
+        End Using
+        Dim Registro = Servidor.Registro()
+        Assert.Equal("BEGIN TRANSACTION", Registro.First())
+        Assert.Equal("COMMIT TRANSACTION", Registro.Last())
+        Dim Guardados = Lineas("RPC ActualizaParametrosUsuario")
+        Assert.Equal(2, Guardados.Count)
+        Assert.StartsWith("RPC ActualizaParametrosUsuario @Id_Empresa='1', @Usuario='ADMIN', @Parametro='DIAS_CREDITO', @Valor='45'", Guardados(0))
+        Assert.StartsWith("RPC ActualizaParametrosUsuario @Id_Empresa='1', @Usuario='ADMIN', @Parametro='SERIE', @Valor='A'", Guardados(1))
+    End Sub
+
+    ''' <summary>When the host refuses one parameter, the whole save is rolled back.</summary>
+    <Fact>
+    Public Sub UnParametroRechazadoCancelaTodaLaTransaccion()
+        Servidor.Responder("XmlParametros", Tabla({"Parametro", "Valor", "Descripcion", "id_usuario"}, {"SERIE", "A", "Serie", "ADMIN"}))
+        Servidor.ResponderSalida("ActualizaParametrosUsuario", "@iError", 1)
+        Servidor.ResponderSalida("ActualizaParametrosUsuario", "@msg", "Parametro bloqueado")
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Parámetros del sistema")
+        Clic(Forma, "BtnActivarEdicion")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Clic(Forma, "BtnGuardar")
+            Assert.Equal({"Parametro bloqueado", "Error Al Actualizar Parametros, Transaccion Cancelada Por Completo"}, A.Mensajes.Skip(1))
+        End Using
+        Assert.Equal("ROLLBACK TRANSACTION", Servidor.Registro().Last())
+    End Sub
+
+    ''' <summary>The suspended customers are searched by name, number or RFC, and their last
+    ''' status change reason is shown.</summary>
+    <Fact>
+    Public Sub LosClientesSuspendidosSeBuscanPorFiltro()
+        Servidor.Responder("Clientes", Tabla({"Registros"}, {1}))
+        Servidor.Responder("CliCambioEstatus", Tabla({"Id_Cliente", "nombre", "Rfc", "Telefono", "Estatus", "Razon", "Email"},
+                                                     {"120", "ACME SA", "ACM990101XYZ", "8180000000", "SUSPENDIDO", "ADEUDO VENCIDO", "pagos@acme.mx"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Clientes suspendidos")
+        Ctl(Of TextBox)(Forma, "txtFiltro").Text = "ACME"
+        Clic(Forma, "cmdRefrescar")
+        Dim Lista = Assert.Single(Lineas("SQL Select C.Id_Cliente"))
+        Assert.Contains("And Estatus = 'SUSPENDIDO'", Lista)
+        Assert.EndsWith("| @Filtro='ACME'", Lista)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"120"}, Celdas(Grid, "ColId_Cliente"))
+        Assert.Equal("ADEUDO VENCIDO", Grid.Rows(0).Cells(6).Value)
+        Assert.Equal(Drawing.Color.LightPink, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal("1 Clientes Encontradas", Forma.Text)
+    End Sub
+
+    ''' <summary>frmSelCliente, opened from the customer history, looks the customers up by the
+    ''' filter and hands the chosen one back; the history then reads that customer.</summary>
+    <Fact>
+    Public Sub ElHistorialTomaElClienteQueDevuelveLaBusqueda()
+        Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Rfc", "Telefono", "Estatus", "ExisteOtraSuc", "ExisteEnSuc"},
+                                             {"120", "ACME SA", "ACM990101XYZ", "", "NORMAL", 0, 1}))
+        Servidor.Responder("CLI_SP_TraerDatosxCliente", Tabla({"NombreCliente", "RfcCliente", "PlazoCliente", "LimiteCreditoCliente", "SaldoActual"},
+                                                              {"ACME SA", "ACM990101XYZ", "30", "50000", "12500"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Historial de documentos y movimientos por cliente")
+        Servidor.LimpiarRegistro()
+        Dim Titulo As String = Nothing
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                  Ctl(Of TextBox)(F, "txtFiltro").Text = "ACME"
+                                                  Clic(F, "cmdRefrescar")
+                                                  Dim Grid = Ctl(Of DataGridView)(F, "Grid")
+                                                  Titulo = F.Text
+                                                  Grid.CurrentCell = Grid.Rows(0).Cells(0)
+                                                  GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, 0)})
+                                              End Sub)
+            Clic(Forma, "BtnBuscarCliente")
+        End Using
+        Assert.Equal("1 Clientes Encontradas", Titulo)
+        Dim Busqueda = Assert.Single(Lineas("SQL Select Id_Cliente,Nombre"))
+        Assert.Contains("AND TIPO=@Tipo And ( Nombre Like '%' + @Filtro + '%' Or RFC Like '%' + @Filtro + '%')", Busqueda)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Sucursal='', @Tipo='CLIENTE', @Filtro='ACME'", Busqueda)
+        Assert.Equal("120", torreVio.NetVariables.Glb_IdCliente)
+        Assert.Equal("120", Ctl(Of TextBox)(Forma, "TxtCliente").Text)
+        Assert.Single(Lineas("RPC CLI_SP_TraerDatosxCliente"), "RPC CLI_SP_TraerDatosxCliente @Id_Empresa='1', @Id_Cliente='120'")
+        Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
+        'Available credit: the limit less the current balance.
+        Assert.Equal(FormatCurrency(37500, 4), Ctl(Of TextBox)(Forma, "TxtCreditoDisponible").Text)
     End Sub
 End Class
