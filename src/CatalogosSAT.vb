@@ -59,13 +59,13 @@ Public Module CatalogosSAT
 
     ''' <summary>
     ''' The concept that payments and advances carry by SAT rule: key 84111506 (servicios de
-    ''' facturación), its description, and unit ACT. Returns {c_ClaveProdServ, Descripcion,
-    ''' c_ClaveUnidad}.
+    ''' facturación), its description, unit ACT, and its tax: IVA (002), Tasa, 16 percent. Returns
+    ''' {c_ClaveProdServ, Descripcion, c_ClaveUnidad, c_Impuesto, c_TipoFactor, PorcentajeIVA}.
     ''' </summary>
     Public Function pubTraerArticuloActividad() As String()
         Dim cmd As New SqlCommand("Select RTrim(c_ClaveProdServ), RTrim(Descripcion) From sat.c_ClaveProdServ Where c_ClaveProdServ = @Clave", Glb_cnnServer)
         cmd.Parameters.AddWithValue("@Clave", "84111506")
-        Dim r() As String = {"84111506", "", "ACT"}
+        Dim r() As String = {"84111506", "", "ACT", "002", "Tasa", "16"}
         Using dr As SqlDataReader = cmd.ExecuteReader()
             If dr.Read() Then r(1) = dr.GetString(1)
         End Using

@@ -30,7 +30,7 @@ Partial Public Class frmNotaCredDevEfec
         Grid.Columns("ColImpIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         ' Columns are found by Name. A renamed column makes the lookup return Nothing, and this
         ' line then throws.
-        Grid.Columns("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25F, FontStyle.Regular)
 

@@ -35,9 +35,8 @@ Partial Public Class frmNotaCredito
         'ColIVA
         Grid.Columns("ColImpIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        ' Column names must match the designer names. A missing name such as "Colestatus" throws
-        ' when the form loads.
-        Grid.Columns("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        ' Column names must match the designer names (Mono's lookup by name is case-sensitive).
+        Grid.Columns("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 

@@ -32,8 +32,8 @@ Partial Public Class frmNotaCredito_Indirecta
         Grid.Columns("ColSaldo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColTotal").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColImpIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        ' Column lookup by name ignores case, so "Colestatus" finds ColEstatus.
-        Grid.Columns("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        ' Column lookup by name is case-sensitive under Mono: the name is spelled as in the designer.
+        Grid.Columns("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         ' Applies to every cell that sets no font of its own.
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25!, FontStyle.Regular)
