@@ -1,13 +1,113 @@
+Imports System.Reflection
+
 ''' <summary>Notas de crédito y cargo, devoluciones, anticipos y garantías: their forms are reached
-''' from the main window's menu, with the controls their code fills.</summary>
+''' from the main window's menu, with the controls their code fills, and their jobs run against
+''' the stand-in host.</summary>
 <Collection("Ventanas")>
 Public Class NotasTests
+    Implements IDisposable
+
+    ''' <summary>Errors that the forms' event handlers let escape (Load, clicks).</summary>
+    Private ReadOnly Errores As New List(Of Exception)
+    Private ReadOnly AlFallar As Threading.ThreadExceptionEventHandler = Sub(o, e) Errores.Add(e.Exception)
+
+    ''' <summary>The catalogues that fill the combos on Load, one row each: a real server answers
+    ''' with the columns of each query even when it has no rows, which the fillers rely on.</summary>
+    Public Sub New()
+        AddHandler Application.ThreadException, AlFallar
+        Dim Filas As New Dictionary(Of String, String()) From {
+            {"Sucursales", {"1", "MTY"}}, {"Vendedores", {"V01", "JUAN PEREZ"}}, {"XmlTablas", {"A", "A"}},
+            {"c_MetodoPago", {"PUE", "PUE - Pago en una sola exhibición"}}, {"c_FormaPago", {"99", "99 - Por definir"}},
+            {"c_Moneda", {"MXN", "MXN - Peso Mexicano"}}, {"c_UsoCFDI", {"G02", "G02 - Devoluciones, descuentos o bonificaciones"}},
+            {"c_Pais", {"MEX", "MEX - México"}}, {"c_TipoRelacion", {"01", "01 - Nota de crédito"}},
+            {"c_Impuesto", {"002", "002 - IVA"}}, {"c_TipoFactor", {"Tasa", "Tasa - Tasa"}},
+            {"c_TasaOCuota", {"0.160000", "0.160000 - IVA"}}, {"Nom_Empleados", {"7", "PEDRO MECANICO"}},
+            {"Gob_Regiones", {"N", "NORTE"}}}
+        For Each Par In Filas
+            Dim T As New DataTable
+            ' Named as the lists that read their rows by column name (segments, channels, regions) take them.
+            Dim Columnas = If(Par.Key = "XmlTablas", {"Valor", "Descripcion"}, If(Par.Key = "Gob_Regiones", {"Id_Region", "Region"},
+                           If(Par.Key = "Sucursales", {"Id", "Id_Sucursal"}, {"Clave", "Descripcion"})))
+            T.Columns.Add(Columnas(0)) : T.Columns.Add(Columnas(1))
+            T.Rows.Add(Par.Value(0), Par.Value(1))
+            Servidor.Responder(Par.Key, T)
+        Next
+    End Sub
+
+    ''' <summary>Each test leaves the program as a fresh start finds it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, AlFallar
+        For Each F In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is torreVio.FrmReporte).ToList()
+            F.Close()
+        Next
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        SqlClient.SqlConnection.ClearAllPools()
+        Servidor.OlvidarRespuestas()
+    End Sub
 
     Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
         For Each Item As ToolStripItem In Menu.DropDownItems
             If Item.Text = Texto Then Return Item
         Next
         Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
+    End Function
+
+    ''' <summary>Opens a Notas entry from the main window's menu and gives back its form.</summary>
+    Private Function Abrir(Of T As Form)(Texto As String) As T
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Using New Avisos(DialogResult.OK)
+            Opcion(Principal.MnuNotas, Texto).PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Empty(Errores)
+        Return Principal.MdiChildren.OfType(Of T).Single()
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(Forma As Form, Nombre As String) As T
+        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    ''' <summary>Clicks a button of the form, answering its message boxes; gives back their texts.</summary>
+    Private Shared Function Clic(Forma As Form, Boton As String, Optional Respuesta As DialogResult = DialogResult.OK, Optional AlAbrirDialogo As Action(Of Form) = Nothing) As List(Of String)
+        Using A As New Avisos(Respuesta, AlAbrirDialogo)
+            Ctl(Of Button)(Forma, Boton).PerformClick()
+            Application.DoEvents()
+            Return A.Mensajes
+        End Using
+    End Function
+
+    Private Shared Function TodosLosControles(Padre As Control) As IEnumerable(Of Control)
+        Return Padre.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(TodosLosControles(C)))
+    End Function
+
+    ''' <summary>Rows of CLI_EdoCta for the credit notes' listing: key, status and total each.</summary>
+    Private Shared Function Notas(ParamArray Filas()() As Object) As DataTable
+        Dim T As New DataTable
+        For Each C In {"Accion", "Autorizado", "id_sucursal", "cve_documento", "Factura", "Tipo", "Estatus", "Serie", "Folio", "Poliza", "PolizaCancelacion",
+                       "Id_Cliente", "NombreCliente", "RFC", "Concepto", "Moneda", "Tcambio", "cfdi_uuid", "cfdi_canc_acuse", "c_ClaveCancelacion", "UUID_RelCANC", "id_Usuario"}
+            T.Columns.Add(C)
+        Next
+        For Each C In {"importe", "iva", "total", "saldodocto"}
+            T.Columns.Add(C, GetType(Decimal))
+        Next
+        T.Columns.Add("Fecha", GetType(Date)) : T.Columns.Add("Fum", GetType(Date))
+        For Each F In Filas
+            Dim Total = CDec(F(2))
+            T.Rows.Add("", "", "MTY", F(0), "FAC0001", "NOTA CREDITO", F(1), "NC", "1", "", "", "C001", "ACME SA", "ACM990101XYZ", "DESCUENTO", "MXN", "1", "", "", "", "", "ADMIN",
+                       Total / 1.16D, Total - Total / 1.16D, Total, Total, New Date(2025, 3, 1), New Date(2025, 3, 1))
+        Next
+        Return T
+    End Function
+
+    ''' <summary>What DameEstatusCLI_EdoCta answers for a document: its status first.</summary>
+    Private Shared Function Estatus(Valor As String) As DataTable
+        Dim T As New DataTable
+        For Each C In {"sEstatus", "Cve_Proceso", "Estatus_CFDI", "Autorizado", "Accion"}
+            T.Columns.Add(C)
+        Next
+        T.Rows.Add(Valor, "", "", "", "")
+        Return T
     End Function
 
     <Fact>
@@ -28,15 +128,182 @@ Public Class NotasTests
             Tuple.Create(Principal.MnuReportes, "Consulta de Saldos de Clientes", GetType(torreVio.frmFlujoFacturasInterCia))}
         For Each Caso In Casos
             Try
-                Using New Avisos(DialogResult.OK)
+                Using A As New Avisos(DialogResult.OK)
                     Opcion(Caso.Item1, Caso.Item2).PerformClick()
+                    Application.DoEvents()
+                    Assert.Empty(A.Mensajes)
                 End Using
-                Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3)
+                Assert.True(Errores.Count = 0, Caso.Item2 & ": " & String.Join(vbLf, Errores))
+                Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3 AndAlso F.Visible)
             Finally
                 For Each Hija In Principal.MdiChildren
                     Hija.Close()
                 Next
             End Try
+        Next
+    End Sub
+
+    ''' <summary>Refrescar lists the company's credit notes (NCREDITO) of the chosen seller and dates from
+    ''' CLI_EdoCta, one grid row each, and the title counts them; with "NC por anticipo" checked
+    ''' it lists NCRXANTICIPO instead.</summary>
+    <Fact>
+    Public Sub RefrescarListaLasNotasDeCreditoDeLaEmpresa()
+        Servidor.Responder("CLI_EdoCta", Notas({"NCR0001", "ACTUALIZAD", 1160D}))
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Consulta = Servidor.Registro().Single(Function(L) L.StartsWith("SQL ") AndAlso L.Contains("CLI_EdoCta"))
+        Assert.Contains("Doc.Id_Empresa ='1' AND Doc.CveTipoDocto = 'NCREDITO'", Consulta)
+        Assert.Contains("Doc.id_vendedor     = 'V01'", Consulta)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal("NCR0001", Grid.Rows(0).Cells("ColCve_Documento").Value)
+        Assert.Equal("1,160.00", Grid.Rows(0).Cells("ColTotal").Value)
+        Assert.Equal(Drawing.Color.LightYellow, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkNxA").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("Doc.CveTipoDocto = 'NCRXANTICIPO'") AndAlso Not L.Contains("'NCREDITO'"))
+    End Sub
+
+    ''' <summary>Captures a new note: the customer's data come from its lookup when the customer
+    ''' box is left; the rest is typed.</summary>
+    Private Function CapturarNota() As torreVio.frmNotaCredito
+        Dim Cliente As New DataTable
+        For Each C In {"NombreCliente", "RfcCliente", "CodigoPostalFCliente", "c_PaisFCliente", "c_FormaDePagoCliente", "Id_VendedorCliente", "Nom_VendedorCliente"}
+            Cliente.Columns.Add(C)
+        Next
+        Cliente.Rows.Add("ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Assert.Empty(Clic(Forma, "cmdNuevo"))
+        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
+        Caja.Text = "C001"
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Descuento por volumen"
+        Ctl(Of TextBox)(Forma, "txtMovimientoFactura").Text = "FAC0001"
+        Ctl(Of TextBox)(Forma, "txtSerieFactura").Text = "A"
+        Ctl(Of TextBox)(Forma, "txtFolioFactura").Text = "1"
+        Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
+        Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
+        Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
+        Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
+        ' The country is picked again on the fiscal address panel: Mono leaves the text of a
+        ' DropDown combo empty when its value is set while the panel is hidden.
+        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
+        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
+        Assert.Equal("MEX - México", Pais.Text)
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Aceptar sends the new note's header to CLI_SP_InsertaNCR_Captura in its order and
+    ''' shows the movement the procedure gives back; the form returns to browsing.</summary>
+    <Fact>
+    Public Sub AceptarDaDeAltaLaNotaPorSuProcedimiento()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Folio", "2")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
+        Dim Forma = CapturarNota()
+        Dim Mensajes = Clic(Forma, "CmdAceptar")
+        Assert.Contains(Mensajes, Function(M) M.StartsWith("El Movimiento NCR0002   Ha Sido Dado De Alta"))
+        Dim Alta = Servidor.Registro().Single(Function(L) L.StartsWith("RPC CLI_SP_InsertaNCR_Captura"))
+        For Each Valor In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='DESCUENTO POR VOLUMEN'", "@Param4='V01'", "@Param6='MXN'",
+                           "@Param8='100.00'", "@Param10='116.00'", "@Param11='G02'", "@Param12='PUE'", "@Param13='99'", "@Param15='84111506'",
+                           "@Param28='MEX'", "@Param29='64000'", "@Param31='FAC0001'"}
+            Assert.Contains(Valor, Alta)
+        Next
+        Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
+        Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+    End Sub
+
+    ''' <summary>When the procedure answers an error the capture stays on screen to be mended,
+    ''' and a note without invoice or concept never reaches the host.</summary>
+    <Fact>
+    Public Sub UnaNotaRechazadaOIncompletaQuedaEnCaptura()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 1)
+        Dim Forma = CapturarNota()
+        Dim Mensajes = Clic(Forma, "CmdAceptar")
+        Assert.Contains(Mensajes, Function(M) M.StartsWith("El Movimiento no pudo registrarse"))
+        Assert.Equal("Descuento por volumen", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+        Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+
+        Ctl(Of TextBox)(Forma, "txtFolioFactura").Text = ""
+        Servidor.LimpiarRegistro()
+        Assert.Equal({"Debe Seleccionar una Factura"}, Clic(Forma, "CmdAceptar"))
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = ""
+        Assert.Equal({"El Campo Concepto es obligatorio"}, Clic(Forma, "CmdAceptar"))
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCR_Captura"))
+    End Sub
+
+    ''' <summary>Reporte prints an updated note: its CFDI rows from SP_ReporteCFDI_33_B go to
+    ''' CFDI33_B.rpt shown in FrmReporte, with the amount in words; a note not yet updated is not
+    ''' printed.</summary>
+    <Fact>
+    Public Sub ReporteMuestraLaNotaActualizadaEnFrmReporte()
+        Servidor.Responder("CLI_EdoCta", Notas({"NCR0001", "ACTUALIZAD", 1160D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("ACTUALIZAD"))
+        Dim Cfdi As New DataTable
+        For Each C In {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
+                       "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago",
+                       "noctapago", "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "id_cliente", "nombre",
+                       "cli_RegimenFiscal", "rfc", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "concepto", "id_vendedor",
+                       "nombrevendedor", "emailvendedor", "c_claveprodserv", "c_claveunidad", "articulo", "descripcion", "unidadvta", "cantidad",
+                       "precioventa", "importe", "iva_art", "impuesto", "impuestoArt", "subtotal_doc", "impuesto_doc", "Cfdi_TipoRelacion",
+                       "CFDI_Relacionados", "cbb"}
+            Cfdi.Columns.Add(C)
+        Next
+        Cfdi.Columns.Add("fecha", GetType(Date)) : Cfdi.Columns.Add("total", GetType(Decimal))
+        Dim Fila = Cfdi.NewRow()
+        Fila("uuid") = "AAAAAAAA-1111-2222-3333-BBBBBBBBBBBB" : Fila("nombre") = "ACME SA" : Fila("c_Moneda") = "MXN"
+        Fila("cbb") = "https://verificacfdi.facturaelectronica.sat.gob.mx/default.aspx?id=AAAAAAAA" : Fila("fecha") = New Date(2025, 3, 1) : Fila("total") = 1160D
+        Cfdi.Rows.Add(Fila)
+        Servidor.Responder("SP_ReporteCFDI_33_B", Cfdi)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "CmdReporte"))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC SP_ReporteCFDI_33_B") AndAlso L.Contains("@Movimiento='NCR0001'"))
+        Dim Visor = Application.OpenForms.OfType(Of torreVio.FrmReporte).Single()
+        Dim Reporte = CType(Visor.Visor.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Dim Texto = New IO.StreamReader(Reporte.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)).ReadToEnd()
+        Assert.Contains("CFDI33_B", Texto)
+        Assert.Contains("NCR0001", Texto)
+        Assert.Contains("MIL CIENTO SESENTA PESOS", Texto.ToUpper)
+
+        Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("CAPTURA"))
+        Assert.Equal({"La cotizacion no presenta un estatus Actualizado, imposible generar impresion"}, Clic(Forma, "CmdReporte"))
+    End Sub
+
+    ''' <summary>Eliminar cancels a note still in capture through CLI_SP_CancelaNotaCreditoCargo
+    ''' with the reason typed; an empty reason cancels nothing.</summary>
+    <Fact>
+    Public Sub EliminarCancelaLaNotaEnCapturaConSuRazon()
+        Servidor.Responder("CLI_EdoCta", Notas({"NCR0003", "CAPTURA", 580D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("CAPTURA"))
+        Servidor.ResponderSalida("CLI_SP_CancelaNotaCreditoCargo", "@iError", 0)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        For Each Razon In {"", "Error de captura"}
+            Servidor.LimpiarRegistro()
+            Dim Mensajes = Clic(Forma, "cmdEliminar", DialogResult.Yes, Sub(D)
+                                                                   TodosLosControles(D).OfType(Of TextBox).First().Text = Razon
+                                                                   D.DialogResult = DialogResult.OK
+                                                               End Sub)
+            Assert.Equal("Deseas Cancelar  el Documento : NCR0003 ?", Mensajes(0))
+            If Razon = "" Then
+                Assert.Equal("La operacion solicitada ha sido cancelada ", Mensajes(1))
+                Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_CancelaNotaCreditoCargo"))
+            Else
+                Assert.Equal("El movimiento NCR0003 se cancelo satisfactoriamente ", Mensajes(1))
+                Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC CLI_SP_CancelaNotaCreditoCargo @Id_Empresa='1', @Movimiento='NCR0003', @Razon='Error de captura'"))
+            End If
         Next
     End Sub
 
