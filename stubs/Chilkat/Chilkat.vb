@@ -3,7 +3,6 @@
 ' loaded, signed or verified: ChilkatRsa.UnlockComponent always refuses (the licence check stays in
 ' force and no unlock code passes it), and every other member fails plainly, the way Chilkat reports
 ' a failure: 0 from the methods, empty values, and the reason in LastErrorText / LastErrorXml.
-' The BouncyCastle path of CFDI_x4.9.vb is the one that signs.
 
 Namespace CHILKATCERTIFICATELib
 

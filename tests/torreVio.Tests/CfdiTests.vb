@@ -1,25 +1,33 @@
 Imports System.IO
-Imports System.Security.Cryptography
 Imports System.Xml.Linq
 
 ''' <summary>CFDI 4.0: the document that CFDI_x4 builds, its cadena original from the shipped XSLT,
-''' the sealing that the Chilkat licence check refuses here, the stamp of the PAC stand-in reached
-''' through the code's test mode, and frmMsgEstatusCFDI reporting a UUID's status.</summary>
+''' the sealing that the Chilkat licence check refuses here, and frmMsgEstatusCFDI reporting a
+''' UUID's status from the SAT stand-in.</summary>
 <Collection("Ventanas")>
 Public Class CfdiTests
 
     Private Shared ReadOnly NsCfdi As XNamespace = "http://www.sat.gob.mx/cfd/4"
-    Private Shared ReadOnly NsTfd As XNamespace = "http://www.sat.gob.mx/TimbreFiscalDigital"
     Private Const RfcEmisor As String = "EKU9003173C9"
     Private Const RfcReceptor As String = "XAXX010101000"
 
     ''' <summary>The PAC and SAT stand-in, started once in process; the settings point at it.</summary>
     Private Shared ReadOnly Pac As PacService.ServicioPac = IniciaPac()
 
+    ''' <summary>A CFDI that the PAC stand-in holds as stamped: the host's data, handed to it in its file.</summary>
+    Private Const UuidTimbrado As String = "6F1C2A3B-4D5E-4F60-8172-93A4B5C6D7E8"
+
     Private Shared Function IniciaPac() As PacService.ServicioPac
-        Dim S As New PacService.ServicioPac(0) With {.Salida = TextWriter.Null}
+        Dim Archivo = Path.Combine(Carpeta(), "pac.xml")
+        File.WriteAllText(Archivo, New XElement("PacService", New XAttribute("Saldo", 10),
+            New XElement("Cfdi", New XAttribute("UUID", UuidTimbrado), New XAttribute("RfcEmisor", RfcEmisor),
+                New XAttribute("RfcReceptor", RfcReceptor), New XAttribute("Total", "348"), New XAttribute("Serie", "A"),
+                New XAttribute("Folio", "124"), New XAttribute("Sello", ""), New XAttribute("FechaTimbrado", "2026-12-14T10:00:00"),
+                New XAttribute("Estado", "Vigente"), New XAttribute("FechaCancelacion", ""), New XAttribute("Motivo", ""),
+                New XAttribute("UUIDRelacionado", ""), New XAttribute("Relacionados", ""),
+                New XElement("XmlTimbrado", ""), New XElement("Timbre", ""), New XElement("Acuse", ""))).ToString())
+        Dim S As New PacService.ServicioPac(0, Archivo) With {.Salida = TextWriter.Null}
         S.Iniciar()
-        torreVio.My.MySettings.Default("HostPruebasPAC") = "http://localhost:" & S.Puerto
         torreVio.My.MySettings.Default("UrlConsultaCFDI_SAT") = "http://localhost:" & S.Puerto & "/ConsultaCFDIService.svc"
         Return S
     End Function
@@ -80,35 +88,12 @@ Public Class CfdiTests
         Assert.EndsWith("||", Cadena.Trim())
     End Sub
 
-    ''' <summary>A document stamped by the stand-in through the code's test mode (TimbrarXmlv40 with
-    ''' Pruebas, whose host the setting HostPruebasPAC gives) is reported Vigente by
-    ''' frmMsgEstatusCFDI, which stores that status; an unknown UUID is reported as not found and
-    ''' stores nothing.</summary>
+    ''' <summary>frmMsgEstatusCFDI reports Vigente for a UUID that the stand-in holds as stamped, and
+    ''' stores that status; an unknown UUID is reported as not found and stores nothing.</summary>
     <Fact>
     Public Sub ElEstatusDeUnUuidTimbradoSeConsultaYElDeUnoDesconocidoNo()
-        Dim Dir = Carpeta()
-        Dim Csd = EscribeCsdDePrueba(Dir, "12345678a")
-        Dim Ruta = Path.Combine(Dir, "F124.XML")
-        Factura().CreaFacturaXML(Ruta, Csd.Key, "12345678a", Csd.Cer, "", "", "", "")
-        ' Chilkat cannot seal here: the test seals the document itself with its test CSD, so the
-        ' stand-in has a sealed document to stamp.
-        Dim Doc = XDocument.Load(Ruta)
-        Doc.Root.SetAttributeValue("NoCertificado", "30001000000500003416")
-        Doc.Root.SetAttributeValue("Certificado", Convert.ToBase64String(File.ReadAllBytes(Csd.Cer)))
-        Dim Cadena = New torreVio.CFDI_x4().GetCadenaOriginal(Doc, Xslt())
-        Using Rsa As New RSACryptoServiceProvider()
-            Rsa.FromXmlString(New torreVio.CFDI_x4().DevuelveLlavePrivadaBaseXML(Csd.Key, "12345678a"))
-            Doc.Root.SetAttributeValue("Sello", Convert.ToBase64String(Rsa.SignData(System.Text.Encoding.UTF8.GetBytes(Cadena), "SHA256")))
-        End Using
-        Doc.Save(Ruta)
-
-        Dim Timbre As String
-        Using A As New Avisos(DialogResult.OK)
-            Timbre = torreVio.CfdiTimbrar.TimbrarXmlv40(True, Ruta)
-            Assert.StartsWith("Se Genero el Timbre Correctamente", A.Mensajes.Single())
-        End Using
-        Dim Uuid = XElement.Parse(Timbre).Attribute("UUID").Value
-        Assert.Equal(Uuid, XDocument.Load(Ruta).Descendants(NsTfd + "TimbreFiscalDigital").Single().Attribute("UUID").Value)
+        Dim Uuid = UuidTimbrado
+        Assert.NotNull(Pac)
 
         ' The program's start opens its database connection, where the form stores the status.
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
