@@ -380,15 +380,6 @@ Partial Public Module Conexiones
         End Using
     End Sub
 
-    ''' <summary>The picture of the box as JPEG bytes, for the image columns.</summary>
-    Public Function DameFoto(ByVal Foto As PictureBox) As Byte()
-        If Foto.Image Is Nothing Then Return Nothing
-        Using ms As New MemoryStream
-            Foto.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            Return ms.ToArray()
-        End Using
-    End Function
-
 #End Region
 
 #Region "Documentos"
@@ -1345,6 +1336,101 @@ Partial Public Module Conexiones
         Return EjecutaConResultado(Cmd, "@Movimiento", "@iError", "@msg")
     End Function
 
+    ''' <summary>
+    ''' The rows of the collection projection (CLI_SP_Rpt_ProyCob) of the movement, written to an
+    ''' Excel workbook as Exporta_a_Excel writes a grid.
+    ''' </summary>
+    Public Sub CLI_SP_Rpt_ProyCob(ByVal Empresa As String, ByVal Movimiento As String)
+        Dim Cmd As SqlCommand = NuevoComandoSP("CLI_SP_Rpt_ProyCob")
+        AgregaParametro(Cmd, "@Id_Empresa", Empresa)
+        AgregaParametro(Cmd, "@Movimiento", Movimiento)
+        Dim dt As DataTable = LlenaDataSet(Cmd).Tables(0)
+        Using Grid As New DataGridView With {.Name = "ProyeccionCobranza", .AllowUserToAddRows = False}
+            For Each Columna As DataColumn In dt.Columns
+                Grid.Columns.Add(Columna.ColumnName, Columna.ColumnName)
+            Next
+            For Each Fila As DataRow In dt.Rows
+                Grid.Rows.Add(Fila.ItemArray)
+            Next
+            Exporta_a_Excel(Grid)
+        End Using
+    End Sub
+
+    ''' <summary>The names under which the client form's 42 values (Sql(0) to Sql(41) of
+    ''' frmAbcClientes) go to the client procedures, in that order.</summary>
+    Private ReadOnly NombresDatosCliente() As String = {
+        "@Id_Empresa", "@Nombre", "@Rfc", "@NumRegIdTrib", "@c_Pais", "@Estado", "@Ciudad", "@Colonia", "@Direccion", "@EntreCalles",
+        "@CodigoPostal", "@NoExterior", "@NoInterior", "@ListaPrecio", "@Plazo", "@LimiteCredito", "@DiaConsulta", "@DiaRevision", "@DiaPago",
+        "@HoraRevisionIni", "@HoraRevisionFin", "@HoraCobroIni", "@HoraCobroFin", "@UsaIvaFrontera", "@c_MetodoPago", "@c_FormaPago",
+        "@NumCtaPago", "@Id_Cliente", "@c_UsoCFDI", "@Id_Sucursal", "@DireccionS", "@c_PaisS", "@ColoniaS", "@CodigoPostalS", "@CiudadS",
+        "@EstadoS", "@CodigoPostalS2", "@NoExteriorS", "@NoInteriorS", "@c_RegimenFiscal", "@Segmento", "@Canal"}
+
+    Private Function ComandoCliente(ByVal NombreSP As String, ByVal Datos As Object) As SqlCommand
+        Dim Cmd As SqlCommand = NuevoComandoSP(NombreSP)
+        Dim Valores() As Object = CType(Datos, IEnumerable).Cast(Of Object).ToArray
+        For i As Integer = 0 To NombresDatosCliente.Length - 1
+            AgregaParametro(Cmd, NombresDatosCliente(i), If(i < Valores.Length, Valores(i), Nothing))
+        Next
+        AgregaParametro(Cmd, "@Usuario", Glb_Usuario)
+        Return Cmd
+    End Function
+
+    ''' <summary>A new client: element 0 is its new key (@Id_Cliente), 1 the result code.</summary>
+    Public Function CLI_SP_InsertaCliente(ByVal Datos As Object) As String()
+        Return EjecutaConResultado(ComandoCliente("CLI_SP_InsertaCliente", Datos), "@Id_Cliente", "@iError", "@msg")
+    End Function
+
+    ''' <summary>Saves the client's changes: element 0 is the result code.</summary>
+    Public Function CLI_SP_ModificaCliente(ByVal Datos As Object) As String()
+        Return EjecutaConResultado(ComandoCliente("CLI_SP_ModificaCliente", Datos), "@iError", "@msg")
+    End Function
+
+    ''' <summary>Saves the client's credit (list, term, limit, days): element 0 is the result code.</summary>
+    Public Function CLI_SP_AsignaCredito(ByVal Datos As Object) As String()
+        Return EjecutaConResultado(ComandoCliente("CLI_SP_AsignaCredito", Datos), "@iError", "@msg")
+    End Function
+
+    ''' <summary>
+    ''' True when the expense request is locked for verification: the server's deadline (ten
+    ''' working days from its approval, plus any extension granted) has passed. FechaVencimiento
+    ''' gets that deadline, "" when the request has no approval date.
+    ''' </summary>
+    Public Function GastoComprobacionBloqueada(ByVal Solicitud As String, ByRef FechaVencimiento As String) As Boolean
+        Dim Cmd As SqlCommand = NuevoComandoSP("GastoComprobacionBloqueada")
+        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
+        AgregaParametro(Cmd, "@Solicitud", Solicitud)
+        AgregaSalida(Cmd, "@iBloqueada", SqlDbType.Int)
+        AgregaSalida(Cmd, "@FechaVencimiento", SqlDbType.NVarChar)
+        EjecutaSP(Cmd)
+        FechaVencimiento = ValorSalida(Cmd, "@FechaVencimiento")
+        Return Val(ValorSalida(Cmd, "@iBloqueada")) <> 0
+    End Function
+
+    ''' <summary>
+    ''' What the user is in sales: 1 seller, 2 coordinator, 3 anything else (sales manager,
+    ''' systems), and sets Glb_Id_Vendedor to the user's seller key ("" when none).
+    ''' </summary>
+    Public Function EsCoordinador(ByVal Usuario As String) As Integer
+        Dim Cmd As SqlCommand = NuevoComandoSP("EsCoordinador")
+        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
+        AgregaParametro(Cmd, "@Usuario", Usuario)
+        AgregaSalida(Cmd, "@iTipo", SqlDbType.Int)
+        AgregaSalida(Cmd, "@Id_Vendedor", SqlDbType.NVarChar)
+        EjecutaSP(Cmd)
+        Glb_Id_Vendedor = ValorSalida(Cmd, "@Id_Vendedor").Trim
+        Dim Tipo As Integer = CInt(Val(ValorSalida(Cmd, "@iTipo")))
+        Return If(Tipo = 1 Or Tipo = 2, Tipo, 3)
+    End Function
+
+    ''' <summary>The sellers that the seller sees: himself, a coordinator's team, or all of them
+    ''' for an empty key; with Todos the list starts with TODOS.</summary>
+    Public Sub pubRellenarCboVendedoresCoord(ByVal Combo As ComboBox, ByVal Id_Vendedor As String, ByVal Todos As Boolean)
+        Dim Cmd As SqlCommand = NuevoComandoSP("CargaVendedoresCoord")
+        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
+        AgregaParametro(Cmd, "@Id_Vendedor", Trim(Id_Vendedor))
+        LlenaComboSP(Combo, Cmd, Todos)
+    End Sub
+
     Public Function CLI_SP_InsertaRegistroCompensacion(ByVal Datos As Object, ByVal ListaOC As ListBox) As String()
         Dim Cmd As SqlCommand = NuevoComandoSP("CLI_SP_InsertaRegistroCompensacion")
         AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
@@ -2161,13 +2247,6 @@ Partial Public Module Conexiones
 
     Public Function SP_ReporteCFDI_33_C(ByVal Movimiento As String) As SqlDataReader
         Dim Cmd As SqlCommand = NuevoComandoSP("SP_ReporteCFDI_33_C")
-        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
-        AgregaParametro(Cmd, "@Movimiento", Movimiento)
-        Return Cmd.ExecuteReader()
-    End Function
-
-    Public Function SP_ReporteCFDI_33_X(ByVal Movimiento As String) As SqlDataReader
-        Dim Cmd As SqlCommand = NuevoComandoSP("SP_ReporteCFDI_33_X")
         AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
         AgregaParametro(Cmd, "@Movimiento", Movimiento)
         Return Cmd.ExecuteReader()

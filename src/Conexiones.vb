@@ -57,7 +57,10 @@ Public Module Conexiones
 
     ''' <summary>The company's branches of the given kinds (comma list of Sucursales.tipo; all when
     ''' empty). Shows Id_Sucursal, the key that the forms read from Text.</summary>
-    Public Sub pubRellenarCboSucursales(ByVal Cbo As ComboBox, ByVal bTodas As Boolean, Optional ByVal TiposSucursal As String = "")
+    Public Sub pubRellenarCboSucursales(ByVal Cbo As ComboBox, ByVal bTodas As Boolean, Optional ByVal Tipos As Object = "")
+        ' The kinds come as a comma list or as an array of them ({"RENNOVIA"}); elements of the
+        ' array that are not text name no kind.
+        Dim TiposSucursal As String = If(TypeOf Tipos Is Array, String.Join(",", CType(Tipos, Array).OfType(Of String)), If(Tipos, "").ToString)
         Dim Sql As String = "Select Id, RTrim(Id_Sucursal) As Id_Sucursal From Sucursales Where Id_Empresa = @Id_Empresa"
         If Trim(TiposSucursal) <> "" Then
             Sql &= " And ',' + @Tipos + ',' Like '%,' + RTrim(Tipo) + ',%'"
@@ -303,6 +306,158 @@ Public Module Conexiones
         Return CInt(cmd.ExecuteScalar()) > 0
     End Function
 
+    ''' <summary>
+    ''' The kind of one of the company's branches (Sucursales.Tipo) as a number; 1 is the
+    ''' workshop branch, where inventory articles come only from the workshop orders.
+    ''' </summary>
+    Public Function TipoSucursal(ByVal Empresa As String, ByVal Sucursal As String) As Integer
+        Dim cmd As New SqlCommand("Select Tipo From Sucursales Where Id_Empresa = @Id_Empresa And Id_Sucursal = @Id_Sucursal", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Empresa))
+        cmd.Parameters.AddWithValue("@Id_Sucursal", Trim(Sucursal))
+        Dim r As Object = cmd.ExecuteScalar()
+        Return If(r Is Nothing OrElse IsDBNull(r), 0, CInt(Val(r.ToString)))
+    End Function
+
+    ''' <summary>
+    ''' What the branch can still sell of an article: its stock in existencias (the branch's store
+    ''' through Gob_Rel_DirEmpSuc) less what workshop orders in Captura (COTIZACION, ACOND,
+    ''' TALLER) and quotations still in CAPTURA hold, as the detail grids of the sales forms
+    ''' compute Disponible. It may be negative.
+    ''' </summary>
+    Public Function ValidaDisponibilidad_Articulo(ByVal Empresa As String, ByVal Sucursal As String, ByVal Articulo As String) As Decimal
+        Dim Sql As String = "Select Coalesce((Select Sum(e.existencia) From existencias e Inner Join Gob_Rel_DirEmpSuc s On e.id_empresa = s.id_empresa And e.tienda = s.clave" &
+                            " Where e.id_empresa = @Id_Empresa And s.id_sucursal = @Id_Sucursal And e.articulo = @Articulo),0)" &
+                            " - Coalesce((Select Sum(d.Pedida) From pedidosTallerdet d Inner Join pedidosTaller p On d.pedido = p.pedido" &
+                            " Where p.tipo In ('COTIZACION','ACOND','TALLER') And p.estatus = 'Captura' And d.Articulo = @Articulo And p.id_empresa = @Id_Empresa And p.id_sucursal = @Id_Sucursal),0)" &
+                            " - Coalesce((Select Sum(d.Cantidad) From FacturasDet d Inner Join Facturas F On F.movimiento = d.movimiento" &
+                            " Where F.tipodocto = 'COTIZACION' And F.estatus = 'CAPTURA' And d.Articulo = @Articulo And F.id_empresa = @Id_Empresa And F.id_sucursal = @Id_Sucursal),0)"
+        Dim cmd As New SqlCommand(Sql, Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Empresa))
+        cmd.Parameters.AddWithValue("@Id_Sucursal", Trim(Sucursal))
+        cmd.Parameters.AddWithValue("@Articulo", Trim(Articulo))
+        Dim r As Object = cmd.ExecuteScalar()
+        Return If(r Is Nothing OrElse IsDBNull(r), 0D, CDec(r))
+    End Function
+
+    ''' <summary>
+    ''' A system parameter of the company (table Gob_Parametros): its value for the keys given
+    ''' (the account "0008" of CONCILIACION_FORZADA ...), "" when it is not set. An empty Modulo
+    ''' matches any.
+    ''' </summary>
+    Public Function PubParametro(ByVal Parametro As String, ByVal Transaccion As SqlTransaction, ByVal Llave1 As String, ByVal Llave2 As String, ByVal Llave3 As String, ByVal Modulo As String) As String
+        Dim cmd As New SqlCommand("Select RTrim(Valor) From Gob_Parametros Where Id_Empresa = @Id_Empresa And Parametro = @Parametro" &
+                                  " And Llave1 = @Llave1 And Llave2 = @Llave2 And Llave3 = @Llave3 And (@Modulo = '' Or Modulo = @Modulo)", Glb_cnnServer, Transaccion)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+        cmd.Parameters.AddWithValue("@Parametro", Trim(Parametro))
+        cmd.Parameters.AddWithValue("@Llave1", Trim(Llave1))
+        cmd.Parameters.AddWithValue("@Llave2", Trim(Llave2))
+        cmd.Parameters.AddWithValue("@Llave3", Trim(Llave3))
+        cmd.Parameters.AddWithValue("@Modulo", Trim(Modulo))
+        Dim r As Object = cmd.ExecuteScalar()
+        Return If(r Is Nothing OrElse IsDBNull(r), "", r.ToString)
+    End Function
+
+    ''' <summary>The name (NombresUsuarioWeb.nombre) of the user of that id; "" when none.</summary>
+    Public Function PubTraer_Usuario_de_Id(ByVal Id_Usuario As Object) As String
+        Dim cmd As New SqlCommand("Select RTrim(nombre) From NombresUsuarioWeb Where id = @id", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@id", If(Id_Usuario, ""))
+        Dim r As Object = cmd.ExecuteScalar()
+        Return If(r Is Nothing OrElse IsDBNull(r), "", r.ToString)
+    End Function
+
+    ''' <summary>The company's petty-cash accounts (PagoSolcitudesGastosCajaChica): the account,
+    ''' which the expense request charges, is the value and its name the text.</summary>
+    Public Sub PubRellenaCajaChica(ByVal Cbo As ComboBox)
+        RellenarCbo(Cbo, "Select RTrim(Id_Cuenta) As Id_Cuenta, RTrim(Nombre) As Nombre From PagoSolcitudesGastosCajaChica Where Id_Empresa = @Id_Empresa Order By Nombre",
+                    False, Param("@Id_Empresa", Glb_Id_Empresa))
+    End Sub
+
+    ''' <summary>
+    ''' True when the collection movement (CLI_EdoCta) is dated in a month before the current
+    ''' one, so that its cancellation goes through the previous-period (_PP) procedure.
+    ''' </summary>
+    Public Function EsCancelacionMesAnterior(ByVal Movimiento As String) As Boolean
+        Dim cmd As New SqlCommand("Select Fecha From CLI_EdoCta Where Id_Empresa = @Id_Empresa And Cve_Documento = @Movimiento", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+        cmd.Parameters.AddWithValue("@Movimiento", Trim(Movimiento))
+        Dim r As Object = cmd.ExecuteScalar()
+        If r Is Nothing OrElse IsDBNull(r) Then Return False
+        Dim Fecha As Date = CDate(r)
+        Return Fecha.Year * 12 + Fecha.Month < Today.Year * 12 + Today.Month
+    End Function
+
+    ''' <summary>
+    ''' Deletes book movements (TesMovLibros) of the account, each row first copied into
+    ''' tesmovlibros_eliminados with the user, the machine and the time. All or nothing: on an
+    ''' error nothing is deleted, ErrorEliminar says why and the result is False.
+    ''' </summary>
+    Public Function EliminaMovtosLibrosConRespaldo(ByVal Movimientos As List(Of String), ByVal Id_Cuenta As Object, ByRef Borrados As Integer, ByRef ErrorEliminar As String) As Boolean
+        Borrados = 0
+        ErrorEliminar = ""
+        Dim Transaccion As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            For Each Movimiento As String In Movimientos
+                Dim Condicion As String = " From TesMovLibros Where Id_Empresa = @Id_Empresa And Id_Cuenta = @Id_Cuenta And Movimiento = @Movimiento"
+                Dim cmd As New SqlCommand("Insert Into tesmovlibros_eliminados Select *, @Usuario, @Equipo, GetDate()" & Condicion & "; Delete" & Condicion & "; Select @@RowCount", Glb_cnnServer, Transaccion)
+                cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+                cmd.Parameters.AddWithValue("@Id_Cuenta", Id_Cuenta)
+                cmd.Parameters.AddWithValue("@Movimiento", Trim(Movimiento))
+                cmd.Parameters.AddWithValue("@Usuario", Glb_Usuario)
+                cmd.Parameters.AddWithValue("@Equipo", Environment.MachineName)
+                Borrados += CInt(Val(If(cmd.ExecuteScalar(), 0).ToString))
+            Next
+            Transaccion.Commit()
+            Return True
+        Catch ex As Exception
+            Transaccion.Rollback()
+            Borrados = 0
+            ErrorEliminar = ex.Message
+            Return False
+        End Try
+    End Function
+
+#End Region
+
+#Region "Reportes"
+
+    ''' <summary>A text as a T-SQL string literal, quotes doubled.</summary>
+    Private Function LiteralSql(ByVal Texto As String) As String
+        Return "N'" & Replace(If(Texto, ""), "'", "''") & "'"
+    End Function
+
+    ''' <summary>
+    ''' The query of the client's header on the account statement report: id_cliente, nombre and
+    ''' rfc. The caller runs the text with no parameters, so the value goes in it as a quoted
+    ''' literal. The currency does not change the header.
+    ''' </summary>
+    Public Function EstableceSqlReporteDatosCliente(ByVal Cliente As String, ByVal Empresa As String, ByVal Moneda As String) As String
+        Return "Select RTrim(C.Id_Cliente) As id_cliente, RTrim(C.Nombre) As nombre, RTrim(C.Rfc) As rfc From Clientes C Where C.Id_Cliente = " & LiteralSql(Trim(Cliente))
+    End Function
+
+    ''' <summary>
+    ''' The detail query of the account statement report: the client's documents and movements
+    ''' (CLI_EdoCta, REVOCADO and ACTUALIZAD) with the statement screen's filters: dates (not with
+    ''' Historial), branch (not for TODAS), DOCUMENTO or MOVIMIENTO, currency; in date order.
+    ''' The caller runs the text with no parameters, so the values go in it as quoted literals.
+    ''' </summary>
+    Public Function EstableceSqlReporteEdoCtaCtbDetalle(ByVal Empresa As String, ByVal Cliente As String, ByVal FechaIni As String, ByVal FechaFin As String, ByVal TipoaMostrar As String, ByVal Sucursal As String, ByVal Moneda As String, ByVal Historial As Boolean) As String
+        Dim Sql As String = "Select Cta.Fecha, Coalesce(Cta.numero,'') As Folio, Coalesce(Cta.Referencia,'') As Referencia, Coalesce(Cta.Concepto,'') As Concepto," &
+                            " Coalesce(Cta.Cargo,0) As Cargo, Coalesce(Cta.Abono,0) As Abono, Cta.tipodoc As TipoDocto, Cta.id_sucursal" &
+                            " From CLI_EdoCta Cta Where Cta.sEstatus In ('REVOCADO','ACTUALIZAD')" &
+                            " And Cta.Id_Empresa = " & LiteralSql(Trim(Empresa)) & " And Cta.Id_Cliente = " & LiteralSql(Trim(Cliente))
+        If Not Historial Then
+            Sql &= " And Cta.Fecha >= " & LiteralSql(CDate(FechaIni).ToString("yyyyMMdd")) & " And Cta.Fecha < DateAdd(Day, 1, " & LiteralSql(CDate(FechaFin).ToString("yyyyMMdd")) & ")"
+        End If
+        If Trim(Sucursal) <> "" And UCase(Trim(Sucursal)) <> "TODAS" Then Sql &= " And Cta.Id_Sucursal = " & LiteralSql(Trim(Sucursal))
+        If UCase(Trim(TipoaMostrar)) = "DOCUMENTO" Then
+            Sql &= " And Cta.CveDocto = 'D'"
+        ElseIf UCase(Trim(TipoaMostrar)) = "MOVIMIENTO" Then
+            Sql &= " And Cta.CveDocto = 'M'"
+        End If
+        Sql &= " And Cta.c_Moneda = " & LiteralSql(Trim(Moneda))
+        Return Sql & " Order By Cta.Fecha Asc, Cta.CveDocto, Cta.Cve_Documento"
+    End Function
+
 #End Region
 
 #Region "Fechas, números e imágenes"
@@ -320,6 +475,18 @@ Public Module Conexiones
             Case Else
                 Return Fecha.ToString("yyyyMMdd HH:mm:ss")
         End Select
+    End Function
+
+    ''' <summary>
+    ''' The number that a formatted amount shows ("1,234.50", "$1,234.50", "-20.00"); 0 for an
+    ''' empty, NULL or non-numeric value.
+    ''' </summary>
+    Public Function Valor(ByVal Importe As Object) As Decimal
+        If Importe Is Nothing OrElse IsDBNull(Importe) Then Return 0D
+        If TypeOf Importe Is Decimal OrElse TypeOf Importe Is Double OrElse TypeOf Importe Is Integer Then Return CDec(Importe)
+        Dim n As Decimal
+        If Decimal.TryParse(Importe.ToString.Trim, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, n) Then Return n
+        Return 0D
     End Function
 
     ''' <summary>A date to show: opcion 0 dd/MM/yyyy, 1 with the time as well.</summary>
@@ -428,6 +595,25 @@ Public Module Conexiones
         Caja.SelectionStart = 0
         Caja.SelectionLength = Len(Caja.Text)
     End Sub
+
+    ''' <summary>
+    ''' Disables the record navigation (the BindingNavigator strips, which took the place of the
+    ''' ADO data control) of the active form while a document is shown.
+    ''' </summary>
+    Public Sub pub_DesHabilitaBotonesDeNavegacionMSADO()
+        Dim Forma As Form = Form.ActiveForm
+        If Forma IsNot Nothing AndAlso Forma.ActiveMdiChild IsNot Nothing Then Forma = Forma.ActiveMdiChild
+        If Forma Is Nothing Then Exit Sub
+        For Each Navegador As BindingNavigator In TodosLosControles(Forma).OfType(Of BindingNavigator)
+            For Each Item As ToolStripItem In {Navegador.MoveFirstItem, Navegador.MovePreviousItem, Navegador.MoveNextItem, Navegador.MoveLastItem}
+                If Item IsNot Nothing Then Item.Enabled = False
+            Next
+        Next
+    End Sub
+
+    Private Function TodosLosControles(ByVal Padre As Control) As IEnumerable(Of Control)
+        Return Padre.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(TodosLosControles(c)))
+    End Function
 
     ''' <summary>KeyPress handler that lets nothing be typed.</summary>
     Public Sub NoEscribir(ByVal sender As Object, ByVal e As KeyPressEventArgs)

@@ -156,6 +156,8 @@ Public Module NetVariables
     Public iActualizaGrid As Integer
     ''' <summary>"SI" when frmSupervisor approved, else "NO".</summary>
     Public Supervisor As String = "NO"
+    ''' <summary>The result of an update that succeeded (ConsultasComisiones.Agregar_Exlusiones).</summary>
+    Public Const ResultUpd As Integer = 0
 
     ''' <summary>
     ''' Sets the session's globals from My.Settings, opens the database connection and reads the
@@ -194,14 +196,15 @@ Public Module NetVariables
 
         Conexiones.AbrirConexion()
 
-        LeerEmpresa()
+        DatosEmpresa(Glb_Id_Empresa)
         LeerUsuario()
     End Sub
 
-    ''' <summary>Reads the company's row of Gob_empresas.</summary>
-    Private Sub LeerEmpresa()
+    ''' <summary>Reads the company's row of Gob_empresas into the company's globals (name, RFC,
+    ''' address, message, logo), as the report headers print them.</summary>
+    Public Sub DatosEmpresa(ByVal Empresa As String)
         Dim cmd As New SqlCommand("Select * From Gob_empresas Where id_empresa = @id_empresa", Conexiones.Glb_cnnServer)
-        cmd.Parameters.AddWithValue("@id_empresa", Glb_Id_Empresa)
+        cmd.Parameters.AddWithValue("@id_empresa", Trim(Empresa))
         Using dr As SqlDataReader = cmd.ExecuteReader()
             If dr.Read() Then
                 GLb_NombreEmpresa = Campo(dr, "Empresa")

@@ -75,6 +75,62 @@ Public Module VOficina
         LlenarCombo(Cbo, cmd, True)
     End Sub
 
+    ''' <summary>
+    ''' The text of a bank account as the account combos show it (pubRellenarCboCtaBancos):
+    ''' "0001 BANCO CUENTA MONEDA", whose first four characters the forms read back as the id.
+    ''' </summary>
+    Public Function pubCtaBancos(ByVal Id_Cuenta As Object, ByVal Cuenta As String, ByVal Banco As String, ByVal Empresa As String, ByVal Sucursal As String, ByVal Moneda As String) As String
+        Return Right("0000" & CStr(CInt(Val(If(Id_Cuenta, "").ToString))), 4) & " " & Trim(Banco) & " " & Trim(Cuenta) & " " & Trim(Moneda)
+    End Function
+
+    ''' <summary>The status (CLI_EdoCta.sEstatus) of the collection deposit: CAPTURA, ACTUALIZAD ...</summary>
+    Public Function DameEstatusDeposito(ByVal Movimiento As String) As String
+        Dim cmd As New SqlCommand("Select RTrim(sEstatus) From CLI_EdoCta Where Id_Empresa = @Id_Empresa And Cve_Documento = @Movimiento", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+        cmd.Parameters.AddWithValue("@Movimiento", Trim(Movimiento))
+        Dim r As Object = cmd.ExecuteScalar()
+        Return If(r Is Nothing OrElse IsDBNull(r), "", r.ToString)
+    End Function
+
+    ''' <summary>
+    ''' A system parameter (Gob_Parametros, read as PubParametro reads it) that is created with
+    ''' its module, description and default value the first time it is asked for.
+    ''' </summary>
+    Public Function PubParametroAuto(ByVal Parametro As String, ByVal Llave1 As String, ByVal Llave2 As String, ByVal Llave3 As String, ByVal Modulo As String, ByVal Descripcion As String, ByVal ValorDefault As String) As String
+        Dim cmd As New SqlCommand("If Not Exists (Select 1 From Gob_Parametros Where Id_Empresa = @Id_Empresa And Parametro = @Parametro And Llave1 = @Llave1 And Llave2 = @Llave2 And Llave3 = @Llave3 And Modulo = @Modulo)" &
+                                  " Insert Into Gob_Parametros (Id_Empresa, Parametro, Llave1, Llave2, Llave3, Modulo, Descripcion, Valor) Values (@Id_Empresa, @Parametro, @Llave1, @Llave2, @Llave3, @Modulo, @Descripcion, @Valor)", Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+        cmd.Parameters.AddWithValue("@Parametro", Trim(Parametro))
+        cmd.Parameters.AddWithValue("@Llave1", Trim(Llave1))
+        cmd.Parameters.AddWithValue("@Llave2", Trim(Llave2))
+        cmd.Parameters.AddWithValue("@Llave3", Trim(Llave3))
+        cmd.Parameters.AddWithValue("@Modulo", Trim(Modulo))
+        cmd.Parameters.AddWithValue("@Descripcion", Trim(Descripcion))
+        cmd.Parameters.AddWithValue("@Valor", Trim(ValorDefault))
+        cmd.ExecuteNonQuery()
+        Dim Valor As String = PubParametro(Parametro, Nothing, Llave1, Llave2, Llave3, Modulo)
+        Return If(Valor = "", Trim(ValorDefault), Valor)
+    End Function
+
+    ''' <summary>The picture of the box as JPEG bytes, for the image columns.</summary>
+    Public Function DameFoto(ByVal Foto As PictureBox) As Byte()
+        If Foto.Image Is Nothing Then Return Nothing
+        Using ms As New System.IO.MemoryStream
+            Foto.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>The rows of the X report of a CFDI 3.3/4.0 movement (procedure SP_ReporteCFDI_33_X).</summary>
+    Public Function SP_ReporteCFDI_33_X(ByVal Movimiento As String) As SqlDataReader
+        Dim Cmd As New SqlCommand("SP_ReporteCFDI_33_X", Glb_cnnServer)
+        Cmd.CommandType = CommandType.StoredProcedure
+        Cmd.CommandTimeout = 0
+        Cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+        Cmd.Parameters.AddWithValue("@Movimiento", If(Movimiento, CObj(DBNull.Value)))
+        Return Cmd.ExecuteReader()
+    End Function
+
     Private Sub LlenarCombo(ByVal Cbo As ComboBox, ByVal cmd As SqlCommand, ByVal bTodos As Boolean)
         Dim dt As New DataTable
         Using da As New SqlDataAdapter(cmd)
