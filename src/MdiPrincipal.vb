@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' The program's main window: an MDI container whose menu opens each form of the program as a
 ''' child, grouped by area. Dialogs that other forms open are not menu entries.
 ''' </summary>
@@ -115,5 +115,8 @@ Public Class MdiPrincipal
         Agregar(MnuCobranza, "Cancelación de Saldos Menores", Function() New frmCancelacionSaldosMenores)
         Agregar(MnuCobranza, "Conciliación Bancaria Manual (Libros y Bancos)", Function() New frmConciliacionManual)
         Agregar(MnuCobranza, "Movimientos Conciliados", Function() New frmMovConciliados)
+        ' Carta porte y registro de reparto
+        Agregar(MnuCartaPorte, "Cartas Porte", Function() New FrmAbcCartaPorte)
+        Agregar(MnuReparto, "Facturas de reparto", Function() New frmFacturasReparto)
     End Sub
 End Class

@@ -10,7 +10,10 @@ Public Class CartaPorteTests
         {"MAXLON_NOMBRE", "40"}, {"MAXLON_APPS", "40"}, {"MAXLON_CALLE", "100"}, {"MAXLON_REFERENCIA", "100"},
         {"LONGMAX_DESCART", "100"}, {"MAX_NOMRAZ", "100"}, {"MAX_APPATERNO", "40"}, {"MAX_APMATERNO", "40"},
         {"MAX_CALLE", "100"}, {"MAX_REFERENCIA", "100"},
-        {"REGEXP_RFC", "^[A-Z&Ñ]{3,4}[0-9]{6}[A-Z0-9]{3}$"}, {"REGEXP_CARACTERES_NOVALIDOS", "[|]"}}
+        {"REGEXP_RFC", "^[A-Z&Ñ]{3,4}[0-9]{6}[A-Z0-9]{3}$"}, {"REGEXP_CARACTERES_NOVALIDOS", "[|]"},
+        {"REGEXP_RFC_PERSONA_FISICA", "^[A-Z&Ñ]{4}[0-9]{6}[A-Z0-9]{3}$"}, {"REGEXP_RFC_PERSONA_MORAL", "^[A-Z&Ñ]{3}[0-9]{6}[A-Z0-9]{3}$"},
+        {"REGEXP_SA", "S\.A\."}, {"REGEXP_CP", "^[0-9]{5}$"}, {"REGEXP_HORA", "^([01][0-9]|2[0-3]):[0-5][0-9]$"},
+        {"PAISES_CON_EDOS", "MEX;USA"}, {"PAISES_CON_MUN_LOC", "MEX"}}
 
     Private Shared ReadOnly Claves As String() = {
         "INCORRECTO_APELLIDO", "INCORRECTO_NOMBRE", "INCORRECTO_REFERENCIA", "INGRESE_APELLIDOS", "INGRESE_ANIO",
@@ -19,7 +22,9 @@ Public Class CartaPorteTests
         "INGRESE_DESC_ART", "INGRESE_ESTADO", "INGRESE_FRA", "INGRESE_MUNLOC", "INGRESE_NOEXTINT", "INGRESE_NUMLICENCIA",
         "INGRESE_NUMPERM", "INGRESE_NUMREGIDTRIB", "INGRESE_PAIS", "INGRESE_PED", "INGRESE_PESO", "INGRESE_PLACA",
         "INGRESE_PLACASREM", "INGRESE_POLIZA", "INGRESE_PRIMA", "INGRESE_PROPREM", "INGRESE_RFC", "INGRESE_TIPOFIGURA",
-        "INGRESE_TIPOPERM", "INGRESE_TIPOREM", "INGRESE_VALOR", "IMPORTE_ART", "PESO_VEHICULAR"}
+        "INGRESE_TIPOPERM", "INGRESE_TIPOREM", "INGRESE_VALOR", "IMPORTE_ART", "PESO_VEHICULAR",
+        "RFC_NO_VALIDO", "NUMREG_IDTRIB", "INCORRECTO_SA", "INGRESE_NOMBRE", "INGRESE_AL_MENOS_UN_APELLIDO", "INGRESE_REGFIS",
+        "INGRESE_CPDOMFISC", "HORA_INCORRECTA", "INGRESE_MUNICIPIO", "INGRESE_LOCALIDAD", "INGRESE_NO_EXT", "INGRESE_NO_INT"}
 
     Public Sub New()
         Servidor.OlvidarRespuestas()
@@ -39,18 +44,79 @@ Public Class CartaPorteTests
         Servidor.Responder("TiposFigura", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"01;1", "01 - Operador"}))
         Servidor.Responder("CargaDatosGeneralesCartaPorte", RepartoTests.Tabla({"puedeEditar"}, {"S"}))
         Servidor.ResponderSalida("DescripcionItemCatalogo", "@ParCadDescripcion", "Descripción SAT")
+        'The list, a new waybill's index of stops and limits, the origin's save and the tabs' access.
+        Servidor.Responder("FiltrosAbcCartaPorte", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-TODAS-"}, {"S01", "MATRIZ"}), RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-TODOS-"}))
+        Servidor.Responder("AbcCartaPorte", RepartoTests.Tabla({"LlaveGeneradaCartaPorte", "LlaveGeneradaTraslado", "Sucursal", "Estatus", "FacturaRelacionada", "EstadoOrigen", "FechaSalida", "HoraSalida", "EstadoDestino", "HoraLlegada", "FechaLlegada", "Timbre", "Usuario"}))
+        Servidor.Responder("CargaUbicacionesActivas", RepartoTests.Tabla({"IDUbicacion", "EsOrigen", "EsDestinoFinal"}))
+        Servidor.Responder("UbicacionLimitesDestinoIntermedio", RepartoTests.Tabla({"FechaSalidaLlegada", "HoraSalidaLlegada"}))
+        RepartoTests.Exito("UbicacionGuarda", True, "Origen guardado")
+        Servidor.ResponderSalida("UbicacionGuarda", "@ParCadIdUbicacionOut", "OR000001")
+        Servidor.ResponderSalida("UbicacionGuarda", "@ParCadLlaveCartaPorte", "CP-1")
+        Servidor.ResponderSalida("UbicacionGuarda", "@ParCadLlaveTraslado", "TR-1")
+        Servidor.Responder("AccesosCartaPorte", RepartoTests.Tabla({"PuedeAccederPestanaOrigen", "PuedeAccederPestanaMercancias", "PuedeAccederPestanaTransporte", "PuedeAccederPestanaOperador"}, {True, True, True, True}))
         Servidor.LimpiarRegistro()
     End Sub
 
-    ''' <summary>Places a tab in a window as frmPrincipalCartaPorte places it in its panel.</summary>
-    Private Shared Function Pestana(F As Form) As Form
-        Dim Marco As New Form With {.Width = 1200, .Height = 800}
-        F.TopLevel = False
-        F.Dock = DockStyle.Fill
-        Marco.Controls.Add(F)
-        Marco.Show()
-        F.Show()
-        Return Marco
+    ''' <summary>Opens the waybills' list from the main window's menu (Carta porte > Cartas Porte).</summary>
+    Private Shared Function AbrirListado() As torreVio.frmAbcCartaPorte
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Using A As New Avisos(DialogResult.OK)
+            Principal.MnuCartaPorte.DropDownItems.Cast(Of ToolStripItem)().Single(Function(I) I.Text = "Cartas Porte").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Return Principal.MdiChildren.OfType(Of torreVio.frmAbcCartaPorte)().Single()
+    End Function
+
+    ''' <summary>Nuevo: a blank waybill opens in the list's creation tab, on its origin.</summary>
+    Private Shared Sub Nuevo(Abc As Form)
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(Abc, "cmdNuevo").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
+    ''' <summary>The waybill that Nuevo places in the list's creation tab.</summary>
+    Private Shared Function Creacion(Abc As Form) As torreVio.frmPrincipalCartaPorte
+        Return CType(Ctl(Of TabPage)(Abc, "TabCreacion").Controls(0), torreVio.frmPrincipalCartaPorte)
+    End Function
+
+    ''' <summary>The tab the waybill shows in its panel.</summary>
+    Private Shared Function PestanaActual(Cp As Form) As Form
+        Return CType(Ctl(Of Panel)(Cp, "pnlForma").Controls(0), Form)
+    End Function
+
+    ''' <summary>Types an origin into the location tab: a natural person, with street and number.</summary>
+    Private Shared Sub TeclearOrigen(U As Form)
+        Ctl(Of RadioButton)(U, "rbPersonaFisica").Checked = True
+        Ctl(Of TextBox)(U, "txtRfc").Text = "GOML800101AB1"
+        Ctl(Of TextBox)(U, "txtNombre").Text = "LUIS"
+        Ctl(Of TextBox)(U, "txtApPaterno").Text = "GOMEZ"
+        Ctl(Of TextBox)(U, "txtRegimenFiscal").Text = "612"
+        Ctl(Of TextBox)(U, "txtCPDomicilioFiscal").Text = "64000"
+        Ctl(Of MaskedTextBox)(U, "txtHoraLlegadaSalida").Text = "08:30"
+        For Each Nivel In {"cbPais", "cbEstado", "cbMunicipio", "cbLocalidad", "cbCodigoPostal", "cbColonia"}
+            Ctl(Of ComboBox)(U, Nivel).SelectedValue = "MEX"
+        Next
+        Ctl(Of CheckBox)(U, "snNoExt").Checked = False
+        Ctl(Of TextBox)(U, "txtNoExt").Text = "450"
+        Ctl(Of CheckBox)(U, "snNoInt").Checked = True
+        Ctl(Of TextBox)(U, "txtCalle").Text = "JUAREZ"
+    End Sub
+
+    ''' <summary>A new waybill from the menu with its origin typed in and saved (the host hands
+    ''' back the keys TR-1 / CP-1); then the tab of the given button is opened and returned.</summary>
+    Private Shared Function Pestana(Boton As String) As Form
+        Dim Abc = AbrirListado()
+        Nuevo(Abc)
+        Dim Cp = Creacion(Abc)
+        TeclearOrigen(PestanaActual(Cp))
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(Cp, "btnGuardar").PerformClick()
+            Servidor.LimpiarRegistro()
+            Ctl(Of Button)(Cp, Boton).PerformClick()
+            Assert.Equal({"Origen guardado"}, A.Mensajes)
+        End Using
+        Return PestanaActual(Cp)
     End Function
 
     ''' <summary>A control of the form by its field's name (the forms' fields are Friend).</summary>
@@ -62,104 +128,139 @@ Public Class CartaPorteTests
         Return New CartaPorteController("TR-1", "CP-1")
     End Function
 
+    ''' <summary>Saves the tab with the waybill's Guardar button, as the user does.</summary>
+    Private Shared Sub Guardar(Tab As Form)
+        Ctl(Of Button)(Tab.Parent.FindForm(), "btnGuardar").PerformClick()
+    End Sub
+
+    ''' <summary>From the menu, Nuevo opens a blank waybill on its origin; an origin without street is
+    ''' refused with the validator's message; the typed origin is saved and the waybill takes the
+    ''' keys the host hands back, so its other tabs open for it.</summary>
+    <Fact>
+    Public Sub UnaCartaPorteNuevaSeCreaConElOrigenTecleado()
+        Dim Abc = AbrirListado()
+        Assert.Single(RepartoTests.Llamadas("ccp.AbcCartaPorte"))
+        Nuevo(Abc)
+        Dim U = CType(PestanaActual(Creacion(Abc)), torreVio.frmUbicacion)
+        TeclearOrigen(U)
+        Assert.Equal("Descripción SAT", Ctl(Of TextBox)(U, "txtDescripcionRegimenFiscal").Text)
+        Ctl(Of TextBox)(U, "txtCalle").Text = ""
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(U)
+            Assert.Equal("Se encontraron los siguientes errores al validar: " & Environment.NewLine & "Falta INGRESE_CALLE" & Environment.NewLine, Assert.Single(A.Mensajes))
+        End Using
+        Assert.Empty(RepartoTests.Llamadas("ccp.UbicacionGuarda"))
+
+        Ctl(Of TextBox)(U, "txtCalle").Text = "JUAREZ"
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(U)
+            Assert.Equal({"Origen guardado"}, A.Mensajes)
+        End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.UbicacionGuarda"))
+        Assert.Contains("@ParCadLlaveGeneradaTraslado='', @ParCadLlaveGeneradaCartaPorte='', @ParCadTipoUbicacion='OR', @ParCadIdUbicacion='', @ParBitEsOrigen=1, @ParBitEsDestino=0", Linea)
+        Assert.Contains("@ParBitPersonaFisica=1, @ParBitPersonaMoral=0, @ParBitExtranjero=0, @ParCadRfc='GOML800101AB1', @ParCadNumRegIdTrib='', @ParCadNombreRazonSocial='LUIS', @ParCadApPaterno='GOMEZ', @ParCadApMaterno='', @ParCadCodigoPostalResidenciaFiscal='64000', @ParCadResidenciaFiscal='-01', @ParCadRegimenFiscal='612'", Linea)
+        Assert.Contains("@ParCadHoraSalidaLlegada='08:30', @ParNumDistanciaRecorrida=1", Linea)
+        Assert.Contains("@ParCadCalle='JUAREZ', @ParCadNumExt='450', @ParBitSinNumExt=0, @ParCadNumInt='SN', @ParBitSinNumInt=1, @ParCadColonia='MEX'", Linea)
+
+        'With the keys handed back, the goods tab opens for the new waybill.
+        Servidor.LimpiarRegistro()
+        Ctl(Of Button)(Creacion(Abc), "btnCarga").PerformClick()
+        Assert.IsType(Of torreVio.frmMercancia)(PestanaActual(Creacion(Abc)))
+        Assert.Single(RepartoTests.Llamadas("ccp.AccesosCartaPorte"), "RPC ccp.AccesosCartaPorte @ParCadLlaveGeneradaCartaPorte='CP-1'")
+    End Sub
+
     <Fact>
     Public Sub ElOperadorTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("OperadorGuarda", True, "Operador guardado")
-        Dim F As New torreVio.frmOperador(Controlador())
-        Using Pestana(F)
-            Ctl(Of RadioButton)(F, "rbOperadorMexicano").Checked = True
-            Ctl(Of TextBox)(F, "txtRfcOperador").Text = "PEGJ800101AB1"
-            Ctl(Of TextBox)(F, "txtNombreOperador").Text = "JUAN"
-            Ctl(Of TextBox)(F, "txtApPaternoOperador").Text = "PEREZ"
-            Ctl(Of ComboBox)(F, "cbTipoFiguraOperador").SelectedValue = "01;1"
-            Ctl(Of TextBox)(F, "txtNumLicenciaOperador").Text = "LIC-778"
-            For Each Nivel In {"cbPaisOperador", "cbEstadoOperador", "cbMunicipioOperador", "cbLocalidadOperador", "cbCP", "cbColoniaOperador"}
-                Ctl(Of ComboBox)(F, Nivel).SelectedValue = "MEX"
-            Next
-            Ctl(Of TextBox)(F, "txtCalleOperador").Text = "HIDALGO"
-            Ctl(Of TextBox)(F, "txtNoExtOperador").Text = "12"
-            Ctl(Of CheckBox)(F, "cbxNoIntSn").Checked = True
+        Dim F = CType(Pestana("btnOperador"), torreVio.frmOperador)
+        Ctl(Of RadioButton)(F, "rbOperadorMexicano").Checked = True
+        Ctl(Of TextBox)(F, "txtRfcOperador").Text = "PEGJ800101AB1"
+        Ctl(Of TextBox)(F, "txtNombreOperador").Text = "JUAN"
+        Ctl(Of TextBox)(F, "txtApPaternoOperador").Text = "PEREZ"
+        Ctl(Of ComboBox)(F, "cbTipoFiguraOperador").SelectedValue = "01;1"
+        Ctl(Of TextBox)(F, "txtNumLicenciaOperador").Text = "LIC-778"
+        For Each Nivel In {"cbPaisOperador", "cbEstadoOperador", "cbMunicipioOperador", "cbLocalidadOperador", "cbCP", "cbColoniaOperador"}
+            Ctl(Of ComboBox)(F, Nivel).SelectedValue = "MEX"
+        Next
+        Ctl(Of TextBox)(F, "txtCalleOperador").Text = "HIDALGO"
+        Ctl(Of TextBox)(F, "txtNoExtOperador").Text = "12"
+        Ctl(Of CheckBox)(F, "cbxNoIntSn").Checked = True
 
-            Using A As New Avisos(DialogResult.OK)
-                F.Guardar()
-                Assert.Equal({"Operador guardado"}, A.Mensajes)
-            End Using
-            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.OperadorGuarda"))
-            Assert.StartsWith("RPC ccp.OperadorGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadTipoFigura='01;1', @ParCadRfcFiguraTransporte='PEGJ800101AB1', @ParCadNumLicencia='LIC-778', @ParBitEsTransportistaExtranjero=0, @ParBitEsTransportistaNacional=1", Linea)
-            Assert.Contains("@ParCadNombre='JUAN', @ParCadApPaterno='PEREZ', @ParCadApMaterno=''", Linea)
-            Assert.Contains("@ParCadCalle='HIDALGO', @ParCadNumeroExterior='12', @ParBitSinNumeroExterior=0, @ParCadNumeroInterior='SN', @ParBitSinNumeroInterior=1, @ParCadPais='MEX'", Linea)
-
-            'An empty required field is refused with its message, and nothing is saved.
-            Servidor.LimpiarRegistro()
-            Ctl(Of TextBox)(F, "txtNombreOperador").Text = ""
-            Using A As New Avisos(DialogResult.OK)
-                F.Guardar()
-                Assert.Equal({"Errores al validar: " & Environment.NewLine & "Falta INCORRECTO_NOMBRE" & Environment.NewLine}, A.Mensajes)
-            End Using
-            Assert.Empty(RepartoTests.Llamadas("ccp.OperadorGuarda"))
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(F)
+            Assert.Equal({"Operador guardado"}, A.Mensajes)
         End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.OperadorGuarda"))
+        Assert.StartsWith("RPC ccp.OperadorGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadTipoFigura='01;1', @ParCadRfcFiguraTransporte='PEGJ800101AB1', @ParCadNumLicencia='LIC-778', @ParBitEsTransportistaExtranjero=0, @ParBitEsTransportistaNacional=1", Linea)
+        Assert.Contains("@ParCadNombre='JUAN', @ParCadApPaterno='PEREZ', @ParCadApMaterno=''", Linea)
+        Assert.Contains("@ParCadCalle='HIDALGO', @ParCadNumeroExterior='12', @ParBitSinNumeroExterior=0, @ParCadNumeroInterior='SN', @ParBitSinNumeroInterior=1, @ParCadPais='MEX'", Linea)
+
+        'An empty required field is refused with its message, and nothing is saved.
+        Servidor.LimpiarRegistro()
+        Ctl(Of TextBox)(F, "txtNombreOperador").Text = ""
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(F)
+            Assert.Equal({"Errores al validar: " & Environment.NewLine & "Falta INCORRECTO_NOMBRE" & Environment.NewLine}, A.Mensajes)
+        End Using
+        Assert.Empty(RepartoTests.Llamadas("ccp.OperadorGuarda"))
     End Sub
 
     <Fact>
     Public Sub LaMercanciaTecleadaSeValidaYSeGuarda()
         RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
-        Dim F As New torreVio.frmMercancia(Controlador())
-        Using Pestana(F)
-            Ctl(Of Button)(F, "btnNuevo").PerformClick()
-            Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked = True
-            Ctl(Of TextBox)(F, "txtArticulo").Text = "TUBO PVC|2"
-            Ctl(Of TextBox)(F, "txtClaveProdServ").Text = "40142000"
-            Ctl(Of TextBox)(F, "txtClaveUnidad").Text = "H87"
-            Ctl(Of TextBox)(F, "txtPeso").Text = "25"
-            Ctl(Of TextBox)(F, "txtValor").Text = "1500"
-            Assert.Equal("Descripción SAT", Ctl(Of TextBox)(F, "txtFamiliaSat").Text)
+        Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
+        Ctl(Of Button)(F, "btnNuevo").PerformClick()
+        Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked = True
+        Ctl(Of TextBox)(F, "txtArticulo").Text = "TUBO PVC|2"
+        Ctl(Of TextBox)(F, "txtClaveProdServ").Text = "40142000"
+        Ctl(Of TextBox)(F, "txtClaveUnidad").Text = "H87"
+        Ctl(Of TextBox)(F, "txtPeso").Text = "25"
+        Ctl(Of TextBox)(F, "txtValor").Text = "1500"
+        Assert.Equal("Descripción SAT", Ctl(Of TextBox)(F, "txtFamiliaSat").Text)
 
-            'Without a quantity the validator refuses it.
-            Using A As New Avisos(DialogResult.OK)
-                Ctl(Of Button)(F, "btnGuardar").PerformClick()
-                Assert.Equal({"Errores al validar: Falta INGRESE_CANTIDAD" & Environment.NewLine}, A.Mensajes)
-            End Using
-            Assert.Empty(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
-
-            Ctl(Of TextBox)(F, "txtCantidad").Text = "10"
-            Using A As New Avisos(DialogResult.OK)
-                Ctl(Of Button)(F, "btnGuardar").PerformClick()
-                Assert.Equal({"Mercancía guardada"}, A.Mensajes)
-            End Using
-            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
-            Assert.Contains("@ParCadLlaveGeneradaCartaPorte='CP-1', @ParNumIdInterno=0, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='TUBO PVC2', @ParNumCantidad=10", Linea)
-            Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0'", Linea)
-            Assert.Contains("@ParNumPesoEnKg=25, @ParNumValorMercancia=1500", Linea)
-            'After the save the panel is cleared for the next good.
-            Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
+        'Without a quantity the validator refuses it.
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(F, "btnGuardar").PerformClick()
+            Assert.Equal({"Errores al validar: Falta INGRESE_CANTIDAD" & Environment.NewLine}, A.Mensajes)
         End Using
+        Assert.Empty(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+
+        Ctl(Of TextBox)(F, "txtCantidad").Text = "10"
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(F, "btnGuardar").PerformClick()
+            Assert.Equal({"Mercancía guardada"}, A.Mensajes)
+        End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+        Assert.Contains("@ParCadLlaveGeneradaCartaPorte='CP-1', @ParNumIdInterno=0, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='TUBO PVC2', @ParNumCantidad=10", Linea)
+        Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0'", Linea)
+        Assert.Contains("@ParNumPesoEnKg=25, @ParNumValorMercancia=1500", Linea)
+        'After the save the panel is cleared for the next good.
+        Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
     End Sub
 
     <Fact>
     Public Sub ElVehiculoTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
         Servidor.Responder("TotalMercanciasPeligrosas", RepartoTests.Tabla({"total"}, {0}))
-        Dim F As New torreVio.frmTransporte(Controlador())
-        Using Pestana(F)
-            Ctl(Of TextBox)(F, "txtTipoPermSCT").Text = "TPAF01"
-            Ctl(Of TextBox)(F, "txtNumPermSCT").Text = "PERM123"
-            Ctl(Of TextBox)(F, "txtConfigVehicular").Text = "C2"
-            Ctl(Of TextBox)(F, "txtAnioModelo").Text = "2020"
-            Ctl(Of TextBox)(F, "txtPlaca").Text = "ABC1234"
-            Ctl(Of TextBox)(F, "txtPesoVehicular").Text = "3500"
-            Ctl(Of TextBox)(F, "txtAseguradora").Text = "SEGUROS DEL NORTE"
-            Ctl(Of TextBox)(F, "txtPoliza").Text = "POL-55"
-            Ctl(Of TextBox)(F, "txtPrima").Text = "1200"
-            Using A As New Avisos(DialogResult.OK)
-                F.Guarda()
-                Assert.Equal({"Transporte guardado"}, A.Mensajes)
-            End Using
-            Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.TransporteGuarda"))
-            Assert.StartsWith("RPC ccp.TransporteGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadPermSCT='TPAF01', @ParCadNumPermisoSCT='PERM123', @ParCadConfigVehicular='C2', @ParCadPlacaVM='ABC1234', @ParCadAnioModelo='2020', @ParCadAseguraRespCivil='SEGUROS DEL NORTE', @ParCadPolizaRespCivil='POL-55'", Linea)
-            Assert.Contains("@ParNumPrimaSeguro=1200, @ParBitRemolque1=0", Linea)
-            Assert.Contains("@ParNumPesoVehicular=3500", Linea)
-            Assert.Single(RepartoTests.Llamadas("ccp.Parametros"), "RPC ccp.Parametros @ParCadPestana='TRANSPORTE'")
+        Dim F = CType(Pestana("btnTransporte"), torreVio.frmTransporte)
+        Ctl(Of TextBox)(F, "txtTipoPermSCT").Text = "TPAF01"
+        Ctl(Of TextBox)(F, "txtNumPermSCT").Text = "PERM123"
+        Ctl(Of TextBox)(F, "txtConfigVehicular").Text = "C2"
+        Ctl(Of TextBox)(F, "txtAnioModelo").Text = "2020"
+        Ctl(Of TextBox)(F, "txtPlaca").Text = "ABC1234"
+        Ctl(Of TextBox)(F, "txtPesoVehicular").Text = "3500"
+        Ctl(Of TextBox)(F, "txtAseguradora").Text = "SEGUROS DEL NORTE"
+        Ctl(Of TextBox)(F, "txtPoliza").Text = "POL-55"
+        Ctl(Of TextBox)(F, "txtPrima").Text = "1200"
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(F)
+            Assert.Equal({"Transporte guardado"}, A.Mensajes)
         End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.TransporteGuarda"))
+        Assert.StartsWith("RPC ccp.TransporteGuarda @ParCadLlaveGeneradaCartaPorte='CP-1', @ParCadPermSCT='TPAF01', @ParCadNumPermisoSCT='PERM123', @ParCadConfigVehicular='C2', @ParCadPlacaVM='ABC1234', @ParCadAnioModelo='2020', @ParCadAseguraRespCivil='SEGUROS DEL NORTE', @ParCadPolizaRespCivil='POL-55'", Linea)
+        Assert.Contains("@ParNumPrimaSeguro=1200, @ParBitRemolque1=0", Linea)
+        Assert.Contains("@ParNumPesoVehicular=3500", Linea)
+        Assert.Single(RepartoTests.Llamadas("ccp.Parametros"), "RPC ccp.Parametros @ParCadPestana='TRANSPORTE'")
     End Sub
 
     ''' <summary>With one trailer, the trailer's plate, owner and subtype are required; with
