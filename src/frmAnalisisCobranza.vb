@@ -58,8 +58,8 @@ Public Class frmAnalisisCobranza
         For Each g As DataGridView In New DataGridView() {GridCC, GridFormas, gridPue, gridConc, gridTimb}
             EstiloGrid(g)
         Next
-        ChartFormas.Legends(0).Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom
-        ChartFormas.Legends(0).Alignment = StringAlignment.Center
+        If ChartFormas.Legends IsNot Nothing Then ChartFormas.Legends(0).Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom ' Mono's Chart has no Legends
+        If ChartFormas.Legends IsNot Nothing Then ChartFormas.Legends(0).Alignment = StringAlignment.Center ' Mono's Chart has no Legends
 
         CargarDatos()
     End Sub
@@ -334,12 +334,14 @@ Public Class frmAnalisisCobranza
         End While
         ' Points are cleared first, because otherwise each filter run would add another set of
         ' slices.
+        If ChartFormas.Series.Count > 0 Then ' Mono's Chart takes no Series
         ChartFormas.Series(0).Points.Clear()
         For i As Integer = 0 To fNombres.Count - 1
             Dim idx As Integer = ChartFormas.Series(0).Points.AddY(fMontos(i))
             ChartFormas.Series(0).Points(idx).LegendText = fNombres(i)
             ChartFormas.Series(0).Points(idx).ToolTip = fNombres(i) & ": " & FormatCurrency(fMontos(i), 0)
         Next
+        End If
 
         ' --- Gráfica de tendencia mensual (serie temporal) ---
         rs.NextResult()
@@ -361,8 +363,8 @@ Public Class frmAnalisisCobranza
             sCred.Points.AddXY(mes, New Object() {vc})
             sCont.Points.AddXY(mes, New Object() {vo})
         End While
-        ChartTendencia.Series.Add(sCred)
-        ChartTendencia.Series.Add(sCont)
+        If ChartTendencia.ChartAreas.Count > 0 Then ChartTendencia.Series.Add(sCred) ' Mono's Chart takes no areas or Series
+        If ChartTendencia.ChartAreas.Count > 0 Then ChartTendencia.Series.Add(sCont) ' Mono's Chart takes no areas or Series
 
         ' --- Total de facturas + KPI "pagos en 1 solo pago" del total + saldo de contado pendiente ---
         rs.NextResult()

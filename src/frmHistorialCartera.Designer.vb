@@ -1041,7 +1041,7 @@ Partial Class frmHistorialCartera
         Me.Col_devalor6.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.Col_devalor6.HeaderText = "91 A 120 "
         Me.Col_devalor6.MinimumWidth = 6
-        Me.Col_devalor6.Name = "Col_devalor6"
+        Me.Col_devalor6.Name = "Col_deValor6" ' the code looks it up as Col_deValor6 (Mono finds columns by exact case)
         Me.Col_devalor6.Width = 72
         '
         'Col_deValor7

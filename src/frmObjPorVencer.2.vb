@@ -79,7 +79,7 @@ Partial Public Class frmObjPorVencer
             ' The start date defaults to the first day of the current month.
             DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
             AgregaCircularBar()
-            ChartHighSaldoCli.Series(0).Points.Clear()
+            If ChartHighSaldoCli.Series.Count > 0 Then ChartHighSaldoCli.Series(0).Points.Clear() ' Mono's Chart takes no Series
             'pasamos la sobrecarga del elemento
             pubRellenarCboCatalogos(Me.CboMoneda, "MONEDA", False)
         Catch ex As Exception

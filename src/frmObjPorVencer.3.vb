@@ -44,7 +44,7 @@ Partial Public Class frmObjPorVencer
 
             Dim dt2 As DataTable = dts.Tables(1)
 
-            If dt2.Rows.Count > 0 Then
+            If dt2.Rows.Count > 0 AndAlso ChartHighSaldoCli.Series.Count > 0 Then ' Mono's Chart takes no Series
 
                 ' Sorting ascending and taking five charts the five customers with the smallest
                 ' pending balances in the second result table. If there are fewer than five rows,

@@ -1453,6 +1453,7 @@ Partial Class frmObjPorVencer
         '
         Me.ChartHighSaldoCli.BorderlineWidth = 0
         ChartArea1.AlignmentOrientation = System.Windows.Forms.DataVisualization.Charting.AreaAlignmentOrientations.Horizontal
+        If ChartArea1.AxisX IsNot Nothing Then ' Mono's ChartArea has no axes, cursors or position
         ChartArea1.AxisX.IsLabelAutoFit = False
         ChartArea1.AxisX.LineDashStyle = System.Windows.Forms.DataVisualization.Charting.ChartDashStyle.NotSet
         ChartArea1.AxisX.MajorGrid.Enabled = False
@@ -1474,6 +1475,7 @@ Partial Class frmObjPorVencer
         ChartArea1.Position.Height = 65.19966!
         ChartArea1.Position.Width = 90.0!
         ChartArea1.Position.Y = 17.85694!
+        End If
         Try : Me.ChartHighSaldoCli.ChartAreas.Add(ChartArea1) : Catch ex As NotImplementedException : End Try ' Mono's Chart takes no ChartAreas
         Me.ChartHighSaldoCli.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.BackColor = System.Drawing.Color.White

@@ -51,7 +51,7 @@ Partial Public Class frmObjReprogramados
                 Dim DTInfoTop As DataTable = _Datos.Tables(1)
 
                 ' === Gráfico Top 5 Saldos ===
-                If DTInfoTop.Rows.Count > 0 Then
+                If DTInfoTop.Rows.Count > 0 AndAlso ChartHighSaldoCli.Series.Count > 0 Then ' Mono's Chart takes no Series
                     ' Sorts ascending, so the chart shows the five lowest outstanding balances.
                     ' Take(5) also keeps i within the five entries of coloresClaros below; a
                     ' longer colour list or a larger Take must change together.
