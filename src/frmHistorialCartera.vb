@@ -171,8 +171,8 @@ Public Class frmHistorialCartera
 
                     Me.Grid.Rows.Add(Trim(rsReporte.Item("Sucursal")), Trim(rsReporte.Item("Id_Vendedor")), Trim(rsReporte.Item("Vendedor")), Trim(rsReporte.Item("Id_Cliente")), Trim(rsReporte.Item("Cliente")), _
                     Trim(rsReporte.Item("Serie")), Trim(rsReporte.Item("SerieFiscal")), FormatNumber(rsReporte.Item("Folio"), 0) _
-                    , Trim(rsReporte.Item("Concepto")), Trim(rsReporte.Item("Articulo")), Format("dd/MM/yyyy", rsReporte.Item("FechaFactura")) _
-                    , Format("dd/MM/yyyy", rsReporte.Item("FechaVence")), FormatNumber(rsReporte.Item("DV"), 0), FormatNumber(rsReporte.Item("DC"), 0), FormatNumber(rsReporte.Item("TotalFactura"), 2) _
+                    , Trim(rsReporte.Item("Concepto")), Trim(rsReporte.Item("Articulo")), Format(rsReporte.Item("FechaFactura"), "dd/MM/yyyy") _
+                    , Format(rsReporte.Item("FechaVence"), "dd/MM/yyyy"), FormatNumber(rsReporte.Item("DV"), 0), FormatNumber(rsReporte.Item("DC"), 0), FormatNumber(rsReporte.Item("TotalFactura"), 2) _
                     , FormatNumber(rsReporte.Item("SaldoHoy"), 2), FormatNumber(rsReporte.Item("SaldoFechaEspecificada"), 2), FormatNumber(rsReporte.Item("Remanente"), 2), FormatNumber(rsReporte.Item("SinVencer"), 2) _
                         , FormatNumber(rsReporte.Item("1_15"), 2), FormatNumber(rsReporte.Item("16_30"), 2), FormatNumber(rsReporte.Item("31_45"), 2) _
                         , FormatNumber(rsReporte.Item("46_60"), 2), FormatNumber(rsReporte.Item("61_90"), 2), FormatNumber(rsReporte.Item("91_120"), 2), FormatNumber(rsReporte.Item("Mayor_120"), 2))
