@@ -785,7 +785,7 @@ L0:
 
             ' The statement opens for the client in the clicked row, and the currency comes from
             ' the column name suffix: DLL gives DOLARES and MXN gives PESOS.
-            frmEdoCuentaCliente.txtCliente.Text = CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ID_Cliente").Value)
+            frmEdoCuentaCliente.txtCliente.Text = CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Id_Cliente").Value)
             frmEdoCuentaCliente.txtbandera.Text = "2"
             If Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "saldoVencidoDLL" Or
                Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "saldoNoVenDLL" Or

@@ -100,7 +100,7 @@ ErrTrae:
         PorProyectar = 0
         If GridHistorial.Rows.Count > 0 Then
             For Each row As DataGridViewRow In GridHistorial.Rows
-                If row.Cells("colSelect").Value = True Then
+                If row.Cells("ColSelect").Value = True Then
                     PorProyectar += CDbl(row.Cells("SaldoDoc").Value)
                     intCONT = intCONT + 1
                     ' Every checked document gets the same promised date, taken from DtpProyPago,
@@ -330,7 +330,7 @@ ErrRellena:
         End If
 
         ' GridDet must expose columns named ID_Cliente and Nombre, or this lookup raises.
-        TxtIdCliente.Text = GridDet.Rows(GridDet.CurrentCell.RowIndex).Cells("ID_Cliente").Value
+        TxtIdCliente.Text = GridDet.Rows(GridDet.CurrentCell.RowIndex).Cells("Id_Cliente").Value
         TxtNombreCliente.Text = GridDet.Rows(GridDet.CurrentCell.RowIndex).Cells("Nombre").Value
         iSelectTab = 1
         SStab.SelectTab(TabComentarios)

@@ -9,7 +9,7 @@ Partial Public Class frmRegistroCobranza
     Private Sub FormateaGrid()
         ' Grid General
         Grid.Columns("ColTotal").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Grid.Columns("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColMovimiento").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColId_Cliente").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -18,9 +18,9 @@ Partial Public Class frmRegistroCobranza
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
 
         ' Grid Poliza
-        GridPoliza.Columns("ColRenglon").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        GridPoliza.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        GridPoliza.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        GridPoliza.Columns("colRenglon").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        GridPoliza.Columns("colDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        GridPoliza.Columns("colHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         GridPoliza.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
 
         ' Grid Aplicaciones

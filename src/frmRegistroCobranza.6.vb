@@ -368,7 +368,7 @@ ErrorS:
 
                 If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLACCION" Then
 
-                    sAccion = CStr(Grid.Rows(i_Fila).Cells("COLACCION").Value)
+                    sAccion = CStr(Grid.Rows(i_Fila).Cells("ColAccion").Value)
 
                     Select Case sAccion
 
@@ -537,7 +537,7 @@ ErrorS:
 
         ' The movement and number of the selected row identify the application to undo.
         sMovimiento = GridAplicaciones.CurrentRow.Cells("ColMovimientoApl").Value.ToString.Trim
-        iNumero = CType(GridAplicaciones.CurrentRow.Cells("ColNumero").Value, Integer)
+        iNumero = CType(GridAplicaciones.CurrentRow.Cells("colNumero").Value, Integer)
 
         ' Applications that are already cancelled are rejected before the procedure is called.
         If CStr(GridAplicaciones.CurrentRow.Cells("Estatus").Value).Trim.ToUpper = "CANCELADO" Then

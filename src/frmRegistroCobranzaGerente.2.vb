@@ -11,7 +11,7 @@ Partial Public Class frmRegistroCobranzaGerente
         ' Columns are looked up by name. A name not found in the grid returns Nothing, and setting
         ' its style then throws.
         Grid.Columns("ColTotal").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Grid.Columns("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColMovimiento").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColId_Cliente").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -20,9 +20,9 @@ Partial Public Class frmRegistroCobranzaGerente
 
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
 
-        GridPoliza.Columns("ColRenglon").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        GridPoliza.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        GridPoliza.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        GridPoliza.Columns("colRenglon").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        GridPoliza.Columns("colDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        GridPoliza.Columns("colHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         GridPoliza.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
 
         GridAplicaciones.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)

@@ -355,7 +355,7 @@ merr:
 
         If Grid.CurrentCell.RowIndex <= Grid.Rows.Count - 1 And Grid.Rows.Count >= 1 Then
             If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLACCION" Then
-                sAccion = CStr(Grid.Rows(r).Cells("COLACCION").Value)
+                sAccion = CStr(Grid.Rows(r).Cells("ColAccion").Value)
                 Select Case sAccion
 
                     Case "ACTUALIZAR"

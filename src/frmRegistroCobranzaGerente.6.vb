@@ -47,7 +47,7 @@ Partial Public Class frmRegistroCobranzaGerente
 
         ' A null CurrentRow raises an error that the handler below turns into a message box.
         sCveApl = GridAplicaciones.CurrentRow.Cells("ColMovimientoApl").Value.ToString.Trim
-        MiNumero = GridAplicaciones.CurrentRow.Cells("ColNumero").Value
+        MiNumero = GridAplicaciones.CurrentRow.Cells("colNumero").Value
 
         ' Rows already cancelled are rejected, ignoring case, before the stored procedure is
         ' called.

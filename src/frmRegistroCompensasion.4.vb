@@ -276,7 +276,7 @@ LLerr:
             If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLACCION" Then
                 ' The action text in the clicked cell replaces the action returned with the
                 ' status.
-                sAccion = Grid.Rows(iRowId).Cells("COLACCION").Value
+                sAccion = Grid.Rows(iRowId).Cells("ColAccion").Value
                 Select Case sAccion
                     Case "ACTUALIZAR"
 
@@ -454,7 +454,7 @@ LLerr:
         ' Works on the current row of the applications grid. With no current row the error handler
         ' shows the exception.
         Dim vCveMovimiento As String = GridAplicaciones.CurrentRow.Cells("ColMovimientoApl").Value.ToString.Trim
-        Dim vCveNumerp As Integer = GridAplicaciones.CurrentRow.Cells("ColNumero").Value
+        Dim vCveNumerp As Integer = GridAplicaciones.CurrentRow.Cells("colNumero").Value
 
         ' Applications already marked CANCELADO are rejected before the call.
         If CStr(GridAplicaciones.CurrentRow.Cells("Estatus").Value).Trim.ToUpper = "CANCELADO" Then

@@ -479,7 +479,7 @@ MErr:
         If Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "FechaPago" And Grid.Rows.Count >= 1 Then
             'Carga los datos para reprogramar fecha de pago 
 
-            TxtIdCliente.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ID_Cliente").Value
+            TxtIdCliente.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Id_Cliente").Value
             TxtNombreCliente.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Nombre").Value
             txtFechaDocto.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Fecha").Value
             txtSaldocto.Text = FormatCurrency(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Saldo").Value)

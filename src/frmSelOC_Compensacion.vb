@@ -121,9 +121,9 @@ L0:
             ' This reads the current cell's row rather than e.RowIndex, so calls from CellEnter
             ' and keyboard moves pick up the same row.
             NetVariables.sOC_Sel = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Pedido").Value.ToString)
-            NetVariables.sConcepto_OC_Sel = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("concepto").Value.ToString)
+            NetVariables.sConcepto_OC_Sel = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Concepto").Value.ToString)
             NetVariables.dTotal_OC_Sel = CType(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Total").Value.ToString, Decimal)
-            NetVariables.dImpIva_OC_Sel = CType(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Impiva").Value.ToString, Decimal)
+            NetVariables.dImpIva_OC_Sel = CType(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ImpIva").Value.ToString, Decimal)
             NetVariables.sCompensacion_OC_Sel = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Compensacion").Value.ToString
             Text = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0).Value.ToString) & " - " & Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(2).Value.ToString)
         Else

@@ -819,7 +819,7 @@ L0:
                 ' to day 1, month 1, year 1990.
                 dFechaAltaDia = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaDia").Value.ToString)
                 dFechaAltaMes = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaMes").Value.ToString)
-                dFechaAltaAnio = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaAnio").Value.ToString)
+                dFechaAltaAnio = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("colfaAnio").Value.ToString)
             End If
 
         End If
@@ -831,7 +831,7 @@ L0:
             Or Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "saldoNoVenMXN" Or Me.Grid.Columns(Me.Grid.CurrentCell.ColumnIndex).Name = "saldoNoVenDLL" _
             Or Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "SaldoMXN" Or Me.Grid.Columns(Me.Grid.CurrentCell.ColumnIndex).Name = "SaldoDLL" And Grid.Rows.Count >= 1 Then
 
-                frmEdoCuentaCliente.txtCliente.Text = CType(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ID_Cliente").Value, String)
+                frmEdoCuentaCliente.txtCliente.Text = CType(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Id_Cliente").Value, String)
                 frmEdoCuentaCliente.txtbandera.Text = "2"
                 If Me.Grid.Columns(Me.Grid.CurrentCell.ColumnIndex).Name = "saldoVencidoDLL" _
                Or Me.Grid.Columns(Me.Grid.CurrentCell.ColumnIndex).Name = "saldoNoVenDLL" Or Me.Grid.Columns(Me.Grid.CurrentCell.ColumnIndex).Name = "SaldoDLL" Then
@@ -894,7 +894,7 @@ L0:
             Else
                 dFechaAltaDia = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaDia").Value.ToString)
                 dFechaAltaMes = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaMes").Value.ToString)
-                dFechaAltaAnio = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColfaAnio").Value.ToString)
+                dFechaAltaAnio = CInt(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("colfaAnio").Value.ToString)
             End If
 
 
