@@ -422,41 +422,47 @@ Public Module Conexiones
 
 #Region "Reportes"
 
-    ''' <summary>A text as a T-SQL string literal, quotes doubled.</summary>
-    Private Function LiteralSql(ByVal Texto As String) As String
-        Return "N'" & Replace(If(Texto, ""), "'", "''") & "'"
-    End Function
-
     ''' <summary>
-    ''' The query of the client's header on the account statement report: id_cliente, nombre and
-    ''' rfc. The caller runs the text with no parameters, so the value goes in it as a quoted
-    ''' literal. The currency does not change the header.
+    ''' The report queries below return text that their caller runs with no parameters: their values
+    ''' are handed to the session first, as parameters, and the text reads them with SESSION_CONTEXT.
     ''' </summary>
+    Private Sub ValoresDeSesion(ParamArray ClavesYValores() As Object)
+        Dim Cmd As New SqlCommand("", Glb_cnnServer)
+        For i = 0 To ClavesYValores.Length - 1 Step 2
+            Cmd.CommandText &= "EXEC sp_set_session_context @Clave" & i & ", @Valor" & i & "; "
+            Cmd.Parameters.AddWithValue("@Clave" & i, ClavesYValores(i))
+            Cmd.Parameters.AddWithValue("@Valor" & i, ClavesYValores(i + 1))
+        Next
+        Cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>The query of the client's header on the account statement report: id_cliente, nombre and rfc.</summary>
     Public Function EstableceSqlReporteDatosCliente(ByVal Cliente As String, ByVal Empresa As String, ByVal Moneda As String) As String
-        Return "Select RTrim(C.Id_Cliente) As id_cliente, RTrim(C.Nombre) As nombre, RTrim(C.Rfc) As rfc From Clientes C Where C.Id_Cliente = " & LiteralSql(Trim(Cliente))
+        ValoresDeSesion("Cliente", Trim(Cliente))
+        Return "Select RTrim(C.Id_Cliente) As id_cliente, RTrim(C.Nombre) As nombre, RTrim(C.Rfc) As rfc From Clientes C Where C.Id_Cliente = Cast(SESSION_CONTEXT(N'Cliente') As nvarchar(20))"
     End Function
 
     ''' <summary>
     ''' The detail query of the account statement report: the client's documents and movements
     ''' (CLI_EdoCta, REVOCADO and ACTUALIZAD) with the statement screen's filters: dates (not with
     ''' Historial), branch (not for TODAS), DOCUMENTO or MOVIMIENTO, currency; in date order.
-    ''' The caller runs the text with no parameters, so the values go in it as quoted literals.
     ''' </summary>
     Public Function EstableceSqlReporteEdoCtaCtbDetalle(ByVal Empresa As String, ByVal Cliente As String, ByVal FechaIni As String, ByVal FechaFin As String, ByVal TipoaMostrar As String, ByVal Sucursal As String, ByVal Moneda As String, ByVal Historial As Boolean) As String
+        ValoresDeSesion("Empresa", Trim(Empresa), "Cliente", Trim(Cliente), "FechaIni", CDate(FechaIni), "FechaFin", CDate(FechaFin), "Sucursal", Trim(Sucursal), "Moneda", Trim(Moneda))
         Dim Sql As String = "Select Cta.Fecha, Coalesce(Cta.numero,'') As Folio, Coalesce(Cta.Referencia,'') As Referencia, Coalesce(Cta.Concepto,'') As Concepto," &
                             " Coalesce(Cta.Cargo,0) As Cargo, Coalesce(Cta.Abono,0) As Abono, Cta.tipodoc As TipoDocto, Cta.id_sucursal" &
                             " From CLI_EdoCta Cta Where Cta.sEstatus In ('REVOCADO','ACTUALIZAD')" &
-                            " And Cta.Id_Empresa = " & LiteralSql(Trim(Empresa)) & " And Cta.Id_Cliente = " & LiteralSql(Trim(Cliente))
+                            " And Cta.Id_Empresa = Cast(SESSION_CONTEXT(N'Empresa') As nvarchar(20)) And Cta.Id_Cliente = Cast(SESSION_CONTEXT(N'Cliente') As nvarchar(20))"
         If Not Historial Then
-            Sql &= " And Cta.Fecha >= " & LiteralSql(CDate(FechaIni).ToString("yyyyMMdd")) & " And Cta.Fecha < DateAdd(Day, 1, " & LiteralSql(CDate(FechaFin).ToString("yyyyMMdd")) & ")"
+            Sql &= " And Cta.Fecha >= Cast(SESSION_CONTEXT(N'FechaIni') As date) And Cta.Fecha < DateAdd(Day, 1, Cast(SESSION_CONTEXT(N'FechaFin') As date))"
         End If
-        If Trim(Sucursal) <> "" And UCase(Trim(Sucursal)) <> "TODAS" Then Sql &= " And Cta.Id_Sucursal = " & LiteralSql(Trim(Sucursal))
+        If Trim(Sucursal) <> "" And UCase(Trim(Sucursal)) <> "TODAS" Then Sql &= " And Cta.Id_Sucursal = Cast(SESSION_CONTEXT(N'Sucursal') As nvarchar(20))"
         If UCase(Trim(TipoaMostrar)) = "DOCUMENTO" Then
             Sql &= " And Cta.CveDocto = 'D'"
         ElseIf UCase(Trim(TipoaMostrar)) = "MOVIMIENTO" Then
             Sql &= " And Cta.CveDocto = 'M'"
         End If
-        Sql &= " And Cta.c_Moneda = " & LiteralSql(Trim(Moneda))
+        Sql &= " And Cta.c_Moneda = Cast(SESSION_CONTEXT(N'Moneda') As nvarchar(10))"
         Return Sql & " Order By Cta.Fecha Asc, Cta.CveDocto, Cta.Cve_Documento"
     End Function
 
