@@ -22,7 +22,7 @@ Partial Public Class frmFact_Cli_Indirectos
         Grid.Columns.Item("ColPedida").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns.Item("ColImporte").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns.Item("ColImpIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Grid.Columns.Item("Colestatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns.Item("ColEstatus").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns.Item("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         ' The light cyan columns are the tax-authority codes of each item line, stored in the c_
