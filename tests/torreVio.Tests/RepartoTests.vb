@@ -161,6 +161,168 @@ Public Class RepartoTests
         Dim Ex = Assert.Throws(Of Exception)(Sub() Repo.ProblemaCarga(9))
         Assert.Equal("CARGA_PROBLEMA", Ex.Message)
     End Sub
+    ''' <summary>A departure is created from a request only when the authorisation check allows
+    ''' it; a refused one carries the check's reason and creates nothing.</summary>
+    <Fact>
+    Public Sub UnaSalidaSeCreaDeUnaSolicitudSoloSiSeAutoriza()
+        Exito("PuedeConvertirSolicitudSalida", True, "")
+        Exito("SalidaCrea", True, "Salida SAL-3 creada")
+        Dim Salidas As New torreVio.RegistroReparto.Salida.SalidaController
+        Dim Msg As String = Nothing
+        Assert.True(Salidas.ConvierteOptimizacionEnSalida("SOL-7", "ADMIN", Msg))
+        Assert.Equal("Salida SAL-3 creada", Msg)
+        Assert.Equal({"RPC regrep.PuedeConvertirSolicitudSalida @ParCadSolicitud='SOL-7', @ParBitOpExitosa=NULL OUTPUT, @ParCadMsg=NULL OUTPUT",
+                      "RPC regrep.SalidaCrea @ParCadIdSolicitud='SOL-7', @ParCadUsuario='ADMIN', @ParBitOpExitosa=NULL OUTPUT, @ParCadMsg=NULL OUTPUT"},
+                     Servidor.Registro().Where(Function(L) L.StartsWith("RPC ")).ToArray())
+
+        Servidor.LimpiarRegistro()
+        Exito("PuedeConvertirSolicitudSalida", False, "Hay entregas parciales sin autorizar")
+        Assert.False(Salidas.ConvierteOptimizacionEnSalida("SOL-8", "ADMIN", Msg))
+        Assert.Equal("Hay entregas parciales sin autorizar", Msg)
+        Assert.Empty(Llamadas("regrep.SalidaCrea"))
+    End Sub
+
+    ''' <summary>A manual departure needs a branch, an operator and a vehicle, and a return not
+    ''' before it leaves; each refusal is the catalogue's message and nothing is saved.</summary>
+    <Fact>
+    Public Sub UnaSalidaManualSinSucursalOConRegresoAntesSeRechaza()
+        Dim Salidas As New torreVio.RegistroReparto.Salida.SalidaController
+        Dim Id As String = Nothing, Msg As String = Nothing
+        Dim Ex = Assert.Throws(Of Exception)(Sub() Salidas.SalidaCreaManual("1", "-01", "7", "21", "08:00", #5/6/2024#, #5/6/2024#, "ADMIN", Id, Msg))
+        Assert.Equal("SUC_NOLOC", Ex.Message)
+        Ex = Assert.Throws(Of Exception)(Sub() Salidas.SalidaCreaManual("1", "S01", "7", "21", "08:00", #5/6/2024#, #5/5/2024#, "ADMIN", Id, Msg))
+        Assert.Equal("SALIDA_FECHAHORA", Ex.Message)
+        Assert.Empty(Servidor.Registro().Where(Function(L) L.StartsWith("RPC regrep.Salida")))
+    End Sub
+
+    ''' <summary>The branch's delivery window comes back in its output parameter; a vehicle is
+    ''' saved with its schedules, measures and skills in one call, as the session's user.</summary>
+    <Fact>
+    Public Sub LaConfiguracionDeRepartoSeLeeYSeGuarda()
+        Servidor.ResponderSalida("PeriodoEntregaSucursal", "@ParIntCantidadHoras", 48)
+        Exito("RepartoVehiculoActualiza", True, "Vehículo actualizado")
+        Dim Repo As New torreVio.RegistroReparto.Configuracion.ConfiguracionRepo
+        Assert.Equal(48, Repo.PeriodoEntregaActivo("1", "S01"))
+        Assert.Single(Llamadas("regrep.PeriodoEntregaSucursal"), "RPC regrep.PeriodoEntregaSucursal @ParCadEmpresa='1', @ParCadSucursal='S01', @ParIntCantidadHoras=NULL OUTPUT")
+        Dim V As New torreVio.RegistroReparto.Reparto.VehiculoReparto With {.Id = 21, .Rendimiento = 8.5D, .IdDomicilio = 40, .EsVehiculoReparto = True}
+        V.AnadeHorario(New torreVio.RegistroReparto.Reparto.VentanaTiempo With {.HoraInicio = "07:00", .HoraFin = "19:00"})
+        V.AnadeSkill(New torreVio.RegistroReparto.Reparto.Skill With {.Renglon = 2, .Activo = True, .Fum = #5/1/2024#, .Usuario = "ADMIN"})
+        Dim Msg As String = Nothing
+        Assert.True(Repo.VehiculoActualiza(V, Msg))
+        Dim Linea = Assert.Single(Llamadas("acf.RepartoVehiculoActualiza"))
+        Assert.StartsWith("RPC acf.RepartoVehiculoActualiza @ParIntId=21, @ParNumRendimiento=8.5, @ParIntDomicilio=40, @ParBitReparto=1, @ParTabHorarios=[('07:00', '19:00')], @ParTabMedida=[]", Linea)
+        Assert.Contains($"@ParCadUsuario='{torreVio.NetVariables.Glb_Id_Usuario}'", Linea)
+    End Sub
+
+    ''' <summary>A new delivery address takes the id the procedure hands back.</summary>
+    <Fact>
+    Public Sub UnDomicilioDeClienteSeCreaYTomaSuFolio()
+        Exito("DomiciliosCrea", True, "Domicilio creado")
+        Servidor.ResponderSalida("DomiciliosCrea", "@ParCadColumnaValor", "915")
+        Dim D As New torreVio.RegistroReparto.Configuracion.Domicilio With {
+            .IdEmpresa = "1", .Sucursal = "S01", .Usuario = "ADMIN", .EsCliente = True, .Pais = "MEX", .Estado = "NLE",
+            .Municipio = "039", .CodigoPostal = "64000", .IdColonia = "12", .Calle = "HIDALGO", .Numero = "100",
+            .IdCliente = 3051, .Rfc = "XAXX010101000", .Nombre = "CLIENTE", .Latitud = "25.67", .Longitud = "-100.31"}
+        Dim Msg As String = Nothing
+        Assert.True(New DomicilioControllerCli().Crea(D, Msg))
+        Assert.Equal(915L, D.IdDomicilio)
+        Dim Linea = Assert.Single(Llamadas("regrep.DomiciliosCrea"))
+        Assert.Contains("@ParCadCalle='HIDALGO', @ParCadNumero='100'", Linea)
+        Assert.Contains("@ParIntCliente=3051, @ParCadRfc='XAXX010101000'", Linea)
+    End Sub
+
+    ''' <summary>An invoice is handed to the warehouse by a user with the billing permission, as the
+    ''' given user; once handed, it cannot be handed again.</summary>
+    <Fact>
+    Public Sub UnaFacturaSeEntregaAlAlmacenSoloUnaVez()
+        'The control document: each step's flag, user and time, none done yet.
+        Dim Documento As New DataTable
+        Documento.Columns.Add("idSalida")
+        For Each Paso In {"entregaFacturistaAlmacen", "recibeFacturistaAlmacen", "entregaAlmacenReparto", "entregaRepartoCliente", "entregaAlmacenFactura", "recibeAlmacenFactura"}
+            Documento.Columns.Add(Paso, GetType(Boolean))
+            Documento.Columns.Add(Paso & "Usuario")
+            Documento.Columns.Add(Paso & "FechaHora", GetType(Date))
+        Next
+        Documento.Rows.Add("")
+        Servidor.Responder("DocumentoControlCarga", Documento)
+        Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+        Exito("DocumentoControlGuarda", True, "Documento actualizado")
+        Dim Control As New torreVio.RegistroReparto.DocumentoControl.FacturaDocumentoControlController
+        Assert.True(Control.RealizaOperacion("FAC-10", torreVio.RegistroReparto.Factura.DocumentoControlOperaciones.EntregaFactAlmacen, "FACTURISTA"))
+        Dim Linea = Assert.Single(Llamadas("regrep.DocumentoControlGuarda"))
+        Assert.StartsWith("RPC regrep.DocumentoControlGuarda @ParCadMovimiento='FAC-10', @ParBitEntregaFacturistaAlmacen=1, @ParCadEntregaFacturistaAlmacenUsuario='FACTURISTA', @ParDatEntregaFacturistaAlmacenFechaHora='", Linea)
+        Assert.Contains("@ParBitRecibeFacturistaAlmacen=0, @ParCadRecibeFacturistaAlmacenUsuario=NULL", Linea)
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("XmlParametros") AndAlso L.Contains("@Parametro='REPARTO_FACTURISTA'"))
+
+        Servidor.LimpiarRegistro()
+        Documento.Rows(0)("entregaFacturistaAlmacen") = True
+        Documento.Rows(0)("entregaFacturistaAlmacenUsuario") = "FACTURISTA"
+        Servidor.Responder("DocumentoControlCarga", Documento)
+        Dim Ex = Assert.Throws(Of Exception)(Sub() Control.RealizaOperacion("FAC-10", torreVio.RegistroReparto.Factura.DocumentoControlOperaciones.EntregaFactAlmacen, "ADMIN"))
+        Assert.Equal("FACT_NOENTALM", Ex.Message)
+        Assert.Empty(Llamadas("regrep.DocumentoControlGuarda"))
+    End Sub
+
+    ''' <summary>frmFacturasReparto, from the menu: the search lists the invoices with their delivery
+    ''' kind and count; an invoice still in the warehouse is registered as its printed document
+    ''' handed over; a delivered one is refused that step; the ticked delivered ones are released.</summary>
+    <Fact>
+    Public Sub LasFacturasDeRepartoSeListanRegistranYLiberan()
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        'Its filters: branches, salespeople and couriers.
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "S01"}))
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR"}))
+        Servidor.Responder("Nom_Empleados", Tabla({"Id_Empleado", "Nombre"}, {"7", "JUAN"}))
+        Using A As New Avisos(DialogResult.OK)
+            Principal.MnuReparto.DropDownItems.Cast(Of ToolStripItem)().Single(Function(I) I.Text = "Facturas de reparto").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim F = Principal.MdiChildren.OfType(Of torreVio.frmFacturasReparto)().Single()
+        Dim Columnas = {"iTipoentrega", "iAlmacen", "iReparto", "iCliente", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "iE_Fac_Alm", "iR_Fac_Alm", "iE_Alm_Fac", "iR_Alm_Fac", "OrdenReparto", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total"}
+        Servidor.Responder("ALM_SP_Rpt_Facturas_Reparto", Tabla(Columnas,
+            {2, True, False, False, "S01", #5/6/2024#, "FAC-10", "A", "10", False, False, False, False, "", "", "3051", "CLIENTE UNO", "VENDEDOR", 1160D},
+            {1, True, True, True, "S01", #5/6/2024#, "FAC-11", "A", "11", False, False, False, False, "OR-2", "JUAN", "3052", "CLIENTE DOS", "VENDEDOR", 580D}))
+        Servidor.ResponderSalida("ALM_SP_Registra_Rel_Doc_Fact_Alm", "@iError", 0)
+        Servidor.ResponderSalida("CLI_SP_LiberarFacturaReparto", "@iError", 0)
+        Dim Grid = CartaPorteTests.Ctl(Of DataGridView)(F, "Grid")
+        CartaPorteTests.Ctl(Of Button)(F, "cmdRefrescar").PerformClick()
+        Assert.Equal(2, Grid.Rows.Count)
+        Assert.Equal({"REPARTO", "CLIENTE"}, Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("ColTipo").Value)))
+        Assert.EndsWith("(2) Registros Encontrados ", F.Text)
+        Assert.Contains($"@Id_Empresa='{torreVio.NetVariables.Glb_Id_Empresa}', @Sucursal='S01', @Cliente='', @Vendedor='', @Repartidor='', @Orden='', @Factura='', @TipoCliente=1, @TipoReparto=1, @PorEntregar=1, @EnTransito=1, @Entregado=1, @PorFechas=0", Assert.Single(Llamadas("ALM_SP_Rpt_Facturas_Reparto")))
+
+        'The printed document of FAC-10 (still in the warehouse) is handed over: status 1.
+        Dim Clic = Sub(Fila As Integer)
+                       Dim Columna = Grid.Columns("Col_E_Fac_Alm").Index
+                       Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
+                       GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Columna, Fila)})
+                   End Sub
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(0)
+            Assert.Equal({"Se marcara el registro FAC-10 como entregado el documento impreso al Almacenista, Deseas continuar ?"}, A.Mensajes)
+        End Using
+        Assert.Equal($"RPC ALM_SP_Registra_Rel_Doc_Fact_Alm @Id_Empresa='{torreVio.NetVariables.Glb_Id_Empresa}', @Movimiento='FAC-10' OUTPUT, @Opcion='1', @Estatus='1', @Usuario='{torreVio.NetVariables.Glb_Usuario}', @iError=NULL OUTPUT, @msg=NULL OUTPUT",
+                     Assert.Single(Llamadas("ALM_SP_Registra_Rel_Doc_Fact_Alm")))
+        Assert.Single(Llamadas("ALM_SP_Rpt_Facturas_Reparto"))
+
+        'FAC-11 is already delivered: its hand-over is refused and nothing is registered.
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(1)
+            Assert.Equal({"Se marcara el registro FAC-11 como entregado el documento impreso al Almacenista, Deseas continuar ?",
+                          "No es posible cambiar el estatus de entrega de documento impreso , una vez en Reparto la mercancia"}, A.Mensajes)
+        End Using
+        Assert.Empty(Llamadas("ALM_SP_Registra_Rel_Doc_Fact_Alm"))
+
+        'The delivered invoice, ticked, is released for collection.
+        Grid.Rows(1).Cells("ColSel").Value = True
+        Using New Avisos(DialogResult.OK)
+            CartaPorteTests.Ctl(Of Button)(F, "cmdLiberar").PerformClick()
+        End Using
+        Assert.Contains("@dtMovimientos=[('FAC-11')]", Assert.Single(Llamadas("CLI_SP_LiberarFacturaReparto")))
+        F.Close()
+    End Sub
     'The main window is closed after each test, so the next test opens it anew.
     Public Sub Dispose() Implements IDisposable.Dispose
         torreVio.My.MyProject.Forms.MdiPrincipal.Close()
