@@ -19,7 +19,7 @@ Partial Public Class frmRemisionesInterCias
             Dim sEsCancelable As String
             Dim sAcuse As String
             Dim arEstatus() As String
-            sVenta = Grid.Rows(i).Cells("Colventa").Value.ToString.Trim
+            sVenta = Grid.Rows(i).Cells("ColVenta").Value.ToString.Trim
             sSucursal = Grid.Rows(i).Cells("ColSucursal").Value.ToString.Trim
             Glb_UUID_Cfdi = Grid.Rows(i).Cells("ColUUID").Value.ToString.Trim
             Glb_Rfc_R_Cfdi = Grid.Rows(i).Cells("ColRFC").Value.ToString.Trim

@@ -484,8 +484,8 @@ ErrorHandler:
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And (Me.AccionPedidoVenta = 1 Or Me.AccionPedidoVenta = 2) Then
 
             ' The edited value is copied into the table so the totals read the new price.
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("preciovta"), DataGridViewCell).Value
-            dPrecioVta = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("preciovta"), DataGridViewCell).Value
+            dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
+            dPrecioVta = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
 
             dCantidad = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("Cantidad"), DataGridViewCell).Value()
             porc_iva = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("iva"), DataGridViewCell).Value()
