@@ -2,6 +2,8 @@ Public Class frmModal_ClientesSCOM
 
     Dim _consComisiones As ConsultasComisiones
     Dim _modalInicio As New frm_modalCargando
+    ' What Agregar_Exlusiones returns when the exclusions were saved (it returns 1 on an error).
+    Private Const ResultUpd As Integer = 0
 
     Private Sub btn_cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancelar.Click
         Me.Close()
