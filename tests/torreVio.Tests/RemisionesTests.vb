@@ -8,12 +8,15 @@ Public Class RemisionesTests
     ''' the stand-in host answers a table it was not handed with one, so they are handed in empty.</summary>
     Public Sub New()
         Servidor.LimpiarRegistro()
-        For Each Catalogo In {"Sucursales:Id,Id_Sucursal", "Vendedores:Id_Vendedor,Nombre", "Nom_Empleados:Id_Empleado,Nombre",
+        For Each Catalogo In {"Sucursales:Id,Id_Sucursal", "Nom_Empleados:Id_Empleado,Nombre",
                               "XmlTablas:Valor,Descripcion", "VtasListasPrecios:Id,Descripcion", "c_Moneda", "c_FormaPago", "c_MetodoPago",
                               "c_TipoFactor", "c_Impuesto", "c_TasaOCuota", "c_TipoRelacion", "c_UsoCFDI", "c_Pais", "c_RegimenFiscal"}
             Dim Partes = (Catalogo & ":Clave,Descripcion").Split(":"c)
             Servidor.Responder(Partes(0), RepartoTests.Tabla(Partes(1).Split(","c)))
         Next
+        ' The forms pick the sellers' (0, TODAS) row by the number 0: Mono's combo matches it only
+        ' in a numeric column (.NET converts it to the column's type).
+        Servidor.Responder("Vendedores", RepartoTests.Tabla({"Id_Vendedor", "Nombre"}, {0, "SIN VENDEDORES"}).Clone())
     End Sub
 
     ''' <summary>Each test leaves the program as a fresh start finds it: the main window closed, no
@@ -67,6 +70,159 @@ Public Class RemisionesTests
             Assert.True(Forma.GetType() Is Caso.Item3 AndAlso Forma.Visible, Caso.Item2)
             Forma.Close()
         Next
+    End Sub
+
+    ''' <summary>A document row of CLI_SP_MostrarDoctosRemisiones, with the columns RellenaGrid reads.</summary>
+    Private Shared Function Documento(Tipo As String, Estatus As String, Accion As String, Entrega As Integer, Movimiento As String) As Object()
+        Return {Accion, Tipo, "NO", "GDL", Entrega, "", "", "0", Movimiento, "UUID-" & Movimiento, "", Estatus, "Vigente", "", New Date(2024, 3, 5),
+                "", "", "", "C001", "CLIENTE UNO", "VENTA", "2", 3D, 100D, 16D, 0D, 116D, "MXN", "1", "CREDITO", New Date(2024, 3, 5), "ADMIN", "XAXX010101000",
+                "", "", "", False}
+    End Function
+
+    Private Shared ReadOnly ColumnasDocumento As String() = {"Accion", "CveTipoDocto", "Sol. Autorizacion", "id_sucursal", "iTipoentrega", "TipoServicio",
+        "MovimientoTaller", "Caso", "movimiento", "cfdi_uuid", "cfdi_canc_acuse", "Estatus", "EstadoSAT", "StatusCanc", "Fecha", "Cotizacion", "Poliza",
+        "CPoliza", "Id_Cliente", "NombreCliente", "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart", "neto", "Moneda",
+        "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC", "c_ClaveCancelacion", "MotivoCancelacion", "UUID_RelCANC", "iCliente"}
+
+    ''' <summary>Refrescar asks CLI_SP_MostrarDoctosRemisiones for the filters (the client, the
+    ''' dates as whole days) and lists each document with its amounts; the title counts them.</summary>
+    <Fact>
+    Public Sub RemisionesRefrescarListaLosDocumentosDelFiltro()
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM100")))
+        Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
+        Forma.TxtClienteConsulta.Text = "C001"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Llamada = Llamadas("RPC CLI_SP_MostrarDoctosRemisiones").Single()
+        Assert.Contains("@Id_Empresa='1'", Llamada)
+        Assert.Contains("@Param5='C001'", Llamada)
+        Assert.Contains("@Param10='2024/03/01 00:00:00', @Param11='2024/03/31 23:59:59'", Llamada)
+        Assert.Equal(1, Forma.Grid.Rows.Count)
+        Dim Fila = Forma.Grid.Rows(0)
+        Assert.Equal("Facturar", Fila.Cells("ColAccion").Value)
+        Assert.Equal("REM100", Fila.Cells("ColVenta").Value)
+        Assert.Equal("CLIENTE", Fila.Cells("ColEntrega").Value)
+        Assert.Equal(FormatNumber(116, 2), Fila.Cells("ColImporte").Value)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>The action of each listed document follows its type and status: a quote becomes
+    ''' an order, an order in capture is placed, a placed one is delivered (remisión); only invoices
+    ''' show their UUID; delivery 2 is REPARTO.</summary>
+    <Fact>
+    Public Sub RemisionesLaAccionDeCadaDocumentoSigueSuTipoYEstatus()
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento,
+            Documento("COTIZACION", "NORMAL", "x", 1, "COT1"), Documento("PEDIDO_VTA", "CAPTURA", "x", 2, "PED1"),
+            Documento("PEDIDO_VTA", "COLOCADO", "x", 0, "PED2"), Documento("PEDIDO_VTA", "CANCELADO", "x", 1, "PED3"),
+            Documento("FACTURA", "NORMAL", "Timbrar", 1, "FAC1")))
+        Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Accion = Function(i As Integer) CStr(Forma.Grid.Rows(i).Cells("ColAccion").Value)
+        Assert.Equal({"Generar Pedido", "Colocar Pedido", "Generar Remision", "", "Timbrar"}, Enumerable.Range(0, 5).Select(Accion).ToArray())
+        Assert.Equal("", Forma.Grid.Rows(0).Cells("ColUUID").Value)
+        Assert.Equal("UUID-FAC1", Forma.Grid.Rows(4).Cells("ColUUID").Value)
+        Assert.Equal({"CLIENTE", "REPARTO", "------"}, Enumerable.Range(0, 3).Select(Function(i) CStr(Forma.Grid.Rows(i).Cells("ColEntrega").Value)).ToArray())
+    End Sub
+
+    ''' <summary>A row the grid cannot take (a NULL status) stops the listing with the error in a
+    ''' message; the rows read before it stay.</summary>
+    <Fact>
+    Public Sub RemisionesUnDocumentoIncompletoDetieneLaListaConAviso()
+        Dim Malo = Documento("REMISION", "NORMAL", "Facturar", 1, "REM2")
+        Malo(11) = Nothing
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM1"), Malo))
+        Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdRefrescar")
+            Assert.Single(A.Mensajes)
+        End Using
+        Assert.Equal(1, Forma.Grid.Rows.Count)
+        Assert.DoesNotContain("Documentos Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Guardar assigns the chosen price list to the client through ActualizarListaPrecio,
+    ''' says so and closes.</summary>
+    <Fact>
+    Public Sub ModificarListaPrecioGuardaLaNuevaListaDelCliente()
+        Servidor.Responder("VtasListasPrecios", RepartoTests.Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
+        Forma.txtid_empresa.Text = "1"
+        Forma.txtidClienteLista.Text = "C001"
+        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
+        Forma.txtLpActual.Text = "PUBLICO"
+        Forma.cmbListaPrecios.SelectedValue = 2
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "btnGuardarDaos")
+            Assert.Equal({"Se actualizo la información del cliente CLIENTE UNO"}, A.Mensajes)
+        End Using
+        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='C001', @ListaPrecio=2, @Usuario=", Llamadas("ActualizarListaPrecio").Single())
+        Assert.True(Forma.IsDisposed)
+    End Sub
+
+    ''' <summary>The list the client already has is refused before anything is sent; a refusal of
+    ''' the host is shown and the form stays open.</summary>
+    <Fact>
+    Public Sub ModificarListaPrecioRechazaLaMismaListaYAvisaElErrorDelServidor()
+        Servidor.Responder("VtasListasPrecios", RepartoTests.Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
+        Forma.txtidClienteLista.Text = "C001"
+        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
+        Forma.txtLpActual.Text = "MAYOREO"
+        Forma.cmbListaPrecios.SelectedValue = 2
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "btnGuardarDaos")
+            Assert.Equal({"El cliente tiene asignada la misma lista de precios."}, A.Mensajes)
+        End Using
+        Assert.Empty(Llamadas("ActualizarListaPrecio"))
+        Servidor.ResponderSalida("ActualizarListaPrecio", "@iError", 1)
+        Servidor.ResponderSalida("ActualizarListaPrecio", "@msg", "Cliente bloqueado")
+        Forma.cmbListaPrecios.SelectedValue = 1
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "btnGuardarDaos")
+            Assert.Equal({"Cliente bloqueado", "No se pudo actualizar la información del cliente CLIENTE UNO"}, A.Mensajes)
+        End Using
+        Assert.False(Forma.IsDisposed)
+    End Sub
+
+    ''' <summary>Searching one article sends it as a parameter; what is available is the stock less
+    ''' what shop orders and quotes hold, shown maroon at zero or less; an article with no family
+    ''' is marked red.</summary>
+    <Fact>
+    Public Sub PreciosDeVentaBuscaUnArticuloYCalculaLoDisponible()
+        Dim Columnas = {"articulo", "Nombre", "Imagen", "Division", "Depto", "Familia", "nombrePrecio", "Precio", "id_sucursal", "Existencia", "PedidaTaller", "PedidaCotizacion"}
+        Servidor.Responder("Divisiones", RepartoTests.Tabla(Columnas,
+            New Object() {"ART1", "BOMBA", New Byte() {}, "AGUA", "BOMBAS", "SUMERGIBLES", "PUBLICO", 150D, "GDL", 10D, 3D, 2D},
+            New Object() {"ART1", "BOMBA", New Byte() {}, "AGUA", "BOMBAS", "", "MAYOREO", 120D, "MTY", 4D, 4D, 0D}))
+        Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
+        Forma.txtArticulo.Text = "ART1"
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = Servidor.Registro().Single(Function(L) L.StartsWith("SQL"))
+        Assert.EndsWith("| @Id_Empresa='1', @Articulo='ART1'", Consulta)
+        Assert.Equal(2, Forma.Grid.Rows.Count)
+        Assert.Equal(5D, CDec(Forma.Grid.Rows(0).Cells("ColDisponible").Value))
+        Assert.Equal(Drawing.Color.LightYellow, Forma.Grid.Rows(0).Cells("ColDisponible").Style.BackColor)
+        Assert.Equal(0D, CDec(Forma.Grid.Rows(1).Cells("ColDisponible").Value))
+        Assert.Equal(Drawing.Color.Maroon, Forma.Grid.Rows(1).Cells("ColDisponible").Style.BackColor)
+        Assert.Equal(Drawing.Color.Red, Forma.Grid.Rows(1).DefaultCellStyle.BackColor)
+        Assert.NotEqual(Drawing.Color.Red, Forma.Grid.Rows(0).DefaultCellStyle.BackColor)
+    End Sub
+
+    ''' <summary>A search with no article warns it may be slow and runs only when confirmed.</summary>
+    <Fact>
+    Public Sub PreciosDeVentaSinArticuloSoloConsultaSiSeConfirma()
+        Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.No)
+            Pulsar(Forma, "cmdRefrescar")
+            Assert.Equal(2, A.Mensajes.Count)
+            Assert.Equal("Deseas Continuar de todas maneras?", A.Mensajes(1))
+        End Using
+        Assert.Empty(Servidor.Registro())
     End Sub
 
     ''' <summary>The SGE consultation grid takes the 27 values of each row that RellenaGrid adds:
