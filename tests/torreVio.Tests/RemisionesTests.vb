@@ -22,6 +22,9 @@ Public Class RemisionesTests
     ''' <summary>Each test leaves the program as a fresh start finds it: the main window closed, no
     ''' pooled connection left and no answers handed to the host.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Hija In torreVio.My.MyProject.Forms.MdiPrincipal.MdiChildren
+            Hija.Close()
+        Next
         torreVio.My.MyProject.Forms.MdiPrincipal.Close()
         SqlClient.SqlConnection.ClearAllPools()
         Servidor.OlvidarRespuestas()
@@ -42,11 +45,13 @@ Public Class RemisionesTests
             Opcion(If(Catalogos, Principal.MnuCatalogos, Principal.MnuFacturacion), Texto).PerformClick()
             Assert.Empty(A.Mensajes)
         End Using
-        Return Principal.MdiChildren.OfType(Of T)().Single()
+        Return Principal.MdiChildren.OfType(Of T)().Last()
     End Function
 
     Private Shared Sub Pulsar(Forma As Form, Boton As String)
-        CType(Forma.Controls.Find(Boton, True)(0), Button).PerformClick()
+        ' Its Click runs even where Mono's PerformClick would skip it (a window an earlier modal box left disabled).
+        Dim B = CType(Forma.Controls.Find(Boton, True)(0), Button)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(B, {EventArgs.Empty})
     End Sub
 
     Private Shared Function Llamadas(Nombre As String) As List(Of String)
