@@ -73,7 +73,7 @@ Public Class MdiPrincipal
         Agregar(MnuCatalogos, "Catálogo de códigos postales", Function() New frmAbc_CPostales)
         ' Rebates, gastos y reportes de ventas
         Agregar(MnuRebates, "Rebates", Function() New frmAbcRebates)
-        Agregar(MnuRebates, "Nuevo Rebate", Function() New frmNewRebate)
+        Agregar(MnuRebates, "Nuevo Rebate", Function() New frmNewRebate With {.FechaInicio = Today, .FechaFin = Today})
         Agregar(MnuRebates, "Catalogo General de Departamentos Para Articulos", Function() New frmRbtsConfigArticulos)
         Agregar(MnuRebates, "Pólizas de Rebates", Function() New frmPolizasRebates)
         Agregar(MnuRebates, "Facturas - Rebates", Function() New frmFacturasRebates)

@@ -37,7 +37,7 @@ Partial Public Class frmAbcRebates
         dgvResumenRebate.Columns.Item("ColRRImporte").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
-        dgvResumenRebate.Columns.Item("ColRRIva").DefaultCellStyle.Alignment = _
+        dgvResumenRebate.Columns.Item("ColRRIVA").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
         dgvResumenRebate.Columns.Item("ColRRTotal").DefaultCellStyle.Alignment = _
@@ -57,13 +57,13 @@ Partial Public Class frmAbcRebates
         dgvDetalleRebates.Columns.Item("Cold_reclamado").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
-        dgvDetalleRebates.Columns.Item("Cold_importe").DefaultCellStyle.Alignment = _
+        dgvDetalleRebates.Columns.Item("Cold_Importe").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
-        dgvDetalleRebates.Columns.Item("Cold_iva").DefaultCellStyle.Alignment = _
+        dgvDetalleRebates.Columns.Item("Cold_IVA").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
-        dgvDetalleRebates.Columns.Item("Cold_total").DefaultCellStyle.Alignment = _
+        dgvDetalleRebates.Columns.Item("Cold_Total").DefaultCellStyle.Alignment = _
       DataGridViewContentAlignment.MiddleRight
 
 

@@ -71,6 +71,7 @@ Public Class regLogs
     Public Function OperacionSPBool(params As Dictionary(Of String, Object)) As Dictionary(Of String, Object)
         On Error GoTo Err_Renamed
         Glb_cnnServer.Dispose()
+        AbrirConexion() 'the shared connection, disposed above, is opened anew for the procedure
         Dim dtReporte As DataTable
         Dim cmd As SqlClient.SqlCommand = Nothing
         cmd = New SqlClient.SqlCommand(params("nameProcedure").ToString, Glb_cnnServer)
@@ -117,6 +118,7 @@ Err_Renamed:
     Public Function OperacionLogSP(params As Dictionary(Of String, Object)) As DataTable
         On Error GoTo Err_Renamed
         Glb_cnnServer.Dispose()
+        AbrirConexion() 'the shared connection, disposed above, is opened anew for the procedure
         Dim dtReporte As DataTable
         Dim cmd As SqlClient.SqlCommand = Nothing
         cmd = New SqlClient.SqlCommand(params("nameProcedure").ToString, Glb_cnnServer)

@@ -1,6 +1,15 @@
-''' <summary>Rebates, gastos y reportes de ventas: their forms are reached from the main window's menu.</summary>
+''' <summary>Rebates, gastos y reportes de ventas: their forms are reached from the main window's menu
+''' and run their jobs against the stand-in host.</summary>
 <Collection("Ventanas")>
 Public Class RebatesTests
+    Implements IDisposable
+
+    ''' <summary>Each test leaves the program as a fresh start finds it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        SqlClient.SqlConnection.ClearAllPools()
+        Anfitrion.Servidor.OlvidarRespuestas()
+    End Sub
 
     Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
         For Each Item As ToolStripItem In Menu.DropDownItems
@@ -9,8 +18,64 @@ Public Class RebatesTests
         Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
     End Function
 
+    ''' <summary>The rows the forms' combo fillers read on Load (value, text).</summary>
+    Private Shared Sub Catalogos()
+        Dim Lista = RepartoTests.Tabla({"Valor", "Descripcion"}, {"01", "UNO"})
+        For Each T In {"Sucursales", "Vendedores", "XmlTablas", "c_Moneda", "CLI_TipoDoctos", "Nom_Empleados", "PagoSolcitudesGastosCajaChica"}
+            Anfitrion.Servidor.Responder(T, Lista)
+        Next
+    End Sub
+
+    ''' <summary>Opens a form from the menu and hands it back.</summary>
+    Private Shared Function Abrir(Of T As Form)(Menu As Func(Of torreVio.MdiPrincipal, ToolStripMenuItem), Texto As String) As T
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Using New Avisos(DialogResult.OK)
+            Opcion(Menu(Principal), Texto).PerformClick()
+        End Using
+        Return Principal.MdiChildren.OfType(Of T)().Single()
+    End Function
+
+    Private Shared Function Control(Of T As Windows.Forms.Control)(F As Form, Nombre As String) As T
+        Return CType(F.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    ''' <summary>Lets the form's awaited work run until Listo holds (at most 30 s).</summary>
+    Private Shared Sub Esperar(Listo As Func(Of Boolean))
+        Dim Limite = Now.AddSeconds(30)
+        Do Until Listo() OrElse Now > Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(Listo(), "la tarea no terminó")
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
+    Private Shared Sub ElegirArchivo(Dialogo As Form, Ruta As String)
+        Dim Controles = Todos(Dialogo).ToList()
+        Dim Nombre = Controles.OfType(Of ComboBox)().FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
+        If Nombre Is Nothing Then Return
+        Nombre.Text = Ruta
+        Controles.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Save" OrElse B.Text.Replace("&", "") = "Open").PerformClick()
+    End Sub
+
+    Private Shared Function Todos(C As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
+        Return C.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(H) {H}.Concat(Todos(H)))
+    End Function
+
+    ''' <summary>Clicks a button as the user does on the page that shows it.</summary>
+    Private Shared Sub Pulsar(F As Form, Nombre As String)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of Button)(F, Nombre), {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Clic(Grid As DataGridView, Columna As String, Fila As Integer)
+        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
+    End Sub
+
     <Fact>
     Public Sub CadaOpcionDelAreaAbreSuForma()
+        Catalogos()
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()
         Dim Casos As New List(Of Tuple(Of ToolStripMenuItem, String, Type)) From {
@@ -32,17 +97,190 @@ Public Class RebatesTests
             Tuple.Create(Principal.MnuReportes, "Ventas por Sucursal", GetType(torreVio.frmVentasxSucursal_1)),
             Tuple.Create(Principal.MnuReportes, "Ventas por Sucursal (Litros)", GetType(torreVio.frmVentasxSucursalLts)),
             Tuple.Create(Principal.MnuReportes, "Evidencias de Facturas", GetType(torreVio.frmFacturasEvidencias))}
+        Dim Fallas As New List(Of String)
+        AddHandler Application.ThreadException, Sub(s, e) Fallas.Add(e.Exception.Message)
         For Each Caso In Casos
             Try
-                Using New Avisos(DialogResult.OK)
+                Using A As New Avisos(DialogResult.OK)
                     Opcion(Caso.Item1, Caso.Item2).PerformClick()
+                    Assert.Empty(A.Mensajes)
                 End Using
-                Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3)
+                Assert.Empty(Fallas)
+                Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3 AndAlso F.Visible)
             Finally
                 For Each Hija In Principal.MdiChildren
                     Hija.Close()
                 Next
             End Try
         Next
+    End Sub
+
+    ''' <summary>A list of rebates as rbt.RbtRebates answers it.</summary>
+    Private Shared Function Rebates(ParamArray Filas As Object()()) As DataTable
+        Return RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total"}, Filas)
+    End Function
+
+    <Fact>
+    Public Sub RebatesListaLosContratosDeLaEmpresaConSuEstatus()
+        Anfitrion.Servidor.Responder("RbtRebates", Rebates(
+            {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", #1/1/2026#, #1/1/2026#, "AUTORIZADO", "ADMIN", 3, 1500D},
+            {"1", "C-200", "GRASAS SA", "PRECIO", #1/1/2026#, #1/1/2026#, "CAPTURA", "ADMIN", 0, 0D}))
+        Anfitrion.Servidor.LimpiarRegistro()
+        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Assert.Equal(2, Lista.Rows.Count)
+        Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
+        Assert.Equal("AUTORIZADO", Lista.Rows(0).Cells("ColEstatus").Value)
+        Assert.Equal("3", Lista.Rows(0).Cells("ColRNumArt").Value)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("From rbt.RbtRebates R") AndAlso L.Contains("Where Id_Empresa ='1'") AndAlso Not L.Contains("and estatus"))
+
+        'Only the chosen status is asked for
+        Anfitrion.Servidor.LimpiarRegistro()
+        Control(Of ComboBox)(F, "cmbEstatusConsulta").SelectedValue = 2
+        Pulsar(F, "cmdRefrescar")
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("and estatus ='AUTORIZADO'"))
+
+        'A rebate still in capture shows no invoices
+        Lista.CurrentCell = Lista.Rows(1).Cells(0)
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "btnFacturas")
+            Assert.Contains(A.Mensajes, Function(M) M.Contains("no ha sido Autorizado"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElDetalleDelRebateSeExportaAExcel()
+        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-300", "LUBRICANTES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "AUTORIZADO", "ADMIN", 1, 116D}))
+        Anfitrion.Servidor.Responder("RBT_VerDetalle",
+            RepartoTests.Tabla({"Importe", "Iva", "Total"}, {100D, 16D, 116D}),
+            RepartoTests.Tabla({"articulo", "descripcion", "dscto", "reclamo", "importe", "iva", "total"}, {"ACE-1", "ACEITE", "5", "20", "100.00", "16.00", "116.00"}),
+            RepartoTests.Tabla({"id_sucursal", "cliente", "factura", "folio", "fecha", "articulo_proveedor", "articulo_interno", "descripcion", "dscto", "dscto_interno", "facturado", "reclamado", "importe", "iva", "total"},
+                               {"01", "CLIENTE UNO", "A123", "123", "01/01/2026", "P-1", "ACE-1", "ACEITE", "5", "4", "20", "20", "100.00", "16.00", "116.00"}))
+        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+        Anfitrion.Servidor.LimpiarRegistro()
+        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Pulsar(F, "btnDetalle")
+        'An authorized rebate is charged anew before its detail is read
+        Dim Registro = Anfitrion.Servidor.Registro()
+        Assert.Contains(Registro, Function(L) L.StartsWith("RPC RBT_CalcularCobroRebate") AndAlso L.Contains("'C-300'"))
+        Assert.Contains(Registro, Function(L) L = "RPC RBT_VerDetalle @Id_Empresa='1', @NumeroContrato='C-300'")
+        Assert.Equal("$ 116.00", Control(Of Label)(F, "lblTotTotalRebate").Text)
+
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "rebate_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using A As New Avisos(DialogResult.Yes, Sub(D) ElegirArchivo(D, Archivo))
+            Pulsar(F, "btnExportarExcel")
+            Assert.DoesNotContain(A.Mensajes, Function(M) M.Contains("Exception"))
+        End Using
+        Using Libro As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Archivo))
+            Dim Detalle = Libro.Workbook.Worksheets("Detalle")
+            Dim Resumen = Libro.Workbook.Worksheets("Resumen")
+            Assert.Equal("Sucursal", Detalle.Cells(1, 1).Text)
+            Assert.Equal("A123", Detalle.Cells(2, 3).Text)
+            Assert.Equal("116.00", Detalle.Cells(2, 15).Text)
+            Assert.Equal("Cantidad Reclamo", Resumen.Cells(1, 4).Text)
+            Assert.Equal("ACE-1", Resumen.Cells(2, 1).Text)
+            Assert.True(Detalle.Cells(1, 1).Style.Font.Bold)
+        End Using
+        IO.File.Delete(Archivo)
+    End Sub
+
+    <Fact>
+    Public Sub LaEvidenciaSubidaAlBlobEntraAlPdfDelRebate()
+        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Carpeta)
+        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Threading.Thread.Sleep(2000)
+            torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
+            Environment.SetEnvironmentVariable("BROWSER", "true")
+            Dim Imagen = IO.Path.Combine(Carpeta, "firmada.jpg")
+            Using B As New Drawing.Bitmap(60, 40)
+                B.Save(Imagen, Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
+
+            'Evidencias: the signed invoice's image is uploaded and its path recorded
+            Catalogos()
+            Anfitrion.Servidor.Responder("CLI_SP_Listar_Facturas_Evidencia", RepartoTests.Tabla(
+                {"iTipoentrega", "AccionIMG", "sTextoCargaImagen", "EstatusEntrega", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total", "FacturaFirmada"},
+                {1, "NO IMG", "SUBIR IMG", "ENTREGADA", "01", #1/1/2026#, "A123", "A", "123", "", "C1", "CLIENTE UNO", "VENDEDOR", 116D, ""}))
+            Dim Evidencias = Abrir(Of torreVio.frmFacturasEvidencias)(Function(P) P.MnuReportes, "Evidencias de Facturas")
+            Using New Avisos(DialogResult.OK)
+                Pulsar(Evidencias, "cmdRefrescar")
+            End Using
+            Dim Grid = Control(Of DataGridView)(Evidencias, "Grid")
+            Assert.Equal("A123", Grid.Rows(0).Cells("ColMovimiento").Value)
+            Anfitrion.Servidor.LimpiarRegistro()
+            Using New Avisos(DialogResult.OK, Sub(D) ElegirArchivo(D, Imagen))
+                Clic(Grid, "ColSubirImg", 0)
+                Esperar(Function() Anfitrion.Servidor.Registro().Any(Function(L) L.StartsWith("RPC CLI_SPR_Actualiza_Img_Facturas")))
+            End Using
+            Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L = "RPC CLI_SPR_Actualiza_Img_Facturas @Id_Empresa='1', @Movimiento='A123', @Ruta='Factura/IMAGE/A123.jpg', @Usuario='ADMIN'")
+            Evidencias.Close()
+
+            'Rebates: the PDF of the period holds the image read back from the blob
+            Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-400", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
+            Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+            Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
+                {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A123.jpg", "VER IMG"}))
+            Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
+            Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+            Using New Avisos(DialogResult.OK)
+                Pulsar(F, "btnFacturas")
+            End Using
+            Assert.Equal("202601", Control(Of ComboBox)(F, "cmbperiodofactura").Text)
+            Assert.Equal("VER IMG", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
+            Dim Pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Rebates", "C-400", "C-400.pdf")
+            If IO.File.Exists(Pdf) Then IO.File.Delete(Pdf)
+            Anfitrion.Servidor.LimpiarRegistro()
+            Using A As New Avisos(DialogResult.OK, Sub(D) Return) 'the wait dialog is closed by the form itself
+                Pulsar(F, "btnPdf")
+                'Mono cannot hand the finished PDF to a viewer (Process.Start raises), so its last message never shows: the test waits for the file
+                Esperar(Function() IO.File.Exists(Pdf) AndAlso Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf)).Contains("%%EOF"))
+                For Each Espera In Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().ToList()
+                    Espera.Invoke(New MethodInvoker(AddressOf Espera.Close))
+                Next
+                Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("El blob no se encontró"))
+            End Using
+            Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("From rbt.RbtRebateReclamado R") AndAlso L.Contains("@NumeroContrato='C-400', @Periodo='202601'"))
+            Dim Texto = Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf))
+            Assert.StartsWith("%PDF", Texto)
+            Assert.Contains("/Subtype /Image", Texto)
+        Finally
+            Azurite.Kill()
+            Azurite.WaitForExit()
+        End Try
+    End Sub
+
+    ''' <summary>Before the PDF, every invoice of the period must have its signed image.</summary>
+    <Fact>
+    Public Sub SinTodasLasFirmasNoHayPdf()
+        Catalogos()
+        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-500", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
+        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+        Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {3, 1}))
+        Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"}))
+        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Using New Avisos(DialogResult.OK)
+            Pulsar(F, "btnFacturas")
+        End Using
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "btnPdf")
+            Assert.Equal({"Existen 2 Facturas sin imagen de comprobacion, Favor de verificar antes de continuar"}, A.Mensajes)
+        End Using
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Rebates", "C-500")))
+    End Sub
+
+    ''' <summary>The log's rows go to logs.ABCLogs as the table-valued parameter @dtTdatos.</summary>
+    <Fact>
+    Public Sub ElLogLlegaAlHostComoTabla()
+        Anfitrion.Servidor.LimpiarRegistro()
+        torreVio.Conexiones.AbrirConexion()
+        Using A As New Avisos(DialogResult.OK)
+            Call New torreVio.regLogs().AgregarLog({"REBATES", "C-100", "AUTORIZA", "ADMIN", "2026-01-01"})
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Contains("RPC logs.ABCLogs @Operacion=1, @dtTdatos=[('REBATES', 'C-100', 'AUTORIZA', 'ADMIN', '2026-01-01')]", Anfitrion.Servidor.Registro())
+        'The shared connection is still usable afterwards
+        Assert.Equal(ConnectionState.Open, torreVio.Conexiones.Glb_cnnServer().State)
     End Sub
 End Class
