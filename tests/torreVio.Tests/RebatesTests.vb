@@ -188,7 +188,7 @@ Public Class RebatesTests
     Public Sub LaEvidenciaSubidaAlBlobEntraAlPdfDelRebate()
         Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Carpeta)
-        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck --disableTelemetry") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Try
             Threading.Thread.Sleep(2000)
             torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
