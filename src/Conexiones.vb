@@ -144,7 +144,7 @@ Public Module Conexiones
 
     ''' <summary>The company's rebates (RbtRebates).</summary>
     Public Sub pubRellenarCboRebates(ByVal Cbo As ComboBox)
-        RellenarCbo(Cbo, "Select RTrim(Rebate) As Rebate, RTrim(Rebate) + ' ' + RTrim(Coalesce(Descripcion,'')) As Descripcion From RbtRebates Where Id_Empresa = @Id_Empresa Order By Rebate", False, Param("@Id_Empresa", Glb_Id_Empresa))
+        RellenarCbo(Cbo, "Select RTrim(NumeroContrato) As NumeroContrato, RTrim(NumeroContrato) + ' ' + RTrim(Coalesce(NombreContrato,'')) As NombreContrato From RbtRebates Where Id_Empresa = @Id_Empresa Order By NumeroContrato", False, Param("@Id_Empresa", Glb_Id_Empresa))
     End Sub
 
     ''' <summary>

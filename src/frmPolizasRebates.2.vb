@@ -16,7 +16,7 @@ Partial Public Class frmPolizasRebates
         ' matches no column makes the indexer return Nothing, and the next property access throws
         ' a NullReferenceException.
         Me.dgvRebates.Columns("ColRImporte").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Me.dgvRebates.Columns("ColRIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Me.dgvRebates.Columns("ColRIVA").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvRebates.Columns("ColRTotal").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         ' Descto and Cantidad are aligned along with the amounts, so every numeric column in the
@@ -24,7 +24,7 @@ Partial Public Class frmPolizasRebates
         Me.dgvResumenRebate.Columns("ColRRDescto").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvResumenRebate.Columns("ColRRCantidad").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvResumenRebate.Columns("ColRRImporte").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Me.dgvResumenRebate.Columns("ColRRIva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Me.dgvResumenRebate.Columns("ColRRIVA").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvResumenRebate.Columns("ColRRTotal").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         ' Cold_dscto_proveedor is set here and again in the shading block below. Both blocks
@@ -33,9 +33,9 @@ Partial Public Class frmPolizasRebates
         Me.dgvDetalleRebates.Columns("Cold_dscto_interno").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvDetalleRebates.Columns("Cold_facturado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.dgvDetalleRebates.Columns("Cold_reclamado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Me.dgvDetalleRebates.Columns("Cold_importe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Me.dgvDetalleRebates.Columns("Cold_iva").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Me.dgvDetalleRebates.Columns("Cold_total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Me.dgvDetalleRebates.Columns("Cold_Importe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Me.dgvDetalleRebates.Columns("Cold_IVA").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Me.dgvDetalleRebates.Columns("Cold_Total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         ' WhiteSmoke with Navy text marks the supplier-side values so they stand apart from the
         ' internal ones next to them. A cell whose own Style sets these properties still shows its

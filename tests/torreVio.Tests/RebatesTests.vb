@@ -24,6 +24,8 @@ Public Class RebatesTests
         For Each T In {"Sucursales", "Vendedores", "XmlTablas", "c_Moneda", "CLI_TipoDoctos", "Nom_Empleados", "PagoSolcitudesGastosCajaChica"}
             Anfitrion.Servidor.Responder(T, Lista)
         Next
+        'The signed-in user is an employee (the expense requests are made in his name)
+        Anfitrion.Servidor.Responder("NombresUsuarioWeb", RepartoTests.Tabla({"id", "nombre", "id_empleado"}, {"ADMIN", "ADMINISTRADOR", "7"}))
     End Sub
 
     ''' <summary>Opens a form from the menu and hands it back.</summary>
@@ -76,6 +78,9 @@ Public Class RebatesTests
     <Fact>
     Public Sub CadaOpcionDelAreaAbreSuForma()
         Catalogos()
+        'One rebate, with the columns that the rebate list, the pólizas list and the rebate combo read
+        Anfitrion.Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total", "importe", "iva", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID", "NumFacturas"},
+            {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", #1/1/2026#, #1/1/2026#, "AUTORIZADO", "ADMIN", 3, 116D, 100D, 16D, "", "", "", "", "", "", 1}))
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()
         Dim Casos As New List(Of Tuple(Of ToolStripMenuItem, String, Type)) From {
@@ -98,14 +103,13 @@ Public Class RebatesTests
             Tuple.Create(Principal.MnuReportes, "Ventas por Sucursal (Litros)", GetType(torreVio.frmVentasxSucursalLts)),
             Tuple.Create(Principal.MnuReportes, "Evidencias de Facturas", GetType(torreVio.frmFacturasEvidencias))}
         Dim Fallas As New List(Of String)
-        AddHandler Application.ThreadException, Sub(s, e) Fallas.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, Sub(s, e) Fallas.Add(e.Exception.ToString())
         For Each Caso In Casos
             Try
                 Using A As New Avisos(DialogResult.OK)
                     Opcion(Caso.Item1, Caso.Item2).PerformClick()
-                    Assert.Empty(A.Mensajes)
+                    Assert.True(A.Mensajes.Count = 0 AndAlso Fallas.Count = 0, Caso.Item2 & ": " & String.Join(" | ", A.Mensajes.Concat(Fallas)))
                 End Using
-                Assert.Empty(Fallas)
                 Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3 AndAlso F.Visible)
             Finally
                 For Each Hija In Principal.MdiChildren
