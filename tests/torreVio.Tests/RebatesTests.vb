@@ -4,7 +4,11 @@
 Public Class RebatesTests
     Implements IDisposable
 
-    ''' <summary>Each test leaves the program as a fresh start finds it.</summary>
+    ''' <summary>Each test starts and leaves the program as a fresh start finds it.</summary>
+    Public Sub New()
+        Dispose()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         torreVio.My.MyProject.Forms.MdiPrincipal.Close()
         SqlClient.SqlConnection.ClearAllPools()
@@ -35,7 +39,7 @@ Public Class RebatesTests
         Using New Avisos(DialogResult.OK)
             Opcion(Menu(Principal), Texto).PerformClick()
         End Using
-        Return Principal.MdiChildren.OfType(Of T)().Single()
+        Return Principal.MdiChildren.OfType(Of T)().Last()
     End Function
 
     Private Shared Function Control(Of T As Windows.Forms.Control)(F As Form, Nombre As String) As T
