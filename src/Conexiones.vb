@@ -50,7 +50,8 @@ Public Module Conexiones
         Cbo.ValueMember = dt.Columns(0).ColumnName
         Cbo.DisplayMember = dt.Columns(1).ColumnName
         Cbo.DataSource = dt
-        If dt.Rows.Count > 0 Then Cbo.SelectedIndex = 0
+        ' A combo not yet on a form has no items bound until it is placed there.
+        If Cbo.Items.Count > 0 Then Cbo.SelectedIndex = 0
     End Sub
 
     Private Function Param(ByVal Nombre As String, ByVal Valor As Object) As SqlParameter

@@ -36,7 +36,7 @@ Partial Public Class frmAnticipos
                                         DataGridViewContentAlignment.MiddleRight
         Grid.Columns.Item("ColImpIva").DefaultCellStyle.Alignment = _
                                         DataGridViewContentAlignment.MiddleRight
-        Grid.Columns.Item("Colestatus").DefaultCellStyle.Alignment = _
+        Grid.Columns.Item("ColEstatus").DefaultCellStyle.Alignment = _
                                         DataGridViewContentAlignment.MiddleCenter
         Grid.Columns.Item("ColFum").DefaultCellStyle.Alignment = _
                                         DataGridViewContentAlignment.MiddleCenter

@@ -22,7 +22,7 @@ Public Class NotasTests
             {"c_Pais", {"MEX", "MEX - México"}}, {"c_TipoRelacion", {"01", "01 - Nota de crédito"}},
             {"c_Impuesto", {"002", "002 - IVA"}}, {"c_TipoFactor", {"Tasa", "Tasa - Tasa"}},
             {"c_TasaOCuota", {"0.160000", "0.160000 - IVA"}}, {"Nom_Empleados", {"7", "PEDRO MECANICO"}},
-            {"Gob_Regiones", {"N", "NORTE"}}}
+            {"Gob_Regiones", {"N", "NORTE"}}, {"Bancos", {"1", "BANORTE"}}, {"CtaBancos", {"1", "0123456789"}}}
         For Each Par In Filas
             Dim T As New DataTable
             ' Named as the lists that read their rows by column name (segments, channels, regions) take them.
@@ -131,7 +131,7 @@ Public Class NotasTests
                 Using A As New Avisos(DialogResult.OK)
                     Opcion(Caso.Item1, Caso.Item2).PerformClick()
                     Application.DoEvents()
-                    Assert.Empty(A.Mensajes)
+                    Assert.True(A.Mensajes.Count = 0, Caso.Item2 & ": " & String.Join(" | ", A.Mensajes))
                 End Using
                 Assert.True(Errores.Count = 0, Caso.Item2 & ": " & String.Join(vbLf, Errores))
                 Assert.Contains(Principal.MdiChildren, Function(F) F.GetType() Is Caso.Item3 AndAlso F.Visible)
@@ -212,10 +212,10 @@ Public Class NotasTests
         Dim Mensajes = Clic(Forma, "CmdAceptar")
         Assert.Contains(Mensajes, Function(M) M.StartsWith("El Movimiento NCR0002   Ha Sido Dado De Alta"))
         Dim Alta = Servidor.Registro().Single(Function(L) L.StartsWith("RPC CLI_SP_InsertaNCR_Captura"))
-        For Each Valor In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='DESCUENTO POR VOLUMEN'", "@Param4='V01'", "@Param6='MXN'",
+        For Each Dato In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='DESCUENTO POR VOLUMEN'", "@Param4='V01'", "@Param6='MXN'",
                            "@Param8='100.00'", "@Param10='116.00'", "@Param11='G02'", "@Param12='PUE'", "@Param13='99'", "@Param15='84111506'",
                            "@Param28='MEX'", "@Param29='64000'", "@Param31='FAC0001'"}
-            Assert.Contains(Valor, Alta)
+            Assert.Contains(Dato, Alta)
         Next
         Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
         Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
