@@ -34,6 +34,11 @@ Public Module Conexiones
     ''' SelectedValue = 0.
     ''' </summary>
     Private Sub RellenarCbo(ByVal Cbo As ComboBox, ByVal Sql As String, ByVal bTodos As Boolean, ByVal ParamArray Parametros() As SqlParameter)
+        RellenarCbo(Cbo, Sql, bTodos, "TODAS", Parametros)
+    End Sub
+
+    ''' <summary>As RellenarCbo, with the text of the row that stands for all.</summary>
+    Private Sub RellenarCbo(ByVal Cbo As ComboBox, ByVal Sql As String, ByVal bTodos As Boolean, ByVal TextoTodos As String, ByVal ParamArray Parametros() As SqlParameter)
         Dim cmd As New SqlCommand(Sql, Glb_cnnServer)
         cmd.Parameters.AddRange(Parametros)
         Dim dt As New DataTable
@@ -43,7 +48,7 @@ Public Module Conexiones
         If bTodos Then
             Dim dr As DataRow = dt.NewRow
             dr(0) = 0
-            dr(1) = "TODAS"
+            dr(1) = TextoTodos
             dt.Rows.InsertAt(dr, 0)
         End If
         Cbo.DataSource = Nothing
@@ -94,7 +99,8 @@ Public Module Conexiones
             Sql &= ")"
         End If
         Sql &= " Order By V.Nombre"
-        RellenarCbo(Cbo, Sql, bTodos, Param("@Id_Empresa", Glb_Id_Empresa), Param("@Id_Cliente", Trim(Cliente)), Param("@Id_Sucursal", Trim(Sucursal)))
+        ' The sellers' forms look for the row of all sellers as TODOS.
+        RellenarCbo(Cbo, Sql, bTodos, "TODOS", Param("@Id_Empresa", Glb_Id_Empresa), Param("@Id_Cliente", Trim(Cliente)), Param("@Id_Sucursal", Trim(Sucursal)))
     End Sub
 
     ''' <summary>The price lists (VtasListasPrecios).</summary>
