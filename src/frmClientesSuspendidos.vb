@@ -170,6 +170,7 @@ catch_Err:
     Private Sub Grid_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellEnter
         ' Entering any cell runs the click logic, so keyboard moves also update the selected
         ' customer globals, and entering the status column opens the history dialog.
+        If Grid.Rows(e.RowIndex).Cells(0).Value Is Nothing Then Exit Sub ' Mono enters the first cell of a row that Rows.Add has not filled yet
         Call Grid_CellContentClick(sender, e)
     End Sub
 

@@ -245,7 +245,10 @@ Public Class ClientesTests
                                                      {"120", "ACME SA", "ACM990101XYZ", "8180000000", "SUSPENDIDO", "ADEUDO VENCIDO", "pagos@acme.mx"}))
         Dim Forma = Abrir(Principal.MnuClientes, "Clientes suspendidos")
         Ctl(Of TextBox)(Forma, "txtFiltro").Text = "ACME"
-        Clic(Forma, "cmdRefrescar")
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdRefrescar")
+            Assert.Empty(A.Mensajes)
+        End Using
         Dim Lista = Assert.Single(Lineas("SQL Select C.Id_Cliente"))
         Assert.Contains("And Estatus = 'SUSPENDIDO'", Lista)
         Assert.EndsWith("| @Filtro='ACME'", Lista)
