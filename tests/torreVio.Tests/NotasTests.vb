@@ -275,6 +275,9 @@ Public Class NotasTests
         Assert.Contains("CFDI33_B", Texto)
         Assert.Contains("NCR0001", Texto)
         Assert.Contains("MIL CIENTO SESENTA PESOS", Texto.ToUpper)
+        ' The QR image of the CFDI's verification text (cbb) goes on the printed note.
+        Dim Qr = torreVio.Conexiones.imgToByteConverter(torreVio.Conexiones.GeneraQR(Fila("cbb").ToString()))
+        Assert.Contains("(" & Qr.Length & " bytes)", Texto)
 
         Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("CAPTURA"))
         Assert.Equal({"La cotizacion no presenta un estatus Actualizado, imposible generar impresion"}, Clic(Forma, "CmdReporte"))
