@@ -43,18 +43,14 @@ Public Module CatalogosSAT
             Sql &= " And (Not Exists (Select 1 From XmlTablas Where Tabla = @Tabla)" &
                    " Or RTrim(Cast(" & t(1) & " As Varchar(20))) In (Select RTrim(Valor) From XmlTablas Where Tabla = @Tabla))"
         End If
-        Dim cmd As New SqlCommand(Sql & " Order By 1", Glb_cnnServer)
-        cmd.Parameters.AddWithValue("@Tabla", nombre)
-        LlenarCombo(Cbo, cmd, bTodos)
+        RellenarCbo(Cbo, Sql & " Order By 1", bTodos, "TODAS", New SqlParameter("@Tabla", nombre))
     End Sub
 
     ''' <summary>The CFDI uses (sat.c_UsoCFDI) allowed for a receiver's tax regime.</summary>
     Public Sub pubRellenarCboUsoCFDI(ByVal Cbo As ComboBox, ByVal RegimenFiscal As String)
         Dim Sql As String = "Select c_UsoCFDI As Clave, RTrim(c_UsoCFDI) + ' - ' + RTrim(Descripcion) As Descripcion From sat.c_UsoCFDI"
         If Trim(RegimenFiscal) <> "" Then Sql &= " Where RegimenFiscalReceptor Like '%' + @Regimen + '%'"
-        Dim cmd As New SqlCommand(Sql & " Order By 1", Glb_cnnServer)
-        cmd.Parameters.AddWithValue("@Regimen", Trim(RegimenFiscal))
-        LlenarCombo(Cbo, cmd, False)
+        RellenarCbo(Cbo, Sql & " Order By 1", False, "TODAS", New SqlParameter("@Regimen", Trim(RegimenFiscal)))
     End Sub
 
     ''' <summary>
@@ -72,21 +68,5 @@ Public Module CatalogosSAT
         Return r
     End Function
 
-    Private Sub LlenarCombo(ByVal Cbo As ComboBox, ByVal cmd As SqlCommand, ByVal bTodos As Boolean)
-        Dim dt As New DataTable
-        Using da As New SqlDataAdapter(cmd)
-            da.Fill(dt)
-        End Using
-        If bTodos Then
-            Dim dr As DataRow = dt.NewRow
-            dr(0) = 0
-            dr(1) = "TODAS"
-            dt.Rows.InsertAt(dr, 0)
-        End If
-        Cbo.DataSource = Nothing
-        Cbo.ValueMember = dt.Columns(0).ColumnName
-        Cbo.DisplayMember = dt.Columns(1).ColumnName
-        Cbo.DataSource = dt
-    End Sub
 
 End Module

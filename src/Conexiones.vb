@@ -38,7 +38,7 @@ Public Module Conexiones
     End Sub
 
     ''' <summary>As RellenarCbo, with the text of the row that stands for all.</summary>
-    Private Sub RellenarCbo(ByVal Cbo As ComboBox, ByVal Sql As String, ByVal bTodos As Boolean, ByVal TextoTodos As String, ByVal ParamArray Parametros() As SqlParameter)
+    Friend Sub RellenarCbo(ByVal Cbo As ComboBox, ByVal Sql As String, ByVal bTodos As Boolean, ByVal TextoTodos As String, ByVal ParamArray Parametros() As SqlParameter)
         Dim cmd As New SqlCommand(Sql, Glb_cnnServer)
         cmd.Parameters.AddRange(Parametros)
         Dim dt As New DataTable
