@@ -535,7 +535,7 @@ Err_Renamed:
         ActivaControles()
         Call Reset()
         ResetTABS(1)
-        DpFechaContrato.Value = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+        DpFechaContrato.Value = Date.Now
         Me.Text = My.Application.Info.ProductName & " ( Nuevo Regsitro de Servicio por Contrato)"
 
 
@@ -843,7 +843,7 @@ Err_Renamed:
 
     End Sub
 
-    Private Sub BtnBuscaMaquinaria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnBuscaMaquinaria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
         If TxtId_Cliente.Text.Trim.Length <= 0 Then
             MsgBox("Seleccione un Cliente ", MsgBoxStyle.Information, "Atencion")

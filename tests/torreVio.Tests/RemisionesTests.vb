@@ -230,6 +230,138 @@ Public Class RemisionesTests
         Assert.Empty(Servidor.Registro())
     End Sub
 
+    ''' <summary>Answers a picker dialog: types the filter, searches, takes the given row and accepts.</summary>
+    Private Shared Function Elegir(Filtro As String, Fila As Integer, Visto As List(Of Form)) As Action(Of Form)
+        Return Sub(F)
+                   Visto.Add(F)
+                   CType(F.Controls.Find("txtFiltro", True)(0), TextBox).Text = Filtro
+                   Pulsar(F, "cmdRefrescar")
+                   Dim Grid = CType(F.Controls.Find("Grid", True)(0), DataGridView)
+                   Grid.CurrentCell = Grid.Rows(Fila).Cells(0)
+                   Pulsar(F, "cmdAceptar")
+               End Sub
+    End Function
+
+    ''' <summary>The price list's article finder looks the typed text up among the inventory
+    ''' articles only; the chosen article comes back into the search box, named by TraeArticulo.</summary>
+    <Fact>
+    Public Sub PreciosDeVentaElBuscadorDevuelveElArticuloElegido()
+        Servidor.Responder("Articulos", RepartoTests.Tabla({"Articulo", "Nombre"}, {"ART1", "BOMBA 1HP"}, {"ART2", "BOMBA 2HP"}))
+        Servidor.Responder("TraeArticulo", RepartoTests.Tabla({"Nombre", "UnidadVta"}, {"BOMBA 2HP", "PZA"}))
+        Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
+        Servidor.LimpiarRegistro()
+        Dim Visto As New List(Of Form)
+        Using A As New Avisos(DialogResult.OK, Elegir("BOMBA", 1, Visto))
+            Pulsar(Forma, "BtnBuscarArticulo")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.FrmSelArtTaldedex)(Visto.Single())
+        Dim Consulta = Llamadas("From Articulos").Single()
+        Assert.Contains("A.Inventariable = 1", Consulta)
+        Assert.Contains("@Filtro='BOMBA'", Consulta)
+        Assert.Equal("ART2", Forma.txtArticulo.Text)
+        Assert.Equal("BOMBA 2HP", Forma.TxtNombreArticulo.Text)
+        Assert.Contains("@Articulo='ART2'", Llamadas("RPC TraeArticulo").First())
+    End Sub
+
+    ''' <summary>A click on a listed article's thumbnail shows its picture whole in frmVerArticulo;
+    ''' a click on the picture closes it.</summary>
+    <Fact>
+    Public Sub PreciosDeVentaLaMiniaturaAbreLaImagenDelArticulo()
+        Dim Png As Byte()
+        Using Foto As New Drawing.Bitmap(30, 40), M As New IO.MemoryStream
+            Foto.Save(M, Drawing.Imaging.ImageFormat.Png)
+            Png = M.ToArray()
+        End Using
+        Dim Columnas = {"articulo", "Nombre", "Imagen", "Division", "Depto", "Familia", "nombrePrecio", "Precio", "id_sucursal", "Existencia", "PedidaTaller", "PedidaCotizacion"}
+        Servidor.Responder("Divisiones", RepartoTests.Tabla(Columnas, New Object() {"ART1", "BOMBA", Png, "AGUA", "BOMBAS", "SUMERGIBLES", "PUBLICO", 150D, "GDL", 10D, 0D, 0D}))
+        Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
+        Forma.txtArticulo.Text = "ART1"
+        Pulsar(Forma, "cmdRefrescar")
+        Assert.Equal(New Drawing.Size(15, 20), CType(Forma.Grid.Rows(0).Cells("ColImagen").Value, Drawing.Image).Size)
+        Forma.Grid.CurrentCell = Forma.Grid.Rows(0).Cells("ColImagen")
+        Dim Visto As Form = Nothing, Tamano As Drawing.Size
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                   Visto = F
+                                                   Dim Imagen = CType(F.Controls.Find("pictureBox1", True)(0), PictureBox)
+                                                   Tamano = Imagen.Image.Size
+                                                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Imagen, {EventArgs.Empty})
+                                               End Sub)
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.Grid, {New DataGridViewCellEventArgs(0, 0)})
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.frmVerArticulo)(Visto)
+        Assert.Equal(New Drawing.Size(30, 40), Tamano)
+        Assert.False(Visto.Visible)
+    End Sub
+
+    ''' <summary>Opens a new service contract with a client, concept and contract number typed in.</summary>
+    Private Shared Function NuevoContrato(Concepto As String) As torreVio.FrmServiciosContrato
+        Dim Forma = Abrir(Of torreVio.FrmServiciosContrato)(False, "Contratos de Servicios Taller")
+        Pulsar(Forma, "CmdNuevo")
+        Forma.TxtId_Cliente.Text = "C001"
+        Forma.txtContrato.Text = "CT-01"
+        Forma.TxtConcepto.Text = Concepto
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Aceptar on a new contract sends it to SP_InsertaServicioContrato (company, contract,
+    ''' client, concept in capitals, date, status) and shows the movement the host gives it.</summary>
+    <Fact>
+    Public Sub ContratosDeServiciosGuardaUnContratoNuevo()
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
+        Dim Forma = NuevoContrato("mantenimiento")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Assert.Equal({"El Movimiento SC0001   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
+        End Using
+        Dim Llamada = Llamadas("RPC SP_InsertaServicioContrato").Single()
+        Assert.Contains("@Param0='1', @Param1='CT-01', @Param2='C001', @Param3='MANTENIMIENTO'", Llamada)
+        Assert.Contains("@Param5='ACTIVO'", Llamada)
+        Assert.Equal("SC0001", Forma.Txt_Movto.Text)
+        Assert.True(Forma.FrameArticulos.Enabled)
+    End Sub
+
+    ''' <summary>A contract with no concept is refused before anything is sent; one the host
+    ''' refuses is reported and gets no movement.</summary>
+    <Fact>
+    Public Sub ContratosDeServiciosSinConceptoNoSeEnviaYUnRechazoSeAvisa()
+        Dim Forma = NuevoContrato("")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Assert.Equal({"El Concepto no ha sido especificado , Verifica la informacion"}, A.Mensajes)
+        End Using
+        Assert.Empty(Llamadas("SP_InsertaServicioContrato"))
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 1)
+        Forma.TxtConcepto.Text = "MANTENIMIENTO"
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Assert.Equal({"El Movimiento no pudo registrarse Correctamente, verifique informacion e intente nuevamente "}, A.Mensajes)
+        End Using
+        Assert.Single(Llamadas("SP_InsertaServicioContrato"))
+        Assert.Equal("", Forma.Txt_Movto.Text)
+    End Sub
+
+    ''' <summary>The machine finder of a contract lists the client's machines matching the filter,
+    ''' and the chosen one fills the contract's machine fields.</summary>
+    <Fact>
+    Public Sub ContratosDeServiciosElBuscadorDeMaquinasLlenaLaElegida()
+        Servidor.Responder("Maquinaria", RepartoTests.Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
+            {5, "JOHN DEERE", "5075E", "SER-5", "TRACTOR"}, {7, "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"}))
+        Dim Forma = NuevoContrato("MANTENIMIENTO")
+        Dim Visto As New List(Of Form)
+        Using A As New Avisos(DialogResult.OK, Elegir("CAT", 1, Visto))
+            Pulsar(Forma, "Button1")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.frmSelMaquinaria)(Visto.Single())
+        Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", Llamadas("From Maquinaria").Last())
+        Assert.Equal({"7", "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"},
+                     {Forma.txt_Id_Maquinaria.Text, Forma.txtMarca.Text, Forma.txtModelo.Text, Forma.txtSerie.Text, Forma.txtTipoMaquinaria.Text})
+    End Sub
+
     ''' <summary>The SGE consultation grid takes the 27 values of each row that RellenaGrid adds:
     ''' the action, who authorized, then the document's fields.</summary>
     <Fact>
