@@ -70,6 +70,8 @@ Partial Public Class FrmAutorizacionesCli
                 ' The values must stay in grid column order, twelve in all. Column 5 is Solicita,
                 ' which the colouring below uses.
                 Grid.Rows.Add(Convert.ToInt32(RsAutorizaciones("Id_Autorizacion")), Trim(RsAutorizaciones("Tabla")), Trim(RsAutorizaciones("Movimiento")), Trim(RsAutorizaciones("Comentarios")), Trim(RsAutorizaciones("FechaSolicitud")), Trim(RsAutorizaciones("Solicita")), Trim(RsAutorizaciones("FECHAAUTO")), Trim(RsAutorizaciones("Autoriza")), Trim(RsAutorizaciones("Autorizado")), Trim(RsAutorizaciones("TipoAutorizacion")), Trim(RsAutorizaciones("Id_Usuario")), Trim(RsAutorizaciones("Fum")))
+                ' Mono's new rows share the template's style object; each row gets its own copy, as .NET gives it.
+                Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle = New DataGridViewCellStyle(Grid.RowTemplate.DefaultCellStyle)
                 ' SI rows are green and PENDIENTE rows yellow. Every other value, including NO or
                 ' an empty string, is painted red. Only the Solicita cell gets its own text
                 ' colour.

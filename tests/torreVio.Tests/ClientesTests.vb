@@ -291,4 +291,219 @@ Public Class ClientesTests
         'Available credit: the limit less the current balance.
         Assert.Equal(FormatCurrency(37500, 4), Ctl(Of TextBox)(Forma, "TxtCreditoDisponible").Text)
     End Sub
+
+    ''' <summary>The requests of authorisation of the session's user, as the host keeps them in
+    ''' CliHistorialAutorizaciones; the form opens on the pending ones.</summary>
+    Private Function AbrirAutorizaciones() As Form
+        Servidor.Responder("CargaNombreUsuario", Tabla({"Id", "Nombre"}, {"ADMIN", "ADMINISTRADOR"}, {"JPEREZ", "JUAN PEREZ"}))
+        Servidor.Responder("CliHistorialAutorizaciones", Tabla({"Id_Autorizacion", "Tabla", "Movimiento", "Comentarios", "FechaSolicitud", "Solicita", "FECHAAUTO", "Autoriza", "Autorizado", "TipoAutorizacion", "EstatusAutorizacion", "Id_Usuario", "Fum"},
+                                                               {7, "FACTURAS", "FAC000123", "CREDITO EXCEDIDO", "2024-03-01", "JUAN PEREZ", "", "ADMINISTRADOR", "PENDIENTE", "CREDITO", "1", "JPEREZ", "2024-03-01"},
+                                                               {8, "FACTURAS", "COT000045", "PRECIO ESPECIAL", "2024-03-02", "JUAN PEREZ", "2024-03-02", "ADMINISTRADOR", "SI", "COTIZACION", "1", "JPEREZ", "2024-03-02"}))
+        Return Abrir(Principal.MnuClientes, "Autorización de movimientos de clientes")
+    End Function
+
+    ''' <summary>Clicks the ID button of a row of the requests' grid.</summary>
+    Private Shared Sub ClicEnId(Grid As DataGridView, Fila As Integer)
+        Grid.CurrentCell = Grid.Rows(Fila).Cells("ColId_Autorizacion")
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, Fila)})
+    End Sub
+
+    ''' <summary>The requests are listed for the responsible user (the session's, fixed) and the
+    ''' chosen status; authorising one sends its id, movement and answer to the host's procedure
+    ''' and lists them again.</summary>
+    <Fact>
+    Public Sub UnaSolicitudSeListaYSeAutoriza()
+        Dim Forma = AbrirAutorizaciones()
+        Assert.Equal("ADMIN", Ctl(Of ComboBox)(Forma, "CmbResponsables").SelectedValue)
+        Assert.False(Ctl(Of ComboBox)(Forma, "CmbResponsables").Enabled)
+        Clic(Forma, "CmdRefrescar")
+        Dim Lista = Assert.Single(Lineas("SQL select  CA.Id_Autorizacion"))
+        Assert.Contains("AND CA.Id_Autoriza = @Id_Autoriza AND  CA.Autorizado ='PENDIENTE'", Lista)
+        Assert.DoesNotContain("@Id_Solicita order", Lista)
+        Assert.Contains("| @Id_Empresa='1', @Id_Solicita='TODOS', @Id_Autoriza='ADMIN'", Lista)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"FAC000123", "COT000045"}, Celdas(Grid, "Movimiento"))
+        Assert.Equal(Drawing.Color.LightYellow, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal(Drawing.Color.LightGreen, Grid.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Equal("torreVio (2) Registros Encontrados ", Forma.Text)
+
+        Grid.CurrentCell = Grid.Rows(0).Cells("Movimiento")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnAutorizar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal({"RPC SP_AutorizaCliHistorialAutorizaciones @Id_Empresa='1', @Param0='7', @Param1='FAC000123', @Param2='Si', @Usuario='ADMIN'"},
+                     Lineas("RPC SP_AutorizaCliHistorialAutorizaciones"))
+        Assert.Single(Lineas("SQL select  CA.Id_Autorizacion"))
+    End Sub
+
+    ''' <summary>Refusing a request marks it NO with status 0 and the time, by company and id, in
+    ''' one transaction; the user is told and the list is read again.</summary>
+    <Fact>
+    Public Sub UnaSolicitudSeRechazaEnUnaTransaccion()
+        Dim Forma = AbrirAutorizaciones()
+        Clic(Forma, "CmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Grid.CurrentCell = Grid.Rows(1).Cells("Movimiento")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnRechazar")
+            Assert.Equal({"El estatus de la solicitud de autorizacion se realizo satisfactoriamente "}, A.Mensajes)
+        End Using
+        Dim Registro = Servidor.Registro()
+        Dim Cambios = Lineas("SQL Update CliHistorialAutorizaciones set EstatusAutorizacion = 0, autorizado = 'NO'")
+        Assert.NotEmpty(Cambios)
+        Assert.All(Cambios, Sub(L) Assert.Matches("Where Id_Empresa = @Id_Empresa and  Id_Autorizacion = @Id_Autorizacion \| @FechaAutorizacion='\d{4}/\d\d/\d\d \d\d:\d\d:\d\d', @Id_Empresa='1', @Id_Autorizacion=8$", L))
+        Assert.True(Registro.IndexOf("BEGIN TRANSACTION") < Registro.IndexOf(Cambios(0)))
+        Assert.True(Registro.IndexOf("COMMIT TRANSACTION") > Registro.LastIndexOf(Cambios.Last()))
+        Assert.DoesNotContain("ROLLBACK TRANSACTION", Registro)
+        Assert.Single(Lineas("SQL select  CA.Id_Autorizacion"))
+    End Sub
+
+    ''' <summary>frmSelVistafactura, opened from a request's ID button, reads the invoice of the
+    ''' request's movement (header with the customer's name, and its lines) from the host and shows
+    ''' it with its total.</summary>
+    <Fact>
+    Public Sub LaSolicitudMuestraSuFacturaEnElVisor()
+        Servidor.Responder("Facturas", Tabla({"TipoDocto", "Estatus", "Fecha", "Id_Cliente", "Concepto", "Nombre"},
+                                             {"FACTURA", "PENDIENTE", New Date(2024, 3, 1), "0120", "VENTA A CREDITO", "ACME SA"}))
+        Servidor.Responder("FacturasDet", Tabla({"Articulo", "Nombre", "Cantidad", "Precio", "PorcDescuento", "Importe"},
+                                                {"A-100", "TORNILLO", 10D, 5D, 0D, 50D}, {"A-200", "TUERCA", 4D, 12.5D, 0D, 50D}))
+        Dim Forma = AbrirAutorizaciones()
+        Clic(Forma, "CmdRefrescar")
+        Servidor.LimpiarRegistro()
+        Dim Visto As New Dictionary(Of String, String)
+        Dim Articulos As List(Of String) = Nothing
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                  Assert.IsType(Of torreVio.frmSelVistafactura)(F)
+                                                  For Each Caja In {"TxtRecibeMov", "txtTipoDocto", "txtFecha", "txtCliente", "txtConcepto", "txtTotal"}
+                                                      Visto(Caja) = Ctl(Of TextBox)(F, Caja).Text
+                                                  Next
+                                                  Articulos = Celdas(Ctl(Of DataGridView)(F, "Grid"), "ColArticulo")
+                                                  Clic(F, "cmdSalir")
+                                              End Sub)
+            ClicEnId(Ctl(Of DataGridView)(Forma, "Grid"), 0)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Encabezado = Assert.Single(Lineas("SQL Select F.TipoDocto"))
+        Assert.Contains("(Select Nombre From Clientes C Where C.Id_Cliente = F.Id_Cliente)", Encabezado)
+        Assert.EndsWith("Where F.Movimiento = @Movimiento | @Movimiento='FAC000123'", Encabezado)
+        Assert.EndsWith("| @Movimiento='FAC000123'", Assert.Single(Lineas("SQL Select D.Articulo")))
+        Assert.Equal("FAC000123", Visto("TxtRecibeMov"))
+        Assert.Equal("FACTURA", Visto("txtTipoDocto"))
+        Assert.Equal("01/03/2024", Visto("txtFecha"))
+        Assert.Equal("0120 - ACME SA", Visto("txtCliente"))
+        Assert.Equal("VENTA A CREDITO", Visto("txtConcepto"))
+        Assert.Equal({"A-100", "A-200"}, Articulos)
+        Assert.Equal(FormatNumber(100, 2), Visto("txtTotal"))
+    End Sub
+
+    ''' <summary>A quote's request opens the viewer with the prospect's name (Prospectos); the flag
+    ''' ends with the viewer, so the next invoice shows its customer's name again.</summary>
+    <Fact>
+    Public Sub ElVisorTomaElProspectoSoloParaUnaCotizacion()
+        Dim Forma = AbrirAutorizaciones()
+        Clic(Forma, "CmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(F) Clic(F, "cmdSalir"))
+            ClicEnId(Grid, 1)
+            ClicEnId(Grid, 0)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Encabezados = Lineas("SQL Select F.TipoDocto")
+        Assert.Equal(2, Encabezados.Count)
+        Assert.Contains("(Select Nombre From Prospectos P Where P.Id_Prospecto = F.Id_Cliente)", Encabezados(0))
+        Assert.EndsWith("| @Movimiento='COT000045'", Encabezados(0))
+        Assert.Contains("(Select Nombre From Clientes C Where C.Id_Cliente = F.Id_Cliente)", Encabezados(1))
+        Assert.EndsWith("| @Movimiento='FAC000123'", Encabezados(1))
+    End Sub
+
+    ''' <summary>The sellers' customers are listed at opening with no filter (branch TODAS goes as
+    ''' empty), then by seller, branch and customer.</summary>
+    <Fact>
+    Public Sub LosClientesDeUnVendedorSeListanPorSucursal()
+        Servidor.Responder("SP_TraerClientesxVendedor", Tabla({"Id_Sucursal", "Id_Cliente", "Nombre"}, {"MTY", "0120", "ACME SA"}, {"MTY", "0131", "BETA SA"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Relación vendedor - clientes")
+        Assert.Equal({"RPC vtas.SP_TraerClientesxVendedor @Id_Empresa='1', @Id_Vendedor='', @Sucursal='', @Cliente=''"}, Lineas("RPC vtas.SP_TraerClientesxVendedor"))
+        Ctl(Of TextBox)(Forma, "txtId_Vendedor").Text = "15"
+        Ctl(Of ComboBox)(Forma, "CboSucursalConsulta").Text = "MTY"
+        Ctl(Of TextBox)(Forma, "txtCliente").Text = "0120"
+        Servidor.LimpiarRegistro()
+        Clic(Forma, "cmdRefrescar")
+        Assert.Equal({"RPC vtas.SP_TraerClientesxVendedor @Id_Empresa='1', @Id_Vendedor='15', @Sucursal='MTY', @Cliente='0120'"}, Lineas("RPC vtas.SP_TraerClientesxVendedor"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"ACME SA", "BETA SA"}, Celdas(Grid, "ColCliente"))
+        Assert.Equal({"False", "False"}, Celdas(Grid, "ColSel"))
+        Assert.Equal("torreVio (2) Registros Encontrados ", Forma.Text)
+    End Sub
+
+    ''' <summary>The portfolio of the host by branch: each client counts once, "not applicable" before
+    ''' "lost" before "with contact"; Hoy and Ayer are the contacts' movements.</summary>
+    Private Sub ResponderCartera()
+        Dim Filas As New List(Of Object())
+        For Each F In {"MTY,1,1,0,0", "MTY,1,1,0,0", "MTY,0,1,0,0", "MTY,0,1,0,1", "MTY,0,1,1,1",
+                       "GDL,0,1,0,0", "GDL,0,1,0,0", "GDL,0,1,0,0", "GDL,0,1,1,0", "GDL,0,1,1,0", "GDL,0,0,0,0", "GDL,0,0,0,0", "GDL,0,0,0,0"}
+            Dim V = F.Split(","c)
+            Filas.Add({V(0), "C" & Filas.Count, "CLIENTE " & Filas.Count, CInt(V(1)), CInt(V(1)), CInt(V(1)), CInt(V(2)), CInt(V(3)), CInt(V(4)), If(Filas.Count = 0, CObj(New Date(2024, 2, 1)), Nothing)})
+        Next
+        Servidor.Responder("CLI_SP_Cobertura_Detalle", Tabla({"Sucursal", "id_cliente", "Nombre", "Correo", "Telefono", "TieneContacto", "VentaPeriodo", "Perdido", "NoAplica", "UltimaCompra"}, Filas.ToArray()))
+        Servidor.Responder("CLI_SP_Cobertura_Movimiento", Tabla({"Sucursal", "Hoy", "Ayer"}, {"MTY", 3, 1}))
+        Servidor.Responder("CLI_SP_Cobertura_Departamentos", Tabla({"depto", "Contactos", "Clientes"}, {"COMPRAS", 4, 2}))
+    End Sub
+
+    ''' <summary>The coverage is measured at opening for the current year over the clients with sales:
+    ''' per branch the clients with contact, lost or not applicable over the branch's total; a new
+    ''' period reads the portfolio again.</summary>
+    <Fact>
+    Public Sub LaCoberturaSeMidePorSucursal()
+        ResponderCartera()
+        Dim Forma = Abrir(Principal.MnuClientes, "Medición de cobertura de contactos")
+        Dim Grupo = torreVio.NetVariables.Glb_GrupoUsuario.Trim()
+        Assert.Equal({"RPC CLI_SP_Cobertura_Detalle @Grupo='" & Grupo & "', @Periodo=0"}, Lineas("RPC CLI_SP_Cobertura_Detalle"))
+        Dim Resumen = Ctl(Of DataGridView)(Forma, "gridResumen")
+        Assert.Equal({"MTY", "GDL"}, Celdas(Resumen, "colRSuc"))
+        Assert.Equal({"5", "5"}, Celdas(Resumen, "colRTotal"))
+        Assert.Equal({"80%", "40%"}, Celdas(Resumen, "colRPctCon"))
+        Assert.Equal({"1", "3"}, Celdas(Resumen, "colRSin"))
+        Assert.Equal({"3", "0"}, Celdas(Resumen, "colRMovHoy"))
+        Assert.Equal("TOTAL CARTERA: 10      Con contacto: 2 (20%)      Sin contacto: 4 (40%)      Perdidos: 2 (20%)      No aplica: 2 (20%)", Ctl(Of Label)(Forma, "lblTotales").Text)
+        Assert.Equal("Cobertura global: 60% de la cartera con ventas tiene contacto, está marcada como perdido o como no aplica.", Ctl(Of Label)(Forma, "lblGeneral").Text)
+        Assert.Equal("8 clientes", Ctl(Of Label)(Forma, "lblConteo").Text)
+
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of ComboBox)(Forma, "cboPeriodo").SelectedIndex = 1
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal({"RPC CLI_SP_Cobertura_Detalle @Grupo='" & Grupo & "', @Periodo=1"}, Lineas("RPC CLI_SP_Cobertura_Detalle"))
+        Assert.Single(Lineas("RPC CLI_SP_Cobertura_Movimiento"), Function(L) L.EndsWith("@Periodo=1, @SoloVentas=1"))
+    End Sub
+
+    ''' <summary>Without the sales filter the clients with no sales count too, from the portfolio
+    ''' already read: only the movements and departments are asked again; the largest branch comes
+    ''' first and a coverage under 30% is shown in red.</summary>
+    <Fact>
+    Public Sub SinFiltroDeVentasCuentaTodaLaCartera()
+        ResponderCartera()
+        Dim Forma = Abrir(Principal.MnuClientes, "Medición de cobertura de contactos")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of CheckBox)(Forma, "chkSoloVentas").Checked = False
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Empty(Lineas("RPC CLI_SP_Cobertura_Detalle"))
+        Assert.Single(Lineas("RPC CLI_SP_Cobertura_Movimiento"), Function(L) L.EndsWith("@Periodo=0, @SoloVentas=0"))
+        Assert.Single(Lineas("RPC CLI_SP_Cobertura_Departamentos"), Function(L) L.EndsWith("@Periodo=0, @SoloVentas=0"))
+        Dim Resumen = Ctl(Of DataGridView)(Forma, "gridResumen")
+        Assert.Equal({"GDL", "MTY"}, Celdas(Resumen, "colRSuc"))
+        Assert.Equal({"8", "5"}, Celdas(Resumen, "colRTotal"))
+        Assert.Equal({"25%", "80%"}, Celdas(Resumen, "colRPctCon"))
+        Assert.Equal(Drawing.Color.FromArgb(200, 60, 60), Resumen.Rows(0).Cells("colRPctCon").Style.ForeColor)
+        Assert.Equal(Drawing.Color.FromArgb(33, 136, 56), Resumen.Rows(1).Cells("colRPctCon").Style.ForeColor)
+        Assert.StartsWith("Cobertura global: ", Ctl(Of Label)(Forma, "lblGeneral").Text)
+        Assert.DoesNotContain("con ventas", Ctl(Of Label)(Forma, "lblGeneral").Text)
+        Assert.Equal("11 clientes", Ctl(Of Label)(Forma, "lblConteo").Text)
+    End Sub
 End Class
