@@ -506,6 +506,8 @@ Err_Lst:
                 Me.miBackWorker.CancelarModal()
                 MsgBox("Proceso finalizado!!." & vbCr & " Se descargaron " & Str(cntArchivos) & " archivos " & carpetaXML, MsgBoxStyle.Information, "Descarga terminada")
 
+            Else
+                Me.miBackWorker.CancelarModal()
             End If
 
         End If

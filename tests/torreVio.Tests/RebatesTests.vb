@@ -291,4 +291,90 @@ Public Class RebatesTests
         'The shared connection is still usable afterwards
         Assert.Equal(ConnectionState.Open, torreVio.Conexiones.Glb_cnnServer().State)
     End Sub
+
+    ''' <summary>
+    ''' A value of a result set that the host hands back: the host reads it while the form waits on
+    ''' its query, and it notes then the message of the wait dialog on screen (Nothing if none).
+    ''' </summary>
+    Private Class Testigo
+        Private ReadOnly Texto As String
+        Public Visto As String
+        Public Sub New(Texto As String)
+            Me.Texto = Texto
+        End Sub
+        Public Overrides Function ToString() As String
+            Dim F = EsperaVisible()
+            If F IsNot Nothing Then Visto = F.Mensaje
+            Return Texto
+        End Function
+    End Class
+
+    Private Shared Function EsperaVisible() As torreVio.frm_modalCargando
+        Return Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().FirstOrDefault(Function(F) F.Visible)
+    End Function
+
+    ''' <summary>Daily invoicing detail: the wait dialog is up while the host answers the report and gone when the grid shows it.</summary>
+    <Fact>
+    Public Sub LaEsperaSeVeMientrasCorreLaConsultaYSeCierraAlTerminar()
+        Anfitrion.Servidor.Responder("c_Moneda", RepartoTests.Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - PESO MEXICANO"}))
+        Anfitrion.Servidor.Responder("XmlTablas", RepartoTests.Tabla({"Valor", "Descripcion"}, {"01", "MAYOREO"}))
+        Anfitrion.Servidor.Responder("Gob_Regiones", RepartoTests.Tabla({"Id_Region", "Region"}, {"07", "NORTE"}))
+        Anfitrion.Servidor.Responder("Gob_Zonas", RepartoTests.Tabla({"Id_Zona", "Zona"}, {"03", "MONTERREY"}))
+        Anfitrion.Servidor.Responder("Sucursales", RepartoTests.Tabla({"Id_Sucursal"}, {"05"}))
+        Dim Movimiento As New Testigo("A123")
+        Anfitrion.Servidor.Responder("CLI_SP_RPT_VENTAS_DIARIAS_DET", RepartoTests.Tabla(
+            {"Movimiento", "Movimiento_ReFact", "OC", "Sucursal", "Fecha_Fact", "Fecha_ReFact", "año", "mes", "dia", "año_mes", "Id_Vendedor", "Vendedor", "Id_Cliente", "Cliente", "Division", "Depto", "Familia", "Articulo", "Descripcion", "Unidad_Vta", "TipoDocto", "Folio", "Cantidad", "Capacidad_Op", "Litros", "Precio", "iva", "Importe_Con_Iva", "Importe_Sin_Iva", "Importe_Costo", "Importe_Costo_Canc", "Estatus", "Fecha_Cancelacion", "Observaciones", "TipoReparto"},
+            {Movimiento, "", "", "05", #1/2/2026#, #1/2/2026#, 2026, 1, 2, "202601", "V1", "VENDEDOR UNO", "C1", "CLIENTE UNO", "LUB", "ACE", "MOTOR", "ACE-1", "ACEITE", "LT", "FACTURA", 123, 4D, 1D, 4D, 25D, 0.16D, 116D, 100D, 60D, 0D, "ACTIVA", #1/2/2026#, "", "LOCAL"}))
+        Dim F = Abrir(Of torreVio.frmFactDiariaDet)(Function(P) P.MnuReportes, "Facturación Diaria Detalle")
+        Anfitrion.Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "cmdRefrescar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("Cargando, espere un momento ...", Movimiento.Visto)
+        Esperar(Function() EsperaVisible() Is Nothing)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("RPC CLI_SP_RPT_VENTAS_DIARIAS_DET @Id_Empresa='1'") AndAlso L.Contains("@dtSucursales=[('05')]") AndAlso L.Contains("@Moneda='MXN'"))
+        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Assert.Equal("A123", Grid.Rows(0).Cells("ColMovimiento").Value)
+        Assert.Equal("4.00", Grid.Rows(1).Cells("Col_deCantidad").Value)
+        Assert.True(Control(Of Button)(F, "cmdRefrescar").Enabled)
+        F.Close()
+    End Sub
+
+    ''' <summary>The rebate's XML download: the wait dialog is up while the host answers and closes when the files are written, also when the rebate has no XML.</summary>
+    <Fact>
+    Public Sub LaDescargaDeXmlCierraLaEsperaConOSinDocumentos()
+        Catalogos()
+        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-600", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
+        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+        Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
+            {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "", "NO IMG"}))
+        Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 0}))
+        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Using New Avisos(DialogResult.OK)
+            Pulsar(F, "btnFacturas")
+        End Using
+        Dim Carpeta = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Rebates", "C-600")
+        If IO.Directory.Exists(Carpeta) Then IO.Directory.Delete(Carpeta, True)
+        Dim Xml As New Testigo("<cfdi:Comprobante Folio=""NC-9""/>")
+        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", RepartoTests.Tabla({"Cve_Documento", "XML"}, {"NC-9", Xml}))
+        Anfitrion.Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "BtnXML")
+            Assert.Equal(2, A.Mensajes.Count)
+            Assert.StartsWith("Proceso finalizado!!.", A.Mensajes(1))
+        End Using
+        Assert.Equal("Cargando, espere un momento ...", Xml.Visto)
+        Esperar(Function() EsperaVisible() Is Nothing)
+        Assert.Contains("RPC rbt_GetXMLRebate @Id_Empresa='1', @NumeroContrato='C-600'", Anfitrion.Servidor.Registro())
+        Assert.Equal("<cfdi:Comprobante Folio=""NC-9""/>", IO.File.ReadAllText(IO.Path.Combine(Carpeta, "NC-9.xml")))
+
+        'A rebate without XML documents writes nothing and leaves no wait dialog behind
+        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", RepartoTests.Tabla({"Cve_Documento", "XML"}))
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "BtnXML")
+            Esperar(Function() EsperaVisible() Is Nothing)
+        End Using
+        F.Close()
+    End Sub
 End Class
