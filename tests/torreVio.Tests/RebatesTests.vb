@@ -303,6 +303,11 @@ Public Class RebatesTests
             Me.Texto = Texto
         End Sub
         Public Overrides Function ToString() As String
+            'A dialog started on a worker of the form's own may take a moment to come up
+            Dim Limite = Now.AddSeconds(5)
+            Do While EsperaVisible() Is Nothing AndAlso Now < Limite
+                Threading.Thread.Sleep(20)
+            Loop
             Dim F = EsperaVisible()
             If F IsNot Nothing Then Visto = F.Mensaje
             Return Texto
@@ -375,6 +380,31 @@ Public Class RebatesTests
             Pulsar(F, "BtnXML")
             Esperar(Function() EsperaVisible() Is Nothing)
         End Using
+        F.Close()
+    End Sub
+
+    ''' <summary>Commissions' summary runs under the form's own wait dialog (frm_modalCargando on its BackgroundWorker), which closes once the grid has the host's rows.</summary>
+    <Fact>
+    Public Sub ElResumenDeComisionesCorreBajoLaEspera()
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        GetType(Windows.Forms.Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of Label)(F, "lb_M2"), {EventArgs.Empty})
+        Dim Regiones = Control(Of ListBox)(F, "lb_Region")
+        Regiones.SetSelected(0, True)
+        Regiones.SetSelected(2, True)
+        Control(Of ComboBox)(F, "cmb_periodo_Princ").SelectedIndex = 2
+        Control(Of ComboBox)(F, "cmb_Ejercicio_Princ").Text = "2025"
+        Dim Vendedor As New Testigo("VENDEDOR UNO")
+        Anfitrion.Servidor.Responder("CLI_SP_GeneraComisionResumen", RepartoTests.Tabla({"Region", "Id_Vendedor", "Vendedor", "TotalFacturado"}, {"NORTE", "V1", Vendedor, 1500D}))
+        Anfitrion.Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "btn_recalcular")
+            Esperar(Function() EsperaVisible() Is Nothing)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("Cargando, espere un momento ...", Vendedor.Visto)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("RPC com.CLI_SP_GeneraComisionResumen @Periodo=3, @Ejercicio=2025, @sRegion=5, @sIdVendedor=''"))
+        Dim Resumen = Control(Of DataGridView)(F, "dgv_comision_resumen")
+        Assert.Equal("VENDEDOR UNO", Resumen.Rows(0).Cells("Vendedor").Value)
         F.Close()
     End Sub
 End Class
