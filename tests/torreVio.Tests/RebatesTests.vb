@@ -407,4 +407,31 @@ Public Class RebatesTests
         Assert.Equal("VENDEDOR UNO", Resumen.Rows(0).Cells("Vendedor").Value)
         F.Close()
     End Sub
+
+    ''' <summary>Commissions' seller exclusions (frmModal_VendedoresSCOM): the picker lists the host's exclusions and hands its list back as the table @sDT; a refusal of the host is shown and keeps the picker open, a save closes it.</summary>
+    <Fact>
+    Public Sub LasExclusionesDeVendedoresVuelvenAlHostComoTabla()
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        Anfitrion.Servidor.Responder("Exc_Vendedores", RepartoTests.Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR UNO"}))
+        Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@iError", 1)
+        Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@msg", "El vendedor V1 no existe")
+        Anfitrion.Servidor.LimpiarRegistro()
+        Dim Abierto As Boolean
+        Using A As New Avisos(DialogResult.OK, Sub(D) D.BeginInvoke(New MethodInvoker(
+            Sub()
+                Assert.Equal("V1", Control(Of DataGridView)(D, "dgv_grid").Rows(0).Cells(0).Value)
+                Pulsar(D, "btn_aceptar")
+                Abierto = D.Visible
+                Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@iError", 0)
+                Pulsar(D, "btn_aceptar")
+            End Sub)))
+            Pulsar(F, "btn_ExVendedores")
+            Assert.Equal("El vendedor V1 no existe", A.Mensajes(0))
+            Assert.Equal("Factores agregados con éxito.", A.Mensajes.Last())
+        End Using
+        Assert.True(Abierto)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("SELECT * FROM com.Exc_Vendedores"))
+        Assert.Equal(2, Anfitrion.Servidor.Registro().Where(Function(L) L.StartsWith("RPC com.CLI_SP_InsertaExclusiones @sDT=[('V1', 'VENDEDOR UNO')], @sOpcion=3")).Count())
+        F.Close()
+    End Sub
 End Class
