@@ -144,7 +144,9 @@ Partial Public Class SolicitudDeGastos
 
         ' Values are placed by column position, so this closing row depends on the grid's column
         ' order.
-        Grid.Rows.Add("", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", FormatNumber(total_hombre, 2), "", "", FormatNumber(total_premujer, 4), FormatNumber(total_Porc_30, 4), FormatNumber(total_Porc_70, 4))
+        ' The grid has fewer columns than values: Windows drops the extra ones, Mono throws, so
+        ' they are cut to the grid's columns.
+        Grid.Rows.Add(New Object() {"", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", FormatNumber(total_hombre, 2), "", "", FormatNumber(total_premujer, 4), FormatNumber(total_Porc_30, 4), FormatNumber(total_Porc_70, 4)}.Take(Grid.ColumnCount).ToArray())
 
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
 

@@ -105,7 +105,7 @@ Partial Public Class frmRegistroCompensasion
         Me.TxtNombreProveedor.Text = TraeProveedor(Trim(Me.TxtProovedor.Text), "", "PROVEEDOR")
 
         Me.txtCtaPro1.Text = Glb_CtaPro1
-        Me.txtCtaPro1.Text = Glb_CtaPro2
+        Me.txtCtaPro2.Text = Glb_CtaPro2
 
         ' Only a status whose first four letters are NORM, in any case, is accepted; any other
         ' clears the code and name and returns focus.
@@ -132,7 +132,7 @@ Partial Public Class frmRegistroCompensasion
         Me.TxtNombreProveedor.Text = TraeProveedor(Trim(Me.TxtProovedor.Text), "", "PROVEEDOR")
 
         Me.txtCtaPro1.Text = Glb_CtaPro1
-        Me.txtCtaPro1.Text = Glb_CtaPro2
+        Me.txtCtaPro2.Text = Glb_CtaPro2
         ' Focus goes back to the code box, so leaving it runs the status check in
         ' TxtProovedor_LostFocus.
         Me.TxtProovedor.Focus()

@@ -1,0 +1,221 @@
+''' <summary>Gastos (expense requests): the request form is reached from the main window's menu, files
+''' its requests and edits their receipts against the stand-in host.</summary>
+<Collection("Ventanas")>
+Public Class GastosTests
+    Implements IDisposable
+
+    ''' <summary>Each test starts and leaves the program as a fresh start finds it.</summary>
+    Public Sub New()
+        Dispose()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+    End Sub
+
+    ''' <summary>The culture the program's users run it in (dates as dd/MM/yyyy), restored after each test.</summary>
+    Private ReadOnly Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Cultura IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        SqlClient.SqlConnection.ClearAllPools()
+        Servidor.OlvidarRespuestas()
+    End Sub
+
+    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
+        For Each Item As ToolStripItem In Menu.DropDownItems
+            If Item.Text = Texto Then Return Item
+        Next
+        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
+    End Function
+
+    Private Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
+        Dim T As New DataTable
+        For Each C In Columnas
+            T.Columns.Add(C)
+        Next
+        For Each F In Filas
+            T.Rows.Add(F)
+        Next
+        Return T
+    End Function
+
+    ''' <summary>The signed-in user is employee 7 (requests are made in his name), the lists of the
+    ''' combos, and the deposit account of the employee (a valid BANORTE CLABE).</summary>
+    Private Shared Sub Catalogos()
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"id", "nombre", "id_empleado"}, {"ADMIN", "ADMINISTRADOR", "7"}))
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
+        Servidor.Responder("Gob_empresas", Tabla({"Id_Empresa", "Empresa"}, {"1", "TORRE VIO SA DE CV"}))
+        Servidor.Responder("Gto_SP_CuentasDeposito_PorEmpleado", Tabla({"Clabe", "Titular", "Banco"}, {Clabe, "JUAN PEREZ", "BANORTE"}))
+    End Sub
+
+    ''' <summary>18 digits whose check digit (weights 3, 7, 1) is right.</summary>
+    Private Const Clabe As String = "072580001234567895"
+
+    ''' <summary>Opens the form from the Gastos menu and hands it back.</summary>
+    Private Shared Function Abrir() As torreVio.SolicitudDeGastos
+        Catalogos()
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Using A As New Avisos(DialogResult.OK)
+            Opcion(Principal.MnuGastos, "Solicitud de Gastos").PerformClick()
+            Application.DoEvents()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Return Principal.MdiChildren.OfType(Of torreVio.SolicitudDeGastos)().Single()
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(F As Form, Nombre As String) As T
+        Return CType(F.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    ''' <summary>Clicks a button as the user does on the page that shows it (hidden tabs included).</summary>
+    Private Shared Sub Clic(F As Form, Nombre As String)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of Button)(F, Nombre), {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Lineas(Contiene As String) As List(Of String)
+        Return Servidor.Registro().Where(Function(L) L.Contains(Contiene)).ToList()
+    End Function
+
+    ''' <summary>Types in a request for the user's own trip of today, with the 25 words of comment it asks for.</summary>
+    Private Shared Sub Capturar(F As torreVio.SolicitudDeGastos)
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdNuevo")
+            Assert.Empty(A.Mensajes)
+        End Using
+        F.txtMonto.Text = "1500"
+        F.TxtConcepto.Text = "VISITA A CLIENTES"
+        F.txtComentarios.Text = String.Join(" ", Enumerable.Repeat("RUTA FORANEA DIA 11 TEPATITLAN ALIMENTOS", 5))
+    End Sub
+
+    ''' <summary>A new request fills in the requester's deposit account, and once typed in, it goes
+    ''' to COMP_SP_Inserta_Gasto with its amount, concept, comment, account and travel dates; the
+    ''' form goes back to its list of the user's requests.</summary>
+    <Fact>
+    Public Sub UnaSolicitudNuevaLlegaAlHostConSuCuentaYFechasDeViaje()
+        Dim F = Abrir()
+        Servidor.LimpiarRegistro()
+        Capturar(F)
+        Assert.Equal(Clabe, F.CmbClabeDestino.Text)
+        Assert.Equal("JUAN PEREZ", F.txtTitularDestino.Text)
+        Assert.Equal("BANORTE", F.txtBancoDestino.Text)
+        Assert.NotEmpty(Lineas("RPC Gto_SP_CuentasDeposito_PorEmpleado @Id_Empleado=7"))
+
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdAceptar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Single(Lineas("from gastos  where estatus in ('RECHAZADA','POR COMPROBAR') AND TPO_GASTO= 'SOLICITUD DE GASTOS'"), Function(L) L.EndsWith("@Id_Empresa='1', @Id_Solicita=7"))
+        Dim Alta = Lineas("RPC COMP_SP_Inserta_Gasto").Single()
+        Assert.Contains("@Id_Empresa='1', @Sucursal='MTY', @Solicitud=7, @Solicitante='ADMINISTRADOR', @Monto='1500', @Concepto='VISITA A CLIENTES', @Comentarios='RUTA FORANEA", Alta)
+        Assert.Contains("@Moneda='PESOS', @TipoCambio='1.0', @Usuario='ADMIN', @TipoGasto='SOLICITUD DE GASTOS', @CuentaCargo='1105.01.7', @Id_Empleado='7'", Alta)
+        Dim Hoy = Date.Today.ToString("yyyy-MM-dd")
+        Assert.Contains("@CuentaDestino='" & Clabe & "', @BeneficiarioDestino='JUAN PEREZ', @BancoDestino='BANORTE', @FechaSalida='" & Hoy & " 00:00:00.000', @FechaRetorno='" & Hoy & " 00:00:00.000'", Alta)
+        Assert.Single(Lineas("FROM  gastos WHERE"), Function(L) L.Contains("AND id_solicita = 7 ORDER BY"))
+        Assert.Same(F.TabIndice, F.SSTab.SelectedTab)
+    End Sub
+
+    ''' <summary>A requester with 2 requests still to prove gets no new one,
+    ''' and a CLABE whose check digit is wrong is refused before anything is filed.</summary>
+    <Fact>
+    Public Sub LaSolicitudSeNiegaConDosAbiertasOConClabeInvalida()
+        Dim F = Abrir()
+        Capturar(F)
+        Servidor.Responder("gastos", Tabla({"Solcitudes"}, {"2"}))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdAceptar")
+            Assert.StartsWith("El número máximo de solicitudes sin comprobar es 2", A.Mensajes.Single())
+        End Using
+        Assert.Empty(Lineas("COMP_SP_Inserta_Gasto"))
+
+        Capturar(F)
+        Servidor.Responder("gastos", Tabla({"Solcitudes"}, {"0"}))
+        F.CmbClabeDestino.Text = Clabe.Substring(0, 17) & "4"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdAceptar")
+            Assert.StartsWith("La CLABE no es valida", A.Mensajes.Single())
+        End Using
+        Assert.Empty(Lineas("COMP_SP_Inserta_Gasto"))
+    End Sub
+
+    ''' <summary>A request to prove, as the list reads it from gastos (amount first: the approved
+    ''' amount is read from the same table), and its receipts as ComprobacionGastos gives them.</summary>
+    Private Shared Sub SolicitudPorComprobar(ParamArray Comprobantes As Object()())
+        Dim Lista = Tabla({"monto", "Id_Empresa", "id_sucursal", "Solicitud", "solicita", "concepto", "Poliza_PSG", "Poliza_CPSG", "Poliza_CMG", "Poliza_CCMG", "comentarios", "Estatus",
+                           "moneda", "fum", "id_usuario", "id_solicita", "TPO_GASTO", "Clabe_Destino", "Titular_Destino", "Deposito_Realizado", "FechaLimiteComp"},
+                          {"1500", "1", "MTY", "125", "ADMINISTRADOR", "VISITA A CLIENTES", "", "", "", "", "", "POR COMPROBAR", "PESOS", "", "ADMIN", "7", "SOLICITUD DE GASTOS", Clabe, "JUAN PEREZ", "1", ""})
+        Lista.Columns.Add("fecha", GetType(Date))
+        Lista.Rows(0)("fecha") = Date.Today
+        Servidor.Responder("gastos", Lista)
+        Dim Recibos = Tabla({"Solicitud", "Renglon", "Cuenta", "TipoGasto", "Estatus", "Iva8", "Iva16", "Subtotal", "Total", "EsXML", "Xml"}, Comprobantes)
+        Recibos.Columns.Add("Fecha", GetType(Date))
+        For Each R As DataRow In Recibos.Rows
+            R("Fecha") = Date.Today
+        Next
+        Servidor.Responder("ComprobacionGastos", Recibos)
+    End Sub
+
+    ''' <summary>Opens the proving page of the listed request, with its receipts.</summary>
+    Private Shared Function Comprobar() As torreVio.SolicitudDeGastos
+        Dim F = Abrir()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdRefrescar")
+            F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
+            Clic(F, "CmdActualizar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Same(F.TabComprobacion, F.SSTab.SelectedTab)
+        F.dgvComprobante.CurrentCell = F.dgvComprobante.Rows(0).Cells("Col_Renglon")
+        Return F
+    End Function
+
+    ''' <summary>Modificar opens frmModificaComprobacionGasto with the receipt's amounts; its new
+    ''' subtotal and VAT are saved to that row of ComprobacionGastos with their total, and the
+    ''' receipts are read again.</summary>
+    <Fact>
+    Public Sub ModificarUnComprobanteGuardaSusImportesYRecargaLaLista()
+        SolicitudPorComprobar({"125", "1", "6101.01", "GASOLINA", "POR VERIFICAR", "0", "16", "100", "116", "0", ""})
+        Dim F = Comprobar()
+        Assert.Equal("1,500.00", F.txtCompMonto.Text)
+        Assert.Equal("1,384.00", F.txtfaltaxComprobar.Text)
+        Servidor.LimpiarRegistro()
+        Dim Mostrado As String = ""
+        Using A As New Avisos(DialogResult.OK, Sub(D)
+                                                   Dim M = CType(D, torreVio.frmModificaComprobacionGasto)
+                                                   Mostrado = String.Join("|", M.txtSolicitud.Text, M.txtRenglon.Text, M.txtSubtotalACompo.Text, M.txtIVA16.Text, M.txtIVA8.Text, M.txtTotalAComp.Text)
+                                                   M.txtSubtotalACompo.Text = "200"
+                                                   M.txtIVA16.Text = "32"
+                                                   M.cmdGuardar.PerformClick()
+                                               End Sub)
+            Clic(F, "BtnModificarGasto")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("125|1|100.00|16.00|0.00|116.00", Mostrado)
+        Dim Registro = Servidor.Registro()
+        Assert.Equal(2, Registro.Count)
+        Assert.StartsWith("SQL Update ComprobacionGastos Set Subtotal = @Subtotal", Registro(0))
+        Assert.EndsWith("@Subtotal=200, @Iva16=32, @Iva8=0.00, @Total=232.00, @Solicitud='125', @Renglon='1'", Registro(0))
+        Assert.Equal("SQL select * from ComprobacionGastos where Solicitud = @Solicitud  order by fecha | @Solicitud='125'", Registro(1))
+    End Sub
+
+    ''' <summary>An approved receipt is locked: Modificar says so and opens no dialog.</summary>
+    <Fact>
+    Public Sub UnComprobanteAprobadoNoSeModifica()
+        SolicitudPorComprobar({"125", "1", "6101.01", "GASOLINA", "APROBADO", "0", "16", "100", "116", "0", ""})
+        Dim F = Comprobar()
+        Servidor.LimpiarRegistro()
+        Dim Dialogos = 0
+        Using A As New Avisos(DialogResult.OK, Sub(D)
+                                                   Dialogos += 1
+                                                   D.DialogResult = DialogResult.Cancel
+                                               End Sub)
+            Clic(F, "BtnModificarGasto")
+            Assert.Equal({"Solo se puede modificar comprobaciones con estatus diferente al de APROBADO."}, A.Mensajes)
+        End Using
+        Assert.Equal(0, Dialogos)
+        Assert.Empty(Servidor.Registro())
+    End Sub
+
+End Class
