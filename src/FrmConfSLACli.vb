@@ -28,14 +28,18 @@ L0:
     Private Sub cmdGuardar_Click(sender As Object, e As EventArgs) Handles cmdGuardar.Click
         On Error GoTo L0
         Grid.EndEdit()
+        ' Every row is checked before any is stored, so a refused save stores none.
+        For Each r As DataGridViewRow In Grid.Rows
+            If r.IsNewRow OrElse Trim("" & r.Cells("ColTipoDocto").Value) = "" Then Continue For
+            If Not IsNumeric(r.Cells("ColHoras").Value) Then
+                MsgBox("Las horas de " & UCase(Trim("" & r.Cells("ColTipoDocto").Value)) & " deben ser numericas", MsgBoxStyle.Exclamation, "SLA")
+                Exit Sub
+            End If
+        Next
         For Each r As DataGridViewRow In Grid.Rows
             If r.IsNewRow Then Continue For
             Dim sTipo As String = UCase(Trim("" & r.Cells("ColTipoDocto").Value))
             If sTipo = "" Then Continue For
-            If Not IsNumeric(r.Cells("ColHoras").Value) Then
-                MsgBox("Las horas de " & sTipo & " deben ser numericas", MsgBoxStyle.Exclamation, "SLA")
-                Exit Sub
-            End If
             Dim Sql As String = " If Exists (Select 1 From CLI_ConfSLA Where Id_Empresa = @Id_Empresa And TipoDocto = @Tipo) " &
                                 "   Update CLI_ConfSLA Set Descripcion = @Descripcion, HorasSLA = @Horas, Id_Usuario = @Id_Usuario, Fum = GetDate() Where Id_Empresa = @Id_Empresa And TipoDocto = @Tipo " &
                                 " Else " &

@@ -8,7 +8,7 @@ Partial Public Class frmAbcClientes
         ' including the font, is skipped.
         On Error GoTo ManejaError
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Grid.Columns("ColPlazo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("colPlazo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColCredito").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25F, FontStyle.Regular)
         Exit Sub
@@ -55,7 +55,7 @@ ManejaError:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid_Rel_Cli_Suc )")
     End Sub
 
-    Private Sub frmAbcClientes_Load(sender As Object, e As EventArgs)
+    Private Sub frmAbcClientes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         NetVariables.AccionClientes = NetEnum.AccionFormulario.Ninguno
 
         Call VOficina.btnMostrar(cmdRefrescar)

@@ -14,6 +14,10 @@ Public Class ClientesTests
         Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "LISTA 1"}))
         Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "EFECTIVO"}))
         Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - Peso Mexicano"}))
+        Servidor.Responder("c_MetodoPago", Tabla({"Clave", "Descripcion"}, {"PPD", "PPD - Pago en parcialidades o diferido"}, {"PUE", "PUE - Pago en una sola exhibición"}))
+        Servidor.Responder("c_FormaPago", Tabla({"Clave", "Descripcion"}, {"03", "03 - Transferencia electrónica"}, {"99", "99 - Por definir"}))
+        Servidor.Responder("c_UsoCFDI", Tabla({"Clave", "Descripcion"}, {"G01", "G01 - Adquisición de mercancías"}, {"G03", "G03 - Gastos en general"}))
+        Servidor.Responder("c_RegimenFiscal", Tabla({"Clave", "Descripcion"}, {"601", "601 - General de Ley Personas Morales"}))
         Servidor.Responder("CPostales", Tabla({"Id", "TipoAsenta"}, {"COLONIA", "COLONIA"}))
         Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()
@@ -290,5 +294,280 @@ Public Class ClientesTests
         Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
         'Available credit: the limit less the current balance.
         Assert.Equal(FormatCurrency(37500, 4), Ctl(Of TextBox)(Forma, "TxtCreditoDisponible").Text)
+    End Sub
+
+    ''' <summary>Opens the customer catalogue. The host answers XmlTablas (segments and channels) and
+    ''' the list, which names CLI_Rel_Suc_Ven_Cli first, with customer 000120.</summary>
+    Private Function AbrirCatalogoDeClientes() As torreVio.frmAbcClientes
+        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"MAYOREO", "MAYOREO"}, {"OBRA", "OBRA"}))
+        Servidor.Responder("CLI_Rel_Suc_Ven_Cli", Tabla({"Sucursal", "Id_Cliente", "Nombre", "Tipo", "Rfc", "Estatus", "Vendedor", "Fecha_Alta", "RegimenFiscal", "Direccion", "EntreCalles",
+            "Colonia", "Ciudad", "Edo", "Pais", "CPostal", "LimiteCredito", "Plazo", "Fum", "Id_Usuario"}, {"MTY", "000120", "FERRETERA DEL NORTE SA", "CLIENTE", "FNO990101AB1", "NORMAL",
+            "V01", #3/1/2024#, "", "AV. JUAREZ", "", "CENTRO", "MONTERREY", "NUEVO LEON", "MEX", "64000", 50000D, 30, #3/1/2024#, "ADMIN"}))
+        Return CType(Abrir(Principal.MnuClientes, "Catálogo de clientes"), torreVio.frmAbcClientes)
+    End Function
+
+    ''' <summary>Types a new customer and copies its fiscal address as the branch's delivery one.</summary>
+    Private Shared Sub CapturarClienteNuevo(Forma As Form)
+        Using New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdNuevo")
+        End Using
+        For Each Campo In {"txtNombre=FERRETERA DEL NORTE SA", "TxtRfc=FNO990101AB1", "txtDireccion=AV. JUAREZ", "CmbColonia=CENTRO", "txtCodigoPostal=64000",
+                           "CmbCiudad=MONTERREY", "CmbEstado=NUEVO LEON", "txtNumExterior=120", "cmb_Segmento=MAYOREO", "cmb_Canal=OBRA", "cmbsucursal=GDL"}
+            Ctl(Of Control)(Forma, Campo.Split("="c)(0)).Text = Campo.Split("="c)(1)
+        Next
+        Ctl(Of ComboBox)(Forma, "cboUsoCFDI").SelectedValue = "G03"
+        Clic(Forma, "btnCopiarDirFiscal")
+    End Sub
+
+    ''' <summary>A new customer reaches the host through CLI_SP_InsertaCliente with the values typed;
+    ''' the key the host gives is shown and the list is read again.</summary>
+    <Fact>
+    Public Sub UnClienteNuevoSeGuardaConLosDatosCapturados()
+        Dim Forma = AbrirCatalogoDeClientes()
+        CapturarClienteNuevo(Forma)
+        Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@Id_Cliente", "000120")
+        Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdAceptar")
+            Assert.Equal({"El Cliente  000120   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
+        End Using
+        Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaCliente"))
+        Assert.StartsWith("RPC CLI_SP_InsertaCliente @Id_Empresa='1', @Nombre='FERRETERA DEL NORTE SA', @Rfc='FNO990101AB1', @NumRegIdTrib='', @c_Pais='MEX', @Estado='NUEVO LEON', " &
+                          "@Ciudad='MONTERREY', @Colonia='CENTRO', @Direccion='AV. JUAREZ', @EntreCalles='', @CodigoPostal='64000', @NoExterior='120', @NoInterior='', @ListaPrecio='1', ", Alta)
+        Assert.Contains("@c_MetodoPago='PUE', @c_FormaPago='99', @NumCtaPago='', @Id_Cliente='' OUTPUT, @c_UsoCFDI='G03', @Id_Sucursal='GDL', @DireccionS='AV. JUAREZ', @c_PaisS='MEX', " &
+                        "@ColoniaS='CENTRO', @CodigoPostalS='64000', @CiudadS='MONTERREY', @EstadoS='NUEVO LEON', @CodigoPostalS2='64000', @NoExteriorS='120', @NoInteriorS='', " &
+                        "@c_RegimenFiscal='601', @Segmento='MAYOREO', @Canal='OBRA', @Usuario='ADMIN'", Alta)
+        Assert.Single(Lineas("SQL Select"), Function(L) L.Contains("From Clientes  C"))
+        Assert.Equal({"000120"}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))
+    End Sub
+
+    ''' <summary>When the host refuses the new customer, the form says so and keeps what was typed in
+    ''' the new customer's mode, without reading the list again.</summary>
+    <Fact>
+    Public Sub UnClienteRechazadoPorElHostSeConservaEnCaptura()
+        Dim Forma = AbrirCatalogoDeClientes()
+        CapturarClienteNuevo(Forma)
+        Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@iError", 1)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdAceptar")
+            Assert.Equal({"El Cliente no pudo registrarse Correctamente, verifique informacion e intente nuevamente "}, A.Mensajes)
+        End Using
+        Assert.Single(Lineas("RPC CLI_SP_InsertaCliente"))
+        Assert.Empty(Lineas("SQL Select"))
+        Assert.Equal("FERRETERA DEL NORTE SA", Ctl(Of TextBox)(Forma, "txtNombre").Text)
+        Assert.True(Ctl(Of Button)(Forma, "cmdAceptar").Enabled)
+    End Sub
+
+    ''' <summary>Lists the catalogue and clicks a cell of customer 000120's row.</summary>
+    Private Shared Function ClicEnCelda(Forma As Form, Columna As String) As DataGridView
+        Clic(Forma, "cmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid"), i = Grid.Columns(Columna).Index
+        Grid.CurrentCell = Grid.Rows(0).Cells(i)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(i, 0)})
+        Return Grid
+    End Function
+
+    ''' <summary>Runs steps on a dialog once its ShowDialog has taken over, so that the message boxes
+    ''' they show are answered like any other.</summary>
+    Private Shared Sub Despues(Dialogo As Form, Pasos As Action)
+        Dialogo.BeginInvoke(New MethodInvoker(Sub() Pasos()))
+    End Sub
+
+    Private Shared Function Sucursales(Vendedor As String, Nombre As String) As DataTable
+        Return Tabla({"Id_Sucursal", "Id_Vendedor", "Vendedor", "Direccion", "EntreCalles", "Colonia", "CPostal", "Ciudad", "Edo", "Pais", "c_Pais", "NoExterior", "NoInterior"},
+                     {"MTY", Vendedor, Nombre, "AV. JUAREZ", "", "CENTRO", "64000", "MONTERREY", "NUEVO LEON", "MEX", "MEX", "120", ""})
+    End Function
+
+    ''' <summary>Opens the listed customer to change or consult it: the host gives its row (its query
+    ''' names the price lists first) and its branches.</summary>
+    Private Shared Sub AbrirCliente(Forma As Form, Boton As String)
+        Servidor.Responder("VtasListasPrecios", Tabla(
+            {"Id_Cliente", "Estatus", "Nombre", "Direccion", "EntreCalles", "Colonia", "Ciudad", "Edo", "CPostal", "Rfc", "iva_Frontera", "plazo", "limitecredito", "id_precio", "NombrePrecio",
+             "ctactb1", "ctactb2", "diarevision", "diapago", "DiaConsulta", "c_MetodoPago", "c_FormaPago", "NumCtaPago", "c_Pais", "NoExterior", "NoInterior", "NumRegIdTrib", "c_UsoCfdi",
+             "hr_revision_ini", "hr_revision_fin", "hr_pago_ini", "hr_pago_fin", "c_RegimenFiscal", "Segmento", "Canal"},
+            {"000120", "NORMAL", "FERRETERA DEL NORTE SA", "AV. JUAREZ", "", "CENTRO", "MONTERREY", "NUEVO LEON", "64000", "FNO990101AB1", 0, 30, 50000D, 1, "LISTA 1",
+             "", "", "LUNES", "VIERNES", "MARTES", "PPD", "03", "", "MEX", "120", "", "", "G03", "09:00", "13:00", "10:00", "14:00", "601", "MAYOREO", "OBRA"}))
+        Servidor.Responder("CLI_SP_Rel_Suc_Ven_Cli", Sucursales("V01", "ANA TORRES"))
+        Clic(Forma, "cmdRefrescar")
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, Boton)
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
+    ''' <summary>frmContactos, opened from a customer's Contactos cell, lists that customer's contacts
+    ''' of the company with the customer locked; a contact added there is stored for him.</summary>
+    <Fact>
+    Public Sub LosContactosSeAbrenDelClienteDelRenglon()
+        Dim Forma = AbrirCatalogoDeClientes()
+        Servidor.Responder("CLI_Contactos", Tabla({"Id", "Id_Empresa", "Nombre", "Puesto", "Departamento", "Email", "Telefono"},
+                                                  {7, "1", "LAURA PEREZ", "GERENTE", "COMPRAS", "laura@fno.mx", "8181818181"}))
+        Dim Dialogo As Form = Nothing, Titulo = "", Bloqueado = True
+        Dim Responder = Sub(F As Form)
+                            Dialogo = F : Titulo = F.Text
+                            Bloqueado = Not Ctl(Of TextBox)(F, "txtIdClienteConsulta").Enabled
+                            Ctl(Of DataGridView)(F, "Grid").Rows.Add(Nothing, "1", "JUAN LOPEZ", "AUXILIAR", "CREDITO", "juan@fno.mx", "")
+                            Despues(F, Sub()
+                                           Clic(F, "cmdGuardar")
+                                           Clic(F, "cmdSalir")
+                                       End Sub)
+                        End Sub
+        Using A As New Avisos(DialogResult.OK, Responder)
+            ClicEnCelda(Forma, "colContactos")
+            Assert.Equal({"Contactos guardados"}, A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.frmContactos)(Dialogo)
+        Assert.Equal("Contactos de FERRETERA DEL NORTE SA (1)", Titulo)
+        Assert.True(Bloqueado)
+        Dim Lectura = Lineas("SQL Select Id, Id_Empresa")(0)
+        Assert.Contains("Where Tipo = 'CLIENTE' And Id_Cliente = @Id_Cliente  And Id_Empresa = @Id_Empresa", Lectura)
+        Assert.EndsWith("| @Id_Cliente='000120', @Id_Empresa='1'", Lectura)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Cliente='000120', @Nombre='JUAN LOPEZ', @Puesto='AUXILIAR', @Depto='CREDITO', @Email='juan@fno.mx', @Telefono='', @Id_Usuario='ADMIN'",
+                        Assert.Single(Lineas("SQL Insert Into CLI_Contactos")))
+        Assert.Contains("Where Id = @Id | @Id=7, @Nombre='LAURA PEREZ'", Assert.Single(Lineas("SQL Update CLI_Contactos")))
+    End Sub
+
+    ''' <summary>FrmCambiaEstatusCliente, opened from a customer's status cell, takes the row's customer
+    ''' and status; it refuses the status the customer already has and records the new one with
+    ''' its reason.</summary>
+    <Fact>
+    Public Sub ElEstatusSeCambiaDesdeElRenglonDelCliente()
+        Dim Forma = AbrirCatalogoDeClientes()
+        Dim Dialogo As Form = Nothing, Actual = "", Cliente = ""
+        Dim Responder = Sub(F As Form)
+                            Dialogo = F
+                            Actual = Ctl(Of Label)(F, "lblEstatusActual").Text
+                            Cliente = Ctl(Of TextBox)(F, "TxtClienteConsulta").Text
+                            Dim Estatus = Ctl(Of ComboBox)(F, "cboEstatus")
+                            Ctl(Of TextBox)(F, "txtRazon").Text = "ADEUDO VENCIDO"
+                            Estatus.SelectedItem = "NORMAL"
+                            Despues(F, Sub()
+                                           Clic(F, "cmdAceptar")
+                                           Estatus.SelectedItem = "SUSPENDIDO"
+                                           Clic(F, "cmdAceptar")
+                                       End Sub)
+                        End Sub
+        Using A As New Avisos(DialogResult.OK, Responder)
+            ClicEnCelda(Forma, "ColEstatus")
+            Assert.Equal({"El cliente ya tiene el estatus NORMAL", "Estatus cambiado a SUSPENDIDO"}, A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.FrmCambiaEstatusCliente)(Dialogo)
+        Assert.Equal({"NORMAL", "000120"}, {Actual, Cliente})
+        Dim Cambio = Assert.Single(Lineas("SQL Update Clientes Set Estatus"))
+        Assert.Contains("Insert Into CliCambioEstatus", Cambio)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Cliente='000120', @EstatusAnt='NORMAL', @Estatus='SUSPENDIDO', @Razon='ADEUDO VENCIDO', @Id_Usuario='ADMIN'", Cambio)
+    End Sub
+
+    ''' <summary>While a customer is changed, FrmSelCliCtasBancarias looks up his bank accounts by the
+    ''' filter and hands the one picked back to the form, which saves it with the customer through
+    ''' CLI_SP_ModificaCliente.</summary>
+    <Fact>
+    Public Sub LaCuentaBancariaElegidaSeGuardaConElCliente()
+        Dim Forma = AbrirCatalogoDeClientes()
+        AbrirCliente(Forma, "cmdModificar")
+        Servidor.Responder("Cli_CtasBancarias", Tabla({"NombreBanco", "NoCtaBancaria", "Fum"}, {"BANORTE", "0123456789", #1/5/2024#}, {"BBVA", "9876543210", #2/9/2024#}))
+        Servidor.LimpiarRegistro()
+        Dim Dialogo As Form = Nothing
+        Dim Responder = Sub(F As Form)
+                            Dialogo = F
+                            Ctl(Of TextBox)(F, "txtFiltro").Text = "BB"
+                            Clic(F, "cmdRefrescar")
+                            Dim Lista = Ctl(Of DataGridView)(F, "Grid")
+                            Lista.CurrentCell = Lista.Rows(1).Cells(0)
+                            Clic(F, "cmdAceptar")
+                        End Sub
+        Using A As New Avisos(DialogResult.OK, Responder)
+            Clic(Forma, "btnCtaBancaria")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.FrmSelCliCtasBancarias)(Dialogo)
+        Dim Busquedas = Lineas("SQL Select B.Nombre As NombreBanco")
+        Assert.EndsWith("| @IdEmpresa='1', @IdCliente='000120', @Filtro=''", Busquedas(0))
+        Assert.Contains("And (B.Nombre Like '%' + @Filtro + '%' Or C1.NoCtaBancaria Like '%' + @Filtro + '%')", Busquedas(1))
+        Assert.EndsWith("| @IdEmpresa='1', @IdCliente='000120', @Filtro='BB'", Busquedas(1))
+        Assert.Equal("9876543210", Ctl(Of TextBox)(Forma, "txtCtaBancaria").Text)
+
+        Servidor.ResponderSalida("CLI_SP_ModificaCliente", "@iError", 0)
+        Using A As New Avisos(DialogResult.Yes)
+            Clic(Forma, "cmdAceptar")
+            Assert.Equal({"Desea guardar los cambios del cliente : 000120 FERRETERA DEL NORTE SA ?", "El Cliente 000120  se ha modificado satisfactoriamente"}, A.Mensajes)
+        End Using
+        Assert.Contains("@c_MetodoPago='PPD', @c_FormaPago='03', @NumCtaPago='9876543210', @Id_Cliente='000120', @c_UsoCFDI='G03'", Assert.Single(Lineas("RPC CLI_SP_ModificaCliente")))
+    End Sub
+
+    ''' <summary>A seller is assigned from the customer's branch only after frmSupervisor grants
+    ''' ASIGNA_VENDEDOR; FrmSelAsignaVendedor looks the sellers up by the filter and stores the one
+    ''' picked for that branch, and the form reads the branches again.</summary>
+    <Fact>
+    Public Sub ElVendedorSeAsignaALaSucursalDelCliente()
+        Dim Forma = AbrirCatalogoDeClientes()
+        AbrirCliente(Forma, "cmdModificar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "dgvClienteSucursal")
+        Servidor.LimpiarRegistro()
+        Dim Dialogos As New List(Of Form)
+        Dim Responder = Sub(F As Form)
+                            Dialogos.Add(F)
+                            If TypeOf F Is torreVio.frmSupervisor Then
+                                Servidor.Responder("Usuarios", Tabla({"n"}, {1}))
+                                Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+                                Ctl(Of TextBox)(F, "txtUsuario").Text = "SUPER"
+                                Ctl(Of TextBox)(F, "txtPassword").Text = "clave"
+                                Clic(F, "cmdAceptar")
+                                Return
+                            End If
+                            Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre", "Email"}, {"V07", "CARLOS RUIZ", "cruiz@torre.mx"}))
+                            Servidor.Responder("CLI_SP_Rel_Suc_Ven_Cli", Sucursales("V07", "CARLOS RUIZ"))
+                            Ctl(Of TextBox)(F, "txtFiltro").Text = "RUIZ"
+                            Clic(F, "cmdRefrescar")
+                            Despues(F, Sub() Clic(F, "cmdAceptar"))
+                        End Sub
+        Using A As New Avisos(DialogResult.Yes, Responder)
+            Grid.CurrentCell = Grid.Rows(0).Cells("Col_NomVendedor")
+            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
+            Assert.Equal({"Asignar a CARLOS RUIZ al cliente FERRETERA DEL NORTE SA ?"}, A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.frmSupervisor)(Dialogos(0))
+        Assert.IsType(Of torreVio.FrmSelAsignaVendedor)(Dialogos(1))
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("From XmlParametros") AndAlso L.EndsWith("@Id_Usuario='SUPER', @Parametro='ASIGNA_VENDEDOR'"))
+        Assert.EndsWith("| @Id_Empresa='1', @Filtro='RUIZ'", Lineas("SQL Select Id_Vendedor, Nombre").Last())
+        Assert.EndsWith("| @Id_Sucursal='MTY', @Id_Empresa='1', @Id_Cliente='000120', @Id_Vendedor='V07'", Assert.Single(Lineas("SQL If Exists (Select 1 From CLI_Rel_Suc_Ven_Cli")))
+        Assert.Single(Lineas("RPC CLI_SP_Rel_Suc_Ven_Cli"))
+        Assert.Equal({"CARLOS RUIZ"}, Celdas(Grid, "Col_NomVendedor"))
+    End Sub
+
+    ''' <summary>FrmConfSLACli, opened from a consulted customer, lists the company's service times;
+    ''' hours that are not a number refuse the whole save, and a valid change is stored.</summary>
+    <Fact>
+    Public Sub LosTiemposDeServicioSeConsultanYGuardan()
+        Dim Forma = AbrirCatalogoDeClientes()
+        AbrirCliente(Forma, "cmdConsultar")
+        Servidor.Responder("CLI_ConfSLA", Tabla({"TipoDocto", "Descripcion", "HorasSLA"}, {"FACTURA", "Entrega de factura", 24}, {"NOTA", "Nota de credito", 48}))
+        Servidor.LimpiarRegistro()
+        Dim Dialogo As Form = Nothing, Leidos As List(Of String) = Nothing
+        Dim Responder = Sub(F As Form)
+                            Dialogo = F
+                            Dim Lista = Ctl(Of DataGridView)(F, "Grid")
+                            Leidos = Celdas(Lista, "ColTipoDocto")
+                            Lista.Rows(1).Cells("ColHoras").Value = "dos dias"
+                            Despues(F, Sub()
+                                           Clic(F, "cmdGuardar")
+                                           Lista.Rows(1).Cells("ColHoras").Value = "36"
+                                           Clic(F, "cmdGuardar")
+                                           Clic(F, "cmdSalir")
+                                       End Sub)
+                        End Sub
+        Using A As New Avisos(DialogResult.OK, Responder)
+            Clic(Forma, "btn_sla")
+            Assert.Equal({"Las horas de NOTA deben ser numericas", "Configuracion guardada"}, A.Mensajes)
+        End Using
+        Assert.IsType(Of torreVio.FrmConfSLACli)(Dialogo)
+        Assert.Equal({"FACTURA", "NOTA"}, Leidos.Take(2))
+        Assert.EndsWith("| @Id_Empresa='1'", Lineas("SQL Select TipoDocto")(0))
+        Dim Guardados = Lineas("SQL If Exists (Select 1 From CLI_ConfSLA")
+        Assert.Equal(2, Guardados.Count)
+        Assert.EndsWith("| @Id_Empresa='1', @Tipo='FACTURA', @Descripcion='Entrega de factura', @Horas=24, @Id_Usuario='ADMIN'", Guardados(0))
+        Assert.EndsWith("| @Id_Empresa='1', @Tipo='NOTA', @Descripcion='Nota de credito', @Horas=36, @Id_Usuario='ADMIN'", Guardados(1))
     End Sub
 End Class
