@@ -351,4 +351,100 @@ Public Class NotasTests
             Assert.NotEmpty(Barra.Controls.Find("cmdTraerArtFactura", False))
         End Using
     End Sub
+
+    ''' <summary>What DameEstatusCLI_EdoCta answers for a charge note: status, type, authorisation, pending action.</summary>
+    Private Shared Function EstatusNCA(Estado As String, Autorizado As String, Accion As String) As DataTable
+        Dim T As New DataTable
+        For Each C In {"sEstatus", "CveTipoDocto", "Autorizado", "Accion"}
+            T.Columns.Add(C)
+        Next
+        T.Rows.Add(Estado, "NCARGO", Autorizado, Accion)
+        Return T
+    End Function
+
+    ''' <summary>Opens Nota de Cargo listing one charge note in capture, pending authorisation to be updated.</summary>
+    Private Function NotaDeCargoPorAutorizar() As torreVio.frmNotaCargo
+        Servidor.Responder("CLI_EdoCta", Notas({"NCA0001", "CAPTURA", 580D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", EstatusNCA("CAPTURA", "PEND", "ACTUALIZAR"))
+        Dim Usuarios As New DataTable
+        Usuarios.Columns.Add("Id") : Usuarios.Columns.Add("Nombre")
+        Usuarios.Rows.Add("ADMIN", "ADMINISTRADOR") : Usuarios.Rows.Add("CTRL", "MARIA CONTROL")
+        Servidor.Responder("NombresUsuarioWeb", Usuarios)
+        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Clicks the "Autorizado" cell of the listed note, answering boxes and the request dialog.</summary>
+    Private Shared Function ClicAutorizado(Forma As torreVio.frmNotaCargo, Respuesta As DialogResult, AlAbrirDialogo As Action(Of Form)) As List(Of String)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Dim Columna = Grid.Columns("ColAutorizado").Index
+        Using A As New Avisos(Respuesta, AlAbrirDialogo)
+            Grid.CurrentCell = Grid.Rows(0).Cells(Columna)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Columna, 0)})
+            Application.DoEvents()
+            Return A.Mensajes
+        End Using
+    End Function
+
+    ''' <summary>Issue 8: a charge note pending authorisation opens FrmCliSolicitaAutorizacion with
+    ''' the note's data; the dialog lists the users to send it to, files the request in
+    ''' CliHistorialAutorizaciones for the chosen one and hands back OK with the request's folio.</summary>
+    <Fact>
+    Public Sub LaSolicitudDeAutorizacionDeLaNotaDeCargoSeRegistraParaQuienSeElige()
+        Dim Forma = NotaDeCargoPorAutorizar()
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 0)
+        Dim Folio As New DataTable
+        Folio.Columns.Add("Id", GetType(Integer)) : Folio.Rows.Add(57)
+        Servidor.Responder("CliHistorialAutorizaciones", Folio)
+        Dim Dialogo As torreVio.FrmCliSolicitaAutorizacion = Nothing
+        Dim Vistos As String() = Nothing
+        Dim Mensajes = ClicAutorizado(Forma, DialogResult.OK, Sub(F)
+                                                                  Dialogo = CType(F, torreVio.FrmCliSolicitaAutorizacion)
+                                                                  Vistos = {Dialogo.txtTipoAutorizacion.Text, Dialogo.txtMovimiento.Text, Dialogo.TxtCliente.Text, Dialogo.txtTotal.Text, Dialogo.cmbCorreoPara.Items.Count.ToString}
+                                                                  Dialogo.cmbCorreoPara.SelectedValue = "CTRL"
+                                                                  Dialogo.txtMensaje.Text = "Cliente lo requiere hoy"
+                                                                  F.BeginInvoke(Sub() Dialogo.cmdSend.PerformClick())
+                                                              End Sub)
+        Assert.Equal({"ACTUALIZAR", "NCA0001", "ACME SA", "580.00", "2"}, Vistos)
+        Assert.Equal("La Solicitud de Autorizacion  se ha registrado Correctamente" & vbCrLf & "Folio: 57   Para: MARIA CONTROL", Assert.Single(Mensajes))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC ExisteCliSolicitudAutorizacion") AndAlso L.Contains("@Documento='NCA0001', @Tabla='CLI_EdoCta', @TipoAutorizacion='ACTUALIZAR'"))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("SQL Select Id, Nombre From NombresUsuarioWeb"))
+        Dim Alta = Servidor.Registro().Single(Function(L) L.Contains("Insert Into CliHistorialAutorizaciones"))
+        For Each Dato In {"@Id_Empresa='1'", "@Tabla='CLI_EdoCta'", "@Movimiento='NCA0001'",
+                          "@Comentarios='Cliente lo requiere hoy | NCARGO NCA0001 | Cliente C001 ACME SA | Suc. MTY | Total 580.00 | DESCUENTO'",
+                          "@Id_Autoriza='CTRL'", "@Autoriza='MARIA CONTROL'", "@Depto='CONTROL'", "@Tipo='ACTUALIZAR'"}
+            Assert.Contains(Dato, Alta)
+        Next
+        Assert.Equal(DialogResult.OK, Dialogo.DialogResult)
+        Assert.Equal("57", Dialogo.txtId_Autorizacion.Text)
+    End Sub
+
+    ''' <summary>With a request already pending the user is asked first, and answering No opens no
+    ''' dialog; in the dialog, a request with no one to send it to is refused and Salir files nothing.</summary>
+    <Fact>
+    Public Sub UnaSolicitudRepetidaSePreguntaYSinDestinatarioNoSeRegistra()
+        Dim Forma = NotaDeCargoPorAutorizar()
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 1)
+        Dim Abierto = False
+        Dim Mensajes = ClicAutorizado(Forma, DialogResult.No, Sub(F) Abierto = True)
+        Assert.Equal({"Ya existe una Solicitud de Autorizacion previa pendiente de revisar. ¿Deseeas enviar otra nuevamente? "}, Mensajes)
+        Assert.False(Abierto)
+
+        Dim Resultado As DialogResult
+        Mensajes = ClicAutorizado(Forma, DialogResult.Yes, Sub(F)
+                                                               Dim Dialogo = CType(F, torreVio.FrmCliSolicitaAutorizacion)
+                                                               Dialogo.txtMensaje.Text = "Sin destinatario"
+                                                               F.BeginInvoke(Sub()
+                                                                                 Dialogo.cmdSend.PerformClick()
+                                                                                 Dialogo.CmdSalir.PerformClick()
+                                                                                 Resultado = Dialogo.DialogResult
+                                                                             End Sub)
+                                                           End Sub)
+        Assert.Equal("Debes Seleccionar Correctamente a La Persona A Quien Se le Enviara La Solictud", Mensajes(1))
+        Assert.Equal(DialogResult.Cancel, Resultado)
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CliHistorialAutorizaciones"))
+    End Sub
 End Class
