@@ -447,4 +447,73 @@ Public Class NotasTests
         Assert.Equal(DialogResult.Cancel, Resultado)
         Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CliHistorialAutorizaciones"))
     End Sub
+
+    ''' <summary>Nota de Cargo, Nuevo: the customer's data come from its lookup when the customer box
+    ''' is left, the concept and amounts are typed.</summary>
+    Private Function CapturarNotaDeCargo() As torreVio.frmNotaCargo
+        Dim Cliente As New DataTable
+        For Each C In {"NombreCliente", "RfcCliente", "CodigoPostalFCliente", "c_PaisFCliente", "c_FormaDePagoCliente", "Id_VendedorCliente", "Nom_VendedorCliente"}
+            Cliente.Columns.Add(C)
+        Next
+        Cliente.Rows.Add("ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente)
+        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
+        ' Load picks the sellers' TODOS row by value 0, which Mono does not match with its key "0".
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedIndex = 0
+        Assert.Empty(Clic(Forma, "cmdNuevo"))
+        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
+        Caja.Text = "C001"
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Intereses moratorios"
+        Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
+        Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
+        Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
+        ' As on the credit note: Mono leaves a hidden DropDown combo's text empty, the country is picked again.
+        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
+        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Nota de Cargo, Aceptar: the new charge note goes to CLI_SP_InsertaNCA_Captura in its
+    ''' order, the movement it gives back is shown, and the form returns to browsing with the list
+    ''' refreshed.</summary>
+    <Fact>
+    Public Sub AceptarDaDeAltaLaNotaDeCargoPorSuProcedimiento()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Movimiento", "NCA0007")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Folio", "7")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@iError", 0)
+        Dim Forma = CapturarNotaDeCargo()
+        Assert.Equal({"El Movimiento NCA0007   Ha Sido Dado De Alta Correctamente"}, Clic(Forma, "CmdAceptar"))
+        Dim Alta = Servidor.Registro().Single(Function(L) L.StartsWith("RPC CLI_SP_InsertaNCA_Captura"))
+        For Each Dato In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='INTERESES MORATORIOS'", "@Param4='V01'", "@Param6='MXN'",
+                          "@Param8='100.00'", "@Param9='16.00'", "@Param10='116.00'", "@Param12='PUE'", "@Param13='99'", "@Param15='84111506'",
+                          "@Param28='MEX'", "@Param29='64000'"}
+            Assert.Contains(Dato, Alta)
+        Next
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("SQL") AndAlso L.Contains("Doc.CveTipoDocto = 'NCARGO'"))
+        Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
+        Assert.False(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+        Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+    End Sub
+
+    ''' <summary>Nota de Cargo: a note the procedure rejects stays on screen to be mended; one without
+    ''' concept or customer never reaches the host.</summary>
+    <Fact>
+    Public Sub UnaNotaDeCargoRechazadaOIncompletaQuedaEnCaptura()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@iError", 1)
+        Dim Forma = CapturarNotaDeCargo()
+        Assert.Equal({"El Movimiento no pudo registrarse Correctamente, verifique informacion e intente nuevamente "}, Clic(Forma, "CmdAceptar"))
+        Assert.Equal("Intereses moratorios", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+        Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+
+        Servidor.LimpiarRegistro()
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = ""
+        Assert.Equal({"El Campo Concepto es obligatorio"}, Clic(Forma, "CmdAceptar"))
+        Ctl(Of TextBox)(Forma, "TxtCliente").Text = ""
+        Assert.Equal({"No es posible registrar una cotizacion sin haber especificado el cliente, Verifica Codigo de Cliente Para Continuar"}, Clic(Forma, "CmdAceptar"))
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCA_Captura"))
+    End Sub
 End Class
