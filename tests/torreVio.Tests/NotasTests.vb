@@ -516,4 +516,116 @@ Public Class NotasTests
         Assert.Equal({"No es posible registrar una cotizacion sin haber especificado el cliente, Verifica Codigo de Cliente Para Continuar"}, Clic(Forma, "CmdAceptar"))
         Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCA_Captura"))
     End Sub
+
+    ''' <summary>A one-row answer: each column takes its value's type (text, amounts, dates).</summary>
+    Private Shared Function Fila(Columnas As String, ParamArray Valores() As Object) As DataTable
+        Dim T As New DataTable
+        Dim Nombres = Columnas.Split(","c)
+        For i = 0 To Nombres.Length - 1
+            T.Columns.Add(Nombres(i).Trim, Valores(i).GetType())
+        Next
+        T.Rows.Add(Valores)
+        Return T
+    End Function
+
+    ''' <summary>The SQL line that a listing sent, by a text it holds.</summary>
+    Private Shared Function Consulta(Texto As String) As String
+        Return Servidor.Registro().Single(Function(L) L.StartsWith("SQL ") AndAlso L.Contains(Texto))
+    End Function
+
+    ''' <summary>Devoluciones, Refrescar: lists the company's plain returns (Facturas of type DEVOLUCION,
+    ''' "Por devolución" checked at start) of the chosen seller and dates, a row each, a re-invoicing one
+    ''' in blue; with both kinds checked it lists either, with only "Por refacturación" those alone.</summary>
+    <Fact>
+    Public Sub RefrescarListaLasDevolucionesDeLaEmpresa()
+        Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,id_sucursal,Movimiento,Pedido_Mov,Estatus,cfdi_uuid,cfdi_canc_acuse,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,Concepto,Renglones," &
+                                               "cantidad,SubTotal,impuestoart,descuentoart,neto,Moneda,Tcambio,TipoDocto,TipoCredito,Fum,id_Usuario,RFC,c_ClaveCancelacion,UUID_RelCANC,Causa",
+                                               "", "", "MTY", "DEV0001", "FAC0009", "CAPTURA", "", "", New Date(2025, 3, 1), "", "", "C001", "ACME SA", "DEVOLUCION DE MERCANCIA", "1",
+                                               2D, 500D, 80D, 0D, 580D, "MXN", "1", "DEVOLUCION", "CREDITO", New Date(2025, 3, 1), "ADMIN", "ACM990101XYZ", "", "", 1))
+        Dim Forma = Abrir(Of torreVio.frmDevoluciones)("Devoluciones")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("From Facturas Vta")
+        Assert.Contains("Where Vta.Id_Empresa ='1'  and Vta.Id_Cliente = C.Id_Cliente     AND Vta.TipoDocto='DEVOLUCION'", Sql)
+        Assert.Contains("And Vta.id_vendedor     = 'V01'", Sql)
+        Assert.Contains("And Vta.Refacturacion =0", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"DEV0001", "FAC0009", "580.00"}, {Grid.Rows(0).Cells("ColDevo").Value, Grid.Rows(0).Cells("ColFact").Value, Grid.Rows(0).Cells("ColImporte").Value})
+        Assert.Equal(Drawing.Color.LightSteelBlue, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkDevolucionRefact").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.DoesNotContain("Refacturacion =", Consulta("From Facturas Vta"))
+        Ctl(Of CheckBox)(Forma, "chkPorDevolucion").Checked = False
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("And Vta.Refacturacion =1", Consulta("From Facturas Vta"))
+    End Sub
+
+    ''' <summary>Anticipos, Refrescar: lists the company's advances (CLI_EdoCta of type ANTICIPO) of the
+    ''' dates plus those in capture, with whether each can be cancelled; "pendientes de timbrar"
+    ''' lists the updated ones without UUID of any date instead.</summary>
+    <Fact>
+    Public Sub RefrescarListaLosAnticiposDeLaEmpresa()
+        Dim Anticipos = Notas({"ANT0001", "ACTUALIZAD", 2320D})
+        Anticipos.Rows(0)("Tipo") = "ANTICIPO"
+        For Each Par In {({"EstadoSAT", "Vigente"}), ({"StatusCanc", "NO CANCELABLE"}), ({"version_cfdi", "4.0"}), ({"MotivoCancelacion", ""})}
+            Anticipos.Columns.Add(Par(0))
+            Anticipos.Rows(0)(Par(0)) = Par(1)
+        Next
+        Servidor.Responder("CLI_CFDI_Relacionados", Anticipos)
+        Dim Forma = Abrir(Of torreVio.frmAnticipos)("Anticipos")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
+        Assert.Contains("Where Doc.Id_Empresa ='1' AND Doc.TipoDoc = 'ANTICIPO' And Doc.sEstatus       <> 'CAPTURA' And Doc.id_vendedor     = 'V01'", Sql)
+        Assert.Contains("And Doc.Fecha >= '", Sql)
+        Assert.Contains(" union all ", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"ANT0001", "VIGENTE", "NO CANCELABLE", "2,320.00"}, {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("Col_SAT_Estado").Value, Grid.Rows(0).Cells("ColTipoCanc").Value, Grid.Rows(0).Cells("ColTotal").Value})
+        Assert.Equal(Drawing.Color.DarkBlue, Grid.Rows(0).Cells("ColTipoDocto").Style.ForeColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkFactPendTimbrar").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
+        Assert.Contains("AND Doc.Estatus='ACTUALIZAD'", Sql)
+        Assert.DoesNotContain("Doc.Fecha >=", Sql)
+    End Sub
+
+    ''' <summary>Garantías, Refrescar: lists the company's workshop warranties (Facturas of type
+    ''' GTIA_TALLER) with their service from RecepcionMaquinaria; a service type chosen narrows the
+    ''' list to it.</summary>
+    <Fact>
+    Public Sub RefrescarListaLasGarantiasDelTaller()
+        Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,id_sucursal,Folio,Fecha,Id_Cliente,NombreCliente,rfc,Movimiento,TipoServicio,MovimientoTaller,Caso,Cotizacion,Concepto,Renglones," &
+                                               "Cantidad,SubTotal,impuestoart,Descuentoart,neto,TipoDocto,TipoCredito,Estatus,Moneda,tcambio,fum,cfdi_uuid,cfdi_canc_acuse,id_usuario,AutorizoCliente,Poliza,CPoliza",
+                                               "", "", "MTY", "3", New Date(2025, 3, 1), "C001", "ACME SA", "ACM990101XYZ", "GTA0003", "GARANTIA", "RM0042", 7, "SRV-9", "CAMBIO DE BOMBA", "1",
+                                               1D, 1000D, 160D, 0D, 1160D, "GTIA_TALLER", "CONTADO", "CAPTURA", "MXN", "1", New Date(2025, 3, 1), "", "", "ADMIN", "0", "", ""))
+        Dim Forma = Abrir(Of torreVio.frmGarantias)("Garantías")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'")
+        Assert.Contains("Left Join   RecepcionMaquinaria Ser on Ser.Movimiento =Vta.MovimientoTaller  Where Vta.Id_Empresa ='1' AND Vta.TipoDocto = 'GTIA_TALLER'", Sql)
+        Assert.Contains("And Vta.id_vendedor     = 'V01'", Sql)
+        Assert.DoesNotContain("ser.TipoServicio=", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"GTA0003", "GARANTIA", "RM0042", "1,160.00"}, {Grid.Rows(0).Cells("ColVenta").Value, Grid.Rows(0).Cells("ColTipoServicio").Value, Grid.Rows(0).Cells("ColServicio").Value, Grid.Rows(0).Cells("ColImporte").Value})
+        Assert.Equal(Drawing.Color.LightGray, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of ComboBox)(Forma, "CboTipoServicio").SelectedItem = "GARANTIA"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("and ser.TipoServicio='GARANTIA'", Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'"))
+    End Sub
 End Class
