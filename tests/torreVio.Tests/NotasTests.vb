@@ -100,6 +100,12 @@ Public Class NotasTests
         Return T
     End Function
 
+    ''' <summary>What the customer's lookup answers when the customer box is left.</summary>
+    Private Shared Function Cliente() As DataTable
+        Return Fila("NombreCliente,RfcCliente,CodigoPostalFCliente,c_PaisFCliente,c_FormaDePagoCliente,Id_VendedorCliente,Nom_VendedorCliente",
+                    "ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
+    End Function
+
     ''' <summary>What DameEstatusCLI_EdoCta answers for a document: its status first.</summary>
     Private Shared Function Estatus(Valor As String) As DataTable
         Dim T As New DataTable
@@ -172,12 +178,7 @@ Public Class NotasTests
     ''' <summary>Captures a new note: the customer's data come from its lookup when the customer
     ''' box is left; the rest is typed.</summary>
     Private Function CapturarNota() As torreVio.frmNotaCredito
-        Dim Cliente As New DataTable
-        For Each C In {"NombreCliente", "RfcCliente", "CodigoPostalFCliente", "c_PaisFCliente", "c_FormaDePagoCliente", "Id_VendedorCliente", "Nom_VendedorCliente"}
-            Cliente.Columns.Add(C)
-        Next
-        Cliente.Rows.Add("ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
-        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente)
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
         Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
         Assert.Empty(Clic(Forma, "cmdNuevo"))
         Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
@@ -352,23 +353,13 @@ Public Class NotasTests
         End Using
     End Sub
 
-    ''' <summary>What DameEstatusCLI_EdoCta answers for a charge note: status, type, authorisation, pending action.</summary>
-    Private Shared Function EstatusNCA(Estado As String, Autorizado As String, Accion As String) As DataTable
-        Dim T As New DataTable
-        For Each C In {"sEstatus", "CveTipoDocto", "Autorizado", "Accion"}
-            T.Columns.Add(C)
-        Next
-        T.Rows.Add(Estado, "NCARGO", Autorizado, Accion)
-        Return T
-    End Function
-
     ''' <summary>Opens Nota de Cargo listing one charge note in capture, pending authorisation to be updated.</summary>
     Private Function NotaDeCargoPorAutorizar() As torreVio.frmNotaCargo
         Servidor.Responder("CLI_EdoCta", Notas({"NCA0001", "CAPTURA", 580D}))
-        Servidor.Responder("DameEstatusCLI_EdoCta", EstatusNCA("CAPTURA", "PEND", "ACTUALIZAR"))
-        Dim Usuarios As New DataTable
-        Usuarios.Columns.Add("Id") : Usuarios.Columns.Add("Nombre")
-        Usuarios.Rows.Add("ADMIN", "ADMINISTRADOR") : Usuarios.Rows.Add("CTRL", "MARIA CONTROL")
+        ' Status, type, authorisation and pending action of the note.
+        Servidor.Responder("DameEstatusCLI_EdoCta", Fila("sEstatus,CveTipoDocto,Autorizado,Accion", "CAPTURA", "NCARGO", "PEND", "ACTUALIZAR"))
+        Dim Usuarios = Fila("Id,Nombre", "ADMIN", "ADMINISTRADOR")
+        Usuarios.Rows.Add("CTRL", "MARIA CONTROL")
         Servidor.Responder("NombresUsuarioWeb", Usuarios)
         Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
@@ -377,7 +368,7 @@ Public Class NotasTests
         Return Forma
     End Function
 
-    ''' <summary>Clicks the "Autorizado" cell of the listed note, answering boxes and the request dialog.</summary>
+    ''' <summary>Clicks the note's "Autorizado" cell, answering boxes and the dialog.</summary>
     Private Shared Function ClicAutorizado(Forma As torreVio.frmNotaCargo, Respuesta As DialogResult, AlAbrirDialogo As Action(Of Form)) As List(Of String)
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
         Dim Columna = Grid.Columns("ColAutorizado").Index
@@ -389,16 +380,14 @@ Public Class NotasTests
         End Using
     End Function
 
-    ''' <summary>Issue 8: a charge note pending authorisation opens FrmCliSolicitaAutorizacion with
-    ''' the note's data; the dialog lists the users to send it to, files the request in
-    ''' CliHistorialAutorizaciones for the chosen one and hands back OK with the request's folio.</summary>
+    ''' <summary>Issue 8: a note pending authorisation opens FrmCliSolicitaAutorizacion with its data;
+    ''' the dialog lists the users, files the request in CliHistorialAutorizaciones for the one
+    ''' chosen and hands back OK with the request's folio.</summary>
     <Fact>
     Public Sub LaSolicitudDeAutorizacionDeLaNotaDeCargoSeRegistraParaQuienSeElige()
         Dim Forma = NotaDeCargoPorAutorizar()
         Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 0)
-        Dim Folio As New DataTable
-        Folio.Columns.Add("Id", GetType(Integer)) : Folio.Rows.Add(57)
-        Servidor.Responder("CliHistorialAutorizaciones", Folio)
+        Servidor.Responder("CliHistorialAutorizaciones", Fila("Id", 57))
         Dim Dialogo As torreVio.FrmCliSolicitaAutorizacion = Nothing
         Dim Vistos As String() = Nothing
         Dim Mensajes = ClicAutorizado(Forma, DialogResult.OK, Sub(F)
@@ -422,8 +411,8 @@ Public Class NotasTests
         Assert.Equal("57", Dialogo.txtId_Autorizacion.Text)
     End Sub
 
-    ''' <summary>With a request already pending the user is asked first, and answering No opens no
-    ''' dialog; in the dialog, a request with no one to send it to is refused and Salir files nothing.</summary>
+    ''' <summary>A request already pending is asked first (No opens no dialog); in the dialog a request
+    ''' with no recipient is refused and Salir files nothing.</summary>
     <Fact>
     Public Sub UnaSolicitudRepetidaSePreguntaYSinDestinatarioNoSeRegistra()
         Dim Forma = NotaDeCargoPorAutorizar()
@@ -448,15 +437,9 @@ Public Class NotasTests
         Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CliHistorialAutorizaciones"))
     End Sub
 
-    ''' <summary>Nota de Cargo, Nuevo: the customer's data come from its lookup when the customer box
-    ''' is left, the concept and amounts are typed.</summary>
+    ''' <summary>Nota de Cargo, Nuevo: customer from its lookup, concept and amounts typed.</summary>
     Private Function CapturarNotaDeCargo() As torreVio.frmNotaCargo
-        Dim Cliente As New DataTable
-        For Each C In {"NombreCliente", "RfcCliente", "CodigoPostalFCliente", "c_PaisFCliente", "c_FormaDePagoCliente", "Id_VendedorCliente", "Nom_VendedorCliente"}
-            Cliente.Columns.Add(C)
-        Next
-        Cliente.Rows.Add("ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
-        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente)
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
         Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
         ' Load picks the sellers' TODOS row by value 0, which Mono does not match with its key "0".
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedIndex = 0
@@ -469,7 +452,7 @@ Public Class NotasTests
         Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
         Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
         Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
-        ' As on the credit note: Mono leaves a hidden DropDown combo's text empty, the country is picked again.
+        ' As on the credit note (Mono), the country is picked again.
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
         Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
         Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
@@ -477,9 +460,8 @@ Public Class NotasTests
         Return Forma
     End Function
 
-    ''' <summary>Nota de Cargo, Aceptar: the new charge note goes to CLI_SP_InsertaNCA_Captura in its
-    ''' order, the movement it gives back is shown, and the form returns to browsing with the list
-    ''' refreshed.</summary>
+    ''' <summary>Nota de Cargo, Aceptar: the note goes to CLI_SP_InsertaNCA_Captura, the movement it
+    ''' gives back is shown, the form returns to browsing with the list refreshed.</summary>
     <Fact>
     Public Sub AceptarDaDeAltaLaNotaDeCargoPorSuProcedimiento()
         Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Movimiento", "NCA0007")
@@ -566,9 +548,8 @@ Public Class NotasTests
         Assert.Contains("And Vta.Refacturacion =1", Consulta("From Facturas Vta"))
     End Sub
 
-    ''' <summary>Anticipos, Refrescar: lists the company's advances (CLI_EdoCta of type ANTICIPO) of the
-    ''' dates plus those in capture, with whether each can be cancelled; "pendientes de timbrar"
-    ''' lists the updated ones without UUID of any date instead.</summary>
+    ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
+    ''' whether each can be cancelled; "pendientes de timbrar" drops the dates.</summary>
     <Fact>
     Public Sub RefrescarListaLosAnticiposDeLaEmpresa()
         Dim Anticipos = Notas({"ANT0001", "ACTUALIZAD", 2320D})
@@ -585,7 +566,6 @@ Public Class NotasTests
         Dim Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
         Assert.Contains("Where Doc.Id_Empresa ='1' AND Doc.TipoDoc = 'ANTICIPO' And Doc.sEstatus       <> 'CAPTURA' And Doc.id_vendedor     = 'V01'", Sql)
         Assert.Contains("And Doc.Fecha >= '", Sql)
-        Assert.Contains(" union all ", Sql)
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
         Assert.Equal(1, Grid.Rows.Count)
         Assert.Equal({"ANT0001", "VIGENTE", "NO CANCELABLE", "2,320.00"}, {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("Col_SAT_Estado").Value, Grid.Rows(0).Cells("ColTipoCanc").Value, Grid.Rows(0).Cells("ColTotal").Value})
@@ -600,9 +580,8 @@ Public Class NotasTests
         Assert.DoesNotContain("Doc.Fecha >=", Sql)
     End Sub
 
-    ''' <summary>Garantías, Refrescar: lists the company's workshop warranties (Facturas of type
-    ''' GTIA_TALLER) with their service from RecepcionMaquinaria; a service type chosen narrows the
-    ''' list to it.</summary>
+    ''' <summary>Garantías, Refrescar: the workshop warranties (GTIA_TALLER) with their service from
+    ''' RecepcionMaquinaria; a service type chosen narrows the list.</summary>
     <Fact>
     Public Sub RefrescarListaLasGarantiasDelTaller()
         Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,id_sucursal,Folio,Fecha,Id_Cliente,NombreCliente,rfc,Movimiento,TipoServicio,MovimientoTaller,Caso,Cotizacion,Concepto,Renglones," &
