@@ -100,6 +100,12 @@ Public Class NotasTests
         Return T
     End Function
 
+    ''' <summary>What the customer's lookup answers when the customer box is left.</summary>
+    Private Shared Function Cliente() As DataTable
+        Return Fila("NombreCliente,RfcCliente,CodigoPostalFCliente,c_PaisFCliente,c_FormaDePagoCliente,Id_VendedorCliente,Nom_VendedorCliente",
+                    "ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
+    End Function
+
     ''' <summary>What DameEstatusCLI_EdoCta answers for a document: its status first.</summary>
     Private Shared Function Estatus(Valor As String) As DataTable
         Dim T As New DataTable
@@ -172,12 +178,7 @@ Public Class NotasTests
     ''' <summary>Captures a new note: the customer's data come from its lookup when the customer
     ''' box is left; the rest is typed.</summary>
     Private Function CapturarNota() As torreVio.frmNotaCredito
-        Dim Cliente As New DataTable
-        For Each C In {"NombreCliente", "RfcCliente", "CodigoPostalFCliente", "c_PaisFCliente", "c_FormaDePagoCliente", "Id_VendedorCliente", "Nom_VendedorCliente"}
-            Cliente.Columns.Add(C)
-        Next
-        Cliente.Rows.Add("ACME SA", "ACM990101XYZ", "64000", "MEX", "99", "V01", "JUAN PEREZ")
-        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente)
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
         Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
         Assert.Empty(Clic(Forma, "cmdNuevo"))
         Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
@@ -350,5 +351,260 @@ Public Class NotasTests
             Assert.NotEmpty(Barra.Controls.Find("chkDesglosarArticulos", False))
             Assert.NotEmpty(Barra.Controls.Find("cmdTraerArtFactura", False))
         End Using
+    End Sub
+
+    ''' <summary>Opens Nota de Cargo listing one charge note in capture, pending authorisation to be updated.</summary>
+    Private Function NotaDeCargoPorAutorizar() As torreVio.frmNotaCargo
+        Servidor.Responder("CLI_EdoCta", Notas({"NCA0001", "CAPTURA", 580D}))
+        ' Status, type, authorisation and pending action of the note.
+        Servidor.Responder("DameEstatusCLI_EdoCta", Fila("sEstatus,CveTipoDocto,Autorizado,Accion", "CAPTURA", "NCARGO", "PEND", "ACTUALIZAR"))
+        Dim Usuarios = Fila("Id,Nombre", "ADMIN", "ADMINISTRADOR")
+        Usuarios.Rows.Add("CTRL", "MARIA CONTROL")
+        Servidor.Responder("NombresUsuarioWeb", Usuarios)
+        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Clicks the note's "Autorizado" cell, answering boxes and the dialog.</summary>
+    Private Shared Function ClicAutorizado(Forma As torreVio.frmNotaCargo, Respuesta As DialogResult, AlAbrirDialogo As Action(Of Form)) As List(Of String)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Dim Columna = Grid.Columns("ColAutorizado").Index
+        Using A As New Avisos(Respuesta, AlAbrirDialogo)
+            Grid.CurrentCell = Grid.Rows(0).Cells(Columna)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Columna, 0)})
+            Application.DoEvents()
+            Return A.Mensajes
+        End Using
+    End Function
+
+    ''' <summary>Issue 8: a note pending authorisation opens FrmCliSolicitaAutorizacion with its data;
+    ''' the dialog lists the users, files the request in CliHistorialAutorizaciones for the one
+    ''' chosen and hands back OK with the request's folio.</summary>
+    <Fact>
+    Public Sub LaSolicitudDeAutorizacionDeLaNotaDeCargoSeRegistraParaQuienSeElige()
+        Dim Forma = NotaDeCargoPorAutorizar()
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 0)
+        Servidor.Responder("CliHistorialAutorizaciones", Fila("Id", 57))
+        Dim Dialogo As torreVio.FrmCliSolicitaAutorizacion = Nothing
+        Dim Vistos As String() = Nothing
+        Dim Mensajes = ClicAutorizado(Forma, DialogResult.OK, Sub(F)
+                                                                  Dialogo = CType(F, torreVio.FrmCliSolicitaAutorizacion)
+                                                                  Vistos = {Dialogo.txtTipoAutorizacion.Text, Dialogo.txtMovimiento.Text, Dialogo.TxtCliente.Text, Dialogo.txtTotal.Text, Dialogo.cmbCorreoPara.Items.Count.ToString}
+                                                                  Dialogo.cmbCorreoPara.SelectedValue = "CTRL"
+                                                                  Dialogo.txtMensaje.Text = "Cliente lo requiere hoy"
+                                                                  F.BeginInvoke(Sub() Dialogo.cmdSend.PerformClick())
+                                                              End Sub)
+        Assert.Equal({"ACTUALIZAR", "NCA0001", "ACME SA", "580.00", "2"}, Vistos)
+        Assert.Equal("La Solicitud de Autorizacion  se ha registrado Correctamente" & vbCrLf & "Folio: 57   Para: MARIA CONTROL", Assert.Single(Mensajes))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC ExisteCliSolicitudAutorizacion") AndAlso L.Contains("@Documento='NCA0001', @Tabla='CLI_EdoCta', @TipoAutorizacion='ACTUALIZAR'"))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("SQL Select Id, Nombre From NombresUsuarioWeb"))
+        Dim Alta = Servidor.Registro().Single(Function(L) L.Contains("Insert Into CliHistorialAutorizaciones"))
+        For Each Dato In {"@Id_Empresa='1'", "@Tabla='CLI_EdoCta'", "@Movimiento='NCA0001'",
+                          "@Comentarios='Cliente lo requiere hoy | NCARGO NCA0001 | Cliente C001 ACME SA | Suc. MTY | Total 580.00 | DESCUENTO'",
+                          "@Id_Autoriza='CTRL'", "@Autoriza='MARIA CONTROL'", "@Depto='CONTROL'", "@Tipo='ACTUALIZAR'"}
+            Assert.Contains(Dato, Alta)
+        Next
+        Assert.Equal(DialogResult.OK, Dialogo.DialogResult)
+        Assert.Equal("57", Dialogo.txtId_Autorizacion.Text)
+    End Sub
+
+    ''' <summary>A request already pending is asked first (No opens no dialog); in the dialog a request
+    ''' with no recipient is refused and Salir files nothing.</summary>
+    <Fact>
+    Public Sub UnaSolicitudRepetidaSePreguntaYSinDestinatarioNoSeRegistra()
+        Dim Forma = NotaDeCargoPorAutorizar()
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 1)
+        Dim Abierto = False
+        Dim Mensajes = ClicAutorizado(Forma, DialogResult.No, Sub(F) Abierto = True)
+        Assert.Equal({"Ya existe una Solicitud de Autorizacion previa pendiente de revisar. ¿Deseeas enviar otra nuevamente? "}, Mensajes)
+        Assert.False(Abierto)
+
+        Dim Resultado As DialogResult
+        Mensajes = ClicAutorizado(Forma, DialogResult.Yes, Sub(F)
+                                                               Dim Dialogo = CType(F, torreVio.FrmCliSolicitaAutorizacion)
+                                                               Dialogo.txtMensaje.Text = "Sin destinatario"
+                                                               F.BeginInvoke(Sub()
+                                                                                 Dialogo.cmdSend.PerformClick()
+                                                                                 Dialogo.CmdSalir.PerformClick()
+                                                                                 Resultado = Dialogo.DialogResult
+                                                                             End Sub)
+                                                           End Sub)
+        Assert.Equal("Debes Seleccionar Correctamente a La Persona A Quien Se le Enviara La Solictud", Mensajes(1))
+        Assert.Equal(DialogResult.Cancel, Resultado)
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CliHistorialAutorizaciones"))
+    End Sub
+
+    ''' <summary>Nota de Cargo, Nuevo: customer from its lookup, concept and amounts typed.</summary>
+    Private Function CapturarNotaDeCargo() As torreVio.frmNotaCargo
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
+        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
+        ' Load picks the sellers' TODOS row by value 0, which Mono does not match with its key "0".
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedIndex = 0
+        Assert.Empty(Clic(Forma, "cmdNuevo"))
+        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
+        Caja.Text = "C001"
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Intereses moratorios"
+        Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
+        Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
+        Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
+        ' As on the credit note (Mono), the country is picked again.
+        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
+        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>Nota de Cargo, Aceptar: the note goes to CLI_SP_InsertaNCA_Captura, the movement it
+    ''' gives back is shown, the form returns to browsing with the list refreshed.</summary>
+    <Fact>
+    Public Sub AceptarDaDeAltaLaNotaDeCargoPorSuProcedimiento()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Movimiento", "NCA0007")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Folio", "7")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@iError", 0)
+        Dim Forma = CapturarNotaDeCargo()
+        Assert.Equal({"El Movimiento NCA0007   Ha Sido Dado De Alta Correctamente"}, Clic(Forma, "CmdAceptar"))
+        Dim Alta = Servidor.Registro().Single(Function(L) L.StartsWith("RPC CLI_SP_InsertaNCA_Captura"))
+        For Each Dato In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='INTERESES MORATORIOS'", "@Param4='V01'", "@Param6='MXN'",
+                          "@Param8='100.00'", "@Param9='16.00'", "@Param10='116.00'", "@Param12='PUE'", "@Param13='99'", "@Param15='84111506'",
+                          "@Param28='MEX'", "@Param29='64000'"}
+            Assert.Contains(Dato, Alta)
+        Next
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("SQL") AndAlso L.Contains("Doc.CveTipoDocto = 'NCARGO'"))
+        Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
+        Assert.False(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+        Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+    End Sub
+
+    ''' <summary>Nota de Cargo: a note the procedure rejects stays on screen to be mended; one without
+    ''' concept or customer never reaches the host.</summary>
+    <Fact>
+    Public Sub UnaNotaDeCargoRechazadaOIncompletaQuedaEnCaptura()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@iError", 1)
+        Dim Forma = CapturarNotaDeCargo()
+        Assert.Equal({"El Movimiento no pudo registrarse Correctamente, verifique informacion e intente nuevamente "}, Clic(Forma, "CmdAceptar"))
+        Assert.Equal("Intereses moratorios", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+        Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+
+        Servidor.LimpiarRegistro()
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = ""
+        Assert.Equal({"El Campo Concepto es obligatorio"}, Clic(Forma, "CmdAceptar"))
+        Ctl(Of TextBox)(Forma, "TxtCliente").Text = ""
+        Assert.Equal({"No es posible registrar una cotizacion sin haber especificado el cliente, Verifica Codigo de Cliente Para Continuar"}, Clic(Forma, "CmdAceptar"))
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCA_Captura"))
+    End Sub
+
+    ''' <summary>A one-row answer: each column takes its value's type (text, amounts, dates).</summary>
+    Private Shared Function Fila(Columnas As String, ParamArray Valores() As Object) As DataTable
+        Dim T As New DataTable
+        Dim Nombres = Columnas.Split(","c)
+        For i = 0 To Nombres.Length - 1
+            T.Columns.Add(Nombres(i).Trim, Valores(i).GetType())
+        Next
+        T.Rows.Add(Valores)
+        Return T
+    End Function
+
+    ''' <summary>The SQL line that a listing sent, by a text it holds.</summary>
+    Private Shared Function Consulta(Texto As String) As String
+        Return Servidor.Registro().Single(Function(L) L.StartsWith("SQL ") AndAlso L.Contains(Texto))
+    End Function
+
+    ''' <summary>Devoluciones, Refrescar: lists the company's plain returns (Facturas of type DEVOLUCION,
+    ''' "Por devolución" checked at start) of the chosen seller and dates, a row each, a re-invoicing one
+    ''' in blue; with both kinds checked it lists either, with only "Por refacturación" those alone.</summary>
+    <Fact>
+    Public Sub RefrescarListaLasDevolucionesDeLaEmpresa()
+        Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,id_sucursal,Movimiento,Pedido_Mov,Estatus,cfdi_uuid,cfdi_canc_acuse,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,Concepto,Renglones," &
+                                               "cantidad,SubTotal,impuestoart,descuentoart,neto,Moneda,Tcambio,TipoDocto,TipoCredito,Fum,id_Usuario,RFC,c_ClaveCancelacion,UUID_RelCANC,Causa",
+                                               "", "", "MTY", "DEV0001", "FAC0009", "CAPTURA", "", "", New Date(2025, 3, 1), "", "", "C001", "ACME SA", "DEVOLUCION DE MERCANCIA", "1",
+                                               2D, 500D, 80D, 0D, 580D, "MXN", "1", "DEVOLUCION", "CREDITO", New Date(2025, 3, 1), "ADMIN", "ACM990101XYZ", "", "", 1))
+        Dim Forma = Abrir(Of torreVio.frmDevoluciones)("Devoluciones")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("From Facturas Vta")
+        Assert.Contains("Where Vta.Id_Empresa ='1'  and Vta.Id_Cliente = C.Id_Cliente     AND Vta.TipoDocto='DEVOLUCION'", Sql)
+        Assert.Contains("And Vta.id_vendedor     = 'V01'", Sql)
+        Assert.Contains("And Vta.Refacturacion =0", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"DEV0001", "FAC0009", "580.00"}, {Grid.Rows(0).Cells("ColDevo").Value, Grid.Rows(0).Cells("ColFact").Value, Grid.Rows(0).Cells("ColImporte").Value})
+        Assert.Equal(Drawing.Color.LightSteelBlue, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkDevolucionRefact").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.DoesNotContain("Refacturacion =", Consulta("From Facturas Vta"))
+        Ctl(Of CheckBox)(Forma, "chkPorDevolucion").Checked = False
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("And Vta.Refacturacion =1", Consulta("From Facturas Vta"))
+    End Sub
+
+    ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
+    ''' whether each can be cancelled; "pendientes de timbrar" drops the dates.</summary>
+    <Fact>
+    Public Sub RefrescarListaLosAnticiposDeLaEmpresa()
+        Dim Anticipos = Notas({"ANT0001", "ACTUALIZAD", 2320D})
+        Anticipos.Rows(0)("Tipo") = "ANTICIPO"
+        For Each Par In {({"EstadoSAT", "Vigente"}), ({"StatusCanc", "NO CANCELABLE"}), ({"version_cfdi", "4.0"}), ({"MotivoCancelacion", ""})}
+            Anticipos.Columns.Add(Par(0))
+            Anticipos.Rows(0)(Par(0)) = Par(1)
+        Next
+        Servidor.Responder("CLI_CFDI_Relacionados", Anticipos)
+        Dim Forma = Abrir(Of torreVio.frmAnticipos)("Anticipos")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
+        Assert.Contains("Where Doc.Id_Empresa ='1' AND Doc.TipoDoc = 'ANTICIPO' And Doc.sEstatus       <> 'CAPTURA' And Doc.id_vendedor     = 'V01'", Sql)
+        Assert.Contains("And Doc.Fecha >= '", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"ANT0001", "VIGENTE", "NO CANCELABLE", "2,320.00"}, {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("Col_SAT_Estado").Value, Grid.Rows(0).Cells("ColTipoCanc").Value, Grid.Rows(0).Cells("ColTotal").Value})
+        Assert.Equal(Drawing.Color.DarkBlue, Grid.Rows(0).Cells("ColTipoDocto").Style.ForeColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkFactPendTimbrar").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
+        Assert.Contains("AND Doc.Estatus='ACTUALIZAD'", Sql)
+        Assert.DoesNotContain("Doc.Fecha >=", Sql)
+    End Sub
+
+    ''' <summary>Garantías, Refrescar: the workshop warranties (GTIA_TALLER) with their service from
+    ''' RecepcionMaquinaria; a service type chosen narrows the list.</summary>
+    <Fact>
+    Public Sub RefrescarListaLasGarantiasDelTaller()
+        Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,id_sucursal,Folio,Fecha,Id_Cliente,NombreCliente,rfc,Movimiento,TipoServicio,MovimientoTaller,Caso,Cotizacion,Concepto,Renglones," &
+                                               "Cantidad,SubTotal,impuestoart,Descuentoart,neto,TipoDocto,TipoCredito,Estatus,Moneda,tcambio,fum,cfdi_uuid,cfdi_canc_acuse,id_usuario,AutorizoCliente,Poliza,CPoliza",
+                                               "", "", "MTY", "3", New Date(2025, 3, 1), "C001", "ACME SA", "ACM990101XYZ", "GTA0003", "GARANTIA", "RM0042", 7, "SRV-9", "CAMBIO DE BOMBA", "1",
+                                               1D, 1000D, 160D, 0D, 1160D, "GTIA_TALLER", "CONTADO", "CAPTURA", "MXN", "1", New Date(2025, 3, 1), "", "", "ADMIN", "0", "", ""))
+        Dim Forma = Abrir(Of torreVio.frmGarantias)("Garantías")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'")
+        Assert.Contains("Left Join   RecepcionMaquinaria Ser on Ser.Movimiento =Vta.MovimientoTaller  Where Vta.Id_Empresa ='1' AND Vta.TipoDocto = 'GTIA_TALLER'", Sql)
+        Assert.Contains("And Vta.id_vendedor     = 'V01'", Sql)
+        Assert.DoesNotContain("ser.TipoServicio=", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"GTA0003", "GARANTIA", "RM0042", "1,160.00"}, {Grid.Rows(0).Cells("ColVenta").Value, Grid.Rows(0).Cells("ColTipoServicio").Value, Grid.Rows(0).Cells("ColServicio").Value, Grid.Rows(0).Cells("ColImporte").Value})
+        Assert.Equal(Drawing.Color.LightGray, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of ComboBox)(Forma, "CboTipoServicio").SelectedItem = "GARANTIA"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("and ser.TipoServicio='GARANTIA'", Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'"))
     End Sub
 End Class
