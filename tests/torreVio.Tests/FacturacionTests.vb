@@ -102,6 +102,67 @@ Public Class FacturacionTests
         End Using
     End Function
 
+    ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
+    Private Shared Fallo As Exception
+
+    ''' <summary>Runs a dialog's steps once the box-answering tick has returned, so that the boxes
+    ''' and dialogs those steps open are answered too; a failure is kept and closes the dialog.</summary>
+    Private Shared Function Luego(Pasos As Action(Of Form)) As Action(Of Form)
+        Fallo = Nothing
+        Return Sub(F) F.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              Pasos(F)
+                                                          Catch Ex As Exception
+                                                              Fallo = Ex
+                                                              F.DialogResult = DialogResult.Cancel
+                                                          End Try
+                                                      End Sub))
+    End Function
+
+    Private Shared Sub SinFallos()
+        If Fallo IsNot Nothing Then Throw New Xunit.Sdk.XunitException("En el diálogo: " & Fallo.ToString())
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(Forma As Control, Nombre As String) As T
+        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    Private Shared Function Lineas(Inicio As String) As List(Of String)
+        Return Servidor.Registro().Where(Function(L) L.StartsWith(Inicio)).ToList()
+    End Function
+
+    Private Shared Sub ClicCelda(Grid As DataGridView, Columna As String, Fila As Integer)
+        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
+    End Sub
+
+    ''' <summary>frmFacturacion listing one document of the given type and status, and the status
+    ''' that DameEstatusPedidoVenta gives for it (status, type, delivered, authorized, action).</summary>
+    Private Shared Function FacturacionCon(Tipo As String, Estatus As String, Optional Poliza As String = "") As torreVio.frmFacturacion
+        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
+        Dim Doc = Documento(Tipo, Estatus, "")
+        Doc.Rows(0)("Poliza") = Poliza
+        Servidor.Responder("CLI_SP_MostrarDoctosFacturacion", Doc)
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {Estatus, Tipo, "0", "NO", ""}))
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Forma.Grid.CurrentCell = Forma.Grid.Rows(0).Cells("ColVenta")
+        Servidor.LimpiarRegistro()
+        Return Forma
+    End Function
+
+    ''' <summary>The order that frmColocarPedidoVta shows: its header, no line with stock and one
+    ''' line without it (10 ordered, 6 available, 5 in transit).</summary>
+    Private Shared Sub ResponderPedido()
+        Dim Encabezado = Tabla({"Id_Cliente", "Nombre", "Vendedor", "Concepto", "OC", "Observaciones", "Sucursal", "TipoVenta", "FormaPago", "MetodoPago", "UsoCFDI",
+                                "Moneda", "TC", "RenArt", "Subtotal", "Impuestos", "Retenciones", "Descto", "Total", "facturaUnica", "Fecha", "FechaVence"},
+                               {"0025", "CLIENTE DE PRUEBA", "VENDEDOR", "PEDIDO", "", "", "01", "CREDITO", "99", "PPD", "G01", "MXN", "1", "1/10", "100", "16", "0", "0", "116", True, #3/15/2024#, #4/14/2024#})
+        Dim Columnas = {"Movimiento", "EmpresaExistencia", "Renglon", "Articulo", "Descripcion", "UnidadVta", "Pedida", "Existencia", "Disponible", "EnTransito", "Apartada"}
+        Dim ConExistencia = Tabla(Columnas, {"FAC000123", "1", "1", "ART-00", "OTRO", "PZA", 1D, 5D, 5D, 0D, 0D})
+        ConExistencia.Rows.Clear()
+        Dim SinExistencia = Tabla(Columnas.Concat({"ETA", "DiasETA"}).ToArray(), {"FAC000123", "1", "2", "ART-01", "FILTRO DE ACEITE", "PZA", 10D, 6D, 6D, 5D, 0D, #3/20/2024#, 5})
+        Servidor.Responder("CLI_SP_TraerInfoPedidoVta", Encabezado, ConExistencia, SinExistencia)
+    End Sub
+
     <Fact>
     Public Sub CadaOpcionDeFacturacionAbreSuForma()
         Dim Casos As New Dictionary(Of String, Type) From {
@@ -239,5 +300,172 @@ Public Class FacturacionTests
         Assert.Equal("15/03/2024", Forma.Grid.Rows(0).Cells(4).Value)
         Assert.Equal(Drawing.Color.Crimson, Forma.Grid.Rows(0).DefaultCellStyle.ForeColor)
         Assert.Contains("(1) Registros Encontrados", Forma.Text)
+    End Sub
+    ''' <summary>The delivery address of an order in capture: FrmSelDomicilioReparto lists the
+    ''' customer's addresses and writes the one picked to the order; a quotation is refused first.</summary>
+    <Fact>
+    Public Sub ElDomicilioDeRepartoElegidoQuedaEnElPedido()
+        Dim Forma = FacturacionCon("PEDIDO_VTA", "CAPTURA")
+        Servidor.Responder("CLI_DomiciliosReparto", Tabla({"Id_Domicilio", "Domicilio", "Colonia", "Ciudad", "CPostal", "Referencias"},
+                                                         {11, "AV. UNO 100", "CENTRO", "MONTERREY", "64000", ""}, {12, "CALLE DOS 200", "OBISPADO", "MONTERREY", "64060", "PORTON AZUL"}))
+        Dim Visto As String = ""
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim D = CType(F, torreVio.FrmSelDomicilioReparto)
+                                                         Visto = D.txtId_Cliente.Text & "|" & D.txtMovimiento.Text & "|" & D.Grid.Rows.Count
+                                                         D.Grid.CurrentCell = D.Grid.Rows(1).Cells("ColDomicilio")
+                                                         D.cmdAceptar.PerformClick()
+                                                     End Sub))
+            Boton(Forma, "btnDomicilioReparto").PerformClick()
+            Application.DoEvents()
+            SinFallos()
+            Assert.Equal({"Domicilio de entrega asignado al movimiento FAC000123"}, A.Mensajes)
+        End Using
+        Assert.Equal("0025|FAC000123|2", Visto)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Cliente='0025', @Filtro=''", Assert.Single(Lineas("SQL Select Id_Domicilio")))
+        Assert.EndsWith("| @Id_Domicilio=12, @Id_Empresa='1', @Movimiento='FAC000123'", Assert.Single(Lineas("SQL Update Facturas Set Id_DomicilioReparto")))
+
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CAPTURA", "COTIZACION"}))
+        Using A As New Avisos(DialogResult.OK, Sub(F) Throw New Xunit.Sdk.XunitException("Se abrió " & F.Name))
+            Boton(Forma, "btnDomicilioReparto").PerformClick()
+            Assert.Contains(A.Mensajes, Function(M) M.Contains("está en estatus cotización"))
+        End Using
+    End Sub
+
+    ''' <summary>frmSelArticulo, opened from the article tab of a new document, looks the articles up
+    ''' by the filter and hands the one picked back: the code box takes it and its name is read.</summary>
+    <Fact>
+    Public Sub ElArticuloElegidoLlegaALaCapturaDelDocumento()
+        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
+        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
+        ' Saving the new document's header enables its article tab (CmdAceptar, AccionPedidoVenta 1).
+        Forma.tabDetalle.Enabled = True
+        Forma.tabRefacciones.Enabled = True
+        Servidor.Responder("Articulos", Tabla({"Articulo", "Nombre"}, {"ART-01", "FILTRO DE ACEITE"}, {"ART-02", "FILTRO DE AIRE"}))
+        Servidor.Responder("TraeArticulo", Tabla({"Nombre", "UnidadVta"}, {"FILTRO DE ACEITE", "PZA"}))
+        Servidor.LimpiarRegistro()
+        Dim Titulo As String = ""
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim D = CType(F, torreVio.frmSelArticulo)
+                                                         D.txtFiltro.Text = "FILTRO"
+                                                         D.cmdRefrescar.PerformClick()
+                                                         Titulo = D.Text
+                                                         D.Grid.CurrentCell = D.Grid.Rows(0).Cells("ColNombre")
+                                                         D.cmdAceptar.PerformClick()
+                                                     End Sub))
+            Boton(Forma, "BtnBuscarArticulo").PerformClick()
+            SinFallos()
+            ' The code box's own check runs next and asks for the customer first.
+            Assert.Equal({"El cliente no ha sido especificado,favor de revizarlo"}, A.Mensajes)
+        End Using
+        Assert.Equal("2 Articulos Encontrados", Titulo)
+        Assert.EndsWith("| @Filtro='FILTRO', @Id_Empresa='1'", Assert.Single(Lineas("SQL Select Top 500 A.Articulo")))
+        Assert.Equal("ART-01", torreVio.NetVariables.Glb_Articulo)
+        Assert.Equal("ART-01", Forma.TxtCodigoArticulo.Text)
+        Assert.Equal("RPC TraeArticulo @Id_Empresa='1', @Articulo='ART-01', @Sinonimo=''", Assert.Single(Lineas("RPC TraeArticulo")))
+        Assert.Equal("FILTRO DE ACEITE", Forma.TxtNombreArticulo.Text)
+    End Sub
+
+    ''' <summary>Clicking a document's policy opens frmVerCtbPoliza on that policy of the session's
+    ''' company: its header, its lines and their sums; a row without policy opens nothing.</summary>
+    <Fact>
+    Public Sub LaPolizaDelDocumentoSeMuestraConSusRenglones()
+        Dim Forma = FacturacionCon("FACTURA", "ACTUALIZAD", "P000045")
+        Servidor.Responder("Polizas", Tabla({"Fecha", "Serie", "NombreSerie", "Numero", "Estatus", "Concepto"}, {#3/15/2024#, "VT", "VENTAS", "45", "ACTUALIZAD", "VENTA FAC000123"}))
+        Servidor.Responder("PolizasDet", Tabla({"Renglon", "Id_CuentaCtb", "NomCuenta", "Debe", "Haber", "Referencia", "Concepto"},
+                                               {1, "1105", "CLIENTES", 116D, 0D, "FAC000123", ""}, {2, "4101", "VENTAS", 0D, 100D, "FAC000123", ""}, {3, "2108", "IVA", 0D, 16D, "FAC000123", ""}))
+        Dim Visto As String = ""
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim D = CType(F, torreVio.frmVerCtbPoliza)
+                                                         Visto = String.Join("|", D.Text, D.txtFecha.Text, D.txtSerie.Text, D.txtConcepto.Text, D.Grid.Rows(2).Cells("ColNombreCuenta").Value, D.txtDebe.Text, D.txtHaber.Text)
+                                                         D.CmdSalir.PerformClick()
+                                                     End Sub))
+            ClicCelda(Forma.Grid, "ColPoliza", 0)
+            SinFallos()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("Poliza P000045 (3) Renglones|15/03/2024|VT 45 - VENTAS|VENTA FAC000123|IVA|116.00|116.00", Visto)
+        Assert.EndsWith("| @Id_Empresa='1', @Poliza='P000045'", Assert.Single(Lineas("SQL Select P.Fecha")))
+        Assert.EndsWith("| @Id_Empresa='1', @Poliza='P000045'", Assert.Single(Lineas("SQL Select PD.Renglon")))
+
+        Forma.Grid.Rows(0).Cells("ColPoliza").Value = ""
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(F) Throw New Xunit.Sdk.XunitException("Se abrió " & F.Name))
+            ClicCelda(Forma.Grid, "ColPoliza", 0)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Empty(Lineas("SQL Select P.Fecha"))
+    End Sub
+
+    ''' <summary>Placing an order in capture (frmColocarPedidoVta from the document's action): the
+    ''' order is placed with its single-invoice flag, and the backorder the host creates is told
+    ''' in frmCliMostrarMsg; the list is read again.</summary>
+    <Fact>
+    Public Sub AlColocarElPedidoSeAvisaDelPedidoEnBackOrder()
+        Dim Forma = FacturacionCon("PEDIDO_VTA", "CAPTURA")
+        ResponderPedido()
+        Servidor.ResponderSalida("CLI_SP_ColocarPedidoVta", "@iError", 0)
+        Servidor.ResponderSalida("CLI_SP_ColocarPedidoVta", "@Movimiento", "PED000777")
+        Dim Pedido As String = "", Aviso As String = ""
+        Using A As New Avisos(DialogResult.Yes, Luego(Sub(F)
+                                                          If TypeOf F Is torreVio.frmCliMostrarMsg Then
+                                                              Dim M = CType(F, torreVio.frmCliMostrarMsg)
+                                                              Aviso = M.lbl_Titulo.Text & "|" & M.lblSubTitulo.Text
+                                                              M.cmdAceptar.PerformClick()
+                                                          Else
+                                                              Dim C = CType(F, torreVio.frmColocarPedidoVta)
+                                                              Pedido = C.lblPedido.Text & "|" & C.lblNombre.Text & "|" & C.GridArtiSinExistencia.Rows.Count & "|" & C.chkfacturaUnica.Checked
+                                                              Boton(C, "btnColocar").PerformClick()
+                                                          End If
+                                                      End Sub))
+            ClicCelda(Forma.Grid, "ColAccion", 0)
+            SinFallos()
+            Assert.Equal(2, A.Mensajes.Count)
+            Assert.StartsWith("¿Deseas colocar el Pedido de Venta FAC000123?", A.Mensajes(0))
+            Assert.Equal("Pedido de Venta Colocado satisfactoriamente ", A.Mensajes(1))
+        End Using
+        Assert.Equal("FAC000123|CLIENTE DE PRUEBA|1|True", Pedido)
+        Assert.Equal("Nuevo Pedido Venta en BackOrder |PED000777", Aviso)
+        Assert.Equal("RPC CLI_SP_TraerInfoPedidoVta @Id_Empresa='1', @Movimiento='FAC000123'", Lineas("RPC CLI_SP_TraerInfoPedidoVta").First())
+        Assert.Equal("RPC CLI_SP_ColocarPedidoVta @Id_Empresa='1', @Movimiento='FAC000123' OUTPUT, @FacturaUnica=1, @Usuario='ADMIN', @iError=NULL OUTPUT, @msg=NULL OUTPUT",
+                     Assert.Single(Lineas("RPC CLI_SP_ColocarPedidoVta")))
+        Assert.Single(Lineas("RPC CLI_SP_MostrarDoctosFacturacion"))
+    End Sub
+
+    ''' <summary>Stock in transit for a line without stock (frm_AplicaArtTransito from frmColocarPedidoVta):
+    ''' the transfers of the branch are listed, an assignment beyond what the order still lacks is
+    ''' refused, a fitting one is stored and the order is read again.</summary>
+    <Fact>
+    Public Sub ElArticuloEnTransitoSeAsignaAlPedidoHastaLoQueFalta()
+        Dim Forma = FacturacionCon("PEDIDO_VTA", "CAPTURA")
+        ResponderPedido()
+        Servidor.Responder("MovtosInvent", Tabla({"Movimiento", "Fecha", "Origen", "Estatus", "Cantidad", "Asignada"}, {"TRA000050", #3/10/2024#, "02", "TRANSITO", 6D, 1D}))
+        Dim Datos As String = ""
+        Dim Lecturas As Integer = 0
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         If TypeOf F Is torreVio.frm_AplicaArtTransito Then
+                                                             Dim T = CType(F, torreVio.frm_AplicaArtTransito)
+                                                             Datos = String.Join("|", T.txtSucursal.Text, T.txtArticulo.Text, Val(T.txtPorCubrir.Text), T.Grid.Rows.Count, T.Grid.Rows(0).Cells("ColMovimiento").Value)
+                                                             T.Grid.Rows(0).Cells("ColAsignar").Value = "5"
+                                                             T.cmdAplicar.PerformClick()
+                                                             T.Grid.Rows(0).Cells("ColAsignar").Value = "3"
+                                                             T.cmdAplicar.PerformClick()
+                                                         Else
+                                                             Dim C = CType(F, torreVio.frmColocarPedidoVta)
+                                                             ClicCelda(C.GridArtiSinExistencia, "ColEnTransito2", 0)
+                                                             Lecturas = Lineas("RPC CLI_SP_TraerInfoPedidoVta").Count
+                                                             Boton(C, "cmdRegresar").PerformClick()
+                                                         End If
+                                                     End Sub))
+            ClicCelda(Forma.Grid, "ColAccion", 0)
+            SinFallos()
+            Assert.Equal(2, A.Mensajes.Count)
+            Assert.StartsWith("La cantidad asignada (5.00) excede la cantidad por cubrir (4", A.Mensajes(0))
+            Assert.Equal("Se asignaron 3.00 del articulo ART-01 al pedido FAC000123", A.Mensajes(1))
+        End Using
+        Assert.StartsWith("01|ART-01|4|1|TRA000050", Datos)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Sucursal='01', @Articulo='ART-01'", Assert.Single(Lineas("SQL Select M.Movimiento")))
+        Dim Alta = Assert.Single(Lineas("SQL Insert Into ALM_AsignaArtTransito"))
+        Assert.Contains("@Id_Sucursal='01', @Pedido='FAC000123', @Articulo='ART-01', @MovTransito='TRA000050', @Cantidad=3", Alta)
+        Assert.Equal(2, Lecturas)
     End Sub
 End Class
