@@ -468,4 +468,45 @@ Public Class FacturacionTests
         Assert.Contains("@Id_Sucursal='01', @Pedido='FAC000123', @Articulo='ART-01', @MovTransito='TRA000050', @Cantidad=3", Alta)
         Assert.Equal(2, Lecturas)
     End Sub
+    ''' <summary>Printing a quotation in capture: its lines from SP_ReporteVentas go to rptCotizacion in
+    ''' FrmReporte with the delivery time and the freight flag of the lines ordered on demand; a
+    ''' quotation no longer in capture is not printed.</summary>
+    <Fact>
+    Public Sub LaCotizacionEnCapturaSeImprimeEnFrmReporte()
+        Dim Forma = FacturacionCon("COTIZACION", "CAPTURA")
+        Dim Columnas = {"NombreEmpresa", "Detalle1", "Detalle2", "RFCEmpresa", "TelefonoEmpresa", "TiempoEntrega", "tipodocto", "folio", "fecha", "movimiento",
+            "id_cliente", "Nombre", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "rfc", "moneda", "tcambio", "observaciones", "oc",
+            "tipocredito", "PLAZO", "fechavence", "concepto", "ID_VENDEDOR", "NombreVendedor", "SobrePedido", "Porc_Sobre_Pedido", "articulo", "Descripcion",
+            "unidadvta", "cantidad", "precioventa", "importeart", "ivaart", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuesto", "descuento",
+            "total", "Caso", "ServicioTaller", "Mecanico"}
+        Dim Renglon = Function(Articulo As String, SobrePedido As String, Porc As String) Columnas.Select(Function(C)
+                                                                                                        Select Case C
+                                                                                                            Case "fecha" : Return CObj(#3/15/2024 2:05:00 PM#)
+                                                                                                            Case "TiempoEntrega" : Return "5"
+                                                                                                            Case "SobrePedido" : Return SobrePedido
+                                                                                                            Case "Porc_Sobre_Pedido" : Return Porc
+                                                                                                            Case "articulo" : Return Articulo
+                                                                                                            Case "movimiento" : Return "FAC000123"
+                                                                                                            Case "Nombre" : Return "CLIENTE DE PRUEBA"
+                                                                                                            Case "cantidad", "precioventa", "importeart", "ivaart", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuesto", "descuento", "total", "tcambio", "PLAZO" : Return "1"
+                                                                                                            Case Else : Return ""
+                                                                                                        End Select
+                                                                                                    End Function).ToArray()
+        Servidor.Responder("SP_ReporteVentas", Tabla(Columnas, Renglon("ART-01", "2", "5"), Renglon("ART-02", "0", "0")))
+        Assert.Empty(Pulsar(Forma, "CmdReporte"))
+        Assert.Equal("RPC SP_ReporteVentas @Id_Empresa='1', @Movimiento='FAC000123'", Assert.Single(Lineas("RPC SP_ReporteVentas")))
+        Dim Visor = Application.OpenForms.OfType(Of torreVio.FrmReporte).Single()
+        Dim Texto = New IO.StreamReader(CType(Visor.Visor.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)).ReadToEnd()
+        Visor.Close()
+        Assert.Contains("Reporte: rptCotizacion.rpt", Texto)
+        Assert.Contains("TiempoEntrega = 5", Texto)
+        Assert.Contains("ConFlete = 1", Texto)
+        Assert.Contains(", 2 renglones):", Texto)
+        Assert.Contains("FAC000123", Texto)
+        Assert.Contains("ART-02", Texto)
+
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CANCELADO", "COTIZACION"}))
+        Assert.Equal({"La cotizacion no presenta un estatus Captura, imposible generar impresion"}, Pulsar(Forma, "CmdReporte"))
+        Assert.Empty(Application.OpenForms.OfType(Of torreVio.FrmReporte))
+    End Sub
 End Class
