@@ -43,12 +43,14 @@ Partial Public Module Conexiones
 
     ''' <summary>
     ''' Sends the values of an array in its order: the i-th value under the i-th name given, the
-    ''' rest as @Param<i>.
+    ''' rest as @Param<i>. A slot past the names that the caller never set (Dim a(n) has n + 1) is
+    ''' not sent: the procedure has no such parameter.
     ''' </summary>
     Private Sub AgregaParametrosArreglo(ByVal Cmd As SqlCommand, ByVal Valores As Object, ByVal ParamArray Nombres() As String)
         If Valores Is Nothing Then Exit Sub
         Dim i As Integer = 0
         For Each Valor As Object In CType(Valores, IEnumerable)
+            If Nombres.Length > 0 AndAlso i >= Nombres.Length AndAlso Valor Is Nothing Then Exit For
             Dim Nombre As String = If(i < Nombres.Length, Nombres(i), "@Param" & i.ToString)
             AgregaParametro(Cmd, Nombre, Valor)
             i += 1

@@ -163,6 +163,35 @@ Public Class FacturacionTests
         Servidor.Responder("CLI_SP_TraerInfoPedidoVta", Encabezado, ConExistencia, SinExistencia)
     End Sub
 
+    ''' <summary>A new quotation whose header is captured as the customer's lookup leaves it, saved
+    ''' with Aceptar; the host gives it movement COT000900. The boxes shown are handed back.</summary>
+    Private Shared Function CotizacionGuardada(Mensajes As List(Of String)) As torreVio.frmFacturacion
+        Servidor.Responder("c_MetodoPago", Tabla({"Id", "Descripcion"}, {"PUE", "PAGO EN UNA EXHIBICION"}, {"PPD", "PAGO EN PARCIALIDADES"}))
+        Servidor.Responder("c_FormaPago", Tabla({"Id", "Descripcion"}, {"03", "TRANSFERENCIA"}, {"99", "POR DEFINIR"}))
+        Servidor.Responder("c_UsoCFDI", Tabla({"Id", "Descripcion"}, {"G01", "ADQUISICION DE MERCANCIAS"}, {"G03", "GASTOS EN GENERAL"}))
+        Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "PESO MEXICANO"}, {"USD", "DOLAR AMERICANO"}))
+        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
+        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
+            {"NombreCliente", "RfcCliente", "PlazoCliente", "ListaPrecioCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
+             "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
+            {"CLIENTE DE PRUEBA", "CPR990101AAA", "30", "1", "03", "G01", "AV. UNO 100", "MONTERREY", "64000", "MEXICO", "MEX", "601", "7", "VENDEDOR"}))
+        Using A As New Avisos(DialogResult.OK)
+            Forma.DpFecha.Value = #3/15/2024#
+            Forma.TxtCliente.Text = "0025"
+            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCliente, {EventArgs.Empty})
+            Forma.TxtConcepto.Text = "Cotizacion de prueba"
+            Mensajes.AddRange(A.Mensajes)
+        End Using
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@MovimientoNuevo", "COT000900")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@Folio", "900")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@iError", 0)
+        Servidor.ResponderSalida("CLI_SP_ActualizaCFDI_Relacionados", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Mensajes.AddRange(Pulsar(Forma, "CmdAceptar"))
+        Return Forma
+    End Function
+
     <Fact>
     Public Sub CadaOpcionDeFacturacionAbreSuForma()
         Dim Casos As New Dictionary(Of String, Type) From {
@@ -331,17 +360,20 @@ Public Class FacturacionTests
         End Using
     End Sub
 
-    ''' <summary>frmSelArticulo, opened from the article tab of a new document, looks the articles up
-    ''' by the filter and hands the one picked back: the code box takes it and its name is read.</summary>
+    ''' <summary>frmSelArticulo, opened from the article tab of a quotation just saved, looks the
+    ''' articles up by the filter and hands the one picked back: the code box takes it, its name is
+    ''' read and its price is asked for this customer and document.</summary>
     <Fact>
     Public Sub ElArticuloElegidoLlegaALaCapturaDelDocumento()
-        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
-        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
-        ' Saving the new document's header enables its article tab (CmdAceptar, AccionPedidoVenta 1).
-        Forma.tabDetalle.Enabled = True
-        Forma.tabRefacciones.Enabled = True
+        Dim Forma = CotizacionGuardada(New List(Of String))
         Servidor.Responder("Articulos", Tabla({"Articulo", "Nombre"}, {"ART-01", "FILTRO DE ACEITE"}, {"ART-02", "FILTRO DE AIRE"}))
         Servidor.Responder("TraeArticulo", Tabla({"Nombre", "UnidadVta"}, {"FILTRO DE ACEITE", "PZA"}))
+        Servidor.Responder("SPR_TraerDatosArticulo", Tabla(
+            {"Nombre", "Es_ArtRegalo", "TipoSucursal", "Inventariable", "c_ClaveUnidad", "UnidadVenta", "Existencia", "PrecioLista", "CantidadPedida", "ivaFron", "iva",
+             "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio", "PrecioSolicitud_Autorizacion",
+             "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+            {"FILTRO DE ACEITE", 0, 0, 1, "H87", "PZA", 10D, 50D, 4D, 8D, 16D, 0D, "25174800", "REFACCIONES", "MOTOR", "FILTROS", "ACME", 0, 0D, 0, 0, 0D, 30D, 28D, 32D}))
+        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"Transito"}, {2D}))
         Servidor.LimpiarRegistro()
         Dim Titulo As String = ""
         Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
@@ -354,8 +386,7 @@ Public Class FacturacionTests
                                                      End Sub))
             Boton(Forma, "BtnBuscarArticulo").PerformClick()
             SinFallos()
-            ' The code box's own check runs next and asks for the customer first.
-            Assert.Equal({"El cliente no ha sido especificado,favor de revizarlo"}, A.Mensajes)
+            Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("2 Articulos Encontrados", Titulo)
         Assert.EndsWith("| @Filtro='FILTRO', @Id_Empresa='1'", Assert.Single(Lineas("SQL Select Top 500 A.Articulo")))
@@ -363,6 +394,10 @@ Public Class FacturacionTests
         Assert.Equal("ART-01", Forma.TxtCodigoArticulo.Text)
         Assert.Equal("RPC TraeArticulo @Id_Empresa='1', @Articulo='ART-01', @Sinonimo=''", Assert.Single(Lineas("RPC TraeArticulo")))
         Assert.Equal("FILTRO DE ACEITE", Forma.TxtNombreArticulo.Text)
+        Assert.Equal("RPC vtas.SPR_TraerDatosArticulo @Id_Empresa='1', @Cliente='0025', @Articulo='ART-01', @Sucursal='UNO', @Movimiento='COT000900', @ListaPrecio=1, @Moneda='MXN'",
+                     Assert.Single(Lineas("RPC vtas.SPR_TraerDatosArticulo")))
+        Assert.Equal("50.00", Forma.TxtPrecio.Text)
+        Assert.Equal(6.0, Val(Forma.txtDisponible.Text))
     End Sub
 
     ''' <summary>Clicking a document's policy opens frmVerCtbPoliza on that policy of the session's
@@ -508,5 +543,26 @@ Public Class FacturacionTests
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CANCELADO", "COTIZACION"}))
         Assert.Equal({"La cotizacion no presenta un estatus Captura, imposible generar impresion"}, Pulsar(Forma, "CmdReporte"))
         Assert.Empty(Application.OpenForms.OfType(Of torreVio.FrmReporte))
+    End Sub
+    ''' <summary>Saving a new quotation: its header reaches CLI_SP_InsertaDoctoVta in order, the new
+    ''' movement is shown and its related CFDIs are saved under it; the form stays on the document
+    ''' with the article tab open for its lines.</summary>
+    <Fact>
+    Public Sub UnaCotizacionNuevaSeGuardaYQuedaAbiertaParaSusArticulos()
+        Dim Mensajes As New List(Of String)
+        Dim Forma = CotizacionGuardada(Mensajes)
+        Assert.Equal({"COTIZACION - COT000900    Dado De Alta Correctamente"}, Mensajes)
+        Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaDoctoVta"))
+        ' The header in the procedure's order, the customer's terms as its lookup left them: 30 days
+        ' of credit from the document's date, PPD, the customer's payment form, use and address.
+        Assert.StartsWith("RPC CLI_SP_InsertaDoctoVta @id_empresa='1', @id_sucursal='UNO', @tipodocto='COTIZACION', @cliente='0025', @concepto='COTIZACION DE PRUEBA', " &
+                          "@id_vendedor='7', @fecha='2024/03/15', @FechaVencimiento='2024/04/14', @PlazoCredito='30', @TipoVenta='CREDITO', @Moneda='MXN', ", Alta)
+        Assert.Contains("@c_UsoCFDI='G01', @c_MetPago='PPD', @c_FormaPago='03', @CtaBancaria='', @dirDireccion='AV. UNO 100', ", Alta)
+        Assert.Contains("@dirc_Pais='MEX', @dirc_CodigoPostal='64000', @OrdenCompra='', @Observaciones='', @Movimiento='', @TipoCliente='1', @Renglon='0', @Usuario='ADMIN', @MovimientoNuevo=NULL OUTPUT", Alta)
+        Assert.StartsWith("RPC CLI_SP_ActualizaCFDI_Relacionados @Id_Empresa='1', @dtCfdiRelacionados=[], @Movimiento='COT000900' OUTPUT", Assert.Single(Lineas("RPC CLI_SP_ActualizaCFDI_Relacionados")))
+        Assert.Equal("COT000900", Forma.txtMovimiento.Text)
+        Assert.Equal("900", Forma.txtFolio.Text)
+        Assert.True(Forma.tabRefacciones.Enabled)
+        Assert.True(Boton(Forma, "CmdAceptar").Enabled)
     End Sub
 End Class
