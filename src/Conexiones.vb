@@ -665,7 +665,7 @@ Public Module Conexiones
 #Region "Exportación a Excel"
 
     ''' <summary>Asks for a file and writes the visible columns and rows of each grid to a sheet of
-    ''' one .xlsx workbook, then opens it.</summary>
+    ''' one .xlsx workbook.</summary>
     Public Sub Exporta_a_Excel(ByVal ParamArray Grids() As DataGridView)
         ExportarGrids("", Grids)
     End Sub
@@ -707,7 +707,6 @@ Public Module Conexiones
             paquete.SaveAs(New FileInfo(dlg.FileName))
         End Using
         Cursor.Current = Cursors.Default
-        Process.Start(dlg.FileName)
     End Sub
 
 #End Region

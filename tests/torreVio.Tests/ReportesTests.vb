@@ -173,9 +173,7 @@ Public Class ReportesTests
 
         Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "pendientes_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Using A As New Avisos(DialogResult.Yes, Sub(D) ElegirArchivo(D, Archivo))
-            'The book is saved, then handed to the desktop to open it: Mono does not open a file that is not a program (Win32Exception "Access denied")
-            Dim Falla = Record.Exception(Sub() Pulsar(F, "BtnExporta_a_Excel"))
-            If Falla IsNot Nothing Then Assert.IsType(Of ComponentModel.Win32Exception)(Falla.InnerException)
+            Pulsar(F, "BtnExporta_a_Excel")
             Assert.Equal({"Deseas exportar la informacion mostrada en el Grid a Microsoft Excel"}, A.Mensajes)
         End Using
         Using Libro As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Archivo))
