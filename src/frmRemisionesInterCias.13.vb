@@ -97,7 +97,6 @@ Partial Public Class frmRemisionesInterCias
             DpFechaFin.Enabled = False
 
         Else
-            chk_Fact_SinAcuse.Checked = False
 
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
@@ -117,7 +116,6 @@ Partial Public Class frmRemisionesInterCias
             DpFechaFin.Enabled = False
 
         Else
-            chkFactPendTimbrar.Checked = False
 
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True

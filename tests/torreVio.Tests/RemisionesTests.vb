@@ -374,4 +374,164 @@ Public Class RemisionesTests
             Assert.Equal("ColRFC", Grid.Columns(26).Name)
         End Using
     End Sub
+    ''' <summary>Refrescar of the intercompany remissions sends the filters to CLI_SP_MostrarDoctosRemisiones
+    ''' in their fixed slots (type, client, the pending-stamp flag, which clears the unacknowledged
+    ''' one and stays checked) and lists the invoice with its UUID and its delivery.</summary>
+    <Fact>
+    Public Sub RemisionesInterCiasRefrescarListaConSusFiltros()
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("FACTURA", "NORMAL", "Timbrar", 2, "FAC9")))
+        Dim Forma = Abrir(Of torreVio.frmRemisionesInterCias)(False, "Remisiones InterCompañías")
+        Forma.cboTipoDoctoConsulta.SelectedIndex = 4
+        Forma.TxtClienteConsulta.Text = "C001"
+        Forma.chk_Fact_SinAcuse.Checked = True
+        Forma.chkFactPendTimbrar.Checked = True
+        Assert.True(Forma.chkFactPendTimbrar.Checked)
+        Assert.False(Forma.chk_Fact_SinAcuse.Checked)
+        Assert.False(Forma.DpFechaIni.Enabled)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Llamada = Llamadas("RPC CLI_SP_MostrarDoctosRemisiones").Single()
+        Assert.Contains("@Param1='FACTURA'", Llamada)
+        Assert.Contains("@Param5='C001'", Llamada)
+        Assert.Contains("@Param12='1', @Param13='0'", Llamada)
+        Dim Fila = Forma.Grid.Rows.Cast(Of DataGridViewRow).Single()
+        Assert.Equal({"Timbrar", "FAC9", "UUID-FAC9", "REPARTO", "VIGENTE"},
+                     {"ColAccion", "ColVenta", "ColUUID", "ColEntrega", "Col_SAT_Estado"}.Select(Function(C) CStr(Fila.Cells(C).Value)).ToArray())
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Refrescar of the SGE orders reads the advance sales of the company with the typed
+    ''' filters written into the SQL and lists each one, a captured one in gray.</summary>
+    <Fact>
+    Public Sub PedidosSGERefrescarListaLasVentasAnticipadasDelFiltro()
+        Servidor.Responder("Facturas", RepartoTests.Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
+            "Estatus", "Fecha", "Poliza", "CPoliza", "Id_Cliente", "NombreCliente", "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart",
+            "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
+            {"Autorizar", "NO", "VTA_ANTICIPADA", "GDL", "", "", "0", "SGE100", "CAPTURA", New Date(2024, 3, 5), "", "", "C001", "CLIENTE UNO", "VENTA", "1",
+             2D, 100D, 16D, 0D, 116D, "MXN", "1", "CREDITO", New Date(2024, 3, 5), "ADMIN", "XAXX010101000"}))
+        Dim Forma = Abrir(Of torreVio.frmSGE)(False, "Pedidos SGE")
+        Forma.CboEstatusConsulta.Text = "CAPTURA"
+        Forma.CboTipoCreditoConsulta.Text = "CREDITO"
+        Forma.TxtClienteConsulta.Text = "C001"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = Llamadas("From Facturas Vta").Single()
+        Assert.Contains("Where Vta.Id_Empresa ='1' AND Vta.TipoDocto = 'VTA_ANTICIPADA'", Consulta)
+        Assert.Contains("And Vta.Estatus       = 'CAPTURA'", Consulta)
+        Assert.Contains("And Vta.TipoCredito   = 'CREDITO'", Consulta)
+        Assert.Contains("And Vta.id_cliente     = 'C001'", Consulta)
+        Assert.Contains("And vta.Fecha >= '2024/03/01 00:00:00' And vta.Fecha <= '2024/03/31 23:59:59' ) X Order By", Consulta)
+        Dim Fila = Forma.Grid.Rows.Cast(Of DataGridViewRow).Single()
+        Assert.Equal({"Autorizar", "SGE100", "CLIENTE UNO", FormatNumber(116, 2)},
+                     {"ColAccion", "ColVenta", "ColNombreCliente", "ColImporte"}.Select(Function(C) CStr(Fila.Cells(C).Value)).ToArray())
+        Assert.Equal(Drawing.Color.LightGray, Fila.DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Demo of margin: an article code typed with Enter is looked up in the live catalog;
+    ''' with no price list behind it the new line asks for authorization, and once the request
+    ''' is sent to the manager the line joins the document.</summary>
+    <Fact>
+    Public Sub DemoMargenUnArticuloNuevoSinListaPideAutorizacionYSeAgrega()
+        Servidor.Responder("Articulos", RepartoTests.Tabla({"Articulo", "Nombre", "unidadvta", "c_ClaveUnidad", "c_ClaveProdServ", "division", "depto", "familia", "Marca",
+            "iva", "PrecioLista", "CostoLista", "MargenObjetivo", "CostoProm", "Existencia", "CostoMin", "CostoMax", "PrecioEspecial"},
+            {"LUB-900", "ACEITE 900", "CUBETA", "H87", "15121500", "LU", "10", "LU-10-10", "CHEVRON", 16D, 500D, 400D, 0.2D, 410D, 12D, 380D, 450D, 0D}))
+        Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
+        Dim Renglones = Forma.GridArti.Rows.Count
+        Forma.TxtCodigoArticulo.Text = "LUB-900"
+        Servidor.LimpiarRegistro()
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCodigoArticulo, {New KeyEventArgs(Keys.Return)})
+        Assert.EndsWith("@emp='EAGLE', @lista=1, @tienda='E1', @cli='005460', @q='%LUB-900%'", Llamadas("FROM alm.Articulos A").Last())
+        Assert.Equal("ACEITE 900", Forma.TxtNombreArticulo.Text)
+        Assert.Equal("Solicitar Aut.", Forma.cmdAgregaaArt.Text)
+        Dim Visto As String = ""
+        Using A As New Avisos(DialogResult.OK, Z7Luego(Sub(F)
+                                                          Dim D = CType(F, torreVio.frmSolicitaAutMargenDemo)
+                                                          Visto = D.txtMovimiento.Text & "|" & D.cmbCorreoPara.Text
+                                                          D.cmdSend.PerformClick()
+                                                      End Sub))
+            Forma.cmdAgregaaArt.PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"La Solicitud de Autorizacion  se ha registrado Correctamente"}, A.Mensajes)
+        End Using
+        Assert.Equal("LUB-900|D02 GERENTE DEMO - Gerente zona 17", Visto)
+        Assert.Equal(Renglones + 1, Forma.GridArti.Rows.Count)
+        Assert.Equal("LUB-900", Forma.GridArti.Rows(Renglones).Cells("CodigoArticulo").Value)
+        Assert.Equal((Renglones + 1).ToString(), Forma.TxtTotRenglones.Text)
+    End Sub
+
+    ''' <summary>Columns of the special-price requests that RellenaGrid reads.</summary>
+    Private Shared ReadOnly Z7ColumnasPrecio As String() = {"Id", "Id_Sucursal", "FechaSolicita", "Movimiento", "Id_Cliente", "nombre", "Articulo", "Concepto",
+        "PrecioLista", "PrecioSolicitado", "Autorizado", "Solicita"}
+
+    Private Shared Function Z7Solicitud(Id As Integer, Estado As String) As Object()
+        Return {Id, "GDL", New Date(2024, 3, 5), "COT5", "C001", "CLIENTE UNO", "ART1", "VENTA", 150D, 120D, Estado, "VENDEDOR1"}
+    End Function
+
+    ''' <summary>Refrescar lists the special-price requests of the filters (the movement, client and
+    ''' article as parameters, the days whole); only a pending one gets the Autorizar and Rechazar
+    ''' buttons, an authorized one shows green.</summary>
+    <Fact>
+    Public Sub PreciosEspecialesRefrescarListaLasSolicitudesDelFiltro()
+        Servidor.Responder("CLI_PrecioxArtxMov", RepartoTests.Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE"), Z7Solicitud(8, "AUTORIZADO")))
+        Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
+        Forma.txtCotizacion.Text = "COT5"
+        Forma.txtIdCliente.Text = "C001"
+        Forma.TxtArticulo.Text = "ART1"
+        Forma.CboEstatusConsulta.Text = "TODOS"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = Llamadas("From CLI_PrecioxArtxMov").Single()
+        Assert.Contains("And A.FechaSolicita >= '2024/03/01 00:00:00' And A.FechaSolicita <= '2024/03/31 23:59:59'", Consulta)
+        Assert.DoesNotContain("And A.Autorizado", Consulta)
+        Assert.EndsWith("| @Id_Empresa='1', @Movimiento='COT5', @Id_Cliente='C001', @Articulo='ART1'", Consulta)
+        Assert.Equal(2, Forma.Grid.Rows.Count)
+        Assert.Equal({"Autorizar", "Rechazar", "", ""}, {Forma.Grid.Rows(0).Cells("ColAutorizar").Value, Forma.Grid.Rows(0).Cells("ColRechazar").Value,
+                                                         Forma.Grid.Rows(1).Cells("ColAutorizar").Value, Forma.Grid.Rows(1).Cells("ColRechazar").Value})
+        Assert.Equal(FormatCurrency(120), Forma.Grid.Rows(0).Cells("ColPrecioSolicitado").Value)
+        Assert.Equal(Drawing.Color.LightGreen, Forma.Grid.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Contains("(2) Registros Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Autorizar, once confirmed, sends the request's id to CLI_Autorizar_PrecioxArtxMov,
+    ''' says so and lists again; a rejection the host refuses is neither announced nor relisted.</summary>
+    <Fact>
+    Public Sub PreciosEspecialesAutorizarEnviaLaSolicitudYUnRechazoFallidoNoSeAnuncia()
+        Servidor.Responder("CLI_PrecioxArtxMov", RepartoTests.Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE")))
+        Servidor.ResponderSalida("CLI_Autorizar_PrecioxArtxMov", "@iError", 0)
+        Servidor.ResponderSalida("CLI_Rechazar_PrecioxArtxMov", "@iError", 1)
+        Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
+        Pulsar(Forma, "cmdRefrescar")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Z7PulsarCelda(Forma.Grid, "ColAutorizar")
+            Assert.Equal(2, A.Mensajes.Count)
+            Assert.StartsWith("El Precio para el articulo ART1 ha sido Autorizado para la Cotizacion COT5", A.Mensajes(1))
+        End Using
+        Assert.Contains("@Id_Empresa='1', @Id=7, @Usuario=", Llamadas("RPC CLI_Autorizar_PrecioxArtxMov").Single())
+        Assert.Single(Llamadas("From CLI_PrecioxArtxMov"))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Z7PulsarCelda(Forma.Grid, "ColRechazar")
+            Assert.Single(A.Mensajes)
+        End Using
+        Assert.Contains("@Id=7", Llamadas("RPC CLI_Rechazar_PrecioxArtxMov").Single())
+        Assert.Empty(Llamadas("From CLI_PrecioxArtxMov"))
+    End Sub
+
+    ''' <summary>Clicks the content of the first row's cell in the named column.</summary>
+    Private Shared Sub Z7PulsarCelda(Grid As DataGridView, Columna As String)
+        Grid.CurrentCell = Grid.Rows(0).Cells(Columna)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, 0)})
+    End Sub
+
+    ''' <summary>Runs a dialog's steps after the box-answering tick returns (Mono), so the boxes they
+    ''' open are answered too.</summary>
+    Private Shared Function Z7Luego(Pasos As Action(Of Form)) As Action(Of Form)
+        Return Sub(F) F.BeginInvoke(New MethodInvoker(Sub() Pasos(F)))
+    End Function
 End Class
