@@ -78,7 +78,6 @@ Partial Public Class frmAnticipos
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
@@ -90,7 +89,6 @@ Partial Public Class frmAnticipos
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If

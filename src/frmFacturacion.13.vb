@@ -216,7 +216,6 @@ Partial Public Class frmFacturacion
             DpFechaFin.Enabled = False
 
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
 
@@ -229,7 +228,6 @@ Partial Public Class frmFacturacion
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If

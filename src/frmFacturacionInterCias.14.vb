@@ -264,7 +264,6 @@ Partial Public Class frmFacturacionInterCias
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
@@ -276,7 +275,6 @@ Partial Public Class frmFacturacionInterCias
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If

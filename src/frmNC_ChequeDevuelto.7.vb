@@ -334,7 +334,6 @@ L1:
 
         Else
 
-            chk_Fact_SinAcuse.Checked = False
 
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
@@ -354,7 +353,6 @@ L1:
 
         Else
 
-            chkFactPendTimbrar.Checked = False
 
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True

@@ -393,7 +393,6 @@ L1:
             DpFechaFin.Enabled = False
 
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
 
@@ -406,7 +405,6 @@ L1:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
 

@@ -160,7 +160,6 @@ Partial Public Class frmNotaCredito
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
@@ -172,7 +171,6 @@ Partial Public Class frmNotaCredito
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If

@@ -565,7 +565,6 @@ errHandler:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
@@ -579,7 +578,6 @@ errHandler:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
 
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True

@@ -586,7 +586,6 @@ ErrTrap:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Fact_SinAcuse.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
@@ -599,7 +598,6 @@ ErrTrap:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkFactPendTimbrar.Checked = False
             DpFechaIni.Enabled = True
             DpFechaFin.Enabled = True
         End If
