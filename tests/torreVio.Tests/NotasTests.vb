@@ -607,4 +607,103 @@ Public Class NotasTests
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
         Assert.Contains("and ser.TipoServicio='GARANTIA'", Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'"))
     End Sub
+
+    ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
+    ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with "Garantia No
+    ''' Reembolsable" unchecked the list narrows to one kind.</summary>
+    <Fact>
+    Public Sub NotasZ6_RefrescarListaLasGarantiasDeLaEmpresa()
+        Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,TipoGarantia,id_sucursal,Movimiento,pedido_mov,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,RFC,Concepto,Renglones," &
+                                               "cantidad,SubTotal,impuestoart,descuentoart,neto,Moneda,Tcambio,TipoDocto,TipoCredito,Estatus,cfdi_uuid,cfdi_canc_acuse,Fum,id_Usuario",
+                                               "", "", "RE", "MTY", "NCG0004", "FAC0011", New Date(2025, 3, 1), "", "", "C001", "ACME SA", "ACM990101XYZ", "GARANTIA DE BOMBA", "1",
+                                               1D, 500D, 80D, 0D, 580D, "MXN", "1", "NOTA GARANTIA", "CREDITO", "CAPTURA", "", "", New Date(2025, 3, 1), "ADMIN"))
+        Dim Forma = Abrir(Of torreVio.frmNCGarantias)("Nota de Credito por Garantias")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("AND Vta.TipoDocto='GARANTIA'")
+        Assert.Contains("And Vta.Id_Empresa ='1'", Sql)
+        Assert.Contains("And Vta.id_vendedor     = 'V01'", Sql)
+        Assert.DoesNotContain("Vta.TipoGarantia =", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"NCG0004", "FAC0011", "580.00"}, {Grid.Rows(0).Cells("ColNCRGarantia").Value, Grid.Rows(0).Cells("ColFact").Value, Grid.Rows(0).Cells("ColImporte").Value})
+        Assert.Equal(Drawing.Color.MediumAquamarine, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal(Drawing.Color.LightGray, Grid.Rows(0).Cells("ColEstatus").Style.BackColor)
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkNR").Checked = False
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("And Vta.TipoGarantia ='NR'", Consulta("AND Vta.TipoDocto='GARANTIA'"))
+    End Sub
+
+    ''' <summary>NC Cheque Devuelto, Refrescar: the notes NC_CHQ_DEV of the company, the filters sent as
+    ''' parameters (company, seller, customer); the drafts' half of the list takes no dates.</summary>
+    <Fact>
+    Public Sub NotasZ6_RefrescarListaLasNotasPorChequeDevuelto()
+        Dim Filas = Notas({"NCH0002", "ACTUALIZAD", 2320D})
+        Filas.Rows(0)("Tipo") = "NC_CHQ_DEV"
+        Servidor.Responder("CLI_EdoCta", Filas)
+        Dim Forma = Abrir(Of torreVio.frmNC_ChequeDevuelto)("NC Cheque Devuelto")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Ctl(Of TextBox)(Forma, "TxtClienteConsulta").Text = "C001"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("Doc.CveTipoDocto = 'NC_CHQ_DEV'")
+        Assert.Contains("And Doc.id_vendedor     = @Id_Vendedor And Doc.id_cliente     = @Id_Cliente And Doc.Fecha >= '", Sql)
+        Assert.Contains("And Doc.sEstatus       = 'CAPTURA' And Doc.id_vendedor     = @Id_Vendedor And Doc.id_cliente     = @Id_Cliente)", Sql)
+        Assert.Contains("| @Id_Empresa='1', ", Sql)
+        Assert.Contains("@Id_Vendedor='V01'", Sql)
+        Assert.Contains("@Id_Cliente='C001'", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"NCH0002", "2,320.00"}, {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("ColTotal").Value})
+        Assert.Equal(Drawing.Color.LightYellow, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal(Drawing.Color.DarkBlue, Grid.Rows(0).Cells("ColTipoDocto").Style.ForeColor)
+    End Sub
+
+    ''' <summary>Nota de Crédito Devolución en Efectivo, Refrescar: the company's NCR_DEVEFEC notes of the
+    ''' seller and dates, with the reason of cancellation and the UUID that replaces a cancelled one.</summary>
+    <Fact>
+    Public Sub NotasZ6_RefrescarListaLasDevolucionesEnEfectivo()
+        Dim Filas = Notas({"NDE0005", "CANCELADO", 348D})
+        Filas.Rows(0)("c_ClaveCancelacion") = "01" : Filas.Rows(0)("UUID_RelCANC") = "CCCCCCCC-4444"
+        Servidor.Responder("CLI_EdoCta", Filas)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("Doc.CveTipoDocto = 'NCR_DEVEFEC'")
+        Assert.Contains("Where Doc.Id_Empresa ='1' AND Doc.CveTipoDocto = 'NCR_DEVEFEC' And Doc.sEstatus       <> 'CAPTURA' And Doc.id_vendedor     = 'V01'", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"NDE0005", "348.00", "01", "CCCCCCCC-4444"},
+                     {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("ColTotal").Value, Grid.Rows(0).Cells("ColcMotivoCANC").Value, Grid.Rows(0).Cells("ColUUID_RelCANC").Value})
+        Assert.Equal(Drawing.Color.White, Grid.Rows(0).DefaultCellStyle.ForeColor)
+    End Sub
+
+    ''' <summary>Nota de Crédito Clientes Indirectos, Refrescar: the company's NCI notes of the seller, with
+    ''' the invoice each credits and its CFDI version; "NC por anticipo" lists NCRXANTICIPO instead.</summary>
+    <Fact>
+    Public Sub NotasZ6_RefrescarListaLasNotasDeClientesIndirectos()
+        Dim Filas = Notas({"NCI0006", "ACTUALIZAD", 116D})
+        Filas.Columns.Add("version_cfdi") : Filas.Rows(0)("version_cfdi") = "4.0"
+        Servidor.Responder("CLI_EdoCta", Filas)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito_Indirecta)("Nota de Crédito Clientes Indirectos")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Dim Sql = Consulta("Doc.TipoDoc = 'NCI'")
+        Assert.Contains("Where Doc.Id_Empresa ='1' AND Doc.TipoDoc = 'NCI' And Doc.sEstatus       <> 'CAPTURA' And Doc.id_vendedor     = 'V01'", Sql)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal(1, Grid.Rows.Count)
+        Assert.Equal({"NCI0006", "FAC0001", "116.00", "4.0"},
+                     {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("Col_Factura").Value, Grid.Rows(0).Cells("ColTotal").Value, Grid.Rows(0).Cells("ColVerCFDI").Value})
+        Assert.Contains("(1) Documentos Encontrados", Forma.Text)
+
+        Ctl(Of CheckBox)(Forma, "chkNxA").Checked = True
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.DoesNotContain("'NCI'", Consulta("Doc.TipoDoc = 'NCRXANTICIPO'"))
+    End Sub
 End Class
