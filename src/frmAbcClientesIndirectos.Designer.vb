@@ -418,6 +418,8 @@ Partial Class frmAbcClientesIndirectos
         Me.txtTipoCliente.Location = New System.Drawing.Point(105, 48)
         Me.txtTipoCliente.Name = "txtTipoCliente"
         Me.txtTipoCliente.Size = New System.Drawing.Size(330, 20)
+        Me.txtTipoCliente.Enabled = False
+        Me.txtTipoCliente.Text = "INDIRECTO"
         '
         'Label37
         '
@@ -537,6 +539,7 @@ Partial Class frmAbcClientesIndirectos
         Me.CmbEstado.Location = New System.Drawing.Point(105, 300)
         Me.CmbEstado.Name = "CmbEstado"
         Me.CmbEstado.Size = New System.Drawing.Size(330, 20)
+        Me.CmbEstado.Items.AddRange(New Object() {"BAJA CALIFORNIA", "CHIHUAHUA", "COAHUILA", "D.F.", "DURANGO", "EDO DE MEXICO", "ESTADO DE MEXICO", "GUANAJUATO", "JALISCO", "NUEVO LEON", "SAN LUIS POTOSI", "SINALOA", "TEXAS", "Nuevo"})
         '
         'Label43
         '

@@ -785,4 +785,66 @@ Public Class ClientesTests
         Assert.EndsWith("| @Id_Empresa='1', @Tipo='FACTURA', @Descripcion='Entrega de factura', @Horas=24, @Id_Usuario='ADMIN'", Guardados(0))
         Assert.EndsWith("| @Id_Empresa='1', @Tipo='NOTA', @Descripcion='Nota de credito', @Horas=36, @Id_Usuario='ADMIN'", Guardados(1))
     End Sub
+
+    ''' <summary>Clientes indirectos, Refrescar: lists only the company's INDIRECTO customers, by status,
+    ''' name or RFC and the number of rows asked; each found is a row (a suspended one in red), the
+    ''' blank row closes the list and the title counts them.</summary>
+    <Fact>
+    Public Sub ClientesZ6_LosClientesIndirectosSeListanPorFiltro()
+        Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Tipo", "RFC", "Estatus", "NombreVendedor1", "NombreVendedor2", "NombreVendedor3", "Dir", "limitecredito", "Plazo", "Fum", "id_Usuario"},
+                                             {"000450", "ABARROTES LUPITA", "INDIRECTO", "LUAB800101XY1", "SUSPENDIDO", "ANA TORRES", "", "", "AV. JUAREZ 120 CENTRO C.P. 64000", 15000D, 15, New Date(2024, 5, 2), "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Clientes indirectos")
+        Ctl(Of ComboBox)(Forma, "CboEstatusConsulta").SelectedItem = "SUSPENDIDO"
+        Ctl(Of ComboBox)(Forma, "cboNRegistros").Text = "200"
+        Ctl(Of TextBox)(Forma, "TxtFiltroNombre").Text = "LUPITA"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdRefrescar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Lista = Assert.Single(Servidor.Registro(), Function(L) L.Contains("C.Tipo='INDIRECTO'"))
+        Assert.Contains("Select   Top 200  C.id_Cliente", Lista)
+        Assert.Contains("Where  C.id_empresa='1' and  Id_Cliente <> '999999' And Estatus <>'Eliminado' And C.Tipo='INDIRECTO'  And Estatus ='SUSPENDIDO'", Lista)
+        Assert.Contains("And (Nombre Like '%LUPITA%' Or Rfc Like '%LUPITA%')", Lista)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Assert.Equal({"000450", ""}, Celdas(Grid, "ColIdCliente"))
+        Assert.Equal({"ANA TORRES", "15"}, {Grid.Rows(0).Cells("ColAgente1").Value, Grid.Rows(0).Cells("colPlazo").Value.ToString})
+        Assert.Equal(Drawing.Color.Red, Grid.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal(Drawing.Color.Yellow, Grid.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Equal("torreVio (1) Clientes Encontrados ", Forma.Text)
+    End Sub
+
+    ''' <summary>Clientes indirectos, Nuevo + Aceptar: a customer without name is refused; one without RFC
+    ''' is told and saved with the generic RFC, as INDIRECTO under the next number that the host gives,
+    ''' with the sellers V00 and the ledger accounts of the company's template; the list is read again.</summary>
+    <Fact>
+    Public Sub ClientesZ6_UnClienteIndirectoNuevoSeRegistraConElSiguienteNumero()
+        Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Tipo", "RFC", "Estatus", "NombreVendedor1", "NombreVendedor2", "NombreVendedor3", "Dir", "limitecredito", "Plazo", "Fum", "id_Usuario"},
+                                             {"000451", "ABARROTES LUPITA", "INDIRECTO", "XAXX010101000", "NORMAL", "", "", "", "AV. JUAREZ 120", 0D, 0, Date.Today, "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Clientes indirectos")
+        Clic(Forma, "cmdNuevo")
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdAceptar")
+            Assert.Equal({"El Campo Nombre es obligatorio  "}, A.Mensajes)
+        End Using
+        Ctl(Of TextBox)(Forma, "txtNombre").Text = "Abarrotes Lupita"
+        Ctl(Of TextBox)(Forma, "txtDireccion").Text = "AV. JUAREZ 120"
+        Ctl(Of TextBox)(Forma, "txtColonia").Text = "CENTRO"
+        Ctl(Of TextBox)(Forma, "txtCodigoPostal").Text = "64000"
+        Ctl(Of TextBox)(Forma, "txtCiudad").Text = "MONTERREY"
+        ' Reset blanked the country's text while its item stayed selected: picked again.
+        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = -1
+        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = 0
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdAceptar")
+            Assert.Equal({"El Campo Rfc es obligatorio  ", "El Cliente : Abarrotes Lupita se registro correctamente"}, A.Mensajes)
+        End Using
+        Dim Alta = Text.RegularExpressions.Regex.Replace(Assert.Single(Servidor.Registro(), Function(L) L.Contains("Insert into Clientes")), "\s+", " ")
+        Assert.Contains("Values ('1', '000451', '451', 'INDIRECTO', 'NORMAL', 'Abarrotes Lupita', '', 'AV. JUAREZ 120', '', 'CENTRO', 'MONTERREY', 'BAJA CALIFORNIA', ", Alta)
+        Assert.Contains("'64000', 'XAXX010101000', ", Alta)
+        Assert.Contains("'V00', 'V00', 'V00', (select replace(cuenta,'@id_cli','451') From AfContable A Where A.id_empresa='1' and A.Afcontable = 'CLIENTES' And A.Tipo = 'CLICTA1'),", Alta)
+        Assert.EndsWith("'ADMIN')", Alta)
+        Assert.Equal({"000451", ""}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))
+    End Sub
 End Class
