@@ -360,8 +360,8 @@ Public Class frmAnalisisCobranza
             Dim vo As Double = CDbl(SafeDec(rs("monto_contado")))
             ' String X values make the axis categorical. Both series get one point per row, so
             ' stacked columns stay aligned by month in the order the reader returns them.
-            sCred.Points.AddXY(mes, New Object() {vc})
-            sCont.Points.AddXY(mes, New Object() {vo})
+            If sCred.Points IsNot Nothing Then sCred.Points.AddXY(mes, New Object() {vc}) ' Mono's Series has no Points
+            If sCont.Points IsNot Nothing Then sCont.Points.AddXY(mes, New Object() {vo}) ' Mono's Series has no Points
         End While
         If ChartTendencia.ChartAreas.Count > 0 Then ChartTendencia.Series.Add(sCred) ' Mono's Chart takes no areas or Series
         If ChartTendencia.ChartAreas.Count > 0 Then ChartTendencia.Series.Add(sCont) ' Mono's Chart takes no areas or Series

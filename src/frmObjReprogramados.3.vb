@@ -318,7 +318,8 @@ Error_Renamed:
             While dr.Read
                 ' The 21 values are placed by position and must follow the column order of dgGral.
                 ' RowsAdded and the double-click handler then read the cells back by column name.
-                dgGral.Rows.Add({Trim(dr("Sucursal")),
+                Dim Fila = CType(dgGral.RowTemplate.Clone(), DataGridViewRow) ' Mono's Rows.Add(values) raises RowsAdded before it sets them
+                Fila.CreateCells(dgGral, {Trim(dr("Sucursal")),
                              CDbl(dr("SaldoVencido")),
                              CDbl(dr("CobranzaNormal")),
                              CDbl(dr("NCR")),
@@ -340,6 +341,7 @@ Error_Renamed:
                              CDbl(dr("Obj45D")),
                              CDbl(dr("ObjMayor45D"))
                              })
+                dgGral.Rows.Add(Fila)
                 ' cont counts every row read, the TOTAL row included, so the title shows one more
                 ' than the number of branches whenever a TOTAL row is returned.
                 cont = cont + 1

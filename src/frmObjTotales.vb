@@ -381,7 +381,8 @@ Error_exportar:
                     EficienciaCredito = ((CobranzaTotal - CobranzaContado) / SaldoObjetivo) * 100 ' Calculo de la Eficiencia de Credito
                 End If
 
-                dgGral.Rows.Add(Trim(ConejTableC!Sucursal),
+                Dim Fila = CType(dgGral.RowTemplate.Clone(), DataGridViewRow) ' Mono's Rows.Add(values) raises RowsAdded before it sets them
+                Fila.CreateCells(dgGral, Trim(ConejTableC!Sucursal),
                                 SaldoObjetivo,
                                 CDbl(ConejTableC!CobranzaCredito),
                                 CobranzaContado,
@@ -394,6 +395,7 @@ Error_exportar:
                                 CDbl(ConejTableC!PorcSaldoPendientePorVencer),
                                 CDbl(ConejTableC!SaldoPendienteVencido),
                                 CDbl(ConejTableC!PorcSaldoPendienteVencido))
+                dgGral.Rows.Add(Fila)
 
                 iCont = iCont + 1
 
