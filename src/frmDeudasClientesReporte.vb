@@ -223,19 +223,19 @@ L0:
 
         ' An estatus of 1 marks rows as written by InsertaCliente, and 0 marks rows set by
         ' EliminaCliente.
-        If Trim(CmbEstatusPago.Text) = "ACTIVO" Then
+        If Trim(CboEstatus.Text) = "ACTIVO" Then
             MyConsulta += " and L.estatus = 1 "
-        ElseIf Trim(CmbEstatusPago.Text) = "ELIMINADO" Then
+        ElseIf Trim(CboEstatus.Text) = "ELIMINADO" Then
             MyConsulta += " and L.estatus = 0 "
         End If
 
         ' RellenaGrid adds all four parameters every time, so any clause added here must use
         ' exactly the names @Id_Empresa, @Clasificacion, @Cliente and @Nombre.
-        If Trim(CmbClasificacion.Text) <> "TODOS" Then
+        If Trim(CmbEstatusPago.Text) <> "TODOS" Then
             MyConsulta += " And L.clasificacion =@Clasificacion "
         End If
         ' Both bounds of the between come from DtpDe; DtpA is not read here.
-        MyConsulta += " where diaconsulta between " & "'" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' and '" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' "
+        MyConsulta += " and diaconsulta between " & "'" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' and '" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' "
 
         If Trim(TxtClienteConsulta.Text) <> "" Then
             MyConsulta += " And C.id_cliente =@Cliente "
@@ -257,7 +257,7 @@ L0:
         Dim MyConsulta As String = EstableceSql()
         Dim CMD As New SqlCommand(MyConsulta, Glb_cnnServer())
         CMD.Parameters.AddWithValue("@Id_Empresa", If(Glb_Id_Empresa, ""))
-        CMD.Parameters.AddWithValue("@Clasificacion", Trim(CmbClasificacion.Text))
+        CMD.Parameters.AddWithValue("@Clasificacion", Trim(CmbEstatusPago.Text))
         CMD.Parameters.AddWithValue("@Cliente", Trim(TxtClienteConsulta.Text))
         CMD.Parameters.AddWithValue("@Nombre", Trim(TxtFiltroNombre.Text))
         Dim DRR As SqlDataReader = CMD.ExecuteReader
