@@ -295,8 +295,8 @@ L0:
         If rd.HasRows = True Then
 
             While rd.Read
-                Grid.Rows.Add(New Object() {Trim(rd("CodigoProveedor")),
-                                                    Trim(rd("Articulo")),
+                Grid.Rows.Add(New Object() {Trim(rd("Articulo")),
+                                                    Trim(rd("CodigoProveedor")), Nothing, Nothing,
                                                     Trim(rd("Descripcion")),
                                                     Format(rd("fum"), "dd/MM/yyyy HH:mm:ss"),
                                                     Trim(rd("id_usuario"))})

@@ -218,4 +218,57 @@ Public Class GastosTests
         Assert.Empty(Servidor.Registro())
     End Sub
 
+    ''' <summary>Aprobar Gasto: the paying accounts of the company are offered, the finance comment of
+    ''' the request shows with who authorized it, and Aceptar sends the approved amount, the chosen
+    ''' account, the payment date and the comment to COMP_SP_Aprueba_Gasto and closes the form.</summary>
+    <Fact>
+    Public Sub UnGastoSeApruebaConSuMontoCuentaYFechaDePago()
+        Dim F = Z5AbrirAprobacion()
+        Assert.EndsWith("| @nombre='%', @empresa='1'", Lineas("from PagoSolcitudesGastosCajaChica").Single())
+        Assert.Equal("BANORTE 1234", F.CmbCTA_ABONO.Text)
+        Assert.Equal("Autorizó: MARIA LOPEZ" & vbCrLf & "REVISADO POR FINANZAS", F.txtComentarioFinanzas.Text)
+        'The menu hands the form no request: its boxes are filled as the opener of a request would
+        F.txtAprSolicitud.Text = "125"
+        F.txtMontoAprobado.Text = "1200.50"
+        F.CmbCTA_ABONO.SelectedIndex = 1
+        F.DpFecha.Value = #12/15/2026#
+        F.txtComentarioAdmin.Text = " PAGO SEMANAL "
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdAceptar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("RPC COMP_SP_Aprueba_Gasto @Id_Empresa='1', @Solicitud='125', @Monto=1200.5, @Cuenta='1102.02', @Id_Usuario='" & torreVio.NetVariables.Glb_Id_Usuario & "', @FechaPago='2026-12-15', @Comentario='PAGO SEMANAL'", Servidor.Registro().Single())
+        Assert.True(F.IsDisposed)
+    End Sub
+
+    ''' <summary>An approval without an amount is not sent: the form says so and stays open.</summary>
+    <Fact>
+    Public Sub UnGastoSinMontoNoSeAprueba()
+        Dim F = Z5AbrirAprobacion()
+        F.txtMontoAprobado.Text = ""
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(F, "CmdAceptar")
+            Assert.Equal({"El Monto no debe ser vacio o en cero "}, A.Mensajes)
+        End Using
+        Assert.Empty(Servidor.Registro())
+        Assert.True(F.Visible)
+        F.Close()
+    End Sub
+
+    ''' <summary>Opens Aprobar Gasto from the Gastos menu, with two paying accounts and the request's finance comment.</summary>
+    Private Shared Function Z5AbrirAprobacion() As torreVio.frmAprSolGasto
+        Catalogos()
+        Servidor.Responder("PagoSolcitudesGastosCajaChica", Tabla({"Cuenta", "Nombre"}, {"1102.01", "BANORTE 1234"}, {"1102.02", "BBVA 5678"}))
+        Servidor.Responder("Gastos", Tabla({"c", "aut"}, {"REVISADO POR FINANZAS", "MARIA LOPEZ"}))
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Opcion(Principal.MnuGastos, "Aprobar Gasto").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Return Principal.MdiChildren.OfType(Of torreVio.frmAprSolGasto)().Single()
+    End Function
 End Class

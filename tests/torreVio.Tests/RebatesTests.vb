@@ -434,4 +434,174 @@ Public Class RebatesTests
         Assert.Equal(2, Anfitrion.Servidor.Registro().Where(Function(L) L.StartsWith("RPC com.CLI_SP_InsertaExclusiones @sDT=[('V1', 'VENDEDOR UNO')], @sOpcion=3")).Count())
         F.Close()
     End Sub
+
+    ''' <summary>Nuevo Rebate: the typed contract goes to RBT_ABC_Rebates (option 1); once saved the form closes.</summary>
+    <Fact>
+    Public Sub UnRebateNuevoSeGuardaConSuContratoYSusFechas()
+        Dim F = Abrir(Of torreVio.frmNewRebate)(Function(P) P.MnuRebates, "Nuevo Rebate")
+        Pulsar(F, "cmdModificar")
+        Z5Capturar(F)
+        Z5Pulsar(F, "CmdAceptar")
+        Dim Alta = Assert.Single(Servidor.Registro(), Function(L) L.StartsWith("RPC RBT_ABC"))
+        Assert.StartsWith("RPC RBT_ABC_Rebates @Id_Empresa='1', @NumeroContrato='C-700', @NombreContrato='ACEITES DEL NORTE', @FechaInicio='2026-01-01 00:00:00.000', @FechaFin='2026-12-31 00:00:00.000', @Opcion=1, @TipoRebate='VOLUMEN'", Alta)
+        Assert.True(F.insertoRegistro)
+        Assert.True(F.IsDisposed)
+    End Sub
+
+    ''' <summary>A rebate the host refuses shows the host's message and stays open.</summary>
+    <Fact>
+    Public Sub UnRebateQueElHostRechazaNoSeCierra()
+        Dim F = Abrir(Of torreVio.frmNewRebate)(Function(P) P.MnuRebates, "Nuevo Rebate")
+        Pulsar(F, "cmdModificar")
+        Z5Capturar(F)
+        Servidor.ResponderSalida("RBT_ABC_Rebates", "@iError", 1)
+        Servidor.ResponderSalida("RBT_ABC_Rebates", "@msg", "El contrato C-700 ya existe")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "CmdAceptar")
+            Assert.Equal({"El contrato C-700 ya existe"}, A.Mensajes)
+        End Using
+        Assert.False(F.insertoRegistro)
+        Assert.True(F.Visible)
+        F.Close()
+    End Sub
+
+    ''' <summary>Articles of rebates: the filter looks in article, supplier code and description, each value
+    ''' under its own column; an added article goes to RBT_SP_Inserta_Articulos_Rbts.</summary>
+    <Fact>
+    Public Sub UnArticuloDeRebatesSeBuscaYSeAgrega()
+        Servidor.Responder("Rbt_Articulos_Rebates", RepartoTests.Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
+            {"ACE-1", "ACEITE MOTOR", "P-1", "ADMIN", #1/2/2026 10:30:00 AM#}))
+        Dim F = Abrir(Of torreVio.frmRbtsConfigArticulos)(Function(P) P.MnuRebates, "Catalogo General de Departamentos Para Articulos")
+        Control(Of TextBox)(F, "TxtFiltro").Text = "ace"
+        Servidor.LimpiarRegistro()
+        Z5Pulsar(F, "CmdRefrescar")
+        Dim Consulta = Assert.Single(Servidor.Registro())
+        Assert.Contains("And (Articulo Like @Filtro or CodigoProveedor Like @Filtro or Descripcion Like @Filtro)", Consulta)
+        Assert.EndsWith("| @Id_Empresa='1', @Filtro='%ace%'", Consulta)
+        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Assert.Equal("ACE-1", Grid.Rows(0).Cells("ColArticulo").Value)
+        Assert.Equal("P-1", Grid.Rows(0).Cells("ColCodProv").Value)
+
+        Control(Of TextBox)(F, "TxtArticuloDet").Text = "ACE-2"
+        Control(Of TextBox)(F, "txtCodigoProveedor").Text = "P-2"
+        Control(Of TextBox)(F, "txtNomArticuloDet").Text = "ACEITE CAJA"
+        Control(Of ComboBox)(F, "CboCalculoPor").SelectedIndex = 1
+        Servidor.LimpiarRegistro()
+        Z5Pulsar(F, "BtnAgregar")
+        Assert.StartsWith("RPC RBT_SP_Inserta_Articulos_Rbts @Id_Empresa='1', @Param0='1', @Param1='ACE-2', @Param2='P-2', @Param3='ACEITE CAJA', @Param4='Litros'", Assert.Single(Servidor.Registro()))
+        Assert.Equal("", Control(Of TextBox)(F, "txtCodigoProveedor").Text)
+        F.Close()
+    End Sub
+
+    ''' <summary>Pólizas de Rebates: the finished rebates still without their provision policy are
+    ''' searched by contract; the provision policy of the chosen one is generated only once the user
+    ''' confirms it (RBT_Genera_Nota_Provision, option 1), and the list is read again.</summary>
+    <Fact>
+    Public Sub LaPolizaDeProvisionSeGeneraParaElRebateConfirmado()
+        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "importe", "iva", "total", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID"},
+            {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 3, 100D, 16D, 116D, "", "", "", "", "", ""}))
+        Dim F = Abrir(Of torreVio.frmPolizasRebates)(Function(P) P.MnuRebates, "Pólizas de Rebates")
+        Control(Of TextBox)(F, "txtNumContrato").Text = "C-1"
+        Servidor.LimpiarRegistro()
+        Z5Pulsar(F, "cmdRefrescar")
+        Dim Consulta = Assert.Single(Servidor.Registro())
+        'By default only the rebates still without their provision policy are listed
+        Assert.Contains("R.NombreContrato like '%' + @Contrato + '%' ) and (   estatus ='FINALIZADO' And len(Coalesce(R.poliza,'')) <=0 )", Consulta)
+        Assert.EndsWith("| @IdEmpresa='1', @Contrato='C-1'", Consulta)
+        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
+
+        Lista.CurrentCell = Lista.Rows(0).Cells("ColRNumContrato")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.No)
+            Pulsar(F, "BtnGenerarNota")
+            Assert.Equal({"Deseas Generar la Poliza de Provision para el Rebate con Numero de contrato C-100?"}, A.Mensajes)
+        End Using
+        Assert.Empty(Servidor.Registro())
+        Using A As New Avisos(DialogResult.Yes)
+            Pulsar(F, "BtnGenerarNota")
+            Assert.Single(A.Mensajes)
+        End Using
+        Dim Registro = Servidor.Registro()
+        Assert.Equal("RPC RBT_Genera_Nota_Provision @Id_Empresa='1', @NumeroContrato='C-100', @Opcion=1, @Usuario='ADMIN'", Registro(0))
+        Assert.Contains("From rbt.RbtRebates R", Registro(1))
+        F.Close()
+    End Sub
+
+    ''' <summary>Facturas - Rebates: the finished rebates with unsigned invoices of the branch are
+    ''' listed; Facturas shows the chosen rebate's invoices of its first month in that branch.</summary>
+    <Fact>
+    Public Sub LasFacturasDelRebateSeListanPorPeriodoYSucursal()
+        Z5Facturas()
+        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
+            {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", 2, #1/1/2026#, #3/3/2026#, "FINALIZADO", "ADMIN"}))
+        Servidor.LimpiarRegistro()
+        Dim F = Abrir(Of torreVio.frmFacturasRebates)(Function(P) P.MnuRebates, "Facturas - Rebates")
+        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("and F.id_sucursal =@Sucursal  And R.FacturaFirmada Is null") AndAlso L.EndsWith("| @Empresa='1', @Sucursal='MTY', @Estatus='FINALIZADO'"))
+
+        Lista.CurrentCell = Lista.Rows(0).Cells(0)
+        Servidor.LimpiarRegistro()
+        Z5Pulsar(F, "btnFacturas")
+        Dim Periodos = Control(Of ComboBox)(F, "cmbperiodofactura")
+        Assert.Equal({"202601", "202602", "202603"}, Periodos.Items.Cast(Of String)())
+        Dim Consulta = Servidor.Registro().Last()
+        Assert.Contains("and R.NumeroContrato = @NumeroContrato and R.Periodo = @Periodo And F.id_sucursal =@Sucursal order by", Consulta)
+        Assert.EndsWith("| @NumeroContrato='C-100', @Periodo='202601', @Sucursal='MTY'", Consulta)
+        Assert.Equal("A123", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        F.Close()
+    End Sub
+
+    ''' <summary>Facturas Firmadas por Rebate: choosing a rebate offers the months of its contract, and
+    ''' the invoices are asked for that rebate, month and branch, only the unsigned ones when so chosen.</summary>
+    <Fact>
+    Public Sub LasFacturasFirmadasSeConsultanPorRebateMesYSucursal()
+        Z5Facturas()
+        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
+            {"C-100", "C-100 ACEITES", #1/1/2026#, #3/3/2026#}, {"C-200", "C-200 GRASAS", #1/1/2026#, #3/3/2026#}))
+        Dim F = Abrir(Of torreVio.frmFacturasFirmadasXRebate)(Function(P) P.MnuRebates, "Facturas Firmadas por Rebate")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Control(Of ComboBox)(F, "cmbRebate").SelectedIndex = 1
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.EndsWith("| @rebate='C-200', @id_empresa='1'", Assert.Single(Servidor.Registro()))
+        Dim Periodos = Control(Of ComboBox)(F, "cmbPeriodo")
+        Assert.Equal({"202601", "202602", "202603"}, Periodos.Items.Cast(Of String)())
+        Periodos.SelectedIndex = 1
+        Control(Of ComboBox)(F, "cmbSucursales").Text = "MTY"
+        Control(Of CheckBox)(F, "chkSinImagen").Checked = True
+        Servidor.LimpiarRegistro()
+        Z5Pulsar(F, "btnConsultaRebateCobrado")
+        Dim Consulta = Assert.Single(Servidor.Registro())
+        Assert.Contains("where R.NumeroContrato= @rebate And R.Periodo = @periodo and F.id_sucursal =@sucursal and R.FacturaFirmada is null  order by", Consulta)
+        Assert.EndsWith("| @rebate='C-200', @periodo='202602', @sucursal='MTY'", Consulta)
+        Assert.Equal("A123", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        F.Close()
+    End Sub
+
+    ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
+    Private Shared Sub Z5Facturas()
+        Servidor.Responder("Sucursales", RepartoTests.Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
+        Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
+            {"A123", "123", #1/5/2026#, "MTY", "C1", "CLIENTE UNO", Nothing, "NO IMG", "202601"}))
+    End Sub
+
+    ''' <summary>Clicks a button where no message is expected.</summary>
+    Private Shared Sub Z5Pulsar(F As Form, Nombre As String)
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, Nombre)
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
+    ''' <summary>Types a new rebate's contract and dates.</summary>
+    Private Shared Sub Z5Capturar(F As Form)
+        Control(Of TextBox)(F, "txtNumContrato").Text = "C-700"
+        Control(Of TextBox)(F, "txtNombreContrato").Text = "ACEITES DEL NORTE"
+        Control(Of TextBox)(F, "txtTipoRebate").Text = "VOLUMEN"
+        Control(Of DateTimePicker)(F, "dtFechaInicio").Value = #1/1/2026#
+        Control(Of DateTimePicker)(F, "dtFechaFin").Value = #12/31/2026#
+    End Sub
 End Class
