@@ -33,7 +33,7 @@ Partial Public Class frmAnalisisCliente
         Me.dtCartera.Columns.Add("total", GetType(Double))
     End Sub
 
-    Private Sub frmAnalisisCliente_Load(sender As Object, e As EventArgs)
+    Private Sub frmAnalisisCliente_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dtFechaAnterior As Date
         Dim sMesFechaAnt As String
         Dim Semana2 As String

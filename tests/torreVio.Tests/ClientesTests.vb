@@ -10,6 +10,7 @@ Public Class ClientesTests
         Servidor.OlvidarRespuestas()
         'The fillers of the forms' combos read a key and a text column, as the server gives them.
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}, {2, "GDL"}))
+        Servidor.Responder("Gob_empresas", Tabla({"Id_Empresa", "Empresa"}, {"1", "TORRE VIO SA DE CV"}))
         Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX - México"}))
         Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "LISTA 1"}))
         Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "EFECTIVO"}))
