@@ -40,20 +40,20 @@ Public Class CartaPorteTests
             P.Rows.Add(C, "Falta " & C & If(C = "INGRESE_PLACASREM" OrElse C = "INGRESE_PROPREM" OrElse C = "INGRESE_TIPOREM", " {0}", ""))
         Next
         Servidor.Responder("Parametros", P)
-        Servidor.Responder("CatalogoLugares", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"MEX", "MÉXICO"}))
-        Servidor.Responder("TiposFigura", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"01;1", "01 - Operador"}))
-        Servidor.Responder("CargaDatosGeneralesCartaPorte", RepartoTests.Tabla({"puedeEditar"}, {"S"}))
+        Servidor.Responder("CatalogoLugares", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"MEX", "MÉXICO"}))
+        Servidor.Responder("TiposFigura", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"01;1", "01 - Operador"}))
+        Servidor.Responder("CargaDatosGeneralesCartaPorte", Tabla({"puedeEditar"}, {"S"}))
         Servidor.ResponderSalida("DescripcionItemCatalogo", "@ParCadDescripcion", "Descripción SAT")
         'The list, a new waybill's index of stops and limits, the origin's save and the tabs' access.
-        Servidor.Responder("FiltrosAbcCartaPorte", RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-TODAS-"}, {"S01", "MATRIZ"}), RepartoTests.Tabla({"id", "descripcion"}, {"-01", "-TODOS-"}))
-        Servidor.Responder("AbcCartaPorte", RepartoTests.Tabla({"LlaveGeneradaCartaPorte", "LlaveGeneradaTraslado", "Sucursal", "Estatus", "FacturaRelacionada", "EstadoOrigen", "FechaSalida", "HoraSalida", "EstadoDestino", "HoraLlegada", "FechaLlegada", "Timbre", "Usuario"}))
-        Servidor.Responder("CargaUbicacionesActivas", RepartoTests.Tabla({"IDUbicacion", "EsOrigen", "EsDestinoFinal"}))
-        Servidor.Responder("UbicacionLimitesDestinoIntermedio", RepartoTests.Tabla({"FechaSalidaLlegada", "HoraSalidaLlegada"}))
+        Servidor.Responder("FiltrosAbcCartaPorte", Tabla({"id", "descripcion"}, {"-01", "-TODAS-"}, {"S01", "MATRIZ"}), Tabla({"id", "descripcion"}, {"-01", "-TODOS-"}))
+        Servidor.Responder("AbcCartaPorte", Tabla({"LlaveGeneradaCartaPorte", "LlaveGeneradaTraslado", "Sucursal", "Estatus", "FacturaRelacionada", "EstadoOrigen", "FechaSalida", "HoraSalida", "EstadoDestino", "HoraLlegada", "FechaLlegada", "Timbre", "Usuario"}))
+        Servidor.Responder("CargaUbicacionesActivas", Tabla({"IDUbicacion", "EsOrigen", "EsDestinoFinal"}))
+        Servidor.Responder("UbicacionLimitesDestinoIntermedio", Tabla({"FechaSalidaLlegada", "HoraSalidaLlegada"}))
         RepartoTests.Exito("UbicacionGuarda", True, "Origen guardado")
         Servidor.ResponderSalida("UbicacionGuarda", "@ParCadIdUbicacionOut", "OR000001")
         Servidor.ResponderSalida("UbicacionGuarda", "@ParCadLlaveCartaPorte", "CP-1")
         Servidor.ResponderSalida("UbicacionGuarda", "@ParCadLlaveTraslado", "TR-1")
-        Servidor.Responder("AccesosCartaPorte", RepartoTests.Tabla({"PuedeAccederPestanaOrigen", "PuedeAccederPestanaMercancias", "PuedeAccederPestanaTransporte", "PuedeAccederPestanaOperador"}, {True, True, True, True}))
+        Servidor.Responder("AccesosCartaPorte", Tabla({"PuedeAccederPestanaOrigen", "PuedeAccederPestanaMercancias", "PuedeAccederPestanaTransporte", "PuedeAccederPestanaOperador"}, {True, True, True, True}))
         Servidor.LimpiarRegistro()
     End Sub
 
@@ -241,7 +241,7 @@ Public Class CartaPorteTests
     <Fact>
     Public Sub ElVehiculoTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
-        Servidor.Responder("TotalMercanciasPeligrosas", RepartoTests.Tabla({"total"}, {0}))
+        Servidor.Responder("TotalMercanciasPeligrosas", Tabla({"total"}, {0}))
         Dim F = CType(Pestana("btnTransporte"), torreVio.frmTransporte)
         Ctl(Of TextBox)(F, "txtTipoPermSCT").Text = "TPAF01"
         Ctl(Of TextBox)(F, "txtNumPermSCT").Text = "PERM123"

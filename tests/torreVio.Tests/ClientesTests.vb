@@ -36,18 +36,6 @@ Public Class ClientesTests
         SqlClient.SqlConnection.ClearAllPools()
     End Sub
 
-    ''' <summary>A table of the host: column names, then one array of values a row.</summary>
-    Private Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
-        Dim T As New DataTable
-        For i = 0 To Columnas.Length - 1
-            T.Columns.Add(Columnas(i), If(Filas.Length > 0 AndAlso Filas(0)(i) IsNot Nothing, Filas(0)(i).GetType(), GetType(String)))
-        Next
-        For Each F In Filas
-            T.Rows.Add(F.Select(Function(V) If(V, DBNull.Value)).ToArray())
-        Next
-        Return T
-    End Function
-
     Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
         For Each Item As ToolStripItem In Menu.DropDownItems
             If Item.Text = Texto Then Return Item
@@ -65,17 +53,9 @@ Public Class ClientesTests
         Return Principal.MdiChildren.Last()
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(Forma As Control, Nombre As String) As T
-        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
     Private Shared Sub Clic(Forma As Control, Boton As String)
         Ctl(Of Button)(Forma, Boton).PerformClick()
     End Sub
-
-    Private Shared Function Lineas(Inicio As String) As List(Of String)
-        Return Servidor.Registro().Where(Function(L) L.StartsWith(Inicio)).ToList()
-    End Function
 
     Private Shared Function Celdas(Grid As DataGridView, Columna As String) As List(Of String)
         Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(R) Convert.ToString(R.Cells(Columna).Value)).ToList()
@@ -307,12 +287,6 @@ Public Class ClientesTests
         Return Abrir(Principal.MnuClientes, "Autorización de movimientos de clientes")
     End Function
 
-    ''' <summary>Clicks the ID button of a row of the requests' grid.</summary>
-    Private Shared Sub ClicEnId(Grid As DataGridView, Fila As Integer)
-        Grid.CurrentCell = Grid.Rows(Fila).Cells("ColId_Autorizacion")
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, Fila)})
-    End Sub
-
     ''' <summary>The requests are listed for the responsible user (the session's, fixed) and the
     ''' chosen status; authorising one sends its id, movement and answer to the host's procedure
     ''' and lists them again.</summary>
@@ -388,7 +362,7 @@ Public Class ClientesTests
                                                   Articulos = Celdas(Ctl(Of DataGridView)(F, "Grid"), "ColArticulo")
                                                   Clic(F, "cmdSalir")
                                               End Sub)
-            ClicEnId(Ctl(Of DataGridView)(Forma, "Grid"), 0)
+            ClicContenido(Ctl(Of DataGridView)(Forma, "Grid"), "ColId_Autorizacion", 0)
             Assert.Empty(A.Mensajes)
         End Using
         Dim Encabezado = Assert.Single(Lineas("SQL Select F.TipoDocto"))
@@ -413,8 +387,8 @@ Public Class ClientesTests
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK, Sub(F) Clic(F, "cmdSalir"))
-            ClicEnId(Grid, 1)
-            ClicEnId(Grid, 0)
+            ClicContenido(Grid, "ColId_Autorizacion", 1)
+            ClicContenido(Grid, "ColId_Autorizacion", 0)
             Assert.Empty(A.Mensajes)
         End Using
         Dim Encabezados = Lineas("SQL Select F.TipoDocto")
@@ -579,9 +553,8 @@ Public Class ClientesTests
     ''' <summary>Lists the catalogue and clicks a cell of customer 000120's row.</summary>
     Private Shared Function ClicEnCelda(Forma As Form, Columna As String) As DataGridView
         Clic(Forma, "cmdRefrescar")
-        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid"), i = Grid.Columns(Columna).Index
-        Grid.CurrentCell = Grid.Rows(0).Cells(i)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(i, 0)})
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        ClicContenido(Grid, Columna, 0)
         Return Grid
     End Function
 
@@ -740,8 +713,7 @@ Public Class ClientesTests
                             Despues(F, Sub() Clic(F, "cmdAceptar"))
                         End Sub
         Using A As New Avisos(DialogResult.Yes, Responder)
-            Grid.CurrentCell = Grid.Rows(0).Cells("Col_NomVendedor")
-            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0)})
+            ClicContenido(Grid, "Col_NomVendedor", 0)
             Assert.Equal({"Asignar a CARLOS RUIZ al cliente FERRETERA DEL NORTE SA ?"}, A.Mensajes)
         End Using
         Assert.IsType(Of torreVio.frmSupervisor)(Dialogos(0))

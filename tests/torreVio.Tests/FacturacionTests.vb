@@ -37,17 +37,6 @@ Public Class FacturacionTests
         SqlClient.SqlConnection.ClearAllPools()
     End Sub
 
-    Private Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
-        Dim T As New DataTable
-        For Each C In Columnas
-            T.Columns.Add(C, If(Filas.Length > 0 AndAlso Filas(0)(Array.IndexOf(Columnas, C)) IsNot Nothing, Filas(0)(Array.IndexOf(Columnas, C)).GetType(), GetType(String)))
-        Next
-        For Each F In Filas
-            T.Rows.Add(F)
-        Next
-        Return T
-    End Function
-
     ''' <summary>Opens a form from the Facturación menu, answering any message box it shows.</summary>
     Private Shared Function Abrir(Titulo As String, Optional Mensajes As List(Of String) = Nothing) As Form
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
@@ -90,51 +79,14 @@ Public Class FacturacionTests
         Return T
     End Function
 
-    Private Shared Function Boton(Forma As Form, Nombre As String) As Button
-        Return CType(Forma.Controls.Find(Nombre, True).Single(), Button)
-    End Function
-
     ''' <summary>Clicks a button of the form and gives back the text of each message box it shows.</summary>
     Private Shared Function Pulsar(Forma As Form, Nombre As String) As List(Of String)
         Using A As New Avisos(DialogResult.OK)
-            Boton(Forma, Nombre).PerformClick()
+            Ctl(Of Button)(Forma, Nombre).PerformClick()
             Return A.Mensajes.ToList()
         End Using
     End Function
 
-    ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
-    Private Shared Fallo As Exception
-
-    ''' <summary>Runs a dialog's steps once the box-answering tick has returned, so that the boxes
-    ''' and dialogs those steps open are answered too; a failure is kept and closes the dialog.</summary>
-    Private Shared Function Luego(Pasos As Action(Of Form)) As Action(Of Form)
-        Fallo = Nothing
-        Return Sub(F) F.BeginInvoke(New MethodInvoker(Sub()
-                                                          Try
-                                                              Pasos(F)
-                                                          Catch Ex As Exception
-                                                              Fallo = Ex
-                                                              F.DialogResult = DialogResult.Cancel
-                                                          End Try
-                                                      End Sub))
-    End Function
-
-    Private Shared Sub SinFallos()
-        If Fallo IsNot Nothing Then Throw New Xunit.Sdk.XunitException("En el diálogo: " & Fallo.ToString())
-    End Sub
-
-    Private Shared Function Ctl(Of T As Control)(Forma As Control, Nombre As String) As T
-        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
-    Private Shared Function Lineas(Inicio As String) As List(Of String)
-        Return Servidor.Registro().Where(Function(L) L.StartsWith(Inicio)).ToList()
-    End Function
-
-    Private Shared Sub ClicCelda(Grid As DataGridView, Columna As String, Fila As Integer)
-        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
-    End Sub
 
     ''' <summary>frmFacturacion listing one document of the given type and status, and the status
     ''' that DameEstatusPedidoVenta gives for it (status, type, delivered, authorized, action).</summary>
@@ -249,7 +201,7 @@ Public Class FacturacionTests
             Forma.Grid.CurrentCell = Forma.Grid.Rows(0).Cells("ColVenta")
             Servidor.LimpiarRegistro()
             Using A As New Avisos(DialogResult.OK)
-                Boton(Forma, "btnTimbrar").PerformClick()
+                Ctl(Of Button)(Forma, "btnTimbrar").PerformClick()
                 Assert.Single(A.Mensajes)
                 Assert.Contains(Caso.Item3, A.Mensajes(0))
             End Using
@@ -276,7 +228,7 @@ Public Class FacturacionTests
                                               If Visto IsNot Nothing Then Datos = Visto.txtMovimiento.Text & "|" & Visto.txtTabla.Text & "|" & Visto.txtId_Cliente.Text & "|" & Visto.lbl_Titulo.Text
                                               F.DialogResult = DialogResult.Cancel
                                           End Sub)
-            Boton(Forma, "cmdEliminar").PerformClick()
+            Ctl(Of Button)(Forma, "cmdEliminar").PerformClick()
             Assert.Empty(A.Mensajes)
         End Using
         Assert.NotNull(Visto)
@@ -285,7 +237,7 @@ Public Class FacturacionTests
 
         Servidor.Responder("DameEstatusPedidoVenta", Tabla(Columnas, {"CANCELADO", "COTIZACION", "0025", "0", "", "MXN", "116"}))
         Using A As New Avisos(DialogResult.OK, Sub(F) Throw New Xunit.Sdk.XunitException("Se abrió " & F.Name))
-            Boton(Forma, "cmdEliminar").PerformClick()
+            Ctl(Of Button)(Forma, "cmdEliminar").PerformClick()
             Assert.Contains(A.Mensajes, Function(M) M.Contains("ya ha sido  CANCELADO"))
         End Using
     End Sub
@@ -344,7 +296,7 @@ Public Class FacturacionTests
                                                          D.Grid.CurrentCell = D.Grid.Rows(1).Cells("ColDomicilio")
                                                          D.cmdAceptar.PerformClick()
                                                      End Sub))
-            Boton(Forma, "btnDomicilioReparto").PerformClick()
+            Ctl(Of Button)(Forma, "btnDomicilioReparto").PerformClick()
             Application.DoEvents()
             SinFallos()
             Assert.Equal({"Domicilio de entrega asignado al movimiento FAC000123"}, A.Mensajes)
@@ -355,7 +307,7 @@ Public Class FacturacionTests
 
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CAPTURA", "COTIZACION"}))
         Using A As New Avisos(DialogResult.OK, Sub(F) Throw New Xunit.Sdk.XunitException("Se abrió " & F.Name))
-            Boton(Forma, "btnDomicilioReparto").PerformClick()
+            Ctl(Of Button)(Forma, "btnDomicilioReparto").PerformClick()
             Assert.Contains(A.Mensajes, Function(M) M.Contains("está en estatus cotización"))
         End Using
     End Sub
@@ -384,7 +336,7 @@ Public Class FacturacionTests
                                                          D.Grid.CurrentCell = D.Grid.Rows(0).Cells("ColNombre")
                                                          D.cmdAceptar.PerformClick()
                                                      End Sub))
-            Boton(Forma, "BtnBuscarArticulo").PerformClick()
+            Ctl(Of Button)(Forma, "BtnBuscarArticulo").PerformClick()
             SinFallos()
             Assert.Empty(A.Mensajes)
         End Using
@@ -414,7 +366,7 @@ Public Class FacturacionTests
                                                          Visto = String.Join("|", D.Text, D.txtFecha.Text, D.txtSerie.Text, D.txtConcepto.Text, D.Grid.Rows(2).Cells("ColNombreCuenta").Value, D.txtDebe.Text, D.txtHaber.Text)
                                                          D.CmdSalir.PerformClick()
                                                      End Sub))
-            ClicCelda(Forma.Grid, "ColPoliza", 0)
+            ClicContenido(Forma.Grid, "ColPoliza", 0)
             SinFallos()
             Assert.Empty(A.Mensajes)
         End Using
@@ -425,7 +377,7 @@ Public Class FacturacionTests
         Forma.Grid.Rows(0).Cells("ColPoliza").Value = ""
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK, Sub(F) Throw New Xunit.Sdk.XunitException("Se abrió " & F.Name))
-            ClicCelda(Forma.Grid, "ColPoliza", 0)
+            ClicContenido(Forma.Grid, "ColPoliza", 0)
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Empty(Lineas("SQL Select P.Fecha"))
@@ -449,10 +401,10 @@ Public Class FacturacionTests
                                                           Else
                                                               Dim C = CType(F, torreVio.frmColocarPedidoVta)
                                                               Pedido = C.lblPedido.Text & "|" & C.lblNombre.Text & "|" & C.GridArtiSinExistencia.Rows.Count & "|" & C.chkfacturaUnica.Checked
-                                                              Boton(C, "btnColocar").PerformClick()
+                                                              Ctl(Of Button)(C, "btnColocar").PerformClick()
                                                           End If
                                                       End Sub))
-            ClicCelda(Forma.Grid, "ColAccion", 0)
+            ClicContenido(Forma.Grid, "ColAccion", 0)
             SinFallos()
             Assert.Equal(2, A.Mensajes.Count)
             Assert.StartsWith("¿Deseas colocar el Pedido de Venta FAC000123?", A.Mensajes(0))
@@ -486,12 +438,12 @@ Public Class FacturacionTests
                                                              T.cmdAplicar.PerformClick()
                                                          Else
                                                              Dim C = CType(F, torreVio.frmColocarPedidoVta)
-                                                             ClicCelda(C.GridArtiSinExistencia, "ColEnTransito2", 0)
+                                                             ClicContenido(C.GridArtiSinExistencia, "ColEnTransito2", 0)
                                                              Lecturas = Lineas("RPC CLI_SP_TraerInfoPedidoVta").Count
-                                                             Boton(C, "cmdRegresar").PerformClick()
+                                                             Ctl(Of Button)(C, "cmdRegresar").PerformClick()
                                                          End If
                                                      End Sub))
-            ClicCelda(Forma.Grid, "ColAccion", 0)
+            ClicContenido(Forma.Grid, "ColAccion", 0)
             SinFallos()
             Assert.Equal(2, A.Mensajes.Count)
             Assert.StartsWith("La cantidad asignada (5.00) excede la cantidad por cubrir (4", A.Mensajes(0))
@@ -563,6 +515,6 @@ Public Class FacturacionTests
         Assert.Equal("COT000900", Forma.txtMovimiento.Text)
         Assert.Equal("900", Forma.txtFolio.Text)
         Assert.True(Forma.tabRefacciones.Enabled)
-        Assert.True(Boton(Forma, "CmdAceptar").Enabled)
+        Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
     End Sub
 End Class

@@ -27,17 +27,6 @@ Public Class GastosTests
         Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
     End Function
 
-    Private Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
-        Dim T As New DataTable
-        For Each C In Columnas
-            T.Columns.Add(C)
-        Next
-        For Each F In Filas
-            T.Rows.Add(F)
-        Next
-        Return T
-    End Function
-
     ''' <summary>The signed-in user is employee 7 (requests are made in his name), the lists of the
     ''' combos, and the deposit account of the employee (a valid BANORTE CLABE).</summary>
     Private Shared Sub Catalogos()
@@ -63,23 +52,10 @@ Public Class GastosTests
         Return Principal.MdiChildren.OfType(Of torreVio.SolicitudDeGastos)().Single()
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(F As Form, Nombre As String) As T
-        Return CType(F.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
-    ''' <summary>Clicks a button as the user does on the page that shows it (hidden tabs included).</summary>
-    Private Shared Sub Clic(F As Form, Nombre As String)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of Button)(F, Nombre), {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Lineas(Contiene As String) As List(Of String)
-        Return Servidor.Registro().Where(Function(L) L.Contains(Contiene)).ToList()
-    End Function
-
     ''' <summary>Types in a request for the user's own trip of today, with the 25 words of comment it asks for.</summary>
     Private Shared Sub Capturar(F As torreVio.SolicitudDeGastos)
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdNuevo")
+            Pulsar(F, "CmdNuevo")
             Assert.Empty(A.Mensajes)
         End Using
         F.txtMonto.Text = "1500"
@@ -98,20 +74,20 @@ Public Class GastosTests
         Assert.Equal(Clabe, F.CmbClabeDestino.Text)
         Assert.Equal("JUAN PEREZ", F.txtTitularDestino.Text)
         Assert.Equal("BANORTE", F.txtBancoDestino.Text)
-        Assert.NotEmpty(Lineas("RPC Gto_SP_CuentasDeposito_PorEmpleado @Id_Empleado=7"))
+        Assert.NotEmpty(LineasQueContienen("RPC Gto_SP_CuentasDeposito_PorEmpleado @Id_Empleado=7"))
 
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdAceptar")
+            Pulsar(F, "CmdAceptar")
             Assert.Empty(A.Mensajes)
         End Using
-        Assert.Single(Lineas("from gastos  where estatus in ('RECHAZADA','POR COMPROBAR') AND TPO_GASTO= 'SOLICITUD DE GASTOS'"), Function(L) L.EndsWith("@Id_Empresa='1', @Id_Solicita=7"))
-        Dim Alta = Lineas("RPC COMP_SP_Inserta_Gasto").Single()
+        Assert.Single(LineasQueContienen("from gastos  where estatus in ('RECHAZADA','POR COMPROBAR') AND TPO_GASTO= 'SOLICITUD DE GASTOS'"), Function(L) L.EndsWith("@Id_Empresa='1', @Id_Solicita=7"))
+        Dim Alta = LineasQueContienen("RPC COMP_SP_Inserta_Gasto").Single()
         Assert.Contains("@Id_Empresa='1', @Sucursal='MTY', @Solicitud=7, @Solicitante='ADMINISTRADOR', @Monto='1500', @Concepto='VISITA A CLIENTES', @Comentarios='RUTA FORANEA", Alta)
         Assert.Contains("@Moneda='PESOS', @TipoCambio='1.0', @Usuario='ADMIN', @TipoGasto='SOLICITUD DE GASTOS', @CuentaCargo='1105.01.7', @Id_Empleado='7'", Alta)
         Dim Hoy = Date.Today.ToString("yyyy-MM-dd")
         Assert.Contains("@CuentaDestino='" & Clabe & "', @BeneficiarioDestino='JUAN PEREZ', @BancoDestino='BANORTE', @FechaSalida='" & Hoy & " 00:00:00.000', @FechaRetorno='" & Hoy & " 00:00:00.000'", Alta)
-        Assert.Single(Lineas("FROM  gastos WHERE"), Function(L) L.Contains("AND id_solicita = 7 ORDER BY"))
+        Assert.Single(LineasQueContienen("FROM  gastos WHERE"), Function(L) L.Contains("AND id_solicita = 7 ORDER BY"))
         Assert.Same(F.TabIndice, F.SSTab.SelectedTab)
     End Sub
 
@@ -124,20 +100,20 @@ Public Class GastosTests
         Servidor.Responder("gastos", Tabla({"Solcitudes"}, {"2"}))
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdAceptar")
+            Pulsar(F, "CmdAceptar")
             Assert.StartsWith("El número máximo de solicitudes sin comprobar es 2", A.Mensajes.Single())
         End Using
-        Assert.Empty(Lineas("COMP_SP_Inserta_Gasto"))
+        Assert.Empty(LineasQueContienen("COMP_SP_Inserta_Gasto"))
 
         Capturar(F)
         Servidor.Responder("gastos", Tabla({"Solcitudes"}, {"0"}))
         F.CmbClabeDestino.Text = Clabe.Substring(0, 17) & "4"
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdAceptar")
+            Pulsar(F, "CmdAceptar")
             Assert.StartsWith("La CLABE no es valida", A.Mensajes.Single())
         End Using
-        Assert.Empty(Lineas("COMP_SP_Inserta_Gasto"))
+        Assert.Empty(LineasQueContienen("COMP_SP_Inserta_Gasto"))
     End Sub
 
     ''' <summary>A request to prove, as the list reads it from gastos (amount first: the approved
@@ -161,9 +137,9 @@ Public Class GastosTests
     Private Shared Function Comprobar() As torreVio.SolicitudDeGastos
         Dim F = Abrir()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdRefrescar")
+            Pulsar(F, "CmdRefrescar")
             F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
-            Clic(F, "CmdActualizar")
+            Pulsar(F, "CmdActualizar")
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Same(F.TabComprobacion, F.SSTab.SelectedTab)
@@ -189,7 +165,7 @@ Public Class GastosTests
                                                    M.txtIVA16.Text = "32"
                                                    M.cmdGuardar.PerformClick()
                                                End Sub)
-            Clic(F, "BtnModificarGasto")
+            Pulsar(F, "BtnModificarGasto")
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("125|1|100.00|16.00|0.00|116.00", Mostrado)
@@ -211,7 +187,7 @@ Public Class GastosTests
                                                    Dialogos += 1
                                                    D.DialogResult = DialogResult.Cancel
                                                End Sub)
-            Clic(F, "BtnModificarGasto")
+            Pulsar(F, "BtnModificarGasto")
             Assert.Equal({"Solo se puede modificar comprobaciones con estatus diferente al de APROBADO."}, A.Mensajes)
         End Using
         Assert.Equal(0, Dialogos)
@@ -224,7 +200,7 @@ Public Class GastosTests
     <Fact>
     Public Sub UnGastoSeApruebaConSuMontoCuentaYFechaDePago()
         Dim F = Z5AbrirAprobacion()
-        Assert.EndsWith("| @nombre='%', @empresa='1'", Lineas("from PagoSolcitudesGastosCajaChica").Single())
+        Assert.EndsWith("| @nombre='%', @empresa='1'", LineasQueContienen("from PagoSolcitudesGastosCajaChica").Single())
         Assert.Equal("BANORTE 1234", F.CmbCTA_ABONO.Text)
         Assert.Equal("Autorizó: MARIA LOPEZ" & vbCrLf & "REVISADO POR FINANZAS", F.txtComentarioFinanzas.Text)
         'The menu hands the form no request: its boxes are filled as the opener of a request would
@@ -235,7 +211,7 @@ Public Class GastosTests
         F.txtComentarioAdmin.Text = " PAGO SEMANAL "
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdAceptar")
+            Pulsar(F, "CmdAceptar")
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("RPC COMP_SP_Aprueba_Gasto @Id_Empresa='1', @Solicitud='125', @Monto=1200.5, @Cuenta='1102.02', @Id_Usuario='" & torreVio.NetVariables.Glb_Id_Usuario & "', @FechaPago='2026-12-15', @Comentario='PAGO SEMANAL'", Servidor.Registro().Single())
@@ -249,7 +225,7 @@ Public Class GastosTests
         F.txtMontoAprobado.Text = ""
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Clic(F, "CmdAceptar")
+            Pulsar(F, "CmdAceptar")
             Assert.Equal({"El Monto no debe ser vacio o en cero "}, A.Mensajes)
         End Using
         Assert.Empty(Servidor.Registro())

@@ -64,10 +64,6 @@ Public Class NotasTests
         Return Principal.MdiChildren.OfType(Of T).Single()
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(Forma As Form, Nombre As String) As T
-        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
     ''' <summary>Clicks a button of the form, answering its message boxes; gives back their texts.</summary>
     Private Shared Function Clic(Forma As Form, Boton As String, Optional Respuesta As DialogResult = DialogResult.OK, Optional AlAbrirDialogo As Action(Of Form) = Nothing) As List(Of String)
         Using A As New Avisos(Respuesta, AlAbrirDialogo)
@@ -371,10 +367,8 @@ Public Class NotasTests
     ''' <summary>Clicks the note's "Autorizado" cell, answering boxes and the dialog.</summary>
     Private Shared Function ClicAutorizado(Forma As torreVio.frmNotaCargo, Respuesta As DialogResult, AlAbrirDialogo As Action(Of Form)) As List(Of String)
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
-        Dim Columna = Grid.Columns("ColAutorizado").Index
         Using A As New Avisos(Respuesta, AlAbrirDialogo)
-            Grid.CurrentCell = Grid.Rows(0).Cells(Columna)
-            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Columna, 0)})
+            ClicContenido(Grid, "ColAutorizado", 0)
             Application.DoEvents()
             Return A.Mensajes
         End Using

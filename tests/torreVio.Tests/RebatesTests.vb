@@ -24,12 +24,12 @@ Public Class RebatesTests
 
     ''' <summary>The rows the forms' combo fillers read on Load (value, text).</summary>
     Private Shared Sub Catalogos()
-        Dim Lista = RepartoTests.Tabla({"Valor", "Descripcion"}, {"01", "UNO"})
+        Dim Lista = Tabla({"Valor", "Descripcion"}, {"01", "UNO"})
         For Each T In {"Sucursales", "Vendedores", "XmlTablas", "c_Moneda", "CLI_TipoDoctos", "Nom_Empleados", "PagoSolcitudesGastosCajaChica"}
             Anfitrion.Servidor.Responder(T, Lista)
         Next
         'The signed-in user is an employee (the expense requests are made in his name)
-        Anfitrion.Servidor.Responder("NombresUsuarioWeb", RepartoTests.Tabla({"id", "nombre", "id_empleado"}, {"ADMIN", "ADMINISTRADOR", "7"}))
+        Anfitrion.Servidor.Responder("NombresUsuarioWeb", Tabla({"id", "nombre", "id_empleado"}, {"ADMIN", "ADMINISTRADOR", "7"}))
     End Sub
 
     ''' <summary>Opens a form from the menu and hands it back.</summary>
@@ -41,20 +41,6 @@ Public Class RebatesTests
         End Using
         Return Principal.MdiChildren.OfType(Of T)().Last()
     End Function
-
-    Private Shared Function Control(Of T As Windows.Forms.Control)(F As Form, Nombre As String) As T
-        Return CType(F.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
-    ''' <summary>Lets the form's awaited work run until Listo holds (at most 30 s).</summary>
-    Private Shared Sub Esperar(Listo As Func(Of Boolean))
-        Dim Limite = Now.AddSeconds(30)
-        Do Until Listo() OrElse Now > Limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Assert.True(Listo(), "la tarea no terminó")
-    End Sub
 
     ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
     Private Shared Sub ElegirArchivo(Dialogo As Form, Ruta As String)
@@ -69,11 +55,6 @@ Public Class RebatesTests
         Return C.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(H) {H}.Concat(Todos(H)))
     End Function
 
-    ''' <summary>Clicks a button as the user does on the page that shows it.</summary>
-    Private Shared Sub Pulsar(F As Form, Nombre As String)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of Button)(F, Nombre), {EventArgs.Empty})
-    End Sub
-
     Private Shared Sub Clic(Grid As DataGridView, Columna As String, Fila As Integer)
         Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
@@ -83,7 +64,7 @@ Public Class RebatesTests
     Public Sub CadaOpcionDelAreaAbreSuForma()
         Catalogos()
         'One rebate, with the columns that the rebate list, the pólizas list and the rebate combo read
-        Anfitrion.Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total", "importe", "iva", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID", "NumFacturas"},
+        Anfitrion.Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total", "importe", "iva", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID", "NumFacturas"},
             {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", #1/1/2026#, #1/1/2026#, "AUTORIZADO", "ADMIN", 3, 116D, 100D, 16D, "", "", "", "", "", "", 1}))
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
         Principal.Show()
@@ -125,7 +106,7 @@ Public Class RebatesTests
 
     ''' <summary>A list of rebates as rbt.RbtRebates answers it.</summary>
     Private Shared Function Rebates(ParamArray Filas As Object()()) As DataTable
-        Return RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total"}, Filas)
+        Return Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "Total"}, Filas)
     End Function
 
     <Fact>
@@ -135,7 +116,7 @@ Public Class RebatesTests
             {"1", "C-200", "GRASAS SA", "PRECIO", #1/1/2026#, #1/1/2026#, "CAPTURA", "ADMIN", 0, 0D}))
         Anfitrion.Servidor.LimpiarRegistro()
         Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Dim Lista = Ctl(Of DataGridView)(F, "dgvRebates")
         Assert.Equal(2, Lista.Rows.Count)
         Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
         Assert.Equal("AUTORIZADO", Lista.Rows(0).Cells("ColEstatus").Value)
@@ -144,7 +125,7 @@ Public Class RebatesTests
 
         'Only the chosen status is asked for
         Anfitrion.Servidor.LimpiarRegistro()
-        Control(Of ComboBox)(F, "cmbEstatusConsulta").SelectedValue = 2
+        Ctl(Of ComboBox)(F, "cmbEstatusConsulta").SelectedValue = 2
         Pulsar(F, "cmdRefrescar")
         Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("and estatus ='AUTORIZADO'"))
 
@@ -160,19 +141,19 @@ Public Class RebatesTests
     Public Sub ElDetalleDelRebateSeExportaAExcel()
         Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-300", "LUBRICANTES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "AUTORIZADO", "ADMIN", 1, 116D}))
         Anfitrion.Servidor.Responder("RBT_VerDetalle",
-            RepartoTests.Tabla({"Importe", "Iva", "Total"}, {100D, 16D, 116D}),
-            RepartoTests.Tabla({"articulo", "descripcion", "dscto", "reclamo", "importe", "iva", "total"}, {"ACE-1", "ACEITE", "5", "20", "100.00", "16.00", "116.00"}),
-            RepartoTests.Tabla({"id_sucursal", "cliente", "factura", "folio", "fecha", "articulo_proveedor", "articulo_interno", "descripcion", "dscto", "dscto_interno", "facturado", "reclamado", "importe", "iva", "total"},
+            Tabla({"Importe", "Iva", "Total"}, {100D, 16D, 116D}),
+            Tabla({"articulo", "descripcion", "dscto", "reclamo", "importe", "iva", "total"}, {"ACE-1", "ACEITE", "5", "20", "100.00", "16.00", "116.00"}),
+            Tabla({"id_sucursal", "cliente", "factura", "folio", "fecha", "articulo_proveedor", "articulo_interno", "descripcion", "dscto", "dscto_interno", "facturado", "reclamado", "importe", "iva", "total"},
                                {"01", "CLIENTE UNO", "A123", "123", "01/01/2026", "P-1", "ACE-1", "ACEITE", "5", "4", "20", "20", "100.00", "16.00", "116.00"}))
         Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
         Anfitrion.Servidor.LimpiarRegistro()
-        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
         Pulsar(F, "btnDetalle")
         'An authorized rebate is charged anew before its detail is read
         Dim Registro = Anfitrion.Servidor.Registro()
         Assert.Contains(Registro, Function(L) L.StartsWith("RPC RBT_CalcularCobroRebate") AndAlso L.Contains("'C-300'"))
         Assert.Contains(Registro, Function(L) L = "RPC RBT_VerDetalle @Id_Empresa='1', @NumeroContrato='C-300'")
-        Assert.Equal("$ 116.00", Control(Of Label)(F, "lblTotTotalRebate").Text)
+        Assert.Equal("$ 116.00", Ctl(Of Label)(F, "lblTotTotalRebate").Text)
 
         Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "rebate_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Using A As New Avisos(DialogResult.Yes, Sub(D) ElegirArchivo(D, Archivo))
@@ -208,14 +189,14 @@ Public Class RebatesTests
 
             'Evidencias: the signed invoice's image is uploaded and its path recorded
             Catalogos()
-            Anfitrion.Servidor.Responder("CLI_SP_Listar_Facturas_Evidencia", RepartoTests.Tabla(
+            Anfitrion.Servidor.Responder("CLI_SP_Listar_Facturas_Evidencia", Tabla(
                 {"iTipoentrega", "AccionIMG", "sTextoCargaImagen", "EstatusEntrega", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total", "FacturaFirmada"},
                 {1, "NO IMG", "SUBIR IMG", "ENTREGADA", "01", #1/1/2026#, "A123", "A", "123", "", "C1", "CLIENTE UNO", "VENDEDOR", 116D, ""}))
             Dim Evidencias = Abrir(Of torreVio.frmFacturasEvidencias)(Function(P) P.MnuReportes, "Evidencias de Facturas")
             Using New Avisos(DialogResult.OK)
                 Pulsar(Evidencias, "cmdRefrescar")
             End Using
-            Dim Grid = Control(Of DataGridView)(Evidencias, "Grid")
+            Dim Grid = Ctl(Of DataGridView)(Evidencias, "Grid")
             Assert.Equal("A123", Grid.Rows(0).Cells("ColMovimiento").Value)
             Anfitrion.Servidor.LimpiarRegistro()
             Using New Avisos(DialogResult.OK, Sub(D) ElegirArchivo(D, Imagen))
@@ -228,15 +209,15 @@ Public Class RebatesTests
             'Rebates: the PDF of the period holds the image read back from the blob
             Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-400", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
             Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-            Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
+            Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
                 {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A123.jpg", "VER IMG"}))
-            Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
-            Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+            Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
+            Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
             Using New Avisos(DialogResult.OK)
                 Pulsar(F, "btnFacturas")
             End Using
-            Assert.Equal("202601", Control(Of ComboBox)(F, "cmbperiodofactura").Text)
-            Assert.Equal("VER IMG", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
+            Assert.Equal("202601", Ctl(Of ComboBox)(F, "cmbperiodofactura").Text)
+            Assert.Equal("VER IMG", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
             Dim Pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Rebates", "C-400", "C-400.pdf")
             If IO.File.Exists(Pdf) Then IO.File.Delete(Pdf)
             Anfitrion.Servidor.LimpiarRegistro()
@@ -265,9 +246,9 @@ Public Class RebatesTests
         Catalogos()
         Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-500", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
         Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-        Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {3, 1}))
-        Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"}))
-        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {3, 1}))
+        Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"}))
+        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
         Using New Avisos(DialogResult.OK)
             Pulsar(F, "btnFacturas")
         End Using
@@ -321,13 +302,13 @@ Public Class RebatesTests
     ''' <summary>Daily invoicing detail: the wait dialog is up while the host answers the report and gone when the grid shows it.</summary>
     <Fact>
     Public Sub LaEsperaSeVeMientrasCorreLaConsultaYSeCierraAlTerminar()
-        Anfitrion.Servidor.Responder("c_Moneda", RepartoTests.Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - PESO MEXICANO"}))
-        Anfitrion.Servidor.Responder("XmlTablas", RepartoTests.Tabla({"Valor", "Descripcion"}, {"01", "MAYOREO"}))
-        Anfitrion.Servidor.Responder("Gob_Regiones", RepartoTests.Tabla({"Id_Region", "Region"}, {"07", "NORTE"}))
-        Anfitrion.Servidor.Responder("Gob_Zonas", RepartoTests.Tabla({"Id_Zona", "Zona"}, {"03", "MONTERREY"}))
-        Anfitrion.Servidor.Responder("Sucursales", RepartoTests.Tabla({"Id_Sucursal"}, {"05"}))
+        Anfitrion.Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - PESO MEXICANO"}))
+        Anfitrion.Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "MAYOREO"}))
+        Anfitrion.Servidor.Responder("Gob_Regiones", Tabla({"Id_Region", "Region"}, {"07", "NORTE"}))
+        Anfitrion.Servidor.Responder("Gob_Zonas", Tabla({"Id_Zona", "Zona"}, {"03", "MONTERREY"}))
+        Anfitrion.Servidor.Responder("Sucursales", Tabla({"Id_Sucursal"}, {"05"}))
         Dim Movimiento As New Testigo("A123")
-        Anfitrion.Servidor.Responder("CLI_SP_RPT_VENTAS_DIARIAS_DET", RepartoTests.Tabla(
+        Anfitrion.Servidor.Responder("CLI_SP_RPT_VENTAS_DIARIAS_DET", Tabla(
             {"Movimiento", "Movimiento_ReFact", "OC", "Sucursal", "Fecha_Fact", "Fecha_ReFact", "año", "mes", "dia", "año_mes", "Id_Vendedor", "Vendedor", "Id_Cliente", "Cliente", "Division", "Depto", "Familia", "Articulo", "Descripcion", "Unidad_Vta", "TipoDocto", "Folio", "Cantidad", "Capacidad_Op", "Litros", "Precio", "iva", "Importe_Con_Iva", "Importe_Sin_Iva", "Importe_Costo", "Importe_Costo_Canc", "Estatus", "Fecha_Cancelacion", "Observaciones", "TipoReparto"},
             {Movimiento, "", "", "05", #1/2/2026#, #1/2/2026#, 2026, 1, 2, "202601", "V1", "VENDEDOR UNO", "C1", "CLIENTE UNO", "LUB", "ACE", "MOTOR", "ACE-1", "ACEITE", "LT", "FACTURA", 123, 4D, 1D, 4D, 25D, 0.16D, 116D, 100D, 60D, 0D, "ACTIVA", #1/2/2026#, "", "LOCAL"}))
         Dim F = Abrir(Of torreVio.frmFactDiariaDet)(Function(P) P.MnuReportes, "Facturación Diaria Detalle")
@@ -339,10 +320,10 @@ Public Class RebatesTests
         Assert.Equal("Cargando, espere un momento ...", Movimiento.Visto)
         Esperar(Function() EsperaVisible() Is Nothing)
         Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("RPC CLI_SP_RPT_VENTAS_DIARIAS_DET @Id_Empresa='1'") AndAlso L.Contains("@dtSucursales=[('05')]") AndAlso L.Contains("@Moneda='MXN'"))
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("A123", Grid.Rows(0).Cells("ColMovimiento").Value)
         Assert.Equal("4.00", Grid.Rows(1).Cells("Col_deCantidad").Value)
-        Assert.True(Control(Of Button)(F, "cmdRefrescar").Enabled)
+        Assert.True(Ctl(Of Button)(F, "cmdRefrescar").Enabled)
         F.Close()
     End Sub
 
@@ -352,17 +333,17 @@ Public Class RebatesTests
         Catalogos()
         Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-600", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
         Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-        Anfitrion.Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
+        Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
             {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "", "NO IMG"}))
-        Anfitrion.Servidor.Responder("Facturas_Evidencias", RepartoTests.Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 0}))
-        Control(Of DataGridView)(F, "dgvRebates").CurrentCell = Control(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 0}))
+        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
         Using New Avisos(DialogResult.OK)
             Pulsar(F, "btnFacturas")
         End Using
         Dim Carpeta = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Rebates", "C-600")
         If IO.Directory.Exists(Carpeta) Then IO.Directory.Delete(Carpeta, True)
         Dim Xml As New Testigo("<cfdi:Comprobante Folio=""NC-9""/>")
-        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", RepartoTests.Tabla({"Cve_Documento", "XML"}, {"NC-9", Xml}))
+        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", Tabla({"Cve_Documento", "XML"}, {"NC-9", Xml}))
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK, Sub(D) Return)
             Pulsar(F, "BtnXML")
@@ -375,7 +356,7 @@ Public Class RebatesTests
         Assert.Equal("<cfdi:Comprobante Folio=""NC-9""/>", IO.File.ReadAllText(IO.Path.Combine(Carpeta, "NC-9.xml")))
 
         'A rebate without XML documents writes nothing and leaves no wait dialog behind
-        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", RepartoTests.Tabla({"Cve_Documento", "XML"}))
+        Anfitrion.Servidor.Responder("rbt_GetXMLRebate", Tabla({"Cve_Documento", "XML"}))
         Using A As New Avisos(DialogResult.OK, Sub(D) Return)
             Pulsar(F, "BtnXML")
             Esperar(Function() EsperaVisible() Is Nothing)
@@ -387,14 +368,14 @@ Public Class RebatesTests
     <Fact>
     Public Sub ElResumenDeComisionesCorreBajoLaEspera()
         Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
-        GetType(Windows.Forms.Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of Label)(F, "lb_M2"), {EventArgs.Empty})
-        Dim Regiones = Control(Of ListBox)(F, "lb_Region")
+        GetType(Windows.Forms.Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of Label)(F, "lb_M2"), {EventArgs.Empty})
+        Dim Regiones = Ctl(Of ListBox)(F, "lb_Region")
         Regiones.SetSelected(0, True)
         Regiones.SetSelected(2, True)
-        Control(Of ComboBox)(F, "cmb_periodo_Princ").SelectedIndex = 2
-        Control(Of ComboBox)(F, "cmb_Ejercicio_Princ").Text = "2025"
+        Ctl(Of ComboBox)(F, "cmb_periodo_Princ").SelectedIndex = 2
+        Ctl(Of ComboBox)(F, "cmb_Ejercicio_Princ").Text = "2025"
         Dim Vendedor As New Testigo("VENDEDOR UNO")
-        Anfitrion.Servidor.Responder("CLI_SP_GeneraComisionResumen", RepartoTests.Tabla({"Region", "Id_Vendedor", "Vendedor", "TotalFacturado"}, {"NORTE", "V1", Vendedor, 1500D}))
+        Anfitrion.Servidor.Responder("CLI_SP_GeneraComisionResumen", Tabla({"Region", "Id_Vendedor", "Vendedor", "TotalFacturado"}, {"NORTE", "V1", Vendedor, 1500D}))
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK, Sub(D) Return)
             Pulsar(F, "btn_recalcular")
@@ -403,7 +384,7 @@ Public Class RebatesTests
         End Using
         Assert.Equal("Cargando, espere un momento ...", Vendedor.Visto)
         Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("RPC com.CLI_SP_GeneraComisionResumen @Periodo=3, @Ejercicio=2025, @sRegion=5, @sIdVendedor=''"))
-        Dim Resumen = Control(Of DataGridView)(F, "dgv_comision_resumen")
+        Dim Resumen = Ctl(Of DataGridView)(F, "dgv_comision_resumen")
         Assert.Equal("VENDEDOR UNO", Resumen.Rows(0).Cells("Vendedor").Value)
         F.Close()
     End Sub
@@ -412,14 +393,14 @@ Public Class RebatesTests
     <Fact>
     Public Sub LasExclusionesDeVendedoresVuelvenAlHostComoTabla()
         Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
-        Anfitrion.Servidor.Responder("Exc_Vendedores", RepartoTests.Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR UNO"}))
+        Anfitrion.Servidor.Responder("Exc_Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR UNO"}))
         Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@iError", 1)
         Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@msg", "El vendedor V1 no existe")
         Anfitrion.Servidor.LimpiarRegistro()
         Dim Abierto As Boolean
         Using A As New Avisos(DialogResult.OK, Sub(D) D.BeginInvoke(New MethodInvoker(
             Sub()
-                Assert.Equal("V1", Control(Of DataGridView)(D, "dgv_grid").Rows(0).Cells(0).Value)
+                Assert.Equal("V1", Ctl(Of DataGridView)(D, "dgv_grid").Rows(0).Cells(0).Value)
                 Pulsar(D, "btn_aceptar")
                 Abierto = D.Visible
                 Anfitrion.Servidor.ResponderSalida("CLI_SP_InsertaExclusiones", "@iError", 0)
@@ -469,27 +450,27 @@ Public Class RebatesTests
     ''' under its own column; an added article goes to RBT_SP_Inserta_Articulos_Rbts.</summary>
     <Fact>
     Public Sub UnArticuloDeRebatesSeBuscaYSeAgrega()
-        Servidor.Responder("Rbt_Articulos_Rebates", RepartoTests.Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
+        Servidor.Responder("Rbt_Articulos_Rebates", Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
             {"ACE-1", "ACEITE MOTOR", "P-1", "ADMIN", #1/2/2026 10:30:00 AM#}))
         Dim F = Abrir(Of torreVio.frmRbtsConfigArticulos)(Function(P) P.MnuRebates, "Catalogo General de Departamentos Para Articulos")
-        Control(Of TextBox)(F, "TxtFiltro").Text = "ace"
+        Ctl(Of TextBox)(F, "TxtFiltro").Text = "ace"
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "CmdRefrescar")
         Dim Consulta = Assert.Single(Servidor.Registro())
         Assert.Contains("And (Articulo Like @Filtro or CodigoProveedor Like @Filtro or Descripcion Like @Filtro)", Consulta)
         Assert.EndsWith("| @Id_Empresa='1', @Filtro='%ace%'", Consulta)
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("ACE-1", Grid.Rows(0).Cells("ColArticulo").Value)
         Assert.Equal("P-1", Grid.Rows(0).Cells("ColCodProv").Value)
 
-        Control(Of TextBox)(F, "TxtArticuloDet").Text = "ACE-2"
-        Control(Of TextBox)(F, "txtCodigoProveedor").Text = "P-2"
-        Control(Of TextBox)(F, "txtNomArticuloDet").Text = "ACEITE CAJA"
-        Control(Of ComboBox)(F, "CboCalculoPor").SelectedIndex = 1
+        Ctl(Of TextBox)(F, "TxtArticuloDet").Text = "ACE-2"
+        Ctl(Of TextBox)(F, "txtCodigoProveedor").Text = "P-2"
+        Ctl(Of TextBox)(F, "txtNomArticuloDet").Text = "ACEITE CAJA"
+        Ctl(Of ComboBox)(F, "CboCalculoPor").SelectedIndex = 1
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "BtnAgregar")
         Assert.StartsWith("RPC RBT_SP_Inserta_Articulos_Rbts @Id_Empresa='1', @Param0='1', @Param1='ACE-2', @Param2='P-2', @Param3='ACEITE CAJA', @Param4='Litros'", Assert.Single(Servidor.Registro()))
-        Assert.Equal("", Control(Of TextBox)(F, "txtCodigoProveedor").Text)
+        Assert.Equal("", Ctl(Of TextBox)(F, "txtCodigoProveedor").Text)
         F.Close()
     End Sub
 
@@ -498,17 +479,17 @@ Public Class RebatesTests
     ''' confirms it (RBT_Genera_Nota_Provision, option 1), and the list is read again.</summary>
     <Fact>
     Public Sub LaPolizaDeProvisionSeGeneraParaElRebateConfirmado()
-        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "importe", "iva", "total", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID"},
+        Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "fechainicio", "fechafin", "Estatus", "id_usuario", "NumArt", "importe", "iva", "total", "nota", "poliza", "cpoliza", "polizaNCR", "NCR", "UUID"},
             {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 3, 100D, 16D, 116D, "", "", "", "", "", ""}))
         Dim F = Abrir(Of torreVio.frmPolizasRebates)(Function(P) P.MnuRebates, "Pólizas de Rebates")
-        Control(Of TextBox)(F, "txtNumContrato").Text = "C-1"
+        Ctl(Of TextBox)(F, "txtNumContrato").Text = "C-1"
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "cmdRefrescar")
         Dim Consulta = Assert.Single(Servidor.Registro())
         'By default only the rebates still without their provision policy are listed
         Assert.Contains("R.NombreContrato like '%' + @Contrato + '%' ) and (   estatus ='FINALIZADO' And len(Coalesce(R.poliza,'')) <=0 )", Consulta)
         Assert.EndsWith("| @IdEmpresa='1', @Contrato='C-1'", Consulta)
-        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Dim Lista = Ctl(Of DataGridView)(F, "dgvRebates")
         Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
 
         Lista.CurrentCell = Lista.Rows(0).Cells("ColRNumContrato")
@@ -533,23 +514,23 @@ Public Class RebatesTests
     <Fact>
     Public Sub LasFacturasDelRebateSeListanPorPeriodoYSucursal()
         Z5Facturas()
-        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
+        Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
             {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", 2, #1/1/2026#, #3/3/2026#, "FINALIZADO", "ADMIN"}))
         Servidor.LimpiarRegistro()
         Dim F = Abrir(Of torreVio.frmFacturasRebates)(Function(P) P.MnuRebates, "Facturas - Rebates")
-        Dim Lista = Control(Of DataGridView)(F, "dgvRebates")
+        Dim Lista = Ctl(Of DataGridView)(F, "dgvRebates")
         Assert.Equal("C-100", Lista.Rows(0).Cells("ColRNumContrato").Value)
         Assert.Contains(Servidor.Registro(), Function(L) L.Contains("and F.id_sucursal =@Sucursal  And R.FacturaFirmada Is null") AndAlso L.EndsWith("| @Empresa='1', @Sucursal='MTY', @Estatus='FINALIZADO'"))
 
         Lista.CurrentCell = Lista.Rows(0).Cells(0)
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "btnFacturas")
-        Dim Periodos = Control(Of ComboBox)(F, "cmbperiodofactura")
+        Dim Periodos = Ctl(Of ComboBox)(F, "cmbperiodofactura")
         Assert.Equal({"202601", "202602", "202603"}, Periodos.Items.Cast(Of String)())
         Dim Consulta = Servidor.Registro().Last()
         Assert.Contains("and R.NumeroContrato = @NumeroContrato and R.Periodo = @Periodo And F.id_sucursal =@Sucursal order by", Consulta)
         Assert.EndsWith("| @NumeroContrato='C-100', @Periodo='202601', @Sucursal='MTY'", Consulta)
-        Assert.Equal("A123", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
         F.Close()
     End Sub
 
@@ -558,33 +539,33 @@ Public Class RebatesTests
     <Fact>
     Public Sub LasFacturasFirmadasSeConsultanPorRebateMesYSucursal()
         Z5Facturas()
-        Servidor.Responder("RbtRebates", RepartoTests.Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
+        Servidor.Responder("RbtRebates", Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
             {"C-100", "C-100 ACEITES", #1/1/2026#, #3/3/2026#}, {"C-200", "C-200 GRASAS", #1/1/2026#, #3/3/2026#}))
         Dim F = Abrir(Of torreVio.frmFacturasFirmadasXRebate)(Function(P) P.MnuRebates, "Facturas Firmadas por Rebate")
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
-            Control(Of ComboBox)(F, "cmbRebate").SelectedIndex = 1
+            Ctl(Of ComboBox)(F, "cmbRebate").SelectedIndex = 1
             Assert.Empty(A.Mensajes)
         End Using
         Assert.EndsWith("| @rebate='C-200', @id_empresa='1'", Assert.Single(Servidor.Registro()))
-        Dim Periodos = Control(Of ComboBox)(F, "cmbPeriodo")
+        Dim Periodos = Ctl(Of ComboBox)(F, "cmbPeriodo")
         Assert.Equal({"202601", "202602", "202603"}, Periodos.Items.Cast(Of String)())
         Periodos.SelectedIndex = 1
-        Control(Of ComboBox)(F, "cmbSucursales").Text = "MTY"
-        Control(Of CheckBox)(F, "chkSinImagen").Checked = True
+        Ctl(Of ComboBox)(F, "cmbSucursales").Text = "MTY"
+        Ctl(Of CheckBox)(F, "chkSinImagen").Checked = True
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "btnConsultaRebateCobrado")
         Dim Consulta = Assert.Single(Servidor.Registro())
         Assert.Contains("where R.NumeroContrato= @rebate And R.Periodo = @periodo and F.id_sucursal =@sucursal and R.FacturaFirmada is null  order by", Consulta)
         Assert.EndsWith("| @rebate='C-200', @periodo='202602', @sucursal='MTY'", Consulta)
-        Assert.Equal("A123", Control(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
         F.Close()
     End Sub
 
     ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
     Private Shared Sub Z5Facturas()
-        Servidor.Responder("Sucursales", RepartoTests.Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
-        Servidor.Responder("RbtRebateReclamado", RepartoTests.Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
+        Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
             {"A123", "123", #1/5/2026#, "MTY", "C1", "CLIENTE UNO", Nothing, "NO IMG", "202601"}))
     End Sub
 
@@ -598,10 +579,10 @@ Public Class RebatesTests
 
     ''' <summary>Types a new rebate's contract and dates.</summary>
     Private Shared Sub Z5Capturar(F As Form)
-        Control(Of TextBox)(F, "txtNumContrato").Text = "C-700"
-        Control(Of TextBox)(F, "txtNombreContrato").Text = "ACEITES DEL NORTE"
-        Control(Of TextBox)(F, "txtTipoRebate").Text = "VOLUMEN"
-        Control(Of DateTimePicker)(F, "dtFechaInicio").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "dtFechaFin").Value = #12/31/2026#
+        Ctl(Of TextBox)(F, "txtNumContrato").Text = "C-700"
+        Ctl(Of TextBox)(F, "txtNombreContrato").Text = "ACEITES DEL NORTE"
+        Ctl(Of TextBox)(F, "txtTipoRebate").Text = "VOLUMEN"
+        Ctl(Of DateTimePicker)(F, "dtFechaInicio").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "dtFechaFin").Value = #12/31/2026#
     End Sub
 End Class

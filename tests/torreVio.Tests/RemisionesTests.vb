@@ -12,11 +12,11 @@ Public Class RemisionesTests
                               "XmlTablas:Valor,Descripcion", "VtasListasPrecios:Id,Descripcion", "c_Moneda", "c_FormaPago", "c_MetodoPago",
                               "c_TipoFactor", "c_Impuesto", "c_TasaOCuota", "c_TipoRelacion", "c_UsoCFDI", "c_Pais", "c_RegimenFiscal"}
             Dim Partes = (Catalogo & ":Clave,Descripcion").Split(":"c)
-            Servidor.Responder(Partes(0), RepartoTests.Tabla(Partes(1).Split(","c)))
+            Servidor.Responder(Partes(0), Tabla(Partes(1).Split(","c)))
         Next
         ' The forms pick the sellers' (0, TODAS) row by the number 0: Mono's combo matches it only
         ' in a numeric column (.NET converts it to the column's type).
-        Servidor.Responder("Vendedores", RepartoTests.Tabla({"Id_Vendedor", "Nombre"}, {0, "SIN VENDEDORES"}).Clone())
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {0, "SIN VENDEDORES"}).Clone())
     End Sub
 
     ''' <summary>Each test leaves the program as a fresh start finds it: the main window closed, no
@@ -46,16 +46,6 @@ Public Class RemisionesTests
             Assert.Empty(A.Mensajes)
         End Using
         Return Principal.MdiChildren.OfType(Of T)().Last()
-    End Function
-
-    Private Shared Sub Pulsar(Forma As Form, Boton As String)
-        ' Its Click runs even where Mono's PerformClick would skip it (a window an earlier modal box left disabled).
-        Dim B = CType(Forma.Controls.Find(Boton, True)(0), Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(B, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Llamadas(Nombre As String) As List(Of String)
-        Return Servidor.Registro().Where(Function(L) L.Contains(Nombre)).ToList()
     End Function
 
     <Fact>
@@ -93,14 +83,14 @@ Public Class RemisionesTests
     ''' dates as whole days) and lists each document with its amounts; the title counts them.</summary>
     <Fact>
     Public Sub RemisionesRefrescarListaLosDocumentosDelFiltro()
-        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM100")))
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM100")))
         Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
         Forma.TxtClienteConsulta.Text = "C001"
         Forma.DpFechaIni.Value = New Date(2024, 3, 1)
         Forma.DpFechaFin.Value = New Date(2024, 3, 31)
         Servidor.LimpiarRegistro()
         Pulsar(Forma, "cmdRefrescar")
-        Dim Llamada = Llamadas("RPC CLI_SP_MostrarDoctosRemisiones").Single()
+        Dim Llamada = LineasQueContienen("RPC CLI_SP_MostrarDoctosRemisiones").Single()
         Assert.Contains("@Id_Empresa='1'", Llamada)
         Assert.Contains("@Param5='C001'", Llamada)
         Assert.Contains("@Param10='2024/03/01 00:00:00', @Param11='2024/03/31 23:59:59'", Llamada)
@@ -118,7 +108,7 @@ Public Class RemisionesTests
     ''' show their UUID; delivery 2 is REPARTO.</summary>
     <Fact>
     Public Sub RemisionesLaAccionDeCadaDocumentoSigueSuTipoYEstatus()
-        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento,
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento,
             Documento("COTIZACION", "NORMAL", "x", 1, "COT1"), Documento("PEDIDO_VTA", "CAPTURA", "x", 2, "PED1"),
             Documento("PEDIDO_VTA", "COLOCADO", "x", 0, "PED2"), Documento("PEDIDO_VTA", "CANCELADO", "x", 1, "PED3"),
             Documento("FACTURA", "NORMAL", "Timbrar", 1, "FAC1")))
@@ -137,7 +127,7 @@ Public Class RemisionesTests
     Public Sub RemisionesUnDocumentoIncompletoDetieneLaListaConAviso()
         Dim Malo = Documento("REMISION", "NORMAL", "Facturar", 1, "REM2")
         Malo(11) = Nothing
-        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM1"), Malo))
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Documento("REMISION", "NORMAL", "Facturar", 1, "REM1"), Malo))
         Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "cmdRefrescar")
@@ -151,7 +141,7 @@ Public Class RemisionesTests
     ''' says so and closes.</summary>
     <Fact>
     Public Sub ModificarListaPrecioGuardaLaNuevaListaDelCliente()
-        Servidor.Responder("VtasListasPrecios", RepartoTests.Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
         Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
         Forma.txtid_empresa.Text = "1"
         Forma.txtidClienteLista.Text = "C001"
@@ -163,7 +153,7 @@ Public Class RemisionesTests
             Pulsar(Forma, "btnGuardarDaos")
             Assert.Equal({"Se actualizo la información del cliente CLIENTE UNO"}, A.Mensajes)
         End Using
-        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='C001', @ListaPrecio=2, @Usuario=", Llamadas("ActualizarListaPrecio").Single())
+        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='C001', @ListaPrecio=2, @Usuario=", LineasQueContienen("ActualizarListaPrecio").Single())
         Assert.True(Forma.IsDisposed)
     End Sub
 
@@ -171,7 +161,7 @@ Public Class RemisionesTests
     ''' the host is shown and the form stays open.</summary>
     <Fact>
     Public Sub ModificarListaPrecioRechazaLaMismaListaYAvisaElErrorDelServidor()
-        Servidor.Responder("VtasListasPrecios", RepartoTests.Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
         Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
         Forma.txtidClienteLista.Text = "C001"
         Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
@@ -182,7 +172,7 @@ Public Class RemisionesTests
             Pulsar(Forma, "btnGuardarDaos")
             Assert.Equal({"El cliente tiene asignada la misma lista de precios."}, A.Mensajes)
         End Using
-        Assert.Empty(Llamadas("ActualizarListaPrecio"))
+        Assert.Empty(LineasQueContienen("ActualizarListaPrecio"))
         Servidor.ResponderSalida("ActualizarListaPrecio", "@iError", 1)
         Servidor.ResponderSalida("ActualizarListaPrecio", "@msg", "Cliente bloqueado")
         Forma.cmbListaPrecios.SelectedValue = 1
@@ -199,7 +189,7 @@ Public Class RemisionesTests
     <Fact>
     Public Sub PreciosDeVentaBuscaUnArticuloYCalculaLoDisponible()
         Dim Columnas = {"articulo", "Nombre", "Imagen", "Division", "Depto", "Familia", "nombrePrecio", "Precio", "id_sucursal", "Existencia", "PedidaTaller", "PedidaCotizacion"}
-        Servidor.Responder("Divisiones", RepartoTests.Tabla(Columnas,
+        Servidor.Responder("Divisiones", Tabla(Columnas,
             New Object() {"ART1", "BOMBA", New Byte() {}, "AGUA", "BOMBAS", "SUMERGIBLES", "PUBLICO", 150D, "GDL", 10D, 3D, 2D},
             New Object() {"ART1", "BOMBA", New Byte() {}, "AGUA", "BOMBAS", "", "MAYOREO", 120D, "MTY", 4D, 4D, 0D}))
         Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
@@ -246,8 +236,8 @@ Public Class RemisionesTests
     ''' articles only; the chosen article comes back into the search box, named by TraeArticulo.</summary>
     <Fact>
     Public Sub PreciosDeVentaElBuscadorDevuelveElArticuloElegido()
-        Servidor.Responder("Articulos", RepartoTests.Tabla({"Articulo", "Nombre"}, {"ART1", "BOMBA 1HP"}, {"ART2", "BOMBA 2HP"}))
-        Servidor.Responder("TraeArticulo", RepartoTests.Tabla({"Nombre", "UnidadVta"}, {"BOMBA 2HP", "PZA"}))
+        Servidor.Responder("Articulos", Tabla({"Articulo", "Nombre"}, {"ART1", "BOMBA 1HP"}, {"ART2", "BOMBA 2HP"}))
+        Servidor.Responder("TraeArticulo", Tabla({"Nombre", "UnidadVta"}, {"BOMBA 2HP", "PZA"}))
         Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
         Servidor.LimpiarRegistro()
         Dim Visto As New List(Of Form)
@@ -256,12 +246,12 @@ Public Class RemisionesTests
             Assert.Empty(A.Mensajes)
         End Using
         Assert.IsType(Of torreVio.FrmSelArtTaldedex)(Visto.Single())
-        Dim Consulta = Llamadas("From Articulos").Single()
+        Dim Consulta = LineasQueContienen("From Articulos").Single()
         Assert.Contains("A.Inventariable = 1", Consulta)
         Assert.Contains("@Filtro='BOMBA'", Consulta)
         Assert.Equal("ART2", Forma.txtArticulo.Text)
         Assert.Equal("BOMBA 2HP", Forma.TxtNombreArticulo.Text)
-        Assert.Contains("@Articulo='ART2'", Llamadas("RPC TraeArticulo").First())
+        Assert.Contains("@Articulo='ART2'", LineasQueContienen("RPC TraeArticulo").First())
     End Sub
 
     ''' <summary>A click on a listed article's thumbnail shows its picture whole in frmVerArticulo;
@@ -274,7 +264,7 @@ Public Class RemisionesTests
             Png = M.ToArray()
         End Using
         Dim Columnas = {"articulo", "Nombre", "Imagen", "Division", "Depto", "Familia", "nombrePrecio", "Precio", "id_sucursal", "Existencia", "PedidaTaller", "PedidaCotizacion"}
-        Servidor.Responder("Divisiones", RepartoTests.Tabla(Columnas, New Object() {"ART1", "BOMBA", Png, "AGUA", "BOMBAS", "SUMERGIBLES", "PUBLICO", 150D, "GDL", 10D, 0D, 0D}))
+        Servidor.Responder("Divisiones", Tabla(Columnas, New Object() {"ART1", "BOMBA", Png, "AGUA", "BOMBAS", "SUMERGIBLES", "PUBLICO", 150D, "GDL", 10D, 0D, 0D}))
         Dim Forma = Abrir(Of torreVio.frmPreciosArticulos)(True, "Precios de Venta")
         Forma.txtArticulo.Text = "ART1"
         Pulsar(Forma, "cmdRefrescar")
@@ -317,7 +307,7 @@ Public Class RemisionesTests
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Movimiento SC0001   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
         End Using
-        Dim Llamada = Llamadas("RPC SP_InsertaServicioContrato").Single()
+        Dim Llamada = LineasQueContienen("RPC SP_InsertaServicioContrato").Single()
         Assert.Contains("@Param0='1', @Param1='CT-01', @Param2='C001', @Param3='MANTENIMIENTO'", Llamada)
         Assert.Contains("@Param5='ACTIVO'", Llamada)
         Assert.Equal("SC0001", Forma.Txt_Movto.Text)
@@ -333,14 +323,14 @@ Public Class RemisionesTests
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Concepto no ha sido especificado , Verifica la informacion"}, A.Mensajes)
         End Using
-        Assert.Empty(Llamadas("SP_InsertaServicioContrato"))
+        Assert.Empty(LineasQueContienen("SP_InsertaServicioContrato"))
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 1)
         Forma.TxtConcepto.Text = "MANTENIMIENTO"
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Movimiento no pudo registrarse Correctamente, verifique informacion e intente nuevamente "}, A.Mensajes)
         End Using
-        Assert.Single(Llamadas("SP_InsertaServicioContrato"))
+        Assert.Single(LineasQueContienen("SP_InsertaServicioContrato"))
         Assert.Equal("", Forma.Txt_Movto.Text)
     End Sub
 
@@ -348,7 +338,7 @@ Public Class RemisionesTests
     ''' and the chosen one fills the contract's machine fields.</summary>
     <Fact>
     Public Sub ContratosDeServiciosElBuscadorDeMaquinasLlenaLaElegida()
-        Servidor.Responder("Maquinaria", RepartoTests.Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
+        Servidor.Responder("Maquinaria", Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
             {5, "JOHN DEERE", "5075E", "SER-5", "TRACTOR"}, {7, "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"}))
         Dim Forma = NuevoContrato("MANTENIMIENTO")
         Dim Visto As New List(Of Form)
@@ -357,7 +347,7 @@ Public Class RemisionesTests
             Assert.Empty(A.Mensajes)
         End Using
         Assert.IsType(Of torreVio.frmSelMaquinaria)(Visto.Single())
-        Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", Llamadas("From Maquinaria").Last())
+        Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", LineasQueContienen("From Maquinaria").Last())
         Assert.Equal({"7", "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"},
                      {Forma.txt_Id_Maquinaria.Text, Forma.txtMarca.Text, Forma.txtModelo.Text, Forma.txtSerie.Text, Forma.txtTipoMaquinaria.Text})
     End Sub
@@ -379,7 +369,7 @@ Public Class RemisionesTests
     ''' one and stays checked) and lists the invoice with its UUID and its delivery.</summary>
     <Fact>
     Public Sub RemisionesInterCiasRefrescarListaConSusFiltros()
-        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", RepartoTests.Tabla(ColumnasDocumento, Documento("FACTURA", "NORMAL", "Timbrar", 2, "FAC9")))
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Documento("FACTURA", "NORMAL", "Timbrar", 2, "FAC9")))
         Dim Forma = Abrir(Of torreVio.frmRemisionesInterCias)(False, "Remisiones InterCompañías")
         Forma.cboTipoDoctoConsulta.SelectedIndex = 4
         Forma.TxtClienteConsulta.Text = "C001"
@@ -390,7 +380,7 @@ Public Class RemisionesTests
         Assert.False(Forma.DpFechaIni.Enabled)
         Servidor.LimpiarRegistro()
         Pulsar(Forma, "cmdRefrescar")
-        Dim Llamada = Llamadas("RPC CLI_SP_MostrarDoctosRemisiones").Single()
+        Dim Llamada = LineasQueContienen("RPC CLI_SP_MostrarDoctosRemisiones").Single()
         Assert.Contains("@Param1='FACTURA'", Llamada)
         Assert.Contains("@Param5='C001'", Llamada)
         Assert.Contains("@Param12='1', @Param13='0'", Llamada)
@@ -404,7 +394,7 @@ Public Class RemisionesTests
     ''' filters written into the SQL and lists each one, a captured one in gray.</summary>
     <Fact>
     Public Sub PedidosSGERefrescarListaLasVentasAnticipadasDelFiltro()
-        Servidor.Responder("Facturas", RepartoTests.Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
+        Servidor.Responder("Facturas", Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
             "Estatus", "Fecha", "Poliza", "CPoliza", "Id_Cliente", "NombreCliente", "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart",
             "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
             {"Autorizar", "NO", "VTA_ANTICIPADA", "GDL", "", "", "0", "SGE100", "CAPTURA", New Date(2024, 3, 5), "", "", "C001", "CLIENTE UNO", "VENTA", "1",
@@ -417,7 +407,7 @@ Public Class RemisionesTests
         Forma.DpFechaFin.Value = New Date(2024, 3, 31)
         Servidor.LimpiarRegistro()
         Pulsar(Forma, "cmdRefrescar")
-        Dim Consulta = Llamadas("From Facturas Vta").Single()
+        Dim Consulta = LineasQueContienen("From Facturas Vta").Single()
         Assert.Contains("Where Vta.Id_Empresa ='1' AND Vta.TipoDocto = 'VTA_ANTICIPADA'", Consulta)
         Assert.Contains("And Vta.Estatus       = 'CAPTURA'", Consulta)
         Assert.Contains("And Vta.TipoCredito   = 'CREDITO'", Consulta)
@@ -435,7 +425,7 @@ Public Class RemisionesTests
     ''' is sent to the manager the line joins the document.</summary>
     <Fact>
     Public Sub DemoMargenUnArticuloNuevoSinListaPideAutorizacionYSeAgrega()
-        Servidor.Responder("Articulos", RepartoTests.Tabla({"Articulo", "Nombre", "unidadvta", "c_ClaveUnidad", "c_ClaveProdServ", "division", "depto", "familia", "Marca",
+        Servidor.Responder("Articulos", Tabla({"Articulo", "Nombre", "unidadvta", "c_ClaveUnidad", "c_ClaveProdServ", "division", "depto", "familia", "Marca",
             "iva", "PrecioLista", "CostoLista", "MargenObjetivo", "CostoProm", "Existencia", "CostoMin", "CostoMax", "PrecioEspecial"},
             {"LUB-900", "ACEITE 900", "CUBETA", "H87", "15121500", "LU", "10", "LU-10-10", "CHEVRON", 16D, 500D, 400D, 0.2D, 410D, 12D, 380D, 450D, 0D}))
         Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
@@ -443,11 +433,11 @@ Public Class RemisionesTests
         Forma.TxtCodigoArticulo.Text = "LUB-900"
         Servidor.LimpiarRegistro()
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCodigoArticulo, {New KeyEventArgs(Keys.Return)})
-        Assert.EndsWith("@emp='EAGLE', @lista=1, @tienda='E1', @cli='005460', @q='%LUB-900%'", Llamadas("FROM alm.Articulos A").Last())
+        Assert.EndsWith("@emp='EAGLE', @lista=1, @tienda='E1', @cli='005460', @q='%LUB-900%'", LineasQueContienen("FROM alm.Articulos A").Last())
         Assert.Equal("ACEITE 900", Forma.TxtNombreArticulo.Text)
         Assert.Equal("Solicitar Aut.", Forma.cmdAgregaaArt.Text)
         Dim Visto As String = ""
-        Using A As New Avisos(DialogResult.OK, Z7Luego(Sub(F)
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
                                                           Dim D = CType(F, torreVio.frmSolicitaAutMargenDemo)
                                                           Visto = D.txtMovimiento.Text & "|" & D.cmbCorreoPara.Text
                                                           D.cmdSend.PerformClick()
@@ -455,6 +445,7 @@ Public Class RemisionesTests
             Forma.cmdAgregaaArt.PerformClick()
             Application.DoEvents()
             Assert.Equal({"La Solicitud de Autorizacion  se ha registrado Correctamente"}, A.Mensajes)
+            SinFallos()
         End Using
         Assert.Equal("LUB-900|D02 GERENTE DEMO - Gerente zona 17", Visto)
         Assert.Equal(Renglones + 1, Forma.GridArti.Rows.Count)
@@ -475,7 +466,7 @@ Public Class RemisionesTests
     ''' buttons, an authorized one shows green.</summary>
     <Fact>
     Public Sub PreciosEspecialesRefrescarListaLasSolicitudesDelFiltro()
-        Servidor.Responder("CLI_PrecioxArtxMov", RepartoTests.Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE"), Z7Solicitud(8, "AUTORIZADO")))
+        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE"), Z7Solicitud(8, "AUTORIZADO")))
         Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
         Forma.txtCotizacion.Text = "COT5"
         Forma.txtIdCliente.Text = "C001"
@@ -485,7 +476,7 @@ Public Class RemisionesTests
         Forma.DpFechaFin.Value = New Date(2024, 3, 31)
         Servidor.LimpiarRegistro()
         Pulsar(Forma, "cmdRefrescar")
-        Dim Consulta = Llamadas("From CLI_PrecioxArtxMov").Single()
+        Dim Consulta = LineasQueContienen("From CLI_PrecioxArtxMov").Single()
         Assert.Contains("And A.FechaSolicita >= '2024/03/01 00:00:00' And A.FechaSolicita <= '2024/03/31 23:59:59'", Consulta)
         Assert.DoesNotContain("And A.Autorizado", Consulta)
         Assert.EndsWith("| @Id_Empresa='1', @Movimiento='COT5', @Id_Cliente='C001', @Articulo='ART1'", Consulta)
@@ -501,37 +492,26 @@ Public Class RemisionesTests
     ''' says so and lists again; a rejection the host refuses is neither announced nor relisted.</summary>
     <Fact>
     Public Sub PreciosEspecialesAutorizarEnviaLaSolicitudYUnRechazoFallidoNoSeAnuncia()
-        Servidor.Responder("CLI_PrecioxArtxMov", RepartoTests.Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE")))
+        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE")))
         Servidor.ResponderSalida("CLI_Autorizar_PrecioxArtxMov", "@iError", 0)
         Servidor.ResponderSalida("CLI_Rechazar_PrecioxArtxMov", "@iError", 1)
         Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
         Pulsar(Forma, "cmdRefrescar")
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.Yes)
-            Z7PulsarCelda(Forma.Grid, "ColAutorizar")
+            ClicContenido(Forma.Grid, "ColAutorizar", 0)
             Assert.Equal(2, A.Mensajes.Count)
             Assert.StartsWith("El Precio para el articulo ART1 ha sido Autorizado para la Cotizacion COT5", A.Mensajes(1))
         End Using
-        Assert.Contains("@Id_Empresa='1', @Id=7, @Usuario=", Llamadas("RPC CLI_Autorizar_PrecioxArtxMov").Single())
-        Assert.Single(Llamadas("From CLI_PrecioxArtxMov"))
+        Assert.Contains("@Id_Empresa='1', @Id=7, @Usuario=", LineasQueContienen("RPC CLI_Autorizar_PrecioxArtxMov").Single())
+        Assert.Single(LineasQueContienen("From CLI_PrecioxArtxMov"))
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.Yes)
-            Z7PulsarCelda(Forma.Grid, "ColRechazar")
+            ClicContenido(Forma.Grid, "ColRechazar", 0)
             Assert.Single(A.Mensajes)
         End Using
-        Assert.Contains("@Id=7", Llamadas("RPC CLI_Rechazar_PrecioxArtxMov").Single())
-        Assert.Empty(Llamadas("From CLI_PrecioxArtxMov"))
+        Assert.Contains("@Id=7", LineasQueContienen("RPC CLI_Rechazar_PrecioxArtxMov").Single())
+        Assert.Empty(LineasQueContienen("From CLI_PrecioxArtxMov"))
     End Sub
 
-    ''' <summary>Clicks the content of the first row's cell in the named column.</summary>
-    Private Shared Sub Z7PulsarCelda(Grid As DataGridView, Columna As String)
-        Grid.CurrentCell = Grid.Rows(0).Cells(Columna)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, 0)})
-    End Sub
-
-    ''' <summary>Runs a dialog's steps after the box-answering tick returns (Mono), so the boxes they
-    ''' open are answered too.</summary>
-    Private Shared Function Z7Luego(Pasos As Action(Of Form)) As Action(Of Form)
-        Return Sub(F) F.BeginInvoke(New MethodInvoker(Sub() Pasos(F)))
-    End Function
 End Class

@@ -15,19 +15,6 @@ Public Class RepartoTests
         Servidor.LimpiarRegistro()
     End Sub
 
-    ''' <summary>A table of the host: column names, then one array of values a row.</summary>
-    Friend Shared Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
-        Dim T As New DataTable
-        For i = 0 To Columnas.Length - 1
-            Dim Tipo = If(Filas.Length > 0 AndAlso Filas(0)(i) IsNot Nothing, Filas(0)(i).GetType(), GetType(String))
-            T.Columns.Add(Columnas(i), Tipo)
-        Next
-        For Each F In Filas
-            T.Rows.Add(F.Select(Function(V) If(V, DBNull.Value)).ToArray())
-        Next
-        Return T
-    End Function
-
     Friend Shared Function Llamadas(Procedimiento As String) As List(Of String)
         Return Servidor.Registro().Where(Function(L) L.StartsWith("RPC " & Procedimiento & " ") OrElse L = "RPC " & Procedimiento).ToList()
     End Function
@@ -292,11 +279,7 @@ Public Class RepartoTests
         Assert.Contains($"@Id_Empresa='{torreVio.NetVariables.Glb_Id_Empresa}', @Sucursal='S01', @Cliente='', @Vendedor='', @Repartidor='', @Orden='', @Factura='', @TipoCliente=1, @TipoReparto=1, @PorEntregar=1, @EnTransito=1, @Entregado=1, @PorFechas=0", Assert.Single(Llamadas("ALM_SP_Rpt_Facturas_Reparto")))
 
         'The printed document of FAC-10 (still in the warehouse) is handed over: status 1.
-        Dim Clic = Sub(Fila As Integer)
-                       Dim Columna = Grid.Columns("Col_E_Fac_Alm").Index
-                       Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
-                       GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Columna, Fila)})
-                   End Sub
+        Dim Clic = Sub(Fila As Integer) ClicContenido(Grid, "Col_E_Fac_Alm", Fila)
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Clic(0)

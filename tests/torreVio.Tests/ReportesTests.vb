@@ -24,13 +24,13 @@ Public Class ReportesTests
 
     ''' <summary>The rows the reports' combos and lists read on Load: one branch, the peso, one seller.</summary>
     Private Shared Sub Catalogos()
-        Anfitrion.Servidor.Responder("Sucursales", RepartoTests.Tabla({"Id", "Id_Sucursal"}, {1, "05"}))
-        Anfitrion.Servidor.Responder("c_Moneda", RepartoTests.Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - PESO MEXICANO"}))
-        Anfitrion.Servidor.Responder("Vendedores", RepartoTests.Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR UNO"}))
-        Anfitrion.Servidor.Responder("XmlTablas", RepartoTests.Tabla({"Valor", "Descripcion"}, {"01", "MAYOREO"}))
-        Anfitrion.Servidor.Responder("Gob_Regiones", RepartoTests.Tabla({"Id_Region", "Region"}, {"07", "NORTE"}))
-        Anfitrion.Servidor.Responder("Gob_Zonas", RepartoTests.Tabla({"Id_Zona", "Zona"}, {"03", "MONTERREY"}))
-        Anfitrion.Servidor.Responder("CLI_TipoDoctos", RepartoTests.Tabla({"Tipo", "Descripcion"}, {"FACTURA", "FACTURA"}))
+        Anfitrion.Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "05"}))
+        Anfitrion.Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - PESO MEXICANO"}))
+        Anfitrion.Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR UNO"}))
+        Anfitrion.Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "MAYOREO"}))
+        Anfitrion.Servidor.Responder("Gob_Regiones", Tabla({"Id_Region", "Region"}, {"07", "NORTE"}))
+        Anfitrion.Servidor.Responder("Gob_Zonas", Tabla({"Id_Zona", "Zona"}, {"03", "MONTERREY"}))
+        Anfitrion.Servidor.Responder("CLI_TipoDoctos", Tabla({"Tipo", "Descripcion"}, {"FACTURA", "FACTURA"}))
     End Sub
 
     ''' <summary>Opens a report from the Reportes menu and hands it back.</summary>
@@ -44,31 +44,6 @@ Public Class ReportesTests
         End Using
         Return Principal.MdiChildren.OfType(Of T)().Last()
     End Function
-
-    Private Shared Function Control(Of T As Windows.Forms.Control)(F As Form, Nombre As String) As T
-        Return CType(F.Controls.Find(Nombre, True).Single(), T)
-    End Function
-
-    ''' <summary>Clicks a button as the user does on the page that shows it.</summary>
-    Private Shared Sub Pulsar(F As Form, Nombre As String)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of Button)(F, Nombre), {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Clicks the content of a grid's cell (a link or button cell).</summary>
-    Private Shared Sub ClicContenido(Grid As DataGridView, Columna As String, Fila As Integer)
-        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
-    End Sub
-
-    ''' <summary>Lets the form's awaited work run until Listo holds (at most 30 s).</summary>
-    Private Shared Sub Esperar(Listo As Func(Of Boolean))
-        Dim Limite = Now.AddSeconds(30)
-        Do Until Listo() OrElse Now > Limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Assert.True(Listo(), "la tarea no terminó")
-    End Sub
 
     ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
     Private Shared Sub ElegirArchivo(Dialogo As Form, Ruta As String)
@@ -91,11 +66,11 @@ Public Class ReportesTests
     <Fact>
     Public Sub AuditoriaBuscaPedidosAtoradosConSusFiltros()
         Dim F = Abrir(Of torreVio.frmAuditoriaInterCia)("Auditoría / Análisis InterCia")
-        Control(Of ComboBox)(F, "CboSucursal").SelectedIndex = 1
-        Control(Of NumericUpDown)(F, "NudDiasP1").Value = 45
-        Control(Of CheckBox)(F, "chkCaptura").Checked = True
-        Control(Of ComboBox)(F, "CboTipoP1").SelectedItem = "TODOS"
-        Anfitrion.Servidor.Responder("CLI_SP_Audit_PedidosAtorados", RepartoTests.Tabla({"Sucursal", "Tipo", "Pedido", "Estatus", "Fecha", "Dias", "Cliente", "Total"},
+        Ctl(Of ComboBox)(F, "CboSucursal").SelectedIndex = 1
+        Ctl(Of NumericUpDown)(F, "NudDiasP1").Value = 45
+        Ctl(Of CheckBox)(F, "chkCaptura").Checked = True
+        Ctl(Of ComboBox)(F, "CboTipoP1").SelectedItem = "TODOS"
+        Anfitrion.Servidor.Responder("CLI_SP_Audit_PedidosAtorados", Tabla({"Sucursal", "Tipo", "Pedido", "Estatus", "Fecha", "Dias", "Cliente", "Total"},
             {"05", "PEDIDO_VTA", "PV-1", "COLOCADO", #1/2/2026#, 200, "CLIENTE UNO", 116D},
             {"05", "REMISION", "RM-2", "CAPTURA", #3/2/2026#, 95, "CLIENTE DOS", 58D},
             {"05", "COTIZACION", "CT-3", "BACKORDER", #5/2/2026#, 50, "CLIENTE TRES", 10D}))
@@ -106,8 +81,8 @@ Public Class ReportesTests
         End Using
         Dim Linea = Llamada("CLI_SP_Audit_PedidosAtorados")
         Assert.Contains("@Sucursal='05', @DiasMin=45, @Estatus='COLOCADO,BACKORDER,CAPTURA', @TiposDocto='PEDIDO_VTA,COTIZACION,PREFACTURA,REMISION'", Linea)
-        Dim Grid = Control(Of DataGridView)(F, "GridP1")
-        Assert.Equal("3 registro(s)", Control(Of Label)(F, "lblTotP1").Text)
+        Dim Grid = Ctl(Of DataGridView)(F, "GridP1")
+        Assert.Equal("3 registro(s)", Ctl(Of Label)(F, "lblTotP1").Text)
         Assert.Equal("PV-1", Grid.Rows(0).Cells("Pedido").Value)
         Assert.Equal("Movimiento", Grid.Columns("Pedido").HeaderText)
         Assert.Equal(Drawing.Color.FromArgb(250, 222, 222), Grid.Rows(0).DefaultCellStyle.BackColor)
@@ -116,7 +91,7 @@ Public Class ReportesTests
 
         'With no status checked the host is not asked
         For Each Nombre In {"chkColocado", "chkBackorder", "chkCaptura", "chkEnproceso"}
-            Control(Of CheckBox)(F, Nombre).Checked = False
+            Ctl(Of CheckBox)(F, Nombre).Checked = False
         Next
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
@@ -131,12 +106,12 @@ Public Class ReportesTests
     <Fact>
     Public Sub CobranzaDiariaListaElPeriodoConSuTotal()
         Dim F = Abrir(Of torreVio.frmFactCobranzaDiaria)("Cobranza Diaria - Facturas Pendientes")
-        Control(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-        Control(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
-        Control(Of ComboBox)(F, "CboEstatus").SelectedItem = "CANCELADO"
-        Control(Of TextBox)(F, "txtCliente").Text = "000042"
-        Anfitrion.Servidor.Responder("RPT_SP_COBRANZADIARIA", RepartoTests.Tabla({"fecha", "id_cliente", "Nombre", "tipodoc", "Numero", "Descripcion", "id_sucursal", "concepto", "total", "c_moneda", "sestatus"},
+        Ctl(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+        Ctl(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
+        Ctl(Of ComboBox)(F, "CboEstatus").SelectedItem = "CANCELADO"
+        Ctl(Of TextBox)(F, "txtCliente").Text = "000042"
+        Anfitrion.Servidor.Responder("RPT_SP_COBRANZADIARIA", Tabla({"fecha", "id_cliente", "Nombre", "tipodoc", "Numero", "Descripcion", "id_sucursal", "concepto", "total", "c_moneda", "sestatus"},
             {#1/5/2026#, "000042", "CLIENTE UNO", "FACTURA", "A123", "EFECTIVO", "05", "VENTA", 1000D, "MXN", "CANCELADO"},
             {#1/6/2026#, "000042", "CLIENTE UNO", "FACTURA", "A124", "EFECTIVO", "05", "VENTA", 500.5D, "MXN", "CANCELADO"}))
         Anfitrion.Servidor.LimpiarRegistro()
@@ -145,7 +120,7 @@ Public Class ReportesTests
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("RPC RPT_SP_COBRANZADIARIA @Id_Empresa='1', @FechaIni='2026-01-01', @FechaFin='2026-01-31', @Sucursal='05', @Cliente='000042', @Estatus='CANCELADO'", Llamada("RPT_SP_COBRANZADIARIA"))
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal(3, Grid.Rows.Count)
         Assert.Equal("A124", Grid.Rows(1).Cells("Col_Movimiento").Value)
         Assert.Equal(FormatCurrency(1500.5D, 2), Grid.Rows(2).Cells("Col_Total").Value)
@@ -157,7 +132,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub FacturasPendientesSeTotalizanYSeExportan()
         Dim F = Abrir(Of torreVio.frmFactPendientes)("Facturas Pendientes")
-        Anfitrion.Servidor.Responder("RPT_SP_FACTURASPEND", RepartoTests.Tabla({"id_cliente", "Nombre", "tipodoc", "numero", "fecha", "fechavence", "DV", "Serie", "Poliza", "id_sucursal", "total", "saldoafecha", "c_Moneda", "Movimiento"},
+        Anfitrion.Servidor.Responder("RPT_SP_FACTURASPEND", Tabla({"id_cliente", "Nombre", "tipodoc", "numero", "fecha", "fechavence", "DV", "Serie", "Poliza", "id_sucursal", "total", "saldoafecha", "c_Moneda", "Movimiento"},
             {"000042", "CLIENTE UNO", "FACTURA", "123", "01/01/2026", "31/01/2026", "15", "A", "P-1", "05", 1160D, 160D, "MXN", "A123"},
             {"000043", "CLIENTE DOS", "FACTURA", "124", "02/01/2026", "01/02/2026", "14", "A", "P-2", "05", 580D, 580D, "MXN", "A124"}))
         Anfitrion.Servidor.LimpiarRegistro()
@@ -166,7 +141,7 @@ Public Class ReportesTests
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("RPC RPT_SP_FACTURASPEND @Id_Empresa='1', @FechaFin='" & Today.ToString("yyyy-MM-dd") & "', @Sucursal='0', @Cliente='0'", Llamada("RPT_SP_FACTURASPEND"))
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("CLIENTE DOS", Grid.Rows(1).Cells("ColNomCliente").Value)
         Assert.Equal("1,740.00", Grid.Rows(2).Cells("Col_deSerie").Value)
         Assert.Equal("740.00", Grid.Rows(2).Cells("Col_desaldoafecha2").Value)
@@ -190,11 +165,11 @@ Public Class ReportesTests
     <Fact>
     Public Sub FacturacionRennoviaTotalizaCantidadYLitros()
         Dim F = Abrir(Of torreVio.frmFactDiariaDetRENNOVIA)("Facturacion Diaria Detalle RENNOVIA")
-        Control(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-        Control(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
+        Ctl(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+        Ctl(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
         Dim Fila = Function(Mov As String, Cantidad As Decimal, Litros As Decimal) New Object() {Mov, "", "05", #1/2/2026#, #1/2/2026#, 2026, 1, 2, "202601", "V1", "VENDEDOR UNO", "C1", "CLIENTE UNO", "LUB", "ACE", "MOTOR", "ACE-1", "ACEITE", "LT", "FACTURA", 123, Cantidad, 1D, Litros, 25D, 0.16D, 116D, 100D, 60D, "ACTIVA", #1/2/2026#, "P-1", "4100", 100D, 0D}
-        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET", RepartoTests.Tabla(
+        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET", Tabla(
             {"Movimiento_Fact", "Movimiento_ReFact", "Sucursal", "Fecha_Fact", "Fecha_ReFact", "año", "mes", "dia", "año_mes", "Id_Vendedor", "Vendedor", "Id_Cliente", "Cliente", "Division", "Depto", "Familia", "Articulo", "Descripcion", "Unidad_Vta", "TipoDocto", "Folio", "Cantidad", "Capo", "Litros", "Precio", "iva", "Importe_Con_Iva", "Importe_Sin_Iva", "Importe_Costo", "Estatus", "Cancelacion_Factura", "Poliza", "Id_CuentaCtb", "DebePoliza", "HaberPoliza"},
             Fila("A123", 4D, 4D), Fila("A124", 2D, 38D)))
         Anfitrion.Servidor.LimpiarRegistro()
@@ -206,7 +181,7 @@ Public Class ReportesTests
         Assert.StartsWith("RPC RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET @Id_Empresa='1', @Sucursal='05', @Cliente='', @Moneda='MXN', @FechaIni=", Linea)
         Assert.Contains("2026-01-01", Linea)
         Assert.Contains("2026-01-31", Linea)
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("A124", Grid.Rows(1).Cells("ColMovimiento").Value)
         Assert.Equal("6.00", Grid.Rows(2).Cells("ColCantidad").Value)
         Assert.Equal("42.00", Grid.Rows(2).Cells("collitros").Value)
@@ -223,11 +198,11 @@ Public Class ReportesTests
             Anfitrion.Servidor.ResponderSalida("EsCoordinador", "@iTipo", 2)
             Anfitrion.Servidor.ResponderSalida("EsCoordinador", "@Id_Vendedor", "V7")
             Dim F = Abrir(Of torreVio.frmFactPorSucursal)("Facturacion por Sucursales")
-            Control(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
-            Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-            Control(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
+            Ctl(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
+            Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+            Ctl(Of ComboBox)(F, "CboSucursalConsulta").SelectedIndex = 1
             Dim Fila = Function(Cantidad As Decimal, SinIva As Decimal) New Object() {"05", #1/2/2026#, 2026, 1, 2, "202601", "V7", "VENDEDOR SIETE", "C1", "CLIENTE UNO", "LUB", "ACE", "MOTOR", "ACE-1", "ACEITE", "LT", "FACTURA", "CREDITO", 123, Cantidad, 1D, Cantidad, 25D, 0.16D, SinIva * 1.16D, SinIva, "ACTIVA", #1/2/2026#}
-            Anfitrion.Servidor.Responder("RPT_SP_FACTURAS_SUCURSAL", RepartoTests.Tabla(
+            Anfitrion.Servidor.Responder("RPT_SP_FACTURAS_SUCURSAL", Tabla(
                 {"Sucursal", "Fecha", "año", "mes", "dia", "año_mes", "Id_Vendedor", "Vendedor", "Id_Cliente", "Cliente", "Division", "Depto", "Familia", "Articulo", "Descripcion", "Unidad_Vta", "TipoDocto", "TipoCredito", "Folio", "Cantidad", "Factor", "Litros", "Precio", "iva", "Importe_Con_Iva", "Importe_Sin_Iva", "Estatus", "Cancelacion_Factura"},
                 Fila(4D, 100D), Fila(1D, 25D)))
             Anfitrion.Servidor.LimpiarRegistro()
@@ -236,7 +211,7 @@ Public Class ReportesTests
                 Assert.Empty(A.Mensajes)
             End Using
             Assert.Equal("RPC RPT_SP_FACTURAS_SUCURSAL @Id_Empresa='1', @FechaIni='2026-01-01 00:00:00', @FechaFin='2026-01-31 00:00:00', @Sucursal='05', @Id_Vendedor='V7', @Id_Tipo=2, @Cliente='0'", Llamada("RPT_SP_FACTURAS_SUCURSAL"))
-            Dim Grid = Control(Of DataGridView)(F, "Grid")
+            Dim Grid = Ctl(Of DataGridView)(F, "Grid")
             Assert.Equal("VENDEDOR SIETE", Grid.Rows(0).Cells("ColNomVendedor").Value)
             Assert.Equal("5.00", Grid.Rows(2).Cells("ColCantidad").Value)
             Assert.Equal("125.00", Grid.Rows(2).Cells("ColImp_Sin_Iva").Value)
@@ -252,10 +227,10 @@ Public Class ReportesTests
     <Fact>
     Public Sub VentasPorSucursalBajaDeLaSucursalASusVendedores()
         Dim F = Abrir(Of torreVio.frmVentasxSucursal_1)("Ventas por Sucursal")
-        Control(Of DateTimePicker)(F, "DpFechaini").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-        Control(Of ComboBox)(F, "CboVendedorConsulta").SelectedIndex = 1
-        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_SUCURSAL_1", RepartoTests.Tabla({"Sucursal", "Lts", "Pzas", "Importe"}, {"05", 10.5D, 3D, 300D}, {"06", 4D, 1D, 90D}))
+        Ctl(Of DateTimePicker)(F, "DpFechaini").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+        Ctl(Of ComboBox)(F, "CboVendedorConsulta").SelectedIndex = 1
+        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_SUCURSAL_1", Tabla({"Sucursal", "Lts", "Pzas", "Importe"}, {"05", 10.5D, 3D, 300D}, {"06", 4D, 1D, 90D}))
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "cmdRefrescar")
@@ -264,20 +239,20 @@ Public Class ReportesTests
         Dim Linea = Llamada("RPT_SP_VENTAS_X_SUCURSAL_1")
         Assert.StartsWith("RPC RPT_SP_VENTAS_X_SUCURSAL_1 @Id_Empresa='1', @Cliente='0', @Id_Vendedor='V1', @Depto='0', @FechaIni=", Linea)
         Assert.EndsWith("@Moneda='MXN'", Linea)
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("06", Grid.Rows(1).Cells("ColSucursal").Value)
-        Assert.Equal("14.50", Control(Of TextBox)(F, "txtLitrosTotales").Text)
-        Assert.Equal("2", Control(Of TextBox)(F, "txtReg").Text)
+        Assert.Equal("14.50", Ctl(Of TextBox)(F, "txtLitrosTotales").Text)
+        Assert.Equal("2", Ctl(Of TextBox)(F, "txtReg").Text)
 
-        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_VENDEDOR_1", RepartoTests.Tabla({"id_vendedor", "Vendedor", "Lts", "Pzas", "Importe"}, {"V1", "VENDEDOR UNO", 4D, 1D, 90D}))
+        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_VENDEDOR_1", Tabla({"id_vendedor", "Vendedor", "Lts", "Pzas", "Importe"}, {"V1", "VENDEDOR UNO", 4D, 1D, 90D}))
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             ClicContenido(Grid, "ColSucursal", 1)
             Assert.Empty(A.Mensajes)
         End Using
         Assert.StartsWith("RPC RPT_SP_VENTAS_X_VENDEDOR_1 @Id_Empresa='1', @Sucursal='06', @Cliente='0', @Id_Vendedor='V1', @Depto='0'", Llamada("RPT_SP_VENTAS_X_VENDEDOR_1"))
-        Assert.Equal("V1", Control(Of DataGridView)(F, "Grid2").Rows(0).Cells("Col_Id_Vendedor").Value)
-        Assert.Equal("TabG2", Control(Of TabControl)(F, "SSTab").SelectedTab.Name)
+        Assert.Equal("V1", Ctl(Of DataGridView)(F, "Grid2").Rows(0).Cells("Col_Id_Vendedor").Value)
+        Assert.Equal("TabG2", Ctl(Of TabControl)(F, "SSTab").SelectedTab.Name)
         F.Close()
     End Sub
 
@@ -285,19 +260,19 @@ Public Class ReportesTests
     <Fact>
     Public Sub VentasPorSucursalEnLitrosSumaElTotal()
         Dim F = Abrir(Of torreVio.frmVentasxSucursalLts)("Ventas por Sucursal (Litros)")
-        Control(Of DateTimePicker)(F, "DpFechaini").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_SUCURSAL_LTS", RepartoTests.Tabla({"Sucursal", "Total"}, {"05", 120.25D}, {"06", 79.75D}))
+        Ctl(Of DateTimePicker)(F, "DpFechaini").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+        Anfitrion.Servidor.Responder("RPT_SP_VENTAS_X_SUCURSAL_LTS", Tabla({"Sucursal", "Total"}, {"05", 120.25D}, {"06", 79.75D}))
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "cmdRefrescar")
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("RPC RPT_SP_VENTAS_X_SUCURSAL_LTS @Id_Empresa='1', @Cliente='0', @Id_Vendedor='0', @FechaIni='2026/01/01', @FechaFin='2026/01/31', @Moneda='MXN'", Llamada("RPT_SP_VENTAS_X_SUCURSAL_LTS"))
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("06", Grid.Rows(1).Cells("ColSucursal").Value)
-        Assert.Equal("200.0000", Control(Of TextBox)(F, "txtLitrosTotales").Text)
-        Assert.Equal("2", Control(Of TextBox)(F, "txtReg").Text)
+        Assert.Equal("200.0000", Ctl(Of TextBox)(F, "txtLitrosTotales").Text)
+        Assert.Equal("2", Ctl(Of TextBox)(F, "txtReg").Text)
         F.Close()
     End Sub
 
@@ -305,10 +280,10 @@ Public Class ReportesTests
     <Fact>
     Public Sub RemisionesDiariasPorSucursalesYEstatus()
         Dim F = Abrir(Of torreVio.FrmRemisionesDiariaDet)("Remisiones Diaria Detalle")
-        Control(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
-        Control(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
-        Control(Of ComboBox)(F, "CboEstatus").SelectedItem = "FACTURADO"
-        Anfitrion.Servidor.Responder("CLI_SP_RPT_VENTAS_DIARIAS_DET_REMISIONES", RepartoTests.Tabla(
+        Ctl(Of DateTimePicker)(F, "DpFechaIni").Value = #1/1/2026#
+        Ctl(Of DateTimePicker)(F, "DpFechaFin").Value = #1/31/2026#
+        Ctl(Of ComboBox)(F, "CboEstatus").SelectedItem = "FACTURADO"
+        Anfitrion.Servidor.Responder("CLI_SP_RPT_VENTAS_DIARIAS_DET_REMISIONES", Tabla(
             {"Movimiento", "Movimiento_ReFact", "OC", "Sucursal", "Fecha_Fact", "Fecha_ReFact", "año", "mes", "dia", "año_mes", "Id_Vendedor", "Vendedor", "Id_Cliente", "Cliente", "Division", "Depto", "Familia", "Articulo", "Descripcion", "Unidad_Vta", "TipoDocto", "Folio", "Cantidad", "Capacidad_Op", "Litros", "Precio", "iva", "Importe_Con_Iva", "Importe_Sin_Iva", "Importe_Costo", "Importe_Costo_Canc", "Estatus", "Fecha_Cancelacion", "Observaciones"},
             {"R-77", "A123", "OC-1", "05", #1/2/2026#, #1/3/2026#, 2026, 1, 2, "202601", "V1", "VENDEDOR UNO", "C1", "CLIENTE UNO", "LUB", "ACE", "MOTOR", "ACE-1", "ACEITE", "LT", "REMISION", 77, 6D, 1D, 6D, 25D, 0.16D, 174D, 150D, 90D, 0D, "FACTURADO", #1/2/2026#, ""}))
         Anfitrion.Servidor.LimpiarRegistro()
@@ -316,15 +291,15 @@ Public Class ReportesTests
             Pulsar(F, "cmdRefrescar")
             Assert.Empty(A.Mensajes)
         End Using
-        Esperar(Function() Control(Of Button)(F, "cmdRefrescar").Enabled AndAlso Not Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().Any(Function(E) E.Visible))
+        Esperar(Function() Ctl(Of Button)(F, "cmdRefrescar").Enabled AndAlso Not Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().Any(Function(E) E.Visible))
         Assert.Equal("RPC CLI_SP_RPT_VENTAS_DIARIAS_DET_REMISIONES @Id_Empresa='1', @dtSegmentos=[('01 MAYOREO')], @dtCanales=[('01 MAYOREO')], @dtSucursales=[('05')], @Cliente='', @Moneda='MXN', @FechaIni='20260101 00:00:00', @FechaFin='20260131 23:59:59', @Estatus='FACTURADO'", Llamada("CLI_SP_RPT_VENTAS_DIARIAS_DET_REMISIONES"))
-        Dim Grid = Control(Of DataGridView)(F, "Grid")
+        Dim Grid = Ctl(Of DataGridView)(F, "Grid")
         Assert.Equal("R-77", Grid.Rows(0).Cells("ColMovimiento").Value)
         Assert.Equal("6.00", Grid.Rows(1).Cells("Col_deCantidad").Value)
         Assert.Equal("6.00", Grid.Rows(1).Cells("Col_delitros").Value)
 
         'No branch chosen: the report is not asked for
-        Control(Of ListBox)(F, "lbSucursales").SetSelected(0, False)
+        Ctl(Of ListBox)(F, "lbSucursales").SetSelected(0, False)
         Anfitrion.Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "cmdRefrescar")

@@ -1,0 +1,78 @@
+''' <summary>
+''' What every test class does to the program's windows and to the host: hand in a table, find a
+''' control, click a button or a grid cell, wait for a background task, read the host's record.
+''' </summary>
+Public Module Ventanas
+
+    ''' <summary>A table of the host: column names, then one array of values a row. Each column takes
+    ''' the type of its first row's value (text when there is none); Nothing is a NULL.</summary>
+    Public Function Tabla(Columnas As String(), ParamArray Filas As Object()()) As DataTable
+        Dim T As New DataTable
+        For i = 0 To Columnas.Length - 1
+            T.Columns.Add(Columnas(i), If(Filas.Length > 0 AndAlso Filas(0)(i) IsNot Nothing, Filas(0)(i).GetType(), GetType(String)))
+        Next
+        For Each F In Filas
+            T.Rows.Add(F.Select(Function(V) If(V, DBNull.Value)).ToArray())
+        Next
+        Return T
+    End Function
+
+    ''' <summary>The one control of that name on the form or inside it.</summary>
+    Public Function Ctl(Of T As Control)(Forma As Control, Nombre As String) As T
+        Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
+    End Function
+
+    ''' <summary>Runs the button's Click even where Mono's PerformClick would skip it (a window an
+    ''' earlier modal box left disabled).</summary>
+    Public Sub Pulsar(Forma As Control, Nombre As String)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of Button)(Forma, Nombre), {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks the content (button, link) of a grid cell, as a user does.</summary>
+    Public Sub ClicContenido(Grid As DataGridView, Columna As String, Fila As Integer)
+        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
+    End Sub
+
+    ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
+    Private Fallo As Exception
+
+    ''' <summary>Runs a dialog's steps once the box-answering tick has returned (Mono), so that the
+    ''' boxes and dialogs those steps open are answered too; a failure is kept and closes the dialog.</summary>
+    Public Function Luego(Pasos As Action(Of Form)) As Action(Of Form)
+        Fallo = Nothing
+        Return Sub(F) F.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              Pasos(F)
+                                                          Catch Ex As Exception
+                                                              Fallo = Ex
+                                                              F.DialogResult = DialogResult.Cancel
+                                                          End Try
+                                                      End Sub))
+    End Function
+
+    ''' <summary>Raises the failure that Luego kept, if any.</summary>
+    Public Sub SinFallos()
+        If Fallo IsNot Nothing Then Throw New Xunit.Sdk.XunitException("En el diálogo: " & Fallo.ToString())
+    End Sub
+
+    ''' <summary>Lets the window run until the condition holds (30 s at most).</summary>
+    Public Sub Esperar(Listo As Func(Of Boolean))
+        Dim Limite = Now.AddSeconds(30)
+        Do Until Listo() OrElse Now > Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(Listo(), "la tarea no terminó")
+    End Sub
+
+    ''' <summary>The host's record lines that begin with this text.</summary>
+    Public Function Lineas(Inicio As String) As List(Of String)
+        Return Servidor.Registro().Where(Function(L) L.StartsWith(Inicio)).ToList()
+    End Function
+
+    ''' <summary>The host's record lines that hold this text anywhere.</summary>
+    Public Function LineasQueContienen(Texto As String) As List(Of String)
+        Return Servidor.Registro().Where(Function(L) L.Contains(Texto)).ToList()
+    End Function
+End Module
