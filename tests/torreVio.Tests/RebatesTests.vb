@@ -226,8 +226,9 @@ Public Class RebatesTests
                 'Mono cannot hand the finished PDF to a viewer (Process.Start raises), so its last message never shows: the test waits for the file
                 Esperar(Function() IO.File.Exists(Pdf) AndAlso Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf)).Contains("%%EOF"))
                 For Each Espera In Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().ToList()
-                    Espera.Invoke(New MethodInvoker(AddressOf Espera.Close))
+                    Espera.BeginInvoke(New MethodInvoker(AddressOf Espera.Close))
                 Next
+                Esperar(Function() EsperaVisible() Is Nothing)
                 Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("El blob no se encontró"))
             End Using
             Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("From rbt.RbtRebateReclamado R") AndAlso L.Contains("@NumeroContrato='C-400', @Periodo='202601'"))
