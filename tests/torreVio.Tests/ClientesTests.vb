@@ -36,13 +36,6 @@ Public Class ClientesTests
         SqlClient.SqlConnection.ClearAllPools()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>Opens a menu entry and gives the child form it shows; no message box may come up.</summary>
     Private Function Abrir(Menu As ToolStripMenuItem, Texto As String) As Form
         Using A As New Avisos(DialogResult.OK)

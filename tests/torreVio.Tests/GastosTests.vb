@@ -20,13 +20,6 @@ Public Class GastosTests
         Servidor.OlvidarRespuestas()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>The signed-in user is employee 7 (requests are made in his name), the lists of the
     ''' combos, and the deposit account of the employee (a valid BANORTE CLABE).</summary>
     Private Shared Sub Catalogos()

@@ -45,13 +45,6 @@ Public Class NotasTests
         Servidor.OlvidarRespuestas()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>Opens a Notas entry from the main window's menu and gives back its form.</summary>
     Private Function Abrir(Of T As Form)(Texto As String) As T
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
@@ -71,10 +64,6 @@ Public Class NotasTests
             Application.DoEvents()
             Return A.Mensajes
         End Using
-    End Function
-
-    Private Shared Function TodosLosControles(Padre As Control) As IEnumerable(Of Control)
-        Return Padre.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(TodosLosControles(C)))
     End Function
 
     ''' <summary>Rows of CLI_EdoCta for the credit notes' listing: key, status and total each.</summary>
@@ -293,7 +282,7 @@ Public Class NotasTests
         For Each Razon In {"", "Error de captura"}
             Servidor.LimpiarRegistro()
             Dim Mensajes = Clic(Forma, "cmdEliminar", DialogResult.Yes, Sub(D)
-                                                                   TodosLosControles(D).OfType(Of TextBox).First().Text = Razon
+                                                                   Todos(D).OfType(Of TextBox).First().Text = Razon
                                                                    D.DialogResult = DialogResult.OK
                                                                End Sub)
             Assert.Equal("Deseas Cancelar  el Documento : NCR0003 ?", Mensajes(0))

@@ -15,13 +15,6 @@ Public Class RebatesTests
         Anfitrion.Servidor.OlvidarRespuestas()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>The rows the forms' combo fillers read on Load (value, text).</summary>
     Private Shared Sub Catalogos()
         Dim Lista = Tabla({"Valor", "Descripcion"}, {"01", "UNO"})
@@ -40,19 +33,6 @@ Public Class RebatesTests
             Opcion(Menu(Principal), Texto).PerformClick()
         End Using
         Return Principal.MdiChildren.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
-    Private Shared Sub ElegirArchivo(Dialogo As Form, Ruta As String)
-        Dim Controles = Todos(Dialogo).ToList()
-        Dim Nombre = Controles.OfType(Of ComboBox)().FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
-        If Nombre Is Nothing Then Return
-        Nombre.Text = Ruta
-        Controles.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Save" OrElse B.Text.Replace("&", "") = "Open").PerformClick()
-    End Sub
-
-    Private Shared Function Todos(C As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
-        Return C.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(H) {H}.Concat(Todos(H)))
     End Function
 
     Private Shared Sub Clic(Grid As DataGridView, Columna As String, Fila As Integer)
@@ -226,9 +206,8 @@ Public Class RebatesTests
                 'Mono cannot hand the finished PDF to a viewer (Process.Start raises), so its last message never shows: the test waits for the file
                 Esperar(Function() IO.File.Exists(Pdf) AndAlso Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf)).Contains("%%EOF"))
                 For Each Espera In Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().ToList()
-                    Espera.BeginInvoke(New MethodInvoker(AddressOf Espera.Close))
+                    Espera.Close()
                 Next
-                Esperar(Function() EsperaVisible() Is Nothing)
                 Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("El blob no se encontró"))
             End Using
             Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("From rbt.RbtRebateReclamado R") AndAlso L.Contains("@NumeroContrato='C-400', @Periodo='202601'"))

@@ -30,13 +30,6 @@ Public Class RemisionesTests
         Servidor.OlvidarRespuestas()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>Opens the form of a menu entry of the main window and hands it back.</summary>
     Private Shared Function Abrir(Of T As Form)(Catalogos As Boolean, Texto As String) As T
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal

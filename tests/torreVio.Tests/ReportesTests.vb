@@ -15,13 +15,6 @@ Public Class ReportesTests
         Anfitrion.Servidor.OlvidarRespuestas()
     End Sub
 
-    Private Shared Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
-        For Each Item As ToolStripItem In Menu.DropDownItems
-            If Item.Text = Texto Then Return Item
-        Next
-        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
-    End Function
-
     ''' <summary>The rows the reports' combos and lists read on Load: one branch, the peso, one seller.</summary>
     Private Shared Sub Catalogos()
         Anfitrion.Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "05"}))
@@ -43,19 +36,6 @@ Public Class ReportesTests
             Assert.Empty(A.Mensajes)
         End Using
         Return Principal.MdiChildren.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
-    Private Shared Sub ElegirArchivo(Dialogo As Form, Ruta As String)
-        Dim Controles = Todos(Dialogo).ToList()
-        Dim Nombre = Controles.OfType(Of ComboBox)().FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
-        If Nombre Is Nothing Then Return
-        Nombre.Text = Ruta
-        Controles.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Save" OrElse B.Text.Replace("&", "") = "Open").PerformClick()
-    End Sub
-
-    Private Shared Function Todos(C As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
-        Return C.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(H) {H}.Concat(Todos(H)))
     End Function
 
     Private Shared Function Llamada(Procedimiento As String) As String

@@ -22,6 +22,28 @@ Public Module Ventanas
         Return CType(Forma.Controls.Find(Nombre, True).Single(), T)
     End Function
 
+    ''' <summary>The item of that text in the menu.</summary>
+    Public Function Opcion(Menu As ToolStripMenuItem, Texto As String) As ToolStripItem
+        For Each Item As ToolStripItem In Menu.DropDownItems
+            If Item.Text = Texto Then Return Item
+        Next
+        Throw New Xunit.Sdk.XunitException("No hay opción " & Texto)
+    End Function
+
+    ''' <summary>The control and every control inside it, at any depth.</summary>
+    Public Function Todos(C As Control) As IEnumerable(Of Control)
+        Return C.Controls.Cast(Of Control)().SelectMany(Function(H) {H}.Concat(Todos(H)))
+    End Function
+
+    ''' <summary>Answers Mono's file dialog with a path: types it in and presses its accept button.</summary>
+    Public Sub ElegirArchivo(Dialogo As Form, Ruta As String)
+        Dim Controles = Todos(Dialogo).ToList()
+        Dim Nombre = Controles.OfType(Of ComboBox)().FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
+        If Nombre Is Nothing Then Return
+        Nombre.Text = Ruta
+        Controles.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Save" OrElse B.Text.Replace("&", "") = "Open").PerformClick()
+    End Sub
+
     ''' <summary>Runs the button's Click even where Mono's PerformClick would skip it (a window an
     ''' earlier modal box left disabled).</summary>
     Public Sub Pulsar(Forma As Control, Nombre As String)
