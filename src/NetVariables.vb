@@ -198,6 +198,7 @@ Public Module NetVariables
 
         DatosEmpresa(Glb_Id_Empresa)
         LeerUsuario()
+        LeerAccesosPerfil()
     End Sub
 
     ''' <summary>Reads the company's row of Gob_empresas into the company's globals (name, RFC,
@@ -234,6 +235,19 @@ Public Module NetVariables
             End If
         End Using
         Glb_Id_Empleado_Logueado = Glb_Id_Empleado
+    End Sub
+
+    ''' <summary>Reads the user's profile accesses (a row a form: Forma and "1" or "0" for each
+    ''' action) into Glb_dtAccesos_Perfil, which EvaluarAcciones applies to the forms' buttons.</summary>
+    Private Sub LeerAccesosPerfil()
+        Dim cmd As New SqlCommand("Select Forma, InsertarDatos, ActualizarDatos, EliminarDatos, LeerDatos From Accesos_Perfil Where Id_Usuario = @Id_Usuario", Conexiones.Glb_cnnServer)
+        cmd.Parameters.AddWithValue("@Id_Usuario", Glb_Id_Usuario)
+        Glb_dtAccesos_Perfil.Clear()
+        Using dr As SqlDataReader = cmd.ExecuteReader()
+            While dr.Read()
+                Glb_dtAccesos_Perfil.Rows.Add(Campo(dr, "Forma"), Campo(dr, "InsertarDatos"), Campo(dr, "ActualizarDatos"), Campo(dr, "EliminarDatos"), Campo(dr, "LeerDatos"))
+            End While
+        End Using
     End Sub
 
     Private Function TieneCampo(dr As SqlDataReader, nombre As String) As Boolean

@@ -63,4 +63,22 @@ Public Class InicioTests
         Assert.Equal("77", torreVio.NetVariables.Glb_Id_Empleado_Logueado)
         Assert.Equal("TORRE VIO SA DE CV", Principal.Controls.Find("LblEmpresa", True).Single().Text)
     End Sub
+
+    ''' <summary>The start reads the user's profile accesses: an INCLUYENTE user opens Contratos de
+    ''' Servicios Taller with Nuevo as the profile says, disabled where inserting is denied.</summary>
+    <Fact>
+    Public Sub ElPerfilDelUsuarioHabilitaONoElBotonNuevo()
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "TipoPerfil"}, {"CAPTURISTA", "INCLUYENTE"}))
+        For Each Permiso In {"0", "1"}
+            Servidor.Responder("Accesos_Perfil", Tabla({"Forma", "InsertarDatos", "ActualizarDatos", "EliminarDatos", "LeerDatos"},
+                                                       {"FrmServiciosContrato", Permiso, "1", "1", "1"}))
+            Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+            Principal.Show()
+            Opcion(Principal.MnuFacturacion, "Contratos de Servicios Taller").PerformClick()
+            Dim Forma = Principal.MdiChildren.OfType(Of torreVio.FrmServiciosContrato).Single()
+            Assert.Equal(Permiso = "1", Ctl(Of Button)(Forma, "CmdNuevo").Enabled)
+            Principal.Close()
+        Next
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("SQL Select Forma, InsertarDatos, ActualizarDatos, EliminarDatos, LeerDatos From Accesos_Perfil Where Id_Usuario = @Id_Usuario") AndAlso L.EndsWith("| @Id_Usuario='ADMIN'"))
+    End Sub
 End Class
