@@ -4,7 +4,7 @@
 ' sp_executesql, with table-valued parameters), transaction requests and attention; it records each
 ' statement and call with its parameters, one line each, and answers each one plainly: one empty
 ' result set, or the rows and output values that whoever runs it handed in for that procedure or
-' table name. It holds no data of its own.
+' table name, or for a piece of the statement or call. It holds no data of its own.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text.RegularExpressions
@@ -52,6 +52,16 @@ Public Class ServidorTds
         End SyncLock
     End Sub
 
+    ''' <summary>The key of a name: a procedure or table name simplified; a piece of a statement
+    ''' (any other text) as it is.</summary>
+    Private Shared Function Clave(Nombre As String) As String
+        Return If(EsNombre(Nombre), NombreSimple(Nombre), Nombre)
+    End Function
+
+    Private Shared Function EsNombre(Nombre As String) As Boolean
+        Return Regex.IsMatch(Nombre, "^[\w\.\[\]#@]+$")
+    End Function
+
     Private Function ObtenRespuesta(Nombre As String) As Respuesta
         SyncLock Respuestas
             Dim R As Respuesta = Nothing
@@ -63,9 +73,10 @@ Public Class ServidorTds
         End SyncLock
     End Function
 
-    ''' <summary>Hands in the result sets to answer for a procedure or table name.</summary>
+    ''' <summary>Hands in the result sets to answer for a procedure or table name, or for the
+    ''' statements and calls that hold a piece of text (see BuscarPieza).</summary>
     Public Sub Responder(Nombre As String, ParamArray Tablas() As DataTable)
-        Dim R = ObtenRespuesta(NombreSimple(Nombre))
+        Dim R = ObtenRespuesta(Clave(Nombre))
         SyncLock Respuestas
             R.Tablas.Clear()
             R.Tablas.AddRange(Tablas)
@@ -74,7 +85,7 @@ Public Class ServidorTds
 
     ''' <summary>Hands in the value of an output parameter of a procedure.</summary>
     Public Sub ResponderSalida(Nombre As String, Parametro As String, Valor As Object)
-        Dim R = ObtenRespuesta(NombreSimple(Nombre))
+        Dim R = ObtenRespuesta(Clave(Nombre))
         SyncLock Respuestas
             R.ValoresSalida(Parametro) = Valor
         End SyncLock
@@ -89,10 +100,15 @@ Public Class ServidorTds
     ''' <summary>
     ''' Reads the host's data from a JSON file: { "name": { "filas": [ {col: value, ...} ],
     ''' "resultados": [ [rows], [rows] ], "salida": { "@Param": value }, "retorno": 0 } }.
+    ''' A name that is no procedure or table name is a piece of a statement or call (see
+    ''' BuscarPieza); a value { "base64": "..." } is binary.
     ''' </summary>
     Public Sub CargarDatos(Archivo As String)
-        Dim Raiz = Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText(Archivo))
+        ' A number with a decimal point is read as SQL Server gives money and decimal columns.
+        Dim Raiz = Newtonsoft.Json.Linq.JObject.Load(New Newtonsoft.Json.JsonTextReader(New StringReader(File.ReadAllText(Archivo))) With {.FloatParseHandling = Newtonsoft.Json.FloatParseHandling.Decimal})
         For Each Entrada In Raiz.Properties()
+            ' An entry whose value is text is a note for the reader.
+            If Entrada.Value.Type = Newtonsoft.Json.Linq.JTokenType.String Then Continue For
             Dim Cuerpo = CType(Entrada.Value, Newtonsoft.Json.Linq.JObject)
             Dim Conjuntos As New List(Of Newtonsoft.Json.Linq.JArray)
             If Cuerpo("filas") IsNot Nothing Then Conjuntos.Add(CType(Cuerpo("filas"), Newtonsoft.Json.Linq.JArray))
@@ -105,10 +121,10 @@ Public Class ServidorTds
             Dim Sal = TryCast(Cuerpo("salida"), Newtonsoft.Json.Linq.JObject)
             If Sal IsNot Nothing Then
                 For Each P In Sal.Properties()
-                    ResponderSalida(Entrada.Name, P.Name, CType(P.Value, Newtonsoft.Json.Linq.JValue).Value)
+                    ResponderSalida(Entrada.Name, P.Name, ValorDeJson(P.Value))
                 Next
             End If
-            If Cuerpo("retorno") IsNot Nothing Then ObtenRespuesta(NombreSimple(Entrada.Name)).Retorno = CInt(Cuerpo("retorno"))
+            If Cuerpo("retorno") IsNot Nothing Then ObtenRespuesta(Clave(Entrada.Name)).Retorno = CInt(Cuerpo("retorno"))
         Next
     End Sub
 
@@ -117,7 +133,7 @@ Public Class ServidorTds
         For Each Fila As Newtonsoft.Json.Linq.JObject In Filas
             For Each P In Fila.Properties()
                 If Not T.Columns.Contains(P.Name) Then
-                    Dim V = CType(P.Value, Newtonsoft.Json.Linq.JValue).Value
+                    Dim V = ValorDeJson(P.Value)
                     T.Columns.Add(P.Name, If(V Is Nothing, GetType(String), If(TypeOf V Is Long, GetType(Integer), V.GetType())))
                 End If
             Next
@@ -125,12 +141,19 @@ Public Class ServidorTds
         For Each Fila As Newtonsoft.Json.Linq.JObject In Filas
             Dim R = T.NewRow()
             For Each P In Fila.Properties()
-                Dim V = CType(P.Value, Newtonsoft.Json.Linq.JValue).Value
+                Dim V = ValorDeJson(P.Value)
                 R(P.Name) = If(V Is Nothing, DBNull.Value, V)
             Next
             T.Rows.Add(R)
         Next
         Return T
+    End Function
+
+    ''' <summary>A JSON value as the host answers it: { "base64": "..." } as bytes.</summary>
+    Private Shared Function ValorDeJson(V As Newtonsoft.Json.Linq.JToken) As Object
+        Dim Binario = TryCast(V, Newtonsoft.Json.Linq.JObject)
+        If Binario IsNot Nothing Then Return Convert.FromBase64String(CStr(Binario("base64")))
+        Return CType(V, Newtonsoft.Json.Linq.JValue).Value
     End Function
 
     Public Sub Iniciar()
@@ -460,10 +483,10 @@ Public Class ServidorTds
             If Nombre = "sp_executesql" AndAlso Parametros.Count > 0 Then
                 Dim Texto = Convert.ToString(Parametros(0).Valor)
                 Anotar("SQL " & Texto.Trim() & If(Llamada = "", "", " | " & Llamada))
-                Resp = BuscarTabla(Texto)
+                Resp = BuscarTabla(Texto & If(Llamada = "", "", " | " & Llamada))
             Else
                 Anotar("RPC " & Nombre & If(Llamada = "", "", " " & Llamada))
-                Resp = BuscarRespuesta(NombreSimple(Nombre))
+                Resp = If(Parametros.Select(Function(P) BuscarPieza(NombreSimple(Nombre) & " " & P.Describir())).FirstOrDefault(Function(Pieza) Pieza IsNot Nothing), BuscarRespuesta(NombreSimple(Nombre)))
             End If
             EscribirResultados(R, Resp, True)
             R.Byte1(&H79) : R.Entero32(If(Resp Is Nothing, 0, Resp.Retorno))
@@ -486,13 +509,26 @@ Public Class ServidorTds
         End SyncLock
     End Function
 
-    ''' <summary>The answer handed in for the first table that a statement reads, if any.</summary>
+    ''' <summary>The answer handed in for the longest piece that the statement holds (as recorded,
+    ''' with its parameters' values), else for the first table that it reads, if any.</summary>
     Private Function BuscarTabla(Texto As String) As Respuesta
+        Dim Pieza = BuscarPieza(Texto)
+        If Pieza IsNot Nothing Then Return Pieza
         For Each M As Match In Regex.Matches(Texto, "\b(?:FROM|JOIN|EXEC(?:UTE)?|INTO|UPDATE)\s+([\[\]\w\.#@]+)", RegexOptions.IgnoreCase)
             Dim R = BuscarRespuesta(NombreSimple(M.Groups(1).Value))
             If R IsNot Nothing Then Return R
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>The answer handed in for the longest piece of text that a statement holds, or a call
+    ''' (the procedure's name, a space and one of its parameters as recorded), if any.</summary>
+    Private Function BuscarPieza(Texto As String) As Respuesta
+        Dim Piezas As List(Of String)
+        SyncLock Respuestas
+            Piezas = Respuestas.Keys.Where(Function(K) Not EsNombre(K) AndAlso Texto.IndexOf(K, StringComparison.OrdinalIgnoreCase) >= 0).ToList()
+        End SyncLock
+        Return If(Piezas.Count > 0, BuscarRespuesta(Piezas.OrderByDescending(Function(K) K.Length).First()), Nothing)
     End Function
 
     ''' <summary>A procedure or table name without brackets, database or schema.</summary>
