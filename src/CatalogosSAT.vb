@@ -8,24 +8,26 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Module CatalogosSAT
 
-    ' Catalogue name -> table, key column, and the condition that belongs to the catalogue.
+    ' Catalogue name -> table, key column, the condition that belongs to the catalogue, and what
+    ' the combo shows where its callers read the text as a value (else "key - description").
     Private ReadOnly Catalogos As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase) From {
-        {"MONEDA", {"sat.c_Moneda", "c_Moneda", ""}},
+        {"MONEDA", {"sat.c_Moneda", "c_Moneda", "", "RTrim(c_Moneda)"}},
         {"FORMAPAGO", {"sat.c_FormaPago", "c_FormaPago", ""}},
         {"METODOPAGO", {"sat.c_MetodoPago", "c_MetodoPago", ""}},
-        {"PAIS", {"sat.c_Pais", "c_Pais", ""}},
+        {"PAIS", {"sat.c_Pais", "c_Pais", "", "RTrim(c_Pais)"}},
         {"REGIMEN_FISCAL", {"sat.c_RegimenFiscal", "c_RegimenFiscal", ""}},
         {"TIPOFACTOR", {"sat.c_TipoFactor", "c_TipoFactor", ""}},
         {"IMPUESTOS_TRASLADOS", {"sat.c_Impuesto", "c_Impuesto", "Traslado = 'Sí'"}},
-        {"TASA_IVA", {"sat.c_TasaOCuota", "ValorMaximo", "Impuesto = 'IVA' And Traslado = 'Sí'"}},
+        {"TASA_IVA", {"sat.c_TasaOCuota", "ValorMaximo", "Impuesto = 'IVA' And Traslado = 'Sí'", "Cast(ValorMaximo * 100 As Float)"}},
         {"TIPO_RELACION_CFDI", {"sat.c_TipoRelacion", "c_TipoRelacion", ""}},
         {"USO_CFDI", {"sat.c_UsoCFDI", "c_UsoCFDI", ""}},
         {"MOTIVOCANCELACION", {"sat.c_MotivosCancelacion", "c_clave", ""}}
     }
 
     ''' <summary>
-    ''' Fills a combo with a SAT catalogue: ValueMember the SAT key, DisplayMember "key - text".
-    ''' bTodos adds the row (0, TODAS).
+    ''' Fills a combo with a SAT catalogue: ValueMember the SAT key, DisplayMember "key - text", or
+    ''' what its callers read from the text: the currency and the country by their key, the VAT rate
+    ''' as its percentage (16 for 0.160000). bTodos adds the row (0, TODOS).
     ''' </summary>
     Public Sub pubRellenarCboCatalogos(ByVal Cbo As ComboBox, ByVal Catalogo As String, ByVal bTodos As Boolean)
         Dim nombre As String = UCase(Trim(Catalogo))
@@ -37,13 +39,15 @@ Public Module CatalogosSAT
         Next
         If base Is Nothing Then Throw New ArgumentException("Catálogo SAT desconocido: " & Catalogo)
         Dim t() As String = Catalogos(base)
-        Dim Sql As String = "Select " & t(1) & " As Clave, RTrim(Cast(" & t(1) & " As Varchar(20))) + ' - ' + RTrim(Descripcion) As Descripcion From " & t(0) & " Where 1 = 1"
+        Dim Texto As String = If(t.Length > 3, t(3), "RTrim(Cast(" & t(1) & " As Varchar(20))) + ' - ' + RTrim(Descripcion)")
+        Dim Sql As String = "Select " & t(1) & " As Clave, " & Texto & " As Descripcion From " & t(0) & " Where 1 = 1"
         If t(2) <> "" Then Sql &= " And " & t(2)
         If nombre <> base Then
             Sql &= " And (Not Exists (Select 1 From XmlTablas Where Tabla = @Tabla)" &
                    " Or RTrim(Cast(" & t(1) & " As Varchar(20))) In (Select RTrim(Valor) From XmlTablas Where Tabla = @Tabla))"
         End If
-        RellenarCbo(Cbo, Sql & " Order By 1", bTodos, "TODAS", New SqlParameter("@Tabla", nombre))
+        ' The consulta combos' callers look for the row for all as TODOS.
+        RellenarCbo(Cbo, Sql & " Order By 1", bTodos, "TODOS", New SqlParameter("@Tabla", nombre))
     End Sub
 
     ''' <summary>The CFDI uses (sat.c_UsoCFDI) allowed for a receiver's tax regime.</summary>

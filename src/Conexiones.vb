@@ -77,9 +77,10 @@ Public Module Conexiones
         RellenarCbo(Cbo, Sql, bTodas, Param("@Id_Empresa", Glb_Id_Empresa), Param("@Tipos", Replace(Replace(Trim(TiposSucursal), "'", ""), " ", "")))
     End Sub
 
-    ''' <summary>The company list (Gob_empresas).</summary>
+    ''' <summary>The company list (Gob_empresas); shows Id_Empresa, which its callers read from Text
+    ''' and look for by text.</summary>
     Public Sub pubRellenarCboEmpresas(ByVal Cbo As ComboBox, ByVal bTodas As Boolean)
-        RellenarCbo(Cbo, "Select RTrim(Id_Empresa) As Id_Empresa, RTrim(Empresa) As Empresa From Gob_empresas Order By Empresa", bTodas)
+        RellenarCbo(Cbo, "Select RTrim(Id_Empresa) As Id_Empresa, RTrim(Id_Empresa) As Empresa From Gob_empresas Order By Empresa", bTodas)
     End Sub
 
     Public Sub CargaEmpresas(ByVal Cbo As ComboBox, ByVal bTodas As Boolean)
@@ -103,9 +104,9 @@ Public Module Conexiones
         RellenarCbo(Cbo, Sql, bTodos, "TODOS", Param("@Id_Empresa", Glb_Id_Empresa), Param("@Id_Cliente", Trim(Cliente)), Param("@Id_Sucursal", Trim(Sucursal)))
     End Sub
 
-    ''' <summary>The price lists (VtasListasPrecios).</summary>
+    ''' <summary>The price lists (VtasListasPrecios); the first row, SELECCIONAR, is no list.</summary>
     Public Sub PubRellenarListaPrecios(ByVal Cbo As ComboBox, ByVal bTodas As Boolean)
-        RellenarCbo(Cbo, "Select Id, RTrim(Descripcion) As Descripcion From VtasListasPrecios Order By Id", bTodas)
+        RellenarCbo(Cbo, "Select Id, RTrim(Descripcion) As Descripcion From VtasListasPrecios Order By Id", bTodas, "SELECCIONAR")
     End Sub
 
     ''' <summary>
@@ -125,9 +126,10 @@ Public Module Conexiones
         RellenarCbo(Cbo, "Select RTrim(Valor) As Valor, RTrim(Descripcion) As Descripcion From XmlTablas Where Tabla = @Tabla Order By Valor", bTodos, Param("@Tabla", Tabla))
     End Sub
 
-    ''' <summary>Credit terms (XmlTablas PLAZOS); Valor is the number of days.</summary>
+    ''' <summary>Credit terms (XmlTablas PLAZOS); Valor is the number of days, which the combo
+    ''' shows: its callers set and read the term as its days.</summary>
     Public Sub pubRellenarCboPlazos(ByVal Cbo As ComboBox, ByVal Filtro As String)
-        Dim Sql As String = "Select RTrim(Valor) As Valor, RTrim(Descripcion) As Descripcion From XmlTablas Where Tabla = 'PLAZOS'"
+        Dim Sql As String = "Select RTrim(Valor) As Valor, RTrim(Valor) As Dias From XmlTablas Where Tabla = 'PLAZOS'"
         If Trim(Filtro) <> "" Then Sql &= " And Valor = @Filtro"
         RellenarCbo(Cbo, Sql & " Order By Valor", False, Param("@Filtro", Trim(Filtro)))
     End Sub
@@ -144,9 +146,10 @@ Public Module Conexiones
         RellenarCbo(Cbo, Sql & " Order By Valor", False, Param("@Filtro", Trim(Filtro)))
     End Sub
 
-    ''' <summary>Withholding rates (sat.c_TasaOCuota, retentions of IVA).</summary>
+    ''' <summary>Withholding rates (sat.c_TasaOCuota, retentions of IVA), shown as the percentage
+    ''' that their callers read from the text.</summary>
     Public Sub pubRellenarCboRetenciones(ByVal Cbo As ComboBox)
-        RellenarCbo(Cbo, "Select ValorMaximo, Cast(ValorMaximo As Varchar(20)) As Tasa From sat.c_TasaOCuota Where Retencion = 'Sí' And Impuesto = 'IVA' Order By ValorMaximo", False)
+        RellenarCbo(Cbo, "Select ValorMaximo, Cast(ValorMaximo * 100 As Float) As Tasa From sat.c_TasaOCuota Where Retencion = 'Sí' And Impuesto = 'IVA' Order By ValorMaximo", False)
     End Sub
 
     ''' <summary>The company's rebates (RbtRebates).</summary>
@@ -167,9 +170,10 @@ Public Module Conexiones
                     Param("@Cves", Replace(Replace(CveTipoDoctos, "'", ""), " ", "")))
     End Sub
 
-    ''' <summary>Delivery drivers (Nom_Empleados of the delivery area), of a branch when given.</summary>
+    ''' <summary>Delivery drivers (Nom_Empleados of the delivery area), of a branch when given; the
+    ''' key as text, which its callers compare with "0" and "TODOS".</summary>
     Public Sub pubRellenarCboRepartidores(ByVal Cbo As ComboBox, ByVal bTodos As Boolean, ByVal Sucursal As String)
-        Dim Sql As String = "Select Id_Empleado, RTrim(Nombre) As Nombre From Nom_Empleados Where Id_Empresa = @Id_Empresa And Puesto Like '%REPART%'"
+        Dim Sql As String = "Select RTrim(Id_Empleado) As Id_Empleado, RTrim(Nombre) As Nombre From Nom_Empleados Where Id_Empresa = @Id_Empresa And Puesto Like '%REPART%'"
         If Trim(Sucursal) <> "" Then Sql &= " And Id_Sucursal = @Id_Sucursal"
         RellenarCbo(Cbo, Sql & " Order By Nombre", bTodos, Param("@Id_Empresa", Glb_Id_Empresa), Param("@Id_Sucursal", Trim(Sucursal)))
     End Sub
@@ -180,9 +184,10 @@ Public Module Conexiones
                     bTodos, Param("@Id_Empresa", Glb_Id_Empresa), Param("@Puesto", Trim(Puesto)))
     End Sub
 
-    ''' <summary>The banks (Bancos).</summary>
+    ''' <summary>The banks (Bancos) by Id_Banco, the key that their callers store from Text and pick
+    ''' again with SelectedValue.</summary>
     Public Sub CargarBancos(ByVal Cbo As ComboBox)
-        RellenarCbo(Cbo, "Select Id, RTrim(Id_Banco) As Id_Banco From Bancos Order By Id_Banco", False)
+        RellenarCbo(Cbo, "Select RTrim(Id_Banco) As Id, RTrim(Id_Banco) As Id_Banco From Bancos Order By Id_Banco", False)
     End Sub
 
     ''' <summary>The company's bank accounts (CtaBancos), of one bank when given.</summary>

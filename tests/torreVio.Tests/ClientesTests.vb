@@ -11,10 +11,10 @@ Public Class ClientesTests
         'The fillers of the forms' combos read a key and a text column, as the server gives them.
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}, {2, "GDL"}))
         Servidor.Responder("Gob_empresas", Tabla({"Id_Empresa", "Empresa"}, {"1", "TORRE VIO SA DE CV"}))
-        Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX - México"}))
+        Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX"}))
         Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "LISTA 1"}))
         Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "EFECTIVO"}))
-        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - Peso Mexicano"}))
+        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN"}))
         Servidor.Responder("c_MetodoPago", Tabla({"Clave", "Descripcion"}, {"PPD", "PPD - Pago en parcialidades o diferido"}, {"PUE", "PUE - Pago en una sola exhibición"}))
         Servidor.Responder("c_FormaPago", Tabla({"Clave", "Descripcion"}, {"03", "03 - Transferencia electrónica"}, {"99", "99 - Por definir"}))
         Servidor.Responder("c_UsoCFDI", Tabla({"Clave", "Descripcion"}, {"G01", "G01 - Adquisición de mercancías"}, {"G03", "G03 - Gastos en general"}))
@@ -479,10 +479,11 @@ Public Class ClientesTests
         Assert.Equal("11 clientes", Ctl(Of Label)(Forma, "lblConteo").Text)
     End Sub
 
-    ''' <summary>Opens the customer catalogue. The host answers XmlTablas (segments and channels) and
-    ''' the list, which names CLI_Rel_Suc_Ven_Cli first, with customer 000120.</summary>
+    ''' <summary>Opens the customer catalogue. The host answers XmlTablas (the terms by their days,
+    ''' segments and channels) and the list, which names CLI_Rel_Suc_Ven_Cli first, with customer
+    ''' 000120.</summary>
     Private Function AbrirCatalogoDeClientes() As torreVio.frmAbcClientes
-        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"MAYOREO", "MAYOREO"}, {"OBRA", "OBRA"}))
+        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"0", "0"}, {"MAYOREO", "MAYOREO"}, {"OBRA", "OBRA"}))
         Servidor.Responder("CLI_Rel_Suc_Ven_Cli", Tabla({"Sucursal", "Id_Cliente", "Nombre", "Tipo", "Rfc", "Estatus", "Vendedor", "Fecha_Alta", "RegimenFiscal", "Direccion", "EntreCalles",
             "Colonia", "Ciudad", "Edo", "Pais", "CPostal", "LimiteCredito", "Plazo", "Fum", "Id_Usuario"}, {"MTY", "000120", "FERRETERA DEL NORTE SA", "CLIENTE", "FNO990101AB1", "NORMAL",
             "V01", #3/1/2024#, "", "AV. JUAREZ", "", "CENTRO", "MONTERREY", "NUEVO LEON", "MEX", "64000", 50000D, 30, #3/1/2024#, "ADMIN"}))
@@ -499,6 +500,9 @@ Public Class ClientesTests
             Ctl(Of Control)(Forma, Campo.Split("="c)(0)).Text = Campo.Split("="c)(1)
         Next
         Ctl(Of ComboBox)(Forma, "cboUsoCFDI").SelectedValue = "G03"
+        ' Leaving the postal code looks its settlements up by the country.
+        Servidor.Responder("GRAL_SP_Cbo_CPostal_Info", Tabla({"Colonia", "Estado", "Ciudad"}, {"CENTRO", "NUEVO LEON", "MONTERREY"}))
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of TextBox)(Forma, "txtCodigoPostal"), {EventArgs.Empty})
         Clic(Forma, "btnCopiarDirFiscal")
     End Sub
 
@@ -508,6 +512,7 @@ Public Class ClientesTests
     Public Sub UnClienteNuevoSeGuardaConLosDatosCapturados()
         Dim Forma = AbrirCatalogoDeClientes()
         CapturarClienteNuevo(Forma)
+        Assert.Equal({"RPC GRAL_SP_Cbo_CPostal_Info @Pais='MEX', @CodigoPostal='64000'"}, Lineas("RPC GRAL_SP_Cbo_CPostal_Info"))
         Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@Id_Cliente", "000120")
         Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@iError", 0)
         Servidor.LimpiarRegistro()
@@ -517,7 +522,7 @@ Public Class ClientesTests
         End Using
         Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaCliente"))
         Assert.StartsWith("RPC CLI_SP_InsertaCliente @Id_Empresa='1', @Nombre='FERRETERA DEL NORTE SA', @Rfc='FNO990101AB1', @NumRegIdTrib='', @c_Pais='MEX', @Estado='NUEVO LEON', " &
-                          "@Ciudad='MONTERREY', @Colonia='CENTRO', @Direccion='AV. JUAREZ', @EntreCalles='', @CodigoPostal='64000', @NoExterior='120', @NoInterior='', @ListaPrecio='1', ", Alta)
+                          "@Ciudad='MONTERREY', @Colonia='CENTRO', @Direccion='AV. JUAREZ', @EntreCalles='', @CodigoPostal='64000', @NoExterior='120', @NoInterior='', @ListaPrecio='1', @Plazo='0', ", Alta)
         Assert.Contains("@c_MetodoPago='PUE', @c_FormaPago='99', @NumCtaPago='', @Id_Cliente='' OUTPUT, @c_UsoCFDI='G03', @Id_Sucursal='GDL', @DireccionS='AV. JUAREZ', @c_PaisS='MEX', " &
                         "@ColoniaS='CENTRO', @CodigoPostalS='64000', @CiudadS='MONTERREY', @EstadoS='NUEVO LEON', @CodigoPostalS2='64000', @NoExteriorS='120', @NoInteriorS='', " &
                         "@c_RegimenFiscal='601', @Segmento='MAYOREO', @Canal='OBRA', @Usuario='ADMIN'", Alta)
@@ -808,7 +813,7 @@ Public Class ClientesTests
         End Using
         Dim Alta = Text.RegularExpressions.Regex.Replace(Assert.Single(Servidor.Registro(), Function(L) L.Contains("Insert into Clientes")), "\s+", " ")
         Assert.Contains("Values ('1', '000451', '451', 'INDIRECTO', 'NORMAL', 'Abarrotes Lupita', '', 'AV. JUAREZ 120', '', 'CENTRO', 'MONTERREY', 'BAJA CALIFORNIA', ", Alta)
-        Assert.Contains("'64000', 'XAXX010101000', ", Alta)
+        Assert.Contains("'MEX', '64000', 'XAXX010101000', ", Alta)
         Assert.Contains("'V00', 'V00', 'V00', (select replace(cuenta,'@id_cli','451') From AfContable A Where A.id_empresa='1' and A.Afcontable = 'CLIENTES' And A.Tipo = 'CLICTA1'),", Alta)
         Assert.EndsWith("'ADMIN')", Alta)
         Assert.Equal({"000451", ""}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))

@@ -121,7 +121,7 @@ Public Class FacturacionTests
         Servidor.Responder("c_MetodoPago", Tabla({"Id", "Descripcion"}, {"PUE", "PAGO EN UNA EXHIBICION"}, {"PPD", "PAGO EN PARCIALIDADES"}))
         Servidor.Responder("c_FormaPago", Tabla({"Id", "Descripcion"}, {"03", "TRANSFERENCIA"}, {"99", "POR DEFINIR"}))
         Servidor.Responder("c_UsoCFDI", Tabla({"Id", "Descripcion"}, {"G01", "ADQUISICION DE MERCANCIAS"}, {"G03", "GASTOS EN GENERAL"}))
-        Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "PESO MEXICANO"}, {"USD", "DOLAR AMERICANO"}))
+        Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "MXN"}, {"USD", "USD"}))
         Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
         Assert.Empty(Pulsar(Forma, "cmdNuevo"))
         Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
@@ -143,6 +143,40 @@ Public Class FacturacionTests
         Mensajes.AddRange(Pulsar(Forma, "CmdAceptar"))
         Return Forma
     End Function
+
+    ''' <summary>An article with 16 % IVA is added to a saved quotation and the quotation saved again:
+    ''' the rate combo shows the article's percentage, and its line reaches
+    ''' CLI_SP_ModificaDetalleDoctoVta with the rate as 16 and as 0.16.</summary>
+    <Fact>
+    Public Sub UnRenglonConIvaDel16SeAgregaYSeGuarda()
+        ' The rates as the server gives them: the key a decimal, the percentage shown a float.
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.08D, 8.0}, {0.16D, 16.0}))
+        Dim Forma = CotizacionGuardada(New List(Of String))
+        Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
+            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
+            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+            {0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
+        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", "NO")
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
+        Forma.TxtCodigoArticulo.Text = "SRV-01"
+        Using A As New Avisos(DialogResult.OK)
+            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCodigoArticulo, {EventArgs.Empty})
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("16", Forma.CboTasaImpArt.Text)
+        Assert.Equal("16.00", Forma.TxtImpIva.Text)
+        Assert.Empty(Pulsar(Forma, "cmdAgregaaArt"))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
+            Assert.Contains(A.Mensajes, Function(M) M.Contains("COT000900  modificado satisfactoriamente"))
+        End Using
+        Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
+        ' The article, its unit, quantity, prices, the rate 16 and its IVA, and its c_Tasa 0.16.
+        Assert.Contains("'SRV-01', 'SERVICIO DE MANTENIMIENTO', 1, 0, 1, 'SERVICIO', 100, 100, 16, 16, 100, 0, 0, 0, 0, 116, ", Detalle)
+        Assert.Contains("'E48', '72101500', '01', '01', 0.16, ", Detalle)
+    End Sub
 
     <Fact>
     Public Sub CadaOpcionDeFacturacionAbreSuForma()

@@ -18,10 +18,10 @@ Public Class NotasTests
         Dim Filas As New Dictionary(Of String, String()) From {
             {"Sucursales", {"1", "MTY"}}, {"Vendedores", {"V01", "JUAN PEREZ"}}, {"XmlTablas", {"A", "A"}},
             {"c_MetodoPago", {"PUE", "PUE - Pago en una sola exhibición"}}, {"c_FormaPago", {"99", "99 - Por definir"}},
-            {"c_Moneda", {"MXN", "MXN - Peso Mexicano"}}, {"c_UsoCFDI", {"G02", "G02 - Devoluciones, descuentos o bonificaciones"}},
-            {"c_Pais", {"MEX", "MEX - México"}}, {"c_TipoRelacion", {"01", "01 - Nota de crédito"}},
+            {"c_Moneda", {"MXN", "MXN"}}, {"c_UsoCFDI", {"G02", "G02 - Devoluciones, descuentos o bonificaciones"}},
+            {"c_Pais", {"MEX", "MEX"}}, {"c_TipoRelacion", {"01", "01 - Nota de crédito"}},
             {"c_Impuesto", {"002", "002 - IVA"}}, {"c_TipoFactor", {"Tasa", "Tasa - Tasa"}},
-            {"c_TasaOCuota", {"0.160000", "0.160000 - IVA"}}, {"Nom_Empleados", {"7", "PEDRO MECANICO"}},
+            {"Nom_Empleados", {"7", "PEDRO MECANICO"}},
             {"Gob_Regiones", {"N", "NORTE"}}, {"Bancos", {"1", "BANORTE"}}, {"CtaBancos", {"1", "0123456789"}}}
         For Each Par In Filas
             Dim T As New DataTable
@@ -32,6 +32,8 @@ Public Class NotasTests
             T.Rows.Add(Par.Value(0), Par.Value(1))
             Servidor.Responder(Par.Key, T)
         Next
+        ' The rates as the server gives them: the key a decimal, the percentage shown a float.
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0.16D, 16.0}))
     End Sub
 
     ''' <summary>Each test leaves the program as a fresh start finds it.</summary>
@@ -182,7 +184,7 @@ Public Class NotasTests
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
         Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
         Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
-        Assert.Equal("MEX - México", Pais.Text)
+        Assert.Equal("MEX", Pais.Text)
         Servidor.LimpiarRegistro()
         Return Forma
     End Function
