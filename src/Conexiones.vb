@@ -57,6 +57,38 @@ Public Module Conexiones
         Cbo.DataSource = dt
         ' A combo not yet on a form has no items bound until it is placed there.
         If Cbo.Items.Count > 0 Then Cbo.SelectedIndex = 0
+        ' Under Mono SelectedValue finds a row by Equals, so the number 0 with which the forms pick
+        ' the row for all finds no text key "0" (.NET converts it to the key's type): a pick that
+        ' finds no row leaves the row for all.
+        RemoveHandler Cbo.SelectedIndexChanged, AddressOf VuelveATodos
+        If bTodos Then AddHandler Cbo.SelectedIndexChanged, AddressOf VuelveATodos
+        ' .NET shows the picked row's text when the combo of a hidden panel is created (the panel
+        ' shown), also where its text was emptied after the row was picked, and a shown combo whose
+        ' text is emptied keeps no row picked; Mono leaves the text empty and the row picked, so
+        ' picking that row again (the customer's country) showed nothing.
+        RemoveHandler Cbo.HandleCreated, AddressOf MuestraFila
+        AddHandler Cbo.HandleCreated, AddressOf MuestraFila
+        RemoveHandler Cbo.TextChanged, AddressOf SinTextoSinFila
+        AddHandler Cbo.TextChanged, AddressOf SinTextoSinFila
+    End Sub
+
+    Private Sub VuelveATodos(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Cbo As ComboBox = CType(sender, ComboBox)
+        If Cbo.SelectedIndex = -1 AndAlso Cbo.Items.Count > 0 Then Cbo.SelectedIndex = 0
+    End Sub
+
+    Private Sub MuestraFila(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Cbo As ComboBox = CType(sender, ComboBox)
+        If Cbo.SelectedIndex >= 0 Then Cbo.Text = Cbo.GetItemText(Cbo.SelectedItem)
+    End Sub
+
+    Private Sub SinTextoSinFila(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Cbo As ComboBox = CType(sender, ComboBox)
+        If Cbo.IsHandleCreated AndAlso Cbo.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso Cbo.Text = "" Then
+            ' Mono's list goes back to its first row when the picked one is dropped: dropped again.
+            Cbo.SelectedIndex = -1
+            Cbo.SelectedIndex = -1
+        End If
     End Sub
 
     Private Function Param(ByVal Nombre As String, ByVal Valor As Object) As SqlParameter

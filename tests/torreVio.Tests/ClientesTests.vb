@@ -803,9 +803,6 @@ Public Class ClientesTests
         Ctl(Of TextBox)(Forma, "txtColonia").Text = "CENTRO"
         Ctl(Of TextBox)(Forma, "txtCodigoPostal").Text = "64000"
         Ctl(Of TextBox)(Forma, "txtCiudad").Text = "MONTERREY"
-        ' Reset blanked the country's text while its item stayed selected: picked again.
-        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = -1
-        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = 0
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Clic(Forma, "cmdAceptar")

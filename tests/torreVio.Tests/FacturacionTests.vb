@@ -21,9 +21,8 @@ Public Class FacturacionTests
         For Each Nombre In TablasDeCombos
             Servidor.Responder(Nombre, Tabla({"Id", "Descripcion"}, {"01", "UNO"}))
         Next
-        ' Numeric seller keys: under Mono a combo finds the row (0, TODAS) that Load selects with
-        ' SelectedValue = 0 only when the key column is numeric (.NET converts the key; Mono does not).
-        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {7, "VENDEDOR"}))
+        ' The sellers' keys are text, as RTrim(Id_Vendedor) gives them.
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"7", "VENDEDOR"}))
         Servidor.LimpiarRegistro()
     End Sub
 
@@ -206,7 +205,9 @@ Public Class FacturacionTests
         Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
 
         Dim Llamada = Llamadas("CLI_SP_MostrarDoctosFacturacion").Last()
-        Assert.Contains("@Id_Empresa='1'", Llamada)
+        ' The opening filters: all branches, types, statuses and sellers (TODOS), all payment forms.
+        Assert.Contains("@Id_Empresa='1', @Param0='', @Param1='', @Param2='', @Param3='', ", Llamada)
+        Assert.Contains("@Param7='', ", Llamada)
         Assert.Contains("'2024/03/01 00:00:00'", Llamada)
         Assert.Contains("'2024/03/31 23:59:59'", Llamada)
         ' The two flags travel as text, pending stamping first.

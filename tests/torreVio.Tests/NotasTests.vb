@@ -162,15 +162,43 @@ Public Class NotasTests
         Assert.Contains(Servidor.Registro(), Function(L) L.Contains("Doc.CveTipoDocto = 'NCRXANTICIPO'") AndAlso Not L.Contains("'NCREDITO'"))
     End Sub
 
-    ''' <summary>Captures a new note: the customer's data come from its lookup when the customer
-    ''' box is left; the rest is typed.</summary>
-    Private Function CapturarNota() As torreVio.frmNotaCredito
+    ''' <summary>Each notes' list refreshes with the filters it opens with: all sellers (TODOS), so
+    ''' its query reaches the host without a seller.</summary>
+    <Fact>
+    Public Sub CadaListaSeRefrescaConSusFiltrosDeInicio()
+        For Each Caso In New Dictionary(Of String, String) From {
+                {"Nota de Crédito", "Doc.CveTipoDocto = 'NCREDITO'"}, {"Nota de Crédito Clientes Indirectos", "Doc.TipoDoc = 'NCI'"},
+                {"Nota de Cargo", "Doc.CveTipoDocto = 'NCARGO'"}, {"Nota de Crédito Devolución en Efectivo", "Doc.CveTipoDocto = 'NCR_DEVEFEC'"},
+                {"Nota de Credito por Garantias", "Vta.TipoDocto='GARANTIA'"}, {"Devoluciones", "From Facturas Vta"}, {"Anticipos", "Doc.TipoDoc = 'ANTICIPO'"}}
+            Dim Forma = Abrir(Of Form)(Caso.Key)
+            Assert.Equal("TODOS", Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").Text)
+            Servidor.LimpiarRegistro()
+            Assert.Empty(Clic(Forma, "cmdRefrescar"))
+            Assert.DoesNotContain("id_vendedor     =", Consulta(Caso.Value))
+            Forma.Close()
+        Next
+    End Sub
+
+    ''' <summary>Opens the form, starts a new document and types customer C001 in it; its data come
+    ''' from its lookup when the customer box is left.</summary>
+    Private Function NuevoDelCliente(Of T As Form)(Texto As String) As T
         Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
-        Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Dim Forma = Abrir(Of T)(Texto)
+        NuevoConCliente(Forma)
+        Return Forma
+    End Function
+
+    Private Shared Sub NuevoConCliente(Forma As Form)
         Assert.Empty(Clic(Forma, "cmdNuevo"))
         Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
         Caja.Text = "C001"
         GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Captures a new note: the customer's data come from its lookup when the customer
+    ''' box is left; the rest is typed.</summary>
+    Private Function CapturarNota() As torreVio.frmNotaCredito
+        Dim Forma = NuevoDelCliente(Of torreVio.frmNotaCredito)("Nota de Crédito")
         Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Descuento por volumen"
         Ctl(Of TextBox)(Forma, "txtMovimientoFactura").Text = "FAC0001"
         Ctl(Of TextBox)(Forma, "txtSerieFactura").Text = "A"
@@ -179,12 +207,9 @@ Public Class NotasTests
         Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
         Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
         Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
-        ' The country is picked again on the fiscal address panel: Mono leaves the text of a
-        ' DropDown combo empty when its value is set while the panel is hidden.
+        ' The lookup set the country while the fiscal address panel was hidden; it shows it.
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
-        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
-        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
-        Assert.Equal("MEX", Pais.Text)
+        Assert.Equal("MEX", Ctl(Of ComboBox)(Forma, "CboPaisCli").Text)
         Servidor.LimpiarRegistro()
         Return Forma
     End Function
@@ -207,6 +232,10 @@ Public Class NotasTests
         Next
         Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
         Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
+        ' The next note's customer lookup sets the country again on the panel shown before.
+        NuevoConCliente(Forma)
+        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        Assert.Equal("MEX", Ctl(Of ComboBox)(Forma, "CboPaisCli").Text)
     End Sub
 
     ''' <summary>When the procedure answers an error the capture stays on screen to be mended,
@@ -424,23 +453,13 @@ Public Class NotasTests
 
     ''' <summary>Nota de Cargo, Nuevo: customer from its lookup, concept and amounts typed.</summary>
     Private Function CapturarNotaDeCargo() As torreVio.frmNotaCargo
-        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
-        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
-        ' Load picks the sellers' TODOS row by value 0, which Mono does not match with its key "0".
-        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedIndex = 0
-        Assert.Empty(Clic(Forma, "cmdNuevo"))
-        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
-        Caja.Text = "C001"
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Dim Forma = NuevoDelCliente(Of torreVio.frmNotaCargo)("Nota de Cargo")
         Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
         Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Intereses moratorios"
         Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
         Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
         Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
-        ' As on the credit note (Mono), the country is picked again.
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
-        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
-        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
         Servidor.LimpiarRegistro()
         Return Forma
     End Function
@@ -563,6 +582,25 @@ Public Class NotasTests
         Sql = Consulta("AND Doc.TipoDoc = 'ANTICIPO'")
         Assert.Contains("AND Doc.Estatus='ACTUALIZAD'", Sql)
         Assert.DoesNotContain("Doc.Fecha >=", Sql)
+    End Sub
+
+    ''' <summary>Anticipos, Nuevo + Aceptar: the advance of a customer from its lookup, with its
+    ''' country, goes to CLI_SP_InsertaANT_Captura, and the movement it gives back is shown.</summary>
+    <Fact>
+    Public Sub AceptarDaDeAltaElAnticipoPorSuProcedimiento()
+        Servidor.ResponderSalida("CLI_SP_InsertaANT_Captura", "@Movimiento", "ANT0002")
+        Servidor.ResponderSalida("CLI_SP_InsertaANT_Captura", "@iError", 0)
+        Dim Forma = NuevoDelCliente(Of torreVio.frmAnticipos)("Anticipos")
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Anticipo de pedido"
+        Ctl(Of TextBox)(Forma, "txtImporte").Text = "1000.00"
+        Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "160.00"
+        Ctl(Of TextBox)(Forma, "txtTotal").Text = "1160.00"
+        Servidor.LimpiarRegistro()
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("El Movimiento ANT0002"))
+        Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaANT_Captura"))
+        For Each Dato In {"@Param2='C001'", "@Param4='V01'", "@Param8='1000.00'", "@Param28='MEX'", "@Param29='64000'"}
+            Assert.Contains(Dato, Alta)
+        Next
     End Sub
 
     ''' <summary>Garantías, Refrescar: the workshop warranties (GTIA_TALLER) with their service from

@@ -14,9 +14,8 @@ Public Class RemisionesTests
             Dim Partes = (Catalogo & ":Clave,Descripcion").Split(":"c)
             Servidor.Responder(Partes(0), Tabla(Partes(1).Split(","c)))
         Next
-        ' The forms pick the sellers' (0, TODAS) row by the number 0: Mono's combo matches it only
-        ' in a numeric column (.NET converts it to the column's type).
-        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {0, "SIN VENDEDORES"}).Clone())
+        ' No sellers; their key is text, as RTrim(Id_Vendedor) gives it.
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}))
     End Sub
 
     ''' <summary>Each test leaves the program as a fresh start finds it: the main window closed, no
