@@ -251,7 +251,7 @@ Partial Public Class CFDI_x4
         Dim dirAppXSD2 As String
         ' The base CFDI schema comes from NetVariables.GlbRUTA_ARCHIVOS_SAT. The complement
         ' schemas below come from dirAppXSD, which is RutaXSD or the application folder.
-        dirAppXSD2 = Path.Combine(NetVariables.GlbRUTA_ARCHIVOS_SAT, "XSD40\cfdv40.xsd")
+        dirAppXSD2 = Path.Combine(NetVariables.GlbRUTA_ARCHIVOS_SAT, "XSD40", "cfdv40.xsd")
 
 
         ArchivosXSD = dirAppXSD2
@@ -263,58 +263,58 @@ Partial Public Class CFDI_x4
         ' Each complement schema is added only when that complement has data, so an invoice
         ' without it is not checked against that schema.
         If ImpuestosLocalesTrasladosList.Count <> 0 Or
-            ImpuestosLocalesRetencionesList.Count <> 0 Then MiArchivoXSDLocal = Path.Combine(dirAppXSD, "XSD40\implocal.xsd")
+            ImpuestosLocalesRetencionesList.Count <> 0 Then MiArchivoXSDLocal = Path.Combine(dirAppXSD, "XSD40", "implocal.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDLocal) Then settings.Schemas.Add("http://www.sat.gob.mx/implocal", MiArchivoXSDLocal)
 
-        If mTieneEscuela Then MiArchivoXSDIEDU = Path.Combine(dirAppXSD, "XSD40\iedu.xsd")
+        If mTieneEscuela Then MiArchivoXSDIEDU = Path.Combine(dirAppXSD, "XSD40", "iedu.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDIEDU) Then settings.Schemas.Add("http://www.sat.gob.mx/iedu", MiArchivoXSDIEDU)
 
 
-        If mTienePorTerceros Then MiArchivoXSDTerceros = Path.Combine(dirAppXSD, "XSD40\terceros11.xsd")
+        If mTienePorTerceros Then MiArchivoXSDTerceros = Path.Combine(dirAppXSD, "XSD40", "terceros11.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDTerceros) Then settings.Schemas.Add("http://www.sat.gob.mx/terceros", MiArchivoXSDTerceros)
 
         ' cServicioParcial, cDonatarias and cDatosNotario must not be Nothing here, because their
         ' members are read directly.
-        If cServicioParcial.NumPerLicoAut <> "" Then MiArchivoXSDParcial = Path.Combine(dirAppXSD, "XSD40\servicioparcialconstruccion.xsd")
+        If cServicioParcial.NumPerLicoAut <> "" Then MiArchivoXSDParcial = Path.Combine(dirAppXSD, "XSD40", "servicioparcialconstruccion.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDParcial) Then settings.Schemas.Add("http://www.sat.gob.mx/servicioparcialconstruccion", MiArchivoXSDParcial)
 
-        If cDonatarias.noAutorizacion <> "" Then MiArchivoXSDDonat = Path.Combine(dirAppXSD, "XSD40\donat11.xsd")
+        If cDonatarias.noAutorizacion <> "" Then MiArchivoXSDDonat = Path.Combine(dirAppXSD, "XSD40", "donat11.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDDonat) Then settings.Schemas.Add("http://www.sat.gob.mx/donat", MiArchivoXSDDonat)
 
-        If cDatosNotario.NumNotaria <> 0 Then MiArchivoXSDNotariosPublicos = Path.Combine(dirAppXSD, "XSD40\notariospublicos.xsd")
+        If cDatosNotario.NumNotaria <> 0 Then MiArchivoXSDNotariosPublicos = Path.Combine(dirAppXSD, "XSD40", "notariospublicos.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDNotariosPublicos) Then settings.Schemas.Add("http://www.sat.gob.mx/notariospublicos", MiArchivoXSDNotariosPublicos)
 
-        If Not cDivisas Is Nothing Then MiArchivoXSDDivisas = Path.Combine(dirAppXSD, "XSD40\Divisas.xsd")
+        If Not cDivisas Is Nothing Then MiArchivoXSDDivisas = Path.Combine(dirAppXSD, "XSD40", "Divisas.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDDivisas) Then settings.Schemas.Add("http://www.sat.gob.mx/divisas", MiArchivoXSDDivisas)
 
-        If mTieneINE Then MiArchivoXSDIneCSD = Path.Combine(dirAppXSD, "XSD40\ine11.xsd")
+        If mTieneINE Then MiArchivoXSDIneCSD = Path.Combine(dirAppXSD, "XSD40", "ine11.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDIneCSD) Then settings.Schemas.Add("http://www.sat.gob.mx/ine", MiArchivoXSDIneCSD)
 
-        If mTieneLeyenda Then MiArchivoXSDLeyendasFiscales = Path.Combine(dirAppXSD, "XSD40\leyendasFisc.xsd")
+        If mTieneLeyenda Then MiArchivoXSDLeyendasFiscales = Path.Combine(dirAppXSD, "XSD40", "leyendasFisc.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDLeyendasFiscales) Then settings.Schemas.Add("http://www.sat.gob.mx/leyendasFiscales", MiArchivoXSDLeyendasFiscales)
 
         Dim EsNomina As Boolean = False
         If Not NodoNominas Is Nothing Then
             If NodoNominas.Count > 0 Then EsNomina = True
         End If
-        If EsNomina Then MiArchivoXSDNomina12 = Path.Combine(dirAppXSD, "XSD40\nomina12.xsd")
+        If EsNomina Then MiArchivoXSDNomina12 = Path.Combine(dirAppXSD, "XSD40", "nomina12.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDNomina12) Then settings.Schemas.Add("http://www.sat.gob.mx/nomina12", MiArchivoXSDNomina12)
 
-        If Not cPagos Is Nothing Then MiArchivoXSDPagos = Path.Combine(dirAppXSD, "XSD40\Pagos20.xsd")
+        If Not cPagos Is Nothing Then MiArchivoXSDPagos = Path.Combine(dirAppXSD, "XSD40", "Pagos20.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDPagos) Then settings.Schemas.Add("http://www.sat.gob.mx/Pagos20", MiArchivoXSDPagos)
 
-        If mTieneComercioExterior Then MiArchivoXSDComercioExterior = Path.Combine(dirAppXSD, "XSD40\ComercioExterior11.xsd")
+        If mTieneComercioExterior Then MiArchivoXSDComercioExterior = Path.Combine(dirAppXSD, "XSD40", "ComercioExterior11.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDComercioExterior) Then settings.Schemas.Add("http://www.sat.gob.mx/ComercioExterior11", MiArchivoXSDComercioExterior)
 
         If Not cVehiculoUsado Is Nothing Then
-            MiArchivoXSDVehiculoUsado = Path.Combine(dirAppXSD, "XSD40\vehiculousado.xsd")
+            MiArchivoXSDVehiculoUsado = Path.Combine(dirAppXSD, "XSD40", "vehiculousado.xsd")
         End If
         If Not String.IsNullOrEmpty(MiArchivoXSDVehiculoUsado) Then settings.Schemas.Add("http://www.sat.gob.mx/vehiculousado", MiArchivoXSDVehiculoUsado)
 
-        If mTieneDetallista Then MiArchivoXSDDetallista = Path.Combine(dirAppXSD, "XSD40\detallista.xsd")
+        If mTieneDetallista Then MiArchivoXSDDetallista = Path.Combine(dirAppXSD, "XSD40", "detallista.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDDetallista) Then settings.Schemas.Add("http://www.sat.gob.mx/detallista", MiArchivoXSDDetallista)
 
-        If Not cCartaPorte Is Nothing Then MiArchivoXSDCartaPorte = Path.Combine(dirAppXSD, "XSD40\cartaporte20.xsd")
+        If Not cCartaPorte Is Nothing Then MiArchivoXSDCartaPorte = Path.Combine(dirAppXSD, "XSD40", "cartaporte20.xsd")
         If Not String.IsNullOrEmpty(MiArchivoXSDCartaPorte) Then settings.Schemas.Add("http://www.sat.gob.mx/CartaPorte20", MiArchivoXSDCartaPorte)
 
         settings.ValidationType = ValidationType.Schema
@@ -389,7 +389,7 @@ Partial Public Class CFDI_x4
     Public Function GetCadenaOriginalNomina(ByVal XMLstring As XDocument) As String
         ' The payroll stylesheet is taken from the application folder, not from
         ' GlbRUTA_ARCHIVOS_SAT.
-        Dim fileXSLT As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "XSLT40\nomina11.xslt")
+        Dim fileXSLT As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "XSLT40", "nomina11.xslt")
         Return GetCadenaOriginal(XMLstring, fileXSLT)
     End Function
 
@@ -538,7 +538,7 @@ Partial Public Class CFDI_x4
         ' the error.
         If Errores = String.Empty Then
             Dim fileXSLT As String = AppDomain.CurrentDomain.BaseDirectory
-            fileXSLT = Path.Combine(NetVariables.GlbRUTA_ARCHIVOS_SAT, "XSLT40\cadenaoriginal_4_0.xslt")
+            fileXSLT = Path.Combine(NetVariables.GlbRUTA_ARCHIVOS_SAT, "XSLT40", "cadenaoriginal_4_0.xslt")
             Dim CadenaOriginal As String = GetCadenaOriginal(XMLstring, fileXSLT)
             ' The chain is made available to other code through NetVariables.XmlCadenaOriginal.
             NetVariables.XmlCadenaOriginal = CadenaOriginal

@@ -119,7 +119,7 @@ Partial Module CfdiTimbrar
             ' Certificates live in a per-company folder. A base of "C:\SAT" and company id "7"
             ' gives "C:\SAT\7". A missing file throws from ReadAllBytes, and nothing in this
             ' function catches it.
-            dirbase64 = dirbase64.Trim & "\" & NetVariables.Glb_Id_Empresa.Trim
+            dirbase64 = Path.Combine(dirbase64.Trim, NetVariables.Glb_Id_Empresa.Trim)
             x_pfx = Convert.ToBase64String(File.ReadAllBytes(Path.Combine(dirbase64, NetVariables.Glb_Archivo_cer)))
             x_key = Convert.ToBase64String(File.ReadAllBytes(Path.Combine(dirbase64, NetVariables.Glb_Archivo_key)))
         End If
@@ -163,7 +163,7 @@ Partial Module CfdiTimbrar
                 ' return True.
                 If Not Pruebas Then
                     'GUARDA EL COMPROBANTE PUEDE SER DE CFDI O NOMINA
-                    Dim miDir As String = NetVariables.Glb_URL_COMPROBANTES & "\V4\" & NetVariables.Glb_Id_Empresa & "\" & DateTime.Now.Year & "\" & DateTime.Now.Month & "\" & DateTime.Now.Day
+                    Dim miDir As String = Path.Combine(NetVariables.Glb_URL_COMPROBANTES, "V4", NetVariables.Glb_Id_Empresa, DateTime.Now.Year.ToString(), DateTime.Now.Month.ToString(), DateTime.Now.Day.ToString())
                     If (Not System.IO.Directory.Exists(miDir)) Then
                         System.IO.Directory.CreateDirectory(miDir)
                     End If
@@ -172,11 +172,11 @@ Partial Module CfdiTimbrar
                     Dim archivoXML As String = "ACUSE_CANC" & Cve_Documento & ".XML"
                     ' XmlDocument.Save overwrites an existing file, so cancelling the same
                     ' document twice on one day keeps only the last receipt.
-                    xmlD.Save(miDir & "\" & archivoXML)
+                    xmlD.Save(Path.Combine(miDir, archivoXML))
 
                     ' iOpc 0 makes GuardarInfoCFDI read this file as a receipt. Its result is not
                     ' checked, so a storage failure still leaves this call returning True.
-                    GuardarInfoCFDI(miDir + "\" & archivoXML, Cve_Documento, 0, NetVariables.Glb_Rfc_E_Cfdi, NetVariables.Glb_Rfc_R_Cfdi, x_uuid, NetVariables.Glb_Total_Cfdi)
+                    GuardarInfoCFDI(Path.Combine(miDir, archivoXML), Cve_Documento, 0, NetVariables.Glb_Rfc_E_Cfdi, NetVariables.Glb_Rfc_R_Cfdi, x_uuid, NetVariables.Glb_Total_Cfdi)
                 End If
                 NetVariables.Glb_iCFDI_Cancelado = 1
                 CancelacionFiscalV4 = True

@@ -98,7 +98,7 @@ Partial Module CfdiTimbrar
         Dim iNo_PPD_FACP As Integer = 0
 
         ' Declarar y definir PathXML_Base
-        PathXML_Base_V4 = Glb_URL_COMPROBANTES.Trim() + "\V4\" + Glb_Id_Empresa
+        PathXML_Base_V4 = Path.Combine(Glb_URL_COMPROBANTES.Trim(), "V4", Glb_Id_Empresa)
 
         ' Missing catalog codes come back as 'X' through Coalesce, and the checks below look for
         ' exactly that marker. The receptor regime falls back to '' instead.
@@ -141,7 +141,7 @@ Partial Module CfdiTimbrar
 
 
                 ' Month and day are not zero-padded, so March becomes folder 3.
-                PathXML_Base_V4 = PathXML_Base_V4 & "\" & rTimbrado("anio") & "\" & rTimbrado("mes") & "\" & rTimbrado("dia")
+                PathXML_Base_V4 = Path.Combine(PathXML_Base_V4, rTimbrado("anio").ToString(), rTimbrado("mes").ToString(), rTimbrado("dia").ToString())
                 'Comprobante
                 sMovInternoNC = Trim(rTimbrado("Cve_Documento"))
                 sFolio = rTimbrado("folio").ToString().Trim()
@@ -461,7 +461,7 @@ Partial Module CfdiTimbrar
         End With
 
         ' The certificate and key are taken from a folder per company under the SAT files path.
-        sRUTA_DSTC = sRUTA_DSTC.Trim() & "\" & Glb_Id_Empresa.Trim()
+        sRUTA_DSTC = Path.Combine(sRUTA_DSTC.Trim(), Glb_Id_Empresa.Trim())
         sFile_cer = Path.Combine(sRUTA_DSTC, Glb_Archivo_cer)
         sFile_key = Path.Combine(sRUTA_DSTC, Glb_Archivo_key)
         sPass_key = Glb_pass_Key
@@ -489,7 +489,7 @@ Partial Module CfdiTimbrar
 
                 ' The file name is the movement key plus .XML inside the dated folder. On failure
                 ' DatosNC holds the text shown to the user.
-                If (.CreaFacturaXML(PathXML_Base_V4 & "\" & sMovmiento.Trim() & ".XML", sFile_key, sPass_key, sFile_cer, DatosNC, "", "", "")) = False Then
+                If (.CreaFacturaXML(Path.Combine(PathXML_Base_V4, sMovmiento.Trim() & ".XML"), sFile_key, sPass_key, sFile_cer, DatosNC, "", "", "")) = False Then
                     MsgBox("Se encontraron los siguientes Errores:" & vbNewLine &
                             DatosNC, MsgBoxStyle.Exclamation)
                     Return False
@@ -497,8 +497,8 @@ Partial Module CfdiTimbrar
                     MsgBox("Se genero el Xml Correctamente, Se procedera a Timbrar el Archivo", MsgBoxStyle.Information)
                     ' The stamping result is only displayed, and the saving step below runs
                     ' whatever it returned.
-                    MsgBox(TimbrarXmlv40(False, PathXML_Base_V4 & "\" & sMovmiento.Trim() & ".XML"))
-                    If Not GuardarInfoCFDI(PathXML_Base_V4 & "\" & sMovmiento.Trim & ".XML", sMovmiento.Trim, 1, "", "", "", 0) Then
+                    MsgBox(TimbrarXmlv40(False, Path.Combine(PathXML_Base_V4, sMovmiento.Trim() & ".XML")))
+                    If Not GuardarInfoCFDI(Path.Combine(PathXML_Base_V4, sMovmiento.Trim & ".XML"), sMovmiento.Trim, 1, "", "", "", 0) Then
                         MsgBox("No se pudo Enviar informacion del timbrado a la BD,Revicelo con su administrador del sistema", MsgBoxStyle.Exclamation, "GuardarInfoCFDI ")
                     End If
                     Return True

@@ -53,7 +53,7 @@ Partial Module CfdiTimbrar
         Dim CFDI40 As New CFDI_x4
         Dim CadenaError As String = ""
 
-        PathXML_Base_V4 = Glb_URL_COMPROBANTES.Trim() + "\V4\" + Glb_Id_Empresa
+        PathXML_Base_V4 = Path.Combine(Glb_URL_COMPROBANTES.Trim(), "V4", Glb_Id_Empresa)
 
         ' Header: the same fields and 'X' markers as the account documents read from CLI_EdoCta.
         sSql = "   select  F.Cve_Documento , Coalesce((select c_TipoComprobante from Cli_TipoDoctos D Where D.tipo= F.tipoDoc and D.id_empresa=F.id_empresa ),'X') as c_TipoDeComprobante, "
@@ -72,7 +72,7 @@ Partial Module CfdiTimbrar
         rTimbrado = cmdExiste.ExecuteReader()
         If rTimbrado.HasRows = True Then
             While rTimbrado.Read()
-                PathXML_Base_V4 = PathXML_Base_V4 & "\" & rTimbrado("anio") & "\" & rTimbrado("mes") & "\" & rTimbrado("dia")
+                PathXML_Base_V4 = Path.Combine(PathXML_Base_V4, rTimbrado("anio").ToString(), rTimbrado("mes").ToString(), rTimbrado("dia").ToString())
                 sFolio = rTimbrado("folio").ToString().Trim()
                 sFormaPago = rTimbrado("c_FormaPago").ToString().Trim()
                 sMetodoPago = rTimbrado("c_MetodoPago").ToString().Trim()
@@ -235,12 +235,12 @@ Partial Module CfdiTimbrar
         End With
 
         ' The certificate and key are taken from a folder per company under the SAT files path.
-        sRUTA_DSTC = sRUTA_DSTC.Trim() & "\" & Glb_Id_Empresa.Trim()
+        sRUTA_DSTC = Path.Combine(sRUTA_DSTC.Trim(), Glb_Id_Empresa.Trim())
         sFile_cer = Path.Combine(sRUTA_DSTC, Glb_Archivo_cer)
         sFile_key = Path.Combine(sRUTA_DSTC, Glb_Archivo_key)
         sPass_key = Glb_pass_Key
 
-        Dim sRutaXml As String = PathXML_Base_V4 & "\" & sCve_Documento & ".XML"
+        Dim sRutaXml As String = Path.Combine(PathXML_Base_V4, sCve_Documento & ".XML")
         If CFDI40.CreaFacturaXML(sRutaXml, sFile_key, sPass_key, sFile_cer, DatosFac, "", "", "") = False Then
             MsgBox("Se encontraron los siguientes Errores:" & vbNewLine & DatosFac, MsgBoxStyle.Exclamation)
             Return False

@@ -124,7 +124,7 @@ Partial Module CfdiTimbrar
 
         ' Root folder for version 4.0 receipts per company. The date folders from the payment row
         ' are appended below it.
-        sRutaXML = NetVariables.Glb_URL_COMPROBANTES.Trim & "\V4\" & NetVariables.Glb_Id_Empresa
+        sRutaXML = Path.Combine(NetVariables.Glb_URL_COMPROBANTES.Trim, "V4", NetVariables.Glb_Id_Empresa)
 
         Dim DrReporte = Conexiones.CFDI_SP_ReporteCFDI_PAGOS(sMovmiento.Trim)
         Dim sObjImpuesto As String = ""
@@ -133,7 +133,7 @@ Partial Module CfdiTimbrar
             ' last row read. The folder path gets the row's year, month and day appended.
             While DrReporte.Read
 
-                sRutaXML = sRutaXML & "\" & DrReporte("anio") & "\" & DrReporte("mes") & "\" & DrReporte("dia")
+                sRutaXML = Path.Combine(sRutaXML, DrReporte("anio").ToString(), DrReporte("mes").ToString(), DrReporte("dia").ToString())
 
                 sIdDocumento = Trim(DrReporte("Cve_Documento"))
                 sNoFactura = DrReporte("folio").ToString.Trim
@@ -556,7 +556,7 @@ Partial Module CfdiTimbrar
 
         ' The certificate and key files are looked up in a per-company subfolder of the SAT files
         ' path.
-        RutaArchivos_pagos = RutaArchivos_pagos.Trim & "\" & NetVariables.Glb_Id_Empresa.Trim
+        RutaArchivos_pagos = Path.Combine(RutaArchivos_pagos.Trim, NetVariables.Glb_Id_Empresa.Trim)
 
         certificado = Path.Combine(RutaArchivos_pagos, NetVariables.Glb_Archivo_cer)
         rutaprivada = Path.Combine(RutaArchivos_pagos, NetVariables.Glb_Archivo_key)
@@ -581,7 +581,7 @@ Partial Module CfdiTimbrar
             ' Signs with the company key and certificate and writes the XML named after the
             ' movement into the dated folder. On failure the signer's message is shown and nothing
             ' is stamped.
-            If .CreaFacturaXML(sRutaXML & "\" & sMovmiento.Trim & ".XML", rutaprivada, passprivada, certificado, sMsgError, "", "", "") = False Then
+            If .CreaFacturaXML(Path.Combine(sRutaXML, sMovmiento.Trim & ".XML"), rutaprivada, passprivada, certificado, sMsgError, "", "", "") = False Then
                 MsgBox("Se encontraron los siguientes Errores:" & vbCrLf & sMsgError, MsgBoxStyle.Exclamation)
                 Return False
             Else
@@ -598,11 +598,11 @@ Partial Module CfdiTimbrar
 
                 ' Shows the stamping result as text. The function goes on to save the data
                 ' whatever that result was.
-                MsgBox(TimbrarXmlv40(False, sRutaXML & "\" & sMovmiento.Trim & ".XML"))
+                MsgBox(TimbrarXmlv40(False, Path.Combine(sRutaXML, sMovmiento.Trim & ".XML")))
 
 
                 ' A failure to save the stamping data only warns. The function still returns True.
-                If Not GuardarInfoCFDI(sRutaXML & "\" & sMovmiento.Trim & ".XML", sMovmiento.Trim, 1, "", "", "", 0) Then
+                If Not GuardarInfoCFDI(Path.Combine(sRutaXML, sMovmiento.Trim & ".XML"), sMovmiento.Trim, 1, "", "", "", 0) Then
                     MsgBox("No se pudo Enviar informacion del timbrado a la BD,Revicelo con su administrador del sistema", MsgBoxStyle.Exclamation, "GuardarInfoCFDI ")
                 End If
 

@@ -37,7 +37,7 @@ Friend Class FacturaRptMargenDemo
         ' NetGReportes\NetClientes added.
         For i As Integer = 0 To 4
             If dir Is Nothing Then Exit For
-            rutas.Add(Path.Combine(dir.FullName, "NetGReportes\NetClientes"))
+            rutas.Add(Path.Combine(dir.FullName, "NetGReportes", "NetClientes"))
             dir = dir.Parent
         Next
         rutas.Add(baseDir)

@@ -96,7 +96,7 @@ Partial Public Class frmRemisiones
         Dr = Nothing
 
         Frm_R = New FrmReporte
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' The single quotes make each value a Crystal string literal.
         Reporte.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & Trim(Glb_Id_Empresa) & "'"
         Reporte.DataDefinition.FormulaFields.Item("DetallesEmpresa").Text = "'" & Trim(Glb_DomicilioEmpresa) & "'"

@@ -201,15 +201,15 @@ Public Class frmAbcCartaPorte
             Dim xmlEvaluado As String = String.Format(xmlComplTraslado, xmlComplCartaPorte)
 
             '2. GUARDO EL XML EN LA RUTA DESIGNADA PARA ESE EFECTO
-            Dim newPathXml As String = Glb_URL_COMPROBANTES.Trim() & "\V4\" & Glb_Id_Empresa
-            newPathXml = newPathXml & "\complementos"
+            Dim newPathXml As String = Path.Combine(Glb_URL_COMPROBANTES.Trim(), "V4", Glb_Id_Empresa)
+            newPathXml = Path.Combine(newPathXml, "complementos")
             If (Not Directory.Exists(newPathXml)) Then Directory.CreateDirectory(newPathXml)
-            newPathXml = newPathXml & "\" & llaveCartaPorte & ".xml"
+            newPathXml = Path.Combine(newPathXml, llaveCartaPorte & ".xml")
             Dim xmlSinTimbrar As String = xmlEvaluado
             File.WriteAllText(newPathXml, xmlSinTimbrar)
 
             '3. OBTENER RUTAS DE LOS ARCHIVOS SAT DE LA EMPRESA
-            Dim pathArchivosSat As String = GlbRUTA_ARCHIVOS_SAT.Trim() & "\" & Glb_Id_Empresa.Trim()
+            Dim pathArchivosSat As String = Path.Combine(GlbRUTA_ARCHIVOS_SAT.Trim(), Glb_Id_Empresa.Trim())
             Dim pathCertificado = Path.Combine(pathArchivosSat, Glb_Archivo_cer)
             Dim pathLlave = Path.Combine(pathArchivosSat, Glb_Archivo_key)
             Dim passKey = Glb_pass_Key
@@ -345,7 +345,7 @@ Public Class frmAbcCartaPorte
         NombreReporteCrystal = "CFDI_CCartaPorte_20.rpt"
         ' _reporte is reused on every click. The table names set below must match the ones defined
         ' in the .rpt file.
-        _reporte.Load(GlbRutaAccesoReportes + "\" + Glb_Modulo + "\" + NombreReporteCrystal)
+        _reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         _reporte.Database.Tables("dtDatosComplementoTraslado").SetDataSource(dtDatosTraslado)
         _reporte.Database.Tables("dtMercancia").SetDataSource(dtMercancia)
         frmDetalleReporte.Visor.ReportSource = _reporte

@@ -292,7 +292,7 @@ errHandler:
         ' The report file depends on the prefix. A prefix of "A" loads "rptCotizacion_A.rpt" from
         ' GlbRutaAccesoReportes.
         NombreReporteCrystal = "rptCotizacion_" + Glb_Prefijo_Reporte + ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes + "\" + NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
         ' The same ReportDocument instance feeds both the on-screen viewer and the PDF export
         ' below, so the viewer opens even if sending fails later.

@@ -506,7 +506,7 @@ Public Class FrmRemisionesDiariaDet
         ' For a prefix "A1" the file loaded is GlbRutaAccesoReportes\<Glb_Modulo>\CFDI33_A_A1.rpt.
         NombreReporteCrystal = "CFDI33_A_" & Glb_Prefijo_Reporte & ".rpt"
 
-        oReporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        oReporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
         oReporte.SetDataSource(dtRptCFDI_Factura)
         ifrmr.Visor.ReportSource = oReporte

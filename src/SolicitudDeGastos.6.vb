@@ -456,7 +456,7 @@ SalirTabComprobacion:
 
                 NombreReporteCrystal = "rptPolizaContable_" & Glb_Prefijo_Reporte & ".rpt"
 
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 ' Crystal formula text needs single quotes to be a string literal.
                 Reporte.DataDefinition.FormulaFields.Item("EstatusPoliza").Text = "'" & Trim("La Poliza se encuentra en estatus de CAPTURA") & "'"
                 Reporte.SetDataSource(DtPoliza)

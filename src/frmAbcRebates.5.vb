@@ -472,7 +472,7 @@ Err_Lst:
             Dim carpetaXML As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             ' Files go under the user's Documents folder in Rebates\<contract>, one file per
             ' Cve_Documento.
-            carpetaXML = carpetaXML & "\Rebates\" & NumeroContrato
+            carpetaXML = Path.Combine(carpetaXML, "Rebates", NumeroContrato)
             MsgBox("Los Archivos se almacenaran en " & vbCr & vbCr & carpetaXML, MsgBoxStyle.Information, "Ruta de Descarga")
 
             Me.miBackWorker.IniciarModal(2)
@@ -491,7 +491,7 @@ Err_Lst:
                     DocRebate = row("Cve_Documento")
                     ' Rows with empty XML are skipped and no file is written for them.
                     If Len(XMLRebate) > 0 Then
-                        RutaXMLRebate = carpetaXML & "\" & DocRebate & ".xml"
+                        RutaXMLRebate = Path.Combine(carpetaXML, DocRebate & ".xml")
                         If My.Computer.FileSystem.FileExists(RutaXMLRebate) Then
                             ' The existing file is deleted first, so the appending WriteAllText
                             ' produces only the new content.

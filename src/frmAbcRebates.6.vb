@@ -15,7 +15,7 @@ Partial Public Class frmAbcRebates
         End If
         ' Directorio donde se guardará el PDF
         Dim directorioDocumentos As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        directorioDocumentos += "\Rebates\" & NumeroContrato
+        directorioDocumentos = Path.Combine(directorioDocumentos, "Rebates", NumeroContrato)
 
         ' Crear el directorio si no existe
         If Not Directory.Exists(directorioDocumentos) Then

@@ -383,7 +383,7 @@ hayerror:
             NombreReporteCrystal = "CFDI33_B.rpt"
             ' The report path is the reports root, then the module folder, then the file name; for
             ' root R and module M it is R\M\CFDI33_B.rpt.
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
             ' The data source is set only after Load, because loading the report file replaces the
             ' report definition.

@@ -276,7 +276,7 @@ Errores:
         NombreReporteCrystal = "CFDI33_A.rpt"
         ' The report file is loaded from the reports root, then the module folder, then
         ' CFDI33_A.rpt.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
         ' Table order must match the report: table 0 takes the invoice lines and table 1 the bank
         ' accounts.

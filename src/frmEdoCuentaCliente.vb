@@ -526,7 +526,7 @@ L0:
 
             Dim cSql As String
             Dim FrmImp As New FrmReporte
-            Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
 
             DatosEmpresa(NetVariables.Glb_Id_Empresa)
             ' Header data is always requested with "pesos", whatever CboMoneda shows.

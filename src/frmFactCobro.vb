@@ -351,7 +351,7 @@ Salir: Me.Cursor = Cursors.Default
         ' Created once and reused on later clicks. Load and SetDataSource replace the previous
         ' file and data.
         If Me.Reporte Is Nothing Then Me.Reporte = New ReportDocument
-        Me.Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Me.Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Me.Reporte.SetDataSource(Me.dtRptCFDI_Factura)
         Rep.Visor.ReportSource = Me.Reporte
         Rep.WindowState = FormWindowState.Maximized

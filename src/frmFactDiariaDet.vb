@@ -474,7 +474,7 @@ Public Class frmFactDiariaDet
 
         ' The path is built as GlbRutaAccesoReportes\Glb_Modulo\CFDI33_A_ followed by
         ' Glb_Prefijo_Reporte and ".rpt".
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
         Reporte.SetDataSource(dtRptCFDI_Factura)
 

@@ -395,7 +395,7 @@ Public Class frmFactDiariaDetRENNOVIA
         ' The report file is loaded from GlbRutaAccesoReportes\<application
         ' title>\CFDI33_A_<Glb_Prefijo_Reporte>.rpt.
         NombreReporteCrystal = "CFDI33_A_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes + "\" + My.Application.Info.Title + "\" + NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, My.Application.Info.Title, NombreReporteCrystal))
         ' The data source is set only after Load, because Load opens the report definition it
         ' applies to.
         Reporte.SetDataSource(dtRptCFDI_Factura)

@@ -342,7 +342,7 @@ L0:
         ' The report file is read from GlbRutaAccesoReportes\<application
         ' title>\CFDI33_A_<Glb_Prefijo_Reporte>.rpt.
         NombreReporteCrystal = "CFDI33_A_" & NetVariables.Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, My.Application.Info.Title, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_Factura)
         Visor.Visor.ReportSource = Reporte
         Visor.WindowState = FormWindowState.Maximized

@@ -394,7 +394,7 @@ e1:
         NombreReporteCrystal = "CFDI33_A_" & Glb_Prefijo_Reporte & ".rpt"
         ' The report is loaded from GlbRutaAccesoReportes\<application
         ' title>\CFDI33_A_<Glb_Prefijo_Reporte>.rpt.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, My.Application.Info.Title, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_Factura)
 
         FrmReporte.Visor.ReportSource = Reporte

@@ -116,7 +116,7 @@ Partial Public Class frmFact_Cli_Indirectos
 
         ' The report file path is the reports root, then the module folder, then the name with
         ' Glb_Prefijo_Reporte added.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Crystal formula text needs a quoted literal, so each value is wrapped in single quotes.
         ' A value that itself contains a single quote breaks the formula.
         Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(Glb_Id_Empresa) & "'"

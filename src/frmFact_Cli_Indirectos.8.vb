@@ -300,7 +300,7 @@ L2:
                 ' The quote layout file depends on Glb_Prefijo_Reporte and is loaded from
                 ' root\module\file.
                 NombreReporteCrystal = "rptCotizacion_" & Glb_Prefijo_Reporte & ".rpt"
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 ' Formula text receives the numbers directly. Freight goes in as 1 or 0 for the
                 ' layout to test.
                 Reporte.DataDefinition.FormulaFields("TiempoEntrega").Text = TiempoEntrega
@@ -424,7 +424,7 @@ L2:
 
             Dim frmR As New FrmReporte
             NombreReporteCrystal = "F_INDIRECTA.rpt"
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
             Reporte.DataDefinition.FormulaFields("Mecanico").Text = "'" & StMecanico & "'"
             Reporte.SetDataSource(dtRptCFDI_Factura)
             frmR.Visor.ReportSource = Reporte

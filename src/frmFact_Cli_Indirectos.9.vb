@@ -260,7 +260,7 @@ ErrAgregaLinea:
         ' The file name comes from the prefix. For example, prefix "A" gives rptCotizacion_A.rpt
         ' under GlbRutaAccesoReportes\Glb_Modulo.
         NombreReporteCrystal = "rptCotizacion_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
         myFrm.Visor.ReportSource = Reporte
         myFrm.WindowState = FormWindowState.Maximized

@@ -335,7 +335,7 @@ ErrClick:
                 ' Load builds its path from the report folder, the module and this name, so the
                 ' name must be set before Load.
                 NombreReporteCrystal = "rptCotizacion.rpt"
-                Reporte.Load(GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
                 ' The integers are converted to formula text, for example "0" or "1".
                 Reporte.DataDefinition.FormulaFields("TiempoEntrega").Text = iTiempoEntrega
                 Reporte.DataDefinition.FormulaFields("ConFlete").Text = iTieneFlete
@@ -509,7 +509,7 @@ ErrClick:
             End If
 
             Dim frmRpt As New FrmReporte
-            Reporte.Load(GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
             If bFormatoPromo Then
                 ' In the promotional format the invoice data goes into the CFDI33_A.rpt subreport.
                 ' Table 0 must be the invoice and table 1 the bank info, the same order as in the

@@ -367,7 +367,7 @@ mError:
         Call DameReporteFactura(movimiento)
 
         NombreReporteCrystal = "CFDI33_A.rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Table 0 takes the invoice rows and table 1 the bank rows; this order must match the
         ' tables in the report file.
         Reporte.Database.Tables(0).SetDataSource(dtRptCFDI_Factura)
@@ -504,7 +504,7 @@ MalEnvio:
         ' The report file name depends on Glb_Prefijo_Reporte, so each prefix needs its own
         ' rptCotizacion file in the module folder.
         NombreReporteCrystal = "rptCotizacion_" + Glb_Prefijo_Reporte + ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
         ' The quotation is shown in the viewer and then exported from the same Reporte for the
         ' attachment.

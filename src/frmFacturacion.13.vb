@@ -399,7 +399,7 @@ Partial Public Class frmFacturacion
 
         ' The file is looked up as GlbRutaAccesoReportes\Glb_Modulo\name, and the name includes
         ' Glb_Prefijo_Reporte, so each prefix needs its own .rpt files.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Wrapping the value in single quotes makes Crystal read it as a string literal, so these
         ' values must not contain an apostrophe.
         Reporte.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & Trim(Glb_Id_Empresa) & "'"

@@ -485,7 +485,7 @@ MError:
 
             Dim frm As New FrmReporte
             ' The report file is looked up under the global reports root, then the module folder.
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
             ' In the promotions layout the invoice is a subreport, so its data goes to the
             ' subreport tables. Table index 0 takes the invoice rows and index 1 the bank rows,

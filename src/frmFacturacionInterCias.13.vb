@@ -409,7 +409,7 @@ MalCorreo:
         Dim FormaReporte As New FrmReporte
 
         NetVariables.NombreReporteCrystal = "CFDI33_A.rpt"
-        Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+        Reporte.Load(Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
 
         ' Table index 0 must be the invoice data and index 1 the bank data, matching the order of
         ' the tables inside CFDI33_A.rpt.
@@ -553,7 +553,7 @@ MalEnvio:
 
 
         'Mostramos el reporte 
-        Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+        Reporte.Load(Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
 
         Reporte.SetDataSource(dtReporte)
 

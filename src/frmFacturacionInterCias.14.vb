@@ -422,7 +422,7 @@ Partial Public Class frmFacturacionInterCias
         Dim f As New FrmReporte
         ' Path is GlbRutaAccesoReportes\Glb_Modulo\file name. For option 3 with prefix "A" the
         ' file is rptRepDoctosClientesDet_A.rpt.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Formula field text is Crystal formula syntax, so each value is wrapped in single quotes
         ' to become a string literal.
         Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(Glb_Id_Empresa) & "'"

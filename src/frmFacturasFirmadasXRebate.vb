@@ -160,7 +160,7 @@ Error_Handler:
                 Dim Pathfact As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
                 If AccionIMG = "VER IMG" Then
                     ' Every view reuses one file in the user's Documents folder.
-                    Pathfact += "\Ticket.JPG"
+                    Pathfact = IO.Path.Combine(Pathfact, "Ticket.JPG")
                     imgbin = dgvFacturasFirmadas.Rows(dgvFacturasFirmadas.CurrentCell.RowIndex).Cells("ColImg").Value
                     ' WriteAllBytes is called in append mode, so the old file is deleted first to
                     ' avoid appending to it.

@@ -611,10 +611,10 @@ Err_listar:
 
       'Ruta es el directorio en Documentos donde se guarda la imagen (Rebates\Contrato\Periodo\Sucursal\Factura.JPG)
       Dim Ruta = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-      Ruta += "\Rebates\" & NumeroContrato & "\" & cmbperiodofactura.Text & "\" & NombreSucursal
+      Ruta = Path.Combine(Ruta, "Rebates", NumeroContrato, cmbperiodofactura.Text, NombreSucursal)
 
       'Guardamos la imagen  en el disco local  
-      Imagen = Ruta + "\" + PrefijoFactura + ".JPG"
+      Imagen = Path.Combine(Ruta, PrefijoFactura + ".JPG")
       'guardamos la imagen en el disco local 
       Dim foto() As Byte = fila.Cells("ColImg").Value
 
@@ -635,7 +635,7 @@ Err_listar:
       End If
     Next
     directorioSalida = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-    directorioSalida += "\Rebates\" & NumeroContrato & "\" & cmbperiodofactura.Text
+    directorioSalida = Path.Combine(directorioSalida, "Rebates", NumeroContrato, cmbperiodofactura.Text)
     rutasImagen.ToArray()
     MsgBox("Se Genero el archivo PDF para el Rebate " & NumeroContrato, MsgBoxStyle.Information, "Informacion")
 
@@ -678,7 +678,7 @@ Err_listar:
         ' Every view reuses this one file in Documents. It is deleted first because WriteAllBytes
         ' is called with append set to True and would otherwise add the new bytes onto the
         ' previous image.
-        NuevaRuta = Ruta & "\Factura.JPG"
+        NuevaRuta = Path.Combine(Ruta, "Factura.JPG")
         Dim foto() As Byte = dgvFacturasFirmadas.Rows(dgvFacturasFirmadas.CurrentCell.RowIndex).Cells("ColImg").Value
         If My.Computer.FileSystem.FileExists(NuevaRuta) Then
           My.Computer.FileSystem.DeleteFile(NuevaRuta)

@@ -559,7 +559,7 @@ L0:
         ' from GlbRutaAccesoReportes\Glb_Modulo\.
         Dim _archivoRpt As String = "Rel_Doc_Fac_Alm_" + Glb_Prefijo_Reporte + ".rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes + "\" + Glb_Modulo + "\" + _archivoRpt)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, _archivoRpt))
 
         ' The text is wrapped in single quotes so the Crystal formula reads it as a string
         ' literal.

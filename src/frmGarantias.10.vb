@@ -105,7 +105,7 @@ Partial Public Class frmGarantias
         Drd_Tmp = Nothing
 
         Dim FrmR As New FrmReporte
-        Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.NombreReporteCrystal))
         ' Crystal formula text must be a string literal, so each value is wrapped in single
         ' quotes.
         Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(NetVariables.Glb_Id_Empresa) & "'"

@@ -410,7 +410,7 @@ ErrorGrid:
 
         ' The report file is resolved as <reports path>\<module>\CFDI33_X_<prefix>.rpt.
         NombreReporteCrystal = "CFDI33_X_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
 
         Reporte.SetDataSource(dtRptCFDI_Factura)

@@ -236,7 +236,7 @@ Err_Handler:
                 NombreReporteCrystal = "CFDI33_A.rpt"
                 ' The report file path is built from GlbRutaAccesoReportes and Glb_Modulo, and the
                 ' file must exist there.
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 Reporte.SetDataSource(dtRptCFDI_Factura)
                 frml.Visor.ReportSource = Reporte
                 frml.WindowState = FormWindowState.Maximized

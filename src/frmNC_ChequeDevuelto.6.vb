@@ -319,7 +319,7 @@ HayError:
             NombreReporteCrystal = "CFDI33_B.rpt"
             ' The report file is looked up under the configured reports folder and the current
             ' module's subfolder.
-            Reporte.Load(GlbRutaAccesoReportes + "\" + Glb_Modulo + "\" + NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
             Reporte.SetDataSource(dtRptCFDI_NCR)
             sRpt.Visor.ReportSource = Reporte
             sRpt.WindowState = FormWindowState.Maximized

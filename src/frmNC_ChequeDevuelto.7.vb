@@ -164,7 +164,7 @@ Partial Public Class frmNC_ChequeDevuelto
 
         Dim frm As New FrmReporte
         NetVariables.NombreReporteCrystal = "rptCotizacion_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NetVariables.NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
 
 

@@ -504,7 +504,7 @@ telefono:
 
                 NetVariables.NombreReporteCrystal = "CFDI33_B.rpt"
                 ' The report path is: reports root \ module folder \ CFDI33_B.rpt.
-                Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
                 Reporte.SetDataSource(dtRptCFDI_NCR)
 
                 FrmRpt.Visor.ReportSource = Reporte

@@ -196,7 +196,7 @@ SeguirCorreo:
 
                     Dim myReporte As New FrmReporte
                     NetVariables.NombreReporteCrystal = "CFDI33_B_" & Glb_Prefijo_Reporte & ".rpt"
-                    Reporte.Load(GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+                    Reporte.Load(Path.Combine(GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
                     ' The PDF is built from the rows loaded into dtRptCFDI_NCR at the start, so
                     ' that table must be filled before this point.
                     Reporte.SetDataSource(dtRptCFDI_NCR)

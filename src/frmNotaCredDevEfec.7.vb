@@ -347,7 +347,7 @@ Err_Grid:
                 NombreReporteCrystal = "CFDI33_B.rpt"
 
                 ' The report file is read from GlbRutaAccesoReportes\Glb_Modulo\CFDI33_B.rpt.
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 ' Reporte is a single document shared with EnviarNCR, and each Load replaces
                 ' whatever it held before.
                 Reporte.SetDataSource(dtRptCFDI_NCR)
@@ -597,7 +597,7 @@ Err_CmdReporte:
         ' plain CFDI33_B.rpt, so the two may differ.
         NombreReporteCrystal = "CFDI33_B_" & Glb_Prefijo_Reporte & ".rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_NCR)
 
         ' The PDF file name joins the label and the key with no separator.

@@ -298,7 +298,7 @@ L1:
             ' Printing uses CFDI33_B.rpt, while the emailed PDF uses CFDI33_B_ plus
             ' Glb_Prefijo_Reporte, both under GlbRutaAccesoReportes\Glb_Modulo.
             NombreReporteCrystal = "CFDI33_B.rpt"
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
             Reporte.SetDataSource(dtRptCFDI_NCR)
             TpReporte.Visor.ReportSource = Reporte
             TpReporte.WindowState = FormWindowState.Maximized
@@ -535,7 +535,7 @@ L0:
         'Se genera el Reporte en PDF para adjuntarlo al correo: 
         Dim TpReporte As New FrmReporte
         NombreReporteCrystal = "CFDI33_B_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_NCR)
         ' No separator is placed between sDocto and the key, so a key of NC100 gives "PDF y XML de
         ' Nota CargoNC100.pdf".

@@ -301,7 +301,7 @@ Err_Grid_CellContentClick:
             fReporte = New FrmReporte
             NetVariables.NombreReporteCrystal = "CFDI33_B.rpt"
             ' The path is the report folder, then the module name, then the file name.
-            Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
             Reporte.SetDataSource(dtRptCFDI_NCR)
             fReporte.Visor.ReportSource = Reporte
             fReporte.WindowState = FormWindowState.Maximized
@@ -551,7 +551,7 @@ Err_cmdPrint_Click:
         ' The emailed PDF uses a prefixed layout file, so it can differ from the CFDI33_B.rpt used
         ' when printing.
         NetVariables.NombreReporteCrystal = "CFDI33_B_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(NetVariables.GlbRutaAccesoReportes & "\" & NetVariables.Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.Glb_Modulo, NetVariables.NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_NCR)
         mensajeCorreo.Attachments.Add(New System.Net.Mail.Attachment(Reporte.ExportToStream(ExportFormatType.PortableDocFormat), sTitulo & Cve_DoctoNCR.Trim & ".pdf"))
 

@@ -303,7 +303,7 @@ Error_Renamed:
             If EstatusImagen = "VER IMG" Then
                 ' Every viewed image goes to the same file in the user's Documents folder, so each
                 ' view replaces the previous one.
-                sFile = sFile + "\Factura.JPG"
+                sFile = Path.Combine(sFile, "Factura.JPG")
                 ' ColImg holds the raw FacturaFirmada bytes loaded by RellenarGridFacturas. The
                 ' text "VER IMG" is only set when those bytes are not null.
                 Dim bytess As Byte() = dgvFacturasFirmadas.Rows(dgvFacturasFirmadas.CurrentCell.RowIndex).Cells("ColImg").Value

@@ -353,7 +353,7 @@ L1:
             NetVariables.NombreReporteCrystal = "CFDI33_A.rpt"
 
             ' The report path is built as GlbRutaAccesoReportes\Glb_Modulo\CFDI33_A.rpt.
-            Me.Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NetVariables.NombreReporteCrystal)
+            Me.Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NetVariables.NombreReporteCrystal))
             Me.Reporte.SetDataSource(dtRptCFDI_Factura)
 
             Reporte.Visor.ReportSource = Me.Reporte

@@ -265,7 +265,7 @@ errHandler:
 
         NombreReporteCrystal = "CFDI33_A_" & Glb_Prefijo_Reporte & ".rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_Factura)
 
 

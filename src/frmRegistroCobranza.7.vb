@@ -12,7 +12,7 @@ Partial Public Class frmRegistroCobranza
         If GeneraReportePolizaCob() = True Then
             Dim myFrm As New FrmReporte
             NombreReporteCrystal = "rptPolizaContable_" & Glb_Prefijo_Reporte & ".rpt"
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
             ' A formula field's text is a Crystal expression, so the company name is wrapped in
             ' single quotes to make it a string literal.
@@ -410,7 +410,7 @@ Partial Public Class frmRegistroCobranza
 
         Dim myFrm As New FrmReporte
         NombreReporteCrystal = "CFDI33_C.rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_PAGO)
 
         myFrm.Visor.ReportSource = Reporte

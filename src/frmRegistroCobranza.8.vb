@@ -92,7 +92,7 @@ Partial Public Class frmRegistroCobranza
         NombreReporteCrystal = "CFDI33_C.rpt"
 
         ' The path is the reports root, then the module folder, then the file name.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' This table was filled by DameReportePago earlier in this method, so that call must come
         ' first.
         Reporte.SetDataSource(dtRptCFDI_PAGO)

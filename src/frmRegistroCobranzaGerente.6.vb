@@ -153,7 +153,7 @@ Err_ActualizaDatosMovimientoCobranza:
                 ' prefixed name.
                 NombreReporteCrystal = "rptPolizaContable_" & Glb_Prefijo_Reporte & ".rpt"
 
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 ' Crystal formula text is a string literal, so the company name is wrapped in
                 ' single quotes.
                 Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & GLb_NombreEmpresa & "'"

@@ -134,7 +134,7 @@ Partial Public Class frmRegistroCobranzaGerente
 
         ' The path is the report root, then the module folder, then the file name. Reporte is
         ' reloaded on every call, so the previous data source is replaced.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_PAGO)
         Frm.Visor.ReportSource = Reporte
         Frm.WindowState = FormWindowState.Maximized
@@ -326,7 +326,7 @@ errBtn:
         Dim Frm As New FrmReporte
         NombreReporteCrystal = "CFDI33_C.rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' The PDF is exported from the table DameReportePago just filled. If it returned no rows,
         ' the PDF has no detail.
         Reporte.SetDataSource(dtRptCFDI_PAGO)

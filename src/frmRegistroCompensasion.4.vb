@@ -568,7 +568,7 @@ LLerr:
             NombreReporteCrystal = "rptPolizaContable.rpt"
             ' The report file is looked up under the reports root, in a subfolder named after the
             ' module.
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
             ' Crystal formula text must be a quoted literal, hence the surrounding single quotes.
             Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & GLb_NombreEmpresa & "'"
             Reporte.SetDataSource(DtPoliza)

@@ -354,7 +354,7 @@ L1:
                 ' object, and before the data source is bound.
                 NombreReporteCrystal = "rptCotizacion.rpt"
 
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 'Asignar Valores a los campos fórmula
                 Reporte.DataDefinition.FormulaFields("TiempoEntrega").Text = iTiempoEntrega
                 Reporte.DataDefinition.FormulaFields("ConFlete").Text = iFlete
@@ -518,7 +518,7 @@ L1:
             Dim fr As New FrmReporte
 
             NombreReporteCrystal = "CFDI33_A.rpt"
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
             ' The table indexes must follow the table order inside CFDI33_A.rpt: invoice rows
             ' first, bank accounts second.
             Reporte.Database.Tables(0).SetDataSource(dtRptCFDI_Factura)

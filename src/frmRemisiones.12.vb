@@ -316,7 +316,7 @@ ErrDameCorreoCliente:
 
         NombreReporteCrystal = "CFDI33_A.rpt"
         ' The report path is built as GlbRutaAccesoReportes\Glb_Modulo\CFDI33_A.rpt.
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Table 0 takes the invoice rows and table 1 the bank rows. This order must match the
         ' table order inside CFDI33_A.rpt.
         Reporte.Database.Tables(0).SetDataSource(dtRptCFDI_Factura)
@@ -466,7 +466,7 @@ ErrTrap:
         ' The quotation layout file depends on Glb_Prefijo_Reporte, e.g. rptCotizacion_X.rpt for
         ' prefix X.
         NombreReporteCrystal = "rptCotizacion_" & Glb_Prefijo_Reporte & ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
 
         ' The report is shown to the user as well as exported to the mail below.

@@ -135,7 +135,7 @@ Partial Public Class frmRemisionesInterCias
                 '*************************************************************
                 Dim frmRptCotizacion As New FrmReporte
                 NombreReporteCrystal = "rptCotizacion.rpt"
-                Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+                Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
                 ' Formula fields are set after Load, which replaces the report definition, and
                 ' after the loop, because their values come from all rows.
                 Reporte.DataDefinition.FormulaFields("TiempoEntrega").Text = SobrePedido
@@ -300,7 +300,7 @@ Partial Public Class frmRemisionesInterCias
 
             Dim frmRpt As New FrmReporte
             NombreReporteCrystal = "CFDI33_A.rpt"
-            Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
             ' Table indexes follow the report's own table order: 0 holds the invoice lines and 1
             ' holds the bank accounts.

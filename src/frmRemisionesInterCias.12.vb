@@ -388,7 +388,7 @@ ErrHnd:
         Dim fr As New FrmReporte
         NombreReporteCrystal = "rptCotizacion_" & Glb_Prefijo_Reporte & ".rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' The same Reporte instance is exported below, so the mail carries exactly what the viewer
         ' shows.
         Reporte.SetDataSource(dtReporte)
@@ -484,7 +484,7 @@ ErrHnd:
 
         Dim fr As New FrmReporte
         NombreReporteCrystal = "CFDI33_A.rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' The table order must match the report: 0 takes the invoice lines, 1 the bank accounts.
         ' DameReporteFactura must have run first to fill both.
         Reporte.Database.Tables(0).SetDataSource(dtRptCFDI_Factura)

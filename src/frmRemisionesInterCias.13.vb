@@ -284,7 +284,7 @@ Partial Public Class frmRemisionesInterCias
         Frm = New FrmReporte
 
         'Se carga el reporte 
-        Reporte.Load(GlbRutaAccesoReportes + "\" + Glb_Modulo + "\" + NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
 
         ' Crystal formula text is wrapped in single quotes so that the value is taken as a string
         ' literal rather than as formula code.

@@ -116,7 +116,7 @@ Partial Public Class frmSGE
 
         Dim frmRpt As New FrmReporte
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, NombreReporteCrystal))
 
         ' A Crystal formula's Text is a formula expression, so string values are wrapped in single
         ' quotes to make them literals.

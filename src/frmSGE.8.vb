@@ -417,7 +417,7 @@ ErrorHandler:
         ' folder.
         NombreReporteCrystal = "CFDI33_X_" & Glb_Prefijo_Reporte & ".rpt"
 
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtRptCFDI_Factura)
         ' The viewer opens non-modally, so the user can keep working on this form.
         Frm.Visor.ReportSource = Reporte

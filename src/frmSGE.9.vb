@@ -264,7 +264,7 @@ Error_Renglon:
         ' The report file name depends on Glb_Prefijo_Reporte, and that file must exist under
         ' GlbRutaAccesoReportes.
         NombreReporteCrystal = "rptCotizacion_" + Glb_Prefijo_Reporte + ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes + "\" + NombreReporteCrystal)
+        Reporte.Load(IO.Path.Combine(GlbRutaAccesoReportes, NombreReporteCrystal))
         ' The viewer and the PDF share this ReportDocument. The data source must be set before
         ' ExportToStream so the attachment holds the rows just loaded.
         Reporte.SetDataSource(dtReporte)

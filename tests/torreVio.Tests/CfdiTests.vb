@@ -164,7 +164,7 @@ Public Class CfdiTests
             Dim Registro = Anfitrion.Servidor.Registro()
             Assert.Contains(Registro, Function(L) L.Contains("From CLI_EdoCta") AndAlso L.Contains("@Cve_Documento='V100C7'"))
             Assert.Contains(Registro, Function(L) L.Contains("from FacturasDet") AndAlso L.Contains("@Movimiento='V100'"))
-            Dim Doc = XDocument.Load(Directory.GetFiles(Path.Combine(Dir, "CFDI"), "V100C7.XML", SearchOption.AllDirectories).Single())
+            Dim Doc = XDocument.Load(Path.Combine(Dir, "CFDI", "V4", torreVio.NetVariables.Glb_Id_Empresa, "2026", "12", "14", "V100C7.XML"))
             Assert.Equal("A", Doc.Root.Attribute("Serie").Value)
             Assert.Equal("348.00", Doc.Root.Attribute("Total").Value)
             Assert.Equal(RfcReceptor, Doc.Root.Element(NsCfdi + "Receptor").Attribute("Rfc").Value)
