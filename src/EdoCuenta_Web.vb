@@ -876,7 +876,7 @@ Public Class EdoCuenta_Web
         Try
 
             Dim rutaSalida As String = Path.Combine(
-                Environment.GetFolderPath(Environment.SpecialFolder.Desktop),
+                Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop)).FullName,
                 $"EdoCuenta_{RFCCliente}.pdf")
 
             ' If the previous PDF is open in a viewer that locks it, Delete throws and the method

@@ -324,7 +324,7 @@ Partial Public Class frmFacturacionMargenDemo
         Dim conNuevo As Boolean = chkVerNuevos.Checked
         ' The file name depends only on serie, folio and mode, so each export reuses one of two
         ' names on the desktop, for example "DEMO_Factura_E111418_actual.pdf".
-        Dim ruta As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop),
+        Dim ruta As String = IO.Path.Combine(IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop)).FullName,
             "DEMO_Factura_" & SERIE & FOLIO & If(conNuevo, "_propuesto", "_actual") & ".pdf")
         Try
             GenerarPDF(ruta, conNuevo)
