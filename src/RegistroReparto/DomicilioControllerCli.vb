@@ -62,7 +62,7 @@ Public Class DomicilioControllerCli
       ' Returns the whole DataSet, so callers pick tables with the INDICE_ values. The company
       ' always comes from NetVariables.Glb_Id_Empresa, not from a parameter.
       Return _
-      Me.FiltrosCatalogo(usuario, NetVariables.Glb_Id_Empresa, "-01", "-01", estado, municipio, codigoPostal)
+      Me.FiltrosCatalogo(usuario, NetVariables.Glb_Id_Empresa, pais, estado, municipio, "-01", codigoPostal)
 
    End Function
 
@@ -89,10 +89,10 @@ Public Class DomicilioControllerCli
     ByRef municipio As String,
     ByRef codigoPostal As String
  ) As DataTable
-      ' Country, state and municipality narrow the neighbourhoods, and the neighbourhood table is
-      ' returned.
+      ' Country, state, municipality and postal code narrow the neighbourhoods, and the
+      ' neighbourhood table is returned.
       Return _
-        Me.FiltrosCatalogo(usuario, NetVariables.Glb_Id_Empresa, pais, estado, municipio, "-01", "-01").Tables(INDICE_COLONIA)
+        Me.FiltrosCatalogo(usuario, NetVariables.Glb_Id_Empresa, pais, estado, municipio, "-01", codigoPostal).Tables(INDICE_COLONIA)
    End Function
 
    '-------------------------------------------------------------------
@@ -125,9 +125,8 @@ Public Class DomicilioControllerCli
                                        domicilio.Nombre, domicilio.Descripcion, domicilio.EntreCalle, domicilio.EntreCalleY,
                                        domicilio.Latitud, domicilio.Longitud, msgSalida, columnaValor)
 
-      ' CLng throws InvalidCastException when columnaValor is empty or not numeric. This happens
-      ' before resultado reaches the caller.
-      domicilio.IdDomicilio = CLng(columnaValor)
+      ' Only a saved address has an id; a refused one leaves it as it was.
+      If resultado Then domicilio.IdDomicilio = CLng(columnaValor)
       Return resultado
 
    End Function

@@ -180,6 +180,12 @@ Public Class RepartoTests
         Ex = Assert.Throws(Of Exception)(Sub() Salidas.SalidaCreaManual("1", "S01", "7", "21", "08:00", #5/6/2024#, #5/5/2024#, "ADMIN", Id, Msg))
         Assert.Equal("SALIDA_FECHAHORA", Ex.Message)
         Assert.Empty(Servidor.Registro().Where(Function(L) L.StartsWith("RPC regrep.Salida")))
+
+        'A seller's departure with no vehicle chosen (-01) is refused before the odometer is read.
+        Servidor.ResponderSalida("ObtenMensaje", "@ParCadMensaje", "^\d{2}:\d{2}$")
+        Assert.Throws(Of Exception)(Sub() Salidas.EntregaVendedorCreaSalida("S01", #5/6/2024#, "08:00", "7", -1, "100", "ADMIN", New List(Of String) From {"FAC-1"}, Msg))
+        Assert.Contains("RPC regrep.ObtenMensaje @ParCadCodigo='VEH_NOSELECCIONADO', @ParCadMensaje=NULL OUTPUT", Servidor.Registro())
+        Assert.Empty(Llamadas("regrep.VehiculosKilometraje"))
     End Sub
 
     ''' <summary>The branch's delivery window comes back in its output parameter; a vehicle is
@@ -216,7 +222,26 @@ Public Class RepartoTests
         Dim Linea = Assert.Single(Llamadas("regrep.DomiciliosCrea"))
         Assert.Contains("@ParCadCalle='HIDALGO', @ParCadNumero='100'", Linea)
         Assert.Contains("@ParIntCliente=3051, @ParCadRfc='XAXX010101000'", Linea)
+
+        'A refused address keeps no id and its refusal reaches the caller.
+        Exito("DomiciliosCrea", False, "La colonia no corresponde al código postal")
+        Servidor.ResponderSalida("DomiciliosCrea", "@ParCadColumnaValor", Nothing)
+        D.IdDomicilio = 0
+        Assert.False(New DomicilioControllerCli().Crea(D, Msg))
+        Assert.Equal("La colonia no corresponde al código postal", Msg)
+        Assert.Equal(0L, D.IdDomicilio)
     End Sub
+
+    ''' <summary>The address filters send each level in its own place, down to the postal code.</summary>
+    <Fact>
+    Public Sub LosFiltrosDeDomicilioMandanCadaNivelEnSuLugar()
+        Servidor.Responder("DomiciliosFiltros", Enumerable.Range(0, 8).Select(Function(i) Tabla({"Clave", "Descripcion"}, {"C" & i, "D" & i})).ToArray())
+        Dim Domicilios As New DomicilioControllerCli
+        Domicilios.FiltrosDomicilio("ADMIN", "MEX", "NLE", "039", "64000")
+        Assert.Equal("C6", Domicilios.FiltrosColonias("ADMIN", "MEX", "NLE", "039", "64000").Rows(0)(0))
+        Assert.Equal(2, Llamadas("regrep.DomiciliosFiltros").Where(Function(L) L.Contains("@ParCadPais='MEX', @ParCadEstado='NLE', @ParCadMunicipio='039', @ParCadColonia='-01', @ParCadCodigoPostal='64000'")).Count())
+    End Sub
+
 
     ''' <summary>An invoice is handed to the warehouse by a user with the billing permission, as the
     ''' given user; once handed, it cannot be handed again.</summary>

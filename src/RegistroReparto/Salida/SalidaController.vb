@@ -305,7 +305,7 @@ Namespace RegistroReparto.Salida
                 cadena = "TD_HORA"
                 Throw New Exception(String.Format(Mensajes.ObtenerMensaje(cadena), "HORA SALIDA"))
             End If
-            If idVehiculo.Equals("-01") Then
+            If idVehiculo = -1 Then
                 cadena = "VEH_NOSELECCIONADO"
                 Throw New Exception(Mensajes.ObtenerMensaje(cadena))
             End If
