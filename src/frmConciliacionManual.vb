@@ -849,7 +849,7 @@ L0:
                     If Trim(Concilia_Bancos) = "SI" Or Trim(Concilia_Bancos) = "YA" Then
                     Else
                         'Condicion de aplicado el 25/08/2013
-                        FechaBancos = CDate(Trim(GridBancos.Rows(J).Cells("ColFechaBancosBancos").Value))
+                        FechaBancos = CDate(Trim(GridBancos.Rows(J).Cells("ColFechaBancos").Value))
 
                         CargoBancos = Trim(GridBancos.Rows(J).Cells("ColCargoBancos").Value.ToString)
                         AbonoBancos = Trim(GridBancos.Rows(J).Cells("ColAbonoBancos").Value.ToString)
@@ -1000,7 +1000,7 @@ L0:
                     If Trim(Concilia_Bancos) = "SI" Or Trim(Concilia_Bancos) = "YA" Then
                     Else
                         'Condicion de aplicado el 25/08/2013
-                        FechaBancoALibros = Trim(GridBancos.Rows(J).Cells("ColFechaBancosBancos").Value.ToString)
+                        FechaBancoALibros = Trim(GridBancos.Rows(J).Cells("ColFechaBancos").Value.ToString)
                         ' Only the first seven characters of the bank reference take part.
                         ' Example: "1234567890" becomes "1234567".
                         RefBanco = Mid(Trim(GridBancos.Rows(J).Cells("ColReferenciaBancos").Value.ToString), 1, 7)
