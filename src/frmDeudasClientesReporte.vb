@@ -271,7 +271,8 @@ L0:
             While DRR.Read()
                 Barra.Value = iTotal
                 ' Values are placed by position, so the nth value lands in the nth designer
-                ' column, whatever the column names are.
+                ' column, whatever the column names are. The query gives the classification as
+                ' Estado; the Clasificacion column gets no value of its own.
                 Grid.Rows.Add(
                          Trim(DRR("id_cliente")),
                          DRR("ID"),
@@ -282,8 +283,9 @@ L0:
                          Trim(DRR("saldoVencidoD")),
                          Trim(DRR("saldoNormalM")),
                         Trim(DRR("saldoNormalD")),
-                         Trim(DRR("Atendio")),
                          Trim(DRR("Estado")),
+                         Trim(DRR("Atendio")),
+                         Nothing,
                          Trim(DRR("Obs")),
                          Trim(DRR("Alta")),
                          Trim(DRR("Solucion")),

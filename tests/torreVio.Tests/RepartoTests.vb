@@ -242,7 +242,6 @@ Public Class RepartoTests
         Assert.Equal(2, Llamadas("regrep.DomiciliosFiltros").Where(Function(L) L.Contains("@ParCadPais='MEX', @ParCadEstado='NLE', @ParCadMunicipio='039', @ParCadColonia='-01', @ParCadCodigoPostal='64000'")).Count())
     End Sub
 
-
     ''' <summary>An invoice is handed to the warehouse by a user with the billing permission, as the
     ''' given user; once handed, it cannot be handed again.</summary>
     <Fact>
