@@ -17,6 +17,7 @@ Public Class MdiPrincipal
 
     ''' <summary>Shows a form as a child of this window.</summary>
     Public Sub AbrirForma(Forma As Form)
+        If Forma Is Nothing Then Exit Sub ' its record was not picked
         Forma.MdiParent = Me
         Forma.Show()
         Forma.BringToFront()
@@ -38,7 +39,7 @@ Public Class MdiPrincipal
         Agregar(MnuFacturacion, "Facturación - Demo Margen y Autorización", Function() New frmFacturacionMargenDemo)
         Agregar(MnuFacturacion, "Contratos de Servicios Taller", Function() New FrmServiciosContrato)
         Agregar(MnuCatalogos, "Precios de Venta", Function() New frmPreciosArticulos)
-        Agregar(MnuCatalogos, "Modificar Lista de Precios", Function() New frmModificarListaPrecio)
+        Agregar(MnuCatalogos, "Modificar Lista de Precios", AddressOf ListaDePreciosDelCliente)
         Agregar(MnuCatalogos, "Autorización de Precios Especiales", Function() New frmAutorizaPrecioCliente)
         Agregar(MnuCatalogos, "Autorización de Precios de Ventas", Function() New frmAutorizaPreciosVtas)
         ' Facturación
@@ -79,7 +80,7 @@ Public Class MdiPrincipal
         Agregar(MnuRebates, "Facturas - Rebates", Function() New frmFacturasRebates)
         Agregar(MnuRebates, "Facturas Firmadas por Rebate", Function() New frmFacturasFirmadasXRebate)
         Agregar(MnuGastos, "Solicitud de Gastos", Function() New SolicitudDeGastos)
-        Agregar(MnuGastos, "Aprobar Gasto", Function() New frmAprSolGasto)
+        Agregar(MnuGastos, "Aprobar Gasto", AddressOf AprobacionDeLaSolicitud)
         Agregar(MnuReportes, "Comisiones", Function() New frmComisiones)
         Agregar(MnuReportes, "Cobranza Diaria - Facturas Pendientes", Function() New frmFactCobranzaDiaria)
         Agregar(MnuReportes, "Facturación Diaria Detalle", Function() New frmFactDiariaDet)
@@ -99,7 +100,7 @@ Public Class MdiPrincipal
         Agregar(MnuCobranza, "Reporte de Deudas de Clientes", Function() New frmDeudasClientesReporte)
         Agregar(MnuCobranza, "Bitácora de Cobranza", Function() New frmbitacoraCobranza)
         Agregar(MnuCobranza, "Consulta Historial Cartera", Function() New frmHistorialCartera)
-        Agregar(MnuCobranza, "Reasignación Cartera", Function() New FrmAsignaCartera)
+        Agregar(MnuCobranza, "Reasignación Cartera", AddressOf CarteraParaElVendedor)
         Agregar(MnuCobranza, "Reprogramación de Pago de Facturas", Function() New frmReprogramacionPagos)
         Agregar(MnuCobranza, "Proyección de Cobranza", Function() New frmProyeccionCob)
         Agregar(MnuCobranza, "Cobranza vs Proyección", Function() New frmCobranzavsProyeccion)
@@ -119,4 +120,48 @@ Public Class MdiPrincipal
         Agregar(MnuCartaPorte, "Cartas Porte", Function() New FrmAbcCartaPorte)
         Agregar(MnuReparto, "Facturas de reparto", Function() New frmFacturasReparto)
     End Sub
+
+    ' Three forms act on one record that their opener fills before Load: their entries pick it
+    ' first, and open nothing when none was picked.
+
+    ''' <summary>The customer picked, with the company and the name of the list the customer has now.</summary>
+    Private Function ListaDePreciosDelCliente() As Form
+        Glb_iExisteCliente = 0
+        Using Lista As New frmSelCliente
+            Lista.ShowDialog()
+        End Using
+        If Glb_iExisteCliente = 0 Then Return Nothing
+        Dim Cmd As New SqlClient.SqlCommand("Select Coalesce(RTrim(P.Descripcion), '') From Clientes C Left Join VtasListasPrecios P On P.Id_Empresa = @Empresa And P.Id = C.Id_Precio Where C.Id_Cliente = @Cliente", Glb_cnnServer())
+        Cmd.Parameters.AddWithValue("@Empresa", Glb_Id_Empresa)
+        Cmd.Parameters.AddWithValue("@Cliente", Glb_IdCliente)
+        Dim Forma As New frmModificarListaPrecio
+        Forma.txtid_empresa.Text = Glb_Id_Empresa
+        Forma.txtidClienteLista.Text = Glb_IdCliente
+        Forma.txtNombreClienteLista.Text = Glb_NombreCliente
+        Forma.txtLpActual.Text = "" & Cmd.ExecuteScalar()
+        Return Forma
+    End Function
+
+    ''' <summary>The request picked from the requests' list, with its requester, amount and kind.</summary>
+    Private Function AprobacionDeLaSolicitud() As Form
+        Using Lista As New FrmSelSolicitudOrigen
+            If Lista.ShowDialog() <> DialogResult.OK Then Return Nothing
+            Dim Forma As New frmAprSolGasto
+            Forma.txtAprSolicitud.Text = Lista.SolicitudSel
+            Forma.txtAprSolicita.Text = Lista.SolicitanteSel
+            Forma.txtAprMonto.Text = Lista.Grid.CurrentRow.Cells("ColMonto").Value
+            Forma.lblTpoGastoAprobado.Text = UCase(Lista.Grid.CurrentRow.Cells("ColTpoGasto").Value)
+            Return Forma
+        End Using
+    End Function
+
+    ''' <summary>The seller picked, who receives the customers moved.</summary>
+    Private Function CarteraParaElVendedor() As Form
+        sId_VendedorSel = ""
+        Using Lista As New frmSelVendedor
+            Lista.ShowDialog()
+        End Using
+        If sId_VendedorSel.Length = 0 Or sNombre_VendedorSel.Length = 0 Then Return Nothing
+        Return New FrmAsignaCartera With {.idvendedorBase = sId_VendedorSel, .vendedorNombre = sNombre_VendedorSel}
+    End Function
 End Class

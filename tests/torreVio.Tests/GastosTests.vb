@@ -187,17 +187,19 @@ Public Class GastosTests
         Assert.Empty(Servidor.Registro())
     End Sub
 
-    ''' <summary>Aprobar Gasto: the paying accounts of the company are offered, the finance comment of
-    ''' the request shows with who authorized it, and Aceptar sends the approved amount, the chosen
-    ''' account, the payment date and the comment to COMP_SP_Aprueba_Gasto and closes the form.</summary>
+    ''' <summary>Aprobar Gasto: the request is picked from the requests' list and the form shows it
+    ''' with its requester, amount and kind; the paying accounts of its kind are offered, the finance
+    ''' comment of the request shows with who authorized it, and Aceptar sends the request, the
+    ''' approved amount, the chosen account, the payment date and the comment to
+    ''' COMP_SP_Aprueba_Gasto and closes the form.</summary>
     <Fact>
     Public Sub UnGastoSeApruebaConSuMontoCuentaYFechaDePago()
         Dim F = Z5AbrirAprobacion()
-        Assert.EndsWith("| @nombre='%', @empresa='1'", LineasQueContienen("from PagoSolcitudesGastosCajaChica").Single())
+        Assert.EndsWith("| @nombre='B%', @empresa='1'", LineasQueContienen("from PagoSolcitudesGastosCajaChica").Single())
+        Assert.EndsWith("| @s='125'", LineasQueContienen("FROM Gastos g").Single())
+        Assert.Equal({"125", "ANA RUIZ", "1,350.00", "1,350.00", "SOLICITUD DE GASTOS"}, {F.txtAprSolicitud.Text, F.txtAprSolicita.Text, F.txtAprMonto.Text, F.txtMontoAprobado.Text, F.lblTpoGastoAprobado.Text})
         Assert.Equal("BANORTE 1234", F.CmbCTA_ABONO.Text)
         Assert.Equal("Autorizó: MARIA LOPEZ" & vbCrLf & "REVISADO POR FINANZAS", F.txtComentarioFinanzas.Text)
-        'The menu hands the form no request: its boxes are filled as the opener of a request would
-        F.txtAprSolicitud.Text = "125"
         F.txtMontoAprobado.Text = "1200.50"
         F.CmbCTA_ABONO.SelectedIndex = 1
         F.DpFecha.Value = #12/15/2026#
@@ -226,18 +228,20 @@ Public Class GastosTests
         F.Close()
     End Sub
 
-    ''' <summary>Opens Aprobar Gasto from the Gastos menu, with two paying accounts and the request's finance comment.</summary>
+    ''' <summary>Opens Aprobar Gasto from the Gastos menu, picking the second of two requests from the
+    ''' requests' list, with two paying accounts and the request's finance comment.</summary>
     Private Shared Function Z5AbrirAprobacion() As torreVio.frmAprSolGasto
         Catalogos()
+        Servidor.Responder("COMP_SP_Listar_Solicitudes_Origen", Tabla({"EsAbierta", "Solicitud", "Solicitante", "Fecha", "Monto", "Estatus", "Tpo_Gasto"},
+                                                                      {0, "124", "JUAN PEREZ", #12/1/2026#, 800D, "AUTORIZADA_FINANZAS", "CAJA CHICA"},
+                                                                      {0, "125", "ANA RUIZ", #12/2/2026#, 1350D, "AUTORIZADA_FINANZAS", "Solicitud de Gastos"}))
         Servidor.Responder("PagoSolcitudesGastosCajaChica", Tabla({"Cuenta", "Nombre"}, {"1102.01", "BANORTE 1234"}, {"1102.02", "BBVA 5678"}))
         Servidor.Responder("Gastos", Tabla({"c", "aut"}, {"REVISADO POR FINANZAS", "MARIA LOPEZ"}))
-        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
-        Principal.Show()
-        Servidor.LimpiarRegistro()
-        Using A As New Avisos(DialogResult.OK)
-            Opcion(Principal.MnuGastos, "Aprobar Gasto").PerformClick()
-            Assert.Empty(A.Mensajes)
-        End Using
-        Return Principal.MdiChildren.OfType(Of torreVio.frmAprSolGasto)().Single()
+        Return AbrirConSelector(Of torreVio.frmAprSolGasto)(torreVio.My.MyProject.Forms.MdiPrincipal.MnuGastos, "Aprobar Gasto",
+                                                            Sub(Lista)
+                                                                Dim Grid = Ctl(Of DataGridView)(Lista, "Grid")
+                                                                Grid.CurrentCell = Grid.Rows(1).Cells("ColSolicitud")
+                                                                Pulsar(Lista, "cmdAceptar")
+                                                            End Sub)
     End Function
 End Class

@@ -56,7 +56,6 @@ Public Class RebatesTests
             Tuple.Create(Principal.MnuRebates, "Facturas - Rebates", GetType(torreVio.frmFacturasRebates)),
             Tuple.Create(Principal.MnuRebates, "Facturas Firmadas por Rebate", GetType(torreVio.frmFacturasFirmadasXRebate)),
             Tuple.Create(Principal.MnuGastos, "Solicitud de Gastos", GetType(torreVio.SolicitudDeGastos)),
-            Tuple.Create(Principal.MnuGastos, "Aprobar Gasto", GetType(torreVio.frmAprSolGasto)),
             Tuple.Create(Principal.MnuReportes, "Comisiones", GetType(torreVio.frmComisiones)),
             Tuple.Create(Principal.MnuReportes, "Cobranza Diaria - Facturas Pendientes", GetType(torreVio.frmFactCobranzaDiaria)),
             Tuple.Create(Principal.MnuReportes, "Facturación Diaria Detalle", GetType(torreVio.frmFactDiariaDet)),

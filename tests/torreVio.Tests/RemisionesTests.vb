@@ -50,7 +50,6 @@ Public Class RemisionesTests
             Tuple.Create(False, "Facturación - Demo Margen y Autorización", GetType(torreVio.frmFacturacionMargenDemo)),
             Tuple.Create(False, "Contratos de Servicios Taller", GetType(torreVio.FrmServiciosContrato)),
             Tuple.Create(True, "Precios de Venta", GetType(torreVio.frmPreciosArticulos)),
-            Tuple.Create(True, "Modificar Lista de Precios", GetType(torreVio.frmModificarListaPrecio)),
             Tuple.Create(True, "Autorización de Precios Especiales", GetType(torreVio.frmAutorizaPrecioCliente)),
             Tuple.Create(True, "Autorización de Precios de Ventas", GetType(torreVio.frmAutorizaPreciosVtas))}
         For Each Caso In Casos
@@ -130,23 +129,21 @@ Public Class RemisionesTests
         Assert.DoesNotContain("Documentos Encontrados", Forma.Text)
     End Sub
 
-    ''' <summary>Guardar assigns the chosen price list to the client through ActualizarListaPrecio,
-    ''' says so and closes.</summary>
+    ''' <summary>Modificar Lista de Precios: the customer is picked with frmSelCliente and the form
+    ''' shows him with the company and his current list; Guardar assigns the chosen list to him
+    ''' through ActualizarListaPrecio, says so and closes.</summary>
     <Fact>
     Public Sub ModificarListaPrecioGuardaLaNuevaListaDelCliente()
-        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
-        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
-        Forma.txtid_empresa.Text = "1"
-        Forma.txtidClienteLista.Text = "C001"
-        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
-        Forma.txtLpActual.Text = "PUBLICO"
+        Dim Forma = AbrirListaDelCliente()
+        Assert.EndsWith("| @Empresa='1', @Cliente='000012'", Assert.Single(Lineas("SQL Select Coalesce(RTrim(P.Descripcion)")))
+        Assert.Equal({"1", "000012", "ACME SA", "PUBLICO"}, {Forma.txtid_empresa.Text, Forma.txtidClienteLista.Text, Forma.txtNombreClienteLista.Text, Forma.txtLpActual.Text})
         Forma.cmbListaPrecios.SelectedValue = 2
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
-            Assert.Equal({"Se actualizo la información del cliente CLIENTE UNO"}, A.Mensajes)
+            Assert.Equal({"Se actualizo la información del cliente ACME SA"}, A.Mensajes)
         End Using
-        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='C001', @ListaPrecio=2, @Usuario=", LineasQueContienen("ActualizarListaPrecio").Single())
+        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='000012', @ListaPrecio=2, @Usuario=", LineasQueContienen("ActualizarListaPrecio").Single())
         Assert.True(Forma.IsDisposed)
     End Sub
 
@@ -154,12 +151,8 @@ Public Class RemisionesTests
     ''' the host is shown and the form stays open.</summary>
     <Fact>
     Public Sub ModificarListaPrecioRechazaLaMismaListaYAvisaElErrorDelServidor()
-        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
-        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
-        Forma.txtidClienteLista.Text = "C001"
-        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
-        Forma.txtLpActual.Text = "MAYOREO"
-        Forma.cmbListaPrecios.SelectedValue = 2
+        Dim Forma = AbrirListaDelCliente()
+        Forma.cmbListaPrecios.SelectedValue = 1
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
@@ -168,13 +161,30 @@ Public Class RemisionesTests
         Assert.Empty(LineasQueContienen("ActualizarListaPrecio"))
         Servidor.ResponderSalida("ActualizarListaPrecio", "@iError", 1)
         Servidor.ResponderSalida("ActualizarListaPrecio", "@msg", "Cliente bloqueado")
-        Forma.cmbListaPrecios.SelectedValue = 1
+        Forma.cmbListaPrecios.SelectedValue = 2
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
-            Assert.Equal({"Cliente bloqueado", "No se pudo actualizar la información del cliente CLIENTE UNO"}, A.Mensajes)
+            Assert.Equal({"Cliente bloqueado", "No se pudo actualizar la información del cliente ACME SA"}, A.Mensajes)
         End Using
         Assert.False(Forma.IsDisposed)
     End Sub
+
+    ''' <summary>Opens Modificar Lista de Precios from the Catálogos menu, picking the customer ACME SA
+    ''' (list PUBLICO) by name with frmSelCliente.</summary>
+    Private Shared Function AbrirListaDelCliente() As torreVio.frmModificarListaPrecio
+        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Servidor.Responder("CLI_Rel_Suc_Ven_Cli", Tabla({"Id_Cliente", "Nombre", "Rfc", "Telefono", "Estatus", "ExisteOtraSuc", "ExisteEnSuc"},
+                                                        {"000012", "ACME SA", "ACM990101XYZ", "", "NORMAL", 0, 0}))
+        Servidor.Responder("Clientes", Tabla({""}, {"PUBLICO"}))
+        Return AbrirConSelector(Of torreVio.frmModificarListaPrecio)(torreVio.My.MyProject.Forms.MdiPrincipal.MnuCatalogos, "Modificar Lista de Precios",
+                                                                     Sub(Lista)
+                                                                         Ctl(Of TextBox)(Lista, "txtFiltro").Text = "ACME"
+                                                                         Pulsar(Lista, "cmdRefrescar")
+                                                                         Dim Grid = Ctl(Of DataGridView)(Lista, "Grid")
+                                                                         Grid.CurrentCell = Grid.Rows(0).Cells(0)
+                                                                         GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, 0)})
+                                                                     End Sub)
+    End Function
 
     ''' <summary>Searching one article sends it as a parameter; what is available is the stock less
     ''' what shop orders and quotes hold, shown maroon at zero or less; an article with no family

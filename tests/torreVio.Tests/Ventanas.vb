@@ -78,6 +78,20 @@ Public Module Ventanas
         If Fallo IsNot Nothing Then Throw New Xunit.Sdk.XunitException("En el diálogo: " & Fallo.ToString())
     End Sub
 
+    ''' <summary>Opens the form of a main-window menu entry that first asks for its record in a picker:
+    ''' Elegir picks it there as a user does; the form opened for it is handed back.</summary>
+    Public Function AbrirConSelector(Of T As Form)(Menu As ToolStripMenuItem, Texto As String, Elegir As Action(Of Form)) As T
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Luego(Elegir))
+            Opcion(Menu, Texto).PerformClick()
+            SinFallos()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Return Principal.MdiChildren.OfType(Of T)().Single()
+    End Function
+
     ''' <summary>Lets the window run until the condition holds (30 s at most).</summary>
     Public Sub Esperar(Listo As Func(Of Boolean))
         Dim Limite = Now.AddSeconds(30)
