@@ -93,4 +93,121 @@ Partial Public Class frmAnalisisCliente
         End If
     End Sub
 
+    Private Sub BtnBuscaClienteConsulta_Click(sender As Object, e As EventArgs) Handles BtnBuscaClienteConsulta.Click
+        On Error Resume Next
+
+        frmSelCliente.ShowDialog()
+
+        Txtid_cliente.Text = Glb_IdCliente
+        TxtNombreCliente.Text = Glb_NombreCliente
+        BtnConsultar.Focus()
+    End Sub
+
+    ''' <summary>Reads the customer typed and shows its name; an unknown one leaves the name blank,
+    ''' and Consultar refuses it.</summary>
+    Private Sub Txtid_cliente_Leave(sender As Object, e As EventArgs) Handles Txtid_cliente.Leave
+        If Txtid_cliente.Text.Trim.Length > 0 Then
+            CLI_SP_TraerDatosxCliente(Txtid_cliente.Text.Trim)
+            TxtNombreCliente.Text = Glb_NombreCliente
+        Else
+            TxtNombreCliente.Text = ""
+        End If
+    End Sub
+
+    Private Sub rbMargen_CheckedChanged(sender As Object, e As EventArgs) Handles rbMargen.CheckedChanged, rbMargenC.CheckedChanged
+        ' The designer checks rbMargen before the grids have their columns.
+        If dgvVentasClienteT.Columns.Count = 0 Then Exit Sub
+        invisiblemargen()
+    End Sub
+
+    ''' <summary>Fills the three tabs for the customer over the period (the hidden start, 13 months
+    ''' back, to the date picked), with the branch and company picked: payment days, portfolio and
+    ''' the monthly sales with their margins. A customer the host does not know is refused.</summary>
+    Private Sub BtnConsultar_Click(sender As Object, e As EventArgs) Handles BtnConsultar.Click
+        On Error GoTo Errores
+        CLI_SP_TraerDatosxCliente(Txtid_cliente.Text.Trim)
+        TxtNombreCliente.Text = Glb_NombreCliente
+        If Glb_iExisteCliente <> 1 Then
+            MsgBox("Debes Especificar el Cliente ", MsgBoxStyle.Exclamation, "Cliente no valido")
+            Exit Sub
+        End If
+        LblCargando.Visible = True
+        LblCargando.Refresh()
+
+        dtDiasPago = New DataTable("dtDiasPago")
+        CrearDtTempDiasPago()
+        Consulta("CLI_SPR_AnalisisCliente_DiasPago", dtDiasPago)
+        dgvDiasPago.DataSource = dtDiasPago
+        MostrarDiasPago(Glb_PlazoCliente)
+
+        dtCartera = New DataTable("dtCartera")
+        CrearDtTempCartera()
+        Consulta("CLI_SPR_AnalisisCliente_Cartera", dtCartera)
+        dgvCartera.DataSource = dtCartera
+        lblSaldoTotal.Text = FormatCurrency(Suma(dtCartera, "total", ""))
+        lblSaldoVencido.Text = FormatCurrency(Suma(dtCartera, "total", "DiasVencidos > 0"))
+
+        ' The sales come in the grids' column order: one row a product, then the totals row.
+        Dim Ventas As New DataTable, Totales As New DataTable
+        Consulta("CLI_SPR_AnalisisCliente_Ventas", Ventas, Totales)
+        dgvVentasCliente.Rows.Clear()
+        For Each Fila As DataRow In Ventas.Rows
+            dgvVentasCliente.Rows.Add(Fila.ItemArray)
+        Next
+        dgvVentasClienteT.Rows.Clear()
+        For Each Fila As DataRow In Totales.Rows
+            dgvVentasClienteT.Rows.Add(Fila.ItemArray)
+        Next
+        invisiblemargen()
+        LblCargando.Visible = False
+        Exit Sub
+Errores:
+        LblCargando.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error (Analisis Cliente)")
+    End Sub
+
+    ''' <summary>Runs one analysis procedure with the filters typed (company, branch, customer and
+    ''' period) as parameters, and fills the tables with its result sets in order.</summary>
+    Private Sub Consulta(NombreSP As String, ParamArray Tablas() As DataTable)
+        Dim Cmd As New SqlClient.SqlCommand(NombreSP, Glb_cnnServer) With {.CommandType = CommandType.StoredProcedure, .CommandTimeout = 0}
+        Cmd.Parameters.AddWithValue("@Id_Empresa", cmbEmpresas.SelectedValue)
+        Cmd.Parameters.AddWithValue("@Id_Sucursal", cmbSucursales.Text)
+        Cmd.Parameters.AddWithValue("@Id_Cliente", Txtid_cliente.Text.Trim)
+        Cmd.Parameters.AddWithValue("@FechaIni", Pub_FechayHora_Str(dtFechaInicio.Value, 1))
+        Cmd.Parameters.AddWithValue("@FechaFin", Pub_FechayHora_Str(dtFechaFin.Value, 2))
+        Using da As New SqlClient.SqlDataAdapter(Cmd)
+            da.Fill(0, 0, Tablas)
+        End Using
+    End Sub
+
+    ''' <summary>The sum of a column over the rows that meet the filter; 0 when there are none.</summary>
+    Private Function Suma(dt As DataTable, Columna As String, Filtro As String) As Double
+        Dim Total As Object = dt.Compute("Sum(" & Columna & ")", Filtro)
+        Return If(IsDBNull(Total), 0, CDbl(Total))
+    End Function
+
+    ''' <summary>Payment days: their average over the invoices, the customer's term and how far the
+    ''' average goes past it, each branch's days and average, and the chart of days against term.</summary>
+    Private Sub MostrarDiasPago(Plazo As Integer)
+        Dim Facturas As Integer = dtDiasPago.Rows.Count
+        Dim Promedio As Double = If(Facturas > 0, Suma(dtDiasPago, "DiasPago", "") / Facturas, 0)
+        lblpromedio.Text = Format(Promedio, "0.00")
+        lblPlazo.Text = Plazo
+        lblPlazoMayor.Text = Format(Math.Max(Promedio - Plazo, 0), "0.00")
+        lblTotalFacturas.Text = Facturas
+        lblImporte.Text = "Total Importe: " & FormatCurrency(Suma(dtDiasPago, "Importe", ""))
+        dgvPromedio.Rows.Clear()
+        For Each Sucursal In dtDiasPago.AsEnumerable().GroupBy(Function(F) F("Sucursal").ToString)
+            Dim Dias As Double = Sucursal.Sum(Function(F) CDbl(F("DiasPago")))
+            dgvPromedio.Rows.Add(Sucursal.Key, Dias, Format(Dias / Sucursal.Count, "0.00"))
+        Next
+        If GraficaDiasPago.Series.Count < 2 Then Exit Sub ' Mono's Chart takes no Series
+        GraficaDiasPago.Series("Plazo").Points.Clear()
+        GraficaDiasPago.Series("DiasPago").Points.Clear()
+        For Each F As DataRow In dtDiasPago.Rows
+            GraficaDiasPago.Series("Plazo").Points.AddXY(F("Folio"), Plazo)
+            GraficaDiasPago.Series("DiasPago").Points.AddXY(F("Folio"), F("DiasPago"))
+        Next
+    End Sub
+
 End Class

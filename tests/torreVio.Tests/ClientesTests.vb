@@ -270,6 +270,72 @@ Public Class ClientesTests
         Assert.Equal(FormatCurrency(37500, 4), Ctl(Of TextBox)(Forma, "TxtCreditoDisponible").Text)
     End Sub
 
+    ''' <summary>Análisis de cliente: the customer picked in frmSelCliente is read again by Consultar,
+    ''' which asks the three analysis procedures with the filters as parameters and shows the payment
+    ''' days against the term, the portfolio and the monthly sales; in the reports module, where the
+    ''' margins are shown, the radios switch the margin columns.</summary>
+    <Fact>
+    Public Sub ElAnalisisDeClienteMuestraSusDiasDePagoSuCarteraYSuMargen()
+        torreVio.NetVariables.Glb_Modulo = "ENETREPORTESADMON" ' the session of that module; the next main window reads the setting again
+        Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Rfc", "Telefono", "Estatus", "ExisteOtraSuc", "ExisteEnSuc"}, {"000012", "ACME SA", "ACM990101XYZ", "", "NORMAL", 0, 1}))
+        Servidor.Responder("CLI_SP_TraerDatosxCliente", Tabla({"NombreCliente", "PlazoCliente"}, {"ACME SA", "30"}))
+        Servidor.Responder("CLI_SPR_AnalisisCliente_DiasPago", Tabla({"id_cliente", "Cliente", "Sucursal", "TipoDocto", "Folio", "AMF", "FechaFactura", "AMP", "FechaPagoFinal", "DiasPago", "Importe"},
+            {"000012", "ACME SA", "MTY", "FACTURA", "1001", "2025-01", #1/10/2025#, "2025-02", #2/14/2025#, 35.0, 1000.0},
+            {"000012", "ACME SA", "MTY", "FACTURA", "1002", "2025-02", #2/3/2025#, "2025-03", #3/20/2025#, 45.0, 500.0}))
+        Servidor.Responder("CLI_SPR_AnalisisCliente_Cartera", Tabla({"id_cliente", "Cliente", "id_sucursal", "numero", "fecha", "fechavence", "Plazo", "DiasVencidos", "DiasCartera", "total"},
+            {"000012", "ACME SA", "MTY", "1003", "01/03/2025", "31/03/2025", 30, 10, 40, 1500.0}, {"000012", "ACME SA", "MTY", "1004", "20/03/2025", "19/04/2025", 30, 0, 21, 700.0}))
+        Dim Columnas = {"Sucursal", "Codigo", "Producto", "Presentacion", "Factor"}.Concat(Enumerable.Range(1, 56).Select(Function(i) "M" & i)).ToArray()
+        Servidor.Responder("CLI_SPR_AnalisisCliente_Ventas", Tabla(Columnas, New Object() {"MTY", "A1", "ACEITE", "CUBETA 19 L", 19.0}.Concat(Enumerable.Repeat(CObj(0.25), 56)).ToArray()),
+                                                             Tabla(Columnas, New Object() {"TOTAL", "", "", "", 0.0}.Concat(Enumerable.Repeat(CObj(0.25), 56)).ToArray()))
+        Dim Forma = CType(Abrir(Principal.MnuClientes, "Análisis de cliente"), torreVio.frmAnalisisCliente)
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                  Clic(F, "cmdRefrescar")
+                                                  Dim Grid = Ctl(Of DataGridView)(F, "Grid")
+                                                  Grid.CurrentCell = Grid.Rows(0).Cells(0)
+                                                  GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, 0)})
+                                              End Sub)
+            Clic(Forma, "BtnBuscaClienteConsulta")
+        End Using
+        Assert.Equal("ACME SA", Forma.TxtNombreCliente.Text)
+        Forma.cmbSucursales.SelectedIndex = 1
+        Forma.cmbEmpresas.SelectedIndex = 1
+        Forma.dtFechaFin.Value = #3/31/2025#
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnConsultar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Filtros = " @Id_Empresa='1', @Id_Sucursal='MTY', @Id_Cliente='000012', @FechaIni='" & DateAdd("m", -13, Now.Date).ToString("yyyyMMdd") & " 00:00:00', @FechaFin='20250331 23:59:59'"
+        Assert.Equal({"RPC CLI_SP_TraerDatosxCliente @Id_Empresa='1', @Id_Cliente='000012'", "RPC CLI_SPR_AnalisisCliente_DiasPago" & Filtros,
+                      "RPC CLI_SPR_AnalisisCliente_Cartera" & Filtros, "RPC CLI_SPR_AnalisisCliente_Ventas" & Filtros}, Servidor.Registro())
+        Assert.Equal({"1001", "1002"}, Celdas(Forma.dgvDiasPago, "ColdpFolioFactura"))
+        Assert.Equal({"40.00", "30", "10.00"}, {Forma.lblpromedio.Text, Forma.lblPlazo.Text, Forma.lblPlazoMayor.Text})
+        Assert.Equal({"MTY", "80", "40.00"}, Forma.dgvPromedio.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) CStr(C.Value)))
+        Assert.Equal({"1003", "1004"}, Celdas(Forma.dgvCartera, "ColCarFolio"))
+        Assert.Equal(FormatCurrency(1500), Forma.lblSaldoVencido.Text)
+        Assert.Equal("25.00%", Forma.dgvVentasCliente.Rows(0).Cells("ColvcMargen1").FormattedValue)
+        Assert.Equal({True, False}, {Forma.ColvcMargen1.Visible, Forma.ColvcMargenC1.Visible})
+        Forma.rbMargenC.Checked = True
+        Assert.Equal({False, True, True}, {Forma.ColvcMargen1.Visible, Forma.ColvcMargenC1.Visible, Forma.dgvVentasClienteT.Columns(33).Visible})
+    End Sub
+
+    ''' <summary>A customer the host does not know: leaving its id reads it and shows no name, and
+    ''' Consultar refuses it without asking for the analysis.</summary>
+    <Fact>
+    Public Sub ElAnalisisRechazaUnClienteQueNoExiste()
+        Dim Forma = CType(Abrir(Principal.MnuClientes, "Análisis de cliente"), torreVio.frmAnalisisCliente)
+        Forma.Txtid_cliente.Focus()
+        Forma.Txtid_cliente.Text = "999999"
+        Forma.dtFechaFin.Focus() ' the user leaves the id box
+        Assert.Equal("", Forma.TxtNombreCliente.Text)
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnConsultar")
+            Assert.Equal({"Debes Especificar el Cliente "}, A.Mensajes)
+        End Using
+        Assert.Equal(2, Lineas("RPC CLI_SP_TraerDatosxCliente @Id_Empresa='1', @Id_Cliente='999999'").Count)
+        Assert.Empty(LineasQueContienen("AnalisisCliente"))
+    End Sub
+
     ''' <summary>The requests of authorisation of the session's user, as the host keeps them in
     ''' CliHistorialAutorizaciones; the form opens on the pending ones.</summary>
     Private Function AbrirAutorizaciones() As Form
