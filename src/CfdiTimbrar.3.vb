@@ -106,7 +106,7 @@ Partial Module CfdiTimbrar
             x_key = Convert.ToBase64String(File.ReadAllBytes(Path.Combine(dirbase64, "AAA010101AAA.key")))
         Else
             'comercio digital con empresa Real
-            NetVariables.Glb_host_PAC = "https://cancela.comercio-digital.mx"
+            NetVariables.Glb_host_PAC = My.Settings.HostCancelacionPAC
             ' The provider user is always the company RFC, replacing any earlier Glb_user_PAC
             ' value.
             NetVariables.Glb_user_PAC = NetVariables.Glb_Rfc_Empresa.Trim

@@ -53,7 +53,7 @@ Partial Module CfdiTimbrar
             cdrStatusCode = ""
         Else
             'Productivo
-            HostWebServices = "https://ws.comercio-digital.mx"
+            HostWebServices = My.Settings.HostTimbradoPAC
             server_path = String.Format("/timbre/timbrarV5.aspx?rfc={0}&pwd={1}",
                                         Glb_Rfc_Empresa, Glb_pwd_PAC)
         End If
@@ -127,7 +127,7 @@ Partial Module CfdiTimbrar
             Glb_user_PAC = Glb_Rfc_Empresa
             MiUser = Glb_user_PAC
             MiPwd = Glb_pwd_PAC
-            HostWebServices = "ws.comercio-digital.mx"
+            HostWebServices = My.Settings.HostTimbradoPAC
             server_path = String.Format("/timbre4/timbrarV5.aspx?rfc={0}&pwd={1}", MiUser, MiPwd)
         End If
 
