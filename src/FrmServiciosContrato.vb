@@ -321,7 +321,7 @@ Err_Renamed:
         End If
         Return sSQl
     End Function
-    Private Sub BtnReporteResumido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnReporteResumido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReporte.Click
         Select Case SSTab.SelectedTab.Name.Trim.ToUpper
             Case "TABSERVICIOS"
                 ' sMovimiento starts as "000000", which is not empty, so this check passes even
@@ -335,13 +335,13 @@ Err_Renamed:
                 ' The report server is picked by Glb_TipoConexion, compared trimmed and uppercased
                 ' against "LOCAL".
                 If Trim(UCase(Glb_TipoConexion)) = "LOCAL" Then
-                    sRuta = "http://192.168.1.1/DWH/Reportes.aspx?"
+                    sRuta = My.Settings.UrlReportesLocal & "?"
                 Else
-                    sRuta = "http://reportes.example/DWH/Reportes.aspx?"
+                    sRuta = My.Settings.UrlReportesRemota & "?"
                 End If
 
-                ' Process.Start with a URL opens the default browser, passing the movement as sMT.
-                Process.Start(sRuta & "Id=1&sMT=" & sMovimiento.Trim)
+                ' The default browser opens the page, passing the movement as sMT.
+                NetFunciones.AbrirConAplicacion(sRuta & "Id=1&sMT=" & sMovimiento.Trim)
         End Select
     End Sub
 

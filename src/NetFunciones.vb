@@ -55,4 +55,17 @@ Public Class NetFunciones
         btn.Enabled = False
     End Function
 
+    ''' <summary>
+    ''' Opens a file or a web address with the program the desktop gives it, as Process.Start does on
+    ''' Windows. Mono's Process.Start never hands a document or an address to xdg-open on Linux
+    ''' ("Cannot find the specified file"), so there xdg-open is started with it.
+    ''' </summary>
+    Public Shared Sub AbrirConAplicacion(ByVal Ruta As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start(New ProcessStartInfo("xdg-open", """" & Ruta & """") With {.UseShellExecute = False})
+        Else
+            Process.Start(Ruta)
+        End If
+    End Sub
+
 End Class

@@ -1,4 +1,5 @@
-' Stand-in for the PAC and the SAT's CFDI status service (see ServicioPac.vb): the command that runs it.
+' Stand-in for the PAC, the SAT's CFDI status service and the report server's page (see
+' ServicioPac.vb): the command that runs it.
 ' PacService.exe [port] [--datos FILE.xml] [--saldo N]
 Public Module Programa
 

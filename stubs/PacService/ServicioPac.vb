@@ -14,6 +14,9 @@
 '   POST a SOAP envelope with Consulta/expresionImpresa (?re=&rr=&tt=&id=): answers ConsultaResult
 '        with CodigoEstatus, Estado (Vigente, Cancelado, No Encontrado), EsCancelable,
 '        EstatusCancelacion and ValidacionEFOS from what it stamped and cancelled.
+' It stands in too for the report server's page that the program opens in the browser:
+'   GET  .../DWH/Reportes.aspx?Id=&sMT=  answers a plain HTML page naming the report (Id) and the
+'        movement (sMT) it was asked for.
 ' The seals of the CFDIs it receives are not verified. Each request is recorded, one line each, on
 ' standard output.
 Imports System.Net
@@ -121,6 +124,8 @@ Public Class ServicioPac
                     R = DaArchivo(Campos(Cuerpo), Linea)
                 ElseIf Peticion.HttpMethod = "POST" AndAlso Cuerpo.Contains("expresionImpresa") Then
                     R = ConsultaSat(Cuerpo, Linea)
+                ElseIf Ruta.EndsWith("/dwh/reportes.aspx") Then
+                    R = Reporte(Peticion.QueryString, Linea)
                 Else
                     R = New Respuesta With {.Estado = 404, .Cuerpo = "404 La pagina del servicio web no esta disponible"}
                     Linea.Append(" -> 404")
@@ -473,6 +478,18 @@ Public Class ServicioPac
                     New XElement(NsTempuri + "ConsultaResponse", New XAttribute("xmlns", NsTempuri.NamespaceName), Resultado))))
         Linea.Append(" -> ").Append(Codigo).Append(" Estado=").Append(Estado)
         Return New Respuesta With {.Tipo = "text/xml; charset=utf-8", .Cuerpo = ATexto(Sobre)}
+    End Function
+
+    ' ---------------------------------------------------------------- report server's page
+
+    Private Shared Function Reporte(Consulta As Specialized.NameValueCollection, Linea As StringBuilder) As Respuesta
+        Dim Id = WebUtility.HtmlEncode(If(Consulta("Id"), ""))
+        Dim Movimiento = WebUtility.HtmlEncode(If(Consulta("sMT"), ""))
+        Linea.Append(" Id=").Append(Consulta("Id")).Append(" sMT=").Append(Consulta("sMT")).Append(" -> 200")
+        Return New Respuesta With {.Tipo = "text/html; charset=utf-8", .Cuerpo =
+            "<!DOCTYPE html><html><head><meta charset=""utf-8""><title>Reporte " & Id & " - Movimiento " & Movimiento & "</title></head>" &
+            "<body><h1>Reporte " & Id & "</h1><p>Movimiento: <b>" & Movimiento & "</b></p>" &
+            "<p><small>Servidor de reportes sustituto (stubs/PacService)</small></p></body></html>"}
     End Function
 
 End Class
