@@ -1,9 +1,11 @@
 Imports System.IO
+Imports System.Text
 Imports System.Xml.Linq
+Imports Org.BouncyCastle.Security
 
 ''' <summary>CFDI 4.0: the document that CFDI_x4 builds, its cadena original from the shipped XSLT,
-''' the sealing that the Chilkat licence check refuses here, and frmMsgEstatusCFDI reporting a
-''' UUID's status from the SAT stand-in.</summary>
+''' the sealing that the Chilkat licence check refuses here, and behind it the stamping, saving,
+''' cancelling and status of a sealed invoice at the PAC and SAT stand-in.</summary>
 <Collection("Ventanas")>
 Public Class CfdiTests
 
@@ -14,21 +16,13 @@ Public Class CfdiTests
     ''' <summary>The PAC and SAT stand-in, started once in process; the settings point at it.</summary>
     Private Shared ReadOnly Pac As PacService.ServicioPac = IniciaPac()
 
-    ''' <summary>A CFDI that the PAC stand-in holds as stamped: the host's data, handed to it in its file.</summary>
-    Private Const UuidTimbrado As String = "6F1C2A3B-4D5E-4F60-8172-93A4B5C6D7E8"
-
     Private Shared Function IniciaPac() As PacService.ServicioPac
-        Dim Archivo = Path.Combine(Carpeta(), "pac.xml")
-        File.WriteAllText(Archivo, New XElement("PacService", New XAttribute("Saldo", 10),
-            New XElement("Cfdi", New XAttribute("UUID", UuidTimbrado), New XAttribute("RfcEmisor", RfcEmisor),
-                New XAttribute("RfcReceptor", RfcReceptor), New XAttribute("Total", "348"), New XAttribute("Serie", "A"),
-                New XAttribute("Folio", "124"), New XAttribute("Sello", ""), New XAttribute("FechaTimbrado", "2026-12-14T10:00:00"),
-                New XAttribute("Estado", "Vigente"), New XAttribute("FechaCancelacion", ""), New XAttribute("Motivo", ""),
-                New XAttribute("UUIDRelacionado", ""), New XAttribute("Relacionados", ""),
-                New XElement("XmlTimbrado", ""), New XElement("Timbre", ""), New XElement("Acuse", ""))).ToString())
-        Dim S As New PacService.ServicioPac(0, Archivo) With {.Salida = TextWriter.Null}
+        Dim S As New PacService.ServicioPac(0) With {.Salida = TextWriter.Null}
         S.Iniciar()
-        torreVio.My.MySettings.Default("UrlConsultaCFDI_SAT") = "http://localhost:" & S.Puerto & "/ConsultaCFDIService.svc"
+        Dim Host = "http://localhost:" & S.Puerto
+        torreVio.My.MySettings.Default("UrlConsultaCFDI_SAT") = Host & "/ConsultaCFDIService.svc"
+        torreVio.My.MySettings.Default("HostTimbradoPAC") = Host
+        torreVio.My.MySettings.Default("HostCancelacionPAC") = Host
         Return S
     End Function
 
@@ -88,41 +82,6 @@ Public Class CfdiTests
         Assert.EndsWith("||", Cadena.Trim())
     End Sub
 
-    ''' <summary>frmMsgEstatusCFDI reports Vigente for a UUID that the stand-in holds as stamped, and
-    ''' stores that status; an unknown UUID is reported as not found and stores nothing.</summary>
-    <Fact>
-    Public Sub ElEstatusDeUnUuidTimbradoSeConsultaYElDeUnoDesconocidoNo()
-        Dim Uuid = UuidTimbrado
-        Assert.NotNull(Pac)
-
-        ' The program's start opens its database connection, where the form stores the status.
-        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
-        Anfitrion.Servidor.LimpiarRegistro()
-        Principal.Show()
-        Using Forma As New torreVio.FrmMsgEstatusCFDI
-            Forma.txtMovimiento.Text = "F124C1" : Forma.txtUUID.Text = Uuid
-            Forma.txtRFC_E.Text = RfcEmisor : Forma.txtRFC_R.Text = RfcReceptor : Forma.txtTotal.Text = "348"
-            Forma.Show()
-            Assert.Equal("Vigente", Forma.txtEstado.Text)
-            Assert.Equal("Cancelable sin aceptación", Forma.txtEsCancelable.Text)
-            Assert.StartsWith("S - Comprobante obtenido", Forma.lblMsgWSDL.Text)
-        End Using
-        Dim Guardado = Anfitrion.Servidor.Registro().Single(Function(L) L.Contains("Update CLI_EdoCta"))
-        Assert.Contains("@sat_Estado='Vigente'", Guardado)
-        Assert.Contains("@Cve_Documento='F124C1'", Guardado)
-
-        Anfitrion.Servidor.LimpiarRegistro()
-        Using Forma As New torreVio.FrmMsgEstatusCFDI
-            Forma.txtMovimiento.Text = "F999C1" : Forma.txtUUID.Text = Guid.NewGuid().ToString().ToUpperInvariant()
-            Forma.txtRFC_E.Text = RfcEmisor : Forma.txtRFC_R.Text = RfcReceptor : Forma.txtTotal.Text = "348"
-            Forma.Show()
-            Assert.Equal("--------------", Forma.txtEstado.Text)
-            Assert.Equal("No se pudo recuperar la informacion ... ", Forma.lblMsgWSDL.Text)
-        End Using
-        Assert.DoesNotContain(Anfitrion.Servidor.Registro(), Function(L) L.Contains("Update CLI_EdoCta"))
-        Principal.Close()
-    End Sub
-
     Private Shared Function Tabla(Columnas As String, ParamArray Filas()() As Object) As DataTable
         Dim T As New DataTable
         For Each C In Columnas.Split(","c)
@@ -134,6 +93,30 @@ Public Class CfdiTests
         Return T
     End Function
 
+    ''' <summary>The row of the sale (V100, V101...) of client C7 that CLI_EdoCta gives.</summary>
+    Private Shared Function Cuenta(Venta As String, Subtotal As Decimal, Total As Decimal) As DataTable
+        Return Tabla("Cve_Documento,c_TipoDeComprobante,folio,fecha,c_FormaPago,c_MetodoPago,subtotal,total,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,tcambio,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R,c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia",
+            New Object() {Venta & "C7", "I", Venta.Substring(1), Date.Today, "03", "PUE", Subtotal, Total, "26015", "601", "A", 1D, "MXN", RfcEmisor, "ESCUELA KEMPER URGATE", RfcReceptor, "PUBLICO EN GENERAL", "616", "G03", "26015", 2026, 12, 14})
+    End Function
+
+    ''' <summary>The company's test CSD in Dir/SAT/<empresa> and its comprobantes in Dir/CFDI, as
+    ''' the settings give them, and the host's sale V100 of client C7: its account row and two
+    ''' FacturasDet lines with IVA 16 %.</summary>
+    Private Shared Function Venta(Dir As String) As (Cer As String, Key As String)
+        Anfitrion.Servidor.Responder("FacturasDet", Tabla("articulo,concepto,unidadvta,cantidad,precioventa,importe,descuento,impuesto,impretencion,c_ClaveUnidad,c_ClaveProdServ,c_Impuesto,c_TipoFactor,c_Tasa,c_ImpuestoR,c_TipoFactorR,c_TasaR",
+            New Object() {"ART-1", "Tornillo", "PZA", 1D, 100D, 100D, 0D, 16D, 0D, "H87", "31161500", "002", "Tasa", 0.16D, "X", "X", 0D},
+            New Object() {"ART-2", "Tuerca", "PZA", 2D, 100D, 200D, 0D, 32D, 0D, "H87", "31161700", "002", "Tasa", 0.16D, "X", "X", 0D}))
+        Anfitrion.Servidor.Responder("CLI_EdoCta", Cuenta("V100", 300D, 348D))
+        torreVio.My.MyProject.Forms.MdiPrincipal.Show() ' the program's start opens the database connection
+        Dim Csd = EscribeCsdDePrueba(Path.Combine(Dir, "SAT", torreVio.NetVariables.Glb_Id_Empresa.ToString().Trim()), "12345678a")
+        torreVio.NetVariables.Glb_URL_COMPROBANTES = Path.Combine(Dir, "CFDI")
+        torreVio.NetVariables.GlbRUTA_ARCHIVOS_SAT = Path.Combine(Dir, "SAT")
+        torreVio.NetVariables.Glb_Archivo_cer = Path.GetFileName(Csd.Cer)
+        torreVio.NetVariables.Glb_Archivo_key = Path.GetFileName(Csd.Key)
+        torreVio.NetVariables.Glb_pass_Key = "12345678a"
+        Return Csd
+    End Function
+
     ''' <summary>GeneraXML_Factura_v40 makes the invoice of a sale from its row of the account
     ''' statement (key: sale and client) and its FacturasDet lines; CFDI_x4 writes it and the
     ''' sealing is refused by Chilkat, whose message is shown. A header whose subtotal the lines do
@@ -141,20 +124,8 @@ Public Class CfdiTests
     <Fact>
     Public Sub LaFacturaDeUnaVentaSeArmaDeSuCuentaYSusArticulosYChilkatNiegaElSello()
         Dim Dir = Carpeta()
-        Dim Csd = EscribeCsdDePrueba(Path.Combine(Dir, "SAT", torreVio.NetVariables.Glb_Id_Empresa.ToString().Trim()), "12345678a")
-        torreVio.NetVariables.Glb_URL_COMPROBANTES = Path.Combine(Dir, "CFDI")
-        torreVio.NetVariables.GlbRUTA_ARCHIVOS_SAT = Path.Combine(Dir, "SAT")
-        torreVio.NetVariables.Glb_Archivo_cer = Path.GetFileName(Csd.Cer)
-        torreVio.NetVariables.Glb_Archivo_key = Path.GetFileName(Csd.Key)
-        torreVio.NetVariables.Glb_pass_Key = "12345678a"
-        Dim Encabezado = "Cve_Documento,c_TipoDeComprobante,folio,fecha,c_FormaPago,c_MetodoPago,subtotal,total,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,tcambio,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R,c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia"
-        Dim Lineas = Tabla("articulo,concepto,unidadvta,cantidad,precioventa,importe,descuento,impuesto,impretencion,c_ClaveUnidad,c_ClaveProdServ,c_Impuesto,c_TipoFactor,c_Tasa,c_ImpuestoR,c_TipoFactorR,c_TasaR",
-            New Object() {"ART-1", "Tornillo", "PZA", 1D, 100D, 100D, 0D, 16D, 0D, "H87", "31161500", "002", "Tasa", 0.16D, "X", "X", 0D},
-            New Object() {"ART-2", "Tuerca", "PZA", 2D, 100D, 200D, 0D, 32D, 0D, "H87", "31161700", "002", "Tasa", 0.16D, "X", "X", 0D})
         Try
-            Anfitrion.Servidor.Responder("FacturasDet", Lineas)
-            Anfitrion.Servidor.Responder("CLI_EdoCta", Tabla(Encabezado,
-                New Object() {"V100C7", "I", "100", Date.Today, "03", "PUE", 300D, 348D, "26015", "601", "A", 1D, "MXN", RfcEmisor, "ESCUELA KEMPER URGATE", RfcReceptor, "PUBLICO EN GENERAL", "616", "G03", "26015", 2026, 12, 14}))
+            Venta(Dir)
             Anfitrion.Servidor.LimpiarRegistro()
             Using A As New Avisos(DialogResult.OK)
                 Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V100", "C7", False))
@@ -171,8 +142,7 @@ Public Class CfdiTests
             Assert.Equal({"31161500", "31161700"}, Doc.Root.Element(NsCfdi + "Conceptos").Elements().Select(Function(C) C.Attribute("ClaveProdServ").Value))
             Assert.Equal("48.00", Doc.Root.Element(NsCfdi + "Impuestos").Attribute("TotalImpuestosTrasladados").Value)
 
-            Anfitrion.Servidor.Responder("CLI_EdoCta", Tabla(Encabezado,
-                New Object() {"V101C7", "I", "101", Date.Today, "03", "PUE", 250D, 290D, "26015", "601", "A", 1D, "MXN", RfcEmisor, "ESCUELA KEMPER URGATE", RfcReceptor, "PUBLICO EN GENERAL", "616", "G03", "26015", 2026, 12, 14}))
+            Anfitrion.Servidor.Responder("CLI_EdoCta", Cuenta("V101", 250D, 290D))
             Using A As New Avisos(DialogResult.OK)
                 Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V101", "C7", False))
                 Assert.Contains("El detalle por articulo suma 300.00 y el documento tiene subtotal 250.00", A.Mensajes.Single())
@@ -181,6 +151,92 @@ Public Class CfdiTests
         Finally
             Anfitrion.Servidor.Responder("FacturasDet")
             Anfitrion.Servidor.Responder("CLI_EdoCta")
+            torreVio.My.MyProject.Forms.MdiPrincipal.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Seals the CFDI at Ruta with the test CSD where the licensed Chilkat component would
+    ''' (CFDI_x4.SellarXML): its certificate's number and text, and as Sello the SHA-256 RSA
+    ''' signature of the cadena original that the program makes of it; returns the seal.</summary>
+    Private Shared Function Sella(Ruta As String, Csd As (Cer As String, Key As String)) As String
+        Dim Doc = XDocument.Load(Ruta)
+        Doc.Root.SetAttributeValue("NoCertificado", "30001000000500003416")
+        Doc.Root.SetAttributeValue("Certificado", Convert.ToBase64String(File.ReadAllBytes(Csd.Cer)))
+        Dim Cadena = Encoding.UTF8.GetBytes(New torreVio.CFDI_x4().GetCadenaOriginal(Doc, Xslt()))
+        Dim Firma = SignerUtilities.GetSigner("SHA256WITHRSA")
+        Firma.Init(True, PrivateKeyFactory.DecryptKey("12345678a".ToCharArray(), File.ReadAllBytes(Csd.Key)))
+        Firma.BlockUpdate(Cadena, 0, Cadena.Length)
+        Dim Sello = Convert.ToBase64String(Firma.GenerateSignature())
+        Doc.Root.SetAttributeValue("Sello", Sello)
+        Doc.Save(Ruta)
+        Return Sello
+    End Function
+
+    ''' <summary>frmMsgEstatusCFDI of the invoice V100C7, filled as the invoices' Cancelar Timbre
+    ''' fills it from the chosen row (motive 02), and shown.</summary>
+    Private Shared Function Estatus(Uuid As String) As torreVio.FrmMsgEstatusCFDI
+        Dim Forma As New torreVio.FrmMsgEstatusCFDI
+        Forma.txtMovimiento.Text = "V100C7" : Forma.txtUUID.Text = Uuid : Forma.txtTipoCFDI.Text = "I"
+        Forma.txtRFC_E.Text = RfcEmisor : Forma.txtRFC_R.Text = RfcReceptor : Forma.txtTotal.Text = "348"
+        Forma.txtsys_EsCancelable.Text = "CANCELABLE" : Forma.txtsys_CveMotivoCanc.Text = "02"
+        Forma.Show()
+        Return Forma
+    End Function
+
+    ''' <summary>Behind the licence check: the invoice that GeneraXML_Factura_v40 builds for a sale,
+    ''' sealed with the test CSD where Chilkat would, is stamped by TimbrarXmlv40(False, ...) at the
+    ''' PAC that HostTimbradoPAC names and comes back with its TimbreFiscalDigital; the invoice's
+    ''' save step (GuardarInfoCFDI) stores its UUID with the host; frmMsgEstatusCFDI reports it
+    ''' Vigente, and its Cancelar cancels it through CancelacionFiscalV4(False, ...) at
+    ''' HostCancelacionPAC, which stores the receipt and the status; the form then reports Cancelado.</summary>
+    <Fact>
+    Public Sub LaFacturaSelladaSeTimbraSeGuardaSeCancelaYSeReportaCancelada()
+        Dim Dir = Carpeta()
+        Try
+            Dim Csd = Venta(Dir)
+            ' The company's RFC (its PAC user) and the PAC password, as the start reads them.
+            torreVio.NetVariables.Glb_Rfc_Empresa = RfcEmisor : torreVio.NetVariables.Glb_pwd_PAC = "PWD"
+            Using A As New Avisos(DialogResult.OK)
+                Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V100", "C7", False))
+            End Using
+            Dim Ruta = Directory.GetFiles(Path.Combine(Dir, "CFDI"), "V100C7.XML", SearchOption.AllDirectories).Single()
+            Dim Sello = Sella(Ruta, Csd)
+
+            Dim Timbre As String
+            Using A As New Avisos(DialogResult.OK)
+                Timbre = torreVio.CfdiTimbrar.TimbrarXmlv40(False, Ruta)
+                Assert.StartsWith("Se Genero el Timbre Correctamente", A.Mensajes.Single())
+            End Using
+            Dim Tfd = XDocument.Load(Ruta).Root.Element(NsCfdi + "Complemento").Elements().Single(Function(E) E.Name.LocalName = "TimbreFiscalDigital")
+            Dim Uuid = Tfd.Attribute("UUID").Value
+            Assert.Equal(Sello, Tfd.Attribute("SelloCFD").Value)
+            Assert.Equal(Uuid, XElement.Parse(Timbre).Attribute("UUID").Value)
+
+            Anfitrion.Servidor.ResponderSalida("CLI_SP_SetInfo_FiscalBD", "@iError", 0)
+            Anfitrion.Servidor.LimpiarRegistro()
+            Assert.True(torreVio.CfdiTimbrar.GuardarInfoCFDI(Ruta, "V100C7", 1, "", "", "", 0))
+            Assert.Contains("@sUUID='" & Uuid & "'", LineasQueContienen("CLI_SP_SetInfo_FiscalBD").Single())
+
+            ' What the invoices' Cancelar Timbre takes from the chosen row for the cancellation.
+            torreVio.NetVariables.Glb_Rfc_R_Cfdi = RfcReceptor : torreVio.NetVariables.Glb_Total_Cfdi = 348
+            torreVio.NetVariables.Glb_cMotivoCANC_CFDI = "02" : torreVio.NetVariables.Glb_UUID_Rel_CFDI = ""
+            Using Forma = Estatus(Uuid)
+                Assert.Equal("Vigente", Forma.txtEstado.Text)
+                Anfitrion.Servidor.LimpiarRegistro()
+                Using A As New Avisos(DialogResult.OK)
+                    Pulsar(Forma, "cmdSend")
+                    Assert.Equal({"Folio Fiscal cancelado Satisfactoriamente"}, A.Mensajes)
+                End Using
+            End Using
+            Assert.Contains("@sat_Estado='Cancelado'", LineasQueContienen("Update CLI_EdoCta").Single())
+            Assert.Contains("@iOpc=2", LineasQueContienen("CLI_SP_SetInfo_FiscalBD").Single())
+            Using Forma = Estatus(Uuid)
+                Assert.Equal("Cancelado", Forma.txtEstado.Text)
+            End Using
+        Finally
+            Anfitrion.Servidor.Responder("FacturasDet")
+            Anfitrion.Servidor.Responder("CLI_EdoCta")
+            torreVio.My.MyProject.Forms.MdiPrincipal.Close()
         End Try
     End Sub
 
