@@ -199,7 +199,7 @@ Public Class CfdiTests
             Using A As New Avisos(DialogResult.OK)
                 Assert.False(torreVio.CfdiTimbrar.GeneraXML_Factura_v40("V100", "C7", False))
             End Using
-            Dim Ruta = Directory.GetFiles(Path.Combine(Dir, "CFDI"), "V100C7.XML", SearchOption.AllDirectories).Single()
+            Dim Ruta = Path.Combine(Dir, "CFDI", "V4", torreVio.NetVariables.Glb_Id_Empresa, "2026", "12", "14", "V100C7.XML")
             Dim Sello = Sella(Ruta, Csd)
 
             Dim Timbre As String
