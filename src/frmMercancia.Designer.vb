@@ -96,6 +96,10 @@ Partial Class frmMercancia
         Me.pnlHeader = New System.Windows.Forms.Panel()
         Me.pnlBody = New System.Windows.Forms.Panel()
         Me.pnlFooter = New System.Windows.Forms.Panel()
+        Me.pnlCatalogo = New System.Windows.Forms.Panel()
+        Me.pnlDimensiones = New System.Windows.Forms.Panel()
+        Me.pnlPeligroso = New System.Windows.Forms.Panel()
+        Me.pnlImportado = New System.Windows.Forms.Panel()
         CType(Me.dgvMercanciasMovimiento, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numAnchura, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numAltura, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -103,6 +107,10 @@ Partial Class frmMercancia
         Me.pnlHeader.SuspendLayout()
         Me.pnlBody.SuspendLayout()
         Me.pnlFooter.SuspendLayout()
+        Me.pnlCatalogo.SuspendLayout()
+        Me.pnlDimensiones.SuspendLayout()
+        Me.pnlPeligroso.SuspendLayout()
+        Me.pnlImportado.SuspendLayout()
         Me.SuspendLayout()
         '
         'Label79
@@ -741,7 +749,7 @@ Partial Class frmMercancia
         '
         Me.rbArticuloNoEnCatalogo.AutoSize = True
         Me.rbArticuloNoEnCatalogo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbArticuloNoEnCatalogo.Location = New System.Drawing.Point(217, 39)
+        Me.rbArticuloNoEnCatalogo.Location = New System.Drawing.Point(5, 33)
         Me.rbArticuloNoEnCatalogo.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbArticuloNoEnCatalogo.Name = "rbArticuloNoEnCatalogo"
         Me.rbArticuloNoEnCatalogo.Size = New System.Drawing.Size(190, 24)
@@ -754,7 +762,7 @@ Partial Class frmMercancia
         '
         Me.rbArticuloCatalogo.AutoSize = True
         Me.rbArticuloCatalogo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbArticuloCatalogo.Location = New System.Drawing.Point(216, 10)
+        Me.rbArticuloCatalogo.Location = New System.Drawing.Point(4, 4)
         Me.rbArticuloCatalogo.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbArticuloCatalogo.Name = "rbArticuloCatalogo"
         Me.rbArticuloCatalogo.Size = New System.Drawing.Size(140, 24)
@@ -768,7 +776,7 @@ Partial Class frmMercancia
         Me.rbDimensionesPulgadas.AutoSize = True
         Me.rbDimensionesPulgadas.CheckAlign = System.Drawing.ContentAlignment.TopLeft
         Me.rbDimensionesPulgadas.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbDimensionesPulgadas.Location = New System.Drawing.Point(349, 212)
+        Me.rbDimensionesPulgadas.Location = New System.Drawing.Point(130, 4)
         Me.rbDimensionesPulgadas.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbDimensionesPulgadas.Name = "rbDimensionesPulgadas"
         Me.rbDimensionesPulgadas.Size = New System.Drawing.Size(111, 24)
@@ -783,7 +791,7 @@ Partial Class frmMercancia
         Me.rbDimensionesCentimetros.AutoSize = True
         Me.rbDimensionesCentimetros.CheckAlign = System.Drawing.ContentAlignment.TopLeft
         Me.rbDimensionesCentimetros.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbDimensionesCentimetros.Location = New System.Drawing.Point(223, 212)
+        Me.rbDimensionesCentimetros.Location = New System.Drawing.Point(4, 4)
         Me.rbDimensionesCentimetros.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbDimensionesCentimetros.Name = "rbDimensionesCentimetros"
         Me.rbDimensionesCentimetros.Size = New System.Drawing.Size(62, 24)
@@ -797,7 +805,7 @@ Partial Class frmMercancia
         '
         Me.rbPeligrosoNo.AutoSize = True
         Me.rbPeligrosoNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbPeligrosoNo.Location = New System.Drawing.Point(349, 245)
+        Me.rbPeligrosoNo.Location = New System.Drawing.Point(130, 4)
         Me.rbPeligrosoNo.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbPeligrosoNo.Name = "rbPeligrosoNo"
         Me.rbPeligrosoNo.Size = New System.Drawing.Size(57, 24)
@@ -810,7 +818,7 @@ Partial Class frmMercancia
         '
         Me.rbPeligrosoSi.AutoSize = True
         Me.rbPeligrosoSi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbPeligrosoSi.Location = New System.Drawing.Point(223, 245)
+        Me.rbPeligrosoSi.Location = New System.Drawing.Point(4, 4)
         Me.rbPeligrosoSi.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbPeligrosoSi.Name = "rbPeligrosoSi"
         Me.rbPeligrosoSi.Size = New System.Drawing.Size(51, 24)
@@ -823,7 +831,7 @@ Partial Class frmMercancia
         '
         Me.rbImportadoNo.AutoSize = True
         Me.rbImportadoNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbImportadoNo.Location = New System.Drawing.Point(349, 347)
+        Me.rbImportadoNo.Location = New System.Drawing.Point(134, 4)
         Me.rbImportadoNo.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbImportadoNo.Name = "rbImportadoNo"
         Me.rbImportadoNo.Size = New System.Drawing.Size(57, 24)
@@ -836,7 +844,7 @@ Partial Class frmMercancia
         '
         Me.rbImportadoSi.AutoSize = True
         Me.rbImportadoSi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbImportadoSi.Location = New System.Drawing.Point(219, 347)
+        Me.rbImportadoSi.Location = New System.Drawing.Point(4, 4)
         Me.rbImportadoSi.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbImportadoSi.Name = "rbImportadoSi"
         Me.rbImportadoSi.Size = New System.Drawing.Size(51, 24)
@@ -867,15 +875,11 @@ Partial Class frmMercancia
         '
         'pnlFooter
         '
-        Me.pnlFooter.Controls.Add(Me.rbArticuloNoEnCatalogo)
-        Me.pnlFooter.Controls.Add(Me.rbArticuloCatalogo)
-        Me.pnlFooter.Controls.Add(Me.rbImportadoNo)
-        Me.pnlFooter.Controls.Add(Me.rbPeligrosoNo)
-        Me.pnlFooter.Controls.Add(Me.rbImportadoSi)
-        Me.pnlFooter.Controls.Add(Me.rbDimensionesPulgadas)
-        Me.pnlFooter.Controls.Add(Me.rbPeligrosoSi)
+        Me.pnlFooter.Controls.Add(Me.pnlCatalogo)
+        Me.pnlFooter.Controls.Add(Me.pnlDimensiones)
+        Me.pnlFooter.Controls.Add(Me.pnlPeligroso)
+        Me.pnlFooter.Controls.Add(Me.pnlImportado)
         Me.pnlFooter.Controls.Add(Me.Label13)
-        Me.pnlFooter.Controls.Add(Me.rbDimensionesCentimetros)
         Me.pnlFooter.Controls.Add(Me.Label79)
         Me.pnlFooter.Controls.Add(Me.btnNuevo)
         Me.pnlFooter.Controls.Add(Me.Label76)
@@ -929,6 +933,42 @@ Partial Class frmMercancia
         Me.pnlFooter.Size = New System.Drawing.Size(1274, 479)
         Me.pnlFooter.TabIndex = 4
         '
+        'pnlCatalogo
+        '
+        Me.pnlCatalogo.Controls.Add(Me.rbArticuloCatalogo)
+        Me.pnlCatalogo.Controls.Add(Me.rbArticuloNoEnCatalogo)
+        Me.pnlCatalogo.Location = New System.Drawing.Point(212, 6)
+        Me.pnlCatalogo.Name = "pnlCatalogo"
+        Me.pnlCatalogo.Size = New System.Drawing.Size(198, 60)
+        Me.pnlCatalogo.TabIndex = 4
+        '
+        'pnlDimensiones
+        '
+        Me.pnlDimensiones.Controls.Add(Me.rbDimensionesCentimetros)
+        Me.pnlDimensiones.Controls.Add(Me.rbDimensionesPulgadas)
+        Me.pnlDimensiones.Location = New System.Drawing.Point(219, 208)
+        Me.pnlDimensiones.Name = "pnlDimensiones"
+        Me.pnlDimensiones.Size = New System.Drawing.Size(245, 30)
+        Me.pnlDimensiones.TabIndex = 74
+        '
+        'pnlPeligroso
+        '
+        Me.pnlPeligroso.Controls.Add(Me.rbPeligrosoSi)
+        Me.pnlPeligroso.Controls.Add(Me.rbPeligrosoNo)
+        Me.pnlPeligroso.Location = New System.Drawing.Point(219, 241)
+        Me.pnlPeligroso.Name = "pnlPeligroso"
+        Me.pnlPeligroso.Size = New System.Drawing.Size(245, 30)
+        Me.pnlPeligroso.TabIndex = 52
+        '
+        'pnlImportado
+        '
+        Me.pnlImportado.Controls.Add(Me.rbImportadoSi)
+        Me.pnlImportado.Controls.Add(Me.rbImportadoNo)
+        Me.pnlImportado.Location = New System.Drawing.Point(215, 343)
+        Me.pnlImportado.Name = "pnlImportado"
+        Me.pnlImportado.Size = New System.Drawing.Size(245, 30)
+        Me.pnlImportado.TabIndex = 63
+        '
         'frmMercancia
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
@@ -948,6 +988,14 @@ Partial Class frmMercancia
         Me.pnlHeader.ResumeLayout(False)
         Me.pnlHeader.PerformLayout()
         Me.pnlBody.ResumeLayout(False)
+        Me.pnlCatalogo.ResumeLayout(False)
+        Me.pnlCatalogo.PerformLayout()
+        Me.pnlDimensiones.ResumeLayout(False)
+        Me.pnlDimensiones.PerformLayout()
+        Me.pnlPeligroso.ResumeLayout(False)
+        Me.pnlPeligroso.PerformLayout()
+        Me.pnlImportado.ResumeLayout(False)
+        Me.pnlImportado.PerformLayout()
         Me.pnlFooter.ResumeLayout(False)
         Me.pnlFooter.PerformLayout()
         Me.ResumeLayout(False)
@@ -1027,4 +1075,8 @@ Partial Class frmMercancia
     Friend WithEvents pnlHeader As Panel
     Friend WithEvents pnlBody As Panel
     Friend WithEvents pnlFooter As Panel
+    Friend WithEvents pnlCatalogo As Panel
+    Friend WithEvents pnlDimensiones As Panel
+    Friend WithEvents pnlPeligroso As Panel
+    Friend WithEvents pnlImportado As Panel
 End Class

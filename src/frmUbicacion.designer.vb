@@ -80,10 +80,14 @@ Partial Class frmUbicacion
         Me.pI = New System.Windows.Forms.Panel()
         Me.pD = New System.Windows.Forms.Panel()
         Me.pnlHeader = New System.Windows.Forms.Panel()
+        Me.pnlTipoUbicacion = New System.Windows.Forms.Panel()
+        Me.pnlTipoPersona = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.pnlBody = New System.Windows.Forms.Panel()
         CType(Me.nupKmRecorridos, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlHeader.SuspendLayout()
+        Me.pnlTipoUbicacion.SuspendLayout()
+        Me.pnlTipoPersona.SuspendLayout()
         Me.pnlBody.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -100,7 +104,7 @@ Partial Class frmUbicacion
         'rbPersonaFisica
         '
         Me.rbPersonaFisica.AutoSize = True
-        Me.rbPersonaFisica.Location = New System.Drawing.Point(319, 40)
+        Me.rbPersonaFisica.Location = New System.Drawing.Point(4, 3)
         Me.rbPersonaFisica.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbPersonaFisica.Name = "rbPersonaFisica"
         Me.rbPersonaFisica.Size = New System.Drawing.Size(133, 24)
@@ -112,7 +116,7 @@ Partial Class frmUbicacion
         'rbPersonaMoral
         '
         Me.rbPersonaMoral.AutoSize = True
-        Me.rbPersonaMoral.Location = New System.Drawing.Point(460, 40)
+        Me.rbPersonaMoral.Location = New System.Drawing.Point(145, 3)
         Me.rbPersonaMoral.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbPersonaMoral.Name = "rbPersonaMoral"
         Me.rbPersonaMoral.Size = New System.Drawing.Size(136, 24)
@@ -124,7 +128,7 @@ Partial Class frmUbicacion
         'rbExtranjero
         '
         Me.rbExtranjero.AutoSize = True
-        Me.rbExtranjero.Location = New System.Drawing.Point(620, 40)
+        Me.rbExtranjero.Location = New System.Drawing.Point(305, 3)
         Me.rbExtranjero.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbExtranjero.Name = "rbExtranjero"
         Me.rbExtranjero.Size = New System.Drawing.Size(106, 24)
@@ -308,7 +312,7 @@ Partial Class frmUbicacion
         'rbCliente
         '
         Me.rbCliente.AutoSize = True
-        Me.rbCliente.Location = New System.Drawing.Point(319, 6)
+        Me.rbCliente.Location = New System.Drawing.Point(4, 3)
         Me.rbCliente.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbCliente.Name = "rbCliente"
         Me.rbCliente.Size = New System.Drawing.Size(103, 24)
@@ -320,7 +324,7 @@ Partial Class frmUbicacion
         'rbSucursal
         '
         Me.rbSucursal.AutoSize = True
-        Me.rbSucursal.Location = New System.Drawing.Point(460, 6)
+        Me.rbSucursal.Location = New System.Drawing.Point(145, 3)
         Me.rbSucursal.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbSucursal.Name = "rbSucursal"
         Me.rbSucursal.Size = New System.Drawing.Size(96, 24)
@@ -332,7 +336,7 @@ Partial Class frmUbicacion
         'rbPersonalizado
         '
         Me.rbPersonalizado.AutoSize = True
-        Me.rbPersonalizado.Location = New System.Drawing.Point(620, 6)
+        Me.rbPersonalizado.Location = New System.Drawing.Point(305, 3)
         Me.rbPersonalizado.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.rbPersonalizado.Name = "rbPersonalizado"
         Me.rbPersonalizado.Size = New System.Drawing.Size(147, 24)
@@ -433,7 +437,7 @@ Partial Class frmUbicacion
         Me.Label15.AutoSize = True
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.Color.IndianRed
-        Me.Label15.Location = New System.Drawing.Point(621, 129)
+        Me.Label15.Location = New System.Drawing.Point(621, 95)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(101, 20)
         Me.Label15.TabIndex = 3
@@ -455,7 +459,7 @@ Partial Class frmUbicacion
         Me.Label17.AutoSize = True
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.Color.IndianRed
-        Me.Label17.Location = New System.Drawing.Point(621, 95)
+        Me.Label17.Location = New System.Drawing.Point(621, 129)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(49, 20)
         Me.Label17.TabIndex = 5
@@ -652,21 +656,17 @@ Partial Class frmUbicacion
         Me.pnlHeader.Controls.Add(Me.txtRegimenFiscal)
         Me.pnlHeader.Controls.Add(Me.lblRegimenFiscalOrigen)
         Me.pnlHeader.Controls.Add(Me.dtFechaLlegadaSalida)
-        Me.pnlHeader.Controls.Add(Me.rbExtranjero)
-        Me.pnlHeader.Controls.Add(Me.rbPersonaMoral)
         Me.pnlHeader.Controls.Add(Me.lblApPaterno)
         Me.pnlHeader.Controls.Add(Me.lblKmRecorridos)
         Me.pnlHeader.Controls.Add(Me.txtApPaterno)
         Me.pnlHeader.Controls.Add(Me.txtCPDomicilioFiscal)
-        Me.pnlHeader.Controls.Add(Me.rbPersonaFisica)
         Me.pnlHeader.Controls.Add(Me.lblNombreOrigen)
         Me.pnlHeader.Controls.Add(Me.txtDescripcionRegimenFiscal)
         Me.pnlHeader.Controls.Add(Me.txtRfc)
-        Me.pnlHeader.Controls.Add(Me.rbPersonalizado)
-        Me.pnlHeader.Controls.Add(Me.rbSucursal)
         Me.pnlHeader.Controls.Add(Me.lblApMaterno)
         Me.pnlHeader.Controls.Add(Me.Label4)
-        Me.pnlHeader.Controls.Add(Me.rbCliente)
+        Me.pnlHeader.Controls.Add(Me.pnlTipoUbicacion)
+        Me.pnlHeader.Controls.Add(Me.pnlTipoPersona)
         Me.pnlHeader.Controls.Add(Me.lblNumRegIdTrib)
         Me.pnlHeader.Controls.Add(Me.lblPrincipalUbicacion)
         Me.pnlHeader.Controls.Add(Me.lblResidenciaFiscal)
@@ -681,6 +681,26 @@ Partial Class frmUbicacion
         Me.pnlHeader.Name = "pnlHeader"
         Me.pnlHeader.Size = New System.Drawing.Size(1280, 289)
         Me.pnlHeader.TabIndex = 4
+        '
+        'pnlTipoUbicacion
+        '
+        Me.pnlTipoUbicacion.Controls.Add(Me.rbCliente)
+        Me.pnlTipoUbicacion.Controls.Add(Me.rbSucursal)
+        Me.pnlTipoUbicacion.Controls.Add(Me.rbPersonalizado)
+        Me.pnlTipoUbicacion.Location = New System.Drawing.Point(315, 3)
+        Me.pnlTipoUbicacion.Name = "pnlTipoUbicacion"
+        Me.pnlTipoUbicacion.Size = New System.Drawing.Size(460, 30)
+        Me.pnlTipoUbicacion.TabIndex = 0
+        '
+        'pnlTipoPersona
+        '
+        Me.pnlTipoPersona.Controls.Add(Me.rbPersonaFisica)
+        Me.pnlTipoPersona.Controls.Add(Me.rbPersonaMoral)
+        Me.pnlTipoPersona.Controls.Add(Me.rbExtranjero)
+        Me.pnlTipoPersona.Location = New System.Drawing.Point(315, 37)
+        Me.pnlTipoPersona.Name = "pnlTipoPersona"
+        Me.pnlTipoPersona.Size = New System.Drawing.Size(460, 30)
+        Me.pnlTipoPersona.TabIndex = 1
         '
         'Label1
         '
@@ -738,6 +758,10 @@ Partial Class frmUbicacion
         Me.Name = "frmUbicacion"
         Me.Text = "frmUbicacion"
         CType(Me.nupKmRecorridos, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlTipoUbicacion.ResumeLayout(False)
+        Me.pnlTipoUbicacion.PerformLayout()
+        Me.pnlTipoPersona.ResumeLayout(False)
+        Me.pnlTipoPersona.PerformLayout()
         Me.pnlHeader.ResumeLayout(False)
         Me.pnlHeader.PerformLayout()
         Me.pnlBody.ResumeLayout(False)
@@ -802,6 +826,8 @@ Partial Class frmUbicacion
     Friend WithEvents pI As Panel
     Friend WithEvents pD As Panel
     Friend WithEvents pnlHeader As Panel
+    Friend WithEvents pnlTipoUbicacion As Panel
+    Friend WithEvents pnlTipoPersona As Panel
     Friend WithEvents Label1 As Label
     Friend WithEvents pnlBody As Panel
 End Class

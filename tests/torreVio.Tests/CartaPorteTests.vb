@@ -40,7 +40,7 @@ Public Class CartaPorteTests
             P.Rows.Add(C, "Falta " & C & If(C = "INGRESE_PLACASREM" OrElse C = "INGRESE_PROPREM" OrElse C = "INGRESE_TIPOREM", " {0}", ""))
         Next
         Servidor.Responder("Parametros", P)
-        Servidor.Responder("CatalogoLugares", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"MEX", "MÉXICO"}))
+        Servidor.Responder("CatalogoLugares", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"MEX", "MÉXICO"}, {"64000", "64000"}))
         Servidor.Responder("TiposFigura", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}, {"01;1", "01 - Operador"}))
         Servidor.Responder("CargaDatosGeneralesCartaPorte", Tabla({"puedeEditar"}, {"S"}))
         Servidor.ResponderSalida("DescripcionItemCatalogo", "@ParCadDescripcion", "Descripción SAT")
@@ -134,8 +134,9 @@ Public Class CartaPorteTests
     End Sub
 
     ''' <summary>From the menu, Nuevo opens a blank waybill on its origin; an origin without street is
-    ''' refused with the validator's message; the typed origin is saved and the waybill takes the
-    ''' keys the host hands back, so its other tabs open for it.</summary>
+    ''' refused with the validator's message; the typed origin is saved (the postal code chosen beside
+    ''' "CP", the stop type and the person type each kept) and the waybill takes the keys the host
+    ''' hands back, so its other tabs open for it.</summary>
     <Fact>
     Public Sub UnaCartaPorteNuevaSeCreaConElOrigenTecleado()
         Dim Abc = AbrirListado()
@@ -143,6 +144,14 @@ Public Class CartaPorteTests
         Nuevo(Abc)
         Dim U = CType(PestanaActual(Creacion(Abc)), torreVio.frmUbicacion)
         TeclearOrigen(U)
+        Dim Junto = Function(Texto As String) As ComboBox
+                        Dim Etiqueta = Todos(U).OfType(Of Label)().Single(Function(L) L.Text = Texto)
+                        Return Todos(U).OfType(Of ComboBox)().Where(Function(C) C.Parent Is Etiqueta.Parent AndAlso C.Left > Etiqueta.Left AndAlso Math.Abs(C.Top - Etiqueta.Top) < 10).OrderBy(Function(C) C.Left).First()
+                    End Function
+        Junto("CP: *").SelectedValue = "64000"
+        Junto("Colonia: *").SelectedValue = "MEX"
+        Ctl(Of RadioButton)(U, "rbPersonalizado").Checked = True
+        Assert.True(Ctl(Of RadioButton)(U, "rbPersonalizado").Checked AndAlso Ctl(Of RadioButton)(U, "rbPersonaFisica").Checked)
         Assert.Equal("Descripción SAT", Ctl(Of TextBox)(U, "txtDescripcionRegimenFiscal").Text)
         Ctl(Of TextBox)(U, "txtCalle").Text = ""
         Using A As New Avisos(DialogResult.OK)
@@ -160,6 +169,9 @@ Public Class CartaPorteTests
         Assert.Contains("@ParCadLlaveGeneradaTraslado='', @ParCadLlaveGeneradaCartaPorte='', @ParCadTipoUbicacion='OR', @ParCadIdUbicacion='', @ParBitEsOrigen=1, @ParBitEsDestino=0", Linea)
         Assert.Contains("@ParBitPersonaFisica=1, @ParBitPersonaMoral=0, @ParBitExtranjero=0, @ParCadRfc='GOML800101AB1', @ParCadNumRegIdTrib='', @ParCadNombreRazonSocial='LUIS', @ParCadApPaterno='GOMEZ', @ParCadApMaterno='', @ParCadCodigoPostalResidenciaFiscal='64000', @ParCadResidenciaFiscal='-01', @ParCadRegimenFiscal='612'", Linea)
         Assert.Contains("@ParCadHoraSalidaLlegada='08:30', @ParNumDistanciaRecorrida=1", Linea)
+        Assert.Contains("@ParBitEsCliente=0, @ParBitEsSucursal=0, @ParBitEsPersonalizado=1", Linea)
+        Assert.Contains("@ParCadMunicipio='MEX'", Linea)
+        Assert.Contains("@ParCadCodigoPostal='64000'", Linea)
         Assert.Contains("@ParCadCalle='JUAREZ', @ParCadNumExt='450', @ParBitSinNumExt=0, @ParCadNumInt='SN', @ParBitSinNumInt=1, @ParCadColonia='MEX'", Linea)
 
         'With the keys handed back, the goods tab opens for the new waybill.
@@ -211,6 +223,9 @@ Public Class CartaPorteTests
         Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
         Ctl(Of Button)(F, "btnNuevo").PerformClick()
         Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked = True
+        Ctl(Of RadioButton)(F, "rbDimensionesPulgadas").Checked = True
+        'Each pair keeps its own choice.
+        Assert.True({"rbArticuloNoEnCatalogo", "rbDimensionesPulgadas", "rbPeligrosoNo", "rbImportadoNo"}.All(Function(N) Ctl(Of RadioButton)(F, N).Checked))
         Ctl(Of TextBox)(F, "txtArticulo").Text = "TUBO PVC|2"
         Ctl(Of TextBox)(F, "txtClaveProdServ").Text = "40142000"
         Ctl(Of TextBox)(F, "txtClaveUnidad").Text = "H87"
@@ -232,7 +247,7 @@ Public Class CartaPorteTests
         End Using
         Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
         Assert.Contains("@ParCadLlaveGeneradaCartaPorte='CP-1', @ParNumIdInterno=0, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='TUBO PVC2', @ParNumCantidad=10", Linea)
-        Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0'", Linea)
+        Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0', @ParBitEsPulgadas=1, @ParBitEsCentimetros=0", Linea)
         Assert.Contains("@ParNumPesoEnKg=25, @ParNumValorMercancia=1500", Linea)
         'After the save the panel is cleared for the next good.
         Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
