@@ -483,8 +483,11 @@ Err_Renamed:
                 ' The swap to the data tab happens only when the services tab is the one selected.
                 Select Case SSTab.SelectedTab.Name.Trim.ToUpper
                     Case "TABSERVICIOS"
-                        TabDatos.Parent = SSTab
+                        ' The services tab leaves first, as in option 2: Mono's TabControl shows
+                        ' a page added to an empty control, but not one that only moves into the
+                        ' selected index when the selected page is removed.
                         TabServicios.Parent = Nothing
+                        TabDatos.Parent = SSTab
                         ActivaAcciones()
                         CmdSalir.Visible = False
                 End Select

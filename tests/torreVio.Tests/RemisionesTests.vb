@@ -289,13 +289,15 @@ Public Class RemisionesTests
         Return Forma
     End Function
 
-    ''' <summary>Aceptar on a new contract sends it to SP_InsertaServicioContrato (company, contract,
-    ''' client, concept in capitals, date, status) and shows the movement the host gives it.</summary>
+    ''' <summary>Nuevo shows the contract's data tab with its boxes; Aceptar on a new contract sends it to
+    ''' SP_InsertaServicioContrato (company, contract, client, concept in capitals, date, status) and
+    ''' shows the movement the host gives it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosGuardaUnContratoNuevo()
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
         Dim Forma = NuevoContrato("mantenimiento")
+        Assert.True(Forma.TxtId_Cliente.Visible AndAlso Forma.TxtConcepto.Visible AndAlso Forma.txt_Id_Maquinaria.Visible)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Movimiento SC0001   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
