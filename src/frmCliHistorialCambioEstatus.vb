@@ -46,7 +46,7 @@ Public Class frmCliHistorialCambioEstatus
         Dim r As SqlDataReader = Comando.ExecuteReader
         If r.HasRows = True Then
             Do While r.Read
-                Grid.Rows.Add(r.Item("id"), Trim(r.Item("EstatusAnt")), Trim(r.Item("Estatus")), Trim(r.Item("Razon")), Trim(r.Item("Fum")), Trim(r.Item("Id_usuario")))
+                Grid.Rows.Add(r.Item("id"), Nothing, Trim(r.Item("EstatusAnt")), Trim(r.Item("Estatus")), Trim(r.Item("Razon")), Trim(r.Item("Fum")), Trim(r.Item("Id_usuario")))
             Loop
         End If
         r.Close()

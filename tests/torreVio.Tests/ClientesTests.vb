@@ -215,7 +215,8 @@ Public Class ClientesTests
     End Sub
 
     ''' <summary>The suspended customers are searched by name, number or RFC, and their last
-    ''' status change reason is shown.</summary>
+    ''' status change reason is shown; the status cell opens the customer's history of status
+    ''' changes, each value under its header.</summary>
     <Fact>
     Public Sub LosClientesSuspendidosSeBuscanPorFiltro()
         Servidor.Responder("Clientes", Tabla({"Registros"}, {1}))
@@ -235,6 +236,21 @@ Public Class ClientesTests
         Assert.Equal("ADEUDO VENCIDO", Grid.Rows(0).Cells(6).Value)
         Assert.Equal(Drawing.Color.LightPink, Grid.Rows(0).DefaultCellStyle.BackColor)
         Assert.Equal("1 Clientes Encontradas", Forma.Text)
+
+        Servidor.Responder("CliCambioEstatus", Tabla({"id", "Id_Empresa", "Id_Cliente", "EstatusAnt", "Estatus", "Razon", "Fum", "Id_Usuario"},
+                                                     {7, "1", "120", "NORMAL", "SUSPENDIDO", "ADEUDO VENCIDO", #3/5/2024 10:30:00 AM#, "ADMIN"}))
+        Dim Historial As New List(Of String)
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim Cambios = Ctl(Of DataGridView)(F, "Grid")
+                                                         Historial.AddRange(Cambios.Columns.Cast(Of DataGridViewColumn)().Select(Function(C) C.HeaderText.Trim() & "=" & Convert.ToString(Cambios.Rows(0).Cells(C.Index).Value)))
+                                                         F.Close()
+                                                     End Sub))
+            Grid.CurrentCell = Grid.Rows(0).Cells("ColEstatus")
+            Assert.Empty(A.Mensajes)
+        End Using
+        SinFallos()
+        Assert.Equal({"Id=7", "Fecha=", "Estatus Anterior=NORMAL", "Estatus=SUSPENDIDO", "Razon=ADEUDO VENCIDO", "Fum=" & CStr(#3/5/2024 10:30:00 AM#), "Id_Usuario=ADMIN"}, Historial)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Cliente='120'", LineasQueContienen("from CliCambioEstatus  Where").Single())
     End Sub
 
     ''' <summary>frmSelCliente, opened from the customer history, looks the customers up by the
