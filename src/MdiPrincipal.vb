@@ -58,7 +58,7 @@ Public Class MdiPrincipal
         Agregar(MnuNotas, "Anticipos", Function() New frmAnticipos)
         Agregar(MnuNotas, "Garantías", Function() New frmGarantias)
         Agregar(MnuReportes, "Auditoría / Análisis InterCia", Function() New frmAuditoriaInterCia)
-        Agregar(MnuReportes, "Consulta de Saldos de Clientes", Function() New frmFlujoFacturasInterCia)
+        Agregar(MnuReportes, "Flujo de Facturas InterCia", Function() New frmFlujoFacturasInterCia)
         ' Clientes y catálogos
         Agregar(MnuClientes, "Catálogo de clientes", Function() New frmAbcClientes)
         Agregar(MnuClientes, "Clientes indirectos", Function() New frmAbcClientesIndirectos)

@@ -116,7 +116,7 @@ Public Class NotasTests
             Tuple.Create(Principal.MnuNotas, "Anticipos", GetType(torreVio.frmAnticipos)),
             Tuple.Create(Principal.MnuNotas, "Garantías", GetType(torreVio.frmGarantias)),
             Tuple.Create(Principal.MnuReportes, "Auditoría / Análisis InterCia", GetType(torreVio.frmAuditoriaInterCia)),
-            Tuple.Create(Principal.MnuReportes, "Consulta de Saldos de Clientes", GetType(torreVio.frmFlujoFacturasInterCia))}
+            Tuple.Create(Principal.MnuReportes, "Flujo de Facturas InterCia", GetType(torreVio.frmFlujoFacturasInterCia))}
         For Each Caso In Casos
             Try
                 Using A As New Avisos(DialogResult.OK)
