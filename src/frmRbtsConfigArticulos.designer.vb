@@ -48,6 +48,7 @@ Partial Class frmRbtsConfigArticulos
         Me.ColUsuario = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.FrameConsultas = New System.Windows.Forms.GroupBox()
         Me.CmdRefrescar = New System.Windows.Forms.Button()
+        Me.CmdSalir = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.TxtFiltro = New System.Windows.Forms.TextBox()
         Me.SSTab.SuspendLayout()
@@ -328,6 +329,7 @@ Partial Class frmRbtsConfigArticulos
         'FrameConsultas
         '
         Me.FrameConsultas.Controls.Add(Me.CmdRefrescar)
+        Me.FrameConsultas.Controls.Add(Me.CmdSalir)
         Me.FrameConsultas.Controls.Add(Me.Label10)
         Me.FrameConsultas.Controls.Add(Me.TxtFiltro)
         Me.FrameConsultas.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -357,6 +359,21 @@ Partial Class frmRbtsConfigArticulos
         Me.CmdRefrescar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.CmdRefrescar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.CmdRefrescar.UseVisualStyleBackColor = False
+        '
+        'CmdSalir
+        '
+        Me.CmdSalir.BackColor = System.Drawing.Color.White
+        Me.CmdSalir.FlatAppearance.BorderColor = System.Drawing.Color.Silver
+        Me.CmdSalir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.CmdSalir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdSalir.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmdSalir.Location = New System.Drawing.Point(780, 16)
+        Me.CmdSalir.Margin = New System.Windows.Forms.Padding(4)
+        Me.CmdSalir.Name = "CmdSalir"
+        Me.CmdSalir.Size = New System.Drawing.Size(120, 49)
+        Me.CmdSalir.TabIndex = 12
+        Me.CmdSalir.Text = "&Salir"
+        Me.CmdSalir.UseVisualStyleBackColor = False
         '
         'Label10
         '
@@ -416,6 +433,7 @@ Partial Class frmRbtsConfigArticulos
     Friend WithEvents Grid As DataGridView
     Friend WithEvents FrameConsultas As GroupBox
     Private WithEvents CmdRefrescar As Button
+    Private WithEvents CmdSalir As Button
     Public WithEvents Label10 As Label
     Public WithEvents TxtFiltro As TextBox
     Friend WithEvents txtCodigoProveedor As TextBox

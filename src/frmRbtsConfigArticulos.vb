@@ -29,6 +29,9 @@ L0:
         End If
 
         btnMostrar(CmdRefrescar)
+        ' The data box only adds articles, so it opens ready for a new one (the calculation basis
+        ' is chosen there).
+        Activar(1)
 
         ' The cell font is set before the first fill.
         FormateaGrid()
@@ -365,7 +368,7 @@ L0:
             MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( EliminarDepto )")
         End Try
     End Function
-    Private Sub cmdSalir_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles CmdSalir.Click
         AccionConfigArticulos = 0
         Me.Close()
     End Sub
@@ -439,7 +442,8 @@ L0:
     End Sub
 
     Private Sub BtnQuitar_Click(sender As Object, e As EventArgs) Handles BtnQuitar.Click
-
+        ' Removes the article of the selected row.
+        cmdEliminar_Click(sender, e)
     End Sub
 
 End Class

@@ -427,7 +427,9 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>Articles of rebates: the filter looks in article, supplier code and description, each value
-    ''' under its own column; an added article goes to RBT_SP_Inserta_Articulos_Rbts.</summary>
+    ''' under its own column; an added article, with the calculation basis chosen, goes to
+    ''' RBT_SP_Inserta_Articulos_Rbts; Quitar removes the chosen row's article and lists again; Salir
+    ''' closes the form.</summary>
     <Fact>
     Public Sub UnArticuloDeRebatesSeBuscaYSeAgrega()
         Servidor.Responder("Rbt_Articulos_Rebates", Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
@@ -446,12 +448,26 @@ Public Class RebatesTests
         Ctl(Of TextBox)(F, "TxtArticuloDet").Text = "ACE-2"
         Ctl(Of TextBox)(F, "txtCodigoProveedor").Text = "P-2"
         Ctl(Of TextBox)(F, "txtNomArticuloDet").Text = "ACEITE CAJA"
-        Ctl(Of ComboBox)(F, "CboCalculoPor").SelectedIndex = 1
+        Dim CalculoPor = Ctl(Of ComboBox)(F, "CboCalculoPor")
+        Assert.True(CalculoPor.Enabled)
+        CalculoPor.SelectedIndex = 1
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "BtnAgregar")
         Assert.StartsWith("RPC RBT_SP_Inserta_Articulos_Rbts @Id_Empresa='1', @Param0='1', @Param1='ACE-2', @Param2='P-2', @Param3='ACEITE CAJA', @Param4='Litros'", Assert.Single(Servidor.Registro()))
         Assert.Equal("", Ctl(Of TextBox)(F, "txtCodigoProveedor").Text)
-        F.Close()
+
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColDescripcion")
+        Servidor.ResponderSalida("SP_EliminaTipoPromo", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "BtnQuitar")
+            Assert.Equal({"El Registro del articulo para rebates se eliminó satisfactoriamente "}, A.Mensajes)
+        End Using
+        Assert.StartsWith("RPC vtas.SP_EliminaTipoPromo @Id_Empresa='1', ", Servidor.Registro()(0))
+        Assert.Contains("@Clave='ACE-1'", Servidor.Registro()(0))
+        Assert.Contains("From Rbt_Articulos_Rebates", Servidor.Registro()(1))
+        Pulsar(F, "CmdSalir")
+        Assert.True(F.IsDisposed)
     End Sub
 
     ''' <summary>Pólizas de Rebates: the finished rebates still without their provision policy are
