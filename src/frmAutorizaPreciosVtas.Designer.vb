@@ -75,7 +75,7 @@ Partial Class frmAutorizaPreciosVtas
         Me.CboEstatusConsulta.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.CboEstatusConsulta.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CboEstatusConsulta.FormattingEnabled = True
-        Me.CboEstatusConsulta.Items.AddRange(New Object() {"TODOS"})
+        Me.CboEstatusConsulta.Items.AddRange(New Object() {"TODOS", "PENDIENTE", "AUTORIZADO", "RECHAZADO"})
         Me.CboEstatusConsulta.Location = New System.Drawing.Point(354, 55)
         Me.CboEstatusConsulta.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.CboEstatusConsulta.MaxLength = 20

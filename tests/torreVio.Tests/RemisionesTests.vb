@@ -483,6 +483,33 @@ Public Class RemisionesTests
         Assert.Contains("(2) Registros Encontrados", Forma.Text)
     End Sub
 
+    ''' <summary>Autorización de Precios de Ventas opens on the pending requests; Refrescar lists the
+    ''' sales-price requests of the documents with the chosen status, customer and request days (as
+    ''' parameters), each row in its status' colour; Salir closes it.</summary>
+    <Fact>
+    Public Sub PreciosDeVentasRefrescarListaLasSolicitudesDelFiltro()
+        Servidor.Responder("VtasAutorizaPrecios", Tabla({"FechaSolicita", "Folio", "Concepto", "Neto", "Id_Cliente", "NomFac", "Rfc", "TipoDocto", "TipoCredito", "Movimiento", "Fecha", "Fum", "Id_Usuario", "Estatus"},
+            {New Date(2024, 3, 5), "123", "PRECIO ESPECIAL", 116D, "C001", "CLIENTE UNO", "XAXX010101000", "VTA_ANTICIPADA", "CREDITO", "SGE100", New Date(2024, 3, 4), New Date(2024, 3, 5), "VENDEDOR1", 1}))
+        Dim Forma = Abrir(Of torreVio.frmAutorizaPreciosVtas)(True, "Autorización de Precios de Ventas")
+        Assert.Equal("PENDIENTE", Forma.CboEstatusConsulta.Text)
+        Forma.CboEstatusConsulta.Text = "AUTORIZADO"
+        Forma.txtIdCliente.Text = "C001"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = LineasQueContienen("From VtasAutorizaPrecios A").Single()
+        Assert.Contains("And A.Estatus Not In (0, -1)", Consulta)
+        Assert.EndsWith("| @Id_Empresa='1', @FechaIni='20240301 00:00:00', @FechaFin='20240331 23:59:59', @Id_Cliente='C001'", Consulta)
+        Dim Fila = Forma.Grid.Rows.Cast(Of DataGridViewRow).Single()
+        Assert.Equal({"123", "PRECIO ESPECIAL", FormatCurrency(116), "C001", "CLIENTE UNO", "SGE100", "VENDEDOR1"},
+                     {"ColFolio", "ColConcepto", "ColTotal", "ColCliente", "ColNombreCliente", "ColMovimiento", "Col_IdUsuario"}.Select(Function(C) CStr(Fila.Cells(C).Value)).ToArray())
+        Assert.Equal(Drawing.Color.LightGreen, Fila.DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Registros Encontrados", Forma.Text)
+        Pulsar(Forma, "CmdSalir")
+        Assert.True(Forma.IsDisposed)
+    End Sub
+
     ''' <summary>Autorizar, once confirmed, sends the request's id to CLI_Autorizar_PrecioxArtxMov,
     ''' says so and lists again; a rejection the host refuses is neither announced nor relisted.</summary>
     <Fact>
