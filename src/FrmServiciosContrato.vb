@@ -229,6 +229,15 @@ Err_Renamed:
 
         On Error GoTo Err_Renamed
         Cursor = Cursors.WaitCursor
+        ' The machine picked with the finder joins the contract's movement, with sTipo as its status.
+        Dim Comando As New SqlCommand("Insert Into ServiciosContratoMaq (Movimiento, Id_Maquinaria, Estatus, Id_Usuario, Fum) Values (@Movimiento, @Id_Maquinaria, @Estatus, @Usuario, GetDate())", Glb_cnnServer)
+        Comando.Parameters.AddWithValue("@Movimiento", Txt_Movto.Text.Trim)
+        Comando.Parameters.AddWithValue("@Id_Maquinaria", CInt(txt_Id_Maquinaria.Text))
+        Comando.Parameters.AddWithValue("@Estatus", sTipo)
+        Comando.Parameters.AddWithValue("@Usuario", Glb_Usuario)
+        Comando.ExecuteNonQuery()
+        Cursor = Cursors.Default
+        Return True
 
         Exit Function
 
@@ -239,6 +248,14 @@ Err_Renamed:
         Return bRes
 
     End Function
+    Private Sub btnAgregarMaq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregarMaq.Click
+        If txt_Id_Maquinaria.Text.Trim.Length <= 0 Then
+            MsgBox("Seleccione una Maquina ", MsgBoxStyle.Information, "Atencion")
+            Exit Sub
+        End If
+        If InsertaMaquina("CAPTURA", "", TxtConcepto.Text) Then RellenaGridMaquinas()
+    End Sub
+
     Private Sub CmdSalir_Click(ByVal sender As System.Object,
                                ByVal e As System.EventArgs) Handles CmdSalir.Click
         Me.Close()
@@ -757,6 +774,7 @@ Err_Renamed:
                            MsgBoxStyle.Information, "Contrato por Servicio")
                     Cursor = Cursors.Default
                     FrameArticulos.Enabled = True
+                    ActivaOpciones()
 
                     ' Switching to 2 and leaving the data tab open lets machines be added to the
                     ' new movement. The next Aceptar then updates the record instead of inserting

@@ -330,7 +330,8 @@ Public Class RemisionesTests
     End Sub
 
     ''' <summary>The machine finder of a contract lists the client's machines matching the filter,
-    ''' and the chosen one fills the contract's machine fields.</summary>
+    ''' and the chosen one fills the contract's machine fields; once the contract is saved, Agregar
+    ''' stores that machine under its movement and lists it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosElBuscadorDeMaquinasLlenaLaElegida()
         Servidor.Responder("Maquinaria", Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
@@ -345,6 +346,18 @@ Public Class RemisionesTests
         Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", LineasQueContienen("From Maquinaria").Last())
         Assert.Equal({"7", "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"},
                      {Forma.txt_Id_Maquinaria.Text, Forma.txtMarca.Text, Forma.txtModelo.Text, Forma.txtSerie.Text, Forma.txtTipoMaquinaria.Text})
+
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
+        Servidor.Responder("ServiciosContratoMaq", Tabla({"Id_Maquinaria", "Serie", "Modelo", "TipoMaquinaria", "Marca", "id_usuario", "Fum", "Movimiento", "Estatus"},
+            {7, "SER-7", "320D", "EXCAVADORA", "CATERPILLAR", "ADMIN", #12/15/2026#, "SC0001", "CAPTURA"}))
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Pulsar(Forma, "btnAgregarMaq")
+            Assert.Single(A.Mensajes)
+        End Using
+        Assert.EndsWith("| @Movimiento='SC0001', @Id_Maquinaria=7, @Estatus='CAPTURA', @Usuario='ADMIN'", LineasQueContienen("Insert Into ServiciosContratoMaq").Single())
+        Assert.Equal(7, Forma.GridMaquinaria.Rows(0).Cells("ColId_Maquinaria").Value)
     End Sub
 
     ''' <summary>The SGE consultation grid takes the 27 values of each row that RellenaGrid adds:
