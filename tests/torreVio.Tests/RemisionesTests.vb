@@ -299,13 +299,15 @@ Public Class RemisionesTests
         Return Forma
     End Function
 
-    ''' <summary>Aceptar on a new contract sends it to SP_InsertaServicioContrato (company, contract,
-    ''' client, concept in capitals, date, status) and shows the movement the host gives it.</summary>
+    ''' <summary>Nuevo shows the contract's data tab with its boxes; Aceptar on a new contract sends it to
+    ''' SP_InsertaServicioContrato (company, contract, client, concept in capitals, date, status) and
+    ''' shows the movement the host gives it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosGuardaUnContratoNuevo()
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
         Dim Forma = NuevoContrato("mantenimiento")
+        Assert.True(Forma.TxtId_Cliente.Visible AndAlso Forma.TxtConcepto.Visible AndAlso Forma.txt_Id_Maquinaria.Visible)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Movimiento SC0001   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
@@ -338,7 +340,8 @@ Public Class RemisionesTests
     End Sub
 
     ''' <summary>The machine finder of a contract lists the client's machines matching the filter,
-    ''' and the chosen one fills the contract's machine fields.</summary>
+    ''' and the chosen one fills the contract's machine fields; once the contract is saved, Agregar
+    ''' stores that machine under its movement and lists it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosElBuscadorDeMaquinasLlenaLaElegida()
         Servidor.Responder("Maquinaria", Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
@@ -353,6 +356,18 @@ Public Class RemisionesTests
         Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", LineasQueContienen("From Maquinaria").Last())
         Assert.Equal({"7", "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"},
                      {Forma.txt_Id_Maquinaria.Text, Forma.txtMarca.Text, Forma.txtModelo.Text, Forma.txtSerie.Text, Forma.txtTipoMaquinaria.Text})
+
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
+        Servidor.Responder("ServiciosContratoMaq", Tabla({"Id_Maquinaria", "Serie", "Modelo", "TipoMaquinaria", "Marca", "id_usuario", "Fum", "Movimiento", "Estatus"},
+            {7, "SER-7", "320D", "EXCAVADORA", "CATERPILLAR", "ADMIN", #12/15/2026#, "SC0001", "CAPTURA"}))
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Pulsar(Forma, "btnAgregarMaq")
+            Assert.Single(A.Mensajes)
+        End Using
+        Assert.EndsWith("| @Movimiento='SC0001', @Id_Maquinaria=7, @Estatus='CAPTURA', @Usuario='ADMIN'", LineasQueContienen("Insert Into ServiciosContratoMaq").Single())
+        Assert.Equal(7, Forma.GridMaquinaria.Rows(0).Cells("ColId_Maquinaria").Value)
     End Sub
 
     ''' <summary>The SGE consultation grid takes the 27 values of each row that RellenaGrid adds:
@@ -489,6 +504,33 @@ Public Class RemisionesTests
         Assert.Equal(FormatCurrency(120), Forma.Grid.Rows(0).Cells("ColPrecioSolicitado").Value)
         Assert.Equal(Drawing.Color.LightGreen, Forma.Grid.Rows(1).DefaultCellStyle.BackColor)
         Assert.Contains("(2) Registros Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Autorización de Precios de Ventas opens on the pending requests; Refrescar lists the
+    ''' sales-price requests of the documents with the chosen status, customer and request days (as
+    ''' parameters), each row in its status' colour; Salir closes it.</summary>
+    <Fact>
+    Public Sub PreciosDeVentasRefrescarListaLasSolicitudesDelFiltro()
+        Servidor.Responder("VtasAutorizaPrecios", Tabla({"FechaSolicita", "Folio", "Concepto", "Neto", "Id_Cliente", "NomFac", "Rfc", "TipoDocto", "TipoCredito", "Movimiento", "Fecha", "Fum", "Id_Usuario", "Estatus"},
+            {New Date(2024, 3, 5), "123", "PRECIO ESPECIAL", 116D, "C001", "CLIENTE UNO", "XAXX010101000", "VTA_ANTICIPADA", "CREDITO", "SGE100", New Date(2024, 3, 4), New Date(2024, 3, 5), "VENDEDOR1", 1}))
+        Dim Forma = Abrir(Of torreVio.frmAutorizaPreciosVtas)(True, "Autorización de Precios de Ventas")
+        Assert.Equal("PENDIENTE", Forma.CboEstatusConsulta.Text)
+        Forma.CboEstatusConsulta.Text = "AUTORIZADO"
+        Forma.txtIdCliente.Text = "C001"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = LineasQueContienen("From VtasAutorizaPrecios A").Single()
+        Assert.Contains("And A.Estatus Not In (0, -1)", Consulta)
+        Assert.EndsWith("| @Id_Empresa='1', @FechaIni='20240301 00:00:00', @FechaFin='20240331 23:59:59', @Id_Cliente='C001'", Consulta)
+        Dim Fila = Forma.Grid.Rows.Cast(Of DataGridViewRow).Single()
+        Assert.Equal({"123", "PRECIO ESPECIAL", FormatCurrency(116), "C001", "CLIENTE UNO", "SGE100", "VENDEDOR1"},
+                     {"ColFolio", "ColConcepto", "ColTotal", "ColCliente", "ColNombreCliente", "ColMovimiento", "Col_IdUsuario"}.Select(Function(C) CStr(Fila.Cells(C).Value)).ToArray())
+        Assert.Equal(Drawing.Color.LightGreen, Fila.DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Registros Encontrados", Forma.Text)
+        Pulsar(Forma, "CmdSalir")
+        Assert.True(Forma.IsDisposed)
     End Sub
 
     ''' <summary>Autorizar, once confirmed, sends the request's id to CLI_Autorizar_PrecioxArtxMov,
