@@ -57,12 +57,13 @@ Partial Public Module Conexiones
         Next
     End Sub
 
-    ''' <summary>The items of a list box as a one-column table, for a table-valued parameter.</summary>
+    ''' <summary>The order numbers of a list box's items (shown as "OC : n Total : $ x") as a
+    ''' one-column table, for a table-valued parameter.</summary>
     Private Function TablaDeLista(ByVal Lista As ListBox, ByVal Columna As String) As DataTable
         Dim dt As New DataTable
         dt.Columns.Add(Columna, GetType(String))
         For Each Item As Object In Lista.Items
-            dt.Rows.Add(Item.ToString)
+            dt.Rows.Add(Split(Lista.GetItemText(Item), " ")(2))
         Next
         Return dt
     End Function

@@ -398,9 +398,10 @@ NoExporta:
 
     ''' <summary>
     ''' Fills the detail header from the current row, loads that branch's invoices, and only then
-    ''' switches to the detail tab.
+    ''' switches to the detail tab. A row's double click opens it (Mono raises CellContentDoubleClick
+    ''' for no text cell).
     ''' </summary>
-    Private Sub dgGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgGral.CellContentDoubleClick
+    Private Sub dgGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgGral.CellDoubleClick
 
 
         Dim Sucursal = ""
@@ -417,7 +418,7 @@ NoExporta:
 
 
         ' The row is taken from CurrentCell, not from e.RowIndex.
-        If dgGral.CurrentCell.RowIndex <= dgGral.Rows.Count - 1 And dgGral.Rows.Count >= 1 Then
+        If dgGral.CurrentCell.RowIndex <= dgGral.Rows.Count - 1 And dgGral.Rows.Count >= 1 And e.RowIndex >= 0 Then
             Sucursal = UCase(dgGral.Rows(dgGral.CurrentCell.RowIndex).Cells("ColSucursal").Value.ToString)
             DPV = dgGral.Rows(dgGral.CurrentCell.RowIndex).Cells("ColPorVencer").Value '"Por Vencer"
             VN = dgGral.Rows(dgGral.CurrentCell.RowIndex).Cells("ColCobranzaNormal").Value '"Cobranza Normal"

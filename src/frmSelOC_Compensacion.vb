@@ -155,14 +155,17 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub Grid_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
-        cmdAceptar_Click(sender, e)
+    ' A row's double click accepts it (Mono raises CellContentDoubleClick for no text cell).
+    Private Sub Grid_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
+        If e.RowIndex >= 0 Then cmdAceptar_Click(sender, e)
     End Sub
 
     ''' <summary>
-    ''' Entering a cell by arrow keys or Tab updates the shared selection as a click would.
+    ''' Entering a cell by arrow keys or Tab updates the shared selection as a click would. Mono
+    ''' enters the first cell before Rows.Add fills its row: the row is read once filled.
     ''' </summary>
     Private Sub Grid_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid.CellEnter
+        If Grid.Rows(e.RowIndex).Cells(0).Value Is Nothing Then BeginInvoke(New MethodInvoker(Sub() Grid_CellContentClick(sender, e))) : Exit Sub
         Grid_CellContentClick(sender, e)
     End Sub
 

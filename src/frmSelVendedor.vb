@@ -146,12 +146,15 @@ Errs:
         Me.Close()
     End Sub
 
-    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
-        cmdAceptar_Click(sender, e)
+    ' A row's double click accepts it (Mono raises CellContentDoubleClick for no text cell).
+    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
+        If e.RowIndex >= 0 Then cmdAceptar_Click(sender, e)
     End Sub
     Private Sub Grid_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellEnter
         ' Moving onto a cell stores that row's values, so the selection follows the keyboard
-        ' without closing.
+        ' without closing. Mono enters the first cell before Rows.Add fills its row: the row is
+        ' read once filled.
+        If Grid.Rows(e.RowIndex).Cells(0).Value Is Nothing Then BeginInvoke(New MethodInvoker(Sub() Grid_CellContentClick(sender, e))) : Exit Sub
         Grid_CellContentClick(sender, e)
     End Sub
     Private Sub Grid_KeyDown(sender As Object, e As KeyEventArgs) Handles Grid.KeyDown

@@ -369,6 +369,32 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>Commissions' seller search (frmSelVendedor) lists the company's sellers as it opens
+    ''' (Mono enters its first cell before the row is filled) and hands back the one double-clicked
+    ''' as the commissions' seller.</summary>
+    <Fact>
+    Public Sub ElVendedorElegidoEnSuBusquedaQuedaEnLasComisiones()
+        Anfitrion.Servidor.Responder("Vendedores", Tabla({"id_vendedor", "Nombre", "Id_Empresa", "Email", "Estatus"},
+            {"07", "JUAN LOPEZ", "1", "juan@torrevio.mx", "OPERANDO"}, {"12", "MARIA GARZA", "1", "maria@torrevio.mx", "OPERANDO"}))
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        Anfitrion.Servidor.LimpiarRegistro()
+        Dim Listados = 0
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(D)
+                                                         Dim Grid = CType(D, torreVio.frmSelVendedor).Grid
+                                                         Listados = Grid.Rows.Count
+                                                         DobleClic(Grid, "ColNombre", 1)
+                                                     End Sub))
+            Pulsar(F, "btn_vendedor")
+            SinFallos()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal(2, Listados)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("SQL Select id_vendedor,Nombre,Id_Empresa,Email,UPPER(Estatus) As  Estatus   From Vendedores"))
+        Assert.Equal("12", Ctl(Of TextBox)(F, "txt_IdVend").Text)
+        Assert.Equal("MARIA GARZA", Ctl(Of TextBox)(F, "txt_NomVend").Text)
+        F.Close()
+    End Sub
+
     ''' <summary>Commissions' seller exclusions (frmModal_VendedoresSCOM): the picker lists the host's exclusions and hands its list back as the table @sDT; a refusal of the host is shown and keeps the picker open, a save closes it.</summary>
     <Fact>
     Public Sub LasExclusionesDeVendedoresVuelvenAlHostComoTabla()

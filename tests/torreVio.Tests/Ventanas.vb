@@ -56,6 +56,13 @@ Public Module Ventanas
         GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
     End Sub
 
+    ''' <summary>Double-clicks a grid cell as a user does: Mono raises CellDoubleClick (and never
+    ''' CellContentDoubleClick for a text cell).</summary>
+    Public Sub DobleClic(Grid As DataGridView, Columna As String, Fila As Integer)
+        Grid.CurrentCell = Grid.Rows(Fila).Cells(Columna)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
+    End Sub
+
     ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
     Private Fallo As Exception
 
