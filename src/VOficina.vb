@@ -16,7 +16,7 @@ Public Module VOficina
     ''' <summary>Lets digits, control keys and one decimal point (none yet in the box) through.</summary>
     Public Sub Key_NumerosyDecimal(ByVal Caja As TextBox, ByVal e As KeyPressEventArgs)
         If Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar) Then Return
-        If e.KeyChar = "."c AndAlso Not Caja.Text.Replace(Caja.SelectedText, "").Contains(".") Then Return
+        If e.KeyChar = "."c AndAlso Not Caja.Text.Remove(Caja.SelectionStart, Caja.SelectionLength).Contains(".") Then Return
         e.Handled = True
     End Sub
 

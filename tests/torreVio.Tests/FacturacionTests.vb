@@ -88,6 +88,16 @@ Public Class FacturacionTests
     End Function
 
 
+    ''' <summary>Types into the box key by key as a user does: each key goes through the box's
+    ''' KeyPress, and a key it lets through takes the place of the selection.</summary>
+    Private Shared Sub Teclear(Caja As TextBox, Texto As String)
+        For Each Tecla In Texto
+            Dim Pulso As New KeyPressEventArgs(Tecla)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {Pulso})
+            If Not Pulso.Handled Then Caja.SelectedText = Tecla
+        Next
+    End Sub
+
     ''' <summary>frmFacturacion listing one document of the given type and status, and the status
     ''' that DameEstatusPedidoVenta gives for it (status, type, delivered, authorized, action).</summary>
     Private Shared Function FacturacionCon(Tipo As String, Estatus As String, Optional Poliza As String = "") As torreVio.frmFacturacion
@@ -314,7 +324,8 @@ Public Class FacturacionTests
 
     ''' <summary>frmSelArticulo, opened from the article tab of a quotation just saved, looks the
     ''' articles up by the filter and hands the one picked back: the code box takes it, its name is
-    ''' read and its price is asked for this customer and document.</summary>
+    ''' read and its price is asked for this customer and document; a price with a decimal point is
+    ''' then typed.</summary>
     <Fact>
     Public Sub ElArticuloElegidoLlegaALaCapturaDelDocumento()
         Dim Forma = CotizacionGuardada(New List(Of String))
@@ -350,6 +361,11 @@ Public Class FacturacionTests
                      Assert.Single(Lineas("RPC vtas.SPR_TraerDatosArticulo")))
         Assert.Equal("50.00", Forma.TxtPrecio.Text)
         Assert.Equal(6.0, Val(Forma.txtDisponible.Text))
+        ' The price is typed anew: its decimal point goes in with nothing selected, a second one is refused.
+        Assert.True(Forma.TxtPrecio.Enabled)
+        Forma.TxtPrecio.SelectAll()
+        Teclear(Forma.TxtPrecio, "45.5.0")
+        Assert.Equal("45.50", Forma.TxtPrecio.Text)
     End Sub
 
     ''' <summary>Clicking a document's policy opens frmVerCtbPoliza on that policy of the session's
