@@ -40,10 +40,11 @@ Partial Public Class frmNotaCredito
 
     ''' <summary>
     ''' Tab changes are refused unless iSelectTab was set to 1 just before. The flag is reset after
-    ''' one allowed change, so any code that switches tabs must set it again each time.
+    ''' one allowed change, so any code that switches tabs must set it again each time. A document
+    ''' open (new, modified or viewed) moves freely between its capture and its detail by article.
     ''' </summary>
     Private Sub SSTab_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles SSTab.Selecting
-        If iSelectTab = 1 Then
+        If iSelectTab = 1 Or (AccionPedidoVenta >= 1 And AccionPedidoVenta <= 3 And e.TabPage IsNot TabConsulta) Then
             e.Cancel = False
             iSelectTab = 0
         Else

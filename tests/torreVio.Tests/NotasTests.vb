@@ -207,6 +207,31 @@ Public Class NotasTests
         Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
     End Sub
 
+    ''' <summary>A note's detail by article: while the note is captured its "Detalle por Artículo"
+    ''' tab opens, the invoice's lines are brought in, and once Aceptar saves the note they go to
+    ''' CLI_SP_GuardaNCR_Detalle under its movement; back on the list that tab stays shut.</summary>
+    <Fact>
+    Public Sub ElDetallePorArticuloDeLaFacturaSeGuardaConLaNota()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
+        Servidor.Responder("CLI_SP_TraerRenglonesFacturaParaNCR", Tabla({"renglon", "articulo", "concepto", "cantidad", "unidadvta", "precioventa", "importe", "descuento", "iva",
+            "impRetencion", "c_ClaveProdServ", "c_ClaveUnidad", "c_Impuesto", "c_TipoFactor", "c_Tasa", "c_ImpuestoR", "c_TipoFactorR", "c_TasaR", "cve_documento_fact"},
+            {1, "ART-01", "FILTRO DE ACEITE", 2D, "PZA", 50D, 100D, 0D, 16D, 0D, "25174800", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"}))
+        Servidor.ResponderSalida("CLI_SP_GuardaNCR_Detalle", "@iError", 0)
+        Dim Forma = CapturarNota()
+        Dim Pestanas = Ctl(Of TabControl)(Forma, "SSTab")
+        Dim Detalle = Pestanas.TabPages("TabDetalleArt")
+        Pestanas.SelectedTab = Detalle ' the user clicks the tab
+        Assert.Same(Detalle, Pestanas.SelectedTab)
+        Ctl(Of CheckBox)(Forma, "chkDesglosarArticulos").Checked = True
+        Assert.StartsWith("Se trajeron 1 renglones de la factura.", Clic(Forma, "cmdTraerArtFactura").Single())
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("El Movimiento NCR0002   Ha Sido Dado De Alta"))
+        Assert.Equal("RPC CLI_SP_TraerRenglonesFacturaParaNCR @Id_Empresa='1', @CVE_DOCUMENTO_FACT='FAC0001', @iError=NULL OUTPUT, @msg=NULL OUTPUT", Assert.Single(Lineas("RPC CLI_SP_TraerRenglonesFacturaParaNCR")))
+        Assert.StartsWith("RPC CLI_SP_GuardaNCR_Detalle @Id_Empresa='1', @Cve_Documento='NCR0002', @Detalle=[(1, 'ART-01', 'FILTRO DE ACEITE', 2", Assert.Single(Lineas("RPC CLI_SP_GuardaNCR_Detalle")))
+        Pestanas.SelectedTab = Detalle
+        Assert.Equal("TabConsulta", Pestanas.SelectedTab.Name)
+    End Sub
+
     ''' <summary>When the procedure answers an error the capture stays on screen to be mended,
     ''' and a note without invoice or concept never reaches the host.</summary>
     <Fact>
