@@ -948,7 +948,7 @@ Partial Class frmReFacturacion
         Me.Grid.BackgroundColor = System.Drawing.Color.White
         Me.Grid.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Grid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColAccion, Me.ColTipoDocto, Me.ColSucursal, Me.ColTipoServicio, Me.ColServicio, Me.ColReferencia, Me.ColVenta, Me.ColUUID, Me.ColEstatus, Me.ColAcuseCANC, Me.ColFecha, Me.ColCotizacion, Me.ColPoliza, Me.ColCPoliza, Me.ColCliente, Me.ColNombreCliente, Me.ColConcepto, Me.ColRenglones, Me.ColPedida, Me.ColSubtotal, Me.ColImpIva, Me.ColDescuento, Me.ColImporte, Me.ColMoneda, Me.ColTC, Me.ColTipoCredito, Me.ColFum, Me.ColId_Usuario, Me.ColRFC, Me.ColAutorizoCliente, Me.ColUUID_Fact, Me.Col_Acuse_Canc_Fact})
+        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColAccion, Me.ColAutorizoCliente, Me.ColTipoDocto, Me.ColSucursal, Me.ColTipoServicio, Me.ColServicio, Me.ColReferencia, Me.ColVenta, Me.ColUUID, Me.ColEstatus, Me.ColAcuseCANC, Me.ColFecha, Me.ColCotizacion, Me.ColUUID_Fact, Me.Col_Acuse_Canc_Fact, Me.ColPoliza, Me.ColCPoliza, Me.ColCliente, Me.ColNombreCliente, Me.ColConcepto, Me.ColRenglones, Me.ColPedida, Me.ColSubtotal, Me.ColImpIva, Me.ColDescuento, Me.ColImporte, Me.ColMoneda, Me.ColTC, Me.ColTipoCredito, Me.ColFum, Me.ColId_Usuario, Me.ColRFC})
         Me.Grid.Dock = System.Windows.Forms.DockStyle.Top
         Me.Grid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.Grid.Location = New System.Drawing.Point(4, 4)

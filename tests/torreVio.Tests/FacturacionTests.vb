@@ -533,4 +533,29 @@ Public Class FacturacionTests
         Assert.True(Forma.tabRefacciones.Enabled)
         Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
     End Sub
+
+    ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
+    ''' action reads that row's movement: Eliminar asks to cancel it by its number.</summary>
+    <Fact>
+    Public Sub LasAccionesDeUnaRefacturacionTomanElMovimientoDeSuRenglon()
+        Dim Forma = CType(Abrir("Refacturación"), torreVio.frmReFacturacion)
+        Servidor.Responder("RecepcionMaquinaria", Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
+            "cfdi_uuid", "Estatus", "cfdi_canc_acuse", "Fecha", "Cotizacion", "cfdi_uuid_Fact", "cfdi_canc_acuse_Fact", "Poliza", "CPoliza", "Id_Cliente", "NombreCliente",
+            "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart", "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
+            {"Timbrar", "SI", "REFACTURA", "01", "", "", 0, "REF000010", "", "CAPTURA", "", #3/15/2024#, "FAC000123", "6F9A3C1E-0000-4000-8000-000000000001", "", "", "",
+             "0025", "CLIENTE DE PRUEBA", "REFACTURA DE PRUEBA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "CPR990101AAA"}))
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Dim Fila = Forma.Grid.Rows(0)
+        Assert.Equal({"REF000010", "0025", "SI", "6F9A3C1E-0000-4000-8000-000000000001", "CPR990101AAA"},
+                     {"ColVenta", "ColCliente", "ColAutorizoCliente", "ColUUID_Fact", "ColRFC"}.Select(Function(C) CStr(Fila.Cells(C).Value)))
+        Forma.Grid.CurrentCell = Fila.Cells("ColVenta")
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CAPTURA", "REFACTURA"}))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.No)
+            Ctl(Of Button)(Forma, "cmdEliminar").PerformClick()
+            Assert.Equal({"Deseas Cancelar  el Documento : REF000010 ?"}, A.Mensajes)
+        End Using
+        Assert.Equal("RPC DameEstatusPedidoVenta @Id_Empresa='1', @Movimiento='REF000010'", Assert.Single(Lineas("RPC DameEstatusPedidoVenta")))
+    End Sub
+
 End Class
