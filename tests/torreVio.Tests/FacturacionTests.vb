@@ -558,4 +558,17 @@ Public Class FacturacionTests
         Assert.Equal("RPC DameEstatusPedidoVenta @Id_Empresa='1', @Movimiento='REF000010'", Assert.Single(Lineas("RPC DameEstatusPedidoVenta")))
     End Sub
 
+    ''' <summary>The article panel of Facturación Inter Compañías labels its boxes as the sister
+    ''' forms' article panel does, each label just before its box.</summary>
+    <Fact>
+    Public Sub ElPanelDeArticulosInterCompaniasRotulaSusCajas()
+        Dim Panel = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias).tabRefacciones
+        Assert.DoesNotContain(Panel.Controls.OfType(Of Label)(), Function(L) L.Text = "")
+        For Each Par In {"Articulo:TxtCodigoArticulo", "Cantidad:txtCantidad", "Precio:TxtPrecio", "Importe $:TxtImporte"}.Select(Function(P) P.Split(":"c))
+            Dim Rotulo = Panel.Controls.OfType(Of Label)().Single(Function(L) L.Text = Par(0))
+            Dim Caja = Ctl(Of Control)(Panel, Par(1))
+            Assert.Equal(Caja.Top, Rotulo.Top)
+            Assert.True(Rotulo.Left < Caja.Left AndAlso Not Panel.Controls.Cast(Of Control)().Any(Function(C) C.Top = Caja.Top AndAlso C.Left > Rotulo.Left AndAlso C.Left < Caja.Left), Par(0))
+        Next
+    End Sub
 End Class
