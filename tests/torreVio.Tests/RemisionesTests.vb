@@ -446,6 +446,24 @@ Public Class RemisionesTests
         Assert.Equal((Renglones + 1).ToString(), Forma.TxtTotRenglones.Text)
     End Sub
 
+    ''' <summary>Demo of margin: Generar PDF prints the document with the proposed layout, whose
+    ''' report file (CFDI33_A_Margen.rpt) the program ships, to a PDF on the desktop.</summary>
+    <Fact>
+    Public Sub DemoMargenElPdfPropuestoSeGeneraConSuReporte()
+        Dim Escritorio = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio-escritorio")
+        Dim Archivo = IO.Path.Combine(Escritorio, "DEMO_Factura_E111418_propuesto.pdf")
+        IO.Directory.CreateDirectory(Escritorio)
+        IO.File.Delete(Archivo)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Escritorio)
+        Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
+        Forma.chkVerNuevos.Checked = True
+        Using A As New Avisos(DialogResult.No)
+            Forma.btnGenerarPDF.PerformClick()
+            Assert.Equal({"PDF generado en:" & vbCrLf & Archivo & vbCrLf & vbCrLf & "¿Abrirlo?"}, A.Mensajes)
+        End Using
+        Assert.Contains("CFDI33_A_Margen.rpt", IO.File.ReadAllText(Archivo))
+    End Sub
+
     ''' <summary>Columns of the special-price requests that RellenaGrid reads.</summary>
     Private Shared ReadOnly Z7ColumnasPrecio As String() = {"Id", "Id_Sucursal", "FechaSolicita", "Movimiento", "Id_Cliente", "nombre", "Articulo", "Concepto",
         "PrecioLista", "PrecioSolicitado", "Autorizado", "Solicita"}
