@@ -569,7 +569,7 @@ MalEnvio:
         IdCliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString
 
 
-        If DoctoLogin(1).Trim.ToUpper = "ACTUALIZAD" And DoctoLogin(1).Trim.ToUpper = "COTIZACION" Then
+        If DoctoLogin(1).Trim.ToUpper = "ACTUALIZAD" And DoctoLogin(2).Trim.ToUpper = "COTIZACION" Then
             frmSelContactos.txtCodigoCliProv.Text = IdCliente.ToString.Trim
             frmSelContactos.chkTipo.Checked = True
             frmSelContactos.ShowDialog()
@@ -578,9 +578,7 @@ MalEnvio:
             If Glb_ContactosEmail.Count > 0 Then
                 Call EnviarCotizacion()
             End If
-        End If
-
-        If DoctoLogin(2).Trim.ToUpper = "FACTURA" Then 'se quito la condicion de estatus ACTUALIZAD para que permitiera enviar facturas con estatus Finalizada
+        ElseIf DoctoLogin(2).Trim.ToUpper = "FACTURA" Then 'se quito la condicion de estatus ACTUALIZAD para que permitiera enviar facturas con estatus Finalizada
             ' An empty ColUUID means the invoice is not stamped, so nothing is sent.
             If Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString <> "" Then
                 frmSelContactos.txtCodigoCliProv.Text = IdCliente.ToString.Trim

@@ -471,21 +471,19 @@ Public Class FacturacionTests
         Assert.Contains("@Id_Sucursal='01', @Pedido='FAC000123', @Articulo='ART-01', @MovTransito='TRA000050', @Cantidad=3", Alta)
         Assert.Equal(2, Lecturas)
     End Sub
-    ''' <summary>Printing a quotation in capture: its lines from SP_ReporteVentas go to rptCotizacion in
-    ''' FrmReporte with the delivery time and the freight flag of the lines ordered on demand; a
-    ''' quotation no longer in capture is not printed.</summary>
-    <Fact>
-    Public Sub LaCotizacionEnCapturaSeImprimeEnFrmReporte()
-        Dim Forma = FacturacionCon("COTIZACION", "CAPTURA")
+    ''' <summary>The two lines of quotation FAC000123 as SP_ReporteVentas gives them: ART-01 ordered on
+    ''' demand (2 days, 5 %), ART-02 in stock.</summary>
+    Private Shared Function LineasDeCotizacion() As DataTable
         Dim Columnas = {"NombreEmpresa", "Detalle1", "Detalle2", "RFCEmpresa", "TelefonoEmpresa", "TiempoEntrega", "tipodocto", "folio", "fecha", "movimiento",
             "id_cliente", "Nombre", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "rfc", "moneda", "tcambio", "observaciones", "oc",
             "tipocredito", "PLAZO", "fechavence", "concepto", "ID_VENDEDOR", "NombreVendedor", "SobrePedido", "Porc_Sobre_Pedido", "articulo", "Descripcion",
             "unidadvta", "cantidad", "precioventa", "importeart", "ivaart", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuesto", "descuento",
-            "total", "Caso", "ServicioTaller", "Mecanico"}
+            "total", "Caso", "ServicioTaller", "Mecanico", "emailvendedor"}
         Dim Renglon = Function(Articulo As String, SobrePedido As String, Porc As String) Columnas.Select(Function(C)
                                                                                                         Select Case C
                                                                                                             Case "fecha" : Return CObj(#3/15/2024 2:05:00 PM#)
                                                                                                             Case "TiempoEntrega" : Return "5"
+                                                                                                            Case "tipodocto" : Return "COTIZACION"
                                                                                                             Case "SobrePedido" : Return SobrePedido
                                                                                                             Case "Porc_Sobre_Pedido" : Return Porc
                                                                                                             Case "articulo" : Return Articulo
@@ -495,7 +493,16 @@ Public Class FacturacionTests
                                                                                                             Case Else : Return ""
                                                                                                         End Select
                                                                                                     End Function).ToArray()
-        Servidor.Responder("SP_ReporteVentas", Tabla(Columnas, Renglon("ART-01", "2", "5"), Renglon("ART-02", "0", "0")))
+        Return Tabla(Columnas, Renglon("ART-01", "2", "5"), Renglon("ART-02", "0", "0"))
+    End Function
+
+    ''' <summary>Printing a quotation in capture: its lines from SP_ReporteVentas go to rptCotizacion in
+    ''' FrmReporte with the delivery time and the freight flag of the lines ordered on demand; a
+    ''' quotation no longer in capture is not printed.</summary>
+    <Fact>
+    Public Sub LaCotizacionEnCapturaSeImprimeEnFrmReporte()
+        Dim Forma = FacturacionCon("COTIZACION", "CAPTURA")
+        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
         Assert.Empty(Pulsar(Forma, "CmdReporte"))
         Assert.Equal("RPC SP_ReporteVentas @Id_Empresa='1', @Movimiento='FAC000123'", Assert.Single(Lineas("RPC SP_ReporteVentas")))
         Dim Visor = Application.OpenForms.OfType(Of torreVio.FrmReporte).Single()
@@ -532,6 +539,29 @@ Public Class FacturacionTests
         Assert.Equal("900", Forma.txtFolio.Text)
         Assert.True(Forma.tabRefacciones.Enabled)
         Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+    End Sub
+
+    ''' <summary>An updated quotation goes by mail (the status lookup gives its type second): to the
+    ''' contact picked in FrmSelContactos, with its lines printed to rptCotizacion and attached.</summary>
+    <Fact>
+    Public Sub UnaCotizacionActualizadaSeEnviaPorCorreoAlContactoElegido()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
+        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
+        Dim Forma = FacturacionCon("COTIZACION", "ACTUALIZAD")
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = CorreoAlPrimerContacto(Forma)
+            Assert.Equal(2, Mensajes.Count)
+            Assert.Equal("Se enviara el correo a los suiguientes destinatarios: compras@cliente.local;", Mensajes(0))
+            Assert.Contains("Correo enviado correctamente", Mensajes(1))
+            Dim Correo = Buzon.Recibidos.Single()
+            Assert.Contains("compras@cliente.local", Correo.Para)
+            Assert.Contains("Subject: COTIZACION FAC000123", Correo.Texto)
+            Assert.Contains("CotizacionFAC000123.pdf", Correo.Texto)
+        End Using
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("From CLI_Contactos") AndAlso L.Contains("@Codigo='0025', @Tipo='CLIENTE'"))
+        Application.OpenForms.OfType(Of torreVio.FrmReporte).Single().Close()
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's

@@ -63,6 +63,19 @@ Public Module Ventanas
         GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
     End Sub
 
+    ''' <summary>Clicks the form's mail button, ticks the first contact that FrmSelContactos lists
+    ''' and answers the boxes with Yes; gives back the boxes' texts.</summary>
+    Public Function CorreoAlPrimerContacto(Forma As Form) As List(Of String)
+        Using A As New Avisos(DialogResult.Yes, Sub(Dialogo)
+                                                    Dim Contactos = CType(Dialogo, torreVio.FrmSelContactos)
+                                                    Contactos.Grid.Rows(0).Cells("ColSel").Value = True
+                                                    Contactos.cmdAceptar.PerformClick()
+                                                End Sub)
+            Ctl(Of Button)(Forma, "cmdEnviarEmailContactos").PerformClick()
+            Return A.Mensajes
+        End Using
+    End Function
+
     ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
     Private Fallo As Exception
 
