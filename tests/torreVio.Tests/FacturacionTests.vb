@@ -88,6 +88,16 @@ Public Class FacturacionTests
     End Function
 
 
+    ''' <summary>Types into the box key by key as a user does: each key goes through the box's
+    ''' KeyPress, and a key it lets through takes the place of the selection.</summary>
+    Private Shared Sub Teclear(Caja As TextBox, Texto As String)
+        For Each Tecla In Texto
+            Dim Pulso As New KeyPressEventArgs(Tecla)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {Pulso})
+            If Not Pulso.Handled Then Caja.SelectedText = Tecla
+        Next
+    End Sub
+
     ''' <summary>frmFacturacion listing one document of the given type and status, and the status
     ''' that DameEstatusPedidoVenta gives for it (status, type, delivered, authorized, action).</summary>
     Private Shared Function FacturacionCon(Tipo As String, Estatus As String, Optional Poliza As String = "") As torreVio.frmFacturacion
@@ -314,7 +324,8 @@ Public Class FacturacionTests
 
     ''' <summary>frmSelArticulo, opened from the article tab of a quotation just saved, looks the
     ''' articles up by the filter and hands the one picked back: the code box takes it, its name is
-    ''' read and its price is asked for this customer and document.</summary>
+    ''' read and its price is asked for this customer and document; a price with a decimal point is
+    ''' then typed.</summary>
     <Fact>
     Public Sub ElArticuloElegidoLlegaALaCapturaDelDocumento()
         Dim Forma = CotizacionGuardada(New List(Of String))
@@ -350,6 +361,11 @@ Public Class FacturacionTests
                      Assert.Single(Lineas("RPC vtas.SPR_TraerDatosArticulo")))
         Assert.Equal("50.00", Forma.TxtPrecio.Text)
         Assert.Equal(6.0, Val(Forma.txtDisponible.Text))
+        ' The price is typed anew: its decimal point goes in with nothing selected, a second one is refused.
+        Assert.True(Forma.TxtPrecio.Enabled)
+        Forma.TxtPrecio.SelectAll()
+        Teclear(Forma.TxtPrecio, "45.5.0")
+        Assert.Equal("45.50", Forma.TxtPrecio.Text)
     End Sub
 
     ''' <summary>Clicking a document's policy opens frmVerCtbPoliza on that policy of the session's
@@ -455,21 +471,19 @@ Public Class FacturacionTests
         Assert.Contains("@Id_Sucursal='01', @Pedido='FAC000123', @Articulo='ART-01', @MovTransito='TRA000050', @Cantidad=3", Alta)
         Assert.Equal(2, Lecturas)
     End Sub
-    ''' <summary>Printing a quotation in capture: its lines from SP_ReporteVentas go to rptCotizacion in
-    ''' FrmReporte with the delivery time and the freight flag of the lines ordered on demand; a
-    ''' quotation no longer in capture is not printed.</summary>
-    <Fact>
-    Public Sub LaCotizacionEnCapturaSeImprimeEnFrmReporte()
-        Dim Forma = FacturacionCon("COTIZACION", "CAPTURA")
+    ''' <summary>The two lines of quotation FAC000123 as SP_ReporteVentas gives them: ART-01 ordered on
+    ''' demand (2 days, 5 %), ART-02 in stock.</summary>
+    Private Shared Function LineasDeCotizacion() As DataTable
         Dim Columnas = {"NombreEmpresa", "Detalle1", "Detalle2", "RFCEmpresa", "TelefonoEmpresa", "TiempoEntrega", "tipodocto", "folio", "fecha", "movimiento",
             "id_cliente", "Nombre", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "rfc", "moneda", "tcambio", "observaciones", "oc",
             "tipocredito", "PLAZO", "fechavence", "concepto", "ID_VENDEDOR", "NombreVendedor", "SobrePedido", "Porc_Sobre_Pedido", "articulo", "Descripcion",
             "unidadvta", "cantidad", "precioventa", "importeart", "ivaart", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuesto", "descuento",
-            "total", "Caso", "ServicioTaller", "Mecanico"}
+            "total", "Caso", "ServicioTaller", "Mecanico", "emailvendedor"}
         Dim Renglon = Function(Articulo As String, SobrePedido As String, Porc As String) Columnas.Select(Function(C)
                                                                                                         Select Case C
                                                                                                             Case "fecha" : Return CObj(#3/15/2024 2:05:00 PM#)
                                                                                                             Case "TiempoEntrega" : Return "5"
+                                                                                                            Case "tipodocto" : Return "COTIZACION"
                                                                                                             Case "SobrePedido" : Return SobrePedido
                                                                                                             Case "Porc_Sobre_Pedido" : Return Porc
                                                                                                             Case "articulo" : Return Articulo
@@ -479,7 +493,16 @@ Public Class FacturacionTests
                                                                                                             Case Else : Return ""
                                                                                                         End Select
                                                                                                     End Function).ToArray()
-        Servidor.Responder("SP_ReporteVentas", Tabla(Columnas, Renglon("ART-01", "2", "5"), Renglon("ART-02", "0", "0")))
+        Return Tabla(Columnas, Renglon("ART-01", "2", "5"), Renglon("ART-02", "0", "0"))
+    End Function
+
+    ''' <summary>Printing a quotation in capture: its lines from SP_ReporteVentas go to rptCotizacion in
+    ''' FrmReporte with the delivery time and the freight flag of the lines ordered on demand; a
+    ''' quotation no longer in capture is not printed.</summary>
+    <Fact>
+    Public Sub LaCotizacionEnCapturaSeImprimeEnFrmReporte()
+        Dim Forma = FacturacionCon("COTIZACION", "CAPTURA")
+        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
         Assert.Empty(Pulsar(Forma, "CmdReporte"))
         Assert.Equal("RPC SP_ReporteVentas @Id_Empresa='1', @Movimiento='FAC000123'", Assert.Single(Lineas("RPC SP_ReporteVentas")))
         Dim Visor = Application.OpenForms.OfType(Of torreVio.FrmReporte).Single()
@@ -516,5 +539,66 @@ Public Class FacturacionTests
         Assert.Equal("900", Forma.txtFolio.Text)
         Assert.True(Forma.tabRefacciones.Enabled)
         Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+    End Sub
+
+    ''' <summary>An updated quotation goes by mail (the status lookup gives its type second): to the
+    ''' contact picked in FrmSelContactos, with its lines printed to rptCotizacion and attached.</summary>
+    <Fact>
+    Public Sub UnaCotizacionActualizadaSeEnviaPorCorreoAlContactoElegido()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
+        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
+        Dim Forma = FacturacionCon("COTIZACION", "ACTUALIZAD")
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = CorreoAlPrimerContacto(Forma)
+            Assert.Equal(2, Mensajes.Count)
+            Assert.Equal("Se enviara el correo a los suiguientes destinatarios: compras@cliente.local;", Mensajes(0))
+            Assert.Contains("Correo enviado correctamente", Mensajes(1))
+            Dim Correo = Buzon.Recibidos.Single()
+            Assert.Contains("compras@cliente.local", Correo.Para)
+            Assert.Contains("Subject: COTIZACION FAC000123", Correo.Texto)
+            Assert.Contains("CotizacionFAC000123.pdf", Correo.Texto)
+        End Using
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("From CLI_Contactos") AndAlso L.Contains("@Codigo='0025', @Tipo='CLIENTE'"))
+        Application.OpenForms.OfType(Of torreVio.FrmReporte).Single().Close()
+    End Sub
+
+    ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
+    ''' action reads that row's movement: Eliminar asks to cancel it by its number.</summary>
+    <Fact>
+    Public Sub LasAccionesDeUnaRefacturacionTomanElMovimientoDeSuRenglon()
+        Dim Forma = CType(Abrir("Refacturación"), torreVio.frmReFacturacion)
+        Servidor.Responder("RecepcionMaquinaria", Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
+            "cfdi_uuid", "Estatus", "cfdi_canc_acuse", "Fecha", "Cotizacion", "cfdi_uuid_Fact", "cfdi_canc_acuse_Fact", "Poliza", "CPoliza", "Id_Cliente", "NombreCliente",
+            "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart", "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
+            {"Timbrar", "SI", "REFACTURA", "01", "", "", 0, "REF000010", "", "CAPTURA", "", #3/15/2024#, "FAC000123", "6F9A3C1E-0000-4000-8000-000000000001", "", "", "",
+             "0025", "CLIENTE DE PRUEBA", "REFACTURA DE PRUEBA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "CPR990101AAA"}))
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Dim Fila = Forma.Grid.Rows(0)
+        Assert.Equal({"REF000010", "0025", "SI", "6F9A3C1E-0000-4000-8000-000000000001", "CPR990101AAA"},
+                     {"ColVenta", "ColCliente", "ColAutorizoCliente", "ColUUID_Fact", "ColRFC"}.Select(Function(C) CStr(Fila.Cells(C).Value)))
+        Forma.Grid.CurrentCell = Fila.Cells("ColVenta")
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CAPTURA", "REFACTURA"}))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.No)
+            Ctl(Of Button)(Forma, "cmdEliminar").PerformClick()
+            Assert.Equal({"Deseas Cancelar  el Documento : REF000010 ?"}, A.Mensajes)
+        End Using
+        Assert.Equal("RPC DameEstatusPedidoVenta @Id_Empresa='1', @Movimiento='REF000010'", Assert.Single(Lineas("RPC DameEstatusPedidoVenta")))
+    End Sub
+
+    ''' <summary>The article panel of Facturación Inter Compañías labels its boxes as the sister
+    ''' forms' article panel does, each label just before its box.</summary>
+    <Fact>
+    Public Sub ElPanelDeArticulosInterCompaniasRotulaSusCajas()
+        Dim Panel = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias).tabRefacciones
+        Assert.DoesNotContain(Panel.Controls.OfType(Of Label)(), Function(L) L.Text = "")
+        For Each Par In {"Articulo:TxtCodigoArticulo", "Cantidad:txtCantidad", "Precio:TxtPrecio", "Importe $:TxtImporte"}.Select(Function(P) P.Split(":"c))
+            Dim Rotulo = Panel.Controls.OfType(Of Label)().Single(Function(L) L.Text = Par(0))
+            Dim Caja = Ctl(Of Control)(Panel, Par(1))
+            Assert.Equal(Caja.Top, Rotulo.Top)
+            Assert.True(Rotulo.Left < Caja.Left AndAlso Not Panel.Controls.Cast(Of Control)().Any(Function(C) C.Top = Caja.Top AndAlso C.Left > Rotulo.Left AndAlso C.Left < Caja.Left), Par(0))
+        Next
     End Sub
 End Class
