@@ -348,7 +348,8 @@ TrapError:
                 ' Values are added by position, so their order must match the column order of
                 ' dgGral, with 21 values per row. RowsAdded runs inside each Add, so the colors
                 ' and the TOTAL detection happen while rows are loading.
-                dgGral.Rows.Add(Trim(CStr(reader.Item("Sucursal"))),
+                Dim Fila = CType(dgGral.RowTemplate.Clone(), DataGridViewRow) ' Mono's Rows.Add(values) raises RowsAdded before it sets them
+                Fila.CreateCells(dgGral, {Trim(CStr(reader.Item("Sucursal"))),
                                 CDbl(reader.Item("SaldoporVencer")),
                                 CDbl(reader.Item("CobranzaNormal")),
                                 CDbl(reader.Item("CobranzaContado")),
@@ -369,7 +370,8 @@ TrapError:
                                 CDbl(reader.Item("Obj15D")),
                                 CDbl(reader.Item("Obj30D")),
                                 CDbl(reader.Item("Obj45D")),
-                                CDbl(reader.Item("ObjMayor45D")))
+                                CDbl(reader.Item("ObjMayor45D"))})
+                dgGral.Rows.Add(Fila)
                 ' Every row returned is counted, including a TOTAL row if the query returns one,
                 ' and this count is shown in the title.
                 vcont = vcont + 1
