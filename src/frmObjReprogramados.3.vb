@@ -454,7 +454,7 @@ Error_Renamed:
 
     Private Sub dgGral_CellContentDoubleClick(sender As Object,
                                            e As DataGridViewCellEventArgs) _
-                                           Handles dgGral.CellContentDoubleClick
+                                           Handles dgGral.CellDoubleClick
         Dim vSucursal As String = ""
         Dim vCuentas As Double = 0
         Dim vImporteSaldoVencido As Double = 0

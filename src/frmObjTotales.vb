@@ -533,7 +533,7 @@ Error_exportar:
         End If
     End Sub
 
-    Private Sub dgGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgGral.CellContentDoubleClick
+    Private Sub dgGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgGral.CellDoubleClick
 
         Dim Sucursal As String = ""
         Dim SaldoPorVencer As Double = 0

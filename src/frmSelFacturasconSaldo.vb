@@ -109,7 +109,7 @@ ErrorLlenaGrid:
 
     End Sub
 
-    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
+    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
         If Grid.Rows.Count >= 1 Then
             ' The chosen key and UUID go into globals that the caller reads after the form closes.
             Glb_sCveDocumentoFacturaRel = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCve_Documento").Value.ToString())
