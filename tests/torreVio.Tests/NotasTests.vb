@@ -226,13 +226,8 @@ Public Class NotasTests
         Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCR_Captura"))
     End Sub
 
-    ''' <summary>Reporte prints an updated note: its CFDI rows from SP_ReporteCFDI_33_B go to
-    ''' CFDI33_B.rpt shown in FrmReporte, with the amount in words; a note not yet updated is not
-    ''' printed.</summary>
-    <Fact>
-    Public Sub ReporteMuestraLaNotaActualizadaEnFrmReporte()
-        Servidor.Responder("CLI_EdoCta", Notas({"NCR0001", "ACTUALIZAD", 1160D}))
-        Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("ACTUALIZAD"))
+    ''' <summary>The CFDI rows of a stamped note as SP_ReporteCFDI_33_B gives them to print or mail it.</summary>
+    Private Shared Function CfdiDeLaNota() As DataTable
         Dim Cfdi As New DataTable
         For Each C In {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
                        "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago",
@@ -248,6 +243,17 @@ Public Class NotasTests
         Fila("uuid") = "AAAAAAAA-1111-2222-3333-BBBBBBBBBBBB" : Fila("nombre") = "ACME SA" : Fila("c_Moneda") = "MXN"
         Fila("cbb") = "https://verificacfdi.facturaelectronica.sat.gob.mx/default.aspx?id=AAAAAAAA" : Fila("fecha") = New Date(2025, 3, 1) : Fila("total") = 1160D
         Cfdi.Rows.Add(Fila)
+        Return Cfdi
+    End Function
+
+    ''' <summary>Reporte prints an updated note: its CFDI rows from SP_ReporteCFDI_33_B go to
+    ''' CFDI33_B.rpt shown in FrmReporte, with the amount in words; a note not yet updated is not
+    ''' printed.</summary>
+    <Fact>
+    Public Sub ReporteMuestraLaNotaActualizadaEnFrmReporte()
+        Servidor.Responder("CLI_EdoCta", Notas({"NCR0001", "ACTUALIZAD", 1160D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("ACTUALIZAD"))
+        Dim Cfdi = CfdiDeLaNota()
         Servidor.Responder("SP_ReporteCFDI_33_B", Cfdi)
         Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
@@ -262,7 +268,7 @@ Public Class NotasTests
         Assert.Contains("NCR0001", Texto)
         Assert.Contains("MIL CIENTO SESENTA PESOS", Texto.ToUpper)
         ' The QR image of the CFDI's verification text (cbb) goes on the printed note.
-        Dim Qr = torreVio.Conexiones.imgToByteConverter(torreVio.Conexiones.GeneraQR(Fila("cbb").ToString()))
+        Dim Qr = torreVio.Conexiones.imgToByteConverter(torreVio.Conexiones.GeneraQR(Cfdi.Rows(0)("cbb").ToString()))
         Assert.Contains("(" & Qr.Length & " bytes)", Texto)
 
         Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("CAPTURA"))
@@ -663,6 +669,125 @@ Public Class NotasTests
         Assert.Equal({"NDE0005", "348.00", "01", "CCCCCCCC-4444"},
                      {Grid.Rows(0).Cells("ColCve_Documento").Value, Grid.Rows(0).Cells("ColTotal").Value, Grid.Rows(0).Cells("ColcMotivoCANC").Value, Grid.Rows(0).Cells("ColUUID_RelCANC").Value})
         Assert.Equal(Drawing.Color.White, Grid.Rows(0).DefaultCellStyle.ForeColor)
+
+        ' Either filter box lists its notes of any date, and checking one clears the other.
+        Ctl(Of CheckBox)(Forma, "chkFactPendTimbrar").Checked = True
+        Ctl(Of CheckBox)(Forma, "chk_Fact_SinAcuse").Checked = True
+        Assert.False(Ctl(Of CheckBox)(Forma, "chkFactPendTimbrar").Checked)
+        Assert.False(Ctl(Of DateTimePicker)(Forma, "DpFechaIni").Enabled)
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Sql = Consulta("Doc.CveTipoDocto = 'NCR_DEVEFEC'")
+        Assert.Contains("AND Doc.sEstatus='CANCELADO'", Sql)
+        Assert.DoesNotContain("Doc.Fecha >=", Sql)
+    End Sub
+
+    ''' <summary>Nota de Crédito Devolución en Efectivo, Nuevo: the customer from its lookup, the invoice
+    ''' picked in frmSelCFDiaRelacionar, the subtotal typed gives IVA and total, the fiscal address is
+    ''' shown, written on the customer and hidden; Aceptar saves the note by CLI_SP_InsertaNCR_DEVEFEC_Captura.
+    ''' The tabs change only by the form's buttons.</summary>
+    <Fact>
+    Public Sub LaDevolucionEnEfectivoSeCapturaConSuFacturaYSuDomicilio()
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
+        Servidor.Responder("CLI_TipoDoctos", Fila("Tipo,Descripcion", "FACTURA", "FACTURA"))
+        ' The invoice as the picker lists it and as CargaFactura reads it.
+        Servidor.Responder("CLI_EdoCta", Fila("Cve_documento,Fecha,FechaVence,DiasVencidos,Serie,SerieFiscal,Folio,Total,SaldoDocto,PorAplicar,CFDI_UUID,Concepto," &
+                                              "NoCtaPago,c_FormaPago,c_Moneda,tcambio,id_sucursal,id_vendedor",
+                                              "FAC0001", New Date(2025, 3, 1), New Date(2025, 4, 1), -3, "FAC", "A", "101", 580D, 580D, 0D, "FFFFFFFF-0000", "VENTA",
+                                              "0123", "99", "MXN", "1", "MTY", "V01"))
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_DEVEFEC_Captura", "@Movimiento", "NDE0007")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_DEVEFEC_Captura", "@iError", 0)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Dim Pestanas = Ctl(Of TabControl)(Forma, "SSTab")
+        Pestanas.SelectedIndex = 1
+        Assert.Equal(0, Pestanas.SelectedIndex)
+        Assert.Empty(Clic(Forma, "cmdNuevo"))
+        Assert.Equal(1, Pestanas.SelectedIndex)
+        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
+        Caja.Text = "C001"
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+
+        Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
+                                                                     Dim Rejilla = CType(D, torreVio.frmSelCFDiaRelacionar).Grid
+                                                                     Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
+                                                                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
+                                                                     Ctl(Of Button)(D, "cmdAceptar").PerformClick()
+                                                                 End Sub))
+        Assert.Equal({"A", "101", "FFFFFFFF-0000", "0123"}, {"txtSerieFactura", "txtFolioFactura", "txtUUIDFact", "txtCtaBancaria"}.Select(Function(N) Ctl(Of TextBox)(Forma, N).Text))
+
+        ' The withholding rate is cleared and a subtotal typed at the IVA rate of 16.
+        Dim Retencion = Forma.CboTasaImpArtR
+        Retencion.Focus()
+        Retencion.Text = ""
+        Dim Importe = Ctl(Of TextBox)(Forma, "txtImporte")
+        Importe.Focus()
+        Importe.Text = "500"
+        Assert.Equal({"80.00", "580.00"}, {Ctl(Of TextBox)(Forma, "TxtImpIva").Text, Ctl(Of TextBox)(Forma, "txtTotal").Text})
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Devolucion en efectivo"
+
+        Dim Domicilio = Ctl(Of GroupBox)(Forma, "gBoxDomicilio")
+        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        Assert.True(Domicilio.Visible)
+        Ctl(Of TextBox)(Forma, "txtDirCli").Text = "AV. NUEVA 5"
+        ' As on the credit note (Mono), the country is picked again.
+        Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
+        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "btnActualizarDomicilioCliente"))
+        Dim Cambio = Consulta("Update clientes")
+        For Each Dato In {"@direccion='AV. NUEVA 5'", "@pais='MEX - México'", "@cpostal='64000'", "@id_cliente='C001'"}
+            Assert.Contains(Dato, Cambio)
+        Next
+        Assert.Empty(Clic(Forma, "btnCancelarDomicilio"))
+        Assert.False(Domicilio.Visible)
+
+        Servidor.Responder("CLI_EdoCta", Notas({"NDE0007", "CAPTURA", 580D}))
+        Assert.Equal({"El Movimiento NDE0007   Ha Sido Dado De Alta Correctamente"}, Clic(Forma, "CmdAceptar"))
+        Dim Alta = Lineas("RPC CLI_SP_InsertaNCR_DEVEFEC_Captura").Single()
+        For Each Dato In {"@Param2='C001'", "@Param3='DEVOLUCION EN EFECTIVO'", "@Param4='V01'", "@Param8='500'", "@Param9='80.00'", "@Param10='580.00'",
+                          "@Param14='0123'", "@Param23='AV. NUEVA 5'", "@Param28='MEX'", "@Param31='FAC0001'", "@Param32='01'", "@Retencion=0"}
+            Assert.Contains(Dato, Alta)
+        Next
+        Assert.Equal(0, Pestanas.SelectedIndex)
+        Assert.Equal("NDE0007", Ctl(Of DataGridView)(Forma, "Grid").Rows(0).Cells("ColCve_Documento").Value)
+    End Sub
+
+    ''' <summary>A stamped cash-refund note: XML saves its CFDI from SP_GetXML to the file chosen, and
+    ''' Email a Contactos sends it, PDF and XML attached, to the contact picked through the local mail host.</summary>
+    <Fact>
+    Public Sub LaDevolucionEnEfectivoTimbradaSeGuardaEnXmlYSeEnviaALosContactos()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Dim Filas = Notas({"NDE0005", "ACTUALIZAD", 580D})
+        Filas.Rows(0)("cfdi_uuid") = "AAAAAAAA-1111-2222-3333-BBBBBBBBBBBB"
+        Servidor.Responder("CLI_EdoCta", Filas)
+        Dim Xml = "<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/4"" Total=""580.00""/>"
+        Servidor.ResponderSalida("SP_GetXML", "@sXml", Xml)
+        Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
+        Servidor.Responder("SP_ReporteCFDI_33_B", CfdiDeLaNota())
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "PAGOS", "pagos@acme.local"}))
+        Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "NDE0005." & Guid.NewGuid().ToString("N") & ".xml")
+        Assert.Empty(Clic(Forma, "BtnXML", AlAbrirDialogo:=Sub(D) ElegirArchivo(D, Archivo)))
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC SP_GetXML @sCve_Documento='NDE0005'"))
+        Assert.Equal(Xml, IO.File.ReadAllText(Archivo))
+
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = Clic(Forma, "cmdEnviarEmailContactos", DialogResult.Yes, Sub(D)
+                                                                                      Dim Contactos = CType(D, torreVio.FrmSelContactos)
+                                                                                      Contactos.Grid.Rows(0).Cells("ColSel").Value = True
+                                                                                      Contactos.cmdAceptar.PerformClick()
+                                                                                  End Sub)
+            Assert.Equal({"Se enviara el correo a los suiguientes destinatarios: pagos@acme.local;"}, Mensajes)
+            Dim Correo = Buzon.Recibidos.Single()
+            Assert.Contains("pagos@acme.local", Correo.Para)
+            Assert.Contains("From: admin@torrevio.local", Correo.Texto)
+            Assert.Contains("PDF y XML de Nota CargoNDE0005.pdf", Correo.Texto)
+        End Using
     End Sub
 
     ''' <summary>Nota de Crédito Clientes Indirectos, Refrescar: the company's NCI notes of the seller, with
