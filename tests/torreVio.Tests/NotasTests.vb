@@ -790,6 +790,41 @@ Public Class NotasTests
         End Using
     End Sub
 
+    ''' <summary>Timbrar on a cash-refund note not yet stamped: GeneraXML_NCR_NCAv40 builds its CFDI of kind
+    ''' E from its row of the account statement in the comprobantes folder (V4/empresa/año/mes/día), and
+    ''' the sealing stops at Chilkat's licence check, whose message is shown.</summary>
+    <Fact>
+    Public Sub TimbrarLaDevolucionEnEfectivoArmaSuCfdiYChilkatNiegaElSello()
+        Dim Nota = Notas({"NDE0006", "ACTUALIZAD", 580D})
+        Dim Cfdi = Fila("c_TipoDeComprobante,c_FormaPago,c_MetodoPago,subtotal,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R," &
+                        "c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia,articulo,cantidad,unidadvta,c_ClaveUnidad,c_ClaveProdServ,ImporteArticulo,b_t_Impuesto," &
+                        "impuesto,c_TipoFactor,c_Tasa,c_Impuesto,b_r_Impuesto,impretencion,c_TipoFactorR,c_TasaR,c_ImpuestoR,c_ObjImpuesto",
+                        "E", "01", "PUE", 500D, "64000", "601", "NDE", "MXN", "EKU9003173C9", "ESCUELA KEMPER URGATE", "ACM990101XYZ", "ACME SA",
+                        "601", "G02", "64000", 2025, 4, 1, "000000", 1, "ACTIVIDAD", "ACT", "84111506", 500D, "TRUE",
+                        80D, "Tasa", 0.16D, "002", "FALSE", 0D, "X", 0D, "X", "01")
+        For Each C As DataColumn In Cfdi.Columns
+            Nota.Columns.Add(C.ColumnName, C.DataType)
+            Nota.Rows(0)(C.ColumnName) = Cfdi.Rows(0)(C)
+        Next
+        Servidor.Responder("CLI_EdoCta", Nota)
+        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio.NotasTests." & Guid.NewGuid().ToString("N"))
+        Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+        torreVio.NetVariables.Glb_URL_COMPROBANTES = Carpeta
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
+
+        Dim Mensaje = Clic(Forma, "btnTimbrar").Single()
+        Assert.StartsWith("Se encontraron los siguientes Errores:", Mensaje)
+        Assert.Contains("Chilkat no está instalado", Mensaje)
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("From CLI_EdoCta F") AndAlso L.Contains("@Cve_Documento='NDE0006'"))
+        Dim Doc = Xml.Linq.XDocument.Load(IO.Path.Combine(Carpeta, "V4", "1", "2025", "4", "1", "NDE0006.XML"))
+        Dim Ns As Xml.Linq.XNamespace = "http://www.sat.gob.mx/cfd/4"
+        Assert.Equal({"E", "580.00", "ACM990101XYZ"}, {Doc.Root.Attribute("TipoDeComprobante").Value, Doc.Root.Attribute("Total").Value, Doc.Root.Element(Ns + "Receptor").Attribute("Rfc").Value})
+        Assert.Equal("80.00", Doc.Root.Element(Ns + "Impuestos").Attribute("TotalImpuestosTrasladados").Value)
+        Assert.Empty(Errores)
+    End Sub
+
     ''' <summary>Nota de Crédito Clientes Indirectos, Refrescar: the company's NCI notes of the seller, with
     ''' the invoice each credits and its CFDI version; "NC por anticipo" lists NCRXANTICIPO instead.</summary>
     <Fact>
