@@ -850,6 +850,44 @@ Public Class NotasTests
         Assert.Empty(Errores)
     End Sub
 
+    ''' <summary>Cancelar Timbre on a cash-refund note cancelled in the system: its stamp is cancelled, with
+    ''' the reason the listing gives, at the PAC that HostCancelacionPAC names (the stand-in holding the
+    ''' note as stamped), and the receipt is stored with the host (CLI_SP_SetInfo_FiscalBD).</summary>
+    <Fact>
+    Public Sub CancelarTimbreCancelaEnElPacElTimbreDeLaDevolucionCancelada()
+        Const Uuid As String = "6F1C2A3B-4D5E-4F60-8172-93A4B5C6D7E8"
+        Dim Pac As New PacService.ServicioPac() With {.Salida = IO.TextWriter.Null}
+        Pac.Comprobantes.Agrega(New PacService.CfdiTimbrado With {.UUID = Uuid, .RfcEmisor = "EKU9003173C9", .RfcReceptor = "ACM990101XYZ", .Total = 348D})
+        Pac.Iniciar()
+        Dim Anterior = torreVio.My.MySettings.Default("HostCancelacionPAC")
+        torreVio.My.MySettings.Default("HostCancelacionPAC") = "http://localhost:" & Pac.Puerto
+        Try
+            Dim Filas = Notas({"NDE0005", "CANCELADO", 348D})
+            Filas.Rows(0)("cfdi_uuid") = Uuid : Filas.Rows(0)("c_ClaveCancelacion") = "02"
+            Servidor.Responder("CLI_EdoCta", Filas)
+            Servidor.Responder("DameEstatusCLI_EdoCta", Estatus("CANCELADO"))
+            Servidor.ResponderSalida("CLI_SP_SetInfo_FiscalBD", "@iError", 0)
+            Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+            ' The company's test CSD, its RFC (the PAC user), the PAC password and folders, as the start reads them.
+            Dim Dir = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio.NotasTests." & Guid.NewGuid().ToString("N"))
+            Dim Csd = EscribeCsdDePrueba(IO.Path.Combine(Dir, "SAT", "1"), "12345678a")
+            torreVio.NetVariables.GlbRUTA_ARCHIVOS_SAT = IO.Path.Combine(Dir, "SAT") : torreVio.NetVariables.Glb_URL_COMPROBANTES = IO.Path.Combine(Dir, "CFDI")
+            torreVio.NetVariables.Glb_Archivo_cer = IO.Path.GetFileName(Csd.Cer) : torreVio.NetVariables.Glb_Archivo_key = IO.Path.GetFileName(Csd.Key)
+            torreVio.NetVariables.Glb_pass_Key = "12345678a" : torreVio.NetVariables.Glb_Rfc_Empresa = "EKU9003173C9" : torreVio.NetVariables.Glb_pwd_PAC = "PWD"
+            Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+            Assert.Empty(Clic(Forma, "cmdRefrescar"))
+            Servidor.LimpiarRegistro()
+
+            Assert.Equal({"Folio Fiscal cancelado Satisfactoriamente"}, Clic(Forma, "btnCancelaTimbre"))
+            Dim Cancelado = Pac.Comprobantes.Busca(Uuid)
+            Assert.Equal({"Cancelado", "02"}, {Cancelado.Estado, Cancelado.Motivo})
+            Assert.Contains("@iOpc=2", LineasQueContienen("CLI_SP_SetInfo_FiscalBD").Single())
+        Finally
+            torreVio.My.MySettings.Default("HostCancelacionPAC") = Anterior
+            Pac.Detener()
+        End Try
+    End Sub
+
     ''' <summary>Nota de Crédito Clientes Indirectos, Refrescar: the company's NCI notes of the seller, with
     ''' the invoice each credits and its CFDI version; "NC por anticipo" lists NCRXANTICIPO instead.</summary>
     <Fact>
