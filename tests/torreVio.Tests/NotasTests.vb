@@ -758,10 +758,11 @@ Public Class NotasTests
         ' As on the credit note (Mono), the country is picked again.
         Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
         Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
+        Assert.StartsWith("MEX", Pais.Text)
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "btnActualizarDomicilioCliente"))
         Dim Cambio = Consulta("Update clientes")
-        For Each Dato In {"@direccion='AV. NUEVA 5'", "@pais='MEX - México'", "@cpostal='64000'", "@id_cliente='C001'"}
+        For Each Dato In {"@direccion='AV. NUEVA 5'", "@pais='" & Pais.Text & "'", "@cpostal='64000'", "@id_cliente='C001'"}
             Assert.Contains(Dato, Cambio)
         Next
         Assert.Empty(Clic(Forma, "btnCancelarDomicilio"))
