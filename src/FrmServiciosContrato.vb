@@ -229,6 +229,15 @@ Err_Renamed:
 
         On Error GoTo Err_Renamed
         Cursor = Cursors.WaitCursor
+        ' The machine picked with the finder joins the contract's movement, with sTipo as its status.
+        Dim Comando As New SqlCommand("Insert Into ServiciosContratoMaq (Movimiento, Id_Maquinaria, Estatus, Id_Usuario, Fum) Values (@Movimiento, @Id_Maquinaria, @Estatus, @Usuario, GetDate())", Glb_cnnServer)
+        Comando.Parameters.AddWithValue("@Movimiento", Txt_Movto.Text.Trim)
+        Comando.Parameters.AddWithValue("@Id_Maquinaria", CInt(txt_Id_Maquinaria.Text))
+        Comando.Parameters.AddWithValue("@Estatus", sTipo)
+        Comando.Parameters.AddWithValue("@Usuario", Glb_Usuario)
+        Comando.ExecuteNonQuery()
+        Cursor = Cursors.Default
+        Return True
 
         Exit Function
 
@@ -239,6 +248,14 @@ Err_Renamed:
         Return bRes
 
     End Function
+    Private Sub btnAgregarMaq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregarMaq.Click
+        If txt_Id_Maquinaria.Text.Trim.Length <= 0 Then
+            MsgBox("Seleccione una Maquina ", MsgBoxStyle.Information, "Atencion")
+            Exit Sub
+        End If
+        If InsertaMaquina("CAPTURA", "", TxtConcepto.Text) Then RellenaGridMaquinas()
+    End Sub
+
     Private Sub CmdSalir_Click(ByVal sender As System.Object,
                                ByVal e As System.EventArgs) Handles CmdSalir.Click
         Me.Close()
@@ -321,7 +338,7 @@ Err_Renamed:
         End If
         Return sSQl
     End Function
-    Private Sub BtnReporteResumido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnReporteResumido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReporte.Click
         Select Case SSTab.SelectedTab.Name.Trim.ToUpper
             Case "TABSERVICIOS"
                 ' sMovimiento starts as "000000", which is not empty, so this check passes even
@@ -335,13 +352,13 @@ Err_Renamed:
                 ' The report server is picked by Glb_TipoConexion, compared trimmed and uppercased
                 ' against "LOCAL".
                 If Trim(UCase(Glb_TipoConexion)) = "LOCAL" Then
-                    sRuta = "http://192.168.1.1/DWH/Reportes.aspx?"
+                    sRuta = My.Settings.UrlReportesLocal & "?"
                 Else
-                    sRuta = "http://reportes.example/DWH/Reportes.aspx?"
+                    sRuta = My.Settings.UrlReportesRemota & "?"
                 End If
 
-                ' Process.Start with a URL opens the default browser, passing the movement as sMT.
-                Process.Start(sRuta & "Id=1&sMT=" & sMovimiento.Trim)
+                ' The default browser opens the page, passing the movement as sMT.
+                NetFunciones.AbrirConAplicacion(sRuta & "Id=1&sMT=" & sMovimiento.Trim)
         End Select
     End Sub
 
@@ -483,8 +500,11 @@ Err_Renamed:
                 ' The swap to the data tab happens only when the services tab is the one selected.
                 Select Case SSTab.SelectedTab.Name.Trim.ToUpper
                     Case "TABSERVICIOS"
-                        TabDatos.Parent = SSTab
+                        ' The services tab leaves first, as in option 2: Mono's TabControl shows
+                        ' a page added to an empty control, but not one that only moves into the
+                        ' selected index when the selected page is removed.
                         TabServicios.Parent = Nothing
+                        TabDatos.Parent = SSTab
                         ActivaAcciones()
                         CmdSalir.Visible = False
                 End Select
@@ -754,6 +774,7 @@ Err_Renamed:
                            MsgBoxStyle.Information, "Contrato por Servicio")
                     Cursor = Cursors.Default
                     FrameArticulos.Enabled = True
+                    ActivaOpciones()
 
                     ' Switching to 2 and leaving the data tab open lets machines be added to the
                     ' new movement. The next Aceptar then updates the record instead of inserting

@@ -367,7 +367,7 @@ mError:
         Call DameReporteFactura(movimiento)
 
         NombreReporteCrystal = "CFDI33_A.rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         ' Table 0 takes the invoice rows and table 1 the bank rows; this order must match the
         ' tables in the report file.
         Reporte.Database.Tables(0).SetDataSource(dtRptCFDI_Factura)
@@ -504,7 +504,7 @@ MalEnvio:
         ' The report file name depends on Glb_Prefijo_Reporte, so each prefix needs its own
         ' rptCotizacion file in the module folder.
         NombreReporteCrystal = "rptCotizacion_" + Glb_Prefijo_Reporte + ".rpt"
-        Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+        Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
         Reporte.SetDataSource(dtReporte)
         ' The quotation is shown in the viewer and then exported from the same Reporte for the
         ' attachment.
@@ -569,7 +569,7 @@ MalEnvio:
         IdCliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString
 
 
-        If DoctoLogin(1).Trim.ToUpper = "ACTUALIZAD" And DoctoLogin(1).Trim.ToUpper = "COTIZACION" Then
+        If DoctoLogin(1).Trim.ToUpper = "ACTUALIZAD" And DoctoLogin(2).Trim.ToUpper = "COTIZACION" Then
             frmSelContactos.txtCodigoCliProv.Text = IdCliente.ToString.Trim
             frmSelContactos.chkTipo.Checked = True
             frmSelContactos.ShowDialog()
@@ -578,9 +578,7 @@ MalEnvio:
             If Glb_ContactosEmail.Count > 0 Then
                 Call EnviarCotizacion()
             End If
-        End If
-
-        If DoctoLogin(2).Trim.ToUpper = "FACTURA" Then 'se quito la condicion de estatus ACTUALIZAD para que permitiera enviar facturas con estatus Finalizada
+        ElseIf DoctoLogin(2).Trim.ToUpper = "FACTURA" Then 'se quito la condicion de estatus ACTUALIZAD para que permitiera enviar facturas con estatus Finalizada
             ' An empty ColUUID means the invoice is not stamped, so nothing is sent.
             If Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString <> "" Then
                 frmSelContactos.txtCodigoCliProv.Text = IdCliente.ToString.Trim

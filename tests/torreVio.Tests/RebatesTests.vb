@@ -56,7 +56,6 @@ Public Class RebatesTests
             Tuple.Create(Principal.MnuRebates, "Facturas - Rebates", GetType(torreVio.frmFacturasRebates)),
             Tuple.Create(Principal.MnuRebates, "Facturas Firmadas por Rebate", GetType(torreVio.frmFacturasFirmadasXRebate)),
             Tuple.Create(Principal.MnuGastos, "Solicitud de Gastos", GetType(torreVio.SolicitudDeGastos)),
-            Tuple.Create(Principal.MnuGastos, "Aprobar Gasto", GetType(torreVio.frmAprSolGasto)),
             Tuple.Create(Principal.MnuReportes, "Comisiones", GetType(torreVio.frmComisiones)),
             Tuple.Create(Principal.MnuReportes, "Cobranza Diaria - Facturas Pendientes", GetType(torreVio.frmFactCobranzaDiaria)),
             Tuple.Create(Principal.MnuReportes, "Facturación Diaria Detalle", GetType(torreVio.frmFactDiariaDet)),
@@ -369,6 +368,32 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>Commissions' seller search (frmSelVendedor) lists the company's sellers as it opens
+    ''' (Mono enters its first cell before the row is filled) and hands back the one double-clicked
+    ''' as the commissions' seller.</summary>
+    <Fact>
+    Public Sub ElVendedorElegidoEnSuBusquedaQuedaEnLasComisiones()
+        Anfitrion.Servidor.Responder("Vendedores", Tabla({"id_vendedor", "Nombre", "Id_Empresa", "Email", "Estatus"},
+            {"07", "JUAN LOPEZ", "1", "juan@torrevio.mx", "OPERANDO"}, {"12", "MARIA GARZA", "1", "maria@torrevio.mx", "OPERANDO"}))
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        Anfitrion.Servidor.LimpiarRegistro()
+        Dim Listados = 0
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(D)
+                                                         Dim Grid = CType(D, torreVio.frmSelVendedor).Grid
+                                                         Listados = Grid.Rows.Count
+                                                         DobleClic(Grid, "ColNombre", 1)
+                                                     End Sub))
+            Pulsar(F, "btn_vendedor")
+            SinFallos()
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal(2, Listados)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("SQL Select id_vendedor,Nombre,Id_Empresa,Email,UPPER(Estatus) As  Estatus   From Vendedores"))
+        Assert.Equal("12", Ctl(Of TextBox)(F, "txt_IdVend").Text)
+        Assert.Equal("MARIA GARZA", Ctl(Of TextBox)(F, "txt_NomVend").Text)
+        F.Close()
+    End Sub
+
     ''' <summary>Commissions' seller exclusions (frmModal_VendedoresSCOM): the picker lists the host's exclusions and hands its list back as the table @sDT; a refusal of the host is shown and keeps the picker open, a save closes it.</summary>
     <Fact>
     Public Sub LasExclusionesDeVendedoresVuelvenAlHostComoTabla()
@@ -427,7 +452,9 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>Articles of rebates: the filter looks in article, supplier code and description, each value
-    ''' under its own column; an added article goes to RBT_SP_Inserta_Articulos_Rbts.</summary>
+    ''' under its own column; an added article, with the calculation basis chosen, goes to
+    ''' RBT_SP_Inserta_Articulos_Rbts; Quitar removes the chosen row's article and lists again; Salir
+    ''' closes the form.</summary>
     <Fact>
     Public Sub UnArticuloDeRebatesSeBuscaYSeAgrega()
         Servidor.Responder("Rbt_Articulos_Rebates", Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
@@ -446,12 +473,26 @@ Public Class RebatesTests
         Ctl(Of TextBox)(F, "TxtArticuloDet").Text = "ACE-2"
         Ctl(Of TextBox)(F, "txtCodigoProveedor").Text = "P-2"
         Ctl(Of TextBox)(F, "txtNomArticuloDet").Text = "ACEITE CAJA"
-        Ctl(Of ComboBox)(F, "CboCalculoPor").SelectedIndex = 1
+        Dim CalculoPor = Ctl(Of ComboBox)(F, "CboCalculoPor")
+        Assert.True(CalculoPor.Enabled)
+        CalculoPor.SelectedIndex = 1
         Servidor.LimpiarRegistro()
         Z5Pulsar(F, "BtnAgregar")
         Assert.StartsWith("RPC RBT_SP_Inserta_Articulos_Rbts @Id_Empresa='1', @Param0='1', @Param1='ACE-2', @Param2='P-2', @Param3='ACEITE CAJA', @Param4='Litros'", Assert.Single(Servidor.Registro()))
         Assert.Equal("", Ctl(Of TextBox)(F, "txtCodigoProveedor").Text)
-        F.Close()
+
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColDescripcion")
+        Servidor.ResponderSalida("SP_EliminaTipoPromo", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "BtnQuitar")
+            Assert.Equal({"El Registro del articulo para rebates se eliminó satisfactoriamente "}, A.Mensajes)
+        End Using
+        Assert.StartsWith("RPC vtas.SP_EliminaTipoPromo @Id_Empresa='1', ", Servidor.Registro()(0))
+        Assert.Contains("@Clave='ACE-1'", Servidor.Registro()(0))
+        Assert.Contains("From Rbt_Articulos_Rebates", Servidor.Registro()(1))
+        Pulsar(F, "CmdSalir")
+        Assert.True(F.IsDisposed)
     End Sub
 
     ''' <summary>Pólizas de Rebates: the finished rebates still without their provision policy are

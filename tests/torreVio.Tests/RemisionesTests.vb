@@ -49,7 +49,6 @@ Public Class RemisionesTests
             Tuple.Create(False, "Facturación - Demo Margen y Autorización", GetType(torreVio.frmFacturacionMargenDemo)),
             Tuple.Create(False, "Contratos de Servicios Taller", GetType(torreVio.FrmServiciosContrato)),
             Tuple.Create(True, "Precios de Venta", GetType(torreVio.frmPreciosArticulos)),
-            Tuple.Create(True, "Modificar Lista de Precios", GetType(torreVio.frmModificarListaPrecio)),
             Tuple.Create(True, "Autorización de Precios Especiales", GetType(torreVio.frmAutorizaPrecioCliente)),
             Tuple.Create(True, "Autorización de Precios de Ventas", GetType(torreVio.frmAutorizaPreciosVtas))}
         For Each Caso In Casos
@@ -129,23 +128,21 @@ Public Class RemisionesTests
         Assert.DoesNotContain("Documentos Encontrados", Forma.Text)
     End Sub
 
-    ''' <summary>Guardar assigns the chosen price list to the client through ActualizarListaPrecio,
-    ''' says so and closes.</summary>
+    ''' <summary>Modificar Lista de Precios: the customer is picked with frmSelCliente and the form
+    ''' shows him with the company and his current list; Guardar assigns the chosen list to him
+    ''' through ActualizarListaPrecio, says so and closes.</summary>
     <Fact>
     Public Sub ModificarListaPrecioGuardaLaNuevaListaDelCliente()
-        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
-        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
-        Forma.txtid_empresa.Text = "1"
-        Forma.txtidClienteLista.Text = "C001"
-        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
-        Forma.txtLpActual.Text = "PUBLICO"
+        Dim Forma = AbrirListaDelCliente()
+        Assert.EndsWith("| @Empresa='1', @Cliente='000012'", Assert.Single(Lineas("SQL Select Coalesce(RTrim(P.Descripcion)")))
+        Assert.Equal({"1", "000012", "ACME SA", "PUBLICO"}, {Forma.txtid_empresa.Text, Forma.txtidClienteLista.Text, Forma.txtNombreClienteLista.Text, Forma.txtLpActual.Text})
         Forma.cmbListaPrecios.SelectedValue = 2
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
-            Assert.Equal({"Se actualizo la información del cliente CLIENTE UNO"}, A.Mensajes)
+            Assert.Equal({"Se actualizo la información del cliente ACME SA"}, A.Mensajes)
         End Using
-        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='C001', @ListaPrecio=2, @Usuario=", LineasQueContienen("ActualizarListaPrecio").Single())
+        Assert.Contains("RPC ActualizarListaPrecio @Id_Empresa='1', @Cliente='000012', @ListaPrecio=2, @Usuario=", LineasQueContienen("ActualizarListaPrecio").Single())
         Assert.True(Forma.IsDisposed)
     End Sub
 
@@ -153,12 +150,8 @@ Public Class RemisionesTests
     ''' the host is shown and the form stays open.</summary>
     <Fact>
     Public Sub ModificarListaPrecioRechazaLaMismaListaYAvisaElErrorDelServidor()
-        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
-        Dim Forma = Abrir(Of torreVio.frmModificarListaPrecio)(True, "Modificar Lista de Precios")
-        Forma.txtidClienteLista.Text = "C001"
-        Forma.txtNombreClienteLista.Text = "CLIENTE UNO"
-        Forma.txtLpActual.Text = "MAYOREO"
-        Forma.cmbListaPrecios.SelectedValue = 2
+        Dim Forma = AbrirListaDelCliente()
+        Forma.cmbListaPrecios.SelectedValue = 1
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
@@ -167,13 +160,30 @@ Public Class RemisionesTests
         Assert.Empty(LineasQueContienen("ActualizarListaPrecio"))
         Servidor.ResponderSalida("ActualizarListaPrecio", "@iError", 1)
         Servidor.ResponderSalida("ActualizarListaPrecio", "@msg", "Cliente bloqueado")
-        Forma.cmbListaPrecios.SelectedValue = 1
+        Forma.cmbListaPrecios.SelectedValue = 2
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "btnGuardarDaos")
-            Assert.Equal({"Cliente bloqueado", "No se pudo actualizar la información del cliente CLIENTE UNO"}, A.Mensajes)
+            Assert.Equal({"Cliente bloqueado", "No se pudo actualizar la información del cliente ACME SA"}, A.Mensajes)
         End Using
         Assert.False(Forma.IsDisposed)
     End Sub
+
+    ''' <summary>Opens Modificar Lista de Precios from the Catálogos menu, picking the customer ACME SA
+    ''' (list PUBLICO) by name with frmSelCliente.</summary>
+    Private Shared Function AbrirListaDelCliente() As torreVio.frmModificarListaPrecio
+        Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "PUBLICO"}, {2, "MAYOREO"}))
+        Servidor.Responder("CLI_Rel_Suc_Ven_Cli", Tabla({"Id_Cliente", "Nombre", "Rfc", "Telefono", "Estatus", "ExisteOtraSuc", "ExisteEnSuc"},
+                                                        {"000012", "ACME SA", "ACM990101XYZ", "", "NORMAL", 0, 0}))
+        Servidor.Responder("Clientes", Tabla({""}, {"PUBLICO"}))
+        Return AbrirConSelector(Of torreVio.frmModificarListaPrecio)(torreVio.My.MyProject.Forms.MdiPrincipal.MnuCatalogos, "Modificar Lista de Precios",
+                                                                     Sub(Lista)
+                                                                         Ctl(Of TextBox)(Lista, "txtFiltro").Text = "ACME"
+                                                                         Pulsar(Lista, "cmdRefrescar")
+                                                                         Dim Grid = Ctl(Of DataGridView)(Lista, "Grid")
+                                                                         Grid.CurrentCell = Grid.Rows(0).Cells(0)
+                                                                         GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, 0)})
+                                                                     End Sub)
+    End Function
 
     ''' <summary>Searching one article sends it as a parameter; what is available is the stock less
     ''' what shop orders and quotes hold, shown maroon at zero or less; an article with no family
@@ -288,13 +298,15 @@ Public Class RemisionesTests
         Return Forma
     End Function
 
-    ''' <summary>Aceptar on a new contract sends it to SP_InsertaServicioContrato (company, contract,
-    ''' client, concept in capitals, date, status) and shows the movement the host gives it.</summary>
+    ''' <summary>Nuevo shows the contract's data tab with its boxes; Aceptar on a new contract sends it to
+    ''' SP_InsertaServicioContrato (company, contract, client, concept in capitals, date, status) and
+    ''' shows the movement the host gives it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosGuardaUnContratoNuevo()
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
         Dim Forma = NuevoContrato("mantenimiento")
+        Assert.True(Forma.TxtId_Cliente.Visible AndAlso Forma.TxtConcepto.Visible AndAlso Forma.txt_Id_Maquinaria.Visible)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "CmdAceptar")
             Assert.Equal({"El Movimiento SC0001   Ha Sido Dado De Alta Correctamente"}, A.Mensajes)
@@ -327,7 +339,8 @@ Public Class RemisionesTests
     End Sub
 
     ''' <summary>The machine finder of a contract lists the client's machines matching the filter,
-    ''' and the chosen one fills the contract's machine fields.</summary>
+    ''' and the chosen one fills the contract's machine fields; once the contract is saved, Agregar
+    ''' stores that machine under its movement and lists it.</summary>
     <Fact>
     Public Sub ContratosDeServiciosElBuscadorDeMaquinasLlenaLaElegida()
         Servidor.Responder("Maquinaria", Tabla({"Id_Maquinaria", "Marca", "Modelo", "Serie", "TipoMaquinaria"},
@@ -342,6 +355,18 @@ Public Class RemisionesTests
         Assert.EndsWith("| @Id_Cliente='C001', @Filtro='CAT'", LineasQueContienen("From Maquinaria").Last())
         Assert.Equal({"7", "CATERPILLAR", "320D", "SER-7", "EXCAVADORA"},
                      {Forma.txt_Id_Maquinaria.Text, Forma.txtMarca.Text, Forma.txtModelo.Text, Forma.txtSerie.Text, Forma.txtTipoMaquinaria.Text})
+
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
+        Servidor.ResponderSalida("SP_InsertaServicioContrato", "@iError", 0)
+        Servidor.Responder("ServiciosContratoMaq", Tabla({"Id_Maquinaria", "Serie", "Modelo", "TipoMaquinaria", "Marca", "id_usuario", "Fum", "Movimiento", "Estatus"},
+            {7, "SER-7", "320D", "EXCAVADORA", "CATERPILLAR", "ADMIN", #12/15/2026#, "SC0001", "CAPTURA"}))
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdAceptar")
+            Pulsar(Forma, "btnAgregarMaq")
+            Assert.Single(A.Mensajes)
+        End Using
+        Assert.EndsWith("| @Movimiento='SC0001', @Id_Maquinaria=7, @Estatus='CAPTURA', @Usuario='ADMIN'", LineasQueContienen("Insert Into ServiciosContratoMaq").Single())
+        Assert.Equal(7, Forma.GridMaquinaria.Rows(0).Cells("ColId_Maquinaria").Value)
     End Sub
 
     ''' <summary>The SGE consultation grid takes the 27 values of each row that RellenaGrid adds:
@@ -445,6 +470,24 @@ Public Class RemisionesTests
         Assert.Equal((Renglones + 1).ToString(), Forma.TxtTotRenglones.Text)
     End Sub
 
+    ''' <summary>Demo of margin: Generar PDF prints the document with the proposed layout, whose
+    ''' report file (CFDI33_A_Margen.rpt) the program ships, to a PDF on the desktop.</summary>
+    <Fact>
+    Public Sub DemoMargenElPdfPropuestoSeGeneraConSuReporte()
+        Dim Escritorio = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio-escritorio")
+        Dim Archivo = IO.Path.Combine(Escritorio, "DEMO_Factura_E111418_propuesto.pdf")
+        IO.Directory.CreateDirectory(Escritorio)
+        IO.File.Delete(Archivo)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Escritorio)
+        Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
+        Forma.chkVerNuevos.Checked = True
+        Using A As New Avisos(DialogResult.No)
+            Forma.btnGenerarPDF.PerformClick()
+            Assert.Equal({"PDF generado en:" & vbCrLf & Archivo & vbCrLf & vbCrLf & "¿Abrirlo?"}, A.Mensajes)
+        End Using
+        Assert.Contains("CFDI33_A_Margen.rpt", IO.File.ReadAllText(Archivo))
+    End Sub
+
     ''' <summary>Columns of the special-price requests that RellenaGrid reads.</summary>
     Private Shared ReadOnly Z7ColumnasPrecio As String() = {"Id", "Id_Sucursal", "FechaSolicita", "Movimiento", "Id_Cliente", "nombre", "Articulo", "Concepto",
         "PrecioLista", "PrecioSolicitado", "Autorizado", "Solicita"}
@@ -478,6 +521,33 @@ Public Class RemisionesTests
         Assert.Equal(FormatCurrency(120), Forma.Grid.Rows(0).Cells("ColPrecioSolicitado").Value)
         Assert.Equal(Drawing.Color.LightGreen, Forma.Grid.Rows(1).DefaultCellStyle.BackColor)
         Assert.Contains("(2) Registros Encontrados", Forma.Text)
+    End Sub
+
+    ''' <summary>Autorización de Precios de Ventas opens on the pending requests; Refrescar lists the
+    ''' sales-price requests of the documents with the chosen status, customer and request days (as
+    ''' parameters), each row in its status' colour; Salir closes it.</summary>
+    <Fact>
+    Public Sub PreciosDeVentasRefrescarListaLasSolicitudesDelFiltro()
+        Servidor.Responder("VtasAutorizaPrecios", Tabla({"FechaSolicita", "Folio", "Concepto", "Neto", "Id_Cliente", "NomFac", "Rfc", "TipoDocto", "TipoCredito", "Movimiento", "Fecha", "Fum", "Id_Usuario", "Estatus"},
+            {New Date(2024, 3, 5), "123", "PRECIO ESPECIAL", 116D, "C001", "CLIENTE UNO", "XAXX010101000", "VTA_ANTICIPADA", "CREDITO", "SGE100", New Date(2024, 3, 4), New Date(2024, 3, 5), "VENDEDOR1", 1}))
+        Dim Forma = Abrir(Of torreVio.frmAutorizaPreciosVtas)(True, "Autorización de Precios de Ventas")
+        Assert.Equal("PENDIENTE", Forma.CboEstatusConsulta.Text)
+        Forma.CboEstatusConsulta.Text = "AUTORIZADO"
+        Forma.txtIdCliente.Text = "C001"
+        Forma.DpFechaIni.Value = New Date(2024, 3, 1)
+        Forma.DpFechaFin.Value = New Date(2024, 3, 31)
+        Servidor.LimpiarRegistro()
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Consulta = LineasQueContienen("From VtasAutorizaPrecios A").Single()
+        Assert.Contains("And A.Estatus Not In (0, -1)", Consulta)
+        Assert.EndsWith("| @Id_Empresa='1', @FechaIni='20240301 00:00:00', @FechaFin='20240331 23:59:59', @Id_Cliente='C001'", Consulta)
+        Dim Fila = Forma.Grid.Rows.Cast(Of DataGridViewRow).Single()
+        Assert.Equal({"123", "PRECIO ESPECIAL", FormatCurrency(116), "C001", "CLIENTE UNO", "SGE100", "VENDEDOR1"},
+                     {"ColFolio", "ColConcepto", "ColTotal", "ColCliente", "ColNombreCliente", "ColMovimiento", "Col_IdUsuario"}.Select(Function(C) CStr(Fila.Cells(C).Value)).ToArray())
+        Assert.Equal(Drawing.Color.LightGreen, Fila.DefaultCellStyle.BackColor)
+        Assert.Contains("(1) Registros Encontrados", Forma.Text)
+        Pulsar(Forma, "CmdSalir")
+        Assert.True(Forma.IsDisposed)
     End Sub
 
     ''' <summary>Autorizar, once confirmed, sends the request's id to CLI_Autorizar_PrecioxArtxMov,
