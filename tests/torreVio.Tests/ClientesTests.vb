@@ -11,10 +11,10 @@ Public Class ClientesTests
         'The fillers of the forms' combos read a key and a text column, as the server gives them.
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}, {2, "GDL"}))
         Servidor.Responder("Gob_empresas", Tabla({"Id_Empresa", "Empresa"}, {"1", "TORRE VIO SA DE CV"}))
-        Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX - México"}))
+        Servidor.Responder("c_Pais", Tabla({"Clave", "Descripcion"}, {"MEX", "MEX"}))
         Servidor.Responder("VtasListasPrecios", Tabla({"Id", "Descripcion"}, {1, "LISTA 1"}))
         Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"01", "EFECTIVO"}))
-        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN - Peso Mexicano"}))
+        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN"}))
         Servidor.Responder("c_MetodoPago", Tabla({"Clave", "Descripcion"}, {"PPD", "PPD - Pago en parcialidades o diferido"}, {"PUE", "PUE - Pago en una sola exhibición"}))
         Servidor.Responder("c_FormaPago", Tabla({"Clave", "Descripcion"}, {"03", "03 - Transferencia electrónica"}, {"99", "99 - Por definir"}))
         Servidor.Responder("c_UsoCFDI", Tabla({"Clave", "Descripcion"}, {"G01", "G01 - Adquisición de mercancías"}, {"G03", "G03 - Gastos en general"}))
@@ -215,7 +215,8 @@ Public Class ClientesTests
     End Sub
 
     ''' <summary>The suspended customers are searched by name, number or RFC, and their last
-    ''' status change reason is shown.</summary>
+    ''' status change reason is shown; the status cell opens the customer's history of status
+    ''' changes, each value under its header.</summary>
     <Fact>
     Public Sub LosClientesSuspendidosSeBuscanPorFiltro()
         Servidor.Responder("Clientes", Tabla({"Registros"}, {1}))
@@ -235,6 +236,21 @@ Public Class ClientesTests
         Assert.Equal("ADEUDO VENCIDO", Grid.Rows(0).Cells(6).Value)
         Assert.Equal(Drawing.Color.LightPink, Grid.Rows(0).DefaultCellStyle.BackColor)
         Assert.Equal("1 Clientes Encontradas", Forma.Text)
+
+        Servidor.Responder("CliCambioEstatus", Tabla({"id", "Id_Empresa", "Id_Cliente", "EstatusAnt", "Estatus", "Razon", "Fum", "Id_Usuario"},
+                                                     {7, "1", "120", "NORMAL", "SUSPENDIDO", "ADEUDO VENCIDO", #3/5/2024 10:30:00 AM#, "ADMIN"}))
+        Dim Historial As New List(Of String)
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim Cambios = Ctl(Of DataGridView)(F, "Grid")
+                                                         Historial.AddRange(Cambios.Columns.Cast(Of DataGridViewColumn)().Select(Function(C) C.HeaderText.Trim() & "=" & Convert.ToString(Cambios.Rows(0).Cells(C.Index).Value)))
+                                                         F.Close()
+                                                     End Sub))
+            Grid.CurrentCell = Grid.Rows(0).Cells("ColEstatus")
+            Assert.Empty(A.Mensajes)
+        End Using
+        SinFallos()
+        Assert.Equal({"Id=7", "Fecha=", "Estatus Anterior=NORMAL", "Estatus=SUSPENDIDO", "Razon=ADEUDO VENCIDO", "Fum=" & CStr(#3/5/2024 10:30:00 AM#), "Id_Usuario=ADMIN"}, Historial)
+        Assert.EndsWith("| @Id_Empresa='1', @Id_Cliente='120'", LineasQueContienen("from CliCambioEstatus  Where").Single())
     End Sub
 
     ''' <summary>frmSelCliente, opened from the customer history, looks the customers up by the
@@ -268,6 +284,72 @@ Public Class ClientesTests
         Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
         'Available credit: the limit less the current balance.
         Assert.Equal(FormatCurrency(37500, 4), Ctl(Of TextBox)(Forma, "TxtCreditoDisponible").Text)
+    End Sub
+
+    ''' <summary>Análisis de cliente: the customer picked in frmSelCliente is read again by Consultar,
+    ''' which asks the three analysis procedures with the filters as parameters and shows the payment
+    ''' days against the term, the portfolio and the monthly sales; in the reports module, where the
+    ''' margins are shown, the radios switch the margin columns.</summary>
+    <Fact>
+    Public Sub ElAnalisisDeClienteMuestraSusDiasDePagoSuCarteraYSuMargen()
+        torreVio.NetVariables.Glb_Modulo = "ENETREPORTESADMON" ' the session of that module; the next main window reads the setting again
+        Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Rfc", "Telefono", "Estatus", "ExisteOtraSuc", "ExisteEnSuc"}, {"000012", "ACME SA", "ACM990101XYZ", "", "NORMAL", 0, 1}))
+        Servidor.Responder("CLI_SP_TraerDatosxCliente", Tabla({"NombreCliente", "PlazoCliente"}, {"ACME SA", "30"}))
+        Servidor.Responder("CLI_SPR_AnalisisCliente_DiasPago", Tabla({"id_cliente", "Cliente", "Sucursal", "TipoDocto", "Folio", "AMF", "FechaFactura", "AMP", "FechaPagoFinal", "DiasPago", "Importe"},
+            {"000012", "ACME SA", "MTY", "FACTURA", "1001", "2025-01", #1/10/2025#, "2025-02", #2/14/2025#, 35.0, 1000.0},
+            {"000012", "ACME SA", "MTY", "FACTURA", "1002", "2025-02", #2/3/2025#, "2025-03", #3/20/2025#, 45.0, 500.0}))
+        Servidor.Responder("CLI_SPR_AnalisisCliente_Cartera", Tabla({"id_cliente", "Cliente", "id_sucursal", "numero", "fecha", "fechavence", "Plazo", "DiasVencidos", "DiasCartera", "total"},
+            {"000012", "ACME SA", "MTY", "1003", "01/03/2025", "31/03/2025", 30, 10, 40, 1500.0}, {"000012", "ACME SA", "MTY", "1004", "20/03/2025", "19/04/2025", 30, 0, 21, 700.0}))
+        Dim Columnas = {"Sucursal", "Codigo", "Producto", "Presentacion", "Factor"}.Concat(Enumerable.Range(1, 56).Select(Function(i) "M" & i)).ToArray()
+        Servidor.Responder("CLI_SPR_AnalisisCliente_Ventas", Tabla(Columnas, New Object() {"MTY", "A1", "ACEITE", "CUBETA 19 L", 19.0}.Concat(Enumerable.Repeat(CObj(0.25), 56)).ToArray()),
+                                                             Tabla(Columnas, New Object() {"TOTAL", "", "", "", 0.0}.Concat(Enumerable.Repeat(CObj(0.25), 56)).ToArray()))
+        Dim Forma = CType(Abrir(Principal.MnuClientes, "Análisis de cliente"), torreVio.frmAnalisisCliente)
+        Using A As New Avisos(DialogResult.OK, Sub(F)
+                                                  Clic(F, "cmdRefrescar")
+                                                  Dim Grid = Ctl(Of DataGridView)(F, "Grid")
+                                                  Grid.CurrentCell = Grid.Rows(0).Cells(0)
+                                                  GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(0, 0)})
+                                              End Sub)
+            Clic(Forma, "BtnBuscaClienteConsulta")
+        End Using
+        Assert.Equal("ACME SA", Forma.TxtNombreCliente.Text)
+        Forma.cmbSucursales.SelectedIndex = 1
+        Forma.cmbEmpresas.SelectedIndex = 1
+        Forma.dtFechaFin.Value = #3/31/2025#
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnConsultar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Filtros = " @Id_Empresa='1', @Id_Sucursal='MTY', @Id_Cliente='000012', @FechaIni='" & DateAdd("m", -13, Now.Date).ToString("yyyyMMdd") & " 00:00:00', @FechaFin='20250331 23:59:59'"
+        Assert.Equal({"RPC CLI_SP_TraerDatosxCliente @Id_Empresa='1', @Id_Cliente='000012'", "RPC CLI_SPR_AnalisisCliente_DiasPago" & Filtros,
+                      "RPC CLI_SPR_AnalisisCliente_Cartera" & Filtros, "RPC CLI_SPR_AnalisisCliente_Ventas" & Filtros}, Servidor.Registro())
+        Assert.Equal({"1001", "1002"}, Celdas(Forma.dgvDiasPago, "ColdpFolioFactura"))
+        Assert.Equal({"40.00", "30", "10.00"}, {Forma.lblpromedio.Text, Forma.lblPlazo.Text, Forma.lblPlazoMayor.Text})
+        Assert.Equal({"MTY", "80", "40.00"}, Forma.dgvPromedio.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) CStr(C.Value)))
+        Assert.Equal({"1003", "1004"}, Celdas(Forma.dgvCartera, "ColCarFolio"))
+        Assert.Equal(FormatCurrency(1500), Forma.lblSaldoVencido.Text)
+        Assert.Equal("25.00%", Forma.dgvVentasCliente.Rows(0).Cells("ColvcMargen1").FormattedValue)
+        Assert.Equal({True, False}, {Forma.ColvcMargen1.Visible, Forma.ColvcMargenC1.Visible})
+        Forma.rbMargenC.Checked = True
+        Assert.Equal({False, True, True}, {Forma.ColvcMargen1.Visible, Forma.ColvcMargenC1.Visible, Forma.dgvVentasClienteT.Columns(33).Visible})
+    End Sub
+
+    ''' <summary>A customer the host does not know: leaving its id reads it and shows no name, and
+    ''' Consultar refuses it without asking for the analysis.</summary>
+    <Fact>
+    Public Sub ElAnalisisRechazaUnClienteQueNoExiste()
+        Dim Forma = CType(Abrir(Principal.MnuClientes, "Análisis de cliente"), torreVio.frmAnalisisCliente)
+        Forma.Txtid_cliente.Focus()
+        Forma.Txtid_cliente.Text = "999999"
+        Forma.dtFechaFin.Focus() ' the user leaves the id box
+        Assert.Equal("", Forma.TxtNombreCliente.Text)
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "BtnConsultar")
+            Assert.Equal({"Debes Especificar el Cliente "}, A.Mensajes)
+        End Using
+        Assert.Equal(2, Lineas("RPC CLI_SP_TraerDatosxCliente @Id_Empresa='1', @Id_Cliente='999999'").Count)
+        Assert.Empty(LineasQueContienen("AnalisisCliente"))
     End Sub
 
     ''' <summary>The requests of authorisation of the session's user, as the host keeps them in
@@ -479,10 +561,11 @@ Public Class ClientesTests
         Assert.Equal("11 clientes", Ctl(Of Label)(Forma, "lblConteo").Text)
     End Sub
 
-    ''' <summary>Opens the customer catalogue. The host answers XmlTablas (segments and channels) and
-    ''' the list, which names CLI_Rel_Suc_Ven_Cli first, with customer 000120.</summary>
+    ''' <summary>Opens the customer catalogue. The host answers XmlTablas (the terms by their days,
+    ''' segments and channels) and the list, which names CLI_Rel_Suc_Ven_Cli first, with customer
+    ''' 000120.</summary>
     Private Function AbrirCatalogoDeClientes() As torreVio.frmAbcClientes
-        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"MAYOREO", "MAYOREO"}, {"OBRA", "OBRA"}))
+        Servidor.Responder("XmlTablas", Tabla({"Valor", "Descripcion"}, {"0", "0"}, {"MAYOREO", "MAYOREO"}, {"OBRA", "OBRA"}))
         Servidor.Responder("CLI_Rel_Suc_Ven_Cli", Tabla({"Sucursal", "Id_Cliente", "Nombre", "Tipo", "Rfc", "Estatus", "Vendedor", "Fecha_Alta", "RegimenFiscal", "Direccion", "EntreCalles",
             "Colonia", "Ciudad", "Edo", "Pais", "CPostal", "LimiteCredito", "Plazo", "Fum", "Id_Usuario"}, {"MTY", "000120", "FERRETERA DEL NORTE SA", "CLIENTE", "FNO990101AB1", "NORMAL",
             "V01", #3/1/2024#, "", "AV. JUAREZ", "", "CENTRO", "MONTERREY", "NUEVO LEON", "MEX", "64000", 50000D, 30, #3/1/2024#, "ADMIN"}))
@@ -499,6 +582,9 @@ Public Class ClientesTests
             Ctl(Of Control)(Forma, Campo.Split("="c)(0)).Text = Campo.Split("="c)(1)
         Next
         Ctl(Of ComboBox)(Forma, "cboUsoCFDI").SelectedValue = "G03"
+        ' Leaving the postal code looks its settlements up by the country.
+        Servidor.Responder("GRAL_SP_Cbo_CPostal_Info", Tabla({"Colonia", "Estado", "Ciudad"}, {"CENTRO", "NUEVO LEON", "MONTERREY"}))
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of TextBox)(Forma, "txtCodigoPostal"), {EventArgs.Empty})
         Clic(Forma, "btnCopiarDirFiscal")
     End Sub
 
@@ -508,6 +594,7 @@ Public Class ClientesTests
     Public Sub UnClienteNuevoSeGuardaConLosDatosCapturados()
         Dim Forma = AbrirCatalogoDeClientes()
         CapturarClienteNuevo(Forma)
+        Assert.Equal({"RPC GRAL_SP_Cbo_CPostal_Info @Pais='MEX', @CodigoPostal='64000'"}, Lineas("RPC GRAL_SP_Cbo_CPostal_Info"))
         Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@Id_Cliente", "000120")
         Servidor.ResponderSalida("CLI_SP_InsertaCliente", "@iError", 0)
         Servidor.LimpiarRegistro()
@@ -517,7 +604,7 @@ Public Class ClientesTests
         End Using
         Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaCliente"))
         Assert.StartsWith("RPC CLI_SP_InsertaCliente @Id_Empresa='1', @Nombre='FERRETERA DEL NORTE SA', @Rfc='FNO990101AB1', @NumRegIdTrib='', @c_Pais='MEX', @Estado='NUEVO LEON', " &
-                          "@Ciudad='MONTERREY', @Colonia='CENTRO', @Direccion='AV. JUAREZ', @EntreCalles='', @CodigoPostal='64000', @NoExterior='120', @NoInterior='', @ListaPrecio='1', ", Alta)
+                          "@Ciudad='MONTERREY', @Colonia='CENTRO', @Direccion='AV. JUAREZ', @EntreCalles='', @CodigoPostal='64000', @NoExterior='120', @NoInterior='', @ListaPrecio='1', @Plazo='0', ", Alta)
         Assert.Contains("@c_MetodoPago='PUE', @c_FormaPago='99', @NumCtaPago='', @Id_Cliente='' OUTPUT, @c_UsoCFDI='G03', @Id_Sucursal='GDL', @DireccionS='AV. JUAREZ', @c_PaisS='MEX', " &
                         "@ColoniaS='CENTRO', @CodigoPostalS='64000', @CiudadS='MONTERREY', @EstadoS='NUEVO LEON', @CodigoPostalS2='64000', @NoExteriorS='120', @NoInteriorS='', " &
                         "@c_RegimenFiscal='601', @Segmento='MAYOREO', @Canal='OBRA', @Usuario='ADMIN'", Alta)
@@ -798,9 +885,6 @@ Public Class ClientesTests
         Ctl(Of TextBox)(Forma, "txtColonia").Text = "CENTRO"
         Ctl(Of TextBox)(Forma, "txtCodigoPostal").Text = "64000"
         Ctl(Of TextBox)(Forma, "txtCiudad").Text = "MONTERREY"
-        ' Reset blanked the country's text while its item stayed selected: picked again.
-        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = -1
-        Ctl(Of ComboBox)(Forma, "CmbPais").SelectedIndex = 0
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Clic(Forma, "cmdAceptar")
@@ -808,7 +892,7 @@ Public Class ClientesTests
         End Using
         Dim Alta = Text.RegularExpressions.Regex.Replace(Assert.Single(Servidor.Registro(), Function(L) L.Contains("Insert into Clientes")), "\s+", " ")
         Assert.Contains("Values ('1', '000451', '451', 'INDIRECTO', 'NORMAL', 'Abarrotes Lupita', '', 'AV. JUAREZ 120', '', 'CENTRO', 'MONTERREY', 'BAJA CALIFORNIA', ", Alta)
-        Assert.Contains("'64000', 'XAXX010101000', ", Alta)
+        Assert.Contains("'MEX', '64000', 'XAXX010101000', ", Alta)
         Assert.Contains("'V00', 'V00', 'V00', (select replace(cuenta,'@id_cli','451') From AfContable A Where A.id_empresa='1' and A.Afcontable = 'CLIENTES' And A.Tipo = 'CLICTA1'),", Alta)
         Assert.EndsWith("'ADMIN')", Alta)
         Assert.Equal({"000451", ""}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))
