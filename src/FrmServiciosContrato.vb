@@ -253,7 +253,7 @@ Err_Renamed:
             MsgBox("Seleccione una Maquina ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
-        If InsertaMaquina("CAPTURA", "", TxtConcepto.Text) Then RellenaGridMaquinas()
+        If InsertaMaquina("CAPTURA", "", "") Then RellenaGridMaquinas()
     End Sub
 
     Private Sub CmdSalir_Click(ByVal sender As System.Object,
