@@ -516,7 +516,7 @@ Public Class Cotizaciones_Web
             .FileName = tempPath,
             .UseShellExecute = True
             }
-            Process.Start(psi)
+            NetFunciones.AbrirConAplicacion(psi.FileName)
 
         Catch ex As Exception
             ' Failures in writing or opening the file are only shown to the user. The method still

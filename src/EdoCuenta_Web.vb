@@ -485,10 +485,7 @@ Public Class EdoCuenta_Web
             System.IO.File.WriteAllText(rutaTemporal, html, System.Text.Encoding.UTF8)
 
             ' Abrir en el navegador predeterminado
-            Process.Start(New ProcessStartInfo With {
-                .FileName = rutaTemporal,
-                .UseShellExecute = True
-            })
+            NetFunciones.AbrirConAplicacion(rutaTemporal)
         Catch ex As Exception
             ' Only ex.Message is shown, and the exception ends here.
             MessageBox.Show("Error al generar estado de cuenta " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

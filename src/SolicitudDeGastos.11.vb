@@ -388,10 +388,7 @@ Partial Public Class SolicitudDeGastos
 
             ' The shell opens the file with whatever program is associated with .html. No browser
             ' is started directly.
-            Process.Start(New ProcessStartInfo With {
-                .FileName = Ruta,
-                .UseShellExecute = True
-            })
+            NetFunciones.AbrirConAplicacion(Ruta)
 
         Catch ex As Exception
             MsgBox("Error al generar la vista de factura: " & ex.Message, vbCritical, "Error")

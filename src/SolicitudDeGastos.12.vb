@@ -303,9 +303,9 @@ Partial Public Class SolicitudDeGastos
             ' Encoding.UTF8 writes a byte-order mark, which agrees with the meta charset, so
             ' accented labels such as "Límite" display correctly.
             File.WriteAllText(ArchTemp, Html, Encoding.UTF8)
-            ' UseShellExecute lets Windows open the .html file with whatever program is associated
-            ' with it. Printing happens from there through the page's button or the browser.
-            Process.Start(New ProcessStartInfo With {.FileName = ArchTemp, .UseShellExecute = True})
+            ' The .html file opens in whatever program is associated with it. Printing happens
+            ' from there through the page's button or the browser.
+            NetFunciones.AbrirConAplicacion(ArchTemp)
 
             ' This reset covers only the success path. The Catch handles every other path.
             Cursor = Cursors.Default

@@ -271,7 +271,7 @@ Err_Lst:
     End Sub
     Public Sub AbrirEnNavegador(ByVal target As String)
         Try
-            System.Diagnostics.Process.Start(target)
+            NetFunciones.AbrirConAplicacion(target)
         Catch e As System.ComponentModel.Win32Exception
 
             ' Only this Win32 error code shows a message; any other Win32Exception is dropped

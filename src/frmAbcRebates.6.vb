@@ -83,7 +83,7 @@ Partial Public Class frmAbcRebates
         document.Close()
 
         ' Abrir el PDF automáticamente
-        System.Diagnostics.Process.Start(pdfPath)
+        NetFunciones.AbrirConAplicacion(pdfPath)
         miBackWorker.CancelarModal()
         MsgBox("Se Genero el archivo PDF para el Rebate " & NumeroContrato, MsgBoxStyle.Information, "Informacion")
     End Sub
@@ -123,7 +123,7 @@ Partial Public Class frmAbcRebates
                     System.IO.File.WriteAllBytes(tempFilePath, blobContent)
                     Using process As New Process()
                         process.StartInfo.FileName = tempFilePath
-                        process.Start()
+                        NetFunciones.AbrirConAplicacion(process.StartInfo.FileName)
                     End Using
                 Else
                     MsgBox("El blob no se encontró o hubo un error al obtenerlo.")

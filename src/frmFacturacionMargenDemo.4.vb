@@ -337,7 +337,7 @@ Partial Public Class frmFacturacionMargenDemo
                            "Factura generada", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
             Try
                 ' The shell opens the file with the application registered for PDF.
-                Process.Start(New ProcessStartInfo(ruta) With {.UseShellExecute = True})
+                NetFunciones.AbrirConAplicacion(ruta)
             Catch ex As Exception
                 MessageBox.Show("El archivo quedo en el escritorio pero no se pudo abrir: " & ex.Message,
                                 "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -265,7 +265,7 @@ Public Class frmFacturasEvidencias
 
     Sub AbrirEnNavegador(target As String)
         Try
-            Process.Start(target)
+            NetFunciones.AbrirConAplicacion(target)
 
         Catch ex As ComponentModel.Win32Exception
 
@@ -362,11 +362,9 @@ Public Class frmFacturasEvidencias
 
                     ' Abrir el archivo con el visor predeterminado del sistema
                     Using proceso As New Process()
-                        ' Setting FileName to a data file relies on UseShellExecute, which
-                        ' defaults to true on .NET Framework, so the associated application opens
-                        ' it.
+                        ' The file is handed to the desktop's program for its type.
                         proceso.StartInfo.FileName = tempFilePath
-                        proceso.Start()
+                        NetFunciones.AbrirConAplicacion(proceso.StartInfo.FileName)
                     End Using
                 Else
 

@@ -180,7 +180,7 @@ Error_Handler:
     End Sub
     Sub AbrirEnNavegador(target As String)
         Try
-            System.Diagnostics.Process.Start(target)
+            NetFunciones.AbrirConAplicacion(target)
         Catch ex As Win32Exception
             ' Win32Exceptions with any other ErrorCode are dropped without a message.
             If ex.ErrorCode = -2147467259 Then

@@ -697,7 +697,7 @@ Err_listar:
 
   Public Sub AbrirEnNavegador(ByVal target As String)
     Try
-      System.Diagnostics.Process.Start(target)
+      NetFunciones.AbrirConAplicacion(target)
     Catch ex As System.ComponentModel.Win32Exception
       ' Link For Win10 & Win7 users Error.
       If ex.ErrorCode = -2147467259 Then MessageBox.Show(ex.Message)

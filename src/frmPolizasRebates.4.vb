@@ -326,7 +326,7 @@ Error_Renamed:
 
     Public Sub AbrirEnNavegador(ByVal target As String)
         Try
-            Process.Start(target)
+            NetFunciones.AbrirConAplicacion(target)
         Catch w32ex As System.ComponentModel.Win32Exception
             ' Only this error code shows a message; other Win32 failures to open the file pass
             ' silently.

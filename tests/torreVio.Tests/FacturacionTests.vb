@@ -636,4 +636,25 @@ Public Class FacturacionTests
             Assert.True(Rotulo.Left < Caja.Left AndAlso Not Panel.Controls.Cast(Of Control)().Any(Function(C) C.Top = Caja.Top AndAlso C.Left > Rotulo.Left AndAlso C.Left < Caja.Left), Par(0))
         Next
     End Sub
+
+    ''' <summary>Facturación Inter Compañías prints a quotation in capture as a web page of its lines
+    ''' (with the company's logo), handed to the desktop's browser.</summary>
+    <Fact>
+    Public Sub LaCotizacionInterCompaniasSeAbreEnElNavegador()
+        Dim Forma = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias)
+        Servidor.Responder("CLI_SP_MostrarDoctosFacturacion", Documento("COTIZACION", "CAPTURA", ""))
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"CAPTURA", "COTIZACION"}))
+        Dim Lineas = LineasDeCotizacion()
+        Lineas.Columns.Add("logo", GetType(Byte()))
+        For Each Linea As DataRow In Lineas.Rows
+            Linea("logo") = New Byte() {66, 77, 0, 0}
+        Next
+        Servidor.Responder("SP_ReporteVentas", Lineas)
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColVenta")
+        Assert.Empty(Pulsar(Forma, "CmdReporte"))
+        Dim Pagina = Abierto(IO.Path.Combine(IO.Path.GetTempPath(), "temp_vbnet.html"))
+        Assert.Contains("ART-02", IO.File.ReadAllText(Pagina))
+    End Sub
 End Class

@@ -244,4 +244,44 @@ Public Class GastosTests
                                                                 Pulsar(Lista, "cmdAceptar")
                                                             End Sub)
     End Function
+
+    ''' <summary>Imprimir of a request not yet finished writes it as a web page and hands it to the
+    ''' desktop's browser, from where it is printed.</summary>
+    <Fact>
+    Public Sub LaSolicitudSeImprimeEnElNavegador()
+        SolicitudPorComprobar({"125", "1", "6101.01", "GASOLINA", "POR VERIFICAR", "0", "16", "100", "116", "0", ""})
+        Servidor.Responder("fn_GastoLimiteComprobacionEstimado(Solicitud)", Tabla({"id_sucursal", "fecha", "solicita", "concepto", "comentarios", "moneda", "monto", "estatus", "TPO_GASTO",
+            "MONTO_APROBADO", "Clabe_Destino", "Titular_Destino", "Banco_Destino", "fecha_salida", "fecha_retorno", "FechaLimiteComp", "FechaLimiteEst"},
+            {"MTY", Date.Today, "ADMINISTRADOR", "VISITA A CLIENTES", "", "PESOS", 1500D, "POR COMPROBAR", "SOLICITUD DE GASTOS", 1500D, Clabe, "JUAN PEREZ", "BANORTE", Nothing, Nothing, Nothing, Nothing}))
+        Dim F = Abrir()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "CmdRefrescar")
+            F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
+            Pulsar(F, "CmdReporte")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Contains("VISITA A CLIENTES", IO.File.ReadAllText(Abierto(IO.Path.Combine(IO.Path.GetTempPath(), "SolGasto_125_*.html"))))
+    End Sub
+
+    ''' <summary>Verificar Gasto (for a user allowed to) of a locked request lists its receipts; Ver
+    ''' Factura of one proved with a CFDI writes the invoice as a web page and hands it to the
+    ''' desktop's browser.</summary>
+    <Fact>
+    Public Sub LaFacturaDeUnComprobanteSeAbreEnElNavegador()
+        SolicitudPorComprobar({"125", "1", "6101.01", "GASOLINA", "POR VERIFICAR", "0", "16", "100", "116", "1",
+            "<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/4"" Serie=""G"" Folio=""77"" Total=""116.00""><cfdi:Emisor Rfc=""GAS010101AAA"" Nombre=""GASOLINERA""/></cfdi:Comprobante>"})
+        Servidor.ResponderSalida("GastoComprobacionBloqueada", "@iBloqueada", 1)
+        Servidor.Responder("@Parametro='VERIFICAR_GASTOS'", Tabla({"Permisos"}, {1})) 'the user may verify expenses
+        Dim F = Abrir()
+        Assert.True(Ctl(Of Button)(F, "BtnVerificarGasto").Visible)
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "CmdRefrescar")
+            F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
+            Pulsar(F, "BtnVerificarGasto")
+            F.dgvVerificacion.CurrentCell = F.dgvVerificacion.Rows(0).Cells("Col_Renglon_VRF")
+            Pulsar(F, "btnVerFacturaPDF")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Contains("GASOLINERA", IO.File.ReadAllText(Abierto(IO.Path.Combine(IO.Path.GetTempPath(), "Factura_G77_*.html"))))
+    End Sub
 End Class

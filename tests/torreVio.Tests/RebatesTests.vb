@@ -160,7 +160,6 @@ Public Class RebatesTests
         Try
             Threading.Thread.Sleep(2000)
             torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
-            Environment.SetEnvironmentVariable("BROWSER", "true")
             Dim Imagen = IO.Path.Combine(Carpeta, "firmada.jpg")
             Using B As New Drawing.Bitmap(60, 40)
                 B.Save(Imagen, Drawing.Imaging.ImageFormat.Jpeg)
@@ -168,21 +167,29 @@ Public Class RebatesTests
 
             'Evidencias: the signed invoice's image is uploaded and its path recorded
             Catalogos()
-            Anfitrion.Servidor.Responder("CLI_SP_Listar_Facturas_Evidencia", Tabla(
-                {"iTipoentrega", "AccionIMG", "sTextoCargaImagen", "EstatusEntrega", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total", "FacturaFirmada"},
-                {1, "NO IMG", "SUBIR IMG", "ENTREGADA", "01", #1/1/2026#, "A123", "A", "123", "", "C1", "CLIENTE UNO", "VENDEDOR", 116D, ""}))
+            Dim Lista = Tabla({"iTipoentrega", "AccionIMG", "sTextoCargaImagen", "EstatusEntrega", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total", "FacturaFirmada"},
+                {1, "NO IMG", "SUBIR IMG", "ENTREGADA", "01", #1/1/2026#, "A123", "A", "123", "", "C1", "CLIENTE UNO", "VENDEDOR", 116D, ""})
+            Anfitrion.Servidor.Responder("CLI_SP_Listar_Facturas_Evidencia", Lista)
             Dim Evidencias = Abrir(Of torreVio.frmFacturasEvidencias)(Function(P) P.MnuReportes, "Evidencias de Facturas")
             Using New Avisos(DialogResult.OK)
                 Pulsar(Evidencias, "cmdRefrescar")
             End Using
             Dim Grid = Ctl(Of DataGridView)(Evidencias, "Grid")
             Assert.Equal("A123", Grid.Rows(0).Cells("ColMovimiento").Value)
+            Lista.Rows(0)("AccionIMG") = "VER IMG" 'as the list reads once the path is recorded
+            Lista.Rows(0)("FacturaFirmada") = "Factura/IMAGE/A123.jpg"
             Anfitrion.Servidor.LimpiarRegistro()
             Using New Avisos(DialogResult.OK, Sub(D) ElegirArchivo(D, Imagen))
                 Clic(Grid, "ColSubirImg", 0)
                 Esperar(Function() Anfitrion.Servidor.Registro().Any(Function(L) L.StartsWith("RPC CLI_SPR_Actualiza_Img_Facturas")))
             End Using
             Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L = "RPC CLI_SPR_Actualiza_Img_Facturas @Id_Empresa='1', @Movimiento='A123', @Ruta='Factura/IMAGE/A123.jpg', @Usuario='ADMIN'")
+            'VER IMG hands the image read back from the blob to the desktop's viewer, and the list is usable again
+            Using New Avisos(DialogResult.OK, Sub(D) Return)
+                Clic(Grid, "ColVerIMG", 0)
+                Assert.Equal(IO.File.ReadAllBytes(Imagen), IO.File.ReadAllBytes(Abierto(IO.Path.GetTempPath() & "*.jpg")))
+                Esperar(Function() Ctl(Of Button)(Evidencias, "cmdRefrescar").Enabled AndAlso EsperaVisible() Is Nothing)
+            End Using
             Evidencias.Close()
 
             'Rebates: the PDF of the period holds the image read back from the blob
@@ -202,17 +209,20 @@ Public Class RebatesTests
             Anfitrion.Servidor.LimpiarRegistro()
             Using A As New Avisos(DialogResult.OK, Sub(D) Return) 'the wait dialog is closed by the form itself
                 Pulsar(F, "btnPdf")
-                'Mono cannot hand the finished PDF to a viewer (Process.Start raises), so its last message never shows: the test waits for the file
-                Esperar(Function() IO.File.Exists(Pdf) AndAlso Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf)).Contains("%%EOF"))
-                For Each Espera In Application.OpenForms.OfType(Of torreVio.frm_modalCargando)().ToList()
-                    Espera.Close()
-                Next
+                Abierto(Pdf) 'the finished PDF is handed to the desktop's viewer
+                Esperar(Function() A.Mensajes.Contains("Se Genero el archivo PDF para el Rebate C-400"))
                 Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("El blob no se encontró"))
             End Using
             Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.Contains("From rbt.RbtRebateReclamado R") AndAlso L.Contains("@NumeroContrato='C-400', @Periodo='202601'"))
             Dim Texto = Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Pdf))
             Assert.StartsWith("%PDF", Texto)
             Assert.Contains("/Subtype /Image", Texto)
+            'VER IMG of the rebate's invoice hands its image read back from the blob to the desktop's viewer
+            Using New Avisos(DialogResult.OK, Sub(D) Return)
+                Clic(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas"), "ColVerIMG", 0)
+                Assert.Equal(IO.File.ReadAllBytes(Imagen), IO.File.ReadAllBytes(Abierto(IO.Path.GetTempPath() & "*.jpg")))
+                Esperar(Function() EsperaVisible() Is Nothing)
+            End Using
         Finally
             Azurite.Kill()
             Azurite.WaitForExit()
@@ -531,7 +541,8 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>Facturas - Rebates: the finished rebates with unsigned invoices of the branch are
-    ''' listed; Facturas shows the chosen rebate's invoices of its first month in that branch.</summary>
+    ''' listed; Facturas shows the chosen rebate's invoices of its first month in that branch, and
+    ''' VER IMG opens a signed one's image.</summary>
     <Fact>
     Public Sub LasFacturasDelRebateSeListanPorPeriodoYSucursal()
         Z5Facturas()
@@ -552,11 +563,15 @@ Public Class RebatesTests
         Assert.Contains("and R.NumeroContrato = @NumeroContrato and R.Periodo = @Periodo And F.id_sucursal =@Sucursal order by", Consulta)
         Assert.EndsWith("| @NumeroContrato='C-100', @Periodo='202601', @Sucursal='MTY'", Consulta)
         Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        Z5Firmada()
+        Z5Pulsar(F, "btnConsltarFacturas")
+        Z5VerImagen(F, "Factura.JPG")
         F.Close()
     End Sub
 
     ''' <summary>Facturas Firmadas por Rebate: choosing a rebate offers the months of its contract, and
-    ''' the invoices are asked for that rebate, month and branch, only the unsigned ones when so chosen.</summary>
+    ''' the invoices are asked for that rebate, month and branch, only the unsigned ones when so chosen;
+    ''' VER IMG opens a signed one's image.</summary>
     <Fact>
     Public Sub LasFacturasFirmadasSeConsultanPorRebateMesYSucursal()
         Z5Facturas()
@@ -580,6 +595,10 @@ Public Class RebatesTests
         Assert.Contains("where R.NumeroContrato= @rebate And R.Periodo = @periodo and F.id_sucursal =@sucursal and R.FacturaFirmada is null  order by", Consulta)
         Assert.EndsWith("| @rebate='C-200', @periodo='202602', @sucursal='MTY'", Consulta)
         Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        Z5Firmada()
+        Ctl(Of CheckBox)(F, "chkSinImagen").Checked = False
+        Z5Pulsar(F, "btnConsultaRebateCobrado")
+        Z5VerImagen(F, "Ticket.JPG")
         F.Close()
     End Sub
 
@@ -588,6 +607,26 @@ Public Class RebatesTests
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
         Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
             {"A123", "123", #1/5/2026#, "MTY", "C1", "CLIENTE UNO", Nothing, "NO IMG", "202601"}))
+    End Sub
+
+    ''' <summary>The image of a signed invoice (rbt.RbtRebateReclamado's FacturaFirmada).</summary>
+    Private Shared ReadOnly Z5Imagen As Byte() = {255, 216, 255, 217}
+
+    ''' <summary>One signed invoice of the rebate, with its image.</summary>
+    Private Shared Sub Z5Firmada()
+        Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
+            {"A124", "124", #1/6/2026#, "MTY", "C1", "CLIENTE UNO", Z5Imagen, "VER IMG", "202601"}))
+    End Sub
+
+    ''' <summary>VER IMG of the first invoice writes its image to that file of Documents and hands it to the desktop's viewer.</summary>
+    Private Shared Sub Z5VerImagen(F As Form, Archivo As String)
+        Dim Ruta = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), Archivo)
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas"), "ColVerIMG", 0)
+            Abierto(Ruta)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal(Z5Imagen, IO.File.ReadAllBytes(Ruta))
     End Sub
 
     ''' <summary>Clicks a button where no message is expected.</summary>

@@ -471,7 +471,8 @@ Public Class RemisionesTests
     End Sub
 
     ''' <summary>Demo of margin: Generar PDF prints the document with the proposed layout, whose
-    ''' report file (CFDI33_A_Margen.rpt) the program ships, to a PDF on the desktop.</summary>
+    ''' report file (CFDI33_A_Margen.rpt) the program ships, to a PDF on the desktop, and opens it
+    ''' when asked.</summary>
     <Fact>
     Public Sub DemoMargenElPdfPropuestoSeGeneraConSuReporte()
         Dim Escritorio = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio-escritorio")
@@ -481,10 +482,11 @@ Public Class RemisionesTests
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Escritorio)
         Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
         Forma.chkVerNuevos.Checked = True
-        Using A As New Avisos(DialogResult.No)
+        Using A As New Avisos(DialogResult.Yes)
             Forma.btnGenerarPDF.PerformClick()
             Assert.Equal({"PDF generado en:" & vbCrLf & Archivo & vbCrLf & vbCrLf & "¿Abrirlo?"}, A.Mensajes)
         End Using
+        Abierto(Archivo)
         Assert.Contains("CFDI33_A_Margen.rpt", IO.File.ReadAllText(Archivo))
     End Sub
 
