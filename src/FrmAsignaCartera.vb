@@ -204,7 +204,8 @@ Public Class FrmAsignaCartera
     ''' <summary>
     ''' Clone copies the row's structure without its values, so the values are copied cell by cell.
     ''' Cells go in by position, so the left grid's column order must match grid_subir's five
-    ''' columns. Removing a row from the bound grid also removes it from the bound table.
+    ''' columns. The row leaves through its row of the bound table, which takes it off the grid:
+    ''' Mono's Rows.Remove on a bound grid kept the table's row and took the grid's last row off.
     ''' </summary>
     Private Sub btn_uno_Click(sender As Object, e As EventArgs) Handles btn_uno.Click
         If grid.SelectedRows.Count > 0 Then
@@ -218,7 +219,7 @@ Public Class FrmAsignaCartera
             ' Agregar la nueva fila al segundo DataGridView
             grid_subir.Rows.Add(nuevaFila)
             ' Eliminar la fila del primer DataGridView
-            grid.Rows.Remove(Fila)
+            CType(Fila.DataBoundItem, DataRowView).Delete()
         End If
     End Sub
 

@@ -365,6 +365,7 @@ Err_Lst:
             TabGeneral.Parent = Nothing
             TabCalculo.Parent = Nothing
             TabFacturasFirmadas.Parent = Nothing
+            TabConfiguracion.Parent = Nothing
             TabConfiguracion.Parent = SSTAB
             Exit Sub
         End If
@@ -373,6 +374,7 @@ Err_Lst:
             TabConfiguracion.Parent = Nothing
             TabGeneral.Parent = Nothing
             TabFacturasFirmadas.Parent = Nothing
+            TabCalculo.Parent = Nothing
             TabCalculo.Parent = SSTAB
             Exit Sub
         End If
@@ -389,6 +391,9 @@ Err_Lst:
             TabConfiguracion.Parent = Nothing
             TabCalculo.Parent = Nothing
             TabGeneral.Parent = Nothing
+            ' The invoices tab leaves too, so that it is added to an empty control: Mono's
+            ' TabControl shows such a page, but not one that only moves into the selected index.
+            TabFacturasFirmadas.Parent = Nothing
             TabFacturasFirmadas.Parent = SSTAB
             Exit Sub
         End If

@@ -719,6 +719,9 @@ Err_listar:
       Acciones(2)
 
       TabGeneral.Parent = Nothing
+      ' The invoices tab leaves too, so that it is added to an empty control: Mono's
+      ' TabControl shows such a page, but not one that only moves into the selected index.
+      TabFacturasFirmadas.Parent = Nothing
       TabFacturasFirmadas.Parent = SSTAB
     End If
   End Sub

@@ -628,8 +628,7 @@ Error_exportar:
                                 CDbl(ConejTableC!CobranzaAnticipada),
                                 CDbl(ConejTableC!NCR),
                                 CDbl(ConejTableC!TotalCobranza),
-                                CDbl(ConejTableC!SaldoPendiente),
-                                Trim(ConejTableC!Observaciones))
+                                CDbl(ConejTableC!SaldoPendiente))
 
                 iCont = iCont + 1
 

@@ -195,6 +195,8 @@ Public Class RebatesTests
             Using New Avisos(DialogResult.OK)
                 Pulsar(F, "btnFacturas")
             End Using
+            'The Facturas tab shows its invoices and its buttons
+            Assert.True(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Visible AndAlso Ctl(Of Button)(F, "btnPdf").Visible)
             Assert.Equal("202601", Ctl(Of ComboBox)(F, "cmbperiodofactura").Text)
             Assert.Equal("VER IMG", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
             Dim Pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Rebates", "C-400", "C-400.pdf")
@@ -552,6 +554,7 @@ Public Class RebatesTests
         Assert.Contains("and R.NumeroContrato = @NumeroContrato and R.Periodo = @Periodo And F.id_sucursal =@Sucursal order by", Consulta)
         Assert.EndsWith("| @NumeroContrato='C-100', @Periodo='202601', @Sucursal='MTY'", Consulta)
         Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
+        Assert.True(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Visible AndAlso Ctl(Of Button)(F, "btnConsltarFacturas").Visible)
         F.Close()
     End Sub
 
