@@ -62,12 +62,10 @@ Public Module Conexiones
         ' finds no row leaves the row for all.
         RemoveHandler Cbo.SelectedIndexChanged, AddressOf VuelveATodos
         If bTodos Then AddHandler Cbo.SelectedIndexChanged, AddressOf VuelveATodos
-        ' .NET shows the picked row's text when the combo of a hidden panel is created (the panel
-        ' shown), also where its text was emptied after the row was picked, and a shown combo whose
-        ' text is emptied keeps no row picked; Mono leaves the text empty and the row picked, so
-        ' picking that row again (the customer's country) showed nothing.
-        RemoveHandler Cbo.HandleCreated, AddressOf MuestraFila
-        AddHandler Cbo.HandleCreated, AddressOf MuestraFila
+        ' .NET keeps the picked row of a combo on a hidden panel whose text is emptied, and shows
+        ' its text, and a shown combo whose text is emptied keeps no row picked; Mono leaves the
+        ' text empty and the row picked, so picking that row again (the customer's country) showed
+        ' nothing and the checks that read the hidden combo's text (País) found none.
         RemoveHandler Cbo.TextChanged, AddressOf SinTextoSinFila
         AddHandler Cbo.TextChanged, AddressOf SinTextoSinFila
     End Sub
@@ -84,10 +82,14 @@ Public Module Conexiones
 
     Private Sub SinTextoSinFila(ByVal sender As Object, ByVal e As EventArgs)
         Dim Cbo As ComboBox = CType(sender, ComboBox)
-        If Cbo.IsHandleCreated AndAlso Cbo.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso Cbo.Text = "" Then
-            ' Mono's list goes back to its first row when the picked one is dropped: dropped again.
-            Cbo.SelectedIndex = -1
-            Cbo.SelectedIndex = -1
+        If Cbo.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso Cbo.Text = "" Then
+            If Not Cbo.IsHandleCreated Then
+                MuestraFila(sender, e)
+            Else
+                ' Mono's list goes back to its first row when the picked one is dropped: dropped again.
+                Cbo.SelectedIndex = -1
+                Cbo.SelectedIndex = -1
+            End If
         End If
     End Sub
 
@@ -179,9 +181,11 @@ Public Module Conexiones
     End Sub
 
     ''' <summary>Withholding rates (sat.c_TasaOCuota, retentions of IVA), shown as the percentage
-    ''' that their callers read from the text.</summary>
+    ''' that their callers read from the text; none is picked, as a note has no withholding until
+    ''' the user picks one.</summary>
     Public Sub pubRellenarCboRetenciones(ByVal Cbo As ComboBox)
         RellenarCbo(Cbo, "Select ValorMaximo, Cast(ValorMaximo * 100 As Float) As Tasa From sat.c_TasaOCuota Where Retencion = 'Sí' And Impuesto = 'IVA' Order By ValorMaximo", False)
+        Cbo.SelectedIndex = -1
     End Sub
 
     ''' <summary>The company's rebates (RbtRebates).</summary>

@@ -94,7 +94,7 @@ Partial Public Class frmNC_ChequeDevuelto
                 txtTipoCambio.Text = Trim(Drd2("tcambio"))
 
                 CboTipoFactorArt.SelectedValue = Trim(Drd2("c_tipoFactor"))
-                CboTasaImpArt.SelectedValue = Trim(Drd2("c_Tasa"))
+                CboTasaImpArt.SelectedValue = CDec(Drd2("c_Tasa"))
                 CboImpuestoArt.SelectedValue = Trim(Drd2("c_Impuesto"))
 
                 ' The vendor list is rebuilt for the loaded customer and branch before the saved

@@ -520,7 +520,7 @@ L0:
                 ' selected, so the selected value can exist in the list.
                 pubRellenarCboVendedores(CboVendedor, False, RTrim(Me.TxtCliente.Text), Trim(rs.Item("Id_Sucursal")))
                 CboVendedor.SelectedValue = rs.Item("id_vendedor")
-                CboTasaImpArt.SelectedValue = Trim(rs.Item("c_Tasa"))
+                CboTasaImpArt.SelectedValue = CDec(rs.Item("c_Tasa"))
                 ' The query already turns a null plazo into 0, and Val also gives 0 for
                 ' non-numeric text.
                 iPlazo = Val(rs.Item("PlazoCli")) 'Plazo por cliente

@@ -201,7 +201,7 @@ SalirError:
         txtTotal.Text = FormatCurrency(LectorPedidos.Item("Total"), 2)
         txtTipoCambio.Text = Trim(LectorPedidos.Item("tcambio"))
         CboTipoFactorArt.SelectedValue = Trim(LectorPedidos.Item("c_tipoFactor"))
-        CboTasaImpArt.SelectedValue = Trim(LectorPedidos.Item("c_Tasa"))
+        CboTasaImpArt.SelectedValue = CDec(LectorPedidos.Item("c_Tasa"))
         CboImpuestoArt.SelectedValue = Trim(LectorPedidos.Item("c_Impuesto"))
 
         ' The salesperson list is refilled for the loaded customer and branch before the stored

@@ -207,15 +207,15 @@ Public Class NotasTests
         Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
         Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
         Assert.Equal("ACME SA", Ctl(Of TextBox)(Forma, "TxtNombreCliente").Text)
-        ' The lookup set the country while the fiscal address panel was hidden; it shows it.
-        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
+        ' The lookup sets the country on the fiscal address panel, which stays hidden.
         Assert.Equal("MEX", Ctl(Of ComboBox)(Forma, "CboPaisCli").Text)
         Servidor.LimpiarRegistro()
         Return Forma
     End Function
 
-    ''' <summary>Aceptar sends the new note's header to CLI_SP_InsertaNCR_Captura in its order and
-    ''' shows the movement the procedure gives back; the form returns to browsing.</summary>
+    ''' <summary>Aceptar sends the new note's header to CLI_SP_InsertaNCR_Captura in its order, with
+    ''' the customer's country though its address was never opened, the 16 % rate and no withholding
+    ''' rate, and shows the movement the procedure gives back; the form returns to browsing.</summary>
     <Fact>
     Public Sub AceptarDaDeAltaLaNotaPorSuProcedimiento()
         Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
@@ -227,12 +227,12 @@ Public Class NotasTests
         Dim Alta = Servidor.Registro().Single(Function(L) L.StartsWith("RPC CLI_SP_InsertaNCR_Captura"))
         For Each Dato In {"@Param0='1'", "@Param1='MTY'", "@Param2='C001'", "@Param3='DESCUENTO POR VOLUMEN'", "@Param4='V01'", "@Param6='MXN'",
                            "@Param8='100.00'", "@Param10='116.00'", "@Param11='G02'", "@Param12='PUE'", "@Param13='99'", "@Param15='84111506'",
-                           "@Param28='MEX'", "@Param29='64000'", "@Param31='FAC0001'"}
+                           "@Param19='0.160000'", "@Param22='0'", "@Param28='MEX'", "@Param29='64000'", "@Param31='FAC0001'", "@Retencion=0"}
             Assert.Contains(Dato, Alta)
         Next
         Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
         Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtConcepto").Text)
-        ' The next note's customer lookup sets the country again on the panel shown before.
+        ' The next note's customer lookup sets the country again.
         NuevoConCliente(Forma)
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
         Assert.Equal("MEX", Ctl(Of ComboBox)(Forma, "CboPaisCli").Text)
@@ -490,7 +490,6 @@ Public Class NotasTests
         Ctl(Of TextBox)(Forma, "txtImporte").Text = "100.00"
         Ctl(Of TextBox)(Forma, "TxtImpIva").Text = "16.00"
         Ctl(Of TextBox)(Forma, "txtTotal").Text = "116.00"
-        Assert.Empty(Clic(Forma, "BtnDomicilioF"))
         Servidor.LimpiarRegistro()
         Return Forma
     End Function
@@ -781,10 +780,7 @@ Public Class NotasTests
                                                                  End Sub))
         Assert.Equal({"A", "101", "FFFFFFFF-0000", "0123"}, {"txtSerieFactura", "txtFolioFactura", "txtUUIDFact", "txtCtaBancaria"}.Select(Function(N) Ctl(Of TextBox)(Forma, N).Text))
 
-        ' The withholding rate is cleared and a subtotal typed at the IVA rate of 16.
-        Dim Retencion = Forma.CboTasaImpArtR
-        Retencion.Focus()
-        Retencion.Text = ""
+        ' A subtotal typed at the IVA rate of 16, with no withholding picked.
         Dim Importe = Ctl(Of TextBox)(Forma, "txtImporte")
         Importe.Focus()
         Importe.Text = "500"
@@ -795,9 +791,7 @@ Public Class NotasTests
         Assert.Empty(Clic(Forma, "BtnDomicilioF"))
         Assert.True(Domicilio.Visible)
         Ctl(Of TextBox)(Forma, "txtDirCli").Text = "AV. NUEVA 5"
-        ' As on the credit note (Mono), the country is picked again.
         Dim Pais = Ctl(Of ComboBox)(Forma, "CboPaisCli")
-        Pais.SelectedIndex = -1 : Pais.SelectedIndex = 0
         Assert.StartsWith("MEX", Pais.Text)
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "btnActualizarDomicilioCliente"))
@@ -952,5 +946,31 @@ Public Class NotasTests
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
         Assert.DoesNotContain("'NCI'", Consulta("Doc.TipoDoc = 'NCRXANTICIPO'"))
+    End Sub
+
+    ''' <summary>Nota de Cargo, Modificar: the note in capture opens with its rate (as the query types
+    ''' it, a decimal), a new amount typed gives its 16 % IVA, and CLI_SP_ModificaNCA_Captura gets the
+    ''' amounts and the rate.</summary>
+    <Fact>
+    Public Sub ModificarLaNotaDeCargoConservaSuIva()
+        Dim Forma = NotaDeCargoPorAutorizar()
+        Servidor.Responder("Doc.CveTipoDocto ='NCARGO'", Fila("Fecha,id_sucursal,cve_documento,Folio,Serie,Concepto,Id_Cliente,Rfc,NombreCliente,Direccion,Ciudad,entrecalles,Colonia,edo," &
+                                                            "c_Pais,CPostal,c_MetodoPago,c_UsoCFDI,c_FormaPago,c_Moneda,importe,iva,Total,tcambio,c_tipoFactor,c_Tasa,c_Impuesto," &
+                                                            "id_vendedor,version_cfdi,saldoactual,saldoNormal,saldoVencido,saldoafavor",
+                                                            New Date(2025, 3, 1), "MTY", "NCA0001", 1, "NCA", "INTERESES MORATORIOS", "C001", "ACM990101XYZ", "ACME SA", "AV. UNO 1", "MONTERREY", "", "CENTRO", "NUEVO LEON",
+                                                            "MEX", "64000", "PUE", "G02", "99", "MXN", 500D, 80D, 580D, 1D, "Tasa", 0.16D, "002",
+                                                            "V01", "4.0", 0D, 0D, 0D, 0D))
+        Servidor.ResponderSalida("CLI_SP_ModificaNCA_Captura", "@iError", 0)
+        Assert.Empty(Clic(Forma, "cmdModificar"))
+        Assert.Equal("16", Ctl(Of ComboBox)(Forma, "CboTasaImpArt").Text)
+        Dim Importe = Ctl(Of TextBox)(Forma, "txtImporte")
+        Importe.Focus()
+        Importe.Text = "1200"
+        Assert.Equal({"192.00", "1,392.00"}, {Ctl(Of TextBox)(Forma, "TxtImpIva").Text, Ctl(Of TextBox)(Forma, "txtTotal").Text})
+        Assert.Contains("El Documento  NCA0001  se ha modificado satisfactoriamente", Clic(Forma, "CmdAceptar", DialogResult.Yes))
+        Dim Cambio = Lineas("RPC CLI_SP_ModificaNCA_Captura").Single()
+        For Each Dato In {"@Param2='1200'", "@Param3='192.00'", "@Param4='1,392.00'", "@Param9='0.160000'", "@Param18='MEX'", "@Param21='NCA0001'"}
+            Assert.Contains(Dato, Cambio)
+        Next
     End Sub
 End Class
