@@ -199,7 +199,7 @@ Err_Renamed:
                 ' control to the handler.
                 GridMaquinaria.Rows.Add(Tabla.Item("Id_Maquinaria"), Trim(Tabla.Item("TipoMaquinaria")),
                                        Trim(Tabla.Item("Marca")),
-                                       Trim(Tabla.Item("Modelo")), Trim(Tabla.Item("Serie")),
+                                       Trim(Tabla.Item("Modelo")), Trim(Tabla.Item("Serie")), Nothing, Nothing,
                                        Format(Tabla.Item("fum"), "dd/MM/yyyy hh:mm:ss"), Trim(Tabla.Item("Id_Usuario")))
                 iRowCount += 1
             End While
@@ -378,7 +378,7 @@ Err_Renamed:
         sSQL = sSQL & " Where "
         sSQL = sSQL & " S.Id_Empresa=@Id_Empresa"
 
-        If txtContrato.Text.Trim.Length > 0 Then sSQL = sSQL & " And S.Contrato like '%' + @Contrato + '%'"
+        If TxtContratoFiltro.Text.Trim.Length > 0 Then sSQL = sSQL & " And S.Contrato like '%' + @Contrato + '%'"
 
         If Trim(CboEstatus.Text) <> "TODOS" Then sSQL = sSQL & " And S.Estatus = @Estatus                     "
 
@@ -389,7 +389,7 @@ Err_Renamed:
 
         Dim Comando As New SqlCommand(sSQL, Glb_cnnServer)
         Comando.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa.Trim)
-        Comando.Parameters.AddWithValue("@Contrato", txtContrato.Text.Trim)
+        Comando.Parameters.AddWithValue("@Contrato", TxtContratoFiltro.Text.Trim)
         Comando.Parameters.AddWithValue("@Estatus", CboEstatus.Text)
         Comando.Parameters.AddWithValue("@Id_Cliente", txtId_ClienteFiltro.Text)
         Dim Tabla As SqlDataReader = Comando.ExecuteReader
@@ -647,6 +647,7 @@ Err_Renamed:
         ' and Exit Function play the same part in the other routines.
         Tabla.Close()
         Tabla = Nothing
+        If TraerDatos Then RellenaGridMaquinas()
         Return TraerDatos
 Err_Renamed:
         Tabla = Nothing
@@ -664,13 +665,13 @@ Err_Renamed:
         End If
         Accion = 3
 
-        Id_Recepcion = GridServicios.Rows(GridServicios.CurrentCell.RowIndex).Cells("ColFolioServicio").Value.ToString
+        sMovimiento = GridServicios.Rows(GridServicios.CurrentCell.RowIndex).Cells("ColMovimiento").Value
 
 
-        If TraerDatos(Id_Recepcion) Then
+        If TraerDatos(sMovimiento) Then
             ActivaOpciones()
             DesActivaControles()
-            ResetTABS(3)
+            ResetTABS(1)
             Me.Text = My.Application.Info.ProductName & "( " & "Consultando Datos de Recepcion de Maquinaria" & " " & "Folio" & " " & Trim(Id_Recepcion) & " )"
         Else
             MsgBox("El Registro de Recepcion de Maquinaria Folio : " & Trim(Id_Recepcion) & " No Ha Sido Localizada, Refresca Los Datos", MsgBoxStyle.Critical, "Registro no Localizado")

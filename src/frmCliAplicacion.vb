@@ -205,6 +205,7 @@ L0:
         If rsLoc.HasRows Then
             Do While rsLoc.Read
 
+                vcont = 0
                 ' TotSaldoVencido sums the balances of rows whose DiasVence is positive.
                 If rsLoc!DiasVence > 0 Then
                     SaldoVencido = rsLoc!SaldoDocto

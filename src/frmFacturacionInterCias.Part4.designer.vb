@@ -3,7 +3,8 @@ Partial Class frmFacturacionInterCias
     ' The rest of InitializeComponent (called from it as Part4): the article capture tab
     ' (tabDetalle / tabRefacciones) with its controls, laid out plainly on a grid of cells (each
     ' box after its label, with the labels of the sister forms' article panel), and the form's
-    ' own properties.
+    ' own properties. Its buttons are 26 high: Mono draws no text in a button under 22 pixels,
+    ' and the form's scaling takes 24 down to 21.
     ' lblMensaje: the message line that the form's code clears; no piece of the form declared it.
     Friend WithEvents lblMensaje As System.Windows.Forms.Label
 
@@ -523,7 +524,7 @@ Partial Class frmFacturacionInterCias
         '
         Me.BtnBuscarArticulo.Location = New System.Drawing.Point(262, 6)
         Me.BtnBuscarArticulo.Name = "BtnBuscarArticulo"
-        Me.BtnBuscarArticulo.Size = New System.Drawing.Size(125, 24)
+        Me.BtnBuscarArticulo.Size = New System.Drawing.Size(125, 26)
         Me.BtnBuscarArticulo.TabIndex = 1
         Me.BtnBuscarArticulo.Text = "..."
         '
@@ -531,7 +532,7 @@ Partial Class frmFacturacionInterCias
         '
         Me.cmdAgregaaArt.Location = New System.Drawing.Point(1294, 6)
         Me.cmdAgregaaArt.Name = "cmdAgregaaArt"
-        Me.cmdAgregaaArt.Size = New System.Drawing.Size(125, 24)
+        Me.cmdAgregaaArt.Size = New System.Drawing.Size(125, 26)
         Me.cmdAgregaaArt.TabIndex = 6
         Me.cmdAgregaaArt.Text = "Agregar"
         '
@@ -546,7 +547,7 @@ Partial Class frmFacturacionInterCias
         '
         Me.cmdQuitarArt.Location = New System.Drawing.Point(1423, 6)
         Me.cmdQuitarArt.Name = "cmdQuitarArt"
-        Me.cmdQuitarArt.Size = New System.Drawing.Size(125, 24)
+        Me.cmdQuitarArt.Size = New System.Drawing.Size(125, 26)
         Me.cmdQuitarArt.TabIndex = 7
         Me.cmdQuitarArt.Text = "Quitar"
         '

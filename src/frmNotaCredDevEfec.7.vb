@@ -580,15 +580,14 @@ Err_CmdReporte:
 
         Dim strXML As String
 
-        ' The stamped XML is fetched by document key and encoded as UTF-8. The attachment file
-        ' name comes from Movimiento, not from Cve_DoctoNCR.
+        ' The stamped XML is fetched by document key and encoded as UTF-8.
         strXML = CfdiTimbrar.DescargarXML(Cve_DoctoNCR.Trim)
         Dim lector As System.Text.Encoding = System.Text.Encoding.UTF8
         Dim myByte() As Byte
         myByte = lector.GetBytes(strXML)
         ' The stream is not closed here because Send reads it when the attachment is written out.
         Dim stream As New System.IO.MemoryStream(myByte)
-        Dim stream_attachment As New System.Net.Mail.Attachment(stream, Movimiento & ".XML")
+        Dim stream_attachment As New System.Net.Mail.Attachment(stream, Cve_DoctoNCR.Trim & ".XML")
         correo.Attachments.Add(stream_attachment)
 
         'MULTI CRYSTAL

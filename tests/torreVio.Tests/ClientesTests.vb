@@ -897,4 +897,31 @@ Public Class ClientesTests
         Assert.EndsWith("'ADMIN')", Alta)
         Assert.Equal({"000451", ""}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))
     End Sub
+
+    ''' <summary>Aplicar on a payment of the customer's history opens frmCliAplicacion, whose rows each
+    ''' keep their own overdue days (12 for the overdue invoice, none for the one not yet due after it)
+    ''' and send them so to Sp_AplicarTeso.</summary>
+    <Fact>
+    Public Sub LaAplicacionDeUnPagoDaACadaFacturaSusDiasVencidos()
+        Servidor.ResponderSalida("ExisteCliente", "@iExiste", 1)
+        Servidor.Responder("From  CLI_EdoCta Cta ", Tabla({"id_sucursal", "Estatus", "TipoDoc", "Serie", "numero", "Fecha", "Cve_Documento", "Cargo", "abono", "SaldoDocto", "Concepto",
+            "Referencia", "importe", "iva", "total", "moneda", "tcambio", "CveDocto", "SerieFiscal", "Vence", "DiasVence", "NumAplicaciones", "TipoServicio", "MovimientoTaller", "Caso"},
+            {"MTY", "ACTUALIZAD", "PAGO", "TESO", 45, #12/13/2026#, "TESO0045", 0D, 2000D, 0D, "PAGO", "", 2000D, 0D, 2000D, "MXN", 1D, "M", "", #12/13/2026#, 0, 0, "", "", ""}))
+        Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+        Servidor.Responder("From CLI_EdoCta Cta  Inner Join Clientes C", Tabla({"Nombre", "Concepto", "SaldoDocto"}, {"ACME SA", "PAGO", -2000D}))
+        Servidor.Responder("CLI_SP_Listar_Facturas_AplicarPago", Tabla({"DiasVence", "SaldoDocto", "Total", "Fecha", "FechaVence", "Cve_documento", "Concepto", "UUID", "TipoDocto", "Folio", "CveDocto", "Entregado", "Fum", "Id_Usuario"},
+            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"},
+            {-5, 1160D, 1160D, #11/20/2026#, #12/20/2026#, "FAC2", "VENTA", "", "FACTURA", 2, "D", "SI", #11/20/2026#, "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Historial de documentos y movimientos por cliente")
+        Ctl(Of TextBox)(Forma, "TxtCliente").Text = "000012"
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F) Pulsar(F, "CmdAceptar")))
+            Clic(Forma, "cmdRefrescar")
+            Clic(Forma, "btnAplicar")
+            SinFallos()
+            Assert.Equal({"La aplicacion de saldos a sido aplicada satisfactoriamente "}, A.Mensajes)
+        End Using
+        Dim Envio = LineasQueContienen("RPC Sp_AplicarTeso").Single()
+        Assert.Contains("'2026-12-03 00:00:00.000', 12, 'FAC1'", Envio)
+        Assert.Contains("'2026-12-20 00:00:00.000', 0, 'FAC2'", Envio)
+    End Sub
 End Class

@@ -623,17 +623,29 @@ Public Class FacturacionTests
         Assert.Equal("RPC DameEstatusPedidoVenta @Id_Empresa='1', @Movimiento='REF000010'", Assert.Single(Lineas("RPC DameEstatusPedidoVenta")))
     End Sub
 
-    ''' <summary>The article panel of Facturación Inter Compañías labels its boxes as the sister
-    ''' forms' article panel does, each label just before its box.</summary>
+    ''' <summary>The article panels of Facturación Inter Compañías, Facturación and Facturación Clientes
+    ''' Indirectos label their boxes as the sister forms' article panel does, each label just before its
+    ''' box, and their buttons (..., Agregar, Quitar) show their captions.</summary>
     <Fact>
-    Public Sub ElPanelDeArticulosInterCompaniasRotulaSusCajas()
-        Dim Panel = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias).tabRefacciones
-        Assert.DoesNotContain(Panel.Controls.OfType(Of Label)(), Function(L) L.Text = "")
-        For Each Par In {"Articulo:TxtCodigoArticulo", "Cantidad:txtCantidad", "Precio:TxtPrecio", "Importe $:TxtImporte"}.Select(Function(P) P.Split(":"c))
-            Dim Rotulo = Panel.Controls.OfType(Of Label)().Single(Function(L) L.Text = Par(0))
-            Dim Caja = Ctl(Of Control)(Panel, Par(1))
-            Assert.Equal(Caja.Top, Rotulo.Top)
-            Assert.True(Rotulo.Left < Caja.Left AndAlso Not Panel.Controls.Cast(Of Control)().Any(Function(C) C.Top = Caja.Top AndAlso C.Left > Rotulo.Left AndAlso C.Left < Caja.Left), Par(0))
+    Public Sub LosPanelesDeArticulosRotulanSusCajasYBotones()
+        For Each Titulo In {"Facturación Inter Compañías", "Facturación", "Facturación Clientes Indirectos"}
+            Dim Forma = Abrir(Titulo)
+            Dim Panel = Ctl(Of TabPage)(Forma, "tabRefacciones")
+            Assert.DoesNotContain(Panel.Controls.OfType(Of Label)(), Function(L) L.Text = "")
+            For Each Par In {"Articulo:TxtCodigoArticulo", "Cantidad:txtCantidad", "Precio:TxtPrecio", "Importe $:TxtImporte"}.Select(Function(P) P.Split(":"c))
+                Dim Rotulo = Panel.Controls.OfType(Of Label)().Single(Function(L) L.Text = Par(0))
+                Dim Caja = Ctl(Of Control)(Panel, Par(1))
+                Assert.Equal(Caja.Top, Rotulo.Top)
+                Assert.True(Rotulo.Left < Caja.Left AndAlso Not Panel.Controls.Cast(Of Control)().Any(Function(C) C.Top = Caja.Top AndAlso C.Left > Rotulo.Left AndAlso C.Left < Caja.Left), Titulo & ": " & Par(0))
+            Next
+            ' Each button, drawn as the screen shows it, has its caption's ink in its middle.
+            For Each Boton In Panel.Controls.OfType(Of Button)()
+                Using Imagen As New Drawing.Bitmap(Boton.Width, Boton.Height)
+                    Boton.DrawToBitmap(Imagen, New Drawing.Rectangle(0, 0, Boton.Width, Boton.Height))
+                    Assert.True(Enumerable.Range(Boton.Width \ 4, Boton.Width \ 2).Any(Function(X) Enumerable.Range(Boton.Height \ 3, Boton.Height \ 3).Any(Function(Y) Imagen.GetPixel(X, Y).ToArgb() <> Boton.BackColor.ToArgb())), Titulo & ": " & Boton.Text)
+                End Using
+            Next
+            Forma.Close()
         Next
     End Sub
 End Class

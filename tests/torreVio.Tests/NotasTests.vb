@@ -853,6 +853,7 @@ Public Class NotasTests
             Assert.Contains("pagos@acme.local", Correo.Para)
             Assert.Contains("From: admin@torrevio.local", Correo.Texto)
             Assert.Contains("PDF y XML de Nota CargoNDE0005.pdf", Correo.Texto)
+            Assert.Contains("name=NDE0005.XML", Correo.Texto)
         End Using
     End Sub
 

@@ -576,4 +576,39 @@ Public Class RemisionesTests
         Assert.Empty(LineasQueContienen("From CLI_PrecioxArtxMov"))
     End Sub
 
+    ''' <summary>The list's Contrato filter sends the text typed in its box; Consultar opens the chosen
+    ''' contract on its data tab with its machines listed, each value under its column.</summary>
+    <Fact>
+    Public Sub ContratosDeServiciosFiltraPorContratoYConsultarListaSusMaquinas()
+        Servidor.Responder("From ServiciosContrato S", Tabla({"Movimiento", "Id_Cliente", "Nombre", "Contrato", "FechaContrato", "Concepto", "NMaq", "Estatus", "Fum", "Id_Usuario"},
+            {"SC0001", "C001", "CLIENTE UNO", "CT-01", #11/2/2026#, "MANTENIMIENTO", 1, "ACTIVO", #12/1/2026#, "ADMIN"}))
+        Servidor.Responder("From  ServiciosContratoMaq S", Tabla({"Id_Maquinaria", "Serie", "Modelo", "TipoMaquinaria", "Marca", "id_usuario", "Fum", "Movimiento", "Estatus"},
+            {7, "SER-7", "320D", "EXCAVADORA", "CATERPILLAR", "ADMIN", #12/15/2026 10:30:00 AM#, "SC0001", "Activo"}))
+        Dim Forma = Abrir(Of torreVio.FrmServiciosContrato)(False, "Contratos de Servicios Taller")
+        Forma.TxtContratoFiltro.Text = "CT-0"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdRefrescar")
+            Pulsar(Forma, "CmdConsultar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Lista = LineasQueContienen("From ServiciosContrato S").First()
+        Assert.Contains("And S.Contrato like '%' + @Contrato + '%'", Lista)
+        Assert.Contains("@Contrato='CT-0'", Lista)
+        Assert.True(Forma.GridMaquinaria.Visible)
+        Dim Fila = Forma.GridMaquinaria.Rows(0)
+        Assert.Equal({"7", "SER-7", "", "", "15/12/2026 10:30:00", "ADMIN"},
+                     {"ColId_Maquinaria", "ColSerie", "ColSerieMotor", "ColSerieTransmision", "ColFum", "ColUsuario"}.Select(Function(C) Convert.ToString(Fila.Cells(C).Value)).ToArray())
+    End Sub
+
+    ''' <summary>Demo of margin: the demo lines read their article, list price and level from the
+    ''' price list the program ships (ListaPreciosDemo.tsv).</summary>
+    <Fact>
+    Public Sub DemoMargenSusRenglonesTomanLaListaDePrecios()
+        Dim Forma = Abrir(Of torreVio.frmFacturacionMargenDemo)(False, "Facturación - Demo Margen y Autorización")
+        Dim Fila = Forma.GridArti.Rows(0)
+        Assert.Equal({"257012-408", "CHV DELO GOLD ULTRA X 15W40 CI4PLUS", "2157.2", "L8 - pasa directo"},
+                     {"CodigoArticulo", "Descripcion", "PrecioLista", "ColAutoriza"}.Select(Function(C) Convert.ToString(Fila.Cells(C).Value, Globalization.CultureInfo.InvariantCulture)).ToArray())
+    End Sub
+
 End Class
