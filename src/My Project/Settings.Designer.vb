@@ -102,9 +102,10 @@ Namespace My
             End Get
         End Property
 
-        'Web address of the page that authorises client movements by mail.
+        'Web address of the page that authorises client movements by mail: the web host of the
+        'report server's stand-in (stubs/PacService) on this machine.
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:14380/DWH/")>
         Public ReadOnly Property RutaLinkAutMovtosClientes() As String
             Get
                 Return CType(Me("RutaLinkAutMovtosClientes"), String)

@@ -974,4 +974,33 @@ Public Class NotasTests
             Assert.Contains(Dato, Cambio)
         Next
     End Sub
+
+    ''' <summary>Cancelar of an updated charge note asks for its cancellation in FrmCliSolicitaCancelacion:
+    ''' the request is filed for the supervisor picked and mailed to him, with no other box.</summary>
+    <Fact>
+    Public Sub LaSolicitudDeCancelacionDeLaNotaDeCargoSeEnviaPorCorreo()
+        Servidor.Responder("CLI_EdoCta", Notas({"NCA0001", "ACTUALIZAD", 580D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", Fila("sEstatus,CveTipoDocto,Autorizado,Accion", "ACTUALIZAD", "NCARGO", "SI", ""))
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 0)
+        Servidor.Responder("CargaUsuarios", Fila("Valor,Descripcion", "ADMIN", "ADMINISTRADOR"))
+        Servidor.Responder("CargaSupervisoresconPermiso", Fila("Valor,Descripcion", "CTRL", "MARIA CONTROL"))
+        Servidor.Responder("c_MotivosCancelacion", Fila("Clave,Descripcion", "02", "02 - Comprobante emitido con errores sin relación"))
+        Servidor.Responder("CLI_SPR_Cbo_RazonCancelacionDoctoVtas", Fila("Valor,Descripcion", "3", "ERROR EN DATOS DEL CLIENTE"))
+        Servidor.ResponderSalida("CLI_SP_InsertaCliHistorialAutorizaciones", "@Id_Autorizacion", 58)
+        Servidor.ResponderSalida("TraerCorreo", "@Correo", "control@localhost")
+        Dim Forma = Abrir(Of torreVio.frmNotaCargo)("Nota de Cargo")
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = Clic(Forma, "cmdEliminar", DialogResult.OK, Luego(Sub(F)
+                                                                                 Dim Dialogo = CType(F, torreVio.FrmCliSolicitaCancelacion)
+                                                                                 Dialogo.txtMensaje.Text = "RFC equivocado"
+                                                                                 Pulsar(Dialogo, "cmdSend")
+                                                                             End Sub))
+            Esperar(Function() Buzon.Recibidos.Count > 0)
+            SinFallos()
+            Assert.Equal({"La Solicitud de Autorizacion  se ha registrado Correctamente", "El Mail Se Envio Correctamente a : MARIA CONTROL", "Autorizacion Enviada Correctamente"}, Mensajes)
+            Assert.Contains("control@localhost", Assert.Single(Buzon.Recibidos).Para)
+        End Using
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC CLI_SP_InsertaCliHistorialAutorizaciones") AndAlso L.Contains("@Movimiento='NCA0001'") AndAlso L.Contains("@Mensaje='RFC equivocado'") AndAlso L.Contains("@Id_Autoriza='CTRL'"))
+    End Sub
 End Class
