@@ -18,7 +18,7 @@ Partial Public Class frmFacturacionInterCias
         Cliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString
 
 
-        If DatosCotizacion(1).Trim.ToUpper = "ACTUALIZAD" And DatosCotizacion(1).Trim.ToUpper = "COTIZACION" Then
+        If DatosCotizacion(1).Trim.ToUpper = "ACTUALIZAD" And DatosCotizacion(2).Trim.ToUpper = "COTIZACION" Then
             FrmSelContactos.txtCodigoCliProv.Text = Cliente.ToString.Trim
             FrmSelContactos.chkTipo.Checked = True
             FrmSelContactos.ShowDialog()
@@ -27,10 +27,9 @@ Partial Public Class frmFacturacionInterCias
             If Glb_ContactosEmail.Count > 0 Then
                 EnviarCotizacion()
             End If
-        End If
         ' An invoice is mailed with its XML only when the stored type is FACTURA and the grid row
         ' has a UUID.
-        If DatosCotizacion(2).Trim.ToUpper = "FACTURA" Then
+        ElseIf DatosCotizacion(2).Trim.ToUpper = "FACTURA" Then
             If Not Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString = "" Then
 
 

@@ -599,6 +599,30 @@ Public Class FacturacionTests
         Application.OpenForms.OfType(Of torreVio.FrmReporte).Single().Close()
     End Sub
 
+    ''' <summary>Inter Compañías mails an updated quotation in the same way, and says nothing of invoices
+    ''' after it (the type is the status lookup's second value).</summary>
+    <Fact>
+    Public Sub UnaCotizacionInterCompaniasActualizadaSeEnviaPorCorreo()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
+        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
+        Dim Forma = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias)
+        Servidor.Responder("CLI_SP_MostrarDoctosFacturacion", Documento("COTIZACION", "ACTUALIZAD", ""))
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {"ACTUALIZAD", "COTIZACION", "0", "NO", ""}))
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColVenta")
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = CorreoAlPrimerContacto(Forma)
+            Assert.DoesNotContain(Mensajes, Function(M) M.Contains("no es una factura"))
+            Dim Correo = Buzon.Recibidos.Single()
+            Assert.Contains("compras@cliente.local", Correo.Para)
+            Assert.Contains("Subject: COTIZACION FAC000123", Correo.Texto)
+        End Using
+        Application.OpenForms.OfType(Of torreVio.FrmReporte).SingleOrDefault()?.Close()
+    End Sub
+
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
     ''' action reads that row's movement: Eliminar asks to cancel it by its number.</summary>
     <Fact>
