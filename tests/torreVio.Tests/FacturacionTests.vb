@@ -576,14 +576,19 @@ Public Class FacturacionTests
         Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
     End Sub
 
-    ''' <summary>An updated quotation goes by mail (the status lookup gives its type second): to the
-    ''' contact picked in FrmSelContactos, with its lines printed to rptCotizacion and attached.</summary>
-    <Fact>
-    Public Sub UnaCotizacionActualizadaSeEnviaPorCorreoAlContactoElegido()
+    ''' <summary>The user's and the contact's addresses and the quotation's lines that mailing it reads.</summary>
+    Private Shared Sub CorreoDeCotizacion()
         torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
         Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
         Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
         Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
+    End Sub
+
+    ''' <summary>An updated quotation goes by mail (the status lookup gives its type second): to the
+    ''' contact picked in FrmSelContactos, with its lines printed to rptCotizacion and attached.</summary>
+    <Fact>
+    Public Sub UnaCotizacionActualizadaSeEnviaPorCorreoAlContactoElegido()
+        CorreoDeCotizacion()
         Dim Forma = FacturacionCon("COTIZACION", "ACTUALIZAD")
         Using Buzon As New BuzonSmtp(26)
             Dim Mensajes = CorreoAlPrimerContacto(Forma)
@@ -603,10 +608,7 @@ Public Class FacturacionTests
     ''' after it (the type is the status lookup's second value).</summary>
     <Fact>
     Public Sub UnaCotizacionInterCompaniasActualizadaSeEnviaPorCorreo()
-        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
-        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
-        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
-        Servidor.Responder("SP_ReporteVentas", LineasDeCotizacion())
+        CorreoDeCotizacion()
         Dim Forma = CType(Abrir("Facturación Inter Compañías"), torreVio.frmFacturacionInterCias)
         Servidor.Responder("CLI_SP_MostrarDoctosFacturacion", Documento("COTIZACION", "ACTUALIZAD", ""))
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {"ACTUALIZAD", "COTIZACION", "0", "NO", ""}))
