@@ -510,13 +510,8 @@ Public Class Cotizaciones_Web
             Dim tempPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "temp_vbnet.html")
             IO.File.WriteAllText(tempPath, strHTML, System.Text.Encoding.UTF8)
 
-            ' A document path only opens through the shell, which picks the program associated
-            ' with .html.
-            Dim psi As New ProcessStartInfo With {
-            .FileName = tempPath,
-            .UseShellExecute = True
-            }
-            NetFunciones.AbrirConAplicacion(psi.FileName)
+            ' A document path opens with the program the desktop associates with .html.
+            NetFunciones.AbrirConAplicacion(tempPath)
 
         Catch ex As Exception
             ' Failures in writing or opening the file are only shown to the user. The method still

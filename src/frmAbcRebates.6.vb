@@ -121,10 +121,7 @@ Partial Public Class frmAbcRebates
                     ' open. Keeping the blob's extension lets Windows choose the viewer.
                     Dim tempFilePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString() & extension)
                     System.IO.File.WriteAllBytes(tempFilePath, blobContent)
-                    Using process As New Process()
-                        process.StartInfo.FileName = tempFilePath
-                        NetFunciones.AbrirConAplicacion(process.StartInfo.FileName)
-                    End Using
+                    NetFunciones.AbrirConAplicacion(tempFilePath)
                 Else
                     MsgBox("El blob no se encontró o hubo un error al obtenerlo.")
                 End If

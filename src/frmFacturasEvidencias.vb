@@ -361,11 +361,7 @@ Public Class frmFacturasEvidencias
                     File.WriteAllBytes(tempFilePath, imageBytes)
 
                     ' Abrir el archivo con el visor predeterminado del sistema
-                    Using proceso As New Process()
-                        ' The file is handed to the desktop's program for its type.
-                        proceso.StartInfo.FileName = tempFilePath
-                        NetFunciones.AbrirConAplicacion(proceso.StartInfo.FileName)
-                    End Using
+                    NetFunciones.AbrirConAplicacion(tempFilePath)
                 Else
 
                     MsgBox("El blob no se encontró o hubo un error al obtenerlo.")
