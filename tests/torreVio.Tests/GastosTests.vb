@@ -126,15 +126,22 @@ Public Class GastosTests
         Servidor.Responder("ComprobacionGastos", Recibos)
     End Sub
 
-    ''' <summary>Opens the proving page of the listed request, with its receipts.</summary>
-    Private Shared Function Comprobar() As torreVio.SolicitudDeGastos
+    ''' <summary>Opens Solicitud de Gastos, lists the requests and clicks the button on the first one,
+    ''' with no box shown.</summary>
+    Private Shared Function PulsarEnLaPrimera(Boton As String) As torreVio.SolicitudDeGastos
         Dim F = Abrir()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "CmdRefrescar")
             F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
-            Pulsar(F, "CmdActualizar")
+            Pulsar(F, Boton)
             Assert.Empty(A.Mensajes)
         End Using
+        Return F
+    End Function
+
+    ''' <summary>Opens the proving page of the listed request, with its receipts.</summary>
+    Private Shared Function Comprobar() As torreVio.SolicitudDeGastos
+        Dim F = PulsarEnLaPrimera("CmdActualizar")
         Assert.Same(F.TabComprobacion, F.SSTab.SelectedTab)
         F.dgvComprobante.CurrentCell = F.dgvComprobante.Rows(0).Cells("Col_Renglon")
         Return F
@@ -253,13 +260,7 @@ Public Class GastosTests
         Servidor.Responder("fn_GastoLimiteComprobacionEstimado(Solicitud)", Tabla({"id_sucursal", "fecha", "solicita", "concepto", "comentarios", "moneda", "monto", "estatus", "TPO_GASTO",
             "MONTO_APROBADO", "Clabe_Destino", "Titular_Destino", "Banco_Destino", "fecha_salida", "fecha_retorno", "FechaLimiteComp", "FechaLimiteEst"},
             {"MTY", Date.Today, "ADMINISTRADOR", "VISITA A CLIENTES", "", "PESOS", 1500D, "POR COMPROBAR", "SOLICITUD DE GASTOS", 1500D, Clabe, "JUAN PEREZ", "BANORTE", Nothing, Nothing, Nothing, Nothing}))
-        Dim F = Abrir()
-        Using A As New Avisos(DialogResult.OK)
-            Pulsar(F, "CmdRefrescar")
-            F.Grid.CurrentCell = F.Grid.Rows(0).Cells("Col_id")
-            Pulsar(F, "CmdReporte")
-            Assert.Empty(A.Mensajes)
-        End Using
+        PulsarEnLaPrimera("CmdReporte")
         Assert.Contains("VISITA A CLIENTES", IO.File.ReadAllText(Abierto(IO.Path.Combine(IO.Path.GetTempPath(), "SolGasto_125_*.html"))))
     End Sub
 
