@@ -24,6 +24,12 @@ Public Module CatalogosSAT
         {"MOTIVOCANCELACION", {"sat.c_MotivosCancelacion", "c_clave", ""}}
     }
 
+    ' The SAT's own order where it is not the key's: the tax factor lists Tasa, Cuota, Exento, and a
+    ' new line takes the first row.
+    Private ReadOnly Ordenes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"TIPOFACTOR", "Case RTrim(c_TipoFactor) When 'Tasa' Then 1 When 'Cuota' Then 2 Else 3 End"}
+    }
+
     ''' <summary>
     ''' Fills a combo with a SAT catalogue: ValueMember the SAT key, DisplayMember "key - text", or
     ''' what its callers read from the text: the currency and the country by their key, the VAT rate
@@ -47,7 +53,7 @@ Public Module CatalogosSAT
                    " Or RTrim(Cast(" & t(1) & " As Varchar(20))) In (Select RTrim(Valor) From XmlTablas Where Tabla = @Tabla))"
         End If
         ' The consulta combos' callers look for the row for all as TODOS.
-        RellenarCbo(Cbo, Sql & " Order By 1", bTodos, "TODOS", New SqlParameter("@Tabla", nombre))
+        RellenarCbo(Cbo, Sql & " Order By " & If(Ordenes.ContainsKey(base), Ordenes(base), "1"), bTodos, "TODOS", New SqlParameter("@Tabla", nombre))
     End Sub
 
     ''' <summary>The CFDI uses (sat.c_UsoCFDI) allowed for a receiver's tax regime.</summary>

@@ -155,11 +155,14 @@ Public Class FacturacionTests
 
     ''' <summary>An article with 16 % IVA is added to a saved quotation and the quotation saved again:
     ''' the rate combo shows the article's percentage, and its line reaches
-    ''' CLI_SP_ModificaDetalleDoctoVta with the rate as 16 and as 0.16.</summary>
+    ''' CLI_SP_ModificaDetalleDoctoVta with the tax factor Tasa, the rate as 16 and as 0.16.</summary>
     <Fact>
     Public Sub UnRenglonConIvaDel16SeAgregaYSeGuarda()
         ' The rates as the server gives them: the key a decimal, the percentage shown a float.
         Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.08D, 8.0}, {0.16D, 16.0}))
+        ' The tax factors by their key, and in the SAT's order where the statement asks for it.
+        Servidor.Responder("c_TipoFactor", Tabla({"Clave", "Descripcion"}, {"Cuota", "Cuota - Cuota"}, {"Exento", "Exento - Exento"}, {"Tasa", "Tasa - Tasa"}))
+        Servidor.Responder("When 'Tasa' Then 1 When 'Cuota' Then 2", Tabla({"Clave", "Descripcion"}, {"Tasa", "Tasa - Tasa"}, {"Cuota", "Cuota - Cuota"}, {"Exento", "Exento - Exento"}))
         Dim Forma = CotizacionGuardada(New List(Of String))
         Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
             "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
@@ -184,7 +187,7 @@ Public Class FacturacionTests
         Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
         ' The article, its unit, quantity, prices, the rate 16 and its IVA, and its c_Tasa 0.16.
         Assert.Contains("'SRV-01', 'SERVICIO DE MANTENIMIENTO', 1, 0, 1, 'SERVICIO', 100, 100, 16, 16, 100, 0, 0, 0, 0, 116, ", Detalle)
-        Assert.Contains("'E48', '72101500', '01', '01', 0.16, ", Detalle)
+        Assert.Contains("'E48', '72101500', '01', 'Tasa', 0.16, ", Detalle)
     End Sub
 
     <Fact>
