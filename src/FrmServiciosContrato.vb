@@ -672,9 +672,9 @@ Err_Renamed:
             ActivaOpciones()
             DesActivaControles()
             ResetTABS(1)
-            Me.Text = My.Application.Info.ProductName & "( " & "Consultando Datos de Recepcion de Maquinaria" & " " & "Folio" & " " & Trim(Id_Recepcion) & " )"
+            Me.Text = My.Application.Info.ProductName & "( " & "Consultando Datos de Recepcion de Maquinaria" & " " & "Folio" & " " & Trim(sMovimiento) & " )"
         Else
-            MsgBox("El Registro de Recepcion de Maquinaria Folio : " & Trim(Id_Recepcion) & " No Ha Sido Localizada, Refresca Los Datos", MsgBoxStyle.Critical, "Registro no Localizado")
+            MsgBox("El Registro de Recepcion de Maquinaria Folio : " & Trim(sMovimiento) & " No Ha Sido Localizada, Refresca Los Datos", MsgBoxStyle.Critical, "Registro no Localizado")
         End If
     End Sub
 
