@@ -737,9 +737,10 @@ Public Class frmMercancia
         _mercancia.MaterialPeligroso = CBool(dataRow.Cells("RegistradoMatPel").Value)
         _mercancia.Valor = Decimal.Parse(CStr(dataRow.Cells("Valor").Value))
 
-        ' Only these three codes go to the form. Their TextChanged handlers then look up the
-        ' family and unit descriptions.
+        ' The three codes and the article's description go to the form. The codes' TextChanged
+        ' handlers then look up the family and unit descriptions.
         txtIdArticulo.Text = _mercancia.Articulo
+        txtArticulo.Text = _mercancia.DescripcionArticulo
         txtClaveProdServ.Text = _mercancia.ClaveProdServ
         txtClaveUnidad.Text = _mercancia.ClaveUnidad
 

@@ -253,6 +253,37 @@ Public Class CartaPorteTests
         Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
     End Sub
 
+    ''' <summary>A good taken "Del catálogo" (the search lists the catalogue and a double-click takes
+    ''' LUB-100) shows its description in the description box and is saved with it.</summary>
+    <Fact>
+    Public Sub LaMercanciaDelCatalogoSeGuardaConSuDescripcion()
+        RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
+        Servidor.Responder("FiltrosBusquedaUsuario", Tabla({"id", "descripcion"}, {"-01", "-SELECCIONE-"}), Tabla({"id", "descripcion"}, {"-01", "-TODAS-"}, {"1", "TORRE VIO"}))
+        Servidor.Responder("CatalogoArticulos", Tabla({"Empresa", "Articulo", "Descripcion", "ClaveProdServ", "FamiliaSat", "ClaveUnidad", "EsCentimetros", "PesoEnKg", "ReqMatPel", "RegistradoMatPel", "Valor"},
+                                                     {"1", "LUB-100", "ACEITE MOTOR 15W40", "15121501", "Aceite de motor", "XBK", True, 17.5D, False, False, 1000D}))
+        Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
+        Ctl(Of Button)(F, "btnNuevo").PerformClick()
+        Ctl(Of RadioButton)(F, "rbArticuloCatalogo").Checked = True
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(D)
+                                                         Ctl(Of Button)(D, "btnBuscar").PerformClick()
+                                                         DobleClic(Ctl(Of DataGridView)(D, "dgvResultados"), "Articulo", 0)
+                                                     End Sub))
+            Ctl(Of Button)(F, "btnBuscarCatalogo").PerformClick()
+        End Using
+        SinFallos()
+        Assert.Equal("ACEITE MOTOR 15W40", Ctl(Of TextBox)(F, "txtArticulo").Text)
+        Ctl(Of TextBox)(F, "txtCantidad").Text = "2"
+        Ctl(Of TextBox)(F, "txtPeso").Text = "18"
+        Ctl(Of TextBox)(F, "txtValor").Text = "2000"
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(F, "btnGuardar").PerformClick()
+            Assert.Equal({"Mercancía guardada"}, A.Mensajes)
+        End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+        Assert.Contains("@ParBitEsArticuloInterno=1, @ParCadProdServ='15121501'", Linea)
+        Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
+    End Sub
+
     <Fact>
     Public Sub ElVehiculoTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
