@@ -254,8 +254,6 @@ Public Class frmDocumentoCxCDet
             AddLine(pnl, "UUID:", S(dtEnc, "uuid"), y)
         End If
 
-        Me.Controls.Add(pnl)
-
         '─── Grid de facturas pagadas o pagos aplicados ─────────────────
         Dim lblDet As New Label With {.Dock = DockStyle.Top, .Height = 22,
                                       .Font = New Font("Segoe UI", 9, FontStyle.Bold),
@@ -274,8 +272,11 @@ Public Class frmDocumentoCxCDet
             lblDet.Text = "Pagos aplicados"
             grid.DataSource = dtPagos
         End If
+        ' The panel is added last so it docks first and takes the top strip, the label docks below
+        ' it and the Fill grid gets the space left (as in the PPD dialog above).
         Me.Controls.Add(grid)
         Me.Controls.Add(lblDet)
+        Me.Controls.Add(pnl)
 
         '─── Sección de conceptos (solo si el SP los devuelve) ───────────
         If dtConc.Rows.Count > 0 Then
@@ -290,8 +291,9 @@ Public Class frmDocumentoCxCDet
                                            .Font = New Font("Segoe UI", 9, FontStyle.Bold),
                                            .Padding = New Padding(10, 4, 0, 0),
                                            .Text = "Conceptos"}
-            Me.Controls.Add(gridC)
+            ' The grid is added after its label so it docks first at the bottom, under the label.
             Me.Controls.Add(lblConc)
+            Me.Controls.Add(gridC)
         End If
 
         Me.Cursor = Cursors.Default
