@@ -1342,6 +1342,7 @@ Partial Class frmAnticipos
         Me.Label71.TabIndex = 617
         Me.Label71.Text = "♦Impuesto"
         Me.CboTipoFactorArt.BackColor = System.Drawing.Color.LightCyan
+        Me.CboTipoFactorArt.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CboTipoFactorArt.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CboTipoFactorArt.FormattingEnabled = True
         Me.CboTipoFactorArt.Location = New System.Drawing.Point(656, 386)

@@ -633,6 +633,22 @@ Public Class NotasTests
         Next
     End Sub
 
+    ''' <summary>Anticipos, Nuevo: the tax factor shown (Tasa) goes to CLI_SP_InsertaANT_Captura also
+    ''' when the amount is first typed with the focus on the factor's box: typed keys pick no other row.</summary>
+    <Fact>
+    Public Sub NuevoAnticipoVaConElFactorTasa()
+        Dim Forma = NuevoDelCliente(Of torreVio.frmAnticipos)("Anticipos")
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Anticipo de pedido"
+        Dim Factor = Ctl(Of ComboBox)(Forma, "CboTipoFactorArt")
+        For Each Tecla In "500" ' each key reaches the box as the character message (WM_CHAR) of a keystroke
+            GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Factor, {Message.Create(Factor.Handle, &H102, New IntPtr(AscW(Tecla)), IntPtr.Zero)})
+        Next
+        Ctl(Of TextBox)(Forma, "txtImporte").Text = "500"
+        Servidor.LimpiarRegistro()
+        Clic(Forma, "CmdAceptar")
+        Assert.Contains("@Param18='Tasa'", Assert.Single(Lineas("RPC CLI_SP_InsertaANT_Captura")))
+    End Sub
+
     ''' <summary>Garantías, Refrescar: the workshop warranties (GTIA_TALLER) with their service from
     ''' RecepcionMaquinaria; a service type chosen narrows the list.</summary>
     <Fact>
