@@ -68,8 +68,8 @@ Partial Class frmGarantias
     Public WithEvents Label31 As System.Windows.Forms.Label
 
     ' The first commit declares this form's controls but has no InitializeComponent. This one
-    ' creates them, taking the layout of the controls of the same name in frmFacturacion and frmNC_ChequeDevuelto;
-    ' the few that those forms lack are placed plainly.
+    ' creates them, taking the layout of the controls of the same name in frmFacturacion and frmNC_ChequeDevuelto,
+    ' and the lines panel (tabDetalle) from frmSGE; the few that those forms lack are placed plainly.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
@@ -234,6 +234,7 @@ Partial Class frmGarantias
         Me.Label36 = New System.Windows.Forms.Label()
         Me.Label41 = New System.Windows.Forms.Label()
         Me.txtCtaBancaria = New System.Windows.Forms.TextBox()
+        Me.btnCtaBancaria = New System.Windows.Forms.Button()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.CboFormaPago = New System.Windows.Forms.ComboBox()
         Me.Label26 = New System.Windows.Forms.Label()
@@ -315,6 +316,9 @@ Partial Class frmGarantias
         Me.TxtPrecio = New System.Windows.Forms.TextBox()
         Me.TxtNombreArticulo = New System.Windows.Forms.TextBox()
         Me.TxtCodigoArticulo = New System.Windows.Forms.TextBox()
+        Me.BtnBuscarArticulo = New System.Windows.Forms.Button()
+        Me.cmdAgregaaArt = New System.Windows.Forms.Button()
+        Me.cmdQuitarArt = New System.Windows.Forms.Button()
         Me.Label16 = New System.Windows.Forms.Label()
         Me.Label22 = New System.Windows.Forms.Label()
         Me.Label18 = New System.Windows.Forms.Label()
@@ -1271,6 +1275,7 @@ Partial Class frmGarantias
         Me.FrameVenta.Controls.Add(Me.Label36)
         Me.FrameVenta.Controls.Add(Me.Label41)
         Me.FrameVenta.Controls.Add(Me.txtCtaBancaria)
+        Me.FrameVenta.Controls.Add(Me.btnCtaBancaria)
         Me.FrameVenta.Controls.Add(Me.Label32)
         Me.FrameVenta.Controls.Add(Me.CboFormaPago)
         Me.FrameVenta.Controls.Add(Me.Label26)
@@ -1957,6 +1962,13 @@ Partial Class frmGarantias
         Me.txtCtaBancaria.TabIndex = 7
         Me.txtCtaBancaria.TabStop = False
         Me.txtCtaBancaria.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.btnCtaBancaria.BackColor = System.Drawing.Color.White
+        Me.btnCtaBancaria.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnCtaBancaria.Location = New System.Drawing.Point(504, 122)
+        Me.btnCtaBancaria.Name = "btnCtaBancaria"
+        Me.btnCtaBancaria.Size = New System.Drawing.Size(34, 28)
+        Me.btnCtaBancaria.TabIndex = 8
+        Me.btnCtaBancaria.Text = "..."
         Me.Label32.AutoSize = True
         Me.Label32.BackColor = System.Drawing.Color.Transparent
         Me.Label32.Cursor = System.Windows.Forms.Cursors.Default
@@ -2401,6 +2413,9 @@ Partial Class frmGarantias
         Me.tabRefacciones.Controls.Add(Me.TxtPrecio)
         Me.tabRefacciones.Controls.Add(Me.TxtNombreArticulo)
         Me.tabRefacciones.Controls.Add(Me.TxtCodigoArticulo)
+        Me.tabRefacciones.Controls.Add(Me.BtnBuscarArticulo)
+        Me.tabRefacciones.Controls.Add(Me.cmdAgregaaArt)
+        Me.tabRefacciones.Controls.Add(Me.cmdQuitarArt)
         Me.tabRefacciones.Controls.Add(Me.lblEmpleado)
         Me.tabRefacciones.Controls.Add(Me.Label18)
         Me.tabRefacciones.Controls.Add(Me.txtPedida)
@@ -2485,12 +2500,253 @@ Partial Class frmGarantias
         Me.Button4.Text = ""
         Me.TextBox5.Size = New System.Drawing.Size(100, 22)
         Me.ColAutorizoCliente.HeaderText = "Autorizó Cliente"
+        Me.tabDetalle.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.tabDetalle.Location = New System.Drawing.Point(4, 410)
+        Me.tabDetalle.Name = "tabDetalle"
+        Me.tabDetalle.Size = New System.Drawing.Size(1693, 217)
+        Me.tabRefacciones.Name = "tabRefacciones"
+        Me.tabRefacciones.Text = "Refacciones"
+        Me.BtnBuscarArticulo.Location = New System.Drawing.Point(180, 18)
+        Me.BtnBuscarArticulo.Name = "BtnBuscarArticulo"
+        Me.BtnBuscarArticulo.Size = New System.Drawing.Size(36, 26)
+        Me.BtnBuscarArticulo.Text = "..."
+        Me.CboImpuestoArt.Location = New System.Drawing.Point(738, 92)
+        Me.CboImpuestoArt.Name = "CboImpuestoArt"
+        Me.CboImpuestoArt.Size = New System.Drawing.Size(102, 25)
+        Me.CboTasaImpArt.Location = New System.Drawing.Point(738, 148)
+        Me.CboTasaImpArt.Name = "CboTasaImpArt"
+        Me.CboTasaImpArt.Size = New System.Drawing.Size(86, 25)
+        Me.CboTipoFactorArt.Location = New System.Drawing.Point(738, 120)
+        Me.CboTipoFactorArt.Name = "CboTipoFactorArt"
+        Me.CboTipoFactorArt.Size = New System.Drawing.Size(102, 25)
+        Me.CboTipoFletePedido.Location = New System.Drawing.Point(1050, 18)
+        Me.CboTipoFletePedido.Name = "CboTipoFletePedido"
+        Me.CboTipoFletePedido.Size = New System.Drawing.Size(138, 25)
+        Me.CboUnidadVta.Location = New System.Drawing.Point(508, 48)
+        Me.CboUnidadVta.Name = "CboUnidadVta"
+        Me.CboUnidadVta.Size = New System.Drawing.Size(102, 25)
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(1161, 41)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Importe $"
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(1125, 144)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Sub Total Art $"
+        Me.Label12.AutoSize = True
+        Me.Label12.Location = New System.Drawing.Point(1160, 91)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Imp IVA $"
+        Me.Label13.AutoSize = True
+        Me.Label13.Location = New System.Drawing.Point(1144, 64)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Descuento $"
+        Me.Label15.AutoSize = True
+        Me.Label15.Location = New System.Drawing.Point(648, 124)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Tipo Factor"
+        Me.Label16.AutoSize = True
+        Me.Label16.Location = New System.Drawing.Point(680, 20)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Precio"
+        Me.Label17.AutoSize = True
+        Me.Label17.Location = New System.Drawing.Point(11, 2)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Articulo"
+        Me.Label18.AutoSize = True
+        Me.Label18.Location = New System.Drawing.Point(451, 114)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Pedidos"
+        Me.Label22.AutoSize = True
+        Me.Label22.Location = New System.Drawing.Point(443, 88)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Cantidad"
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(436, 164)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Existencia"
+        Me.Label35.AutoSize = True
+        Me.Label35.Location = New System.Drawing.Point(436, 141)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Disponible"
+        Me.Label42.AutoSize = True
+        Me.Label42.Location = New System.Drawing.Point(439, 50)
+        Me.Label42.Name = "Label42"
+        Me.Label42.Text = "Unid/Vta"
+        Me.Label49.AutoSize = True
+        Me.Label49.Location = New System.Drawing.Point(240, 114)
+        Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Familia"
+        Me.Label50.AutoSize = True
+        Me.Label50.Location = New System.Drawing.Point(136, 114)
+        Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Depto"
+        Me.Label51.AutoSize = True
+        Me.Label51.Location = New System.Drawing.Point(35, 114)
+        Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Division"
+        Me.Label52.AutoSize = True
+        Me.Label52.Location = New System.Drawing.Point(856, 48)
+        Me.Label52.Name = "Label52"
+        Me.Label52.Text = "% Extra S/Precio"
+        Me.Label65.AutoSize = True
+        Me.Label65.Location = New System.Drawing.Point(512, 2)
+        Me.Label65.Name = "Label65"
+        Me.Label65.Text = "Ticket Dscto"
+        Me.Label66.AutoSize = True
+        Me.Label66.Location = New System.Drawing.Point(1164, 118)
+        Me.Label66.Name = "Label66"
+        Me.Label66.Text = "Imp Ret $"
+        Me.Label67.AutoSize = True
+        Me.Label67.Location = New System.Drawing.Point(889, 152)
+        Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Tasa"
+        Me.Label68.AutoSize = True
+        Me.Label68.Location = New System.Drawing.Point(860, 96)
+        Me.Label68.Name = "Label68"
+        Me.Label68.Text = "Impuesto"
+        Me.Label69.AutoSize = True
+        Me.Label69.Location = New System.Drawing.Point(850, 124)
+        Me.Label69.Name = "Label69"
+        Me.Label69.Text = "Tipo Factor"
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(680, 50)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Text = "% Dscto"
+        Me.Label70.AutoSize = True
+        Me.Label70.Location = New System.Drawing.Point(709, 70)
+        Me.Label70.Name = "Label70"
+        Me.Label70.Text = "Impuesto Trasladado"
+        Me.Label71.AutoSize = True
+        Me.Label71.Location = New System.Drawing.Point(661, 96)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Text = "Impuesto"
+        Me.Label72.AutoSize = True
+        Me.Label72.Location = New System.Drawing.Point(690, 152)
+        Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Tasa"
+        Me.Label73.AutoSize = True
+        Me.Label73.Location = New System.Drawing.Point(221, 20)
+        Me.Label73.Name = "Label73"
+        Me.Label73.Text = "CveProdServ"
+        Me.Label74.AutoSize = True
+        Me.Label74.Location = New System.Drawing.Point(347, 114)
+        Me.Label74.Name = "Label74"
+        Me.Label74.Text = "Marca"
+        Me.Label78.AutoSize = True
+        Me.Label78.Location = New System.Drawing.Point(916, 72)
+        Me.Label78.Name = "Label78"
+        Me.Label78.Text = "Impuesto Retenido"
+        Me.TxtCodigoArticulo.Location = New System.Drawing.Point(13, 18)
+        Me.TxtCodigoArticulo.Name = "TxtCodigoArticulo"
+        Me.TxtCodigoArticulo.Size = New System.Drawing.Size(169, 24)
+        Me.TxtCosto.Location = New System.Drawing.Point(0, 0)
+        Me.TxtCosto.Name = "TxtCosto"
+        Me.TxtCosto.Size = New System.Drawing.Size(84, 24)
+        Me.TxtCosto.Visible = False
+        Me.TxtDescuento.Location = New System.Drawing.Point(1245, 64)
+        Me.TxtDescuento.Name = "TxtDescuento"
+        Me.TxtDescuento.Size = New System.Drawing.Size(132, 24)
+        Me.TxtExistencia.Location = New System.Drawing.Point(508, 159)
+        Me.TxtExistencia.Name = "TxtExistencia"
+        Me.TxtExistencia.Size = New System.Drawing.Size(63, 24)
+        Me.TxtImpIva.Location = New System.Drawing.Point(1245, 91)
+        Me.TxtImpIva.Name = "TxtImpIva"
+        Me.TxtImpIva.Size = New System.Drawing.Size(132, 24)
+        Me.TxtImporte.Location = New System.Drawing.Point(1245, 38)
+        Me.TxtImporte.Name = "TxtImporte"
+        Me.TxtImporte.Size = New System.Drawing.Size(132, 24)
+        Me.TxtNombreArticulo.Location = New System.Drawing.Point(9, 43)
+        Me.TxtNombreArticulo.Name = "TxtNombreArticulo"
+        Me.TxtNombreArticulo.Size = New System.Drawing.Size(417, 63)
+        Me.TxtNombreArticulo.Multiline = True
+        Me.TxtPrecio.Location = New System.Drawing.Point(738, 20)
+        Me.TxtPrecio.Name = "TxtPrecio"
+        Me.TxtPrecio.Size = New System.Drawing.Size(103, 24)
+        Me.TxtSubTotal.Location = New System.Drawing.Point(1245, 144)
+        Me.TxtSubTotal.Name = "TxtSubTotal"
+        Me.TxtSubTotal.Size = New System.Drawing.Size(132, 24)
+        Me.cboEmpleado.Location = New System.Drawing.Point(1040, 174)
+        Me.cboEmpleado.Name = "cboEmpleado"
+        Me.cboEmpleado.Size = New System.Drawing.Size(138, 25)
+        Me.chkSobrePedido.Location = New System.Drawing.Point(933, 20)
+        Me.chkSobrePedido.Name = "chkSobrePedido"
+        Me.chkSobrePedido.Size = New System.Drawing.Size(111, 21)
+        Me.chkSobrePedido.Text = "Sobre Pedido"
+        Me.cmdAgregaaArt.Location = New System.Drawing.Point(1186, 4)
+        Me.cmdAgregaaArt.Name = "cmdAgregaaArt"
+        Me.cmdAgregaaArt.Size = New System.Drawing.Size(94, 30)
+        Me.cmdAgregaaArt.Text = "Agregar"
+        Me.cmdQuitarArt.Location = New System.Drawing.Point(1284, 4)
+        Me.cmdQuitarArt.Name = "cmdQuitarArt"
+        Me.cmdQuitarArt.Size = New System.Drawing.Size(94, 30)
+        Me.cmdQuitarArt.Text = "Eliminar"
+        Me.lblEmpleado.AutoSize = True
+        Me.lblEmpleado.Location = New System.Drawing.Point(1040, 158)
+        Me.lblEmpleado.Name = "lblEmpleado"
+        Me.lblEmpleado.Text = "Empleado"
+        Me.txtCantidad.Location = New System.Drawing.Point(508, 80)
+        Me.txtCantidad.Name = "txtCantidad"
+        Me.txtCantidad.Size = New System.Drawing.Size(63, 24)
+        Me.txtCostoMax.Location = New System.Drawing.Point(0, 0)
+        Me.txtCostoMax.Name = "txtCostoMax"
+        Me.txtCostoMax.Size = New System.Drawing.Size(84, 24)
+        Me.txtCostoMax.Visible = False
+        Me.txtCostoMin.Location = New System.Drawing.Point(0, 0)
+        Me.txtCostoMin.Name = "txtCostoMin"
+        Me.txtCostoMin.Size = New System.Drawing.Size(84, 24)
+        Me.txtCostoMin.Visible = False
+        Me.txtCveProdServ.Location = New System.Drawing.Point(323, 18)
+        Me.txtCveProdServ.Name = "txtCveProdServ"
+        Me.txtCveProdServ.Size = New System.Drawing.Size(105, 24)
+        Me.txtDepto.Location = New System.Drawing.Point(112, 130)
+        Me.txtDepto.Name = "txtDepto"
+        Me.txtDepto.Size = New System.Drawing.Size(104, 25)
+        Me.txtDisponible.Location = New System.Drawing.Point(508, 132)
+        Me.txtDisponible.Name = "txtDisponible"
+        Me.txtDisponible.Size = New System.Drawing.Size(63, 24)
+        Me.txtDivision.Location = New System.Drawing.Point(8, 130)
+        Me.txtDivision.Name = "txtDivision"
+        Me.txtDivision.Size = New System.Drawing.Size(104, 25)
+        Me.txtFamilia.Location = New System.Drawing.Point(216, 130)
+        Me.txtFamilia.Name = "txtFamilia"
+        Me.txtFamilia.Size = New System.Drawing.Size(104, 25)
+        Me.txtMarca.Location = New System.Drawing.Point(323, 130)
+        Me.txtMarca.Name = "txtMarca"
+        Me.txtMarca.Size = New System.Drawing.Size(104, 25)
+        Me.txtPedida.Location = New System.Drawing.Point(508, 106)
+        Me.txtPedida.Name = "txtPedida"
+        Me.txtPedida.Size = New System.Drawing.Size(63, 24)
+        Me.txtPorcDescuento.Location = New System.Drawing.Point(780, 45)
+        Me.txtPorcDescuento.Name = "txtPorcDescuento"
+        Me.txtPorcDescuento.Size = New System.Drawing.Size(63, 24)
+        Me.txtPrecioLista.Location = New System.Drawing.Point(850, 20)
+        Me.txtPrecioLista.Name = "txtPrecioLista"
+        Me.txtPrecioLista.Size = New System.Drawing.Size(84, 24)
+        Me.txt_PorcSobrePedido.Location = New System.Drawing.Point(972, 44)
+        Me.txt_PorcSobrePedido.Name = "txt_PorcSobrePedido"
+        Me.txt_PorcSobrePedido.Size = New System.Drawing.Size(63, 24)
 
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1709, 734)
         Me.Name = "frmGarantias"
         Me.Text = "Garantías"
+        CType(Me.Grid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgQR, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridArti, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.FrameAcciones.ResumeLayout(False)
+        Me.SSTab.ResumeLayout(False)
+        Me.TabConsulta.ResumeLayout(False)
+        Me.FrameConsultas.ResumeLayout(False)
+        Me.TabCaptura.ResumeLayout(False)
+        Me.FrameVenta.ResumeLayout(False)
+        Me.gBoxDomicilio.ResumeLayout(False)
+        Me.tabE.ResumeLayout(False)
+        Me.Tab1.ResumeLayout(False)
+        Me.Tab2.ResumeLayout(False)
+        Me.tabDetalle.ResumeLayout(False)
+        Me.tabRefacciones.ResumeLayout(False)
         Me.ResumeLayout(False)
     End Sub
 End Class
