@@ -178,6 +178,7 @@ Partial Class frmComisiones
         Me.DGTest.Location = New System.Drawing.Point(3, 3)
         Me.DGTest.Name = "DGTest"
         Me.DGTest.ReadOnly = True
+        Me.DGTest.AllowUserToAddRows = False
         Me.DGTest.RowHeadersVisible = False
         Me.DGTest.Size = New System.Drawing.Size(944, 328)
         Me.DGTest.TabIndex = 1

@@ -380,6 +380,28 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>Commissions' detail at "Nivel Pago": Calcular on the detail tab lists the host's payments, formatted by position from column 14 on.</summary>
+    <Fact>
+    Public Sub ElDetalleDeComisionesPorPagoListaSusFilas()
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        Dim Columnas = {"Region", "Id_Vendedor", "Vendedor", "Id_Sucursal", "Id_Cliente", "Cliente", "Factura", "FechaFactura", "Pago", "FechaPago", "DiasCobro", "RangoCartera", "FactorCartera", "FactorVolumen",
+            "LitrosCliente", "LitrosRutaTurno", "LitrosComision", "TotalFacturado", "DescuentoProntoPago", "FacturadoNeto", "DescuentosAdicionales", "PorcComision", "EscalaMargen", "LitrosClienteCredito",
+            "LitrosRutinas", "TotalLitros", "ComisionCliente", "PorcAlcance", "RebateObjetivos", "PorcEstimulo", "EstimuloTotal"}
+        Anfitrion.Servidor.Responder("CLI_SP_GeneraComisionDetalle", Tabla(Columnas,
+            {"NORTE", "V1", "VENDEDOR UNO", "MTY", "C1", "CLIENTE UNO", "FAC000101", #12/4/2026#, "TESO000101", #12/12/2026#, 8, "AL CORRIENTE", 1D, 1.2D, 38D, 0D, 38D, 3250D, 0D, 3250D, 0D, 1.2D, "B", 38D, 0D, 38D, 39D, 85.5D, 0D, 0.5D, 16.25D},
+            {"NORTE", "V2", "VENDEDOR DOS", "MTY", "C2", "CLIENTE DOS", "FAC000102", #12/5/2026#, "ANT000101", #12/2/2026#, 0, "AL CORRIENTE", 1D, 0.8D, 0D, 0D, 0D, 4850D, 0D, 4850D, 0D, 0.8D, "B", 0D, 0D, 0D, 38.8D, 40D, 0D, 0D, 0D}))
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "btn_recalcular")
+            Esperar(Function() EsperaVisible() Is Nothing)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Dim Detalle = Ctl(Of DataGridView)(F, "DGTest")
+        Assert.Equal(2, Detalle.Rows.Count)
+        Assert.Equal("FAC000102", Detalle.Rows(1).Cells("Factura").Value)
+        Assert.Equal("$ #,##0.00", Detalle.Columns("EstimuloTotal").DefaultCellStyle.Format)
+        F.Close()
+    End Sub
+
     ''' <summary>Commissions' seller search (frmSelVendedor) lists the company's sellers as it opens
     ''' (Mono enters its first cell before the row is filled) and hands back the one double-clicked
     ''' as the commissions' seller.</summary>
