@@ -677,6 +677,36 @@ Public Class NotasTests
         Assert.Contains("and ser.TipoServicio='GARANTIA'", Consulta("AND Vta.TipoDocto = 'GTIA_TALLER'"))
     End Sub
 
+    ''' <summary>Garantías, Nuevo: Aceptar inserts the document of a customer from its lookup
+    ''' (TraeDatosCliente, read by position); an article typed with its quantity and added with
+    ''' Agregar goes with the next Aceptar to CLI_SP_ModificaDetalleCotizacion.</summary>
+    <Fact>
+    Public Sub LaGarantiaSeGuardaConElArticuloAgregado()
+        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
+                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
+                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
+                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
+        Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
+                                                        "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
+                                                        "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
+                                                        0D, 0, 1080D, 1120D, "15121501", "XBK", "CHEVRON", "0"))
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT0004")
+        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
+        For Each Tecleo In {"TxtCodigoArticulo=LUB-100", "txtCantidad=2"} ' each box typed, then left
+            Dim Caja = Ctl(Of TextBox)(Forma, Tecleo.Split("="c)(0))
+            Caja.Text = Tecleo.Split("="c)(1)
+            GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Next
+        Assert.Empty(Clic(Forma, "cmdAgregaaArt"))
+        Servidor.LimpiarRegistro()
+        Clic(Forma, "CmdAceptar", DialogResult.Yes)
+        Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleCotizacion"))
+        Assert.Contains("'LUB-100', 'ACEITE MOTOR 15W40', 2, ", Detalle)
+        Assert.Contains("'XBK', '15121501', '002', 'Tasa', 0.16", Detalle)
+    End Sub
+
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with "Garantia No
     ''' Reembolsable" unchecked the list narrows to one kind.</summary>
