@@ -190,8 +190,13 @@ Public Class NotasTests
 
     Private Shared Sub NuevoConCliente(Forma As Form)
         Assert.Empty(Clic(Forma, "cmdNuevo"))
-        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
-        Caja.Text = "C001"
+        TeclearYSalir(Forma, "TxtCliente", "C001")
+    End Sub
+
+    ''' <summary>Types the text into the named box and leaves it, as the user does: its LostFocus runs.</summary>
+    Private Shared Sub TeclearYSalir(Forma As Form, Nombre As String, Texto As String)
+        Dim Caja = Ctl(Of TextBox)(Forma, Nombre)
+        Caja.Text = Texto
         GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
     End Sub
 
@@ -694,11 +699,8 @@ Public Class NotasTests
         Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
         Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
         Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
-        For Each Tecleo In {"TxtCodigoArticulo=LUB-100", "txtCantidad=2"} ' each box typed, then left
-            Dim Caja = Ctl(Of TextBox)(Forma, Tecleo.Split("="c)(0))
-            Caja.Text = Tecleo.Split("="c)(1)
-            GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
-        Next
+        TeclearYSalir(Forma, "TxtCodigoArticulo", "LUB-100")
+        TeclearYSalir(Forma, "txtCantidad", "2")
         Assert.Empty(Clic(Forma, "cmdAgregaaArt"))
         Servidor.LimpiarRegistro()
         Clic(Forma, "CmdAceptar", DialogResult.Yes)
@@ -814,9 +816,7 @@ Public Class NotasTests
         Assert.Equal(0, Pestanas.SelectedIndex)
         Assert.Empty(Clic(Forma, "cmdNuevo"))
         Assert.Equal(1, Pestanas.SelectedIndex)
-        Dim Caja = Ctl(Of TextBox)(Forma, "TxtCliente")
-        Caja.Text = "C001"
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        TeclearYSalir(Forma, "TxtCliente", "C001")
 
         Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
                                                                      Dim Rejilla = CType(D, torreVio.frmSelCFDiaRelacionar).Grid
