@@ -5,8 +5,8 @@ Public Class NetFunciones
 
     ''' <summary>
     ''' Only the first row whose Forma equals nombre is applied. Each permission enables its button
-    ''' when it equals "1" and disables it otherwise. With no matching row, the buttons keep their
-    ''' current state.
+    ''' when it equals "1" and disables it otherwise; a form without a button for an action hands
+    ''' Nothing, which is left alone. With no matching row, the buttons keep their current state.
     ''' </summary>
     Public Shared Function EvaluarAcciones(nombre As String, ByVal cmdNuevo As Button, ByVal cmdModificar As Button, ByVal cmdConsultar As Button, ByVal cmdEliminar As Button)
 
@@ -45,14 +45,14 @@ Public Class NetFunciones
     End Function
 
     ''' <summary>
-    ''' Returns nothing and only sets Enabled.
+    ''' Returns nothing and only sets Enabled, of a button that is there.
     ''' </summary>
     Private Shared Function ActivaAccion(btn As Button)
-        btn.Enabled = True
+        If btn IsNot Nothing Then btn.Enabled = True
     End Function
 
     Private Shared Function DesActivaAccion(btn As Button)
-        btn.Enabled = False
+        If btn IsNot Nothing Then btn.Enabled = False
     End Function
 
     ''' <summary>

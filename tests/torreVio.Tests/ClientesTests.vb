@@ -4,7 +4,7 @@
 Public Class ClientesTests
     Implements IDisposable
 
-    Private ReadOnly Principal As torreVio.MdiPrincipal
+    Private Principal As torreVio.MdiPrincipal
 
     Public Sub New()
         Servidor.OlvidarRespuestas()
@@ -169,6 +169,22 @@ Public Class ClientesTests
         Assert.Contains(Registro, Function(L) L.Contains("From XmlParametros") AndAlso L.EndsWith("@Id_Usuario='SUPER', @Parametro='ELIMINA_CPOSTAL'"))
         Assert.Equal("SI", torreVio.NetVariables.Supervisor)
         Assert.Single(Lineas("RPC GRAL_SP_EliminaCPostales"), Function(L) L.StartsWith("RPC GRAL_SP_EliminaCPostales @Id_Empresa='1', @Id=41, @Usuario='ADMIN'"))
+    End Sub
+
+    ''' <summary>An INCLUYENTE user with a profile row for the postal codes opens their catalogue,
+    ''' which has no Modificar or Consultar: its Nuevo and Eliminar follow the row.</summary>
+    <Fact>
+    Public Sub ElCatalogoDeCodigosPostalesSigueElPerfilDelUsuario()
+        Principal.Close() ' the start reads the user's profile
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "TipoPerfil"}, {"CAPTURISTA", "INCLUYENTE"}))
+        Servidor.Responder("Accesos_Perfil", Tabla({"Forma", "InsertarDatos", "ActualizarDatos", "EliminarDatos", "LeerDatos"},
+                                                   {"frmAbc_CPostales", "1", "1", "0", "1"}))
+        Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Principal.Show()
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Catálogo de códigos postales")
+        Assert.True(TypeOf Forma Is torreVio.frmAbc_CPostales AndAlso Not Forma.IsDisposed, "la forma no abrió")
+        Assert.True(Ctl(Of Button)(Forma, "cmdNuevo").Enabled)
+        Assert.False(Ctl(Of Button)(Forma, "cmdEliminar").Enabled)
     End Sub
 
     ''' <summary>The system parameters of the session's user are listed at opening and saved one by
