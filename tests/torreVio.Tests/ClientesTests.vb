@@ -600,7 +600,7 @@ Public Class ClientesTests
         Ctl(Of ComboBox)(Forma, "cboUsoCFDI").SelectedValue = "G03"
         ' Leaving the postal code looks its settlements up by the country.
         Servidor.Responder("GRAL_SP_Cbo_CPostal_Info", Tabla({"Colonia", "Estado", "Ciudad"}, {"CENTRO", "NUEVO LEON", "MONTERREY"}))
-        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of TextBox)(Forma, "txtCodigoPostal"), {EventArgs.Empty})
+        Salir(Ctl(Of TextBox)(Forma, "txtCodigoPostal"))
         Clic(Forma, "btnCopiarDirFiscal")
     End Sub
 

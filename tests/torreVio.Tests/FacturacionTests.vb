@@ -140,7 +140,7 @@ Public Class FacturacionTests
         Using A As New Avisos(DialogResult.OK)
             Forma.DpFecha.Value = #3/15/2024#
             Forma.TxtCliente.Text = "0025"
-            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCliente, {EventArgs.Empty})
+            Salir(Forma.TxtCliente)
             Forma.TxtConcepto.Text = "Cotizacion de prueba"
             Mensajes.AddRange(A.Mensajes)
         End Using
@@ -173,7 +173,7 @@ Public Class FacturacionTests
         Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
         Forma.TxtCodigoArticulo.Text = "SRV-01"
         Using A As New Avisos(DialogResult.OK)
-            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Forma.TxtCodigoArticulo, {EventArgs.Empty})
+            Salir(Forma.TxtCodigoArticulo)
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("16", Forma.CboTasaImpArt.Text)

@@ -197,7 +197,7 @@ Public Class NotasTests
     Private Shared Sub TeclearYSalir(Forma As Form, Nombre As String, Texto As String)
         Dim Caja = Ctl(Of TextBox)(Forma, Nombre)
         Caja.Text = Texto
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+        Salir(Caja)
     End Sub
 
     ''' <summary>Captures a new note: the customer's data come from its lookup when the customer

@@ -56,6 +56,11 @@ Public Module Ventanas
         GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
     End Sub
 
+    ''' <summary>Leaves the box as the user does when the focus moves on: its LostFocus runs.</summary>
+    Public Sub Salir(Caja As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Double-clicks a grid cell as a user does: Mono raises CellDoubleClick (and never
     ''' CellContentDoubleClick for a text cell).</summary>
     Public Sub DobleClic(Grid As DataGridView, Columna As String, Fila As Integer)
