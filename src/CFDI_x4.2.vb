@@ -105,7 +105,7 @@ Partial Public Class CFDI_x4
         Traslados.Add(New ComprobanteImpuestosTraslado With {
                       .Impuesto = Impuesto,
                       .Base = [Base],
-                      .Importe = Importe,
+                      .Importe = If(TipoFactor = "Exento", "0", Importe),
                       .ImporteSpecified = IIf(TipoFactor = "Exento", False, True),
                   .TasaOCuotaSpecified = IIf(TipoFactor = "Exento", False, True),
                       .TipoFactor = TipoFactor,
@@ -160,10 +160,13 @@ Partial Public Class CFDI_x4
         End If
         Dim Serializer As New XmlSerializer(GetType(Comprobante))
 
-        Serializer.Serialize(ArchivoTemp, myXML, lxntns)
-        ' The writer must be closed before the AgregaSchemaLocation helpers rewrite the same file.
-        ' XDocument.Load then reads the file with their changes included.
-        ArchivoTemp.Close()
+        Try
+            Serializer.Serialize(ArchivoTemp, myXML, lxntns)
+        Finally
+            ' The writer must be closed before the AgregaSchemaLocation helpers rewrite the same file.
+            ' XDocument.Load then reads the file with their changes included.
+            ArchivoTemp.Close()
+        End Try
         If mTieneLeyenda Then
             AgregaSchemaLocationLeyendasFiscales(fileXml)
         End If
@@ -180,9 +183,10 @@ Partial Public Class CFDI_x4
 
         ' Signing changes Xdoc in memory only. The file on disk keeps the unsigned serialized XML
         ' unless Errores comes back empty.
-        Errores = SellarXML(KeyFile, Pass, CerFile, Xdoc, RutaUbicacionXSLT)
+        Errores = SellarXML(KeyFile, Pass, CerFile, Xdoc, NoCertificado)
 
         If Errores = String.Empty Then
+            CadenaOriginal = NetVariables.XmlCadenaOriginal
             Resultado = True
             Xdoc.Save(fileXml)
         End If
@@ -368,8 +372,14 @@ Partial Public Class CFDI_x4
         ' Scripts are enabled, and the XmlUrlResolver lets the stylesheet load files named in
         ' xsl:include or xsl:import relative to fileXSLT.
         mvarXsltSetting.EnableScript = True
-        xslt.Load(fileXSLT, mvarXsltSetting, New XmlUrlResolver())
-        xslt.Transform(tempXml, tempcadorig)
+        Try
+            xslt.Load(fileXSLT, mvarXsltSetting, New XmlUrlResolver())
+            xslt.Transform(tempXml, tempcadorig)
+        Catch
+            File.Delete(tempcadorig)
+            File.Delete(tempXml)
+            Throw
+        End Try
 
         Dim readercadorig As New StreamReader(tempcadorig)
         cadenaoriginal = readercadorig.ReadToEnd()
@@ -560,10 +570,12 @@ Partial Public Class CFDI_x4
                 ok = rsa.UnlockComponent(chilkatKey)
                 If (ok = 0) Then
                     MsgBox(rsa.LastErrorText)
+                    Errores = rsa.LastErrorText
                 Else
                     ok = rsa.ImportPrivateKey(xml)
                     If ok = 0 Then
                         MsgBox(rsa.LastErrorText)
+                        Errores = rsa.LastErrorText
                     Else
                         ' The chain is hashed as UTF-8 bytes, so accented characters must match
                         ' the encoding used when the signature is checked.
@@ -576,6 +588,7 @@ Partial Public Class CFDI_x4
                         Dim cer = New CHILKATCERTIFICATELib.ChilkatCert
                         If cer.LoadFromFile(CerFile) = 0 Then
                             MsgBox(cer.LastErrorText)
+                            Errores = cer.LastErrorText
                         Else
                             Dim SelladoXML As String
                             SelladoXML = rsa.SignStringENC(CadenaOriginal, AlgorithmCertificado)
@@ -596,7 +609,7 @@ Partial Public Class CFDI_x4
                             ok = rsaCert.ImportPublicKey(publicKey.GetXml())
                             If (ok) Then
                                 rsaCert.Charset = "utf-8"
-                                rsa.EncodingMode = "base64"
+                                rsaCert.EncodingMode = "base64"
                                 rsaCert.LittleEndian = 0
                                 ' The signature is checked against the public key taken from the
                                 ' certificate file, not the private key that made it.
@@ -609,6 +622,8 @@ Partial Public Class CFDI_x4
                                     rsaCert = Nothing
                                     publicKey = Nothing
                                     AlgorithmCertificado = Nothing
+                                Else
+                                    Errores = "Error el certificado no corresponde a la llave privada"
                                 End If
                             End If
 
