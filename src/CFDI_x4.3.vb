@@ -234,6 +234,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
+            If doc.DocumentElement Is Nothing Then Throw
         End Try
 
         ' Removes the xmlns:donat declaration attribute from the serialized element; the element
@@ -261,6 +262,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
+            If doc.DocumentElement Is Nothing Then Throw
         End Try
 
         doc.GetElementsByTagName("donat:Donatarias")(0).Attributes.RemoveNamedItem("xmlns:donat")
@@ -281,11 +283,13 @@ Partial Public Class CFDI_x4
         ns.Add("donat", "http://www.sat.gob.mx/donat")
 
         Dim ser As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(Donatarias))
-        ser.Serialize(wri, donataria, ns)
-
-        ' The writer must be closed before returning, since the caller loads the file from this
-        ' path.
-        wri.Close()
+        Try
+            ser.Serialize(wri, donataria, ns)
+        Finally
+            ' The writer must be closed before returning, since the caller loads the file from this
+            ' path.
+            wri.Close()
+        End Try
 
         wri = Nothing
         ns = Nothing
