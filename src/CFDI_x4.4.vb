@@ -421,7 +421,7 @@ Partial Public Class CFDI_x4
             ' The temporary file made by SerializarNomina12 is removed once its content is loaded.
             If File.Exists(strpath) Then File.Delete(strpath)
         Catch ex As Exception
-
+            Throw
         End Try
 
         ' The namespace declaration is removed from the payroll element. The nomina12 prefix must
@@ -443,6 +443,7 @@ Partial Public Class CFDI_x4
             If File.Exists(strpath) Then File.Delete(strpath)
         Catch ex As Exception
             Dim mess As String = ex.Message
+            Throw
         End Try
         xmlnom.GetElementsByTagName("nomina12:Nomina").Item(0).Attributes.RemoveNamedItem("xmlns:nomina12")
         Return xmlnom.DocumentElement
@@ -470,8 +471,11 @@ Partial Public Class CFDI_x4
         ' "nomina12:Nomina".
         allNameSpaces.Add("nomina12", "http://www.sat.gob.mx/nomina12")
         Dim serializar As New XmlSerializer(GetType(Nomina))
-        serializar.Serialize(xmlTextWriter, nom, allNameSpaces)
-        xmlTextWriter.Close()
+        Try
+            serializar.Serialize(xmlTextWriter, nom, allNameSpaces)
+        Finally
+            xmlTextWriter.Close()
+        End Try
         xmlTextWriter = Nothing
         allNameSpaces = Nothing
         Return pathxml
