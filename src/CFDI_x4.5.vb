@@ -24,7 +24,7 @@ Partial Public Class CFDI_x4
         If Tipo = "Traslado" Then
             PagosImpuestosDRTrasladoDR.Add(New PagosPagoDoctoRelacionadoImpuestosDRTrasladoDR() With {
                                            .BaseDR = BaseDR,
-                                           .ImporteDR = ImporteDR,
+                                           .ImporteDR = If(TipoFactorDR = "Exento", "0", ImporteDR),
                                            .ImporteDRSpecified = IIf(TipoFactorDR = "Exento", False, True),
                                            .ImpuestoDR = ImpuestoDR,
                                            .TipoFactorDR = TipoFactorDR,
@@ -93,7 +93,7 @@ Partial Public Class CFDI_x4
             PagosImpuestosDRRetencionDR.Clear()
 
         Catch ex As Exception
-
+            If PagosImpuestosDR Is Nothing Then PagosImpuestosDR = New PagosPagoDoctoRelacionadoImpuestosDR()
         End Try
     End Sub
 
@@ -117,7 +117,7 @@ Partial Public Class CFDI_x4
         PagosImpuestosTrasladosP.Add(New PagosPagoImpuestosPTrasladoP() With {
                                             .ImpuestoP = ImpuestoP,
                                             .BaseP = FormatNumber(BaseP, 6),
-                                            .ImporteP = ImporteP,
+                                            .ImporteP = If(TipoFactorP = "Exento", "0", ImporteP),
                                             .ImportePSpecified = IIf(TipoFactorP = "Exento", False, True),
                                             .TipoFactorP = TipoFactorP,
                                             .TasaOCuotaP = FormatNumber(TasaOCuotaP, 6),
@@ -177,7 +177,7 @@ Partial Public Class CFDI_x4
                                                      True,
                                                      False),
                          .CertPago = CertPago,
-                         .CadPago = CadPago.Replace("|", "&#124;"),
+                         .CadPago = CadPago,
                          .SelloPago = SelloPago,
                          .ImpuestosP = PagosImpuestosP,
                          .DoctoRelacionado = _PagosImpuestosDoctoRelacionado})
@@ -202,7 +202,7 @@ Partial Public Class CFDI_x4
             PagosImpuestosP = New PagosPagoImpuestosP()
 
         Catch ex As Exception
-
+            If PagosImpuestosP Is Nothing Then PagosImpuestosP = New PagosPagoImpuestosP()
         End Try
     End Sub
 
@@ -236,6 +236,7 @@ doc.Root.Attributes().FirstOrDefault(Function(x) x.Name.LocalName.Equals("schema
             _xmldoc.Load(_SerialComplemento)
             If System.IO.File.Exists(_SerialComplemento) Then System.IO.File.Delete(_SerialComplemento)
         Catch ex As Exception
+            Throw
         End Try
 
         ' Only the xmlns:pago20 declaration attribute is removed. The element stays in the Pagos20
@@ -258,6 +259,7 @@ doc.Root.Attributes().FirstOrDefault(Function(x) x.Name.LocalName.Equals("schema
             _xmldoc.Load(_SerialComplemento)
             If System.IO.File.Exists(_SerialComplemento) Then System.IO.File.Delete(_SerialComplemento)
         Catch ex As Exception
+            Throw
         End Try
 
         _xmldoc.GetElementsByTagName("pago20:Pagos")(0).Attributes.RemoveNamedItem("xmlns:pago20")
@@ -277,8 +279,11 @@ doc.Root.Attributes().FirstOrDefault(Function(x) x.Name.LocalName.Equals("schema
         ' ("pago20:Pagos").
         namespaces.Add("pago20", "http://www.sat.gob.mx/Pagos20")
         Dim serializer As New XmlSerializer(GetType(Pagos))
-        serializer.Serialize(writer, pago, namespaces)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, pago, namespaces)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         namespaces = Nothing
         Return _RutaArchivo
@@ -295,8 +300,11 @@ doc.Root.Attributes().FirstOrDefault(Function(x) x.Name.LocalName.Equals("schema
         ' ("implocal:ImpuestosLocales").
         namespaces.Add("implocal", "http://www.sat.gob.mx/implocal")
         Dim serializer As New XmlSerializer(GetType(ImpuestosLocales))
-        serializer.Serialize(writer, _ImpLocal, namespaces)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, _ImpLocal, namespaces)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         namespaces = Nothing
         Return _RutaArchivo
@@ -381,6 +389,7 @@ doc.Root.Attributes().FirstOrDefault(Function(x) x.Name.LocalName.Equals("schema
             _xmldoc.Load(_SerialComplemento)
             If System.IO.File.Exists(_SerialComplemento) Then System.IO.File.Delete(_SerialComplemento)
         Catch ex As Exception
+            Throw
         End Try
 
         _xmldoc.GetElementsByTagName("implocal:ImpuestosLocales")(0).Attributes.RemoveNamedItem("xmlns:implocal")
