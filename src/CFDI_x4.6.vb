@@ -32,7 +32,7 @@ Partial Public Class CFDI_x4
             ' memory.
             If File.Exists(strCartaPorte) Then File.Delete(strCartaPorte)
         Catch ex As Exception
-
+            Throw
         End Try
         ' The lookup depends on the "servicioparcial" prefix registered in
         ' SerializarServicioParcial, so changing the prefix means changing both places. Removing
@@ -58,7 +58,7 @@ Salir:
             ServiciosParciales.Load(strCartaPorte)
             If File.Exists(strCartaPorte) Then File.Delete(strCartaPorte)
         Catch ex As Exception
-
+            Throw
         End Try
         ServiciosParciales.GetElementsByTagName("servicioparcial:parcialesconstruccion")(0).Attributes.RemoveNamedItem("xmlns:servicioparcial")
 
@@ -107,9 +107,11 @@ Salir:
         ns.Add("servicioparcial", "http://www.sat.gob.mx/servicioparcialconstruccion")
 
         Dim nodo As XmlSerializer = New XmlSerializer(GetType(parcialesconstruccion))
-        nodo.Serialize(writer, ServicioParcial, ns)
-
-        writer.Close()
+        Try
+            nodo.Serialize(writer, ServicioParcial, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return SourcePath
@@ -144,7 +146,7 @@ Salir:
                 If File.Exists(strCartaPorte) Then File.Delete(strCartaPorte)
             End If
         Catch ex As Exception
-
+            Throw
         End Try
         ' The preset-text branch is used as is; only the serialized branch has its "cartaporte20"
         ' declaration stripped. The prefix must match the one registered in SerializarCartaPorte.
@@ -161,10 +163,12 @@ Salir:
         Dim ns As XmlSerializerNamespaces = New XmlSerializerNamespaces()
         ns.Add("cartaporte20", "http://www.sat.gob.mx/CartaPorte20")
 
-        Dim nodo As XmlSerializer = New XmlSerializer(GetType(CartaPorte))
-        nodo.Serialize(writer, Carta, ns)
-
-        writer.Close()
+        Dim nodo As XmlSerializer = New XmlSerializer(GetType(XmlDocument))
+        Try
+            nodo.Serialize(writer, Carta, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return SourcePath
@@ -181,9 +185,11 @@ Salir:
         ns.Add("cartaporte20", "http://www.sat.gob.mx/CartaPorte20")
 
         Dim nodo As XmlSerializer = New XmlSerializer(GetType(CartaPorte))
-        nodo.Serialize(writer, Carta, ns)
-
-        writer.Close()
+        Try
+            nodo.Serialize(writer, Carta, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return SourcePath
