@@ -186,8 +186,7 @@ Partial Public Class CFDI_x4
                 .DatosEnajenante = cDatosEnajenante
             End With
 
-            ' Any failure in this block is swallowed and the document stays empty. The tag lookup
-            ' below then finds no element and fails with a null reference.
+            ' Any failure in this block is passed on to the caller with its original cause.
             Dim [cDec] As String = SerializarNotarios(cNotarios)
             xmlDoc.Load([cDec])
             If IO.File.Exists([cDec]) Then
@@ -195,7 +194,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         ' Removes the namespace declaration from the fragment root, so the elements keep their
@@ -238,7 +237,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         xmlDoc.GetElementsByTagName("notariospublicos:NotariosPublicos")(0).Attributes.RemoveNamedItem("xmlns:notariospublicos")
@@ -265,7 +264,13 @@ Partial Public Class CFDI_x4
         ' notariospublicos:..., and the qualified-name lookup after loading depends on that.
         ' Changing the prefix breaks that lookup.
         Dim xmlS As New Xml.Serialization.XmlSerializer(GetType(NotariosPublicos))
-        xmlS.Serialize(writer, notario, nameSpaces)
+        Try
+            xmlS.Serialize(writer, notario, nameSpaces)
+        Catch
+            writer.Close()
+            If IO.File.Exists(tempRouteFile) Then IO.File.Delete(tempRouteFile)
+            Throw
+        End Try
         writer.Close()
         writer = Nothing
         nameSpaces = Nothing
@@ -370,8 +375,11 @@ Partial Public Class CFDI_x4
         nameSpaces.Add("iedu", "http://www.sat.gob.mx/iedu")
 
         Dim xmlS As New Xml.Serialization.XmlSerializer(GetType(instEducativas))
-        xmlS.Serialize(writer, Escuela, nameSpaces)
-        writer.Close()
+        Try
+            xmlS.Serialize(writer, Escuela, nameSpaces)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         nameSpaces = Nothing
         Return tempRouteFile
@@ -393,7 +401,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         xmlDoc.GetElementsByTagName("iedu:instEducativas")(0).Attributes.RemoveNamedItem("xmlns:iedu")
@@ -440,8 +448,11 @@ Partial Public Class CFDI_x4
         nameSpaces.Add("terceros", "http://www.sat.gob.mx/terceros")
 
         Dim xmlS As New Xml.Serialization.XmlSerializer(GetType(PorCuentadeTerceros))
-        xmlS.Serialize(writer, PorTerceros, nameSpaces)
-        writer.Close()
+        Try
+            xmlS.Serialize(writer, PorTerceros, nameSpaces)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         nameSpaces = Nothing
         Return tempRouteFile
@@ -462,7 +473,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         xmlDoc.GetElementsByTagName("terceros:PorCuentadeTerceros")(0).Attributes.RemoveNamedItem("xmlns:terceros")
@@ -507,7 +518,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         xmlDoc.GetElementsByTagName("divisas:Divisas")(0).Attributes.RemoveNamedItem("xmlns:divisas")
@@ -533,7 +544,7 @@ Partial Public Class CFDI_x4
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         xmlDoc.GetElementsByTagName("divisas:Divisas")(0).Attributes.RemoveNamedItem("xmlns:divisas")
@@ -552,8 +563,11 @@ Partial Public Class CFDI_x4
         '// "" - FORZA A NO MANDAR EL NAMESPACE STANDARD
         nameSpaces.Add("divisas", "http://www.sat.gob.mx/divisas")
         Dim xmlS As New Xml.Serialization.XmlSerializer(GetType(Divisas))
-        xmlS.Serialize(writer, divisa, nameSpaces)
-        writer.Close()
+        Try
+            xmlS.Serialize(writer, divisa, nameSpaces)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         nameSpaces = Nothing
 
