@@ -97,11 +97,14 @@ Partial Public Class CFDI_x4
 	''' </summary>
 	Private Function AgregaNodoComercioExterior()
 		Dim xmlDoc As New XmlDocument
+		Dim Archivo As String = ""
 		Try
-			Dim Archivo As String = SerializarComercioExterior(cComercioExterior)
+			Archivo = SerializarComercioExterior(cComercioExterior)
 			xmlDoc.Load(Archivo)
-			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
+		Finally
+			If File.Exists(Archivo) Then File.Delete(Archivo)
 		End Try
 		' Removes the cce11 prefix declaration from the serialized root. The element then relies
 		' on the invoice it is attached to for declaring that prefix.
@@ -121,6 +124,7 @@ Partial Public Class CFDI_x4
 			xmlDoc.Load(Archivo)
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
 		End Try
 		' Same prefix removal as in AgregaNodoComercioExterior. The host document must declare
 		' cce11.
@@ -137,15 +141,20 @@ Partial Public Class CFDI_x4
 		If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
 
 		Dim writer = New XmlTextWriter(NombreArchivoTemp, System.Text.Encoding.UTF8)
+		Try
+			Dim ns = New XmlSerializerNamespaces()
+			ns.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")
 
-		Dim ns = New XmlSerializerNamespaces()
-		ns.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")
-
-		Dim serializer As XmlSerializer = New XmlSerializer(GetType(ComercioExterior))
-		serializer.Serialize(writer, ine, ns)
-		writer.Close()
-		writer = Nothing
-		ns = Nothing
+			Dim serializer As XmlSerializer = New XmlSerializer(GetType(ComercioExterior))
+			serializer.Serialize(writer, ine, ns)
+			writer.Close()
+			writer = Nothing
+			ns = Nothing
+		Catch
+			If writer IsNot Nothing Then writer.Close()
+			If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
+			Throw
+		End Try
 		Return NombreArchivoTemp
 
 	End Function
@@ -365,6 +374,7 @@ Partial Public Class CFDI_x4
 			xmlDoc.Load(Archivo)
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
 		End Try
 		' Removes the detallista prefix declaration, so the host invoice must declare it.
 		xmlDoc.GetElementsByTagName("detallista:detallista")(0).Attributes.RemoveNamedItem("xmlns:detallista")
@@ -380,6 +390,7 @@ Partial Public Class CFDI_x4
 			xmlDoc.Load(Archivo)
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
 		End Try
 		' Same prefix removal as in AgregaNodoDETALLISTA.
 		xmlDoc.GetElementsByTagName("detallista:detallista")(0).Attributes.RemoveNamedItem("xmlns:detallista")
@@ -392,15 +403,20 @@ Partial Public Class CFDI_x4
 		If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
 
 		Dim writer = New XmlTextWriter(NombreArchivoTemp, System.Text.Encoding.UTF8)
+		Try
+			Dim ns = New XmlSerializerNamespaces()
+			ns.Add("detallista", "http://www.sat.gob.mx/detallista")
 
-		Dim ns = New XmlSerializerNamespaces()
-		ns.Add("detallista", "http://www.sat.gob.mx/detallista")
-
-		Dim serializer As XmlSerializer = New XmlSerializer(GetType(detallista))
-		serializer.Serialize(writer, _detallista, ns)
-		writer.Close()
-		writer = Nothing
-		ns = Nothing
+			Dim serializer As XmlSerializer = New XmlSerializer(GetType(detallista))
+			serializer.Serialize(writer, _detallista, ns)
+			writer.Close()
+			writer = Nothing
+			ns = Nothing
+		Catch
+			If writer IsNot Nothing Then writer.Close()
+			If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
+			Throw
+		End Try
 		Return NombreArchivoTemp
 
 	End Function
@@ -466,6 +482,7 @@ Partial Public Class CFDI_x4
 			xmlDoc.Load(Archivo)
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
 		End Try
 		' Removes the ine prefix declaration, so the host invoice must declare it.
 		xmlDoc.GetElementsByTagName("ine:INE")(0).Attributes.RemoveNamedItem("xmlns:ine")
@@ -481,6 +498,7 @@ Partial Public Class CFDI_x4
 			xmlDoc.Load(Archivo)
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		Catch ex As Exception
+			Throw
 		End Try
 		' Same prefix removal as in AgregaNodoINE.
 		xmlDoc.GetElementsByTagName("ine:INE")(0).Attributes.RemoveNamedItem("xmlns:ine")
