@@ -17,8 +17,11 @@ Partial Public Class CFDI_x4
         ns.Add("ine", "http://www.sat.gob.mx/ine")
 
         Dim serializer As New Xml.Serialization.XmlSerializer(GetType(INE))
-        serializer.Serialize(writer, ineComplemento, ns)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, ineComplemento, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return PathComplemento
@@ -66,21 +69,22 @@ Partial Public Class CFDI_x4
     Private Function DevuelveNodoLeyendas() As Xml.XmlElement
 
         Dim XmlComplemento As New Xml.XmlDocument
+        Dim Complemento As String = Nothing
 
         Try
 
-            Dim Complemento As String = Me.SerializarLeyenda(Me.cLeyendaFiscal)
+            Complemento = Me.SerializarLeyenda(Me.cLeyendaFiscal)
             XmlComplemento.Load(Complemento)
-            ' The temp file is deleted only after it has loaded.
+            ' The temp file is deleted after it has loaded, or in the Catch if loading fails.
             If IO.File.Exists(Complemento) Then IO.File.Delete(Complemento)
 
         Catch ex As Exception
-
+            If Complemento IsNot Nothing AndAlso IO.File.Exists(Complemento) Then IO.File.Delete(Complemento)
+            Throw
         End Try
 
         ' The qualified name must match the prefix registered in SerializarLeyenda. If serializing
-        ' or loading failed, the Catch leaves the document empty, the lookup finds nothing and
-        ' this line throws.
+        ' or loading failed, the Catch rethrows the error.
         XmlComplemento.GetElementsByTagName("leyendasFisc:LeyendasFiscales")(0).Attributes.RemoveNamedItem("xmlns:leyendasFisc")
 
         Return XmlComplemento.DocumentElement
@@ -101,9 +105,11 @@ Partial Public Class CFDI_x4
 
         Dim serializer As New Xml.Serialization.XmlSerializer(GetType(LeyendasFiscales))
 
-        serializer.Serialize(writer, leyendaFiscal, ns)
-
-        writer.Close()
+        Try
+            serializer.Serialize(writer, leyendaFiscal, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
 
@@ -171,10 +177,10 @@ Partial Public Class CFDI_x4
             XmlComplemento.Load(Complemento)
             If IO.File.Exists(Complemento) Then IO.File.Delete(Complemento)
         Catch ex As Exception
+            Throw
         End Try
         ' The qualified name must match the prefix registered in
-        ' SerializarComplementoVehiculoUsuado. An empty document from a failed load makes this
-        ' line throw.
+        ' SerializarComplementoVehiculoUsuado. A failed load is rethrown by the Catch.
         XmlComplemento.GetElementsByTagName("vehiculousado:VehiculoUsado")(0).Attributes.RemoveNamedItem("xmlns:vehiculousado")
         Return XmlComplemento.DocumentElement
     End Function
@@ -193,8 +199,11 @@ Partial Public Class CFDI_x4
         ns.Add("vehiculousado", "http://www.sat.gob.mx/vehiculousado")
 
         Dim serializer As New Xml.Serialization.XmlSerializer(GetType(VehiculoUsado))
-        serializer.Serialize(writer, vehiculo, ns)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, vehiculo, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return PathComplemento
@@ -216,15 +225,16 @@ Partial Public Class CFDI_x4
         Dim XmlComplemento As New Xml.XmlDocument
 
         Try
-            ' The flag is set before serializing, so it stays True even if serialization fails.
-            mTieneVentaVehiculo = True
+            ' The flag is set only after the complement has been serialized and loaded.
             Dim Complemento As String = Me.SerializarVentaVehiculo(vehiculo)
             XmlComplemento.Load(Complemento)
+            mTieneVentaVehiculo = True
             If IO.File.Exists(Complemento) Then IO.File.Delete(Complemento)
         Catch ex As Exception
+            Throw
         End Try
-        ' The qualified name must match the prefix registered in SerializarVentaVehiculo. An empty
-        ' document from a failed load makes this line throw.
+        ' The qualified name must match the prefix registered in SerializarVentaVehiculo. A failed
+        ' load is rethrown by the Catch.
         XmlComplemento.GetElementsByTagName("ventavehiculos:VentaVehiculos")(0).Attributes.RemoveNamedItem("xmlns:ventavehiculos")
 
         Dim Nodos As New List(Of Xml.XmlElement)
@@ -248,8 +258,11 @@ Partial Public Class CFDI_x4
         ns.Add("ventavehiculos", "http://www.sat.gob.mx/ventavehiculos")
 
         Dim serializer As New Xml.Serialization.XmlSerializer(GetType(VentaVehiculos))
-        serializer.Serialize(writer, vehiculo, ns)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, vehiculo, ns)
+        Finally
+            writer.Close()
+        End Try
         writer = Nothing
         ns = Nothing
         Return PathComplemento
@@ -274,6 +287,7 @@ Partial Public Class CFDI_x4
         Dim cFact As Org.BouncyCastle.X509.X509CertificateParser
         cFact = New Org.BouncyCastle.X509.X509CertificateParser
         v3Cert = cFact.ReadCertificate(sr)
+        sr.Close()
         Dim pubkey
         pubkey = v3Cert.GetPublicKey
         v3Cert.GetPublicKey()
