@@ -213,7 +213,7 @@ Partial Public Class CFDI_x4
         _CFDIRelacionados.Add(
            New ComprobanteCfdiRelacionados With {
               .TipoRelacion = TipoRelacion,
-              .CfdiRelacionado = cCFDIRelacionado
+              .CfdiRelacionado = _CFDIRelacionado.ToArray()
            }
         )
         ' Call this only after adding the UUIDs with AgregaCFDIRelacionado. ToArray copies the
@@ -249,10 +249,10 @@ Partial Public Class CFDI_x4
   Dim TrasladosDelProducto As New List(Of ComprobanteConceptoImpuestosTraslado)
   Dim RetencionesDelProducto As New List(Of ComprobanteConceptoImpuestosRetencion)
   Public Sub AgregaImpuestoTrasladoDelProducto(Impuesto As String, Base As String, Importe As String, TasaOCuota As Double, TipoFactor As String)
-     ' Exento marks Importe and TasaOCuota as not specified, so they are not written, but CDec
-     ' still parses Importe and Base. An empty or non-numeric string throws InvalidCastException
-     ' even for Exento. TasaOCuota is kept to six decimals, e.g. 0.16 becomes 0.160000.
-     TrasladosDelProducto.Add(New ComprobanteConceptoImpuestosTraslado With {.Impuesto = Impuesto, .ImporteSpecified = IIf(TipoFactor = "Exento", False, True), .Importe = CDec(Importe), .Base = CDec(Base), .TipoFactor = TipoFactor, .TasaOCuotaSpecified = IIf(TipoFactor = "Exento", False, True), .TasaOCuota = FormatNumber(TasaOCuota, 6)})
+     ' Exento marks Importe and TasaOCuota as not specified, so they are not written, and Importe
+     ' is not parsed. CDec still parses Base, so an empty or non-numeric Base throws
+     ' InvalidCastException even for Exento. TasaOCuota is kept to six decimals, e.g. 0.16 becomes 0.160000.
+     TrasladosDelProducto.Add(New ComprobanteConceptoImpuestosTraslado With {.Impuesto = Impuesto, .ImporteSpecified = IIf(TipoFactor = "Exento", False, True), .Importe = If(TipoFactor = "Exento", 0D, CDec(Importe)), .Base = CDec(Base), .TipoFactor = TipoFactor, .TasaOCuotaSpecified = IIf(TipoFactor = "Exento", False, True), .TasaOCuota = FormatNumber(TasaOCuota, 6)})
      ' The array is rebuilt from the whole list on each call. Nothing here clears
      ' TrasladosDelProducto, so every transfer added on this instance stays in the array.
      cImpuestosDelProducto.Traslados = TrasladosDelProducto.ToArray()
