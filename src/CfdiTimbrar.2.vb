@@ -66,11 +66,11 @@ Partial Module CfdiTimbrar
             Case "700"
                 tmpMensaje = Replace("700 Error en autorizacion del usuario", Codigo & " ", "")
             Case "701"
-                tmpMensaje = Replace("701:            No autorizado", Codigo & " ", "")
+                tmpMensaje = Replace("701 No autorizado", Codigo & " ", "")
             Case "702"
                 tmpMensaje = Replace("702 Combinacion de usuario/contraseña invalida", Codigo & " ", "")
             Case "703"
-                tmpMensaje = Replace("703:            Saldo insuficiente", Codigo & " ", "")
+                tmpMensaje = Replace("703 Saldo insuficiente", Codigo & " ", "")
             Case "704"
                 tmpMensaje = Replace("704 Usuario distinto del RFC emisor (no aplica para usuarios de tipo agencia)", Codigo & " ", "")
             Case "801"
@@ -88,7 +88,7 @@ Partial Module CfdiTimbrar
             ' In Visual Basic string comparison, Nothing compares equal to "". Both an empty
             ' Codigo and a Nothing Codigo therefore land in this case rather than in Case Else.
             Case ""
-                tmpMensaje = Replace("904:            Solicitud vacia", Codigo & " ", "")
+                tmpMensaje = Replace("904 Solicitud vacia", "904 ", "")
             Case "905"
                 tmpMensaje = Replace("905 Metodo de HTTP no permitido", Codigo & " ", "")
             Case "906"
