@@ -41,13 +41,13 @@ Partial Module CfdiTimbrar
 
 
     ''' <summary>
-    ''' The total is formatted with dTotal.ToString(), which uses the current culture. On a machine
-    ''' that uses a comma for decimals, 1160.5 is sent as "1160,5".
+    ''' The total is formatted with the invariant culture, so 1160.5 is sent as "1160.5" on any
+    ''' machine.
     ''' </summary>
     Public Function ActualizaEstatusFiscalDeFactura(ByVal sCve_Documento As String, ByVal sUUID As String, ByVal sRFCE As String, ByVal sRFCR As String, ByVal dTotal As Double) As SAT_ConsultaResult
         Dim resp As SAT_ConsultaResult = Nothing
         resp = SAT_WSDL.ConsultarEstatusCFDI("" &
-                                 "id=" & Trim(sUUID) & "&re=" & Trim(sRFCE) & "&rr=" & Trim(sRFCR) & "&tt=" & Trim(dTotal.ToString()))
+                                 "id=" & Trim(sUUID) & "&re=" & Trim(sRFCE) & "&rr=" & Trim(sRFCR) & "&tt=" & Trim(dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)))
 
         ' The row is updated only when ValidacionEFOS equals "200". Otherwise the response is
         ' returned and the database is left untouched.
@@ -142,10 +142,9 @@ Partial Module CfdiTimbrar
                 xml.LoadXml(response)
                 Dim namespaces As XmlNamespaceManager = New XmlNamespaceManager(xml.NameTable)
                 namespaces.AddNamespace("cancela", "http://cancelacfd.sat.gob.mx")
-                ' The path "//Folios" has no prefix, so it matches only Folios elements in no
-                ' namespace. The "cancela" namespace registered above is not used by this
-                ' expression.
-                Dim foliosList As XmlNodeList = xml.DocumentElement.SelectNodes("//Folios", namespaces)
+                ' The path matches Folios elements either in no namespace or in the "cancela"
+                ' namespace registered above.
+                Dim foliosList As XmlNodeList = xml.DocumentElement.SelectNodes("//Folios | //cancela:Folios", namespaces)
 
 
                 If foliosList.Count = 0 Then
@@ -154,11 +153,12 @@ Partial Module CfdiTimbrar
                 End If
                 ' Only the first folio is read, even if the receipt lists several.
                 Dim folioNode As XmlNode = foliosList(0)
-                ' Each folio must carry UUID and EstatusUUID children in no namespace. A missing
+                ' Each folio must carry UUID and EstatusUUID children in no namespace or in the
+                ' "cancela" namespace. A missing
                 ' one makes SelectSingleNode return Nothing, and the NullReferenceException that
                 ' follows is not caught by the XmlException handler.
-                Dim csduuid As String = folioNode.SelectSingleNode("UUID", namespaces).InnerXml
-                Dim EstatusUUID As String = folioNode.SelectSingleNode("EstatusUUID", namespaces).InnerXml
+                Dim csduuid As String = folioNode.SelectSingleNode("UUID | cancela:UUID", namespaces).InnerXml
+                Dim EstatusUUID As String = folioNode.SelectSingleNode("EstatusUUID | cancela:EstatusUUID", namespaces).InnerXml
                 ' Test cancellations skip saving the receipt but still set the cancelled flag and
                 ' return True.
                 If Not Pruebas Then
@@ -425,6 +425,7 @@ SGTE:
                 End With
 
                 CmdGuardaInfoFiscal.ExecuteNonQuery()
+                xmlRead.Close()
 
                 ' The procedure reports failure through @iError, with the text in @msg.
                 If Not CmdGuardaInfoFiscal.Parameters("@iError").Value = 0 Then
@@ -515,6 +516,7 @@ SGTE:
                 End With
 
                 CmdGuardaInfoFiscal.ExecuteNonQuery()
+                xmlRead.Close()
 
                 If Not CmdGuardaInfoFiscal.Parameters("@iError").Value = 0 Then
                     MsgBox("Error al Intentar Guardar informacion  [" + CmdGuardaInfoFiscal.Parameters("@msg").Value + "]", MsgBoxStyle.Exclamation, "SP_Aplicar_Teso")
@@ -565,9 +567,8 @@ MError:
 
         If Not CmdXml.Parameters("@iError").Value = 0 Then
             MsgBox("Error al Intentar Guardar informacion  [" + CmdXml.Parameters("@msg").Value + "]", MsgBoxStyle.Exclamation, "SP_Aplicar_Teso")
-            ' Assigning False to the String result returns the text "False" when the procedure
-            ' reports an error.
-            DescargarXML = False
+            ' An empty string is returned when the procedure reports an error.
+            DescargarXML = ""
         Else
             If IsDBNull(CmdXml.Parameters("@sXml").Value) Then
                 ' A missing XML returns an empty string after warning the user.
