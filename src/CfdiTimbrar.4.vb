@@ -279,6 +279,7 @@ Partial Module CfdiTimbrar
 
             End While
         End If
+        rTimbrado.Close()
         ' ===== Totales del Detalle vs. encabezado del documento =====
         If BTrasnferencia Then
             Dim dSuma_Det As Double = 0.0
@@ -316,8 +317,8 @@ Partial Module CfdiTimbrar
             sSql = "  Select Coalesce(UUID_Rel,'X') as UUID_Rel,Coalesce(c_TipoRelacion,'X') as c_TipoRelacion,"
             sSql = sSql & "  Coalesce((Select Count(c_TipoRelacion)From Cli_CFDI_Relacionados x where x.Cve_Documento=R.Cve_Documento ),0) as Num  "
             sSql = sSql & " From Cli_CFDI_Relacionados R "
-            ' LIKE with a trailing % matches every document key that begins with this one.
-            sSql = sSql & " Where R.Cve_Documento like @Cve_Documento + '%'"
+            ' Only rows whose document key equals this one are matched.
+            sSql = sSql & " Where R.Cve_Documento = @Cve_Documento"
 
             Dim cmdRelacionados As New SqlCommand(sSql, Glb_cnnServer())
             cmdRelacionados.Parameters.AddWithValue("@Cve_Documento", Trim(sMovInternoNC))
@@ -364,6 +365,7 @@ Partial Module CfdiTimbrar
             End If
             rRelacionados.Close()
             rRelacionados = Nothing
+            CadenaError = CadenaError + CadenaERRORRelacionados
 
             If Len(Trim(CadenaError)) <= 0 Then
 
