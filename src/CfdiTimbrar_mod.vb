@@ -331,6 +331,7 @@ Partial Module CfdiTimbrar
 
             End While
         End If
+        DrReporte.Close()
 
         ' The dated folder is created before signing writes the XML into it.
         If Not System.IO.Directory.Exists(sRutaXML) Then
@@ -355,9 +356,9 @@ Partial Module CfdiTimbrar
             sSQL = "  Select Coalesce(UUID_Rel,'X') as UUID_Rel,Coalesce(c_TipoRelacion,'X') as c_TipoRelacion,"
             sSQL += "  Coalesce((Select Count(c_TipoRelacion)From Cli_CFDI_Relacionados x where x.Cve_Documento=R.Cve_Documento ),0) as Num  "
             sSQL += " From Cli_CFDI_Relacionados R "
-            ' Prefix match on the document key. Num counts only rows whose key equals each row's
-            ' own key exactly, and the array is sized from the first row's Num.
-            sSQL += " Where R.Cve_Documento like @Cve_Documento + '%'"
+            ' Exact match on the document key. Num counts the same rows, and the array is sized
+            ' from the first row's Num.
+            sSQL += " Where R.Cve_Documento = @Cve_Documento"
 
             Dim DrFactRel As SqlCommand = New SqlCommand(sSQL, Conexiones.Glb_cnnServer)
             DrFactRel.Parameters.AddWithValue("@Cve_Documento", Trim(sIdDocumento))
@@ -414,6 +415,7 @@ Partial Module CfdiTimbrar
             ' connection.
             DRR.Close()
             DRR = Nothing
+            sErroresRelacionado = sErroresTipoRelacion
 
             If Len(Trim(sErroresValidacion)) <= 0 Then
                 oComp.AgregaEmisor(sRfc_E, sNombre_E, sRegimenFiscal_E, "")
