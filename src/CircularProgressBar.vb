@@ -118,7 +118,7 @@ Public Class CircularProgressBar
         End Using
 
         ' Calcula el ángulo para el progreso
-        Dim angle As Single = CSng(360 * ((_value - _minimum) / (_maximum - _minimum)))
+        Dim angle As Single = If(_maximum = _minimum, 0.0F, CSng(360 * ((_value - _minimum) / (_maximum - _minimum))))
 
         ' Dibuja el círculo de progreso
         Using progressPen As New Pen(_progressColor, LineWidth)
@@ -131,15 +131,16 @@ Public Class CircularProgressBar
 
         ' Calcula el tamaño de la fuente en función del ancho del control
         Dim fontSize As Integer = CInt(Width / 5) ' Ajusta el tamaño según el control
-        Dim progressFont As New Font("Segoe UI", fontSize, FontStyle.Bold)
+        Using progressFont As New Font("Segoe UI", fontSize, FontStyle.Bold)
 
-        ' Muestra el porcentaje en el centro
-        Dim percentage As Integer = CInt((_value - _minimum) / (_maximum - _minimum) * 100)
-        Dim progressText As String = $"{percentage}%"
-        Dim textSize As SizeF = g.MeasureString(progressText, progressFont)
-        Dim textPosition As New PointF((Width - textSize.Width) / 2, (Height - textSize.Height) / 2)
+            ' Muestra el porcentaje en el centro
+            Dim percentage As Integer = If(_maximum = _minimum, 0, CInt((_value - _minimum) / (_maximum - _minimum) * 100))
+            Dim progressText As String = $"{percentage}%"
+            Dim textSize As SizeF = g.MeasureString(progressText, progressFont)
+            Dim textPosition As New PointF((Width - textSize.Width) / 2, (Height - textSize.Height) / 2)
 
-        g.DrawString(progressText, progressFont, Brushes.Black, textPosition)
+            g.DrawString(progressText, progressFont, Brushes.Black, textPosition)
+        End Using
     End Sub
 
 End Class
