@@ -250,7 +250,7 @@ Public Class ComercioDigitalCFDIv4
 
 
         If usr_ws.Length < 12 OrElse usr_ws.Length > 13 OrElse Q.checkForSQLInjection(usr_ws) Then
-            codigo = 801
+            codigo = 701
             mensaje = "701  Error Usuario/Password Invalido"
             Exit Sub
         End If
@@ -367,7 +367,7 @@ Public Class ComercioDigitalCFDIv4
 
     ''' <summary>
     ''' Fetches the stored XML through getTodo. The text body is re-encoded as UTF-8 bytes, and
-    ''' codigo comes from Q.toi of getTodo's string code.
+    ''' codigo comes from Q.toi of getTodo's string code; a failure whose code reads as 0 gives 999.
     ''' </summary>
     Public Shared Sub getCfdiPorUUID(usr_ws As String, pwd_ws As String, rfcEmisor As String, uuid As String,
                                       ByRef codigo As Integer, ByRef mensaje As String,
@@ -385,6 +385,7 @@ Public Class ComercioDigitalCFDIv4
             cfdi_timbrado = Encoding.UTF8.GetBytes(acuse)
         Else
             codigo = Q.toi(codigoW)
+            If codigo = 0 Then codigo = 999
             Exit Sub
         End If
 
