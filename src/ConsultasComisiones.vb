@@ -40,6 +40,8 @@ Public Class ConsultasComisiones
         ' success branch.
         If sqlInsert.Parameters("@iError").Value = 1 Then
             MsgBox(sqlInsert.Parameters("@msg").Value, vbCritical, Application.ProductName)
+            Agregar_Actualizar_ObjtXVendedor = 1
+            Exit Function
         Else
             Agregar_Actualizar_ObjtXVendedor = False
             Exit Function
@@ -133,8 +135,8 @@ MyError:
                 For i As Integer = 1 To Fila Step 1
                     ' A cell whose text is exactly "0" colors its whole sheet row. Values such as
                     ' "0.00" do not match.
-                    If exHoja.Cells(i, 21).Value.ToString = "0" Then
-                        exHoja.Rows(i).Interior.Color = Color.LightSalmon
+                    If Convert.ToString(exHoja.Cells(i, 21).Value) = "0" Then
+                        exHoja.Rows(i).Interior.Color = ColorTranslator.ToOle(Color.LightSalmon)
                     End If
                 Next
             End If
@@ -153,6 +155,12 @@ MyError:
             exLibro = Nothing
             exApp = Nothing
         Catch ex As Exception
+            If exApp IsNot Nothing AndAlso Not exApp.Visible Then
+                exApp.DisplayAlerts = False
+                exApp.Quit()
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(exApp)
+                exApp = Nothing
+            End If
             MsgBox(ex.Message, vbCritical, "Error al exportar a Excel")
         End Try
     End Sub
@@ -189,6 +197,8 @@ MyError:
 
         If sqlInsert.Parameters("@iError").Value = 1 Then
             MsgBox(sqlInsert.Parameters("@msg").Value, vbCritical, Application.ProductName)
+            Agregar_Factores = 1
+            Exit Function
         Else
             Agregar_Factores = False
             Exit Function
@@ -266,6 +276,8 @@ MyError:
 
         If sqlInsert.Parameters("@iError").Value = 1 Then
             MsgBox(sqlInsert.Parameters("@msg").Value, vbCritical, Application.ProductName)
+            Agregar_Exlusiones = 1
+            Exit Function
         Else
             Agregar_Exlusiones = False
             Exit Function
@@ -355,15 +367,16 @@ MyError:
         Dim reader As SqlDataReader = sqlConsulta.ExecuteReader
 
         Dim dat As New DataTable
+        dat.Load(reader)
+        reader.Close()
 
-        If sqlConsulta.Parameters("@iError").Value <> 0 Then
+        If Not IsDBNull(sqlConsulta.Parameters("@iError").Value) AndAlso sqlConsulta.Parameters("@iError").Value <> 0 Then
             MsgBox(sqlConsulta.Parameters("@msg").Value, MsgBoxStyle.Exclamation, "Atencion")
             ' Clears the global flag whenever the procedure reports a nonzero @iError, and the
             ' grid is left empty.
             Glb_iExisteCliente = 0
             Exit Sub
         Else
-            dat.Load(reader)
             dgv_Detalle.DataSource = dat
 
             ' These indexes follow the procedure's result column order. Columns 22 and 27 keep the
@@ -450,13 +463,14 @@ MiError:
         Dim reader As SqlDataReader = sqlConsulta.ExecuteReader
 
         Dim dat As New DataTable
+        dat.Load(reader)
+        reader.Close()
 
-        If sqlConsulta.Parameters("@iError").Value <> 0 Then
+        If Not IsDBNull(sqlConsulta.Parameters("@iError").Value) AndAlso sqlConsulta.Parameters("@iError").Value <> 0 Then
             MsgBox(sqlConsulta.Parameters("@msg").Value, MsgBoxStyle.Exclamation, "Atencion")
             Glb_iExisteCliente = 0
             Exit Sub
         Else
-            dat.Load(reader)
             dgv_Detalle.DataSource = dat
 
             Dim ATotalFacturad As DataGridViewColumn = dgv_Detalle.Columns.Item(6)
@@ -511,13 +525,14 @@ MiError:
         Dim reader As SqlDataReader = sqlConsulta.ExecuteReader
 
         Dim dat As New DataTable
+        dat.Load(reader)
+        reader.Close()
 
-        If sqlConsulta.Parameters("@iError").Value <> 0 Then
+        If Not IsDBNull(sqlConsulta.Parameters("@iError").Value) AndAlso sqlConsulta.Parameters("@iError").Value <> 0 Then
             MsgBox(sqlConsulta.Parameters("@msg").Value, MsgBoxStyle.Exclamation, "Atencion")
             Glb_iExisteCliente = 0
             Exit Sub
         Else
-            dat.Load(reader)
             dgv_Detalle.DataSource = dat
 
             Dim ATotalFacturad As DataGridViewColumn = dgv_Detalle.Columns.Item(3)

@@ -58,6 +58,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         Public Property ScreenUpdating As Boolean = True
+        Public Property DisplayAlerts As Boolean = True
 
         Public ReadOnly Property ActiveWorkbook As Workbook
             Get
