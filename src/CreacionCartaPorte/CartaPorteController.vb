@@ -371,8 +371,8 @@ Namespace CreacionCartaPorte
                 End If
 
                 If datosTransporte.TieneRemolque2 Then
-                    datosTransporte.SubTipoRem2 = datosTablaTransporte.Item("SubTipoRem1").ToString
-                    datosTransporte.Placa2 = datosTablaTransporte.Item("Placa1").ToString
+                    datosTransporte.SubTipoRem2 = datosTablaTransporte.Item("SubTipoRem2").ToString
+                    datosTransporte.Placa2 = datosTablaTransporte.Item("Placa2").ToString
                 Else
                     datosTransporte.SubTipoRem2 = String.Empty
                     datosTransporte.Placa2 = String.Empty
