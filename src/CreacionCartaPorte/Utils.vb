@@ -32,6 +32,7 @@ Public Class Utils
     cb.DisplayMember = "Value"
     cb.ValueMember = "Key"
     cb.Items.Add(New DictionaryEntry("-01", "-SELECCIONE-"))
+    cb.Enabled = False
   End Sub
 
   Public Sub BindCombobox(ByRef cb As ComboBox, ByRef dt As DataTable)
