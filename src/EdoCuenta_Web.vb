@@ -367,7 +367,7 @@ Public Class EdoCuenta_Web
         <img src=" & imgSrc & " alt='LOGO'>
       </div>
       <div class='empresa'>
-        <strong>" & RFC_Empresa & "   </strong><br>
+        <strong>" & Empresa & "   </strong><br>
         " & Direccion_1 & " <br>
         " & Direccion_2 & " 
       </div>
@@ -758,7 +758,7 @@ Public Class EdoCuenta_Web
         <img src=" & imgSrc & " alt='LOGO'>
       </div>
       <div class='empresa'>
-        <strong>" & RFC_Empresa & "   </strong><br>
+        <strong>" & Empresa & "   </strong><br>
         " & Direccion_1 & " <br>
         " & Direccion_2 & " 
       </div>
