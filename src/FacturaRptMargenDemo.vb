@@ -145,6 +145,7 @@ Friend Class FacturaRptMargenDemo
         Next
 
         Dim report As New ReportDocument()
+        Try
         ' OpenReportByTempCopy loads a temporary copy, so the .rpt file at that path is not
         ' held open by the report.
         report.Load(RutaReporte(If(conColumnasNuevas, RPT_MARGEN, RPT_ACTUAL)), OpenReportMethod.OpenReportByTempCopy)
@@ -153,7 +154,9 @@ Friend Class FacturaRptMargenDemo
         report.Database.Tables(0).SetDataSource(dt)
         report.Database.Tables(1).SetDataSource(TablaBancos())
         report.ExportToDisk(ExportFormatType.PortableDocFormat, ruta)
-        report.Close() : report.Dispose()
+        Finally
+            report.Close() : report.Dispose()
+        End Try
     End Sub
 
 End Class
