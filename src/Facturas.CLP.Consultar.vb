@@ -21,6 +21,7 @@ Partial Public Class frmRemisiones
                 NombreReporteCrystal = "rptRepDoctosClientes_" & Glb_Prefijo_Reporte & ".rpt"
                 sTitFiltro = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 2
+                dtDatos = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" & Glb_Prefijo_Reporte & ".rpt"
                 sTitFiltro = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 3
@@ -28,19 +29,21 @@ Partial Public Class frmRemisiones
                 NombreReporteCrystal = "rptRepDoctosClientesDet_" & Glb_Prefijo_Reporte & ".rpt"
                 sTitFiltro = "Reporte DETALLADO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 4
+                dtDatos = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesDetVend_" & Glb_Prefijo_Reporte & ".rpt"
                 sTitFiltro = "Reporte DETALLADO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
         End Select
 
         Comm = New SqlClient.SqlCommand(sSql, Glb_cnnServer)
         Dr = Comm.ExecuteReader
+        Try
         dtDatos.Rows.Clear()
 
         If Dr.HasRows Then
             While Dr.Read
                 Dw = dtDatos.NewRow
 
-                If iOpt = 1 Or iOpt = 3 Then
+                If iOpt = 1 Or iOpt = 2 Then
                     Dw.Item("movimiento") = Trim(Dr!movimiento)
                     Dw.Item("Folio") = Trim(Dr!Folio)
                     ' Dates are stored as yyyy/MM/dd text, so sorting by the string is still
@@ -65,7 +68,7 @@ Partial Public Class frmRemisiones
                     Dw.Item("Moneda") = Dr.Item("Moneda")
                     Dw.Item("TC") = FormatNumber(Dr.Item("TCambio"), 2)
                 Else
-                    Dw.Item("Movimiento") = Trim(Dr!Movimiento)
+                    Dw.Item("Movimiento") = Trim(Dr!Cve_Documento)
                     Dw.Item("Folio") = Trim(Dr!Folio)
                     Dw.Item("Fecha") = Format(Dr.Item("Fecha"), "yyyy/MM/dd")
                     Dw.Item("Cliente") = Trim(Dr.Item("Cliente"))
@@ -90,9 +93,11 @@ Partial Public Class frmRemisiones
                 dtDatos.Rows.Add(Dw)
             End While
         End If
+        Finally
         ' The reader is closed before the report loads. Without MARS, the shared connection
         ' accepts no other command while a reader is open.
         Dr.Close()
+        End Try
         Dr = Nothing
 
         Frm_R = New FrmReporte
