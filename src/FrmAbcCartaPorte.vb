@@ -53,12 +53,14 @@ Public Class frmAbcCartaPorte
             ' is used. For example, text holding UUID="AB12-CD34" becomes AB12-CD34.
             If (renglon("Timbre") IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(renglon("Timbre").ToString())) Then
                 Dim sola As String = renglon("Timbre").ToString()
-                Dim matches1 = Regex.Matches(sola, "UUID=""[A-Z0-9a-z-]+""")
-                Dim x = Regex.Matches(matches1(0).ToString(), """[A-Z0-9a-z-]+""")
-                Dim uuid = x(0).ToString().Replace("""", "")
-                ' This overwrites the value in the caller's DataTable, so after binding the grid
-                ' and the table hold only the UUID.
-                renglon("Timbre") = uuid
+                Dim matches1 = Regex.Matches(sola, "UUID=""[A-Z0-9a-z-]+""", RegexOptions.IgnoreCase)
+                If (matches1.Count > 0) Then
+                    Dim x = Regex.Matches(matches1(0).ToString(), """[A-Z0-9a-z-]+""")
+                    Dim uuid = x(0).ToString().Replace("""", "")
+                    ' This overwrites the value in the caller's DataTable, so after binding the grid
+                    ' and the table hold only the UUID.
+                    renglon("Timbre") = uuid
+                End If
             End If
         Next
 
@@ -259,7 +261,7 @@ Public Class frmAbcCartaPorte
             Dim aCFDI As New CFDI_x4
             strErrores = aCFDI.SellarXML(pathLlave, passKey, pathCertificado, miXDoc, erroValida)
             If (Not strErrores = "") Then
-                MsgBox(Err.Description, MsgBoxStyle.OkOnly, strErrores)
+                MsgBox(strErrores, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error (Timbrar documento)")
                 Exit Sub
             End If
 
@@ -329,7 +331,7 @@ Public Class frmAbcCartaPorte
             Exit Sub
         End If
 
-        Dim timbrada As String = CStr(dgvCartasPorte.SelectedRows(0).Cells("ColTimbre").Value)
+        Dim timbrada As String = Convert.ToString(dgvCartasPorte.SelectedRows(0).Cells("ColTimbre").Value)
         If (String.IsNullOrWhiteSpace(timbrada) = True) Then
             MsgBox("El documento seleccionado no está timbrado", MsgBoxStyle.OkOnly, "Error ( Genera PDF )")
             Exit Sub
