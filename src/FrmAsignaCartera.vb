@@ -8,10 +8,12 @@ Public Class FrmAsignaCartera
         txtvendedorBase.Text = vendedorNombre
         CargaSucursal()
 
-        ' Index 1 is the second branch row, so the list must hold at least two rows or this
-        ' throws. Changing the index runs CmbSucursalConsulta_SelectedIndexChanged, which loads
+        ' Index 1 is the second branch row, so it is only selected when the list holds at least
+        ' two rows. Changing the index runs CmbSucursalConsulta_SelectedIndexChanged, which loads
         ' the reps and then the clients.
-        CmbSucursalConsulta.SelectedIndex = 1
+        If CmbSucursalConsulta.Items.Count > 1 Then
+            CmbSucursalConsulta.SelectedIndex = 1
+        End If
     End Sub
 
     Private Sub CargaSucursal()
@@ -57,6 +59,13 @@ Public Class FrmAsignaCartera
                 ' the same index.
                 consultaClientes()
 
+            Else
+                RemoveHandler CboVendedor.SelectedIndexChanged, AddressOf CboVendedor_SelectedIndexChanged
+                CboVendedor.DataSource = Nothing
+                AddHandler CboVendedor.SelectedIndexChanged, AddressOf CboVendedor_SelectedIndexChanged
+                grid.DataSource = Nothing
+                grid.Columns.Clear()
+                grid.Rows.Clear()
             End If
         Catch ex As Exception
             MsgBox("Error: " & ex.Message)
