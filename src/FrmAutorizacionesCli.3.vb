@@ -48,8 +48,8 @@ Partial Public Class FrmAutorizacionesCli
             stSql = stSql & " AND  CA.Autorizado ='NO'"
         End If
         If ChkFechas.Checked = True Then
-            ' Both bounds are sent as text with year, month and day only, so any time of day is
-            ' absent from them.
+            ' Both bounds are sent as text; the end one carries 23:59:59 so the whole end day is
+            ' included.
             stSql = stSql & " And fechaSolicitud  >= @FechaIni"
             stSql = stSql & " And fechaSolicitud  <= @FechaFin"
         End If
@@ -59,7 +59,7 @@ Partial Public Class FrmAutorizacionesCli
         CommSelect.Parameters.AddWithValue("@Id_Solicita", "" & cmbNombreSolicita.SelectedValue)
         CommSelect.Parameters.AddWithValue("@Id_Autoriza", "" & CmbResponsables.SelectedValue)
         CommSelect.Parameters.AddWithValue("@FechaIni", Format(dpFechaIni.Value, "yyyy/MM/dd"))
-        CommSelect.Parameters.AddWithValue("@FechaFin", Format(dpFechaFin.Value, "yyyy/MM/dd"))
+        CommSelect.Parameters.AddWithValue("@FechaFin", Format(dpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59")
         RsAutorizaciones = CommSelect.ExecuteReader()
         Me.Cursor = Cursors.WaitCursor
         If Grid.Rows.Count >= 0 Then
@@ -99,6 +99,7 @@ Partial Public Class FrmAutorizacionesCli
 ' If an error happens partway, the grid keeps whatever rows were added before it. The cursor is
 ' reset so the form does not stay busy.
 Err_RellenaGrid:
+        If Not RsAutorizaciones Is Nothing Then RsAutorizaciones.Close()
         RsAutorizaciones = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
@@ -200,6 +201,7 @@ Err_RellenaGrid:
                 End If
             End While
         End If
+        RsPedidosProveedorReng.Close()
         Me.Cursor = Cursors.Default
         Exit Sub
 Err_RellenaGridPedidosArti:
@@ -245,7 +247,7 @@ Err_RellenaGridPedidosArti:
         Return True
 Err_ActualizaAutorizacion:
         bRes = False
-        Tran.Rollback()
+        If Not Tran Is Nothing Then Tran.Rollback()
         MsgBox(Err.Description, vbCritical, "Error al intentar actualizar el estatus de la Solicitud de Autorizacion del pedido Taller)")
         Return bRes
     End Function
