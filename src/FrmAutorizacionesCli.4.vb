@@ -17,14 +17,14 @@ Partial Public Class FrmAutorizacionesCli
         ' return above.
         Dim RegTabla As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Tabla").Value
         Dim RecibeMov As String
-        RegTabla = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Movimiento").Value
+        RecibeMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Movimiento").Value
 
         Dim Sql As String = ""
 
-        Sql = Sql & " select "
+        Sql = Sql & " select CA.* "
         ' Doubling "]" keeps the value inside the bracketed identifier, so a "]" in the name
         ' cannot end the table name early.
-        Sql = Sql & " FROM [" & Replace(RegTabla, "]", "]]") & "] "
+        Sql = Sql & " FROM [" & Replace(RegTabla, "]", "]]") & "] CA "
         Sql = Sql & " order by CA.Id_Autorizacion "
 
         If RegTabla = "Facturas" Then
@@ -103,14 +103,14 @@ Partial Public Class FrmAutorizacionesCli
         ' Both the normal exit and the error handler set the cursor back to Default.
         Me.Cursor = Cursors.WaitCursor
         If GridArti.Rows.Count >= 0 Then
-            Grid.Rows.Clear()
+            GridArti.Rows.Clear()
         End If
         If dr.HasRows Then
             'Cargamos los datos
             Do While dr.Read()
-                GridArti.Rows.Add(CInt(dr("Id_Autorizacion")), Trim(dr("Select V.movimiento")), Trim(dr("Serie")), Trim(dr("Folio")) _
+                GridArti.Rows.Add(CInt(dr("Id_Autorizacion")), Trim(dr("movimiento")), Trim(dr("Serie")), Trim(dr("Folio")) _
                                                              , Trim(dr("Fecha")), Trim(dr("id_sucursal")) _
-                                                             , Trim(dr("ID_Cliente, V.GpoCredito")) _
+                                                             , Trim(dr("ID_Cliente")) _
                                                              , Trim(dr("NomFac")) _
                                                              , Trim(dr("entrecallesfac")) _
                                                              , Trim(dr("ColoniaFac")) _
@@ -149,17 +149,17 @@ Partial Public Class FrmAutorizacionesCli
                 Dim Estatus As String = UCase(Trim(dr("EstatusAutorizacion")))
 
                 If Estatus = "1" Then
-                    ' Styling always targets the last row of Grid; Cells(5) is the sixth column.
-                    Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
-                    Grid.Rows(Grid.Rows.Count - 1).Cells(5).Style.ForeColor = Color.DarkBlue
+                    ' Styling always targets the last row of GridArti; Cells(5) is the sixth column.
+                    GridArti.Rows(GridArti.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
+                    GridArti.Rows(GridArti.Rows.Count - 1).Cells(5).Style.ForeColor = Color.DarkBlue
 
                 ElseIf Estatus = "0" Then
-                    Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.DarkGray
-                    Grid.Rows(Grid.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Maroon
+                    GridArti.Rows(GridArti.Rows.Count - 1).DefaultCellStyle.BackColor = Color.DarkGray
+                    GridArti.Rows(GridArti.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Maroon
 
                 Else
-                    Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightGreen
-                    Grid.Rows(Grid.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Black
+                    GridArti.Rows(GridArti.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightGreen
+                    GridArti.Rows(GridArti.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Black
                 End If
                 Cont = Cont + 1
             Loop
