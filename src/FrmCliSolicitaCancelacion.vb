@@ -158,7 +158,6 @@ L0:
     Sub Mail()
         On Error GoTo L0
         Dim Mensaje As Mensaje
-        Dim Asunto As String = "Autorización"
         Dim CorreoEnviado As Boolean
         Dim sLinkAprueba As String
         Dim RutaServidor As String
