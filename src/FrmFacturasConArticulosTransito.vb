@@ -82,6 +82,7 @@ Public Class FrmFacturasConArticulosTransito
 
         Reader = Conexiones.ALM_SP_Rpt_Facturas_Reparto_Transito(sSucursal, sCliente, sVendedor, Trim(txtFactura.Text), IIf(chkTipoCliente.Checked = True, 1, 0), IIf(chkTipoReparto.Checked = True, 1, 0), Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1), Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2), cmbEstatus.Text)
         Dim iCont As Integer = 0
+        Try
 
         ' The wait cursor is set after the query has returned, so it covers only filling the grid.
         Me.Cursor = Cursors.WaitCursor
@@ -145,6 +146,9 @@ Public Class FrmFacturasConArticulosTransito
 
             Loop
         End If
+        Finally
+            Reader.Close()
+        End Try
         Me.Cursor = Cursors.Default
         ' The title shows how many rows were loaded, for example "(12) Registros Encontrados".
         Me.Text = My.Application.Info.ProductName + " (" & iCont & ") Registros Encontrados "
@@ -232,7 +236,8 @@ Public Class FrmFacturasConArticulosTransito
 
     Private Sub CboSucursalConsulta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSucursalConsulta.SelectedIndexChanged
         If iOpc = 1 Then
-            Conexiones.pubRellenarCboVendedores(CboVendedor, True, "", sSucursal)
+            Dim sSuc As String = Trim(UCase(CboSucursalConsulta.Text))
+            Conexiones.pubRellenarCboVendedores(CboVendedor, True, "", IIf(sSuc = "TODOS" Or sSuc = "TODAS" Or sSuc = "0", "", CboSucursalConsulta.Text))
         End If
     End Sub
 
