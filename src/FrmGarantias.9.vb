@@ -9,6 +9,7 @@ Partial Public Class frmGarantias
 
     Private Sub GridArti_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridArti.CellDoubleClick
         'Buscamos Articulos Rellenos
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDISPONIBLE" Then
             ' The reserved-articles dialog is pre-filled with the article code, branch and
             ' description of the clicked row.
@@ -249,7 +250,7 @@ errHandler:
         mmMsg.Body = "Envio de Cotizacion Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos " 'Set Body of email
 
         If iopc = 1 Then
-            sDestinarioCC = "vendedor@correo.example"
+            sDestinarioCC = sDestinarioCC.Trim
             'Mandamos el correo al propio que esta enviando la cotizacion.
             If sDestinarioCC.ToString.Trim.Length <= 0 Then
                 MsgBox("El Vendedor actual no tiene una cuenta de correo asignada, no es posible enviar la cotizacion por correo", MsgBoxStyle.Critical, "Imposible Continuar")
@@ -287,6 +288,7 @@ errHandler:
             End If
         End If
 
+        If sDestinarioCC.Trim.Length > 0 Then mmMsg.CC.Add(sDestinarioCC.Trim)
         'Generamos el PDF y lo mandamos por correo
         Dim FrmNewApplication As New FrmReporte
         ' The report file depends on the prefix. A prefix of "A" loads "rptCotizacion_A.rpt" from
@@ -308,16 +310,20 @@ errHandler:
         mmMsg.IsBodyHtml = True                                 'Set true if using HTML 
         smtp.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mmMsg)                                        'Send Mail
+        smtp.Dispose()
+        mmMsg.Dispose()
         Exit Sub
 ' Any failure, from report loading to SMTP, ends here with only a message. The error is not raised
 ' further, and a viewer that was already opened stays open.
 errHandler:
+        If smtp IsNot Nothing Then smtp.Dispose()
+        If mmMsg IsNot Nothing Then mmMsg.Dispose()
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al intentar enviar cotizacion por correo")
     End Sub
 
     ''' <summary>
     ''' AccionPedidoVenta values 1 to 4 open the capture tab. Otherwise the consultation tab opens
-    ''' only when AccionClientes is 0; in every other case no tab changes and iSelectTab stays as it
+    ''' only when AccionPedidoVenta is 0; in every other case no tab changes and iSelectTab stays as it
     ''' was.
     ''' </summary>
     Public Sub ResetTABS()
@@ -325,7 +331,7 @@ errHandler:
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            If AccionClientes = 0 Then
+            If AccionPedidoVenta = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If
