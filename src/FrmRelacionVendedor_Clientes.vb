@@ -102,6 +102,7 @@ Public Class FrmRelacionVendedor_Clientes
                 iReg = iReg + 1
             Loop
         End If
+        Drtemd.Close()
         Me.Cursor = Cursors.Default
         ' The caption shows the row count, e.g. 12 rows gives ProductName & " (12) Registros
         ' Encontrados ".
