@@ -242,8 +242,8 @@ Public Class FrmRemisionesDiariaDet
         Me.cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
 
-        Dim drDatosI As SqlDataReader
-
+        Dim drDatosI As SqlDataReader = Nothing
+        Try
         drDatosI = CLI_SP_RPT_VENTAS_DIARIAS_DET_REMISIONES(dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Cte, Mon, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2), estus)
 
         i = 0
@@ -301,8 +301,13 @@ Public Class FrmRemisionesDiariaDet
         Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         Me.Text = My.Application.Info.ProductName & " (" & i & ") Registros Encontrados "
 
-        miBackWorker.CancelarModal()
-        Me.cmdRefrescar.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
+        Finally
+            If drDatosI IsNot Nothing Then drDatosI.Close()
+            miBackWorker.CancelarModal()
+            Me.cmdRefrescar.Enabled = True
+        End Try
     End Sub
 
 
@@ -436,7 +441,7 @@ Public Class FrmRemisionesDiariaDet
             Row("tipodocto") = drTotPag("tipodocto").ToString
             Row("seriefiscal") = drTotPag("seriefiscal").ToString
             Row("folio") = drTotPag("folio").ToString
-            Row("fecha") = Format(drTotPag("fecha"), "dd/MM/yyyy hh:mm:ss")
+            Row("fecha") = Format(drTotPag("fecha"), "dd/MM/yyyy HH:mm:ss")
             Row("movimiento") = drTotPag("movimiento").ToString
             Row("id_cliente") = drTotPag("id_cliente").ToString
             Row("nombre") = drTotPag("nombre").ToString
@@ -450,7 +455,7 @@ Public Class FrmRemisionesDiariaDet
             Row("cp") = drTotPag("cp").ToString
             Row("tipocredito") = drTotPag("tipocredito").ToString
             Row("plazo") = drTotPag("plazo").ToString
-            Row("fechavence") = Format(drTotPag("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            Row("fechavence") = Format(drTotPag("fechavence"), "dd/MM/yyyy HH:mm:ss")
             Row("concepto") = drTotPag("concepto").ToString
             Row("id_vendedor") = drTotPag("id_vendedor").ToString
             Row("nombrevendedor") = drTotPag("nombrevendedor").ToString
@@ -494,8 +499,10 @@ Public Class FrmRemisionesDiariaDet
             cadena = drTotPag("cbb").ToString
             ' imgQR is hidden and only carries each row's QR image, built from the "cbb" text,
             ' into bytes for the report. It keeps the last row's image.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(cadena)
             Row("qr") = imgToByteConverter(imgQR.Image)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             dtRptCFDI_Factura.Rows.Add(Row)
 
         End While
