@@ -60,6 +60,7 @@ Public Class FrmSelSolicitudOrigen
         Cursor = Cursors.Default
         Exit Sub
 L2:
+        If Reg IsNot Nothing AndAlso Not Reg.IsClosed Then Reg.Close()
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al listar las solicitudes")
     End Sub
