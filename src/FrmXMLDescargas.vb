@@ -8,6 +8,7 @@ Public Class FrmXMLDescargas
 
 
         Dim doc As HtmlDocument = WebBrowser1.Document
+        If doc Is Nothing Then Return
         Dim esto As String
 
         esto = doc.GetType().ToString()
@@ -32,6 +33,7 @@ Public Class FrmXMLDescargas
                 atributo = Replace(elem.OuterHtml, """", "")
                 ini = InStr(atributo, "?Datos=")
                 fini = InStr(atributo, "','Recuperacion')")
+                If ini = 0 OrElse fini <= ini Then Continue For
 
 
                 ' InStr positions are 1-based, so using ini as a 0-based start skips the "?" and
