@@ -202,11 +202,12 @@ Public Module NCDetalle
             Using cmd As New SqlCommand("SELECT COUNT(*) FROM dbo.CLI_EdoCtaDet WHERE Id_Empresa=@emp AND cve_documento=@doc", Glb_cnnServer())
                 cmd.Parameters.Add("@emp", SqlDbType.NVarChar, 12).Value = sId_Empresa.Trim()
                 cmd.Parameters.Add("@doc", SqlDbType.NVarChar, 25).Value = sCve_Documento.Trim()
-                ' Any error, including a lost connection, returns False, the same result as a
-                ' document with no detail lines.
+                ' Any error, including a lost connection, is raised to the caller so it is not
+                ' taken for a document with no detail lines.
                 Return (Val(cmd.ExecuteScalar().ToString()) > 0)
             End Using
         Catch ex As Exception
+            Throw
         End Try
         Return False
     End Function
