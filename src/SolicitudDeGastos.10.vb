@@ -11,6 +11,7 @@ Partial Public Class SolicitudDeGastos
 
     Private Sub btnVerRegistro_Click(sender As Object, e As EventArgs) Handles btnVerRegistro.Click
         LimpiarVerificacion()
+        If dgvVerificacion.CurrentCell Is Nothing Then Exit Sub
         If Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_EsXML_VRF").Value.ToString) = "1" Then
             Dim xml1 As String
             ' The stored text is prefixed with a declaration, so it must start at the root
@@ -164,6 +165,7 @@ Partial Public Class SolicitudDeGastos
     ''' Toggle rule: APROBADO becomes RECHAZADO. POR VERIFICAR and any other status become APROBADO.
     ''' </summary>
     Private Sub btnCambiarEstatus_Click(sender As Object, e As EventArgs) Handles btnCambiarEstatus.Click
+        If dgvVerificacion.CurrentCell Is Nothing Then Exit Sub
         Dim sol1 As String = txtSolicitud_VRF.Text
         Dim ren1 As Integer = dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Renglon_VRF").Value.ToString
         Dim stat1 As String = Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Estatus_VRF").Value.ToString)
@@ -231,6 +233,7 @@ Partial Public Class SolicitudDeGastos
         Return comentarios
 
 L0:
+        If dr1 IsNot Nothing Then dr1.Close()
         dr1 = Nothing
         MsgBox(Err.Description, , "Error ( GetComentarios )")
         Return ""
@@ -253,8 +256,8 @@ L0:
         Dim fechaCap As String
 
 
-        ' Only empty text or exactly "0" is rejected here. Other text reaches CDbl at the insert.
-        If txtMonto.Text.Length = 0 Or txtMonto.Text = "0" Then
+        ' Empty text, exactly "0" or non-numeric text is rejected here before CDbl at the insert.
+        If txtMonto.Text.Length = 0 Or txtMonto.Text = "0" OrElse Not IsNumeric(txtMonto.Text) Then
             MsgBox("El Monto no debe ser vacio o en cero ", vbInformation, "Monto Incorrecta")
             txtMonto.Focus()
             Cursor = Cursors.Default
