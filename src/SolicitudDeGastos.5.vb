@@ -161,6 +161,7 @@ Partial Public Class SolicitudDeGastos
 
         Exit Sub
 GLB_MsgError:
+        If Reader IsNot Nothing Then Reader.Close()
         Reader = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -254,6 +255,7 @@ GLB_MsgError:
 
         Exit Sub
 GLB_MsgError:
+        If Reader IsNot Nothing Then Reader.Close()
         Reader = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridComprobante )")
