@@ -28,7 +28,12 @@ Partial Public Class SolicitudDeGastos
             Me.Cursor = Cursors.Default
             Exit Sub
         Else
-            Subtotal = Convert.ToDecimal(txtSubtotalACompo.Text)
+            If Not Decimal.TryParse(txtSubtotalACompo.Text, Subtotal) Then
+                MsgBox("El Subtotal debe ser una cantidad correcta.", MsgBoxStyle.Critical, "Error Numérico")
+                txtSubtotalACompo.Focus()
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
 
         End If
 
@@ -40,6 +45,13 @@ Partial Public Class SolicitudDeGastos
         End If
 
         Dim res As Decimal
+
+        If Not Decimal.TryParse(txtTotalAComp.Text, res) Then
+            MsgBox("El Total debe ser una cantidad correcta.", MsgBoxStyle.Critical, "Error Numérico")
+            txtTotalAComp.Focus()
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
 
         ' The IVA fields must parse as numbers. On failure the field is reset to "0" before the
@@ -159,9 +171,10 @@ Partial Public Class SolicitudDeGastos
                 ' With EsXML = 1, Comporbante holds the chosen file path on entry. The file is
                 ' read through SqlXml so that Comporbante then carries the XML text itself, not
                 ' the path. A malformed file throws here and jumps to the reset below.
-                Dim XMLfile As New XmlTextReader(Comporbante)
-                Dim Xml_read As New Data.SqlTypes.SqlXml(XMLfile)
-                Comporbante = Xml_read.Value.ToString()
+                Using XMLfile As New XmlTextReader(Comporbante)
+                    Dim Xml_read As New Data.SqlTypes.SqlXml(XMLfile)
+                    Comporbante = Xml_read.Value.ToString()
+                End Using
 
             Catch ex As Exception
                 MsgBox("El XML que quiere importar no tiene el formato correcto, favor de abrirlo con un explorador web como FIREFOX." & vbLf &
@@ -291,12 +304,12 @@ SalirTabComprobacion:
 
         If AccionSolicitudGasto = 1 Or AccionSolicitudGasto = 2 Or AccionSolicitudGasto = 3 Or AccionSolicitudGasto = 4 Then
             ' Actions 1 to 4 always return to the index. Any other action returns only when
-            ' AccionClientes is 0.
+            ' AccionSolicitudGasto is 0.
             iSelectTab = 1
             SSTab.SelectTab(TabIndice)
         Else
 
-            If AccionClientes = 0 Then
+            If AccionSolicitudGasto = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabIndice)
             End If
@@ -326,7 +339,7 @@ SalirTabComprobacion:
 
     Private Sub Comprobar_Gasto()
 
-        If Grid.Rows.Count > 0 Then
+        If Grid.Rows.Count > 0 AndAlso Grid.CurrentCell IsNot Nothing Then
 
             Select Case UCase(Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Col_ESTATUS").Value.ToString()))
 
