@@ -88,6 +88,7 @@ Partial Public Class SolicitudDeGastos
 
         Exit Function
 L0:
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         '-- SE OCULTA EL MENSAJE DE ESPERA
         Me.Cursor = Cursors.Default
