@@ -236,7 +236,7 @@ Partial Public Class SolicitudDeGastos
     End Sub
 
     Private Sub btnAprobar_Click(sender As Object, e As EventArgs) Handles btnAprobar.Click
-        If Grid.Rows.Count > 0 Then
+        If Grid.Rows.Count > 0 AndAlso Grid.CurrentCell IsNot Nothing Then
             Dim fila As Integer = Grid.CurrentCell.RowIndex
             Dim estatus As String = UCase(Trim(Grid.Rows(fila).Cells("Col_Estatus").Value.ToString()))
             Dim tipoGasto As String = UCase(Trim(Grid.Rows(fila).Cells("Col_TpoGasto").Value.ToString()))
@@ -656,7 +656,8 @@ Partial Public Class SolicitudDeGastos
             cmbCuenta.DisplayMember = "Nombre"
             cmbCuenta.ValueMember = "Id_Cuenta"
             cmbCuenta.DataSource = dtCuenta
-        Catch
+        Catch ex As Exception
+            MsgBox("No se pudieron cargar las cuentas de pago." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
         Dim lblFechaPago As New Label()
