@@ -184,7 +184,7 @@ Partial Public Class SolicitudDeGastos
                     FrmGastoSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                     FrmGastoSolicitaAutorizacion.txtMovimiento.Text = Solicitud
                     FrmGastoSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Col_Concepto").Value
-                    FrmGastoSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                    FrmGastoSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                     FrmGastoSolicitaAutorizacion.ShowDialog()
                 Case 2
@@ -198,7 +198,7 @@ Partial Public Class SolicitudDeGastos
                         FrmGastoSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                         FrmGastoSolicitaAutorizacion.txtMovimiento.Text = Solicitud
                         FrmGastoSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("Col_Concepto").Value
-                        FrmGastoSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                        FrmGastoSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                         FrmGastoSolicitaAutorizacion.ShowDialog()
                     End If
             End Select
@@ -216,7 +216,7 @@ Partial Public Class SolicitudDeGastos
     ''' compared upper-cased and trimmed.
     ''' </summary>
     Private Sub BtnVerificarGasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVerificarGasto.Click
-        If Grid.Rows.Count = 0 Then
+        If Grid.Rows.Count = 0 OrElse Grid.CurrentCell Is Nothing Then
             MsgBox("No existen solicitudes para verificar.", MsgBoxStyle.Information, "Solicitud no Comprobable.")
             Exit Sub
         End If
