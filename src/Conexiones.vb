@@ -13,7 +13,7 @@ Public Module Conexiones
     Private ReadOnly Conexion As New SqlConnection
 
     ''' <summary>The program's one shared connection, opened at start; opened again once the start
-    ''' has run when a caller closed or disposed it (GetConsultaSP and others dispose it before use).</summary>
+    ''' has run when a caller closed or disposed it (some callers dispose it before use).</summary>
     Public Function Glb_cnnServer() As SqlConnection
         If Conexion.State = ConnectionState.Closed AndAlso Glb_ConStr <> "" Then AbrirConexion()
         Return Conexion

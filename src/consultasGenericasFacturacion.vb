@@ -4,8 +4,6 @@ Public Class consultasGenericasFacturacion
     Public Function GetConsultaSP(params As Dictionary(Of String, Object)) As DataTable
         On Error GoTo ErrOut
 
-        Glb_cnnServer.Dispose()
-
         Dim _cmd As SqlCommand = Nothing
         _cmd = New SqlCommand(params("nameProcedure").ToString(), Glb_cnnServer)
 
