@@ -51,6 +51,7 @@ ManejaError:
         Exit Sub
 ManejaError:
         Me.Cursor = Cursors.Default
+        If i IsNot Nothing Then i.Close()
         i = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid_Rel_Cli_Suc )")
     End Sub
