@@ -303,9 +303,9 @@ Partial Public Class frmAbcClientes
 
                 CboMetodoPago.SelectedValue = Rec!c_MetodoPago
                 cboFormaPago.SelectedValue = Rec!c_FormaPago
-                txtCtaBancaria.Text = Rec!NumCtaPago
+                txtCtaBancaria.Text = "" & Rec!NumCtaPago
                 CmbPais.SelectedValue = Rec!c_Pais
-                txtNumExterior.Text = Rec!NoExterior
+                txtNumExterior.Text = "" & Rec!NoExterior
                 txtNumInterior.Text = Trim(Rec!NoInterior)
                 txtNumRegIdTrib.Text = Trim(Rec!NumRegIdTrib)
                 ' Clearing first keeps the previous customer's use code from staying selected when
@@ -326,12 +326,12 @@ Partial Public Class frmAbcClientes
                 Cbo_RegimenFiscal.SelectedValue = Rec!c_RegimenFiscal
                 ' If either value is "SIN ASIGNAR", both combos are cleared together, even when
                 ' the other one holds a real value.
-                If Rec!Segmento = "SIN ASIGNAR" Or Rec!Canal = "SIN ASIGNAR" Then
+                If "" & Rec!Segmento = "SIN ASIGNAR" Or "" & Rec!Canal = "SIN ASIGNAR" Then
                     cmb_Segmento.SelectedIndex = -1
                     cmb_Canal.SelectedIndex = -1
                 Else
-                    cmb_Segmento.Text = Rec!Segmento
-                    cmb_Canal.Text = Rec!Canal
+                    cmb_Segmento.Text = "" & Rec!Segmento
+                    cmb_Canal.Text = "" & Rec!Canal
                 End If
 
                 ' The result is True only when at least one row was read; Cuantos counts those
@@ -351,6 +351,7 @@ Partial Public Class frmAbcClientes
 
 ' On any error the message is shown and the function returns False.
 Errtrae:
+        If Rec IsNot Nothing AndAlso Not Rec.IsClosed Then Rec.Close()
         Rec = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (TraerDatosCliente)")
     End Function
@@ -511,9 +512,9 @@ Errtrae:
 
                 ' Cells are filled by position, so this order must follow the column order of
                 ' Grid. "Contactos" and "Cuentas" are fixed texts for those cells.
-                Grid.Rows.Add(Trim(Rec!Sucursal), Trim(Rec!Id_Cliente), Trim(Rec!Nombre), Trim(Rec!Tipo), Trim(Rec!RFC), Trim(Rec!Estatus), Trim(Rec!Vendedor), Pub_Muestra_Fecha(Rec!Fecha_alta, 0),
-                               Trim(Rec!RegimenFiscal), "Contactos", "Cuentas", Trim(Rec!Direccion), Trim(Rec!EntreCalles), Trim(Rec!Colonia), Trim(Rec!Ciudad), Trim(Rec!Edo), Trim(Rec!Pais),
-                               Trim(Rec!CPostal), FormatCurrency(Rec!limitecredito, 2), Val(Rec!Plazo), Format(Rec!Fum, "dd/MM/yyyy HH:mm:ss"), Trim(Rec!Id_Usuario))
+                Grid.Rows.Add(Trim(Rec!Sucursal), Trim(Rec!Id_Cliente), Trim("" & Rec!Nombre), Trim(Rec!Tipo), Trim("" & Rec!RFC), Trim(Rec!Estatus), Trim(Rec!Vendedor), Pub_Muestra_Fecha(Rec!Fecha_alta, 0),
+                               Trim(Rec!RegimenFiscal), "Contactos", "Cuentas", Trim("" & Rec!Direccion), Trim("" & Rec!EntreCalles), Trim("" & Rec!Colonia), Trim("" & Rec!Ciudad), Trim("" & Rec!Edo), Trim("" & Rec!Pais),
+                               Trim("" & Rec!CPostal), FormatCurrency(Rec!limitecredito, 2), Val(Rec!Plazo), Format(Rec!Fum, "dd/MM/yyyy HH:mm:ss"), Trim("" & Rec!Id_Usuario))
 
                 ' Colors apply to the row just added, which is the last one in Grid.
                 Select Case Trim(Rec!Estatus)
@@ -537,6 +538,7 @@ Errtrae:
 
         Exit Sub
 Fin:
+        If Rec IsNot Nothing AndAlso Not Rec.IsClosed Then Rec.Close()
         Rec = Nothing
         ' Restores the normal cursor on the error path as well.
         Cursor = Cursors.Default
