@@ -434,7 +434,7 @@ b:
                         ResetTABS()
                         Me.Text = My.Application.Info.ProductName + " ( Limite de Creditos Clientes )"
                     Else
-                        MsgBox("El Cliente : " + Trim(CodCliente) + " No Ha Sido Localizado, Refresca Los Datos", MsgBoxStyle.Critical, "Proveedor no Localizado")
+                        MsgBox("El Cliente : " + Trim(Id_Prov) + " No Ha Sido Localizado, Refresca Los Datos", MsgBoxStyle.Critical, "Proveedor no Localizado")
                     End If
                 Else
                     MsgBox("No Tienes Permiso de Editar la Informacion de Credito del Cliente ", MsgBoxStyle.Critical, "Permiso Denegado")
