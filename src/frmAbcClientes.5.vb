@@ -27,7 +27,7 @@ Partial Public Class frmAbcClientes
             'Si el Pais está seleccionado se debe limpiar el Cbo Estado y Rellenarlo por es pais
             pubRellenarCboEstados(CmbEstado, CmbPais.SelectedValue, False)
             If CmbPais.SelectedValue <> "MEX" Then
-                txtNumRegIdTrib.Enabled = False
+                txtNumRegIdTrib.Enabled = True
             Else
                 txtNumRegIdTrib.Enabled = False
             End If
@@ -91,8 +91,8 @@ Partial Public Class frmAbcClientes
         End If
 
         If ValidaInfoSucursal() = True Then
-            If Trim(Len(CmbColonia.Text)) <= 0 Then
-                ' When the fiscal colonia is empty, the delivery fields are overwritten with the
+            If Trim(Len(CmbColoniaS.Text)) <= 0 Then
+                ' When the delivery colonia is empty, the delivery fields are filled with the
                 ' fiscal ones here, before the save call below reads them. Moving this after the
                 ' call would save the typed delivery address instead.
                 btnCopiarDirFiscal_Click(sender, e) 'Esta linea no permite que el Domicilio Fiscal quede Vacio
