@@ -68,9 +68,9 @@ L0:
         ' query frame the grid gets 390.
         SStab.Height = Me.Height - frameAcciones.Height - 40
         Grid.Height = SStab.Height - FrameConsultas.Height - 30
-        ' This runs on every resize, so any status filter the user picked goes back to the first
-        ' entry. On an empty list the error is swallowed.
-        CboEstatusConsulta.SelectedIndex = 0
+        ' This runs on every resize, so the status filter is set to the first entry only when
+        ' none is picked. On an empty list the error is swallowed.
+        If CboEstatusConsulta.SelectedIndex < 0 Then CboEstatusConsulta.SelectedIndex = 0
     End Sub
 
     ''' <summary>
