@@ -92,7 +92,7 @@ Partial Public Class frmAbcClientesIndirectos
                 CboDiaPago.Text = IIf(IsDBNull(Dr.Item("diapago")), "", Trim(Dr.Item("diapago")))
                 CboDiaConsulta.Text = IIf(IsDBNull(Dr.Item("diaconsulta")), "", Trim(Dr.Item("diaconsulta")))
                 CboMetodoPago.SelectedValue = Dr.Item("MetodoDePago")
-                txtCtaBancaria.Text = Dr.Item("NumCtaPago")
+                txtCtaBancaria.Text = "" & Dr.Item("NumCtaPago")
                 TraerDatosCliente = True
             Loop
         End If
@@ -103,6 +103,7 @@ Partial Public Class frmAbcClientesIndirectos
         Me.Text = My.Application.Info.ProductName & " (" & Contador & ") Cliente Encontrado "
         Exit Function
 L0:
+        If Not Dr Is Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (TraerDatosCliente)")
     End Function
@@ -175,7 +176,7 @@ L0:
                 Barra.Value = Contador
                 ' Values must follow the grid's column order (15 cells). "Contactos" and "Cuentas"
                 ' are fixed cell texts.
-                Grid.Rows.Add(Trim(Dr.Item("Id_Cliente")), Trim(Dr.Item("Nombre")), Trim(Dr.Item("Tipo")), Trim(Dr.Item("RFC")), Trim(Dr.Item("Estatus")), "Contactos", "Cuentas", Trim(Dr.Item("NombreVendedor1")), Trim(Dr.Item("NombreVendedor2")), Trim(Dr.Item("NombreVendedor3")), Trim(Dr.Item("Dir")), FormatCurrency(Dr.Item("limitecredito"), 2), Val(Dr.Item("Plazo")), Format(Dr.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Dr.Item("id_Usuario")))
+                Grid.Rows.Add(Trim(Dr.Item("Id_Cliente")), Trim(Dr.Item("Nombre")), Trim(Dr.Item("Tipo")), Trim(Dr.Item("RFC")), Trim(Dr.Item("Estatus")), "Contactos", "Cuentas", Trim(Dr.Item("NombreVendedor1")), Trim(Dr.Item("NombreVendedor2")), Trim(Dr.Item("NombreVendedor3")), Trim("" & Dr.Item("Dir")), FormatCurrency(Dr.Item("limitecredito"), 2), Val(Dr.Item("Plazo")), Format(Dr.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Dr.Item("id_Usuario")))
 
                 Dim Estatus As String = Trim(Dr.Item("Estatus"))
 
@@ -210,6 +211,7 @@ L0:
         Dr = Nothing
         Exit Sub
 L2:
+        If Not Dr Is Nothing Then Dr.Close()
         Dr = Nothing
         ' Restores the cursor and fills the bar so the form does not stay in its busy state after
         ' a failure.
