@@ -297,12 +297,16 @@ Errtrap:
             Case 1 'ACCION_ALTA
                 If InsertaCliente() = True Then
                     MsgBox("El Cliente : " & Trim(txtNombre.Text) & " se registro correctamente", vbInformation + vbOKOnly, "Cliente registrado correctamente")
+                Else
+                    Exit Sub
                 End If
 
             Case 2 'ACCION_MODIFICACION
                 If MsgBox("Desea guardar los cambios del cliente : " & Trim(txtCliente.Text) & " " & UCase(txtNombre.Text) & " ?", vbQuestion + vbYesNo, "Confirmar") = vbYes Then
                     If ModificaCliente(Trim(txtCliente.Text)) = True Then
                         MsgBox("El cliente : " & Trim(txtCliente.Text) & " fue modificado Correctamente", vbInformation + vbOKOnly, "Cliente modificado correctamente")
+                    Else
+                        Exit Sub
                     End If
                 End If
 
@@ -313,8 +317,8 @@ Errtrap:
             Case 5
         End Select
 
-        ' This runs whatever the save returned, so the fields are cleared and the grid reloaded
-        ' even after a failed insert or update.
+        ' This runs after a successful insert or update, or for any other action, so the fields
+        ' are cleared and the grid reloaded. A failed insert or update keeps the entered fields.
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
