@@ -76,7 +76,7 @@ SQLError:
             Exit Sub
         End If
 
-        If MsgBox("Deseas eliminar la cuenta bancaria seleccionada?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Cuenta Bancaria " & Grid.Rows(Grid.CurrentCell.RowIndex).Cells(2).Value & " del Cliente " & txtId_Cliente.Text) = MsgBoxResult.Yes Then
+        If MsgBox("Deseas eliminar la cuenta bancaria seleccionada?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Cuenta Bancaria " & Grid.Rows(Grid.CurrentCell.RowIndex).Cells(4).Value & " del Cliente " & txtId_Cliente.Text) = MsgBoxResult.Yes Then
             'Elimina y Actualiza Grid
             Call EliminaCuenta(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0).Value)
         End If
