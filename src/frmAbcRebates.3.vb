@@ -259,6 +259,7 @@ Partial Public Class frmAbcRebates
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Rs_Encabezado IsNot Nothing Then Rs_Encabezado.Close()
         Rs_Encabezado = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenadgvRebates )")
     End Sub
