@@ -350,6 +350,7 @@ Salir:
         Exit Sub
 Salir:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, 0, "Error ( RellenaAplicaRebate )")
 
@@ -452,6 +453,7 @@ Salir:
         Exit Sub
 Salir:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, 0, "Error ( RellenarGridConfiguracionRebate )")
     End Sub
@@ -506,6 +508,7 @@ Salir:
         Exit Sub
 Salir:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, 0, "Error ( RellenadgvRebates )")
     End Sub
