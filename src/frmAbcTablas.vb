@@ -139,6 +139,7 @@ Public Class frmAbcTablas
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -213,6 +214,7 @@ L0:
 
         Exit Function
 L0:
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         TraerDatosParametro = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosParametro )")
@@ -323,7 +325,7 @@ L0:
     Private Sub cmdModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdModificar.Click
         '1 Nuevo | 2 Modificar | 3 Consultar | 4 baja | 5 Imprimir
 
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count <= 1 OrElse Grid.CurrentCell.RowIndex = Grid.Rows.Count - 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -353,7 +355,7 @@ L0:
     Private Sub cmdConsultar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdConsultar.Click
         '1 Nuevo | 2 Modificar | 3 Consultar | 4 baja | 5 Imprimir
 
-        If Grid.Rows.Count <= 1 Then
+        If Grid.Rows.Count <= 1 OrElse Grid.CurrentCell.RowIndex = Grid.Rows.Count - 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -377,7 +379,7 @@ L0:
     Private Sub cmdEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEliminar.Click
         '1 Nuevo | 2 Modificar | 3 Consultar | 4 baja | 5 Imprimir
 
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count <= 1 OrElse Grid.CurrentCell.RowIndex = Grid.Rows.Count - 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
