@@ -221,6 +221,7 @@ L0:
                     CmdCancela_Click(sender, e)
                 Else
                     ' On failure the form stays in insert mode and keeps what was typed.
+                    MsgBox(sHf(1), vbInformation, "Registro de CPostales")
                     Exit Sub
                 End If
             Case 3
@@ -332,6 +333,7 @@ L0:
         RegEntero = Nothing
         Exit Function
 L0:
+        If RegEntero IsNot Nothing Then RegEntero.Close()
         RegEntero = Nothing
         TraerDatosServicio = False
         MsgBox(Err().Description, vbOKOnly, "Error (TraerDatosServicio)")
