@@ -74,6 +74,7 @@ Public Class frmAnalisisCobranzaDetalle
         Me.Cursor = Cursors.Default
         Exit Sub
 xError:
+        If rs IsNot Nothing Then rs.Close()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Detalle")
     End Sub
@@ -100,7 +101,7 @@ xError:
         If Grid.Columns.Contains("Timbrado") Then
             For Each fila As DataGridViewRow In Grid.Rows
                 Dim v As Object = fila.Cells("Timbrado").Value
-                If v IsNot Nothing AndAlso CStr(v).StartsWith("SI") Then
+                If v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CStr(v).StartsWith("SI") Then
                     fila.DefaultCellStyle.BackColor = Color.MistyRose
                 End If
             Next
@@ -117,7 +118,7 @@ xError:
         ' passed on as is.
         If folio = "" Then Exit Sub
         Dim frm As New frmDocumentoCxCDet(folio, empresa)
-        frm.ShowDialog()
+        If Not frm.IsDisposed Then frm.ShowDialog()
     End Sub
     Private Function ColVal(ByVal rowIndex As Integer, ByVal ParamArray nombres() As String) As String
         For Each nom As String In nombres
@@ -300,6 +301,7 @@ Public Class frmDocumentoCxCDet
         Exit Sub
 xError:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing Then rs.Close()
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Detalle de documento")
     End Sub
 
