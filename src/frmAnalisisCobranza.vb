@@ -118,6 +118,7 @@ Public Class frmAnalisisCobranza
         Dim titulo As String = If(q = "contado_pendiente", "Contado (PUE) pendiente", If(q = "pagos_sin_conciliar", "Pagos aplicados sin conciliar", "Pagos PPD sin timbrar"))
         Dim dlg As New frmAnalisisCobranzaDetalle(titulo & " — " & dia, q, "", dia, sEmpresaAct, sFiniAct, sFfinAct, sSucAct, sIntercAct)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     ' Doble clic en Crédito vs Contado → facturas del periodo de ese método
@@ -130,6 +131,7 @@ Public Class frmAnalisisCobranza
         Dim met As String = If(t.Contains("PPD") OrElse t.Contains("CRÉDITO") OrElse t.Contains("CREDITO"), "PPD", "PUE")
         Dim dlg As New frmAnalisisCobranzaDetalle("Facturas " & met, "metodo", met, "", sEmpresaAct, sFiniAct, sFfinAct, sSucAct, sIntercAct)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     ' Doble clic en Formas de Pago → pagos (de la cobranza real) de esa forma
@@ -140,6 +142,7 @@ Public Class frmAnalisisCobranza
         Dim comp As String = If(f = "99", "forma99", "forma")
         Dim dlg As New frmAnalisisCobranzaDetalle("Pagos forma " & f, comp, f, "", sEmpresaAct, sFiniAct, sFfinAct, sSucAct, sIntercAct)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     ' Convierte una tabla de salida del SP en DataTable
@@ -249,7 +252,7 @@ Public Class frmAnalisisCobranza
 
     Private Sub CargarDatos()
         Dim FIni As String, FFin As String
-        Dim rs As SqlDataReader
+        Dim rs As SqlDataReader = Nothing
         ' Any runtime error jumps to Error_consulta, which restores the cursor and progress bar
         ' and shows the message. Sections already filled before the error keep their new content.
         On Error GoTo Error_consulta
@@ -429,6 +432,7 @@ Public Class frmAnalisisCobranza
         Exit Sub
 
 Error_consulta:
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         Barra.Style = ProgressBarStyle.Blocks
         Me.Cursor = Cursors.Default
         MsgBox(Err().Description, MsgBoxStyle.OkOnly, "Error ( Análisis de Cobranza )")
