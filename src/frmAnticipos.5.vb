@@ -74,7 +74,7 @@ Partial Public Class frmAnticipos
                               FormatNumber(rs!importe, 2), FormatNumber(rs!iva, 2), FormatNumber(rs!total, 2),
                               FormatNumber(rs!saldodocto, 2),
                               Trim(rs!Moneda), Trim(rs!Tcambio),
-                              Format(rs!Fum, "dd/MM/yyyy hh:mm:ss"),
+                              Format(rs!Fum, "dd/MM/yyyy HH:mm:ss"),
                               Trim(rs!id_Usuario), Trim(rs!RFC), Trim(rs!version_cfdi),
                                Trim(rs!c_ClaveCancelacion), Trim(rs!MotivoCancelacion), Trim(rs!UUID_RelCANC))
 
@@ -96,7 +96,7 @@ Partial Public Class frmAnticipos
                 ElseIf Trim(rs!Estatus).ToString.ToUpper = "CANCELADO" Then
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
-                ElseIf UCase(rs!Estatus) = "ELIMINADO" Then
+                ElseIf UCase(Trim(rs!Estatus)) = "ELIMINADO" Then
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
                 End If
@@ -150,6 +150,7 @@ Partial Public Class frmAnticipos
 
 MalHecho:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, vbOKOnly + vbCritical, "Error ( RellenaGrid )")
 
@@ -325,7 +326,7 @@ MalHecho:
             FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(iCurrentRow).Cells("ColConcepto").Value
 
 
-            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
             FrmCliSolicitaCancelacion.BackColor = Color.Maroon
             FrmCliSolicitaCancelacion.Opacity = 0.9
