@@ -224,9 +224,9 @@ hayerror:
                                         FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                                         FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoANT
                                         FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iRenglon).Cells("ColConcepto").Value
-                                        ' The "hh" format is the 12-hour hour with no AM/PM
-                                        ' marker, so 14:05:09 is written as 02:05:09.
-                                        FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                                        ' The "HH" format is the 24-hour hour, so 14:05:09 is
+                                        ' written as 14:05:09.
+                                        FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                                         FrmCliSolicitaAutorizacion.Opacity = 0.9
                                         FrmCliSolicitaAutorizacion.ShowDialog()
                                     End If
@@ -323,7 +323,7 @@ hayerror:
                 dtRow.Item("tipodocto") = myDataReader("tipodocto").ToString
                 dtRow.Item("seriefiscal") = myDataReader("seriefiscal").ToString
                 dtRow.Item("folio") = myDataReader("folio").ToString
-                dtRow.Item("fecha") = Format(myDataReader("fecha"), "dd/MM/yyyy hh:mm:ss")
+                dtRow.Item("fecha") = Format(myDataReader("fecha"), "dd/MM/yyyy HH:mm:ss")
                 dtRow.Item("movimiento") = sDocumento
                 dtRow.Item("id_cliente") = myDataReader("id_cliente").ToString
                 dtRow.Item("nombre") = myDataReader("nombre").ToString
@@ -396,6 +396,7 @@ hayerror:
         End If
         Exit Sub
 hayerror:
+        If myDataReader IsNot Nothing AndAlso Not myDataReader.IsClosed Then myDataReader.Close()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Sub
 
@@ -433,7 +434,7 @@ hayerror:
 
     ''' <summary>
     ''' Sets iSelectTab to 1 right before each SelectTab, because SSTab_Selecting would otherwise
-    ''' cancel the change. If AccionPedidoVenta is 0 and AccionClientes is not 0, the current tab
+    ''' cancel the change. If AccionPedidoVenta is outside 0 to 4, the current tab
     ''' stays as it is.
     ''' </summary>
     Sub ResetTABS()
@@ -441,7 +442,7 @@ hayerror:
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            If AccionClientes = 0 Then
+            If AccionPedidoVenta = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If
@@ -471,9 +472,9 @@ hayerror:
         sTipoMov = DameEstatusCLI_EdoCta(Cve_DoctoANT)
         sCliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString
         sAnticipo = sTipoMov(2)
-        ' Contacts are offered only for COTIZACION documents, and sending happens only if the
+        ' Contacts are offered only for ANTICIPO documents, and sending happens only if the
         ' picker left at least one address in Glb_ContactosEmail.
-        If sAnticipo.Trim.ToUpper = "COTIZACION" Then
+        If sAnticipo.Trim.ToUpper = "ANTICIPO" Then
             FrmSelContactos.txtCodigoCliProv.Text = sCliente.ToString.Trim
             FrmSelContactos.chkTipo.Checked = True
             FrmSelContactos.ShowDialog()
