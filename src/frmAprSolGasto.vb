@@ -42,7 +42,7 @@ Public Class frmAprSolGasto
         Exit Sub
 L3:
         cmd = Nothing
-        dtsCaja.Clear()
+        If dtsCaja IsNot Nothing Then dtsCaja.Clear()
         MsgBox(Err.Description, , "Error (CargaCajaChica)")
     End Sub
 
@@ -76,9 +76,10 @@ L3:
         On Error GoTo L0
         Me.Cursor = Cursors.WaitCursor
 
-        ' Empty or non-numeric text fails this conversion and jumps to L0. Any error through the
-        ' save lands there too, shows the amount message and leaves the form open.
+        ' Empty or non-numeric text fails this conversion and jumps to L0. Any later error through the
+        ' save lands in L1, shows its own description and leaves the form open.
         Dim monto As Double = txtMontoAprobado.Text
+        On Error GoTo L1
         Dim solicitud As String = txtAprSolicitud.Text
         Dim cuenta As String = CmbCTA_ABONO.SelectedValue
         ' Sent as yyyy-MM-dd text, not in the picker's Short display format.
@@ -91,6 +92,10 @@ L0:
         MsgBox("El Monto no debe ser vacio o en cero ", MsgBoxStyle.Information, "Monto Incorrecta")
         txtMontoAprobado.Focus()
         Me.Cursor = Cursors.Default
+        Exit Sub
+L1:
+        Me.Cursor = Cursors.Default
+        MsgBox(Err.Description, , "Error (CmdAceptar)")
     End Sub
 
 End Class
