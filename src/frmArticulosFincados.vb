@@ -48,9 +48,9 @@ Public Class frmArticulosFincados
             cmdSql = cmdSql & " and   f.Movimiento<>@Movimiento"
         End If
 
-        ' UNION drops duplicate rows, so two detail lines with identical column values for the
-        ' same movement show as one.
-        cmdSql = cmdSql & " UNION "
+        ' UNION ALL keeps duplicate rows, so two detail lines with identical column values for the
+        ' same movement each show.
+        cmdSql = cmdSql & " UNION ALL "
 
         cmdSql = cmdSql & "  Select f.tipodocto AS TIPO, f.MOVIMIENTO,f.fecha,F.estatus ,f.concepto,d.cantidad,f.id_usuario     "
 
@@ -62,7 +62,7 @@ Public Class frmArticulosFincados
         If UCase(Trim(txtTabla.Text)) = "FACTURASDET" And Len(Trim(txtMovimiento.Text)) > 0 Then
             cmdSql = cmdSql & " and   f.Movimiento<>@Movimiento"
         End If
-        cmdSql = cmdSql & " UNION "
+        cmdSql = cmdSql & " UNION ALL "
 
         cmdSql = cmdSql & " Select M.Tipo as tipo , M.movimiento as Movimiento,M.fecha,"
         cmdSql = cmdSql & " M.estatus ,M.coment1 Concepto,D.cantidad as cantidad,M.id_usuario  "
@@ -92,6 +92,7 @@ Public Class frmArticulosFincados
         cmd.Parameters.AddWithValue("@Sucursal", Trim(Me.txt_Id_Sucursal.Text))
         cmd.Parameters.AddWithValue("@Movimiento", Trim(txtMovimiento.Text))
         Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+        Try
         If dr.HasRows Then
             Me.Cursor = Cursors.WaitCursor
             Do While dr.Read = True
@@ -114,8 +115,10 @@ Public Class frmArticulosFincados
         ' With no rows found, the counter stays at zero and the title reads "0 Articulos
         ' Encontrados".
         Text = CStr(loopCounter) & " Articulos Encontrados"
+        Finally
         Me.Cursor = Cursors.Default
         dr.Close()
+        End Try
         dr = Nothing
         Grid.Focus()
     End Sub
