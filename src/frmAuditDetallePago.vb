@@ -113,6 +113,7 @@ Err_Form:
         ' list.
         frm.Movimientos = New List(Of String) From {cve.ToString().Trim()}
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub BtnCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCerrar.Click
