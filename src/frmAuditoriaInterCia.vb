@@ -600,11 +600,11 @@ Err_C:
                                                                        If intento <= 2 Then Threading.Thread.Sleep(300)
                                                                    Loop While intento <= 2
                                                                End If
-                                                               ' Results are keyed by Movimiento. If two candidate
-                                                               ' rows share a Movimiento, the last write wins and
-                                                               ' both rows read that one value when results are
+                                                               ' Results are keyed by Movimiento and UUID, so two
+                                                               ' candidate rows that share a Movimiento but not a
+                                                               ' UUID each read their own value when results are
                                                                ' crossed.
-                                                               resultados(it(0)) = satSis
+                                                               resultados(it(0) & "|" & it(1)) = satSis
                                                                ' Several workers increment the counter at once. The
                                                                ' UI thread only reads it for the progress label.
                                                                Threading.Interlocked.Increment(hechos)
@@ -629,7 +629,7 @@ Err_C:
                 Dim rowv = TryCast(r.DataBoundItem, DataRowView)
                 If rowv Is Nothing Then Continue For
                 Dim satReal As String = ""
-                resultados.TryGetValue(rowv("Movimiento").ToString().Trim(), satReal)
+                resultados.TryGetValue(rowv("Movimiento").ToString().Trim() & "|" & rowv("UUID").ToString().Trim(), satReal)
                 Dim satSis As String = rowv("SatSistema").ToString().Trim().ToUpper()
                 Dim sr As String = satReal.ToUpper()
                 Dim resultado As String
