@@ -137,6 +137,7 @@ Public Class frmAutorizaPrecioCliente
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -179,7 +180,7 @@ L0:
 
 
         If Grid.CurrentCell.RowIndex <= Grid.Rows.Count - 1 And Grid.Rows.Count >= 1 Then
-            If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLAUTORIZAR" Then
+            If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLAUTORIZAR" AndAlso CStr(Grid.Rows(iRow).Cells(e.ColumnIndex).Value) <> "" Then
                 If MsgBox("Cotizacion [" & Movimiento & "] Articulo [" & Articulo & "] - Cliente " & nombrecliente & " - Precio Autorizado " & PrecioSolicitado, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Autorizar Precio") = MsgBoxResult.Yes Then
                     ' A first returned value of "0" counts as success. Only then is the user told
                     ' and the grid reloaded. Any other result is ignored without a message.
@@ -190,7 +191,7 @@ L0:
                 End If
             End If
 
-            If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLRECHAZAR" Then
+            If Grid.Columns(e.ColumnIndex).Name.ToUpper.Trim = "COLRECHAZAR" AndAlso CStr(Grid.Rows(iRow).Cells(e.ColumnIndex).Value) <> "" Then
                 If MsgBox("Cotizacion [" & Movimiento & "] Articulo [" & Articulo & "] - Cliente " & nombrecliente & " - Precio Autorizado " & PrecioSolicitado, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Rechazar Precio") = MsgBoxResult.Yes Then
                     If CLI_Rechazar_PrecioxArtxMov(Id)(0).ToString.Trim = "0" Then
                         MsgBox("El Precio para el articulo " & Articulo.Trim & " ha sido Rechazado para la Cotizacion " & Movimiento.Trim & "  Cliente " & nombrecliente, MsgBoxStyle.Exclamation, "Atencion")
