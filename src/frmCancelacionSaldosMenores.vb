@@ -34,6 +34,7 @@ Public Class frmCancelacionSaldosMenores
 
         Dim Contador As Integer = 0
 
+        Try
         Me.Cursor = Cursors.WaitCursor
         GridLibros.Rows.Clear()
         Barra.Value = 0
@@ -71,6 +72,9 @@ Public Class frmCancelacionSaldosMenores
                 GridLibros.Rows(GridLibros.Rows.Count - 1).Cells("ColSaldo").Style.ForeColor = Color.Maroon
             Loop
         End If
+        Finally
+            Rekk.Close()
+        End Try
 
         Txt_CargosSaldo.Text = FormatNumber(TotCargoSaldo, 2)
         Txt_AbonosSaldo.Text = FormatNumber(TotAbonoSaldo, 2)
@@ -176,10 +180,13 @@ Public Class frmCancelacionSaldosMenores
             TipoBusq = 2
         End If
 
-        ' An empty exchange-rate box sends 1.00. Any other text is converted implicitly to Double
-        ' and must be numeric, because this handler has no error trap.
+        ' An empty exchange-rate box sends 1.00. Any other text is converted implicitly to Double;
+        ' text that is not numeric is refused with a message, because this handler has no error trap.
         If Len(Trim(txtTipoCambio.Text)) <= 0 Then
             Importe = 1.00
+        ElseIf Not IsNumeric(txtTipoCambio.Text) Then
+            MsgBox("Tipo de cambio no valido", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Cancelacion Saldos Menores")
+            Exit Sub
         Else
             Importe = txtTipoCambio.Text
         End If
