@@ -172,6 +172,7 @@ Public Class frmCliAplicacion
         Exit Function
 
 L0:
+        If RsLoc IsNot Nothing AndAlso Not RsLoc.IsClosed Then RsLoc.Close()
         RsLoc = Nothing
         Me.Cursor = Cursors.Default
         TraerDatosDocumento = False
@@ -244,6 +245,7 @@ L0:
             ' With no pending documents, the form closes during loading.
             Me.Close()
         End If
+        rsLoc.Close()
 
         Grid.DataSource = dtDoctos
         Me.Cursor = Cursors.Default
@@ -251,6 +253,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If rsLoc IsNot Nothing AndAlso Not rsLoc.IsClosed Then rsLoc.Close()
         rsLoc = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
 
@@ -402,21 +405,24 @@ L0:
 
         Dim SaldoDoc As Double
 
-        SaldoDoc = Grid.Rows(e.RowIndex).Cells("ColSaldoDocto").Value
+        ' A bound grid can add several rows in one event; each of them is checked.
+        For iRow As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+        SaldoDoc = Grid.Rows(iRow).Cells("ColSaldoDocto").Value
 
-        DiasVencido = Grid.Rows(e.RowIndex).Cells("ColDiasVencidos").Value
+        DiasVencido = Grid.Rows(iRow).Cells("ColDiasVencidos").Value
 
         ' Zero or negative balances are never highlighted.
         If SaldoDoc > 0 Then
             If DiasVencido > 0 Then
-                Grid.Rows(Grid.Rows.Count - 1).Cells("ColSaldoDocto").Style.BackColor = Color.LightPink
+                Grid.Rows(iRow).Cells("ColSaldoDocto").Style.BackColor = Color.LightPink
             End If
 
             If DiasVencido < 0 Then
-                Grid.Rows(Grid.Rows.Count - 1).Cells("ColSaldoDocto").Style.BackColor = Color.LightPink
+                Grid.Rows(iRow).Cells("ColSaldoDocto").Style.BackColor = Color.LightPink
             End If
 
         End If
+        Next
 
     End Sub
     Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentClick
@@ -507,7 +513,7 @@ L0:
 
             If SaldoPorAplicarEspecificado > 0 Then
                 If SaldoPorAplicarEspecificado >= SaldoDocto Then
-                    ImporteAplicar = SaldoPorAplicarEspecificado
+                    ImporteAplicar = SaldoDocto
                 Else
                     ImporteAplicar = SaldoPorAplicarEspecificado
                 End If
@@ -552,7 +558,7 @@ L0:
 
     Private Sub cmdApicaC_Click(sender As Object, e As EventArgs) Handles cmdApicaC.Click
         'ModificaABONO
-        If Len(Trim(txtSaldoAplicar.Text)) <= 0 OrElse CDbl(txtSaldoAplicar.Text) <= 0 Then
+        If Len(Trim(txtSaldoAplicar.Text)) <= 0 OrElse Not IsNumeric(txtSaldoAplicar.Text) OrElse CDbl(txtSaldoAplicar.Text) <= 0 Then
             MsgBox("Debes especificar la cantidad a Aplicar ", vbInformation, "Saldo a Aplicar")
             Exit Sub
         End If
