@@ -32,7 +32,7 @@ Public Class frmClientesSuspendidos
         Sql = Sql & " From Clientes              "
         Sql = Sql & " Where "
         ' Customer '999999' is always left out of the count, as it is in the grid query.
-        Sql = Sql & " Id_Cliente <> '999999'   "
+        Sql = Sql & " Id_Cliente <> '999999' And Estatus = 'SUSPENDIDO'  "
 
         If Not Trim(txtFiltro.Text) = "" Then
             Sql = Sql & " And (nombre Like '%' + @Filtro + '%'"
@@ -47,7 +47,7 @@ Public Class frmClientesSuspendidos
         End If
         Dim cmd As New SqlCommand(Sql, Conexiones.Glb_cnnServer)
         cmd.Parameters.AddWithValue("@Filtro", Trim(txtFiltro.Text))
-        cmd.Parameters.AddWithValue("@Estatus", Trim(cmbEstatus.Text))
+        cmd.Parameters.AddWithValue("@Estatus", "SUSPENDIDO")
         Return cmd.ExecuteScalar
     End Function
 
@@ -76,8 +76,8 @@ Public Class frmClientesSuspendidos
             Sql = Sql & " Or C.RFC Like '%' + @Filtro + '%')"
         End If
 
-        ' Only suspended customers are listed, whatever cmbEstatus holds; the status combo only
-        ' affects the count from CuentaRegistros.
+        ' Only suspended customers are listed, whatever cmbEstatus holds; the count from
+        ' CuentaRegistros uses the same set.
         Sql = Sql & " And Estatus = 'SUSPENDIDO' "
         Sql = Sql & " Order By Id_cliente Asc"
 
@@ -128,6 +128,8 @@ Public Class frmClientesSuspendidos
         Exit Sub
 
 catch_Err:
+        If rsRelleno IsNot Nothing Then rsRelleno.Close()
+        Me.Cursor = Cursors.Default
         rsRelleno = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
     End Sub
