@@ -151,7 +151,7 @@ Public Class frmCobranzaEficienciaSemanal
                 TabPage2.Text = ""
                 FrameConsultas.Enabled = True
             Case 2
-                iSelectTab = 1
+                iSelectTab = 2
                 SSTab.SelectedIndex = 1
                 FrameConsultas.Enabled = False
         End Select
@@ -207,6 +207,7 @@ Salir:
 
         cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
+        Try
 
         ' The grid is detached before the query so it does not keep showing the previous result
         ' while loading.
@@ -226,9 +227,13 @@ Salir:
         ' The window title shows the number of rows the query returned.
         Text = My.Application.Info.ProductName & " (" & dt.Rows.Count & ") Registros Encontrados "
 
-        miBackWorker.CancelarModal()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error ( CargarDatos )")
+        Finally
+            miBackWorker.CancelarModal()
 
-        cmdRefrescar.Enabled = True
+            cmdRefrescar.Enabled = True
+        End Try
 
     End Sub
 
@@ -499,6 +504,7 @@ Salir:
 ' This label is reached on every path inside the outer If, including after a No answer and after a
 ' completed export.
 Err_Exportar:      miBackWorker.CancelarModal()
+            If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "Error ( Exporta_a_Excel )")
         End If
 
     End Sub
