@@ -321,8 +321,8 @@ L0:
         ' The second and third tabs get their totals from the Total fields. The third tab leaves
         ' the boxes as they were.
         If SSTab.SelectedTab.TabIndex = 0 Then
-            txtAplicado.Text = FormatNumber(TotalPrecio1, 4)
-            txtCobrado.Text = FormatNumber(TotalLts1, 4)
+            txtAplicado.Text = FormatNumber(TotAplicado, 4)
+            txtCobrado.Text = FormatNumber(TotCobrado, 4)
         ElseIf SSTab.SelectedTab.TabIndex = 1 Then
             txtAplicado.Text = FormatNumber(TotalPrecio2, 4)
             txtCobrado.Text = FormatNumber(TotalLts2, 4)
