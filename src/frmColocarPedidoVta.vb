@@ -77,7 +77,7 @@ Public Class frmColocarPedidoVta
         ' This handler replaces the value with an upper-case text, so it takes precedence over the
         ' Format set above. It is attached only once because FormateaGrid runs only from Load.
         AddHandler GridArtiSinExistencia.CellFormatting, Sub(sender, e)
-                                                             If e.ColumnIndex = GridArtiSinExistencia.Columns("Col_ETA").Index AndAlso e.Value IsNot Nothing Then
+                                                             If e.ColumnIndex = GridArtiSinExistencia.Columns("Col_ETA").Index AndAlso e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) Then
                                                                  Dim etaValue As Date = CDate(e.Value)
                                                                  e.Value = etaValue.ToString("dd MMM yyyy").ToUpper()
                                                              End If
@@ -217,8 +217,9 @@ Public Class frmColocarPedidoVta
             ' On cells that are not custom-coloured, Handled stays False and the grid's default
             ' painting runs after this, so the navy border shows only on the coloured columns.
             If GridArtiConExistencia.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected Then
-                Dim selectionPen As New Pen(Color.Navy, 2) ' Borde de 2 píxeles de grosor
-                e.Graphics.DrawRectangle(selectionPen, e.CellBounds)
+                Using selectionPen As New Pen(Color.Navy, 2) ' Borde de 2 píxeles de grosor
+                    e.Graphics.DrawRectangle(selectionPen, e.CellBounds)
+                End Using
             End If
         End If
 
@@ -255,8 +256,9 @@ Public Class frmColocarPedidoVta
             End If
 
             If GridArtiSinExistencia.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected Then
-                Dim selectionPen As New Pen(Color.Navy, 2) ' Borde de 2 píxeles de grosor
-                e.Graphics.DrawRectangle(selectionPen, e.CellBounds)
+                Using selectionPen As New Pen(Color.Navy, 2) ' Borde de 2 píxeles de grosor
+                    e.Graphics.DrawRectangle(selectionPen, e.CellBounds)
+                End Using
             End If
         End If
     End Sub
@@ -289,7 +291,8 @@ Public Class frmColocarPedidoVta
                 ' The form closes only on success. Any other status leaves it open with the data
                 ' unchanged.
                 Me.Close()
-            ElseIf resultado(0) = "2" Then
+            Else
+                MsgBox(resultado(1), vbExclamation, "Actualizar Estatus Documento de Venta")
             End If
         End If
 
@@ -336,6 +339,7 @@ Public Class frmColocarPedidoVta
             PedidosTransito.txtPorCubrir.Text = Pedida - Disponible
 
             PedidosTransito.ShowDialog()
+            PedidosTransito.Dispose()
             ' This reloads the whole order so that changes made in the assignment dialog show in
             ' both grids.
             CargarPedido()
