@@ -17,8 +17,14 @@ Public Class frmComisiones
     ''' contents.
     ''' </summary>
     Dim opc As Integer
+    ''' <summary>
+    ''' Set by a progress report of 100 and cleared when the loading dialog hides, so a close that
+    ''' arrives before the dialog appears is still applied.
+    ''' </summary>
+    Dim _cerrarModal As Boolean
 
     Private Sub frmComisiones_Load(sender As Object, e As EventArgs) Handles Me.Load
+        AddHandler _modalInicio.VisibleChanged, AddressOf ModalInicio_VisibleChanged
 
         ' Must come first, because CambioFactor loads through it and the combo changes in
         ' CargarFechas raise handlers that use it.
@@ -47,13 +53,18 @@ Public Class frmComisiones
         Dim wAnio As Integer = FechaActual.Year
         ' Month - 1 is the previous month's number, and the index below subtracts one more because
         ' the list is zero-based. Example: in March wMes is 2 and index 1 selects Febrero. In
-        ' January the index is -1, so no month is selected while the year stays the current one.
+        ' January the selection moves to December of the previous year.
         Dim wMes As Integer = FechaActual.Month - 1
 
         For w As Integer = 2023 To wAnio
             cmb_Ejercicio_Obj.Items.Add(w.ToString)
             cmb_Ejercicio_Princ.Items.Add(w.ToString)
         Next
+
+        If wMes = 0 Then
+            wMes = 12
+            wAnio = wAnio - 1
+        End If
 
         ' This raises cmb_Perido_Obj_SelectedIndexChanged while the targets year is still empty,
         ' since the year is set only below.
@@ -319,9 +330,8 @@ Public Class frmComisiones
 
             BackgroundWorker1.ReportProgress(100)
 
+            MsgBox("Se han cargado los objetivos correctamente", MsgBoxStyle.Information, "Importado con exito")
         End If
-
-        MsgBox("Se han cargado los objetivos correctamente", MsgBoxStyle.Information, "Importado con exito")
         Exit Sub
 
 ' Any failure, such as a missing "Hoja1" sheet, lands here, and rows already added stay in the
@@ -413,7 +423,17 @@ L0:
     Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         If e.ProgressPercentage = 100 Then
             Control.CheckForIllegalCrossThreadCalls = False
-            _modalInicio.Close()
+            _cerrarModal = True
+            If _modalInicio.Visible Then _modalInicio.Close()
+        End If
+    End Sub
+
+    Private Sub ModalInicio_VisibleChanged(sender As Object, e As EventArgs)
+        ' Runs on the dialog's thread. A close requested before the dialog appeared ends it here.
+        If _modalInicio.Visible Then
+            If _cerrarModal Then _modalInicio.DialogResult = DialogResult.Cancel
+        Else
+            _cerrarModal = False
         End If
     End Sub
 
@@ -533,9 +553,8 @@ L0:
 
             BackgroundWorker1.ReportProgress(100)
 
+            MsgBox("Se han cargado los factores correctamente", MsgBoxStyle.Information, "Importado con exito")
         End If
-
-        MsgBox("Se han cargado los factores correctamente", MsgBoxStyle.Information, "Importado con exito")
         Exit Sub
 
 L0:
