@@ -139,13 +139,13 @@ Partial Public Class frmDevoluciones
 
     ''' <summary>
     ''' Action codes 1 to 4 open the capture tab. Otherwise the query tab opens only when
-    ''' AccionClientes is 0, and any other value leaves the current tab as it is.
+    ''' AccionDevoluciones is 0, and any other value leaves the current tab as it is.
     ''' </summary>
     Public Sub ResetTABS()
         If AccionDevoluciones = 1 Or AccionDevoluciones = 2 Or AccionDevoluciones = 3 Or AccionDevoluciones = 4 Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionDevoluciones = 0 Then
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)
         End If
@@ -304,7 +304,7 @@ Partial Public Class frmDevoluciones
         End If
 
         If Len(Trim(TxtClienteConsulta.Text)) > 0 Then
-            Sql = Sql & " And C.Id_Cliente ='" & TxtClienteConsulta.Text.Replace("'", "''") & "'"
+            Sql = Sql & " And C.Id_Cliente ='" & TxtClienteConsulta.Text.Trim.Replace("'", "''") & "'"
         End If
 
         ' Returns are listed oldest first, and by customer within the same date.
