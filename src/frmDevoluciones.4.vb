@@ -39,7 +39,7 @@ Partial Public Class frmDevoluciones
                               Trim(da!Id_Cliente), Trim(da!NombreCliente), Trim(da!Concepto), Trim(da!Renglones), _
                              FormatNumber(da!cantidad, 2), FormatNumber(da!SubTotal, 2), FormatNumber(da!impuestoart, 2), _
                              FormatNumber(da!descuentoart, 2), FormatNumber(da!neto, 2), Trim(da!Moneda),
-                             Trim(da!Tcambio), Trim(da!TipoDocto), Trim(da!TipoCredito), Format((da!Fum), "dd/MM/yyyy hh:mm:ss"), _
+                             Trim(da!Tcambio), Trim(da!TipoDocto), Trim(da!TipoCredito), Format((da!Fum), "dd/MM/yyyy HH:mm:ss"), _
                              Trim(da!id_Usuario), Trim(da!RFC), Trim(da!c_ClaveCancelacion), Trim(da!UUID_RelCANC))
                 ' Causa 1 marks the row blue and any other value marks it ivory.
                 If da!Causa = 1 Then
@@ -91,6 +91,7 @@ Partial Public Class frmDevoluciones
         Exit Sub
 DError_Al_Refrescar_Devoluciones:
         Me.Cursor = Cursors.Default
+        If da IsNot Nothing Then da.Close()
         da = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -220,7 +221,7 @@ DError_Al_Refrescar_Devoluciones:
         My.Forms.FrmCliSolicitaCancelacion.txtDeptoAutoriza.Text = "ALMACEN"
         My.Forms.FrmCliSolicitaCancelacion.txtMovimiento.Text = sMovimiento
         My.Forms.FrmCliSolicitaCancelacion.txtConcepto.Text = CStr(Me.Grid.Rows(iRow).Cells("ColConcepto").Value)
-        My.Forms.FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy hh:mm:ss")
+        My.Forms.FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
         My.Forms.FrmCliSolicitaCancelacion.BackColor = Color.Maroon
         My.Forms.FrmCliSolicitaCancelacion.Opacity = 0.9
         ' The request form's default instance is filled before ShowDialog, which blocks until that
@@ -332,6 +333,7 @@ Error_Fact:
         Return bRes
 
 ErrTrae:
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         ' On error the function returns False, so callers also show their not-found message after
         ' this one.
@@ -385,6 +387,7 @@ ErrTrae:
         Exit Sub
 Error_al_RefrescarPedido:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
