@@ -28,7 +28,7 @@ Partial Public Class frmDevoluciones
             End If
             If TxtConcepto.Text.Trim.Length <= 0 Then
                 MsgBox("El Campo Concepto es obligatorio", MsgBoxStyle.Critical, "Concepto Incorrecto")
-                TxtConceptoFactura.Focus()
+                TxtConcepto.Focus()
                 Exit Sub
             End If
             If TxtTotArticulos.Text.Trim.Length <= 0 OrElse CDbl(TxtTotArticulos.Text) = 0 Then
@@ -192,7 +192,7 @@ Errores:
             NewRow("tipodocto") = r_DocumentosxFactura("tipodocto").ToString
             NewRow("seriefiscal") = r_DocumentosxFactura("seriefiscal").ToString
             NewRow("folio") = r_DocumentosxFactura("folio").ToString
-            NewRow("fecha") = Format(r_DocumentosxFactura("fecha"), "dd/MM/yyyy hh:mm:ss")
+            NewRow("fecha") = Format(r_DocumentosxFactura("fecha"), "dd/MM/yyyy HH:mm:ss")
             NewRow("movimiento") = r_DocumentosxFactura("movimiento").ToString
             NewRow("id_cliente") = r_DocumentosxFactura("id_cliente").ToString
             NewRow("nombre") = r_DocumentosxFactura("nombre").ToString
@@ -207,7 +207,7 @@ Errores:
             NewRow("cp") = r_DocumentosxFactura("cp").ToString
             NewRow("tipocredito") = r_DocumentosxFactura("tipocredito").ToString
             NewRow("plazo") = r_DocumentosxFactura("plazo").ToString
-            NewRow("fechavence") = Format(r_DocumentosxFactura("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            NewRow("fechavence") = Format(r_DocumentosxFactura("fechavence"), "dd/MM/yyyy HH:mm:ss")
             NewRow("concepto") = r_DocumentosxFactura("concepto").ToString
             NewRow("id_vendedor") = r_DocumentosxFactura("id_vendedor").ToString
             NewRow("nombrevendedor") = r_DocumentosxFactura("nombrevendedor").ToString
@@ -249,7 +249,9 @@ Errores:
             NewRow("ImporteconLetra") = sImporteLetra.Trim
             sCadenaQR = r_DocumentosxFactura("cbb").ToString
             ' The QR is regenerated for every row and passed to the report as bytes through imgQR.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(sCadenaQR)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             NewRow("qr") = imgToByteConverter(imgQR.Image)
             NewRow("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
             dtRptCFDI_Factura.Rows.Add(NewRow)
@@ -404,6 +406,7 @@ Errores:
         r_Registro = Nothing
         Exit Sub
 Errores:
+        If r_Registro IsNot Nothing Then r_Registro.Close()
         r_Registro = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDevolucion )")
     End Sub
@@ -424,7 +427,7 @@ Errores:
         Dim iTotCantFact As Double
         Dim iTotDevuelto As Double
 
-        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDEVUELTO" And AccionDevoluciones = 1 Or AccionDevoluciones = 2 Then
+        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDEVUELTO" And (AccionDevoluciones = 1 Or AccionDevoluciones = 2) Then
             Dim sImporte As Double
             Dim iCantArtFact As Double
             Dim sCantDevuelta As Double
@@ -451,14 +454,15 @@ Errores:
             iImpto = sImporte * (iImpto / 100)
             total = sImporte + iImpto
 
-            dtDetalleDevolucion.Rows(e.RowIndex).Item("Cantidad") = sCantDevuelta
-            dtDetalleDevolucion.Rows(e.RowIndex).Item("CantFact") = iCantArtFact
+            Dim drSel As DataRow = CType(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            drSel.Item("Cantidad") = sCantDevuelta
+            drSel.Item("CantFact") = iCantArtFact
 
             ' Line values are stored as text rounded to two decimals, and the column sums are
             ' computed over these stored values.
-            dtDetalleDevolucion.Rows(e.RowIndex).Item("subtotal") = FormatNumber(total, 2)
-            dtDetalleDevolucion.Rows(e.RowIndex).Item("impuesto") = FormatNumber(iImpto, 2)
-            dtDetalleDevolucion.Rows(e.RowIndex).Item("ImporteDevo") = FormatNumber(sImporte, 2)
+            drSel.Item("subtotal") = FormatNumber(total, 2)
+            drSel.Item("impuesto") = FormatNumber(iImpto, 2)
+            drSel.Item("ImporteDevo") = FormatNumber(sImporte, 2)
 
             ' Compute returns DBNull when no row passes the filter, so each sum falls back to 0.
             ' The Cantidad>0 filter leaves lines with nothing returned out of every total and out
