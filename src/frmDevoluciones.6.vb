@@ -39,10 +39,12 @@ Partial Public Class frmDevoluciones
             sSQL = sSQL + " coalesce(f.c_Tasa,0) as c_Tasa"
             sSQL = sSQL + " from facturasdet F"
             sSQL = sSQL + " WHERE f.movimiento =@Movimiento) DEV"
-            ' The join is on article only. An article on several lines of the invoice yields one
-            ' row per matching invoice line. An article missing from the invoice keeps its Fact
+            ' The join is on article only. The invoice lines of each article are summed first, so
+            ' each return line yields one row. An article missing from the invoice keeps its Fact
             ' columns at zero or empty through the COALESCE calls.
-            sSQL = sSQL + " left join facturasdet D on D.articulo =DEV.articulo  AND  d.movimiento=@MovimientoFact "
+            sSQL = sSQL + " left join (select articulo, sum(cantidad) as cantidad, sum(importe) as importe, sum(impuesto) as impuesto,"
+            sSQL = sSQL + " sum(descuento) as descuento, sum(subtotal) as subtotal from facturasdet"
+            sSQL = sSQL + " where movimiento=@MovimientoFact group by articulo) D on D.articulo =DEV.articulo "
         Else
             ' Here the invoice lines are listed as the return itself. Each amount is repeated in
             ' its Fact column, so returned equals invoiced on every line.
@@ -127,6 +129,7 @@ Partial Public Class frmDevoluciones
         Exit Sub
 MError:
         Me.Cursor = Cursors.Default
+        If dtTemp IsNot Nothing Then dtTemp.Close()
         dtTemp = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
         Exit Sub
@@ -137,6 +140,7 @@ MError:
         Dim sMov As String
         Dim sTxtFile As String
 
+        If Grid.CurrentRow Is Nothing Then Exit Sub
         rowIndex = Grid.CurrentRow.Index
         If rowIndex >= 0 Then
             sMov = Grid.Rows(rowIndex).Cells("ColDevo").Value
@@ -168,9 +172,11 @@ MError:
             DpFechaFin.Enabled = False
 
         Else
-            chk_Dev_SinAcuse.Checked = False
-            DpFechaIni.Enabled = True
-            DpFechaFin.Enabled = True
+            If Not chk_Dev_SinAcuse.Checked Then
+                chk_Dev_SinAcuse.Checked = False
+                DpFechaIni.Enabled = True
+                DpFechaFin.Enabled = True
+            End If
         End If
     End Sub
 
@@ -182,9 +188,11 @@ MError:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkDevPendTimbrar.Checked = False
-            DpFechaIni.Enabled = True
-            DpFechaFin.Enabled = True
+            If Not chkDevPendTimbrar.Checked Then
+                chkDevPendTimbrar.Checked = False
+                DpFechaIni.Enabled = True
+                DpFechaFin.Enabled = True
+            End If
         End If
     End Sub
 
@@ -314,6 +322,7 @@ MError:
         Dim sMovimiento As String
         Dim sCliente As String
         Dim sArchivo As String
+        If Grid.CurrentRow Is Nothing Then Exit Sub
         rowIndex = Grid.CurrentRow.Index
         If rowIndex >= 0 Then
             sMovimiento = Grid.Rows(rowIndex).Cells("ColDevo").Value
@@ -434,7 +443,7 @@ MError:
                             frmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "ALMACEN"
                             frmCliSolicitaAutorizacion.txtMovimiento.Text = sMovimiento
                             frmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iRow).Cells("ColConcepto").Value
-                            frmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(System.DateTime.Now, "dd/MM/yyyy hh:mm:ss")
+                            frmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(System.DateTime.Now, "dd/MM/yyyy HH:mm:ss")
                             frmCliSolicitaAutorizacion.Opacity = 0.9
                             frmCliSolicitaAutorizacion.ShowDialog()
 
