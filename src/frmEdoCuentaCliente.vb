@@ -344,6 +344,7 @@ Public Class frmEdoCuentaCliente
 L0:
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
 
@@ -460,7 +461,7 @@ L0:
             TipoDocto = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColTipoDocto").Value.ToString
             Cve_Docto = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCveDocto").Value.ToString
             Cve_Movimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCve_Documento").Value.ToString
-            If Trim(Cve_Docto) = "MOVIMIENTO" Then
+            If Trim(Cve_Docto) = "M" Then
                 ' The balance to apply is re-read from the database rather than taken from the
                 ' grid. The grid is reloaded after the dialog so applied amounts show.
                 If DameCliSaldoDocumento(Cliente, Cve_Movimiento, Cve_Docto, Nothing) > 0 Then
@@ -535,7 +536,7 @@ L0:
             Dim cmd As New SqlClient.SqlCommand(cSql, Conexiones.Glb_cnnServer)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
 
-            SaldoDocto = Grid.Rows(0).Cells("Col_deSaldoVencido").Value.ToString
+            SaldoDocto = Grid.Rows(Grid.Rows.Count - 1).Cells("Col_deSaldoVencido").Value.ToString
 
 
             If dr.HasRows Then
@@ -608,6 +609,7 @@ L0:
 
         Exit Function
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         ' On failure the caller gets an empty table after the message.
         GeneraReporteEdoctacliente.Rows.Clear()
