@@ -165,6 +165,7 @@ Public Class frmFactCobranzaDiaria
 L0:
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
