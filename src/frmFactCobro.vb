@@ -144,6 +144,7 @@ Public Class frmFactCobro
         Exit Sub
 Salir: Me.Cursor = Cursors.Default
         Me.Barra.Value = Me.Barra.Maximum
+        If RepCtes IsNot Nothing AndAlso Not RepCtes.IsClosed Then RepCtes.Close()
         RepCtes = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
@@ -271,7 +272,7 @@ Salir: Me.Cursor = Cursors.Default
             Row2("tipodocto") = RepCFDI.Item("tipodocto").ToString
             Row2("seriefiscal") = RepCFDI.Item("seriefiscal").ToString
             Row2("folio") = RepCFDI.Item("folio").ToString
-            Row2("fecha") = Format(RepCFDI.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            Row2("fecha") = Format(RepCFDI.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             Row2("movimiento") = RepCFDI.Item("movimiento").ToString
             Row2("id_cliente") = RepCFDI.Item("id_cliente").ToString
             Row2("nombre") = RepCFDI.Item("nombre").ToString
@@ -285,7 +286,7 @@ Salir: Me.Cursor = Cursors.Default
             Row2("cp") = RepCFDI.Item("cp").ToString
             Row2("tipocredito") = RepCFDI.Item("tipocredito").ToString
             Row2("plazo") = RepCFDI.Item("plazo").ToString
-            Row2("fechavence") = Format(RepCFDI.Item("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            Row2("fechavence") = Format(RepCFDI.Item("fechavence"), "dd/MM/yyyy HH:mm:ss")
             Row2("concepto") = RepCFDI.Item("concepto").ToString
             Row2("id_vendedor") = RepCFDI.Item("id_vendedor").ToString
             Row2("nombrevendedor") = RepCFDI.Item("nombrevendedor").ToString
@@ -334,8 +335,10 @@ Salir: Me.Cursor = Cursors.Default
             CBB = RepCFDI.Item("cbb").ToString
             ' The QR is rebuilt for each row, and imgQR is left holding the last one. Its bytes go
             ' into the qr column the report reads.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(CBB)
             Row2("qr") = imgToByteConverter(imgQR.Image)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             dtRptCFDI_Factura.Rows.Add(Row2)
         Loop
@@ -358,6 +361,7 @@ Salir: Me.Cursor = Cursors.Default
         Rep.Show()
         Exit Sub
 salir:
+        If RepCFDI IsNot Nothing AndAlso Not RepCFDI.IsClosed Then RepCFDI.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
 
     End Sub
