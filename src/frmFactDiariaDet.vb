@@ -182,6 +182,7 @@ Public Class frmFactDiariaDet
 
         cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
+        Try
 
         SqlReader = Conexiones.CLI_SP_RPT_VENTAS_DIARIAS_DET(dtVtsSegmentos, dtVtsCanales, dtVtsSucursales,
             Sucursal, Moneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
@@ -249,8 +250,13 @@ Public Class frmFactDiariaDet
 
         ' Reg counts data rows only; the totals row is not included.
         Me.Text = My.Application.Info.ProductName & " (" & Reg & ") Registros Encontrados "
-        miBackWorker.CancelarModal()
-        cmdRefrescar.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
+        Finally
+            If SqlReader IsNot Nothing Then SqlReader.Close()
+            miBackWorker.CancelarModal()
+            cmdRefrescar.Enabled = True
+        End Try
 
     End Sub
 
@@ -389,7 +395,7 @@ Public Class frmFactDiariaDet
             RowTemDetalle("tipodocto") = SqlReader("tipodocto").ToString
             RowTemDetalle("seriefiscal") = SqlReader("seriefiscal").ToString
             RowTemDetalle("folio") = SqlReader("folio").ToString
-            RowTemDetalle("fecha") = Format(SqlReader("fecha"), "dd/MM/yyyy hh:mm:ss")
+            RowTemDetalle("fecha") = Format(SqlReader("fecha"), "dd/MM/yyyy HH:mm:ss")
             RowTemDetalle("movimiento") = SqlReader("movimiento").ToString
             RowTemDetalle("id_cliente") = SqlReader("id_cliente").ToString
             RowTemDetalle("nombre") = SqlReader("nombre").ToString
@@ -407,7 +413,7 @@ Public Class frmFactDiariaDet
 
             RowTemDetalle("tipocredito") = SqlReader("tipocredito").ToString
             RowTemDetalle("plazo") = SqlReader("plazo").ToString
-            RowTemDetalle("fechavence") = Format(SqlReader("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            RowTemDetalle("fechavence") = Format(SqlReader("fechavence"), "dd/MM/yyyy HH:mm:ss")
             RowTemDetalle("concepto") = SqlReader("concepto").ToString
 
             RowTemDetalle("id_vendedor") = SqlReader("id_vendedor").ToString
@@ -460,8 +466,10 @@ Public Class frmFactDiariaDet
             cCodigo = SqlReader("cbb").ToString
             ' imgQR is hidden and only holds the generated image until it is converted to bytes
             ' for the report.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(cCodigo)
             RowTemDetalle("qr") = imgToByteConverter(imgQR.Image)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             dtRptCFDI_Factura.Rows.Add(RowTemDetalle)
 
         End While
@@ -486,6 +494,7 @@ Public Class frmFactDiariaDet
         Exit Sub
 
 L0:
+        If SqlReader IsNot Nothing AndAlso Not SqlReader.IsClosed Then SqlReader.Close()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Sub
 
