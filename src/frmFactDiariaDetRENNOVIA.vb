@@ -166,6 +166,7 @@ Public Class frmFactDiariaDetRENNOVIA
                 Barra.Maximum = TmpReg + 1
             Loop
         End If
+        tReader.Close()
 
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
@@ -321,7 +322,7 @@ Public Class frmFactDiariaDetRENNOVIA
             RowTemDetalle("tipodocto") = oReader.Item("tipodocto").ToString
             RowTemDetalle("seriefiscal") = oReader.Item("seriefiscal").ToString
             RowTemDetalle("folio") = oReader.Item("folio").ToString
-            RowTemDetalle("fecha") = Format(oReader.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            RowTemDetalle("fecha") = Format(oReader.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             RowTemDetalle("movimiento") = oReader.Item("movimiento").ToString
             RowTemDetalle("id_cliente") = oReader.Item("id_cliente").ToString
             RowTemDetalle("nombre") = oReader.Item("nombre").ToString
@@ -335,7 +336,7 @@ Public Class frmFactDiariaDetRENNOVIA
             RowTemDetalle("cp") = oReader.Item("cp").ToString
             RowTemDetalle("tipocredito") = oReader.Item("tipocredito").ToString
             RowTemDetalle("plazo") = oReader.Item("plazo").ToString
-            RowTemDetalle("fechavence") = Format(oReader.Item("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            RowTemDetalle("fechavence") = Format(oReader.Item("fechavence"), "dd/MM/yyyy HH:mm:ss")
             RowTemDetalle("concepto") = oReader.Item("concepto").ToString
             RowTemDetalle("id_vendedor") = oReader.Item("id_vendedor").ToString
             RowTemDetalle("nombrevendedor") = oReader.Item("nombrevendedor").ToString
@@ -382,8 +383,10 @@ Public Class frmFactDiariaDetRENNOVIA
             Financiem = oReader.Item("cbb").ToString
             ' A QR image is built from the cbb text into the hidden imgQR box. It is then stored
             ' as bytes in the report's qr column.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(Financiem)
             RowTemDetalle("qr") = imgToByteConverter(imgQR.Image)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             'Agrergar el datarow al datatable
             dtRptCFDI_Factura.Rows.Add(RowTemDetalle)
         End While
