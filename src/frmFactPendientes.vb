@@ -147,6 +147,7 @@ Public Class frmFactPendientes
 L0:
         Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
+        If Not sqlReader Is Nothing Then sqlReader.Close()
         sqlReader = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -265,7 +266,7 @@ L0:
             RowRptCFDI_Factura("tipodocto") = sqlReaderTem("tipodocto").ToString
             RowRptCFDI_Factura("seriefiscal") = sqlReaderTem("seriefiscal").ToString
             RowRptCFDI_Factura("folio") = sqlReaderTem("folio").ToString
-            RowRptCFDI_Factura("fecha") = Format(sqlReaderTem("fecha"), "dd/MM/yyyy hh:mm:ss")
+            RowRptCFDI_Factura("fecha") = Format(sqlReaderTem("fecha"), "dd/MM/yyyy HH:mm:ss")
             RowRptCFDI_Factura("movimiento") = sqlReaderTem("movimiento").ToString
             RowRptCFDI_Factura("id_cliente") = sqlReaderTem("id_cliente").ToString
             RowRptCFDI_Factura("nombre") = sqlReaderTem("nombre").ToString
@@ -279,7 +280,7 @@ L0:
             RowRptCFDI_Factura("cp") = sqlReaderTem("cp").ToString
             RowRptCFDI_Factura("tipocredito") = sqlReaderTem("tipocredito").ToString
             RowRptCFDI_Factura("plazo") = sqlReaderTem("plazo").ToString
-            RowRptCFDI_Factura("fechavence") = Format(sqlReaderTem("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            RowRptCFDI_Factura("fechavence") = Format(sqlReaderTem("fechavence"), "dd/MM/yyyy HH:mm:ss")
             RowRptCFDI_Factura("concepto") = sqlReaderTem("concepto").ToString
             RowRptCFDI_Factura("id_vendedor") = sqlReaderTem("id_vendedor").ToString
             RowRptCFDI_Factura("nombrevendedor") = sqlReaderTem("nombrevendedor").ToString
@@ -350,6 +351,7 @@ L0:
 
         Exit Sub
 L0:
+        If Not sqlReaderTem Is Nothing Then sqlReaderTem.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
 
     End Sub
