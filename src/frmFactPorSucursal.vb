@@ -163,6 +163,7 @@ Public Class frmFactPorSucursal
 e1:
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
+        If Not Rs Is Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
@@ -314,7 +315,7 @@ e1:
             Row("tipodocto") = Rs("tipodocto").ToString()
             Row("seriefiscal") = Rs("seriefiscal").ToString()
             Row("folio") = Rs("folio").ToString()
-            Row("fecha") = Format(Rs("fecha"), "dd/MM/yyyy hh:mm:ss")
+            Row("fecha") = Format(Rs("fecha"), "dd/MM/yyyy HH:mm:ss")
 
             Row("movimiento") = Rs("movimiento").ToString()
             Row("id_cliente") = Rs("id_cliente").ToString()
@@ -329,7 +330,7 @@ e1:
             Row("cp") = Rs("cp").ToString()
             Row("tipocredito") = Rs("tipocredito").ToString()
             Row("plazo") = Rs("plazo").ToString()
-            Row("fechavence") = Format(Rs("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            Row("fechavence") = Format(Rs("fechavence"), "dd/MM/yyyy HH:mm:ss")
 
             Row("concepto") = Rs("concepto").ToString()
 
@@ -381,8 +382,10 @@ e1:
             ' imgQR is hidden and only holds the generated image while it is converted to bytes
             ' for the report's "qr" column. This is repeated for each row.
             s = Rs("cbb").ToString()
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(s)
             Row("qr") = imgToByteConverter(imgQR.Image)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             dtRptCFDI_Factura.Rows.Add(Row)
         End While
@@ -403,6 +406,7 @@ e1:
 
         Exit Sub
 e1:
+        If Not Rs Is Nothing Then Rs.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
 
     End Sub
