@@ -328,7 +328,7 @@ Partial Public Class frmFact_Cli_Indirectos
                                 , FormatNumber(Dr.Item("neto"), 2) _
                                 , Trim(Dr.Item("Moneda")), Trim(Dr.Item("Tcambio")) _
                                 , Trim(Dr.Item("TipoCredito")) _
-                                , Format(Dr.Item("Fum"), "dd/MM/yyyy hh:mm:ss") _
+                                , Format(Dr.Item("Fum"), "dd/MM/yyyy HH:mm:ss") _
                                 , Trim(Dr.Item("id_Usuario")) _
                                 , Trim(Dr.Item("RFC")))
 
@@ -403,6 +403,7 @@ Partial Public Class frmFact_Cli_Indirectos
 ' instead of raised.
 Err_RellenaGrid:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
