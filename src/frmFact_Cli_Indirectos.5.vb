@@ -83,7 +83,7 @@ Partial Public Class frmFact_Cli_Indirectos
                     FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "ALMACEN"
                     FrmCliSolicitaAutorizacion.txtMovimiento.Text = PedidoVta
                     FrmCliSolicitaAutorizacion.txtConcepto.Text = Me.Grid.Rows(fila).Cells("ColConcepto").Value
-                    FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                    FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                     FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                     FrmCliSolicitaAutorizacion.Opacity = 0.9
                     ' The form is modal, and the grid is not reloaded after it closes.
@@ -272,6 +272,7 @@ Error_Renamed:
 
 End_Function:
 
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         TraerDatosPedidoVenta = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosPedidoVenta )")
@@ -425,6 +426,7 @@ End_Function:
 End_Function:
         ' This restores the cursor set to WaitCursor during the load.
         Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
 
