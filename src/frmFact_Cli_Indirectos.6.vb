@@ -185,10 +185,13 @@ Partial Public Class frmFact_Cli_Indirectos
                         Dim Actualiza As New Boolean
 
                         Actualiza = CLI_SP_ModificaDetalleCotizacion(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim)
-                        ' When the detail update returns False there is no message, and the
-                        ' CFDI update and form reset still run.
+                        ' When the detail update returns False a message is shown and the
+                        ' form stays in modify mode without the CFDI update or reset.
                         If Actualiza Then
                             MsgBox("La cotizacion " & Trim(txtMovimiento.Text) & "  se ha modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion de Cotizacion")
+                        Else
+                            MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                            Exit Sub
                         End If
 
                         ActualizoCfdis = CLI_SP_ActualizaCFDI_Relacionados(dtRelCfdi, txtMovimiento.Text, cboTipoRelacionCFDI.SelectedValue, dtAplicaciones)
