@@ -43,14 +43,16 @@ Partial Public Class frmFact_Cli_Indirectos
         If iOpcEx1 = 1 Then
             ' This keeps the due date in step when the base date changes. It reuses the current
             ' term text.
-            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
+            If IsNumeric(txtPlazo.Text) = True Then
+                txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
+            End If
         End If
     End Sub
 
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
-        ' Any failure from the dialog or the data loads falls through to the next line. The
-        ' payment form is therefore set to 99 on every click, whatever AccionPedidoVenta is.
-        On Error Resume Next
+        ' Any failure from the dialog or the data loads is reported and ends the handler. Otherwise
+        ' the payment form is set to 99 on every click, whatever AccionPedidoVenta is.
+        On Error GoTo L0
 
         If (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
             frmSelCliente.txtTipoCliente.Text = "INDIRECTO"
@@ -64,6 +66,9 @@ Partial Public Class frmFact_Cli_Indirectos
         End If
         CboFormaPago.SelectedValue = 99
 
+        Exit Sub
+L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al buscar cliente")
     End Sub
 
     Private Sub cmdAgregaaArt_Click(sender As Object, e As EventArgs) Handles cmdAgregaaArt.Click
@@ -235,7 +240,7 @@ Partial Public Class frmFact_Cli_Indirectos
                 ' negative stock the full quantity is charged.
                 If dr("disponible") < 0 Then
                     dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
-                Else
+                ElseIf dr("Cantidad") > dr("disponible") Then
                     dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * (dr("Cantidad") - dr("disponible"))) * (dr("Porc_Sobre_Pedido") / 100))
                 End If
             Next
@@ -352,9 +357,11 @@ L1:
             iTieneSolicitudPrecio = 0
             iTienePrecioAutorizado = 0
         End If
+        reader.Close()
 
         Exit Sub
 L0:
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Sub
 
@@ -404,21 +411,22 @@ L0:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevamente", MsgBoxStyle.Information, "No ahi Articulo seleccinado")
             Exit Sub
         End If
-        ' The grid's current row position is used as the row position in dtDetallePedidoVta. The
+        ' The grid's current row is mapped to its bound row in dtDetallePedidoVta. The
         ' "---" line is blocked because it is rebuilt below.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("CodigoArticulo").ToString.Trim = "---" Then
+        Dim drSel As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If drSel("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
 
         ' Rows with a PedidoTaller value are not dropped. They are copied to the temp table before
         ' deletion, which is why adding an item checks that table for duplicates.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If drSel("PedidoTaller").ToString.Length <= 0 Then
+            drSel.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(drSel.ItemArray)
+            drSel.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", MsgBoxStyle.Information, "Atencion")
         End If
 
@@ -437,11 +445,17 @@ L0:
             dImporteSobrePedido = 0
 
             For Each dr As DataRow In dtDetallePedidoVta.Select("SobrePedido=1", "")
-                dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
+                If dr("disponible") < 0 Then
+                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
+                ElseIf dr("Cantidad") > dr("disponible") Then
+                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * (dr("Cantidad") - dr("disponible"))) * (dr("Porc_Sobre_Pedido") / 100))
+                End If
             Next
 
-            ' This uses the same 16% rate as on add, here as a literal. In this path the whole
-            ' quantity of each back-order row is charged.
+            ' This uses the same 16% rate as on add, here as a literal. As on add, only the
+            ' missing quantity is charged, or the whole quantity when stock is negative, and the
+            ' surcharge line is added only when the total is positive.
+            If dImporteSobrePedido > 0 Then
             dIVASobrePedido = dImporteSobrePedido * 0.16
             dSubTotalSobrePedido = dImporteSobrePedido + dIVASobrePedido
 
@@ -458,6 +472,7 @@ L0:
             RowTemDetalle("CantPendiente") = 0
             RowTemDetalle("Disponible") = 1
             RowTemDetalle("preciovta") = dImporteSobrePedido
+            RowTemDetalle("precio") = dImporteSobrePedido
             RowTemDetalle("iva") = 16.0
             RowTemDetalle("impiva") = FormatNumber(dIVASobrePedido, 2)
             RowTemDetalle("importe") = FormatNumber(dImporteSobrePedido, 2)
@@ -471,7 +486,19 @@ L0:
             RowTemDetalle("id_empleado") = 0
             RowTemDetalle("PedidoTaller") = ""
 
+            RowTemDetalle("costo") = 0.0
+
+            RowTemDetalle("c_ClaveUnidad") = "ACT"
+            RowTemDetalle("c_ClaveProdServ") = "72151802"
+            RowTemDetalle("c_Impuesto") = "002"
+            RowTemDetalle("c_TipoFactor") = "Tasa"
+            RowTemDetalle("c_Tasa") = 0.16
+            RowTemDetalle("c_ImpuestoR") = ""
+            RowTemDetalle("c_TipoFactorR") = ""
+            RowTemDetalle("c_TasaR") = 0.0
+
             dtDetallePedidoVta.Rows.Add(RowTemDetalle)
+            End If
 
 
         End If
