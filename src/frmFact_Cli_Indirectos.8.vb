@@ -113,11 +113,13 @@ Partial Public Class frmFact_Cli_Indirectos
                                 End If
 
                                 Dim sMsgCancelar As String() = Conexiones.CLI_SP_CancelaFactura(Cotizacion.Trim, StRazon.Trim)
-                                ' Only the success case shows a message. Element 2 holds the
+                                ' Success and failure each show a message. Element 2 holds the
                                 ' cancellation movement number shown to the user.
                                 If sMsgCancelar(0).ToString.Trim = "0" Then
                                     MsgBox("La factura " & Cotizacion.Trim & " ha sido Revocada satisfactoriamente con el movimiento de Cancelacion " & sMsgCancelar(2).ToString.Trim, MsgBoxStyle.Exclamation, "Atencion")
                                     RellenaGrid()
+                                Else
+                                    MsgBox("No se ha podido revocar la factura : " & Cotizacion.Trim, MsgBoxStyle.Exclamation, "Operacion Cancelada ")
                                 End If
                             End If
                         End If
@@ -201,6 +203,7 @@ L2:
         Dim estatus As String
         Dim tipodocto As String
         Dim StMecanico As String = ""
+        Dim rdrAbierto As SqlClient.SqlDataReader = Nothing
 
         Renglon = Grid.CurrentRow.Index
         Cursor.Current = Cursors.WaitCursor
@@ -228,6 +231,7 @@ L2:
                 Dim TiempoEntrega As Integer = 0
 
                 myReader = Conexiones.SP_ReporteVentas(Cotizacion)
+                rdrAbierto = myReader
                 dtReporte.Rows.Clear()
 
                 While myReader.Read
@@ -240,8 +244,8 @@ L2:
                     TiempoEntrega = CInt(myReader("TiempoEntrega").ToString)
                     myRow("tipodocto") = myReader("tipodocto").ToString
                     myRow("folio") = myReader("folio").ToString
-                    ' "hh" is the 12-hour clock without an AM/PM marker, so 14:05 prints as 02:05.
-                    myRow("fecha") = Format(myReader("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    ' "HH" is the 24-hour clock, so 14:05 prints as 14:05.
+                    myRow("fecha") = Format(myReader("fecha"), "dd/MM/yyyy HH:mm:ss")
                     myRow("movimiento") = myReader("movimiento").ToString
                     myRow("id_cliente") = myReader("id_cliente").ToString
                     myRow("Nombre") = myReader("Nombre").ToString
@@ -324,6 +328,7 @@ L2:
             Else
                 myReader = Conexiones.SP_ReporteCFDI_33_A(Cotizacion)
             End If
+            rdrAbierto = myReader
 
             Dim myRow As DataRow
 
@@ -355,7 +360,7 @@ L2:
                 myRow("tipodocto") = myReader("tipodocto").ToString
                 myRow("seriefiscal") = myReader("seriefiscal").ToString
                 myRow("folio") = myReader("folio").ToString
-                myRow("fecha") = Format(myReader("fecha"), "dd/MM/yyyy hh:mm:ss")
+                myRow("fecha") = Format(myReader("fecha"), "dd/MM/yyyy HH:mm:ss")
                 myRow("movimiento") = myReader("movimiento").ToString
                 myRow("id_cliente") = myReader("id_cliente").ToString
                 myRow("nombre") = myReader("nombre").ToString
@@ -369,7 +374,7 @@ L2:
                 myRow("cp") = myReader("cp").ToString
                 myRow("tipocredito") = myReader("tipocredito").ToString
                 myRow("plazo") = myReader("plazo").ToString
-                myRow("fechavence") = Format(myReader("fechavence"), "dd/MM/yyyy hh:mm:ss")
+                myRow("fechavence") = Format(myReader("fechavence"), "dd/MM/yyyy HH:mm:ss")
                 myRow("concepto") = myReader("concepto").ToString
                 myRow("id_vendedor") = myReader("id_vendedor").ToString
                 myRow("nombrevendedor") = myReader("nombrevendedor").ToString
@@ -414,7 +419,9 @@ L2:
                 Leyenda = myReader("cbb").ToString
                 ' The QR image is generated from the cbb column for every row. imgQR only serves
                 ' as a holder before the image is turned into bytes for the dataset.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(Leyenda)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 myRow("qr") = imgToByteConverter(imgQR.Image)
                 ' The logo is copied from the main window's picture box into every row.
                 myRow("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
@@ -436,6 +443,7 @@ L2:
 
         Exit Sub
 L0:
+        If rdrAbierto IsNot Nothing AndAlso Not rdrAbierto.IsClosed Then rdrAbierto.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
 
     End Sub
@@ -502,10 +510,11 @@ L0:
         Dim DblIVAUnitario As Double
         Dim dblSubtotalUnitario As Double
 
-        If GridArti.Rows.Count > 0 And GridArti.Columns.Item(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If GridArti.Rows.Count > 0 And GridArti.Columns.Item(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
             ' The edited price is copied into the bound table first, so the table and the grid
             ' agree before totals are recalculated.
-            dtDetallePedidoVta.Rows(e.RowIndex)("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
+            Dim drSel As DataRow = CType(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            drSel("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
 
             dblPrecio = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
             dblCantidad = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
@@ -516,9 +525,9 @@ L0:
             dblImporte = dblPrecio * dblCantidad
             DblIVAUnitario = dblImporte * (dblIva / 100)
             dblSubtotalUnitario = dblImporte + DblIVAUnitario
-            dtDetallePedidoVta.Rows(e.RowIndex)("subtotal") = FormatNumber(dblSubtotalUnitario, 2, , , )
-            dtDetallePedidoVta.Rows(e.RowIndex)("ImpIVA") = FormatNumber(DblIVAUnitario, 2, , , )
-            dtDetallePedidoVta.Rows(e.RowIndex)("importe") = FormatNumber(dblImporte, 2, , , )
+            drSel("subtotal") = FormatNumber(dblSubtotalUnitario, 2, , , )
+            drSel("ImpIVA") = FormatNumber(DblIVAUnitario, 2, , , )
+            drSel("importe") = FormatNumber(dblImporte, 2, , , )
 
             ' Totals are recalculated only after this line's amount, IVA and subtotal have been
             ' written.
