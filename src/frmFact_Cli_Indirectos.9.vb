@@ -12,6 +12,7 @@ Partial Public Class frmFact_Cli_Indirectos
     Inherits System.Windows.Forms.Form
 
     Private Sub GridArti_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridArti.CellDoubleClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDISPONIBLE" Then
             frmArticulosFincados.TxtArticulo.Text = CStr(GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Value)
             frmArticulosFincados.txt_Id_Sucursal.Text = cboSucursal.Text
@@ -223,12 +224,12 @@ ErrAgregaLinea:
         EmailSender.Subject = "Cotizacion " & PedidoVenta & ""
         EmailSender.Body = "Envio de Cotizacion Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
         If iopc = 1 Then
-            vmail = "vendedor.pruebas@correo.example"
             If vmail.ToString.Trim.Length <= 0 Then
                 MsgBox("El Vendedor actual no tiene una cuenta de correo asignada, no es posible enviar la cotizacion por correo", MsgBoxStyle.Critical, "Imposible Continuar")
                 Exit Sub
             End If
             todestinatarios = todestinatarios & vmail.Trim & ";"
+            EmailSender.CC.Add(vmail.Trim)
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & todestinatarios, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Deseas Continuar?") = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -250,6 +251,7 @@ ErrAgregaLinea:
                 If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico") = MsgBoxResult.No Then
                     Exit Sub
                 End If
+                If vmail.Trim.Length > 0 Then EmailSender.CC.Add(vmail.Trim)
             Else
                 ' A negative count leaves without sending.
                 Exit Sub
@@ -274,14 +276,18 @@ ErrAgregaLinea:
         smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         ' Send is synchronous, so the form waits until the server answers or fails.
         smtp.Send(EmailSender)
+        smtp.Dispose()
+        EmailSender.Dispose()
         Exit Sub
 err_enviacot:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al intentar enviar cotizacion por correo")
+        If smtp IsNot Nothing Then smtp.Dispose()
+        If EmailSender IsNot Nothing Then EmailSender.Dispose()
     End Sub
 
     ''' <summary>
     ''' Actions 1 to 4 open the capture tab. Any other action opens the query tab only when
-    ''' AccionClientes is 0. Otherwise the tab stays as it is and iSelectTab is not set.
+    ''' AccionPedidoVenta is 0. Otherwise the tab stays as it is and iSelectTab is not set.
     ''' </summary>
     Public Sub ResetTABS()
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or _
@@ -290,7 +296,7 @@ err_enviacot:
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            If AccionClientes = 0 Then
+            If AccionPedidoVenta = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If
