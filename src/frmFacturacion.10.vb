@@ -110,6 +110,7 @@ Partial Public Class frmFacturacion
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
                 Loop
             End If
+            dr.Close()
 
             ' The grid is rebound only when rows may have been added.
             GridArti.DataSource = dtDetallePedidoVta
@@ -124,6 +125,7 @@ Partial Public Class frmFacturacion
 Errores:
         ResulSp(0) = "NO"
         ResulSp(1) = 0
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         cmd = Nothing
 
         MsgBox("Error: " & Err.Description, vbExclamation, "VTAS_SPR_EsArticuloMenudeo")
@@ -205,6 +207,11 @@ Errores:
         ' When the special price differs from the list price, the floor is the special price. When
         ' they are equal, the floor is the list price. In that case resetting to txtPrecioEspecial
         ' restores the same value.
+        If Not IsNumeric(TxtPrecio.Text) Then
+            TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text)
+            TxtPrecio.Focus()
+            Exit Sub
+        End If
         If CDbl(txtPrecioEspecial.Text) <> CDbl(txtPrecioLista.Text) Then
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioEspecial.Text) Then
                 MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", vbExclamation, "Revisa tu informacion")
@@ -250,9 +257,11 @@ Errores:
             iTieneSolicitudPrecio = 0
             iTienePrecioAutorizado = 0
         End If
+        dr.Close()
 
         Exit Sub
 errores:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         MsgBox(Err.Description, vbExclamation, "Error RevizasihayAutorizacion")
     End Sub
 
@@ -318,21 +327,20 @@ errores:
         End If
 
         '-- Verificar que el articulo no sea el automatico del servicio de flete, ya que estos no se pueden eliminar
-        If dtDetallePedidoVta.Rows.Item(CInt(GridArti.CurrentRow.Index)).Item("CodigoArticulo").ToString.Trim = "---" Then
+        If CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Item("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", vbInformation, "Atencion")
             Exit Sub
         End If
 
-        ' The grid's current row position is used directly as the index into
-        ' dtDetallePedidoVta.Rows.
-        If dtDetallePedidoVta.Rows.Item(CInt(GridArti.CurrentRow.Index)).Item("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows.Item(CInt(GridArti.CurrentRow.Index)).Delete()
+        ' The grid's current row is resolved to its bound row in dtDetallePedidoVta.
+        If CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Item("PedidoTaller").ToString.Length <= 0 Then
+            CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
             ' A line with a PedidoTaller value is copied to dtDetallePedidoVtaTempo before it is
             ' deleted, so it can be carried to another quote.
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows.Item(CInt(GridArti.CurrentRow.Index)).ItemArray)
-            dtDetallePedidoVta.Rows.Item(CInt(GridArti.CurrentRow.Index)).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.ItemArray)
+            CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", vbInformation, "Atencion")
         End If
 
