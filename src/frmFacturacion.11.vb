@@ -268,8 +268,8 @@ ErrClick:
                     iTiempoEntrega = dr!TiempoEntrega.ToString
                     drDatos!tipodocto = dr!tipodocto.ToString
                     drDatos!folio = dr!folio.ToString
-                    ' hh is a 12-hour clock with no AM/PM marker, so 14:05:00 prints as 02:05:00.
-                    drDatos!fecha = Format(dr!fecha, "dd/MM/yyyy hh:mm:ss")
+                    ' HH is a 24-hour clock, so 14:05:00 prints as 14:05:00.
+                    drDatos!fecha = Format(dr!fecha, "dd/MM/yyyy HH:mm:ss")
                     drDatos!movimiento = dr!movimiento.ToString
                     drDatos!id_cliente = dr!id_cliente.ToString
                     drDatos!Nombre = dr!Nombre.ToString
@@ -400,7 +400,7 @@ ErrClick:
                 drFact40!folio = dr!folio.ToString
                 ' MMMM gives the month name in the current culture. UCase then capitalizes it for
                 ' the printed invoice.
-                drFact40!fecha = UCase(Format(dr!fecha, "dd/MMMM/yyyy hh:mm:ss"))
+                drFact40!fecha = UCase(Format(dr!fecha, "dd/MMMM/yyyy HH:mm:ss"))
                 drFact40!movimiento = dr!movimiento.ToString
                 drFact40!id_cliente = dr!id_cliente.ToString
                 drFact40!nombre = dr!nombre.ToString
@@ -532,6 +532,7 @@ ErrClick:
 
         Exit Sub
 MErr:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Sub
 
@@ -590,6 +591,7 @@ MErr:
         Exit Function
 
 ErrPromo:
+        If drRegalo IsNot Nothing AndAlso Not drRegalo.IsClosed Then drRegalo.Close()
         dtRptFormatoArticulosPromo.Rows.Clear()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Function
