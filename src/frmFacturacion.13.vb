@@ -308,10 +308,10 @@ Partial Public Class frmFacturacion
             Case 1
                 Tabla = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientes_" & Glb_Prefijo_Reporte & ".rpt"
-                TituloReporte = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
+                TituloReporte = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
             Case 2
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" & Glb_Prefijo_Reporte & ".rpt"
-                TituloReporte = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
+                TituloReporte = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
             Case 3
                 Tabla = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesDet_" & Glb_Prefijo_Reporte & ".rpt"
@@ -327,6 +327,7 @@ Partial Public Class frmFacturacion
         ' shared connection can run other commands; without MARS, SqlClient allows only one open
         ' reader per connection.
         Rs = cmd.ExecuteReader()
+        Try
 
         ' Clear removes rows only and keeps the columns of the typed table.
         Tabla.Rows.Clear()
@@ -392,7 +393,9 @@ Partial Public Class frmFacturacion
 
             End While
         End If
-        Rs.Close()
+        Finally
+            Rs.Close()
+        End Try
         Rs = Nothing
 
         Dim MuestraReporte As New FrmReporte
