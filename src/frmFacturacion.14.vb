@@ -100,6 +100,7 @@ Partial Public Class frmFacturacion
                     sSql += " And vta.Fecha >= '" + Format(Me.DpFechaIni.Value, "yyyy/MM/dd") & " 00:00:00'"
 
                     sSql += " And vta.Fecha <= '" + Format(Me.DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
+                    sSql += " And vta.TipoDocto <> 'COTIZACION'"
 
                     sSql += " union all "
 
@@ -204,7 +205,7 @@ Partial Public Class frmFacturacion
 
 
             sSql += " And Vta.Fecha >= '" & Format(Me.DpFechaIni.Value, "yyyy/MM/dd") & "'     "
-            sSql += " And Vta.Fecha <= '" & Format(Me.DpFechaFin.Value, "yyyy/MM/dd") & "'     "
+            sSql += " And Vta.Fecha <= '" & Format(Me.DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
             sSql += " Order By Fecha Asc, Cve_Documento Asc, Cliente Asc                    "
         End If
         Return sSql
@@ -289,8 +290,8 @@ L0:
             Exit Sub
         End If
         If cboTipoRelacionCFDI.SelectedValue = "04" Then
-            If listCfdiRelacionados.Items.Count > 1 Then
-                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", MsgBoxStyle.Exclamation + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.YesNo, "Atencion")
+            If listCfdiRelacionados.Items.Count > 0 Then
+                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", MsgBoxStyle.Exclamation, "Atencion")
                 Exit Sub
             End If
         End If
@@ -367,6 +368,7 @@ L0:
     End Sub
     Private Sub cboSucursal_LostFocus(sender As Object, e As EventArgs) Handles cboSucursal.LostFocus
         If iOpcCbos = 1 Then
+            chk_UsaIvaFrontera.Checked = (If(GLB_IvaFrontera = 0, False, True))
             ValidaIvaFrontera()
         End If
     End Sub
@@ -408,7 +410,7 @@ L0:
             Exit Sub
         End If
 
-        If CDbl(txtMontoAplicado.Text) > CDbl(txtSaldoAnt.Text) Then
+        If CDbl(txtMontoAplicado.Text) > -CDbl(txtSaldoAnt.Text) Then
             MsgBox("La Aplicación debe ser menor al saldo del documento", MsgBoxStyle.Information, "Error Monto Aplicado")
             Exit Sub
         End If
