@@ -107,7 +107,13 @@ Partial Public Class frmFacturacion
             Exit Sub
         End Try
         'Deserializamos el documento del lado del cliente.
-        Dim contenido As ObjetoExportacion = JsonConvert.DeserializeObject(Of ObjetoExportacion)(cadenaJSON)
+        Dim contenido As ObjetoExportacion = Nothing
+        Try
+            contenido = JsonConvert.DeserializeObject(Of ObjetoExportacion)(cadenaJSON)
+        Catch ex As Exception
+            MsgBox($"No se pudo leer el archivo: {ex.Message}", MsgBoxStyle.Exclamation, "Error (Importar)")
+            Exit Sub
+        End Try
         'Llamamos al método para la importación de la relación, proporcionando el contenido en caso de éxito.
         Dim folioPedidoSeleccionado As String = Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString()
         Dim mensajeError As String = String.Empty
@@ -169,9 +175,8 @@ Partial Public Class frmFacturacion
                 dBase_DEC = dImporteArti_DEC - dImporteDscto_DEC
 
                 dImpIva_DEC = dBase_DEC * (dPorcIva_DEC / 100)
-                ' Retention is taken on the amount before discount, while IVA is taken on the
-                ' discounted base.
-                dImpRetencion_DEC = dImporteArti_DEC * (dPorcRetencion_DEC / 100)
+                ' Retention and IVA are both taken on the discounted base.
+                dImpRetencion_DEC = dBase_DEC * (dPorcRetencion_DEC / 100)
                 dTotal_DEC = dBase_DEC + dImpIva_DEC - dImpRetencion_DEC
 
                 ' Amounts are written back as text with 4 decimals, grouped by the regional
@@ -196,9 +201,9 @@ Partial Public Class frmFacturacion
     End Sub
 
     Private Sub txtTipoCambio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTipoCambio.LostFocus
-        ' For any currency other than MXN, only a rate of exactly 1 is refused, and the
+        ' For any currency other than MXN, a rate of 1 or less is refused, and the
         ' recalculation is skipped. MXN always forces the rate to 1.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) = 1 Then
+        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", MsgBoxStyle.Exclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
@@ -314,8 +319,8 @@ Partial Public Class frmFacturacion
         e.Handled = True
     End Sub
     ''' <summary>
-    ''' The in-transit quantity is added when the box is checked and subtracted when it is cleared,
-    ''' so checks and clears must alternate with the same txt_EnTransito value. Example: existence
+    ''' The in-transit quantity is added when the box is checked, and the same amount is subtracted
+    ''' when it is cleared, even if txt_EnTransito was edited in between. Example: existence
     ''' 10 and in transit 4 give 14, then back to 10. With On Error Resume Next, a non-numeric text
     ''' skips that assignment and the next one runs.
     ''' </summary>
@@ -323,14 +328,18 @@ Partial Public Class frmFacturacion
         On Error Resume Next
         If chkSobrePedido.Checked = True Then
             Me.txt_EnTransito.Enabled = True
-            Me.TxtExistencia.Text = CType(TxtExistencia.Text, Decimal) + CType(Me.txt_EnTransito.Text, Decimal)
-            Me.txtDisponible.Text = CType(Me.txtDisponible.Text, Decimal) + CType(Me.txt_EnTransito.Text, Decimal)
+            dTransitoSumado = 0
+            dTransitoSumado = CType(Me.txt_EnTransito.Text, Decimal)
+            Me.TxtExistencia.Text = CType(TxtExistencia.Text, Decimal) + dTransitoSumado
+            Me.txtDisponible.Text = CType(Me.txtDisponible.Text, Decimal) + dTransitoSumado
         Else
             Me.txt_EnTransito.Enabled = False
-            Me.TxtExistencia.Text = CType(TxtExistencia.Text, Decimal) - CType(Me.txt_EnTransito.Text, Decimal)
-            Me.txtDisponible.Text = CType(Me.txtDisponible.Text, Decimal) - CType(Me.txt_EnTransito.Text, Decimal)
+            Me.TxtExistencia.Text = CType(TxtExistencia.Text, Decimal) - dTransitoSumado
+            Me.txtDisponible.Text = CType(Me.txtDisponible.Text, Decimal) - dTransitoSumado
+            dTransitoSumado = 0
         End If
     End Sub
+    Private dTransitoSumado As Decimal
     Sub CambiarBackColorTipoDocto(ByVal Tipo As String)
         Dim _back As Color
         Select Case Tipo
