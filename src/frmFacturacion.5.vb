@@ -189,7 +189,7 @@ Partial Public Class frmFacturacion
                                 Trim(DOCTOS("TipoServicio")), Trim(DOCTOS("MovimientoTaller")), Trim(DOCTOS("Caso")), Trim(DOCTOS("movimiento")), Trim(strUUID), Trim(DOCTOS("Estatus")), UCase(Trim(DOCTOS("EstadoSAT"))), Trim(DOCTOS("StatusCanc")), Trim(strAcuse),
                                 Format(DOCTOS("Fecha"), "dd/MM/yyyy"), Trim(DOCTOS("Cotizacion")), Trim(DOCTOS("Poliza")), Trim(DOCTOS("CPoliza")), Trim(DOCTOS("Id_Cliente")), Trim(DOCTOS("NombreCliente")), Trim(DOCTOS("Concepto")), Trim(DOCTOS("Renglones")),
                                 FormatNumber(DOCTOS("cantidad"), 2), FormatNumber(DOCTOS("SubTotal"), 2), FormatNumber(DOCTOS("impuestoart"), 2), FormatNumber(DOCTOS("descuentoart"), 2), FormatNumber(DOCTOS("neto"), 2),
-                                Trim(DOCTOS("Moneda")), Trim(DOCTOS("Tcambio")), Trim(DOCTOS("TipoCredito")), Format(DOCTOS("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(DOCTOS("id_Usuario")), Trim(DOCTOS("RFC")), Trim(DOCTOS("c_ClaveCancelacion")), Trim(DOCTOS("MotivoCancelacion")), Trim(DOCTOS("UUID_RelCANC")))
+                                Trim(DOCTOS("Moneda")), Trim(DOCTOS("Tcambio")), Trim(DOCTOS("TipoCredito")), Format(DOCTOS("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(DOCTOS("id_Usuario")), Trim(DOCTOS("RFC")), Trim(DOCTOS("c_ClaveCancelacion")), Trim(DOCTOS("MotivoCancelacion")), Trim(DOCTOS("UUID_RelCANC")))
 
                 'Si es un PEDIDO_VTA, es esto.
 
@@ -274,11 +274,9 @@ Partial Public Class frmFacturacion
                 If UCase(Trim(DOCTOS("EstadoSAT"))) = "VIGENTE" Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.DarkGreen
-                Else
-                    If DOCTOS("iTipoentrega") = 2 Then
-                        Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
-                        Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.Maroon
-                    End If
+                ElseIf Len(Trim(DOCTOS("EstadoSAT"))) > 0 Then
+                    Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
+                    Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.Maroon
                 End If
 
                 ' An empty cancellation status leaves the cell uncolored. Any value other than
@@ -312,8 +310,9 @@ Partial Public Class frmFacturacion
         Exit Sub
 L0:
         Cursor = Cursors.Default
+        If DOCTOS IsNot Nothing Then DOCTOS.Close()
         DOCTOS = Nothing
-        MsgBox(Err.Description, vbCritical + vbOK, "Error ( RellenaGrid )")
+        MsgBox(Err.Description, vbCritical + vbOKOnly, "Error ( RellenaGrid )")
 
     End Sub
 
