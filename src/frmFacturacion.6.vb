@@ -82,7 +82,7 @@ Partial Public Class frmFacturacion
                 frmCancelaDoctoVta.txtMovimiento.Text = sPedidoVenta
 
                 frmCancelaDoctoVta.txtConcepto.Text = CStr(Grid.Rows(iRenPos).Cells("ColConcepto").Value)
-                frmCancelaDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                frmCancelaDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                 ' A placed sales order is not cancelled. The same form is relabelled so its button
                 ' omits the movement for supervisor review instead.
@@ -155,7 +155,7 @@ Partial Public Class frmFacturacion
                         FrmCliSolicitaCancelacion.txtMovimiento.Text = sPedidoVenta
 
                         FrmCliSolicitaCancelacion.txtConcepto.Text = CStr(Grid.Rows(iRenPos).Cells("ColConcepto").Value)
-                        FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                        FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                         FrmCliSolicitaCancelacion.BackColor = Color.DarkGreen
                         FrmCliSolicitaCancelacion.Opacity = 0.9
@@ -241,7 +241,7 @@ Partial Public Class frmFacturacion
                         FrmCliSolicitaCancelacion.txtMovimiento.Text = sPedidoVenta
 
                         FrmCliSolicitaCancelacion.txtConcepto.Text = CStr(Grid.Rows(iRenPos).Cells("ColConcepto").Value)
-                        FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                        FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                         FrmCliSolicitaCancelacion.BackColor = Color.Maroon
                         FrmCliSolicitaCancelacion.Opacity = 0.9
@@ -266,6 +266,7 @@ Partial Public Class frmFacturacion
         Exit Sub
 
 Err_:
+        Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Cancelar Movimiento )")
 
     End Sub
