@@ -140,6 +140,7 @@ Partial Public Class frmFacturacion
         Exit Sub
 Error_:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
     End Sub
@@ -198,6 +199,7 @@ Error_:
         Exit Sub
 Error_:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
@@ -246,6 +248,7 @@ Error_:
         Exit Sub
 Err_BuscaAAct:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerTraerAnticipos )")
     End Sub
@@ -292,7 +295,7 @@ Err_BuscaAAct:
                 Exit Sub
             End If
 
-            If txtFechaVence.Text.Trim.Length <= 0 Then
+            If txtFechaVence.Text.Trim.Length <= 0 OrElse Not IsDate(txtFechaVence.Text) Then
                 MsgBox("La Fecha de vencimiento no es valida", MsgBoxStyle.Critical, "Fecha de Vencimiento Incorrecta")
                 DpFecha.Focus()
                 Exit Sub
@@ -306,7 +309,7 @@ Err_BuscaAAct:
 
             If cboUsoCfdi.Text.Trim.Length <= 0 Or Len(RTrim(cboUsoCfdi.SelectedValue)) <= 0 Then
                 MsgBox("El Uso de CFDI no ha sido especificado", MsgBoxStyle.Critical, "Uso de CFDI Incorrecto")
-                CboMetodoPago.Focus()
+                cboUsoCfdi.Focus()
                 Exit Sub
             End If
 
