@@ -199,7 +199,7 @@ Partial Public Class frmFacturacion
                 ' percent gives 100 * 3 * 0.10 = 30.
                 If RowSobrePedido("disponible") < 0 Then
                     dFleteSobrePedido = dFleteSobrePedido + (RowSobrePedido("PrecioVta") * RowSobrePedido("Cantidad")) * (RowSobrePedido("Porc_Sobre_Pedido") / 100)
-                Else
+                ElseIf RowSobrePedido("Cantidad") > RowSobrePedido("disponible") Then
                     dFleteSobrePedido = dFleteSobrePedido + (RowSobrePedido("PrecioVta") * (RowSobrePedido("Cantidad") - RowSobrePedido("disponible"))) * (RowSobrePedido("Porc_Sobre_Pedido") / 100)
                 End If
 
@@ -407,6 +407,7 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
                 End While
 
             End If
+            dr2.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
         C_sql = Nothing
