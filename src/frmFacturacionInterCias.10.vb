@@ -194,6 +194,7 @@ L0:
     ''' </summary>
     Function CLI_SP_Aplicar_Promocion(Articulo As String, Cantidad As Double, Sucursal As String, PrecioVta As Double)
         Dim CmdCb6 As SqlCommand = Nothing
+        Dim reader6 As SqlDataReader = Nothing
 
         On Error GoTo L0
 
@@ -242,7 +243,6 @@ L0:
         ' Only the answer "SI" adds lines. Any other message adds nothing, and the grid is not
         ' rebound.
         If CmdCb6.Parameters("@msg").Value = "SI" Then
-            Dim reader6 As SqlDataReader
 
             ' The procedure runs a second time with the same parameters to read the promotion
             ' rows.
@@ -320,6 +320,7 @@ L0:
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
                 End While
             End If
+            reader6.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
 
@@ -327,6 +328,7 @@ L0:
         Exit Function
 
 L0:
+        If reader6 IsNot Nothing AndAlso Not reader6.IsClosed Then reader6.Close()
         CmdCb6 = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
     End Function
