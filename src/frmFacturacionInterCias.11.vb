@@ -6,7 +6,7 @@ Partial Public Class frmFacturacionInterCias
 
         Dim msg As String()
 
-        Dim regDICM As SqlClient.SqlDataReader
+        Dim regDICM As SqlClient.SqlDataReader = Nothing
 
         ' Three elements (0 to 2). Only 0 and 1 are filled, so element 2 stays Nothing.
         ReDim msg(2)
@@ -114,6 +114,7 @@ Partial Public Class frmFacturacionInterCias
                 Loop
 
             End If
+            regDICM.Close()
 
             GridArti.DataSource = dtDetallePedidoVta
 
@@ -130,6 +131,8 @@ Falla:
         ' rows are added.
         msg(0) = "NO"
         msg(1) = 0
+        VTAS_SPR_EsArticuloMenudeo = msg
+        If regDICM IsNot Nothing Then regDICM.Close()
 
         cmd = Nothing
 
@@ -254,9 +257,11 @@ Falla:
             iTieneSolicitudPrecio = 0
             iTienePrecioAutorizado = 0
         End If
+        lnrControl.Close()
 
         Exit Sub
 MError:
+        If lnrControl IsNot Nothing Then lnrControl.Close()
         MsgBox(Err.Description, 48, "Error RevizasihayAutorizacion")
     End Sub
 
