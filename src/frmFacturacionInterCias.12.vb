@@ -238,7 +238,7 @@ MError:
     ''' </summary>
     Private Sub CmdReporte_Click(sender As Object, e As EventArgs) Handles CmdReporte.Click
         On Error GoTo MError
-        Dim myReader As SqlDataReader
+        Dim myReader As SqlDataReader = Nothing
         Dim Movimiento As String
         Dim Cliente As String
         Dim SubMovimiento As String
@@ -273,7 +273,7 @@ MError:
                     Dim diasEntrega As Integer = CInt(myReader("TiempoEntrega").ToString())
                     drNewReporte("tipodocto") = myReader("tipodocto").ToString()
                     drNewReporte("folio") = myReader("folio").ToString()
-                    drNewReporte("fecha") = Format(myReader("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    drNewReporte("fecha") = Format(myReader("fecha"), "dd/MM/yyyy HH:mm:ss")
                     drNewReporte("movimiento") = myReader("movimiento").ToString()
                     drNewReporte("id_cliente") = myReader("id_cliente").ToString()
                     drNewReporte("Nombre") = myReader("Nombre").ToString()
@@ -383,7 +383,7 @@ MError:
                 drNewReporte("seriefiscal") = myReader("seriefiscal").ToString
                 drNewReporte("folio") = myReader("folio").ToString
                 ' The month name follows the current culture and is upper-cased.
-                drNewReporte("fecha") = UCase(Format(myReader("fecha"), "dd/MMMM/yyyy hh:mm:ss"))
+                drNewReporte("fecha") = UCase(Format(myReader("fecha"), "dd/MMMM/yyyy HH:mm:ss"))
                 drNewReporte("movimiento") = myReader("movimiento").ToString
                 drNewReporte("id_cliente") = myReader("id_cliente").ToString
                 drNewReporte("nombre") = myReader("nombre").ToString
@@ -445,7 +445,9 @@ MError:
                 cimporte = myReader("cbb").ToString
                 ' A QR image is built from each row's cbb value and stored as bytes in that row.
                 ' The picture box is left showing the last row's code.
+                Dim imgQRAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(cimporte)
+                If imgQRAnterior IsNot Nothing Then imgQRAnterior.Dispose()
                 drNewReporte("qr") = imgToByteConverter(imgQR.Image)
                 ' Every row gets the logo currently shown on the main window.
                 drNewReporte("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
@@ -512,6 +514,7 @@ MError:
         Exit Sub
 ' Any failure while reading or loading the report is shown with this title.
 MError:
+        If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
         MsgBox(Err.Description, vbExclamation + vbOKOnly, "Error al intentar generar el reporte")
     End Sub
 
