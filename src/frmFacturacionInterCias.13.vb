@@ -62,6 +62,7 @@ Partial Public Class frmFacturacionInterCias
         End If
         Exit Function
 MalEstuvo:
+        If RegReporte IsNot Nothing Then RegReporte.Close()
         dtRptFormatoArticulosPromo.Rows.Clear()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Function
@@ -176,6 +177,7 @@ MalAgrego:
 
 
         dtRptCFDI_Factura.Rows.Clear()
+        Try
         Do While RegReporte.Read
             Fila = dtRptCFDI_Factura.NewRow
             Fila("versionCFDI") = RegReporte("version_cfdi").ToString
@@ -205,7 +207,7 @@ MalAgrego:
             Fila("tipodocto") = RegReporte("tipodocto").ToString
             Fila("seriefiscal") = RegReporte("seriefiscal").ToString
             Fila("folio") = RegReporte("folio").ToString
-            Fila("fecha") = Format(RegReporte("fecha"), "dd/MM/yyyy hh:mm:ss")
+            Fila("fecha") = Format(RegReporte("fecha"), "dd/MM/yyyy HH:mm:ss")
             Fila("movimiento") = RegReporte("movimiento").ToString
             Fila("id_cliente") = RegReporte("id_cliente").ToString
             Fila("nombre") = RegReporte("nombre").ToString
@@ -220,7 +222,7 @@ MalAgrego:
             Fila("cp") = RegReporte("cp").ToString
             Fila("tipocredito") = RegReporte("tipocredito").ToString
             Fila("plazo") = RegReporte("plazo").ToString
-            Fila("fechavence") = Format(RegReporte("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            Fila("fechavence") = Format(RegReporte("fechavence"), "dd/MM/yyyy HH:mm:ss")
             Fila("concepto") = RegReporte("concepto").ToString
             Fila("id_vendedor") = RegReporte("id_vendedor").ToString
             Fila("nombrevendedor") = RegReporte("nombrevendedor").ToString
@@ -281,13 +283,17 @@ MalAgrego:
             ' Codigo para Generar QR
             AuxCbb = RegReporte("cbb").ToString
             ' imgQR is rebuilt for each row, so afterwards it shows the QR of the last row read.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(AuxCbb)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             Fila("qr") = imgToByteConverter(imgQR.Image)
 
             Fila("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
             dtRptCFDI_Factura.Rows.Add(Fila)
         Loop
-        RegReporte.Close()
+        Finally
+            RegReporte.Close()
+        End Try
 
 
         ' Informacion Bancaria del Cliente
@@ -337,6 +343,7 @@ MalAgrego:
 MalCorreo:
         Me.Cursor = Cursors.Default
         ' On error the function returns Nothing, not "".
+        If regCorreo IsNot Nothing Then regCorreo.Close()
         regCorreo = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( Correo )")
     End Function
@@ -524,16 +531,19 @@ MalEnvio:
         Correo.Subject = Mail_Encabezado & " " & PedidoVenta & ""
         Correo.Body = "Envio de " & Mail_Encabezado & " Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
 
+        ' The user and the seller are added to CC once, before the contacts.
+        Correo.CC.Add(Mail_Emisor)
+        If Len(Trim(NetVariables.Glb_MailVendedor)) > 0 Then
+            Correo.CC.Add(NetVariables.Glb_MailVendedor) ' Mandamos Copia al Correo del Vendedor
+        End If
+
         If NetVariables.iContactosSeleccionados > 0 Then
 
             For I = 0 To NetVariables.iContactosSeleccionados - 1
                 Mail_Destinatarios = Mail_Destinatarios & NetVariables.Glb_ContactosEmail(I).Trim & ";"
-                ' The user and the seller are added to CC once for each contact in the loop.
-                Correo.CC.Add(Mail_Emisor)
-                If Len(Trim(NetVariables.Glb_MailVendedor)) > 0 Then
-                    Correo.CC.Add(NetVariables.Glb_MailVendedor) ' Mandamos Copia al Correo del Vendedor
+                If Len(Trim(NetVariables.Glb_ContactosEmail(I))) > 0 Then
+                    Correo.To.Add(NetVariables.Glb_ContactosEmail(I).Trim)
                 End If
-                Correo.To.Add(NetVariables.Glb_ContactosEmail(I).Trim)
             Next
 
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & Mail_Destinatarios, vbYesNo + vbInformation, "Deseas Continuar?") = vbNo Then Exit Sub
