@@ -88,6 +88,7 @@ Partial Public Class frmFacturacionInterCias
             Else
                 Sql += " And vta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & " 00:00:00'"
                 Sql += " And vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
+                Sql += " And vta.TipoDocto <> 'COTIZACION'"
                 ' The quotes half is appended only when neither checkbox is set. Its 22 columns
                 ' must stay in the same order as the first SELECT, because UNION ALL matches
                 ' columns by position and takes its names from the first half.
@@ -184,7 +185,7 @@ Partial Public Class frmFacturacionInterCias
                 Sql += " And Vta.id_Usuario     = '" & TextoSql(Trim(CboVendedorConsulta.Text)) & "'"
             End If
             Sql += " And Vta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & "'     "
-            Sql += " And Vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & "'     "
+            Sql += " And Vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
             Sql += " Order By Fecha Asc, Cve_Documento Asc, Cliente Asc                    "
 
         End If
@@ -310,8 +311,8 @@ Error_Al_Actualizar_Cliente:
 
         ' For relation type "04" only one related document is allowed.
         If cboTipoRelacionCFDI.SelectedValue = "04" Then
-            If listCfdiRelacionados.Items.Count > 1 Then
-                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Atencion")
+            If listCfdiRelacionados.Items.Count >= 1 Then
+                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", MsgBoxStyle.Exclamation, "Atencion")
                 Exit Sub
             End If
         End If
@@ -409,6 +410,7 @@ Error_Al_Actualizar_Cliente:
     Private Sub cboSucursal_LostFocus(sender As Object, e As EventArgs) Handles cboSucursal.LostFocus
 
         If iOpcCbos = 1 Then
+            chk_UsaIvaFrontera.Checked = IIf(GLB_IvaFrontera = 0.0, False, True)
             ValidaIvaFrontera()
         End If
 
@@ -470,7 +472,7 @@ Error_Al_Actualizar_Cliente:
             Exit Sub
         End If
 
-        If CDbl(txtMontoAplicado.Text) > CDbl(txtSaldoAnt.Text) Then
+        If CDbl(txtMontoAplicado.Text) > -CDbl(txtSaldoAnt.Text) Then
             MsgBox("La Aplicación debe ser menor al saldo del documento", MsgBoxStyle.Information, "Error Monto Aplicado")
             Exit Sub
         End If
