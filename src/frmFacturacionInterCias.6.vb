@@ -204,7 +204,7 @@ Partial Public Class frmFacturacionInterCias
                               Trim(r.Item("Moneda")),
                               Trim(r.Item("Tcambio")),
                               Trim(r.Item("TipoCredito")),
-                              Format(r.Item("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                              Format(r.Item("Fum"), "dd/MM/yyyy HH:mm:ss"),
                               Trim(r.Item("id_Usuario")),
                               Trim(r.Item("RFC")),
                               Trim(r.Item("c_ClaveCancelacion")),
@@ -277,7 +277,7 @@ Partial Public Class frmFacturacionInterCias
                 If (UCase(Trim(r.Item("EstadoSAT"))) = "VIGENTE") Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.DarkGreen
-                ElseIf (r.Item("iTipoentrega") = 2) Then
+                ElseIf (Len(Trim(r.Item("EstadoSAT"))) > 0) Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.Maroon
                 End If
@@ -308,6 +308,7 @@ Partial Public Class frmFacturacionInterCias
         Exit Sub
 salida:
         Me.Cursor = Cursors.Default
+        If r IsNot Nothing Then r.Close()
         r = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
