@@ -46,7 +46,7 @@ Partial Public Class frmFacturacionInterCias
                 FrmCanDocto.txtMovimiento.Text = _FolioPedidoVta
                 FrmCanDocto.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
 
-                FrmCanDocto.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCanDocto.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 ' Unlike the check above, the type is compared here without ToUpper. A COLOCADO
                 ' sales order is set aside for a supervisor instead of cancelled, so the button
                 ' and labels switch to OMITIR.
@@ -70,6 +70,8 @@ Partial Public Class frmFacturacionInterCias
                     MsgBox("El Movimiento ya ha sido  CANCELADO ", vbExclamation, "Estatus Incorrecto")
                     Exit Sub
                 End If
+                MsgBox("El Movimiento tiene estatus [" & _Fumsalida.Trim.ToUpper & "] y no se puede cancelar", vbExclamation, "Estatus Incorrecto")
+                Exit Sub
             End If
 
         ElseIf sTipoDocto.Trim.ToUpper <> "FACTURA" Then
@@ -122,7 +124,7 @@ Partial Public Class frmFacturacionInterCias
 
                     FrmCliSolicitaCancelacion.txtMovimiento.Text = _FolioPedidoVta
                     FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
-                    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                     FrmCliSolicitaCancelacion.BackColor = Color.DarkGreen
                     FrmCliSolicitaCancelacion.Opacity = 0.9
 
@@ -179,7 +181,7 @@ Partial Public Class frmFacturacionInterCias
 
                     FrmCliSolicitaCancelacion.txtMovimiento.Text = _FolioPedidoVta
                     FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
-                    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                     FrmCliSolicitaCancelacion.BackColor = Color.Maroon
                     FrmCliSolicitaCancelacion.Opacity = 0.9
                     ' The dialog result is not used here and the grid is not refreshed, because
@@ -417,6 +419,7 @@ MError:
         Exit Function
 
 MError:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
 
         TraerDatosPedidoVenta = False
