@@ -26,7 +26,7 @@ Partial Public Class frmFacturacionInterCias
         ' When the line names a different stock company (Id_Empresa1), stock is read from that
         ' company. The committed quantities are still summed for fd.id_empresa and fd.id_sucursal
         ' in both branches, so only the stock source changes.
-        sqlSelect += " Case When Coalesce(Fd.id_empresa1,'') <> Fd.id_empresa  Then"
+        sqlSelect += " Case When Coalesce(Fd.id_empresa1,Fd.id_empresa) <> Fd.id_empresa  Then"
         sqlSelect += " coalesce((Select existencia from existencias e "
         sqlSelect += " where e.id_empresa=Coalesce(fd.id_empresa1,'') and e.tienda=fd.cve_sucursal and e.articulo=fd.articulo),0)  "
         sqlSelect += " -("
@@ -157,6 +157,7 @@ Partial Public Class frmFacturacionInterCias
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If drDetalle IsNot Nothing Then drDetalle.Close()
         drDetalle = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
     End Sub
@@ -213,6 +214,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If drDetalle IsNot Nothing Then drDetalle.Close()
         drDetalle = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
@@ -267,6 +269,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If drApl IsNot Nothing Then drApl.Close()
         drApl = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerTraerAnticipos )")
     End Sub
@@ -318,7 +321,7 @@ L0:
             End If
             If Me.cboUsoCfdi.Text.Trim.Length <= 0 Or Len(RTrim(Me.cboUsoCfdi.SelectedValue)) <= 0 Then
                 MsgBox("El Uso de CFDI no ha sido especificado", MsgBoxStyle.Critical, "Uso de CFDI Incorrecto")
-                CboMetodoPago.Focus()
+                cboUsoCfdi.Focus()
                 Exit Sub
             End If
             If Me.CboMetodoPago.Text.Trim.Length <= 0 Or Len(RTrim(Me.CboMetodoPago.SelectedValue)) <= 0 Then
