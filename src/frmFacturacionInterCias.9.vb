@@ -128,12 +128,11 @@ NotificaError:
             TxtDescuento.Text = CDbl(TxtImporte.Text) * (CDbl(txtPorcDescuento.Text) / 100)
         End If
         dDescto = CDbl(TxtDescuento.Text)
-        ' IVA is taken on the amount after discount, but the retention is taken on the gross
-        ' amount. Example: price 100, quantity 2 gives 200; a 10% discount gives 20; IVA at 16% on
-        ' 180 is 28.80; retention at 4% on 200 is 8.00; the line total is 180 + 28.80 - 8.00 =
-        ' 200.80.
+        ' IVA and the retention are both taken on the amount after discount. Example: price 100,
+        ' quantity 2 gives 200; a 10% discount gives 20; IVA at 16% on 180 is 28.80; retention at
+        ' 4% on 180 is 7.20; the line total is 180 + 28.80 - 7.20 = 201.60.
         dImpIva = (dSubTotal - dDescto) * (dPorcIva / 100)
-        dIVARet = dSubTotal * (dPorRet / 100)
+        dIVARet = (dSubTotal - dDescto) * (dPorRet / 100)
         dSubTotalT = dSubTotal - dDescto + dImpIva - dIVARet
 
         TxtDescuento.Text = FormatNumber(dDescto, 2)
@@ -367,13 +366,13 @@ NotificaError:
 
     Private Sub DpFecha_ValueChanged(sender As Object, e As System.EventArgs) Handles DpFecha.ValueChanged
         If iOpcEx1 = 1 Then
-            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, Val(txtPlazo.Text), DpFecha.Value)
         End If
     End Sub
 
     Private Sub BtnBuscarCliente_Click(sender As Object, e As System.EventArgs) Handles BtnBuscarCliente.Click
-        ' Any error moves on to the next statement, so the remaining steps still run.
-        On Error Resume Next
+        ' Any error stops the remaining steps and is shown to the user.
+        On Error GoTo NotificaError
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             If ValidaSiUsaTicket_Dscto() = False Then
                 frmSelCliente.chkValidaSucursal.Checked = True
@@ -393,5 +392,8 @@ NotificaError:
                 TxtCliente.Text = Glb_IdCliente_Ant
             End If
         End If
+        Exit Sub
+NotificaError:
+        MsgBox(CStr(Err.Number) + Err.Description)
     End Sub
 End Class
