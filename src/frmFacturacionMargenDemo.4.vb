@@ -247,6 +247,8 @@ Partial Public Class frmFacturacionMargenDemo
         If n < 0 Then n = 0
         ' Si el renglon tiene precio especial se cambia ese; si no, el de lista.
         If r.PrecioEspecial > 0 Then
+            ' Con la caja vacia o en 0 el precio especial se conserva hasta que se capture otro.
+            If n = 0 Then Exit Sub
             r.PrecioEspecial = n
         Else
             r.PrecioLista = n
@@ -374,7 +376,7 @@ Partial Public Class frmFacturacionMargenDemo
         d.Add("tipodocto", "FACTURA")
         d.Add("seriefiscal", SERIE)
         d.Add("folio", FOLIO)
-        d.Add("fecha", DateTime.Now.ToString("dd/MMMM/yyyy hh:mm:ss").ToUpper())
+        d.Add("fecha", DateTime.Now.ToString("dd/MMMM/yyyy HH:mm:ss").ToUpper())
         d.Add("movimiento", "MAQUETA")
         d.Add("id_cliente", CLI_ID)
         d.Add("nombre", CLI_NOMBRE)
