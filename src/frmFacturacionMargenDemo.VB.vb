@@ -423,11 +423,13 @@ Partial Public Class frmFacturacionMargenDemo
     Private Sub cboVerComo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboVerComo.SelectedIndexChanged
         ' The grid is rebuilt because the ColAutoriza text and color depend on the role. Clearing
         ' the rows resets the current row.
+        Dim pend = mPendiente
         AplicarRol() : LlenarGrid()
-        If GridArti.CurrentRow IsNot Nothing Then
-            CargarRenglon(GridArti.CurrentRow.Index)
-        ElseIf mPendiente IsNot Nothing Then
+        mPendiente = pend
+        If mPendiente IsNot Nothing Then
             PintarPanel(mPendiente)
+        ElseIf GridArti.CurrentRow IsNot Nothing Then
+            CargarRenglon(GridArti.CurrentRow.Index)
         End If
         RecalcularTotales()
     End Sub
@@ -491,8 +493,14 @@ Partial Public Class frmFacturacionMargenDemo
     End Sub
 
     Private Sub chkVerNuevos_CheckedChanged(sender As Object, e As EventArgs) Handles chkVerNuevos.CheckedChanged
+        Dim pend = mPendiente
         AplicarVisibilidadNuevos()
-        If GridArti.CurrentRow IsNot Nothing Then CargarRenglon(GridArti.CurrentRow.Index)
+        mPendiente = pend
+        If mPendiente IsNot Nothing Then
+            PintarPanel(mPendiente)
+        ElseIf GridArti.CurrentRow IsNot Nothing Then
+            CargarRenglon(GridArti.CurrentRow.Index)
+        End If
     End Sub
     ''' <summary>Al pulsar el botón de la franja, criterio usado:
     ''' - DentroPolitica o Nuevos apagado: pasa solo y se agrega o actualiza
