@@ -929,6 +929,11 @@ Public Class NotasTests
         Dim Ns As Xml.Linq.XNamespace = "http://www.sat.gob.mx/cfd/4"
         Assert.Equal({"E", "580.00", "ACM990101XYZ"}, {Doc.Root.Attribute("TipoDeComprobante").Value, Doc.Root.Attribute("Total").Value, Doc.Root.Element(Ns + "Receptor").Attribute("Rfc").Value})
         Assert.Equal("80.00", Doc.Root.Element(Ns + "Impuestos").Attribute("TotalImpuestosTrasladados").Value)
+
+        ' A related CFDI without its UUID is reported, and no CFDI is made without it.
+        Servidor.Responder("Cli_CFDI_Relacionados", Fila("UUID_Rel,c_TipoRelacion,Num", "X", "01", 1))
+        Mensaje = Clic(Forma, "btnTimbrar").Single()
+        Assert.Contains("* CFDI Relacionado X sin UUID *", Mensaje)
         Assert.Empty(Errores)
     End Sub
 
