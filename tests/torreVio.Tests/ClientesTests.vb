@@ -940,4 +940,33 @@ Public Class ClientesTests
         Assert.Contains("'2026-12-03 00:00:00.000', 12, 'FAC1'", Envio)
         Assert.Contains("'2026-12-20 00:00:00.000', 0, 'FAC2'", Envio)
     End Sub
+
+    ''' <summary>An amount typed above an invoice's balance applies only that balance: the invoice
+    ''' is paid off, not left negative, and Sp_AplicarTeso gets the balance as the amount.</summary>
+    <Fact>
+    Public Sub UnImporteMayorAlSaldoDeLaFacturaSoloAplicaSuSaldo()
+        Servidor.ResponderSalida("ExisteCliente", "@iExiste", 1)
+        Servidor.Responder("From  CLI_EdoCta Cta ", Tabla({"id_sucursal", "Estatus", "TipoDoc", "Serie", "numero", "Fecha", "Cve_Documento", "Cargo", "abono", "SaldoDocto", "Concepto",
+            "Referencia", "importe", "iva", "total", "moneda", "tcambio", "CveDocto", "SerieFiscal", "Vence", "DiasVence", "NumAplicaciones", "TipoServicio", "MovimientoTaller", "Caso"},
+            {"MTY", "ACTUALIZAD", "PAGO", "TESO", 45, #12/13/2026#, "TESO0045", 0D, 2000D, 0D, "PAGO", "", 2000D, 0D, 2000D, "MXN", 1D, "M", "", #12/13/2026#, 0, 0, "", "", ""}))
+        Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+        Servidor.Responder("From CLI_EdoCta Cta  Inner Join Clientes C", Tabla({"Nombre", "Concepto", "SaldoDocto"}, {"ACME SA", "PAGO", -2000D}))
+        Servidor.Responder("CLI_SP_Listar_Facturas_AplicarPago", Tabla({"DiasVence", "SaldoDocto", "Total", "Fecha", "FechaVence", "Cve_documento", "Concepto", "UUID", "TipoDocto", "Folio", "CveDocto", "Entregado", "Fum", "Id_Usuario"},
+            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuClientes, "Historial de documentos y movimientos por cliente")
+        Ctl(Of TextBox)(Forma, "TxtCliente").Text = "000012"
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         ClicContenido(Ctl(Of DataGridView)(F, "Grid"), "ColPorAplicar", 0)
+                                                         Ctl(Of TextBox)(F, "txtSaldoAplicar").Text = "1800"
+                                                         Pulsar(F, "cmdApicaC")
+                                                         Pulsar(F, "CmdAceptar")
+                                                     End Sub))
+            Clic(Forma, "cmdRefrescar")
+            Clic(Forma, "btnAplicar")
+            SinFallos()
+            Assert.Equal({"La aplicacion de saldos a sido aplicada satisfactoriamente "}, A.Mensajes)
+        End Using
+        Dim Envio = LineasQueContienen("RPC Sp_AplicarTeso").Single()
+        Assert.Contains("'FAC1', 1500, 0, 1500,", Envio)
+    End Sub
 End Class
