@@ -135,6 +135,22 @@ Public Class ClientesTests
         Assert.Empty(Lineas("SQL Delete XmlTablas"))
     End Sub
 
+    ''' <summary>The blank row that closes the parameters' list is no parameter: Modificar and
+    ''' Eliminar on it are refused with a message.</summary>
+    <Fact>
+    Public Sub ElRenglonEnBlancoDeLosParametrosNoSeModificaNiSeElimina()
+        Servidor.Responder("XmlTablas", Tabla({"Tabla", "Valor", "Descripcion", "Id_Usuario"}, {"MONEDA", "MXN", "PESO MEXICANO", "ADMIN"}))
+        Dim Forma = Abrir(Principal.MnuCatalogos, "Catálogo de parámetros generales")
+        Clic(Forma, "CmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Grid.CurrentCell = Grid.Rows(1).Cells("ColValor")
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdModificar")
+            Clic(Forma, "cmdEliminar")
+            Assert.Equal({"Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", "Selecciona Una Celda Valida e Intenta de Nuevo La Funcion"}, A.Mensajes)
+        End Using
+    End Sub
+
     ''' <summary>The postal codes are listed by country, state and city; deleting one asks
     ''' frmSupervisor, which checks the supervisor's user and password and then his permission
     ''' against the host and hands back "SI": the code is then deleted by its id.</summary>

@@ -402,6 +402,27 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>A detail that the host refuses through @iError shows the host's message and lists
+    ''' no rows.</summary>
+    <Fact>
+    Public Sub ElDetalleDeComisionesRechazadoMuestraElMensajeDelHost()
+        Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
+        Dim Columnas = {"Region", "Id_Vendedor", "Vendedor", "Id_Sucursal", "Id_Cliente", "Cliente", "Factura", "FechaFactura", "Pago", "FechaPago", "DiasCobro", "RangoCartera", "FactorCartera", "FactorVolumen",
+            "LitrosCliente", "LitrosRutaTurno", "LitrosComision", "TotalFacturado", "DescuentoProntoPago", "FacturadoNeto", "DescuentosAdicionales", "PorcComision", "EscalaMargen", "LitrosClienteCredito",
+            "LitrosRutinas", "TotalLitros", "ComisionCliente", "PorcAlcance", "RebateObjetivos", "PorcEstimulo", "EstimuloTotal"}
+        Anfitrion.Servidor.Responder("CLI_SP_GeneraComisionDetalle", Tabla(Columnas,
+            {"NORTE", "V1", "VENDEDOR UNO", "MTY", "C1", "CLIENTE UNO", "FAC000101", #12/4/2026#, "TESO000101", #12/12/2026#, 8, "AL CORRIENTE", 1D, 1.2D, 38D, 0D, 38D, 3250D, 0D, 3250D, 0D, 1.2D, "B", 38D, 0D, 38D, 39D, 85.5D, 0D, 0.5D, 16.25D}))
+        Anfitrion.Servidor.ResponderSalida("CLI_SP_GeneraComisionDetalle", "@iError", 1)
+        Anfitrion.Servidor.ResponderSalida("CLI_SP_GeneraComisionDetalle", "@msg", "El periodo no esta cerrado")
+        Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+            Pulsar(F, "btn_recalcular")
+            Esperar(Function() EsperaVisible() Is Nothing)
+            Assert.Equal({"El periodo no esta cerrado"}, A.Mensajes)
+        End Using
+        Assert.Equal(0, Ctl(Of DataGridView)(F, "DGTest").Rows.Count)
+        F.Close()
+    End Sub
+
     ''' <summary>Commissions' seller search (frmSelVendedor) lists the company's sellers as it opens
     ''' (Mono enters its first cell before the row is filled) and hands back the one double-clicked
     ''' as the commissions' seller.</summary>
