@@ -837,6 +837,27 @@ Public Class ClientesTests
         Assert.Equal({"CARLOS RUIZ"}, Celdas(Grid, "Col_NomVendedor"))
     End Sub
 
+    ''' <summary>A branch added to a customer whose fiscal colonia is blank keeps the delivery
+    ''' address typed for it.</summary>
+    <Fact>
+    Public Sub LaSucursalAgregadaGuardaElDomicilioDeEntregaCapturado()
+        Dim Forma = AbrirCatalogoDeClientes()
+        AbrirCliente(Forma, "cmdModificar")
+        Ctl(Of Control)(Forma, "CmbColonia").Text = ""
+        For Each Campo In {"cmbsucursal=GDL", "txtDireccionS=AV. VALLARTA", "CmbColoniaS=AMERICANA", "txtCodigoPostalS=44160", "CmbCiudadS=GUADALAJARA",
+                           "CmbEstadoS=JALISCO", "CmbPaisS=MEX", "txtNumExteriorS=300"}
+            Ctl(Of Control)(Forma, Campo.Split("="c)(0)).Text = Campo.Split("="c)(1)
+        Next
+        Servidor.ResponderSalida("CLI_SP_Agregar_Info_Rel_Cliente_Sucursal", "@iError", 0)
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "btnAgregarSucursal")
+            Assert.Equal({"La informacion de Relacion Sucursal Cliente ,  se ha actualizado satisfactoriamente"}, A.Mensajes)
+        End Using
+        Assert.Contains("@Sucursal='GDL', @Direccion='AV. VALLARTA', @EntreCalles='', @Colonia='AMERICANA', @CodigoPostal='44160', @Ciudad='GUADALAJARA', @Estado='JALISCO'",
+                        Assert.Single(Lineas("RPC CLI_SP_Agregar_Info_Rel_Cliente_Sucursal")))
+    End Sub
+
     ''' <summary>FrmConfSLACli, opened from a consulted customer, lists the company's service times;
     ''' hours that are not a number refuse the whole save, and a valid change is stored.</summary>
     <Fact>
