@@ -13,7 +13,7 @@ Public Class FrmCliSolicitaAutorizacion
         CargaUsuariosWeb(cmbCorreoPara)
         ' The requester is the user of the session.
         cbo_Solicita.SelectedValue = Glb_Id_Usuario
-        If Len(Trim(txtFechaSolicitud.Text)) = 0 Then txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+        If Len(Trim(txtFechaSolicitud.Text)) = 0 Then txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
         txtMensaje.Focus()
     End Sub
 
