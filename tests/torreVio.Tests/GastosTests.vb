@@ -194,6 +194,22 @@ Public Class GastosTests
         Assert.Empty(Servidor.Registro())
     End Sub
 
+    ''' <summary>A receipt whose subtotal is typed with a letter O for a zero is refused with a
+    ''' message, and nothing is registered.</summary>
+    <Fact>
+    Public Sub UnComprobanteConSubtotalNoNumericoNoSeRegistra()
+        SolicitudPorComprobar({"125", "1", "6101.01", "GASOLINA", "POR VERIFICAR", "0", "16", "100", "116", "0", ""})
+        Dim F = Comprobar()
+        F.txtSubtotalACompo.Text = "1O0"
+        F.txtTotalAComp.Text = "116"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "BtnRegistroComporbacion")
+            Assert.Equal({"El Subtotal debe ser una cantidad correcta."}, A.Mensajes)
+        End Using
+        Assert.Empty(LineasQueContienen("COMP_SP_ABC_Comprobacion_Gastos"))
+    End Sub
+
     ''' <summary>Aprobar Gasto: the request is picked from the requests' list and the form shows it
     ''' with its requester, amount and kind; the paying accounts of its kind are offered, the finance
     ''' comment of the request shows with who authorized it, and Aceptar sends the request, the
