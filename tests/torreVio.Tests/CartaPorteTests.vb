@@ -181,6 +181,21 @@ Public Class CartaPorteTests
         Assert.Single(RepartoTests.Llamadas("ccp.AccesosCartaPorte"), "RPC ccp.AccesosCartaPorte @ParCadLlaveGeneradaCartaPorte='CP-1'")
     End Sub
 
+    ''' <summary>PDF of a listed waybill not yet stamped (its Timbre NULL) says so.</summary>
+    <Fact>
+    Public Sub ElPdfDeUnaCartaPorteSinTimbrarLoAvisa()
+        Servidor.Responder("AbcCartaPorte", Tabla({"LlaveGeneradaCartaPorte", "LlaveGeneradaTraslado", "Sucursal", "Estatus", "FacturaRelacionada", "EstadoOrigen", "FechaSalida", "HoraSalida", "EstadoDestino", "HoraLlegada", "FechaLlegada", "Timbre", "Usuario"},
+                                                  {"CP000102", "TR000102", "MTY", "CAPTURA", "FAC000102", "NUEVO LEON", "16/12/2026", "09:00", "NUEVO LEON", "11:00", "16/12/2026", Nothing, "ADMIN"}))
+        Dim Abc = AbrirListado()
+        Dim Grid = Ctl(Of DataGridView)(Abc, "dgvCartasPorte")
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColLlaveGenerada")
+        Grid.Rows(0).Selected = True
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Abc, "CmdPdf")
+            Assert.Equal({"El documento seleccionado no está timbrado"}, A.Mensajes)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ElOperadorTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("OperadorGuarda", True, "Operador guardado")
@@ -307,6 +322,25 @@ Public Class CartaPorteTests
         Assert.Contains("@ParNumPrimaSeguro=1200, @ParBitRemolque1=0", Linea)
         Assert.Contains("@ParNumPesoVehicular=3500", Linea)
         Assert.Single(RepartoTests.Llamadas("ccp.Parametros"), "RPC ccp.Parametros @ParCadPestana='TRANSPORTE'")
+    End Sub
+
+    ''' <summary>A vehicle stored with two trailers shows the second trailer's own subtype and plate,
+    ''' and saves them so.</summary>
+    <Fact>
+    Public Sub ElSegundoRemolqueGuardadoSeMuestraYSeGuardaConSusDatos()
+        RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
+        Servidor.Responder("TotalMercanciasPeligrosas", Tabla({"total"}, {0}))
+        Servidor.Responder("TransporteCarga", Tabla({"PermSCT", "NumPermisoSCT", "ConfigVehicular", "PlacaVM", "AnioModelo", "AseguraRespCivil", "PolizaRespCivil", "AseguraMedioAmbiente", "PolizaMedAmbiente", "AseguraCarga", "PolizaCarga", "PrimaSeguro", "Remolque1", "SubTipoRem1", "Placa1", "Remolque2", "SubTipoRem2", "Placa2", "pesoVehicular", "LogisticaInversa"},
+                                                    {"TPAF01", "PERM123", "T3S2R4", "ABC1234", "2020", "SEGUROS DEL NORTE", "POL-55", "", "", "", "", 1200D, True, "CTR004", "REM1111", True, "CTR021", "REM2222", 3500D, False}))
+        Dim F = CType(Pestana("btnTransporte"), torreVio.frmTransporte)
+        Assert.Equal({"CTR021", "REM2222"}, {Ctl(Of TextBox)(F, "txtSubTipoRem2").Text, Ctl(Of TextBox)(F, "txtPlaca2").Text})
+        Ctl(Of TextBox)(F, "txtPropRemolque1").Text = "TORRE VIO"
+        Ctl(Of TextBox)(F, "txtPropRemolque2").Text = "TORRE VIO"
+        Using A As New Avisos(DialogResult.OK)
+            Guardar(F)
+            Assert.Equal({"Transporte guardado"}, A.Mensajes)
+        End Using
+        Assert.Contains("@ParBitRemolque2=1, @ParCadSubTipoRem2='CTR021', @ParCadPlaca2='REM2222'", Assert.Single(RepartoTests.Llamadas("ccp.TransporteGuarda")))
     End Sub
 
     ''' <summary>With one trailer, the trailer's plate, owner and subtype are required; with
