@@ -113,14 +113,14 @@ Public Class FacturacionTests
 
     ''' <summary>The order that frmColocarPedidoVta shows: its header, no line with stock and one
     ''' line without it (10 ordered, 6 available, 5 in transit).</summary>
-    Private Shared Sub ResponderPedido()
+    Private Shared Sub ResponderPedido(Optional SinETA As Boolean = False)
         Dim Encabezado = Tabla({"Id_Cliente", "Nombre", "Vendedor", "Concepto", "OC", "Observaciones", "Sucursal", "TipoVenta", "FormaPago", "MetodoPago", "UsoCFDI",
                                 "Moneda", "TC", "RenArt", "Subtotal", "Impuestos", "Retenciones", "Descto", "Total", "facturaUnica", "Fecha", "FechaVence"},
                                {"0025", "CLIENTE DE PRUEBA", "VENDEDOR", "PEDIDO", "", "", "01", "CREDITO", "99", "PPD", "G01", "MXN", "1", "1/10", "100", "16", "0", "0", "116", True, #3/15/2024#, #4/14/2024#})
         Dim Columnas = {"Movimiento", "EmpresaExistencia", "Renglon", "Articulo", "Descripcion", "UnidadVta", "Pedida", "Existencia", "Disponible", "EnTransito", "Apartada"}
         Dim ConExistencia = Tabla(Columnas, {"FAC000123", "1", "1", "ART-00", "OTRO", "PZA", 1D, 5D, 5D, 0D, 0D})
         ConExistencia.Rows.Clear()
-        Dim SinExistencia = Tabla(Columnas.Concat({"ETA", "DiasETA"}).ToArray(), {"FAC000123", "1", "2", "ART-01", "FILTRO DE ACEITE", "PZA", 10D, 6D, 6D, 5D, 0D, #3/20/2024#, 5})
+        Dim SinExistencia = Tabla(Columnas.Concat({"ETA", "DiasETA"}).ToArray(), {"FAC000123", "1", "2", "ART-01", "FILTRO DE ACEITE", "PZA", 10D, 6D, 6D, 5D, 0D, If(SinETA, Nothing, CObj(#3/20/2024#)), 5})
         Servidor.Responder("CLI_SP_TraerInfoPedidoVta", Encabezado, ConExistencia, SinExistencia)
     End Sub
 
@@ -470,6 +470,23 @@ Public Class FacturacionTests
         Assert.Equal("RPC CLI_SP_ColocarPedidoVta @Id_Empresa='1', @Movimiento='FAC000123' OUTPUT, @FacturaUnica=1, @Usuario='ADMIN', @iError=NULL OUTPUT, @msg=NULL OUTPUT",
                      Assert.Single(Lineas("RPC CLI_SP_ColocarPedidoVta")))
         Assert.Single(Lineas("RPC CLI_SP_MostrarDoctosFacturacion"))
+    End Sub
+
+    ''' <summary>A line without stock whose ETA the host gives as NULL shows an empty ETA.</summary>
+    <Fact>
+    Public Sub UnaLineaSinEtaSeMuestraSinFecha()
+        Dim Forma = FacturacionCon("PEDIDO_VTA", "CAPTURA")
+        ResponderPedido(SinETA:=True)
+        Dim Eta As Object = Nothing
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
+                                                         Dim C = CType(F, torreVio.frmColocarPedidoVta)
+                                                         Eta = C.GridArtiSinExistencia.Rows(0).Cells("Col_ETA").FormattedValue
+                                                         Ctl(Of Button)(C, "cmdRegresar").PerformClick()
+                                                     End Sub))
+            ClicContenido(Forma.Grid, "ColAccion", 0)
+            SinFallos()
+        End Using
+        Assert.Equal("", Eta)
     End Sub
 
     ''' <summary>Stock in transit for a line without stock (frm_AplicaArtTransito from frmColocarPedidoVta):
