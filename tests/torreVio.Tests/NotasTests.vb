@@ -587,6 +587,16 @@ Public Class NotasTests
         Assert.Contains("And Vta.Refacturacion =1", Consulta("From Facturas Vta"))
     End Sub
 
+    ''' <summary>Devoluciones, Refrescar of a customer typed with spaces around it: its id goes trimmed.</summary>
+    <Fact>
+    Public Sub RefrescarDevolucionesDeUnClienteTecleadoConEspacios()
+        Dim Forma = Abrir(Of torreVio.frmDevoluciones)("Devoluciones")
+        Ctl(Of TextBox)(Forma, "TxtClienteConsulta").Text = " C001 "
+        Servidor.LimpiarRegistro()
+        Clic(Forma, "cmdRefrescar")
+        Assert.Contains("And C.Id_Cliente ='C001'", Consulta("From Facturas Vta"))
+    End Sub
+
     ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
     ''' whether each can be cancelled; "pendientes de timbrar" drops the dates.</summary>
     <Fact>
