@@ -419,11 +419,9 @@ L0:
         CMD.Parameters.AddWithValue("@atendio", Trim(TxtContesto.Text))
         CMD.Parameters.AddWithValue("@clasificacion", Trim(CmbClasificacion.Text))
         CMD.Parameters.AddWithValue("@observaciones", Trim(txtComentarios.Text))
-        ' hh is the 12-hour field with no AM/PM marker, so 14:05:00 is sent as 02:05:00.
-        CMD.Parameters.AddWithValue("@fechaAlta", Format(Date.Now, "yyyy/MM/dd hh:mm:ss"))
-        ' .Date sets the time to midnight, which hh writes as 12, for example "2024/05/10
-        ' 12:00:00".
-        CMD.Parameters.AddWithValue("@fechaSolucion", Format(DtpPago.Value.Date, "yyyy/MM/dd hh:mm:ss"))
+        CMD.Parameters.AddWithValue("@fechaAlta", Format(Date.Now, "yyyy/MM/dd HH:mm:ss"))
+        ' .Date sets the time to midnight, for example "2024/05/10 00:00:00".
+        CMD.Parameters.AddWithValue("@fechaSolucion", Format(DtpPago.Value.Date, "yyyy/MM/dd HH:mm:ss"))
         CMD.Parameters.AddWithValue("@usuario", Trim(Glb_Id_Usuario))
         CMD.ExecuteNonQuery()
 
@@ -469,8 +467,8 @@ L0:
         CMD.Parameters.AddWithValue("@atendio", Trim(TxtContesto.Text))
         CMD.Parameters.AddWithValue("@clasificacion", Trim(CmbClasificacion.Text))
         CMD.Parameters.AddWithValue("@observaciones", Trim(txtComentarios.Text))
-        CMD.Parameters.AddWithValue("@fechaAlta", Format(Date.Now, "yyyy/MM/dd hh:mm:ss"))
-        CMD.Parameters.AddWithValue("@fechaSolucion", Format(DtpPago.Value.Date, "yyyy/MM/dd hh:mm:ss"))
+        CMD.Parameters.AddWithValue("@fechaAlta", Format(Date.Now, "yyyy/MM/dd HH:mm:ss"))
+        CMD.Parameters.AddWithValue("@fechaSolucion", Format(DtpPago.Value.Date, "yyyy/MM/dd HH:mm:ss"))
         CMD.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
         CMD.Parameters.AddWithValue("@ID", Trim(txtIdLlamada.Text))
         CMD.ExecuteNonQuery()

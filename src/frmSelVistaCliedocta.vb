@@ -390,7 +390,7 @@ L0:
         Cmd.Parameters.AddWithValue("@Fecha", Format((DpFecha.Value), "yyyy/MM/dd"))
         Cmd.Parameters.AddWithValue("@Cliente", Trim(txtCliente.Text))
         Cmd.Parameters.AddWithValue("@NomFac", Trim(txtNombreCliente.Text))
-        Cmd.Parameters.AddWithValue("@Fum", Format(Date.Today, "yyyy/MM/dd hh:mm:ss"))
+        Cmd.Parameters.AddWithValue("@Fum", Format(Date.Today, "yyyy/MM/dd HH:mm:ss"))
         Cmd.Parameters.AddWithValue("@id_Usuario", Trim(Glb_Usuario))
         Cmd.Parameters.AddWithValue("@Cve_Documento", Trim(Cve_Documento))
         Cmd.ExecuteNonQuery()
