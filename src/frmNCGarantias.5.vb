@@ -149,7 +149,7 @@ Err_Handler:
                     dRenglon("seriefiscal") = TablaRDV("seriefiscal").ToString
 
                     dRenglon("folio") = TablaRDV("folio").ToString
-                    dRenglon("fecha") = Format(TablaRDV("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    dRenglon("fecha") = Format(TablaRDV("fecha"), "dd/MM/yyyy HH:mm:ss")
                     dRenglon("movimiento") = TablaRDV("movimiento").ToString
                     dRenglon("id_cliente") = TablaRDV("id_cliente").ToString
                     dRenglon("nombre") = TablaRDV("nombre").ToString
@@ -164,7 +164,7 @@ Err_Handler:
                     dRenglon("cp") = TablaRDV("cp").ToString
                     dRenglon("tipocredito") = TablaRDV("tipocredito").ToString
                     dRenglon("plazo") = TablaRDV("plazo").ToString
-                    dRenglon("fechavence") = Format(TablaRDV("fechavence"), "dd/MM/yyyy hh:mm:ss")
+                    dRenglon("fechavence") = Format(TablaRDV("fechavence"), "dd/MM/yyyy HH:mm:ss")
                     dRenglon("concepto") = TablaRDV("concepto").ToString
                     dRenglon("id_vendedor") = TablaRDV("id_vendedor").ToString
                     dRenglon("nombrevendedor") = TablaRDV("nombrevendedor").ToString

@@ -259,7 +259,7 @@ HayError:
                 Rowt("tipodocto") = dr("tipodocto").ToString()
                 Rowt("seriefiscal") = dr("seriefiscal").ToString()
                 Rowt("folio") = dr("folio").ToString()
-                Rowt("fecha") = Format(dr("fecha"), "dd/MM/yyyy hh:mm:ss")
+                Rowt("fecha") = Format(dr("fecha"), "dd/MM/yyyy HH:mm:ss")
                 Rowt("movimiento") = sDocto
                 Rowt("id_cliente") = dr("id_cliente").ToString()
                 Rowt("nombre") = dr("nombre").ToString()

@@ -435,7 +435,7 @@ telefono:
                     row("tipodocto") = reader("tipodocto").ToString()
                     row("seriefiscal") = reader("seriefiscal").ToString()
                     row("folio") = reader("folio").ToString()
-                    row("fecha") = Format(reader("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    row("fecha") = Format(reader("fecha"), "dd/MM/yyyy HH:mm:ss")
                     row("movimiento") = DoctoNCA
 
                     row("id_cliente") = reader("id_cliente").ToString()

@@ -55,7 +55,7 @@ Partial Public Class frmNotaCargo
             ' Serie_Folio and the vendor mail keep the values of the last row read. They feed the
             ' subject and the CC list below.
             Serie_Folio = cn("seriefiscal").ToString() & " " & cn("folio").ToString()
-            rw("fecha") = Format(cn("fecha"), "dd/MM/yyyy hh:mm:ss")
+            rw("fecha") = Format(cn("fecha"), "dd/MM/yyyy HH:mm:ss")
             rw("movimiento") = DoctoNCA
             rw("id_cliente") = cn("id_cliente").ToString()
             rw("nombre") = cn("nombre").ToString()

@@ -155,8 +155,8 @@ Partial Public Class frmNotaCredDevEfec
                                         FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                                         FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoNCR
                                         FrmCliSolicitaAutorizacion.txtConcepto.Text = Trim(Grid.Rows(iRow).Cells("ColConcepto").Value) & " No. : " & Trim(Cve_DoctoNCR)
-                                        ' As in the report, "hh" drops AM/PM here, so 14:05:09 is
-                                        ' sent as 02:05:09.
+                                        ' "hh" drops AM/PM here, so 14:05:09 is
+                                        ' shown as 02:05:09.
                                         FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
                                         FrmCliSolicitaAutorizacion.Opacity = 0.90
                                         Call FrmCliSolicitaAutorizacion.ShowDialog()
@@ -273,9 +273,7 @@ Err_Grid:
                     nRow("tipodocto") = drReporteFactura("tipodocto").ToString
                     nRow("seriefiscal") = drReporteFactura("seriefiscal").ToString
                     nRow("folio") = drReporteFactura("folio").ToString
-                    ' "hh" is the 12-hour hour with no AM/PM marker, so 14:05:09 is written as
-                    ' 02:05:09.
-                    nRow("fecha") = Format(drReporteFactura("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    nRow("fecha") = Format(drReporteFactura("fecha"), "dd/MM/yyyy HH:mm:ss")
                     nRow("movimiento") = Cve_DoctoNCR 'IMPORTANTE : Cve_DoctoNCR = movimiento
                     ''Datos Cliente
                     nRow("id_cliente") = drReporteFactura("id_cliente").ToString
@@ -465,7 +463,7 @@ Err_CmdReporte:
             ' This is overwritten on every row, so the subject takes the last row's series and
             ' folio. With no rows it stays Nothing, which & treats as empty.
             sSerieFolio = drReporteFactura("seriefiscal").ToString & " " & drReporteFactura("folio").ToString
-            dtRow("fecha") = Format(drReporteFactura("fecha"), "dd/MM/yyyy hh:mm:ss")
+            dtRow("fecha") = Format(drReporteFactura("fecha"), "dd/MM/yyyy HH:mm:ss")
             dtRow("movimiento") = Cve_DoctoNCR
             ''Datos Cliente
             dtRow("id_cliente") = drReporteFactura("id_cliente").ToString

@@ -237,9 +237,7 @@ L1:
                 cRowdtRpt("tipodocto") = Reader.Item("tipodocto").ToString
                 cRowdtRpt("seriefiscal") = Reader.Item("seriefiscal").ToString
                 cRowdtRpt("folio") = Reader.Item("folio").ToString
-                ' The hh pattern is the 12-hour hour and there is no AM/PM part, so 14:05:09
-                ' prints as 02:05:09.
-                cRowdtRpt("fecha") = Format(Reader.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+                cRowdtRpt("fecha") = Format(Reader.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
                 cRowdtRpt("movimiento") = sCotizacion
                 cRowdtRpt("id_cliente") = Reader.Item("id_cliente").ToString
                 cRowdtRpt("nombre") = Reader.Item("nombre").ToString
@@ -413,7 +411,7 @@ L0:
             ' Every row belongs to the same document, so the series and folio of the last row read
             ' name the document in the subject line.
             sDocumento = Reader.Item("seriefiscal").ToString & " " & Reader.Item("folio").ToString
-            cRowdtRpt("fecha") = Format(Reader.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            cRowdtRpt("fecha") = Format(Reader.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             cRowdtRpt("movimiento") = Cve_DoctoNCR
             cRowdtRpt("id_cliente") = Reader.Item("id_cliente").ToString
             cRowdtRpt("nombre") = Reader.Item("nombre").ToString

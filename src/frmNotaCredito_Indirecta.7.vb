@@ -245,7 +245,7 @@ Err_Grid_CellContentClick:
                 fila("tipodocto") = rs("tipodocto").ToString
                 fila("seriefiscal") = rs("seriefiscal").ToString
                 fila("folio") = rs("folio").ToString
-                fila("fecha") = Format(rs("fecha"), "dd/MM/yyyy hh:mm:ss")
+                fila("fecha") = Format(rs("fecha"), "dd/MM/yyyy HH:mm:ss")
                 fila("movimiento") = sCve_Docto
                 fila("id_cliente") = rs("id_cliente").ToString
                 fila("nombre") = rs("nombre").ToString
@@ -424,7 +424,7 @@ Err_cmdPrint_Click:
             ' Holds the serie and folio of the last row read and becomes the subject suffix; it
             ' stays unassigned when the reader returns no rows.
             vFolio = rs("seriefiscal").ToString & " " & rs("folio").ToString
-            fila("fecha") = Format(rs("fecha"), "dd/MM/yyyy hh:mm:ss")
+            fila("fecha") = Format(rs("fecha"), "dd/MM/yyyy HH:mm:ss")
             fila("movimiento") = Cve_DoctoNCR
             fila("id_cliente") = rs("id_cliente").ToString
             fila("nombre") = rs("nombre").ToString

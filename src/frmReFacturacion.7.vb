@@ -279,7 +279,7 @@ L1:
                 rowRegeneraTXT("tipodocto") = drDatosRegenera("tipodocto").ToString
                 rowRegeneraTXT("seriefiscal") = drDatosRegenera("seriefiscal").ToString
                 rowRegeneraTXT("folio") = drDatosRegenera("folio").ToString
-                rowRegeneraTXT("fecha") = Format(drDatosRegenera("fecha"), "dd/MM/yyyy hh:mm:ss")
+                rowRegeneraTXT("fecha") = Format(drDatosRegenera("fecha"), "dd/MM/yyyy HH:mm:ss")
                 rowRegeneraTXT("movimiento") = drDatosRegenera("movimiento").ToString
                 rowRegeneraTXT("id_cliente") = drDatosRegenera("id_cliente").ToString
                 rowRegeneraTXT("nombre") = drDatosRegenera("nombre").ToString
@@ -293,7 +293,7 @@ L1:
                 rowRegeneraTXT("cp") = drDatosRegenera("cp").ToString
                 rowRegeneraTXT("tipocredito") = drDatosRegenera("tipocredito").ToString
                 rowRegeneraTXT("plazo") = drDatosRegenera("plazo").ToString
-                rowRegeneraTXT("fechavence") = Format(drDatosRegenera("fechavence"), "dd/MM/yyyy hh:mm:ss")
+                rowRegeneraTXT("fechavence") = Format(drDatosRegenera("fechavence"), "dd/MM/yyyy HH:mm:ss")
                 rowRegeneraTXT("concepto") = drDatosRegenera("concepto").ToString
                 rowRegeneraTXT("id_vendedor") = drDatosRegenera("id_vendedor").ToString
                 rowRegeneraTXT("nombrevendedor") = drDatosRegenera("nombrevendedor").ToString

@@ -337,7 +337,7 @@ errHandler:
 
 
             dRow1("folio") = dr1.Item("folio").ToString()
-            dRow1("fecha") = Format(dr1.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            dRow1("fecha") = Format(dr1.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             dRow1("movimiento") = dr1.Item("movimiento").ToString()
 
             dRow1("id_cliente") = dr1.Item("id_cliente").ToString()
@@ -352,7 +352,7 @@ errHandler:
             dRow1("cp") = dr1.Item("cp").ToString()
             dRow1("tipocredito") = dr1.Item("tipocredito").ToString()
             dRow1("plazo") = dr1.Item("plazo").ToString()
-            dRow1("fechavence") = Format(dr1.Item("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            dRow1("fechavence") = Format(dr1.Item("fechavence"), "dd/MM/yyyy HH:mm:ss")
             dRow1("concepto") = dr1.Item("concepto").ToString()
 
             'datos del vendedor

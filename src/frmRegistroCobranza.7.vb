@@ -338,7 +338,7 @@ Partial Public Class frmRegistroCobranza
                 row("tipodocto") = dr("tipodocto").ToString
                 row("seriefiscal") = dr("seriefiscal").ToString
                 row("folio") = dr("folio").ToString
-                row("fecha") = Format(dr("fecha"), "dd/MM/yyyy hh:mm:ss")
+                row("fecha") = Format(dr("fecha"), "dd/MM/yyyy HH:mm:ss")
                 row("movimiento") = Movimiento
                 row("id_cliente") = dr("id_cliente").ToString
                 row("nombre") = dr("nombre").ToString

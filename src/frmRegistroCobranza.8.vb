@@ -167,7 +167,7 @@ L1:
             rowEnc.Item("tipodocto") = lComm("tipodocto").ToString()
             rowEnc.Item("seriefiscal") = lComm("seriefiscal").ToString()
             rowEnc.Item("folio") = lComm("folio").ToString()
-            rowEnc.Item("fecha") = Format(lComm("fecha"), "dd/MM/yyyy hh:mm:ss")
+            rowEnc.Item("fecha") = Format(lComm("fecha"), "dd/MM/yyyy HH:mm:ss")
             rowEnc.Item("movimiento") = MovimientoCob
 
             rowEnc.Item("id_cliente") = lComm("id_cliente").ToString()

@@ -63,9 +63,7 @@ Partial Public Class frmRegistroCobranzaGerente
                 dr("tipodocto") = RsReporte.Item("tipodocto").ToString
                 dr("seriefiscal") = RsReporte.Item("seriefiscal").ToString
                 dr("folio") = RsReporte.Item("folio").ToString
-                ' "hh" is the 12-hour clock with no AM/PM marker, so 15:30:00 prints as
-                ' "03:30:00".
-                dr("fecha") = Format(RsReporte.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+                dr("fecha") = Format(RsReporte.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
                 dr("movimiento") = Movimiento
                 dr("id_cliente") = RsReporte.Item("id_cliente").ToString
                 dr("nombre") = RsReporte.Item("nombre").ToString
@@ -389,7 +387,7 @@ ErrEnviar:
             dr("tipodocto") = RsReporte.Item("tipodocto").ToString
             dr("seriefiscal") = RsReporte.Item("seriefiscal").ToString
             dr("folio") = RsReporte.Item("folio").ToString
-            dr("fecha") = Format(RsReporte.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            dr("fecha") = Format(RsReporte.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             dr("movimiento") = MovimientoCob
             dr("id_cliente") = RsReporte.Item("id_cliente").ToString
             dr("nombre") = RsReporte.Item("nombre").ToString

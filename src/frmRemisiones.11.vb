@@ -279,7 +279,7 @@ L1:
 
                     rpt_encabezado("tipodocto") = Rec("tipodocto").ToString
                     rpt_encabezado("folio") = Rec("folio").ToString
-                    rpt_encabezado("fecha") = Format(Rec("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    rpt_encabezado("fecha") = Format(Rec("fecha"), "dd/MM/yyyy HH:mm:ss")
                     rpt_encabezado("movimiento") = Rec("movimiento").ToString
                     rpt_encabezado("id_cliente") = Rec("id_cliente").ToString
                     rpt_encabezado("Nombre") = Rec("Nombre").ToString
@@ -418,7 +418,7 @@ L1:
                 x("seriefiscal") = Rec("seriefiscal").ToString
                 x("folio") = Rec("folio").ToString
                 ' MMMM gives the month name in the current culture, which is then upper-cased.
-                x("fecha") = UCase(Format(Rec("fecha"), "dd/MMMM/yyyy hh:mm:ss"))
+                x("fecha") = UCase(Format(Rec("fecha"), "dd/MMMM/yyyy HH:mm:ss"))
                 x("movimiento") = Rec("movimiento").ToString
                 x("id_cliente") = Rec("id_cliente").ToString
                 x("nombre") = Rec("nombre").ToString

@@ -85,7 +85,7 @@ Partial Public Class frmRemisiones
             rowArt.Item("tipodocto") = rsAux.Item("tipodocto").ToString
             rowArt.Item("seriefiscal") = rsAux.Item("seriefiscal").ToString
             rowArt.Item("folio") = rsAux.Item("folio").ToString
-            rowArt.Item("fecha") = Format(rsAux.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            rowArt.Item("fecha") = Format(rsAux.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             rowArt.Item("movimiento") = rsAux.Item("movimiento").ToString
             rowArt.Item("id_cliente") = rsAux.Item("id_cliente").ToString
             rowArt.Item("nombre") = rsAux.Item("nombre").ToString
@@ -100,7 +100,7 @@ Partial Public Class frmRemisiones
             rowArt.Item("cp") = rsAux.Item("cp").ToString
             rowArt.Item("tipocredito") = rsAux.Item("tipocredito").ToString
             rowArt.Item("plazo") = rsAux.Item("plazo").ToString
-            rowArt.Item("fechavence") = Format(rsAux.Item("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            rowArt.Item("fechavence") = Format(rsAux.Item("fechavence"), "dd/MM/yyyy HH:mm:ss")
             rowArt.Item("concepto") = rsAux.Item("concepto").ToString
             rowArt.Item("id_vendedor") = rsAux.Item("id_vendedor").ToString
             rowArt.Item("nombrevendedor") = rsAux.Item("nombrevendedor").ToString

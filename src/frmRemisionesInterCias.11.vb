@@ -75,7 +75,7 @@ Partial Public Class frmRemisionesInterCias
                     SobrePedido = CInt(objData("TiempoEntrega").ToString)
                     newRow("tipodocto") = objData("tipodocto").ToString
                     newRow("folio") = objData("folio").ToString
-                    newRow("fecha") = Format(objData("fecha"), "dd/MM/yyyy hh:mm:ss")
+                    newRow("fecha") = Format(objData("fecha"), "dd/MM/yyyy HH:mm:ss")
                     newRow("movimiento") = objData("movimiento").ToString
                     newRow("id_cliente") = objData("id_cliente").ToString
                     newRow("Nombre") = objData("Nombre").ToString
@@ -202,7 +202,7 @@ Partial Public Class frmRemisionesInterCias
                 newRow("seriefiscal") = objData("seriefiscal").ToString
                 newRow("folio") = objData("folio").ToString
                 ' "MMMM" gives the month name in the current culture, and it is then upper-cased.
-                newRow("fecha") = UCase(Format(objData("fecha"), "dd/MMMM/yyyy hh:mm:ss"))
+                newRow("fecha") = UCase(Format(objData("fecha"), "dd/MMMM/yyyy HH:mm:ss"))
                 newRow("movimiento") = objData("movimiento").ToString
                 newRow("id_cliente") = objData("id_cliente").ToString
                 newRow("nombre") = objData("nombre").ToString

@@ -81,8 +81,7 @@ Partial Public Class frmRemisionesInterCias
             row.Item("tipodocto") = rsReporte.Item("tipodocto").ToString
             row.Item("seriefiscal") = rsReporte.Item("seriefiscal").ToString
             row.Item("folio") = rsReporte.Item("folio").ToString
-            ' "hh" is the 12-hour field and no AM/PM is written, so 14:05:00 prints as 02:05:00.
-            row.Item("fecha") = Format(rsReporte.Item("fecha"), "dd/MM/yyyy hh:mm:ss")
+            row.Item("fecha") = Format(rsReporte.Item("fecha"), "dd/MM/yyyy HH:mm:ss")
             row.Item("movimiento") = rsReporte.Item("movimiento").ToString
             row.Item("id_cliente") = rsReporte.Item("id_cliente").ToString
             row.Item("nombre") = rsReporte.Item("nombre").ToString
@@ -97,7 +96,7 @@ Partial Public Class frmRemisionesInterCias
             row.Item("cp") = rsReporte.Item("cp").ToString
             row.Item("tipocredito") = rsReporte.Item("tipocredito").ToString
             row.Item("plazo") = rsReporte.Item("plazo").ToString
-            row.Item("fechavence") = Format(rsReporte.Item("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            row.Item("fechavence") = Format(rsReporte.Item("fechavence"), "dd/MM/yyyy HH:mm:ss")
             row.Item("concepto") = rsReporte.Item("concepto").ToString
             row.Item("id_vendedor") = rsReporte.Item("id_vendedor").ToString
             row.Item("nombrevendedor") = rsReporte.Item("nombrevendedor").ToString

@@ -334,7 +334,7 @@ ErrorHandler:
             rwDetalle("tipodocto") = readerRPT!tipodocto.ToString
             rwDetalle("seriefiscal") = readerRPT!seriefiscal.ToString()
             rwDetalle("folio") = readerRPT!folio.ToString()
-            rwDetalle("fecha") = Format(readerRPT!fecha, "dd/MM/yyyy hh:mm:ss") ', Esta dando formato a la fecha
+            rwDetalle("fecha") = Format(readerRPT!fecha, "dd/MM/yyyy HH:mm:ss") ', Esta dando formato a la fecha
             rwDetalle("movimiento") = readerRPT!movimiento.ToString()
 
             rwDetalle("id_cliente") = readerRPT!id_cliente.ToString()
@@ -349,7 +349,7 @@ ErrorHandler:
             rwDetalle("cp") = readerRPT!cp.ToString
             rwDetalle("tipocredito") = readerRPT!tipocredito.ToString
             rwDetalle("plazo") = readerRPT!plazo.ToString
-            rwDetalle("fechavence") = Format(readerRPT!fechavence, "dd/MM/yyyy hh:mm:ss")
+            rwDetalle("fechavence") = Format(readerRPT!fechavence, "dd/MM/yyyy HH:mm:ss")
             rwDetalle("concepto") = readerRPT!concepto.ToString
             rwDetalle("id_vendedor") = readerRPT!id_vendedor.ToString
             rwDetalle("nombrevendedor") = readerRPT!nombrevendedor.ToString
