@@ -173,7 +173,7 @@ Partial Public Class frmNCGarantias
             Exit Sub
         End If
 
-        If AccionClientes = evTipoAccionClientes.ConClientes_con Then
+        If AccionNCRGarantias = evTipoAccionClientes.ConClientes_con Then
             'tab de consulta
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)

@@ -12,8 +12,8 @@ Partial Public Class frmNCGarantias
     End Enum
 
     ''' <summary>
-    ''' The value of AccionClientes for which ResetTABS shows the consult tab: 0, no client
-    ''' action pending, as the sibling note forms test it.
+    ''' The value of AccionNCRGarantias for which ResetTABS shows the consult tab: 0, no
+    ''' action pending.
     ''' </summary>
     Private Enum evTipoAccionClientes
         ConClientes_con = 0

@@ -204,7 +204,7 @@ L1:
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
 
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionPedidoVenta = 0 Then
 
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)

@@ -234,7 +234,7 @@ L1:
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or AccionPedidoVenta = 3 Or AccionPedidoVenta = 4 Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
-        ElseIf NetVariables.AccionClientes = 0 Then  ' consulta
+        ElseIf AccionPedidoVenta = 0 Then  ' consulta
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)
         End If

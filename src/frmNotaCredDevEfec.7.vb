@@ -619,11 +619,11 @@ Err_Enviar:
 
     Public Sub ResetTABS()
         ' Action codes 1 to 4 open the capture tab. Otherwise the query tab opens only when
-        ' AccionClientes is 0, and in any other case the selected tab stays as it is.
+        ' AccionPedidoVenta is 0, and in any other case the selected tab stays as it is.
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or AccionPedidoVenta = 3 Or AccionPedidoVenta = 4 Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionPedidoVenta = 0 Then
 
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)

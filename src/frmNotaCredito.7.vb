@@ -555,7 +555,7 @@ L1:
     End Sub
 
     Public Sub ResetTABS()
-        ' Actions 1 to 4 open the capture tab; otherwise AccionClientes 0 opens the query tab, and
+        ' Actions 1 to 4 open the capture tab; otherwise AccionPedidoVenta 0 opens the query tab, and
         ' any other case leaves the tab unchanged.
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or
             AccionPedidoVenta = 3 Or
@@ -564,7 +564,7 @@ L1:
 
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionPedidoVenta = 0 Then
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)
 

@@ -572,12 +572,12 @@ Err_EnviarNCR:
 
     Sub ResetTABS()
         ' Action values 1 to 4 open the capture tab. Otherwise the consult tab is chosen only when
-        ' AccionClientes is 0, and any other value leaves the tab unchanged.
+        ' AccionPedidoVenta is 0, and any other value leaves the tab unchanged.
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or AccionPedidoVenta = 3 Or AccionPedidoVenta = 4 Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            If NetVariables.AccionClientes = 0 Then
+            If AccionPedidoVenta = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If

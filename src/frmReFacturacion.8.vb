@@ -111,7 +111,7 @@ errHandler:
             SSTab.SelectTab(TabCaptura)
             Exit Sub
         End If
-        If AccionClientes = 0 Then
+        If AccionPedidoVenta = 0 Then
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)
         End If

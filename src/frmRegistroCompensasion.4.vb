@@ -376,13 +376,13 @@ LLerr:
     Public Sub ResetTABS()
 
         ' Any capture mode forces the capture tab. Otherwise the query tab is shown only when
-        ' AccionClientes is 0, and if it isn't, no tab change happens at all.
+        ' AccionMovimientoCob is 0, and if it isn't, no tab change happens at all.
         If AccionMovimientoCob = 1 Or AccionMovimientoCob = 2 Or AccionMovimientoCob = 3 Or AccionMovimientoCob = 4 Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
 
-            If AccionClientes = 0 Then
+            If AccionMovimientoCob = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If

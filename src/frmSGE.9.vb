@@ -291,9 +291,9 @@ Show_Error:
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            ' Outside actions 1 to 4, the query tab is selected only when AccionClientes is 0.
+            ' Outside actions 1 to 4, the query tab is selected only when AccionPedidoVenta is 0.
             ' Otherwise the current tab stays.
-            If AccionClientes = 0 Then
+            If AccionPedidoVenta = 0 Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If

@@ -177,7 +177,7 @@ Public Class frmSelVistaCliedocta
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         Else
-            If AccionClientes = 0 Then
+            If AccionNotasC = 0 Then
                 iSelectTab = 1
             End If
         End If
