@@ -119,11 +119,11 @@ ErrCargaDatosCliente:
 
         Descuento = TxtDescuento.Text
 
-        ' Tax is charged on the amount after discount, but retention on the gross amount. Example:
-        ' 100 x 2 = 200, 10% off = 20, tax 16% of 180 = 28.80, retention 4% of 200 = 8, subtotal
-        ' 200 - 20 + 28.80 - 8 = 200.80.
+        ' Tax and retention are both charged on the amount after discount. Example: 100 x 2 =
+        ' 200, 10% off = 20, tax 16% of 180 = 28.80, retention 4% of 180 = 7.20, subtotal
+        ' 200 - 20 + 28.80 - 7.20 = 201.60.
         ImpIva = (Importe - Descuento) * (TasaI / 100)
-        Retencion = Importe * (rTasa / 100)
+        Retencion = (Importe - Descuento) * (rTasa / 100)
 
 
         SubTotal = Importe - Descuento + ImpIva - Retencion
