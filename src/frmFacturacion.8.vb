@@ -375,7 +375,7 @@ Err:
     ''' </summary>
     Private Sub DpFecha_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DpFecha.ValueChanged
         If iOpcEx1 = 1 Then
-            txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
+            txtFechaVence.Text = DateAdd(DateInterval.Day, Val(txtPlazo.Text), DpFecha.Value)
         End If
 
     End Sub
