@@ -381,8 +381,8 @@ Err:
     End Sub
 
     Private Sub BtnBuscarCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBuscarCliente.Click
-        ' Errors are skipped and every following step still runs.
-        On Error Resume Next
+        ' Any error stops the remaining steps and is shown to the user.
+        On Error GoTo NotificaError
         ' Client selection only works in actions 1 and 2.
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             'Validacion de si ya estan usando tickets de descuento 
@@ -403,7 +403,9 @@ Err:
             End If
 
         End If
-
+        Exit Sub
+NotificaError:
+        MsgBox(CStr(Err.Number) + Err.Description)
     End Sub
 
 End Class
