@@ -170,8 +170,8 @@ Partial Public Class frmFacturacionInterCias
             ' VAT is charged on the amount after discount.
             dImporteIVA = ((dImporte - dDscto) * (dPorcIVA / 100))
 
-            ' Retention is taken from the full amount, before the discount.
-            dImpRet = dImporte * (dPorcRet / 100)
+            ' Retention is also taken on the amount after discount.
+            dImpRet = (dImporte - dDscto) * (dPorcRet / 100)
 
             dSubTotal = dImporte - dDscto + dImporteIVA - dImpRet
 
