@@ -190,6 +190,39 @@ Public Class FacturacionTests
         Assert.Contains("'E48', '72101500', '01', 'Tasa', 0.16, ", Detalle)
     End Sub
 
+    ''' <summary>A line with a 10 % discount and a 4 % retention: the retention, like the IVA, is
+    ''' taken on the discounted amount (4 % of 90), so the CFDI's base and amount agree.</summary>
+    <Fact>
+    Public Sub UnRenglonConDescuentoRetieneSobreElImporteDescontado()
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.04D, 4.0}, {0.16D, 16.0}))
+        Dim Forma = CotizacionGuardada(New List(Of String))
+        Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
+            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
+            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+            {0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0.04D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
+        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", "NO")
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
+        Forma.TxtCodigoArticulo.Text = "SRV-01"
+        Using A As New Avisos(DialogResult.OK)
+            Salir(Forma.TxtCodigoArticulo)
+            Forma.txtPorcDescuento.Text = "10"
+            Salir(Forma.txtPorcDescuento)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal("14.40", Forma.TxtImpIva.Text)
+        Assert.Equal("3.60", Forma.txtRetencion.Text)
+        Assert.Empty(Pulsar(Forma, "cmdAgregaaArt"))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
+            Assert.Contains(A.Mensajes, Function(M) M.Contains("COT000900  modificado satisfactoriamente"))
+        End Using
+        Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
+        ' Price 100 less 10, IVA 16 % of 90, retention 4 % of 90, total 90 + 14.40 - 3.60.
+        Assert.Contains("'SRV-01', 'SERVICIO DE MANTENIMIENTO', 1, 0, 1, 'SERVICIO', 100, 100, 16, 14.4, 100, 10, 10, 4, 3.6, 100.8, ", Detalle)
+    End Sub
+
     <Fact>
     Public Sub CadaOpcionDeFacturacionAbreSuForma()
         Dim Casos As New Dictionary(Of String, Type) From {
