@@ -147,7 +147,7 @@ MalAgregado:
             Row("tipodocto") = dtrFactura("tipodocto").ToString
             Row("seriefiscal") = dtrFactura("seriefiscal").ToString
             Row("folio") = dtrFactura("folio").ToString
-            Row("fecha") = Format(dtrFactura("fecha"), "dd/MM/yyyy hh:mm:ss")
+            Row("fecha") = Format(dtrFactura("fecha"), "dd/MM/yyyy HH:mm:ss")
             Row("movimiento") = dtrFactura("movimiento").ToString
             Row("id_cliente") = dtrFactura("id_cliente").ToString
             Row("nombre") = dtrFactura("nombre").ToString
@@ -165,7 +165,7 @@ MalAgregado:
 
             Row("tipocredito") = dtrFactura("tipocredito").ToString
             Row("plazo") = dtrFactura("plazo").ToString
-            Row("fechavence") = Format(dtrFactura("fechavence"), "dd/MM/yyyy hh:mm:ss")
+            Row("fechavence") = Format(dtrFactura("fechavence"), "dd/MM/yyyy HH:mm:ss")
             Row("concepto") = dtrFactura("concepto").ToString
             Row("id_vendedor") = dtrFactura("id_vendedor").ToString
             Row("nombrevendedor") = dtrFactura("nombrevendedor").ToString
@@ -478,14 +478,17 @@ MalEnvio:
         mail.Subject = TipoDoc & " " & PedidoVenta & ""
         mail.Body = "Envio de " & TipoDoc & " Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
 
+        mail.CC.Add(sCopiaVendedor)
+        If Len(Trim(Glb_MailVendedor)) > 0 Then
+            mail.CC.Add(Glb_MailVendedor)  'aqui se agrega el mail del Vendedor
+        End If
+
         If iContactosSeleccionados > 0 Then
             While i <= iContactosSeleccionados - 1
                 ListaDestinosText = ListaDestinosText & Glb_ContactosEmail(i).Trim & ";"
-                mail.CC.Add(sCopiaVendedor)
-                If Len(Trim(Glb_MailVendedor)) > 0 Then
-                    mail.CC.Add(Glb_MailVendedor)  'aqui se agrega el mail del Vendedor
+                If Len(Trim(Glb_ContactosEmail(i))) > 0 Then
+                    mail.To.Add(Glb_ContactosEmail(i).Trim)
                 End If
-                mail.To.Add(Glb_ContactosEmail(i).Trim)
                 i = i + 1
             End While
             If (iContactosSeleccionados > 0) Then
