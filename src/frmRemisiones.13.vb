@@ -197,7 +197,7 @@ Err_btnDomFiscalCli:
 
         ' The amount is checked first against the balance and then for being positive. Both checks
         ' need numeric text.
-        If CDbl(txtMontoAplicado.Text) > CDbl(txtSaldoAnt.Text) Then
+        If CDbl(txtMontoAplicado.Text) > -CDbl(txtSaldoAnt.Text) Then
             MsgBox("La Aplicación debe ser menor al saldo del documento", MsgBoxStyle.Information, "Error Monto Aplicado")
             Exit Sub
         End If
@@ -414,7 +414,7 @@ Err_btnDomFiscalCli:
             ldImpIvarArt = ((ldImporte - ldDesc) * CDbl((Iva / 100)))
 
             'calculando Retenciones
-            ldImpRetArt = (ldImporte * CDbl((ldPorcRet / 100)))
+            ldImpRetArt = ((ldImporte - ldDesc) * CDbl((ldPorcRet / 100)))
 
             'Calculando Total por Articulo 
 
@@ -441,8 +441,8 @@ Err_btnDomFiscalCli:
 
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As EventArgs) Handles txtTipoCambio.LostFocus
 
-        ' A foreign currency may not keep a rate of 1, and MXN is always forced to 1.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) = 1 Then
+        ' A foreign currency may not keep a rate of 1 or less, and MXN is always forced to 1.
+        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", MsgBoxStyle.Exclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
