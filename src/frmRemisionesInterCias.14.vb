@@ -90,6 +90,7 @@ Partial Public Class frmRemisionesInterCias
                 ' last day is included.
                 sSQL = sSQL & " And vta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & " 00:00:00'"
                 sSQL = sSQL & " And vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
+                sSQL = sSQL & " And vta.TipoDocto <> 'COTIZACION'"
 
                 sSQL = sSQL & " union all "
 
@@ -199,7 +200,7 @@ Partial Public Class frmRemisionesInterCias
             End If
 
             sSQL = sSQL & " And Vta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & "'     "
-            sSQL = sSQL & " And Vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & "'     "
+            sSQL = sSQL & " And Vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
 
             sSQL = sSQL & " Order By Fecha Asc, Cve_Documento Asc, Cliente Asc                    "
 
@@ -462,7 +463,7 @@ CatchError:
         End If
         ' CDbl throws on text that is not numeric, so both fields must hold numbers by this point.
         ' The blank check above only catches an empty amount.
-        If CDbl(txtMontoAplicado.Text) > CDbl(txtSaldoAnt.Text) Then
+        If CDbl(txtMontoAplicado.Text) > -CDbl(txtSaldoAnt.Text) Then
             MsgBox("La Aplicación debe ser menor al saldo del documento", MsgBoxStyle.Information, "Error Monto Aplicado")
             Exit Sub
         End If
