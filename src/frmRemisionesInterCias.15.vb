@@ -133,9 +133,9 @@ Partial Public Class frmRemisionesInterCias
 #Region "CAMBIO DE TIPO DE CAMBIO"
     ''' <summary>
     ''' Converts every detail line from the stored price into the newly chosen currency. Discount is
-    ''' applied before IVA, but retention is taken on the gross amount. Example: precio 200, rate 20
+    ''' applied before IVA and retention. Example: precio 200, rate 20
     ''' gives 10; cantidad 3 gives importe 30; porcdscto 10 gives dscto 3; iva 16 gives (30-3)*0.16
-    ''' = 4.32; ret 4 gives 30*0.04 = 1.2; subtotal is 27 + 4.32 - 1.2 = 30.12.
+    ''' = 4.32; ret 4 gives (30-3)*0.04 = 1.08; subtotal is 27 + 4.32 - 1.08 = 30.24.
     ''' </summary>
     Sub ActualizaDetalleporCambioMoneda()
         ' Records the currency the detail is now in, so Validar_CambioMoneda_TC converts again
@@ -169,7 +169,7 @@ Partial Public Class frmRemisionesInterCias
 
 
             ImporteIva = ((SubImporteArti - DsctoPart) * (PorcIvaArti / 100))
-            ImporteImpRetencion = SubImporteArti * (PorcRetencionArti / 100)
+            ImporteImpRetencion = (SubImporteArti - DsctoPart) * (PorcRetencionArti / 100)
             SubTotalPart = (SubImporteArti - DsctoPart) + ImporteIva - ImporteImpRetencion
 
 
@@ -193,9 +193,9 @@ Partial Public Class frmRemisionesInterCias
     End Sub
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As System.EventArgs) Handles txtTipoCambio.LostFocus
 
-        ' For any currency other than MXN, a rate of exactly 1 is refused and focus returns to the
+        ' For any currency other than MXN, a rate of 1 or less is refused and focus returns to the
         ' rate box.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) = 1 Then
+        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", vbExclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
