@@ -132,7 +132,7 @@ Salir:
         Dim cRetencion As Double = CboTasaImpArtR.Text
 
         ' Worked example: price 100 and quantity 2 give 200. A 10% discount is 20. IVA at 16% of
-        ' 180 is 28.80. A 4% retention on 200 is 8. The total is 200 - 20 + 28.80 - 8 = 200.80.
+        ' 180 is 28.80. A 4% retention on 180 is 7.20. The total is 200 - 20 + 28.80 - 7.20 = 201.60.
         nSubTotal = nPrecio * nCantidad
 
         TxtImporte.Text = FormatNumber(nSubTotal, 2)
@@ -144,10 +144,9 @@ Salir:
         End If
 
         nDescuento = CDbl(TxtDescuento.Text)
-        ' IVA is charged on the amount after the discount, but the retention is taken on the gross
-        ' amount before the discount.
+        ' IVA and the retention are both charged on the amount after the discount.
         nIva = ((nSubTotal - nDescuento) * (cIva / 100))
-        nRetencion = nSubTotal * (cRetencion / 100)
+        nRetencion = (nSubTotal - nDescuento) * (cRetencion / 100)
         Dim Total As Double = nSubTotal - nDescuento + nIva - nRetencion
         TxtDescuento.Text = FormatNumber((nDescuento), 2)
         TxtImpIva.Text = FormatNumber(nIva, 2)
