@@ -100,7 +100,7 @@ Err_Renamed:
     End Sub
     ''' <summary>
     ''' Works out the line totals. Example: price 100, quantity 2 gives 200; 10% discount is 20; 16%
-    ''' tax on 180 is 28.80; 4% withholding on 200 is 8; total 180 + 28.80 - 8 = 200.80.
+    ''' tax on 180 is 28.80; 4% withholding on 180 is 7.20; total 180 + 28.80 - 7.20 = 201.60.
     ''' </summary>
     Public Sub CalcularTotalArticulo()
         On Error GoTo ErrHandler
@@ -128,10 +128,9 @@ Err_Renamed:
         End If
 
         mDescuento = TxtDescuento.Text
-        ' Tax is charged on the amount after discount, but withholding below is taken on the full
-        ' subtotal before discount.
+        ' Tax and withholding are both charged on the amount after discount.
         mImporteImpuesto = (mSubTotal - mDescuento) * (mTasaImpuesto / 100)
-        mImporteRetencion = (mSubTotal * (mTasaImpuestoR / 100))
+        mImporteRetencion = ((mSubTotal - mDescuento) * (mTasaImpuestoR / 100))
         mTotal = (mSubTotal - mDescuento) + mImporteImpuesto - mImporteRetencion
 
         TxtDescuento.Text = FormatNumber(mDescuento, 2)
