@@ -200,7 +200,7 @@ Err_Renamed:
                 GridMaquinaria.Rows.Add(Tabla.Item("Id_Maquinaria"), Trim(Tabla.Item("TipoMaquinaria")),
                                        Trim(Tabla.Item("Marca")),
                                        Trim(Tabla.Item("Modelo")), Trim(Tabla.Item("Serie")), Nothing, Nothing,
-                                       Format(Tabla.Item("fum"), "dd/MM/yyyy hh:mm:ss"), Trim(Tabla.Item("Id_Usuario")))
+                                       Format(Tabla.Item("fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Tabla.Item("Id_Usuario")))
                 iRowCount += 1
             End While
         End If
@@ -401,11 +401,9 @@ Err_Renamed:
 
         If Tabla.HasRows Then
             While Tabla.Read
-                ' The "hh" pattern gives a 12-hour clock with no AM/PM marker, so 14:05 shows as
-                ' 02:05.
                 GridServicios.Rows.Add(Trim(Tabla.Item("Movimiento")), Trim(Tabla.Item("Id_Cliente")), Trim(Tabla.Item("Nombre")),
                                        Trim(Tabla.Item("Contrato")), Format(Tabla.Item("FechaContrato"), "dd/MM/yyyy"), Trim(Tabla.Item("Concepto")),
-                                       Tabla.Item("NMaq"), Trim(Tabla.Item("Estatus")), Format(Tabla.Item("fum"), "dd/MM/yyyy hh:mm:ss"),
+                                       Tabla.Item("NMaq"), Trim(Tabla.Item("Estatus")), Format(Tabla.Item("fum"), "dd/MM/yyyy HH:mm:ss"),
                                        Tabla.Item("Id_Usuario"))
 
                 ' Uppercasing the status lets "Activo" and "ACTIVO" get the same colour. Only the

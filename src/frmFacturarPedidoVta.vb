@@ -323,7 +323,7 @@ Public Class frmFacturarPedidoVta
             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "COBRANZA"
             FrmCliSolicitaAutorizacion.txtMovimiento.Text = Me.lblPedido.Text.Trim
             FrmCliSolicitaAutorizacion.txtConcepto.Text = Me.lblConcepto.Text
-            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
             FrmCliSolicitaAutorizacion.Opacity = 0.9
             FrmCliSolicitaAutorizacion.ShowDialog()
@@ -378,7 +378,7 @@ Public Class frmFacturarPedidoVta
                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "COBRANZA"
                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = Me.lblPedido.Text.Trim
                 FrmCliSolicitaAutorizacion.txtConcepto.Text = Me.lblConcepto.Text
-                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                 FrmCliSolicitaAutorizacion.ShowDialog()

@@ -253,7 +253,7 @@ Public Class frmFacturarPedidoVtaTaldedex
                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "COBRANZA"
                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = lblPedido.Text.Trim
                 FrmCliSolicitaAutorizacion.txtConcepto.Text = lblConcepto.Text
-                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 FrmCliSolicitaAutorizacion.BackColor = System.Drawing.Color.Maroon
                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                 FrmCliSolicitaAutorizacion.ShowDialog()
@@ -317,7 +317,7 @@ Public Class frmFacturarPedidoVtaTaldedex
                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "COBRANZA"
                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = lblPedido.Text.Trim
                 FrmCliSolicitaAutorizacion.txtConcepto.Text = lblConcepto.Text
-                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 FrmCliSolicitaAutorizacion.BackColor = System.Drawing.Color.Maroon
                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                 FrmCliSolicitaAutorizacion.ShowDialog()

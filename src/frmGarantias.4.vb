@@ -39,7 +39,7 @@ Partial Public Class frmGarantias
                 Trim(Reader("Caso")), Trim(Reader("movimiento")), Trim(Reader("Estatus")), Format(Reader("Fecha"), "dd/MM/yyyy"), Trim(Reader("Poliza")),
                 Trim(Reader("CPoliza")), Trim(Reader("Id_Cliente")), Trim(Reader("NombreCliente")), Trim(Reader("Concepto")), Trim(Reader("Renglones")),
                 FormatNumber(Reader("cantidad"), 2), FormatNumber(Reader("SubTotal"), 2), FormatNumber(Reader("impuestoart"), 2), FormatNumber(Reader("descuentoart"), 2),
-                    FormatNumber(Reader("neto"), 2), Trim(Reader("Moneda")), Trim(Reader("Tcambio")), Trim(Reader("TipoCredito")), Format(Reader("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                    FormatNumber(Reader("neto"), 2), Trim(Reader("Moneda")), Trim(Reader("Tcambio")), Trim(Reader("TipoCredito")), Format(Reader("Fum"), "dd/MM/yyyy HH:mm:ss"),
                     Trim(Reader("id_Usuario")), Trim(Reader("RFC")))
 
                 ' ACTUALIZAD and NORMAL share the same colours. Any other status keeps the grid's
@@ -239,7 +239,7 @@ ErrorS:
                         .txtDeptoAutoriza.Text = "ALMACEN"
                         .txtMovimiento.Text = PedidoVenta ' Documento
                         .txtConcepto.Text = Grid.Rows(r1).Cells("ColConcepto").Value
-                        .txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                        .txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                         FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                         FrmCliSolicitaAutorizacion.Opacity = 0.9
                         ' Modal, and the grid is not reloaded afterwards, so the invoice keeps its

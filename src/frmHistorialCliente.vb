@@ -636,7 +636,7 @@ L0:
                                           FormatNumber(rs.Item("Cargo"), 2),
                                           FormatNumber(rs.Item("Abono"), 2),
                                           Trim(rs.Item("id_Usuario")),
-                                          Format(rs.Item("Fum"), "dd/MM/yyyy hh:mm:ss"))
+                                          Format(rs.Item("Fum"), "dd/MM/yyyy HH:mm:ss"))
 
                 ' Any row not marked ACTUALIZAD, cancelled or in capture, is drawn maroon.
                 If rs.Item("Estatus").ToString.Trim.ToUpper = "ACTUALIZAD" Then

@@ -40,7 +40,7 @@ Partial Public Class frmNCGarantias
                               FormatNumber(DR.Item("impuestoart"), 2), FormatNumber(DR.Item("descuentoart"), 2),
                               FormatNumber(DR.Item("neto"), 2), Trim(DR.Item("Moneda")),
                               Trim(DR.Item("Tcambio")), Trim(DR.Item("TipoDocto")), Trim(DR.Item("TipoCredito")),
-                              Format(DR.Item("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                              Format(DR.Item("Fum"), "dd/MM/yyyy HH:mm:ss"),
                               Trim(DR.Item("id_Usuario")), Trim(DR.Item("RFC")))
 
 
@@ -270,7 +270,7 @@ L0:
             FrmCliSolicitaAutorizacion.txtMovimiento.Text = CvePedido
 
             FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
-            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
             FrmCliSolicitaAutorizacion.Opacity = 0.9
             FrmCliSolicitaAutorizacion.ShowDialog()

@@ -386,7 +386,7 @@ ErrorFunc:
                             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                             FrmCliSolicitaAutorizacion.txtMovimiento.Text = idGarantia
                             FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(Indice).Cells("ColConcepto").Value
-                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(DateTime.Now, "dd/MM/yyyy hh:mm:ss")
+                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(DateTime.Now, "dd/MM/yyyy HH:mm:ss")
                             FrmCliSolicitaAutorizacion.Opacity = 0.9
                             FrmCliSolicitaAutorizacion.ShowDialog()
                         End If

@@ -178,7 +178,7 @@ Partial Public Class frmNC_ChequeDevuelto
                             FormatNumber(Rs.Item("saldodocto"), 2),
                             Trim(Rs.Item("Moneda")),
                             Trim(Rs.Item("Tcambio")),
-                            Format(Rs.Item("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                            Format(Rs.Item("Fum"), "dd/MM/yyyy HH:mm:ss"),
                             Trim(Rs.Item("id_Usuario")),
                             Trim(Rs.Item("RFC"))
                            )
@@ -438,7 +438,7 @@ L0:
                FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text    = "CONTROL"
                FrmCliSolicitaAutorizacion.txtMovimiento.Text       = Cve_Documento
                FrmCliSolicitaAutorizacion.txtConcepto.Text         = Grid.Rows(Index).Cells("ColConcepto").Value 
-               FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text   = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+               FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text   = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                FrmCliSolicitaAutorizacion.Opacity = 0.9

@@ -177,9 +177,7 @@ HayError:
                             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                             FrmCliSolicitaAutorizacion.txtMovimiento.Text = DoctoNCA
                             FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(RowIndex).Cells("ColConcepto").Value
-                            ' "hh" gives the 12-hour hour, and this pattern carries no AM/PM
-                            ' marker.
-                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                             FrmCliSolicitaAutorizacion.Opacity = 0.9
                             FrmCliSolicitaAutorizacion.ShowDialog()

@@ -99,7 +99,7 @@ Partial Public Class frmNotaCargo
       FrmCliSolicitaCancelacion.txtDeptoAutoriza.Text = "CONTROL"
       FrmCliSolicitaCancelacion.txtMovimiento.Text = sNcargo
       FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(iRow).Cells("ColConcepto").Value
-      FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+      FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
 
       FrmCliSolicitaCancelacion.BackColor = Color.Maroon

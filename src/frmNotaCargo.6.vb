@@ -327,7 +327,7 @@ noborra:
                                         FrmCliSolicitaAutorizacion.txtMovimiento.Text = DoctoNCA
                                         FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(ifila).Cells("ColConcepto").Value
 
-                                        FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                                        FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                                         FrmCliSolicitaAutorizacion.Opacity = 0.9
                                         FrmCliSolicitaAutorizacion.ShowDialog()
                                     End If

@@ -374,7 +374,7 @@ Partial Public Class frmNotaCredDevEfec
                     FormatNumber(dr("saldodocto"), 2),
                     Trim(dr("Moneda")),
                     Trim(dr("Tcambio")),
-                    Format(dr("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                    Format(dr("Fum"), "dd/MM/yyyy HH:mm:ss"),
                     Trim(dr("id_Usuario")),
                     Trim(dr("RFC")),
                     Trim(dr("c_ClaveCancelacion")),

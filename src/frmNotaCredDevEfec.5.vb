@@ -100,7 +100,7 @@ Partial Public Class frmNotaCredDevEfec
             FrmCliSolicitaCancelacion.txtDeptoAutoriza.Text = "CONTROL"
             FrmCliSolicitaCancelacion.txtMovimiento.Text = strDocumento
             FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(ix).Cells("ColConcepto").Value
-            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaCancelacion.BackColor = Color.Maroon
             FrmCliSolicitaCancelacion.Opacity = 0.9
             FrmCliSolicitaCancelacion.ShowDialog()

@@ -42,7 +42,7 @@ Partial Public Class frmNotaCredito
                 ' Values are added by position, so their order must match the grid's column order
                 ' exactly. Inserting, removing or reordering a column means changing this list in
                 ' the same place.
-                Grid.Rows.Add(Trim(Accion), Autorizado, Trim(Dr.Item("id_sucursal")), Trim(Dr.Item("cve_documento")), Trim(Dr.Item("Factura")), Trim(Dr.Item("Tipo")), Trim(CFDI_Uuid), Trim(Dr.Item("Estatus")), Trim(Cfdi_Canc_Acuse), Format(Dr.Item("Fecha"), "dd/MM/yyyy"), Trim(Dr.Item("Serie")), Trim(Dr.Item("Folio")), Trim(Dr.Item("Poliza")), Trim(Dr.Item("PolizaCancelacion")), Trim(Dr.Item("Id_Cliente")), Trim(Dr.Item("NombreCliente")), Trim(Dr.Item("Concepto")), FormatNumber(Dr.Item("importe"), 2), FormatNumber(Dr.Item("iva"), 2), FormatNumber(Dr.Item("total"), 2), FormatNumber(Dr.Item("saldodocto"), 2), Trim(Dr.Item("Moneda")), Trim(Dr.Item("Tcambio")), Format(Dr.Item("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(Dr.Item("id_Usuario")), Trim(Dr.Item("RFC")), Trim(Dr.Item("c_ClaveCancelacion")), Trim(Dr.Item("UUID_RelCANC")))
+                Grid.Rows.Add(Trim(Accion), Autorizado, Trim(Dr.Item("id_sucursal")), Trim(Dr.Item("cve_documento")), Trim(Dr.Item("Factura")), Trim(Dr.Item("Tipo")), Trim(CFDI_Uuid), Trim(Dr.Item("Estatus")), Trim(Cfdi_Canc_Acuse), Format(Dr.Item("Fecha"), "dd/MM/yyyy"), Trim(Dr.Item("Serie")), Trim(Dr.Item("Folio")), Trim(Dr.Item("Poliza")), Trim(Dr.Item("PolizaCancelacion")), Trim(Dr.Item("Id_Cliente")), Trim(Dr.Item("NombreCliente")), Trim(Dr.Item("Concepto")), FormatNumber(Dr.Item("importe"), 2), FormatNumber(Dr.Item("iva"), 2), FormatNumber(Dr.Item("total"), 2), FormatNumber(Dr.Item("saldodocto"), 2), Trim(Dr.Item("Moneda")), Trim(Dr.Item("Tcambio")), Format(Dr.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Dr.Item("id_Usuario")), Trim(Dr.Item("RFC")), Trim(Dr.Item("c_ClaveCancelacion")), Trim(Dr.Item("UUID_RelCANC")))
 
                 ' Status is matched after trimming and upper-casing. Any status not listed keeps
                 ' the grid's default row colours.
@@ -266,7 +266,7 @@ ErrFound:
             FrmCliSolicitaCancelacion.txtDeptoAutoriza.Text = "CONTROL"
             FrmCliSolicitaCancelacion.txtMovimiento.Text = Fm
             FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
-            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaCancelacion.BackColor = Color.Maroon
             FrmCliSolicitaCancelacion.Opacity = 1 * 0.9
             ' The form is shown modally, and the grid is not reloaded after it closes.

@@ -147,7 +147,7 @@ Partial Public Class frmNotaCredito
                             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                             FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoNCR
                             FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(Index).Cells("ColConcepto").Value
-                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(DateTime.Now, "dd/MM/yyyy hh:mm:ss")
+                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(DateTime.Now, "dd/MM/yyyy HH:mm:ss")
                             FrmCliSolicitaAutorizacion.Opacity = 0.9
                             FrmCliSolicitaAutorizacion.ShowDialog()
 

@@ -297,7 +297,7 @@ Partial Public Class frmNotaCredito_Indirecta
                 drCFDI_UUID = Trim(Dr!cfdi_uuid)
                 drCFDI_CancelAcuse = Trim(Dr!cfdi_canc_acuse)
                 ' Values are positional, so their order must match the grid's column order.
-                Grid.Rows.Add(New Object() {Trim(drCFDI_Aceptada), drStatus, Trim(Dr!id_sucursal), Trim(Dr!cve_documento), Trim(Dr!Factura), Trim(Dr!Tipo), Trim(drCFDI_UUID), Trim(Dr!Estatus), Trim(drCFDI_CancelAcuse), Format(Dr!Fecha, "dd/MM/yyyy"), Trim(Dr!Serie), Trim(Dr!Folio), Trim(Dr!Poliza), Trim(Dr!PolizaCancelacion), Trim(Dr!Id_Cliente), Trim(Dr!NombreCliente), Trim(Dr!Concepto), FormatNumber(Dr!importe, 2), FormatNumber(Dr!iva, 2), FormatNumber(Dr!total, 2), FormatNumber(Dr!saldodocto, 2), Trim(Dr!Moneda), Trim(Dr!Tcambio), Format(Dr!Fum, "dd/MM/yyyy hh:mm:ss"), Trim(Dr!id_Usuario), Trim(Dr!RFC), Trim(Dr!version_cfdi)})
+                Grid.Rows.Add(New Object() {Trim(drCFDI_Aceptada), drStatus, Trim(Dr!id_sucursal), Trim(Dr!cve_documento), Trim(Dr!Factura), Trim(Dr!Tipo), Trim(drCFDI_UUID), Trim(Dr!Estatus), Trim(drCFDI_CancelAcuse), Format(Dr!Fecha, "dd/MM/yyyy"), Trim(Dr!Serie), Trim(Dr!Folio), Trim(Dr!Poliza), Trim(Dr!PolizaCancelacion), Trim(Dr!Id_Cliente), Trim(Dr!NombreCliente), Trim(Dr!Concepto), FormatNumber(Dr!importe, 2), FormatNumber(Dr!iva, 2), FormatNumber(Dr!total, 2), FormatNumber(Dr!saldodocto, 2), Trim(Dr!Moneda), Trim(Dr!Tcambio), Format(Dr!Fum, "dd/MM/yyyy HH:mm:ss"), Trim(Dr!id_Usuario), Trim(Dr!RFC), Trim(Dr!version_cfdi)})
 
                 ' ACTUALIZAD and NORMAL share the same colours, as do CANCELADO and ELIMINADO. Any
                 ' other status keeps the grid's default style.

@@ -84,7 +84,7 @@ Partial Public Class frmNotaCredito_Indirecta
             FrmCliSolicitaCancelacion.txtMovimiento.Text = Movimiento
             FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(iRow).Cells("ColConcepto").Value
             ' Day first, then month.
-            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaCancelacion.BackColor = Color.Maroon
             FrmCliSolicitaCancelacion.Opacity = 0.9
             FrmCliSolicitaCancelacion.ShowDialog()

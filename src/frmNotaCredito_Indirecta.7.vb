@@ -137,7 +137,7 @@ Partial Public Class frmNotaCredito_Indirecta
                                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoNCR
                                 FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(rowX).Cells("ColConcepto").Value
-                                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                                 FrmCliSolicitaAutorizacion.ShowDialog()
 

@@ -264,7 +264,7 @@ ErrTrae:
                 End If
                 ' The value order must match the column order of GridGral. Any status other than 0
                 ' is shown as PROYECTADO.
-                GridGral.Rows.Add(Trim(idrSerie.Item("movimiento")), Trim(idrSerie.Item("Id_Sucursal")), idrSerie.Item("Ejercicio"), idrSerie.Item("Periodo"), Trim(sEstatus), FormatNumber(idrSerie.Item("TotalSaldo"), 2), FormatNumber(idrSerie.Item("TotalProyectado"), 2), Format(idrSerie.Item("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(idrSerie.Item("id_Usuario")))
+                GridGral.Rows.Add(Trim(idrSerie.Item("movimiento")), Trim(idrSerie.Item("Id_Sucursal")), idrSerie.Item("Ejercicio"), idrSerie.Item("Periodo"), Trim(sEstatus), FormatNumber(idrSerie.Item("TotalSaldo"), 2), FormatNumber(idrSerie.Item("TotalProyectado"), 2), Format(idrSerie.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(idrSerie.Item("id_Usuario")))
                 If idrSerie.Item("Estatus") = 0 Then
                     GridGral.Rows(GridGral.Rows.Count - 1).Cells("ColEstatus").Style.BackColor = Color.LightGray
                     GridGral.Rows(GridGral.Rows.Count - 1).Cells("ColEstatus").Style.ForeColor = Color.Black

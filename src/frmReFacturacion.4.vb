@@ -267,7 +267,7 @@ Partial Public Class frmReFacturacion
                               Trim(Dr("CPoliza")), Trim(Dr("Id_Cliente")), Trim(Dr("NombreCliente")), Trim(Dr("Concepto")), Trim(Dr("Renglones")),
                               FormatNumber(Dr("cantidad"), 2), FormatNumber(Dr("SubTotal"), 2), FormatNumber(Dr("impuestoart"), 2),
                               FormatNumber(Dr("descuentoart"), 2), FormatNumber(Dr("neto"), 2), Trim(Dr("Moneda")), Trim(Dr("Tcambio")),
-                              Trim(Dr("TipoCredito")), Format(Dr("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(Dr("id_Usuario")), Trim(Dr("RFC")))
+                              Trim(Dr("TipoCredito")), Format(Dr("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Dr("id_Usuario")), Trim(Dr("RFC")))
 
                 ' ACTUALIZAD and NORMAL share the same colours, as do CANCELADO and REVOCADO. Any
                 ' other status keeps the grid default.

@@ -110,7 +110,7 @@ Partial Public Class frmReFacturacion
             FrmCliSolicitaAutorizacion.txtMovimiento.Text = CStr(sMovimiento)
             FrmCliSolicitaAutorizacion.txtConcepto.Text = CStr(Grid.Rows(iPos).Cells("ColConcepto").Value)
             ' The request timestamp is written as day/month/year.
-            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
             FrmCliSolicitaAutorizacion.Opacity = 0.9
             FrmCliSolicitaAutorizacion.ShowDialog()

@@ -95,7 +95,7 @@ Partial Public Class frmReFacturacion
                                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "COBRANZA"
                                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = MovimientoRefact
                                 FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iFilaSeleccionada).Cells("ColConcepto").Value
-                                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy hh:mm:ss")
+                                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
                                 FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                                 ' The grid is not refreshed after this dialog, only after a
@@ -175,7 +175,7 @@ Partial Public Class frmReFacturacion
                             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                             FrmCliSolicitaAutorizacion.txtMovimiento.Text = MovimientoRefact
                             FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iFilaSeleccionada).Cells("ColConcepto").Value
-                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy hh:mm:ss")
+                            FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
                             FrmCliSolicitaAutorizacion.Opacity = 0.9
                             FrmCliSolicitaAutorizacion.ShowDialog()
                         End If

@@ -115,7 +115,7 @@ Partial Public Class frmRegistroCobranza
                               Trim(MyData.Item("nombre")), Trim(MyData.Item("movimiento")), Trim(MyData.Item("id_sucursal")), _
                               Trim(MyData.Item("Estatus")), Trim(MyData.Item("UUID")), Trim(MyData.Item("cfdi_canc_acuse")), Format(MyData.Item("Fecha"), "dd/MMM/yyyy"), Format(MyData.Item("FechaPoliza"), "dd/MMM/yyyy"), _
                               Trim(MyData.Item("Id_Cliente")), Trim(MyData.Item("NombreCliente")), Trim(MyData.Item("Tipo")), _
-                              Trim(MyData.Item("Moneda")), FormatNumber(MyData.Item("tcambio"), 2), FormatNumber(MyData.Item("Total"), 2), Trim(MyData.Item("Concepto")), Trim(MyData.Item("Poliza")), Trim(MyData.Item("CPoliza")), Format(MyData.Item("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(MyData.Item("id_Usuario")),
+                              Trim(MyData.Item("Moneda")), FormatNumber(MyData.Item("tcambio"), 2), FormatNumber(MyData.Item("Total"), 2), Trim(MyData.Item("Concepto")), Trim(MyData.Item("Poliza")), Trim(MyData.Item("CPoliza")), Format(MyData.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(MyData.Item("id_Usuario")),
                               Trim(MyData.Item("RFC")), Trim(MyData.Item("c_ClaveCancelacion")), Trim(MyData.Item("UUID_RelCANC")))
 
 
@@ -340,7 +340,7 @@ Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdElimi
     FrmCliSolicitaCancelacion.txtTabla.Text = "CLI_EdoCta"
     FrmCliSolicitaCancelacion.txtMovimiento.Text = MovimientoCob
     FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(i).Cells("ColConcepto").Value
-    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+    FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
     FrmCliSolicitaCancelacion.BackColor = Color.Maroon
     FrmCliSolicitaCancelacion.Opacity = 0.9
     FrmCliSolicitaCancelacion.ShowDialog()

@@ -223,7 +223,7 @@ _Err:
                                       FormatNumber(rs("Cargo"), 2),
                                       FormatNumber(rs("Abono"), 2),
                                       Trim(rs("id_Usuario")),
-                                      Format(rs("Fum"), "dd/MM/yyyy hh:mm:ss"))
+                                      Format(rs("Fum"), "dd/MM/yyyy HH:mm:ss"))
 
                 If rs("Estatus").ToString.Trim.ToUpper = "ACTUALIZAD" Then
                     GridAplicaciones.Rows(GridAplicaciones.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightSkyBlue

@@ -112,7 +112,7 @@ Partial Public Class frmRegistroCobranzaGerente
                              Format(Dr.Item("FechaPoliza"), "dd/MMM/yyyy"),
                             Trim(Dr.Item("Id_Cliente")), Trim(Dr.Item("NombreCliente")), Trim(Dr.Item("Tipo")), Trim(Dr.Item("Moneda")),
                             FormatNumber(Dr.Item("tcambio"), 2, , , ),
-                            FormatNumber(Dr.Item("Total"), 2, , , ), Trim(Dr.Item("Concepto")), Trim(Dr.Item("Poliza")), Trim(Dr.Item("CPoliza")), Format(Dr.Item("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(Dr.Item("id_Usuario")), Trim(Dr.Item("RFC")),
+                            FormatNumber(Dr.Item("Total"), 2, , , ), Trim(Dr.Item("Concepto")), Trim(Dr.Item("Poliza")), Trim(Dr.Item("CPoliza")), Format(Dr.Item("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(Dr.Item("id_Usuario")), Trim(Dr.Item("RFC")),
                             Trim(Dr.Item("c_ClaveCancelacion")), Trim(Dr.Item("UUID_RelCANC")))
                 If Trim(Dr.Item("Estatus")).ToString.ToUpper = "ACTUALIZAD" Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
@@ -303,7 +303,7 @@ Err_Renamed:
             FrmCliSolicitaCancelacion.txtTabla.Text = "CLI_EdoCta"
             FrmCliSolicitaCancelacion.txtMovimiento.Text = MovimientoCob
             FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(Ln).Cells("ColConcepto").Value
-            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy hh:mm:ss")
+            FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
             FrmCliSolicitaCancelacion.BackColor = Color.Maroon
             FrmCliSolicitaCancelacion.Opacity = 0.9
             FrmCliSolicitaCancelacion.ShowDialog()

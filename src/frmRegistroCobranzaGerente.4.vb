@@ -163,7 +163,7 @@ L0:
                 ' Values are added by position, so this order must match the grid's column order.
                 GridAplicaciones.Rows.Add(Trim(drD("MovimientoAplicacion")).Trim, Format(drD("Fecha_Documento"), "dd/MMM/yyyy"), drD("Parcialidad"), Format(drD("Fecha_Vence"), "dd/MMM/yyyy"), Format(drD("Fecha_Pago"), "dd/MMM/yyyy"),
                                           drD("DiasVencidos"), Trim(drD("Documento")), Format(drD("Fecha_Aplicacion"), "dd/MMM/yyyy"), Trim(drD("Movimiento")),
-                                          drD("NoAplicacion"), drD("Estatus"), FormatNumber(drD("Cargo"), 2), FormatNumber(drD("Abono"), 2), Trim(drD("id_Usuario")), Format(drD("Fum"), "dd/MM/yyyy hh:mm:ss"))
+                                          drD("NoAplicacion"), drD("Estatus"), FormatNumber(drD("Cargo"), 2), FormatNumber(drD("Abono"), 2), Trim(drD("id_Usuario")), Format(drD("Fum"), "dd/MM/yyyy HH:mm:ss"))
                 If drD("Estatus").ToString.Trim.ToUpper = "ACTUALIZAD" Then
                     GridAplicaciones.Rows(GridAplicaciones.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightSkyBlue
                     GridAplicaciones.Rows(GridAplicaciones.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.Black

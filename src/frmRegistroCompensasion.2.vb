@@ -272,7 +272,7 @@ Partial Public Class frmRegistroCompensasion
 
                 ' The values must follow the grid's column order. Inserting or moving a column
                 ' means changing this argument list to match.
-                Me.Grid.Rows.Add(EstatusProceso, AutorizadoPor, DtsLector("id_cuenta"), Trim(DtsLector("cuenta")), Trim(DtsLector("nombre")), Trim(DtsLector("movimiento")), Trim(DtsLector("id_sucursal")), Trim(DtsLector("Estatus")), Format(DtsLector("Fecha"), "dd/MMM/yyyy"), Trim(DtsLector("Id_Cliente")), Trim(DtsLector("NombreCliente")), Trim(DtsLector("Tipo")), Trim(DtsLector("Moneda")), FormatNumber(DtsLector("tcambio"), 2), FormatNumber(DtsLector("Total"), 2), Trim(DtsLector("Concepto")), Trim(DtsLector("Poliza")), Trim(DtsLector("CPoliza")), Format(DtsLector("Fum"), "dd/MM/yyyy hh:mm:ss"), Trim(DtsLector("id_Usuario")))
+                Me.Grid.Rows.Add(EstatusProceso, AutorizadoPor, DtsLector("id_cuenta"), Trim(DtsLector("cuenta")), Trim(DtsLector("nombre")), Trim(DtsLector("movimiento")), Trim(DtsLector("id_sucursal")), Trim(DtsLector("Estatus")), Format(DtsLector("Fecha"), "dd/MMM/yyyy"), Trim(DtsLector("Id_Cliente")), Trim(DtsLector("NombreCliente")), Trim(DtsLector("Tipo")), Trim(DtsLector("Moneda")), FormatNumber(DtsLector("tcambio"), 2), FormatNumber(DtsLector("Total"), 2), Trim(DtsLector("Concepto")), Trim(DtsLector("Poliza")), Trim(DtsLector("CPoliza")), Format(DtsLector("Fum"), "dd/MM/yyyy HH:mm:ss"), Trim(DtsLector("id_Usuario")))
 
                 ' Colours depend on the status text as stored, ACTUALIZAD included. A status
                 ' matching none of the three keeps the grid's default colours.

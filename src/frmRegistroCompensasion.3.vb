@@ -71,7 +71,7 @@ Partial Public Class frmRegistroCompensasion
                 FrmCliSolicitaAutorizacion.txtTabla.Text = "CLI_EdoCta"
                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = MovimientoCob
                 FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(NumGrid).Cells("ColConcepto").Value
-                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format$(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format$(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 FrmCliSolicitaAutorizacion.BackColor = System.Drawing.Color.Maroon
                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                 FrmCliSolicitaAutorizacion.ShowDialog()
@@ -208,7 +208,7 @@ OpcionErrMsg:
                 Barra.Value = Fila
                 ' The order of these values must match the column order of GridAplicaciones.
                 GridAplicaciones.Rows.Add(Trim(Rs("MovimientoAplicacion")).Trim, Format(Rs("Fecha_documento"), "dd/MMM/yyyy"), Format(Rs("Fecha_Vence"), "dd/MMM/yyyy") _
-                                          , Format(Rs("Fecha_Pago"), "dd/MMM/yyyy"), Rs("DiasVencidos"), Trim(Rs("Documento")), Format(Rs("Fecha_Aplicacion"), "dd/MMM/yyyy"), Trim(Rs("Movimiento")), Rs("NoAplicacion"), Rs("Estatus"), FormatNumber(Rs("Cargo"), 2), FormatNumber(Rs("Abono"), 2), Trim(Rs("id_Usuario")), Format(Rs("Fum"), "dd/MM/yyyy hh:mm:ss"))
+                                          , Format(Rs("Fecha_Pago"), "dd/MMM/yyyy"), Rs("DiasVencidos"), Trim(Rs("Documento")), Format(Rs("Fecha_Aplicacion"), "dd/MMM/yyyy"), Trim(Rs("Movimiento")), Rs("NoAplicacion"), Rs("Estatus"), FormatNumber(Rs("Cargo"), 2), FormatNumber(Rs("Abono"), 2), Trim(Rs("id_Usuario")), Format(Rs("Fum"), "dd/MM/yyyy HH:mm:ss"))
                 If Rs("Estatus").ToString.Trim.ToUpper = "ACTUALIZAD" Then
                     GridAplicaciones.Rows(GridAplicaciones.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightSkyBlue
                     GridAplicaciones.Rows(GridAplicaciones.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.Black

@@ -213,7 +213,7 @@ Partial Public Class frmRemisiones
                                             Trim(dr("Moneda")),
                                             Trim(dr("Tcambio")),
                                             Trim(dr("TipoCredito")),
-                                            Format(dr("Fum"), "dd/MM/yyyy hh:mm:ss"),
+                                            Format(dr("Fum"), "dd/MM/yyyy HH:mm:ss"),
                                             Trim(dr("id_Usuario")),
                                             Trim(dr("RFC")),
                                             Trim(dr("c_ClaveCancelacion")),

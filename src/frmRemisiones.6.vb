@@ -51,7 +51,7 @@ Partial Public Class frmRemisiones
                 fCancelDoctoVta.txtMovimiento.Text = MovimientoAcancelar
                 fCancelDoctoVta.txtConcepto.Text = Grid.Rows(iFila).Cells("ColConcepto").Value
                 ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
-                fCancelDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                fCancelDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 ' The type is trimmed here but not upper-cased, so only an exact upper-case
                 ' PEDIDO_VTA in COLOCADO status takes the OMITIR path.
                 If Trim(sTipoVentaCancelar) = "PEDIDO_VTA" And UCase(Trim(sEstatusPedidoCancelar)) = "COLOCADO" Then
@@ -98,7 +98,7 @@ Partial Public Class frmRemisiones
                 fSolicitaAutoriza.txtDeptoAutoriza.Text = "ALMACEN"
                 fSolicitaAutoriza.txtMovimiento.Text = MovimientoAcancelar
                 fSolicitaAutoriza.txtConcepto.Text = Grid.Rows(iFila).Cells("ColConcepto").Value
-                fSolicitaAutoriza.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                fSolicitaAutoriza.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 fSolicitaAutoriza.Opacity = 0.9
                 fSolicitaAutoriza.ShowDialog()
             Else

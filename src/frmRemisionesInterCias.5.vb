@@ -216,7 +216,7 @@ Partial Public Class frmRemisionesInterCias
                           Trim(Rs!Moneda),
                           Trim(Rs!Tcambio),
                           Trim(Rs!TipoCredito),
-                          Format(Rs!Fum, "dd/MM/yyyy hh:mm:ss"),
+                          Format(Rs!Fum, "dd/MM/yyyy HH:mm:ss"),
                           Trim(Rs!id_Usuario),
                           Trim(Rs!RFC),
                           Trim(Rs("c_ClaveCancelacion")),

@@ -50,7 +50,7 @@ Partial Public Class frmRemisionesInterCias
                 objCancelaDocto.txtTabla.Text = "FACTURAS"
                 objCancelaDocto.txtMovimiento.Text = sMovto
                 objCancelaDocto.txtConcepto.Text = Grid.Rows(iRen).Cells("ColConcepto").Value
-                objCancelaDocto.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                objCancelaDocto.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
 
                 ' A placed sales order is sent to the dialog as "OMITIR" for supervisor review
                 ' instead of being cancelled.
@@ -102,7 +102,7 @@ Partial Public Class frmRemisionesInterCias
                 FrmCliSolicitaCancelacion.txtDeptoAutoriza.Text = "ALMACEN"
                 FrmCliSolicitaCancelacion.txtMovimiento.Text = sMovto
                 FrmCliSolicitaCancelacion.txtConcepto.Text = Grid.Rows(iRen).Cells("ColConcepto").Value
-                FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+                FrmCliSolicitaCancelacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 FrmCliSolicitaCancelacion.Opacity = 0.9
                 ' The shared default form instance is reused, so every field it needs is set again
                 ' on each call. The grid is not reloaded after this dialog.

@@ -76,7 +76,7 @@ Partial Public Class frmSGE
                               Trim(Dr("Moneda")),               '21 Moneda
                               Trim(Dr("Tcambio")),              '22 Tipo de cambio
                               Trim(Dr("TipoCredito")),          '23 CONTADO / CREDITO
-                              Format(Dr("Fum"), "dd/MM/yyyy hh:mm:ss"),            '24 Fum
+                              Format(Dr("Fum"), "dd/MM/yyyy HH:mm:ss"),            '24 Fum
                               Trim(Dr("id_Usuario")),           '25 Usuario
                               Trim(Dr("RFC"))                   '26 RFC
                                 )
@@ -351,9 +351,7 @@ L0:
                 FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "ALMACEN"
                 FrmCliSolicitaAutorizacion.txtMovimiento.Text = sDocumento         ' Movimiento
                 FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iRenglon).Cells("ColConcepto").Value
-                ' "hh" is the 12-hour clock with no AM/PM marker, so 14:05:00 is shown as
-                ' 02:05:00. The Fum column uses the same format.
-                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")  ' Fecha
+                FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")  ' Fecha
                 FrmCliSolicitaAutorizacion.BackColor = Color.Maroon
                 FrmCliSolicitaAutorizacion.Opacity = 0.9
                 ' The dialog is modal and the grid is not reloaded afterwards, so a new request

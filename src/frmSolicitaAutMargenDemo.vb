@@ -63,7 +63,7 @@ Public Class frmSolicitaAutMargenDemo
         txtTipoAutorizacion.Text = "PRECIO_MARGEN"
         txtDocumento.Text = Documento
         txtMovimiento.Text = Articulo
-        txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy hh:mm:ss")
+        txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
         txtId_Cliente.Text = Id_Cliente
         txt_Id_Sucursal.Text = Sucursal
         TxtCliente.Text = NombreCliente
