@@ -227,7 +227,9 @@ MalAgregado:
             sCadSat = dtrFactura("cbb").ToString
             ' imgQR is reused for every row, and each row stores its own QR bytes built from cbb
             ' plus the logo bytes.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(sCadSat)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             Row("qr") = imgToByteConverter(imgQR.Image)
 
             Row("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)

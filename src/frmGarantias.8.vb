@@ -397,7 +397,9 @@ ErrorGrid:
             sPrinter = CStr(Reader.Item("cbb").ToString)
             ' The QR is regenerated from the cbb column for each row, and every row carries its
             ' own copy of the image bytes for the report.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(sPrinter)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             row.Item("qr") = imgToByteConverter(imgQR.Image)
 
             dtRptCFDI_Factura.Rows.Add(row)

@@ -219,7 +219,9 @@ Err_Handler:
 
                     ' A QR image is generated for every row. imgQR ends up showing the one from
                     ' the last row.
+                    Dim imgAnterior As System.Drawing.Image = imgQR.Image
                     imgQR.Image = GeneraQR(CodQR)
+                    If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                     dRenglon("qr") = imgToByteConverter(imgQR.Image)
                     ' The logo is taken from the main MDI form's picture, so that image must be
                     ' loaded before printing.

@@ -303,7 +303,9 @@ HayError:
                 sQRCFDI = dr("cbb").ToString()
                 ' The QR image is rebuilt from the "cbb" text for every row, and the picture box
                 ' ends up showing the last one.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(sQRCFDI)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 Rowt("qr") = imgToByteConverter(imgQR.Image)
 
                 ' The company logo is embedded as bytes on every row because the report reads

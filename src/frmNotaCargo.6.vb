@@ -488,7 +488,9 @@ telefono:
                     qrtext = reader("cbb").ToString()
                     ' The QR image goes through the imgQR control and is stored as bytes for the
                     ' report.
+                    Dim imgAnterior As System.Drawing.Image = imgQR.Image
                     imgQR.Image = GeneraQR(qrtext)
+                    If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                     row("qr") = Conexiones.imgToByteConverter(imgQR.Image)
 
                     row("logo") = Conexiones.imgToByteConverter(MdiPrincipal.PicLogo.Image)

@@ -102,7 +102,9 @@ Partial Public Class frmNotaCargo
 
 
             ' Generamos QR CFDI 3.3
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(cbb)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             ' The QR is rebuilt for each row from that row's cbb value and stored as bytes for the
             ' report.

@@ -281,7 +281,9 @@ L1:
                 xMsg = Reader.Item("cbb").ToString
                 ' The QR is drawn into the imgQR control and read back as bytes, once per row,
                 ' from the text in the cbb column.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(xMsg)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 cRowdtRpt("qr") = imgToByteConverter(imgQR.Image)
 
                 cRowdtRpt("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
@@ -456,7 +458,9 @@ L0:
             cRowdtRpt("ImporteconLetra") = Pesos.Trim
             xMsg = ""
             xMsg = Reader.Item("cbb").ToString
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(xMsg)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             cRowdtRpt("qr") = imgToByteConverter(imgQR.Image)
             dtRptCFDI_NCR.Rows.Add(cRowdtRpt)
         End While

@@ -405,7 +405,9 @@ errHandler:
             DatosQR = dr1("cbb").ToString()
             ' The QR is rendered into imgQR and then converted to bytes for the report field, so
             ' the picture box holds the last QR drawn.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(DatosQR)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             dRow1("qr") = Conexiones.imgToByteConverter(imgQR.Image)
 
             dtRptCFDI_Factura.Rows.Add(dRow1)

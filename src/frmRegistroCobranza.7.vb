@@ -394,7 +394,9 @@ Partial Public Class frmRegistroCobranza
 
                 ' imgQR is reused for every row. Each row keeps its own QR bytes, taken right
                 ' after the image is set.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(cbb)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 row("qr") = imgToByteConverter(imgQR.Image)
 
                 ''imagen de logo de la empresa

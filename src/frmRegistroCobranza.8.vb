@@ -217,7 +217,9 @@ L1:
             SQLstr = lComm("cbb").ToString
             ' The QR is built from the cbb text and passes through the imgQR control before being
             ' stored as bytes.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(SQLstr)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             rowEnc.Item("qr") = imgToByteConverter(imgQR.Image)
             ' The logo comes from the main MDI form's picture and is copied into every row.

@@ -155,7 +155,9 @@ Partial Public Class frmRemisiones
             Dim sCadena As String = rsAux.Item("cbb").ToString
             ' The QR is rebuilt from the row's cbb text on every row. The image passes through
             ' imgQR before it is turned into bytes for the report.
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = GeneraQR(sCadena)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             rowArt.Item("qr") = Conexiones.imgToByteConverter(imgQR.Image)
 
             rowArt.Item("logo") = Conexiones.imgToByteConverter(MdiPrincipal.PicLogo.Image)

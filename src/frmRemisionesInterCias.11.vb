@@ -269,7 +269,9 @@ Partial Public Class frmRemisionesInterCias
                 cbb = objData("cbb").ToString
                 ' The QR code is generated again for each row from that row's "cbb" text. The
                 ' picture box is left showing the last one.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = GeneraQR(cbb)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 newRow("qr") = imgToByteConverter(imgQR.Image)
                 newRow("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
                 newRow("Text_CCPorte") = sCCPorte
