@@ -59,8 +59,8 @@ Err_btnDomFiscalCli:
 
         ' Relation type 04 allows only one related document.
         If cboTipoRelacionCFDI.SelectedValue = "04" Then
-            If listCfdiRelacionados.Items.Count > 1 Then
-                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", vbAbortRetryIgnore + vbYesNo + vbCritical + vbQuestion, "Atencion")
+            If listCfdiRelacionados.Items.Count > 0 Then
+                MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", vbExclamation, "Atencion")
                 Exit Sub
             End If
         End If
