@@ -149,6 +149,7 @@ Err_btnDomFiscalCli:
 
     Private Sub cboSucursal_LostFocus(sender As Object, e As EventArgs) Handles cboSucursal.LostFocus
         If iOpcCbos = 1 Then
+            chk_UsaIvaFrontera.Checked = (GLB_IvaFrontera <> 0)
             ValidaIvaFrontera()
         End If
     End Sub
