@@ -325,7 +325,7 @@ CatchError:
         If Len(Trim(TxtCliente.Text)) > 0 Then
             ' Relation type 04 is checked against how many documents are already in the list
             ' before the picker opens.
-            If cboTipoRelacionCFDI.SelectedValue = "04" AndAlso listCfdiRelacionados.Items.Count > 1 Then
+            If cboTipoRelacionCFDI.SelectedValue = "04" AndAlso listCfdiRelacionados.Items.Count > 0 Then
                 MsgBox("Para este tipo de Relacion Fiscal, solo es posible relacionar un documento, revise su informacion", MsgBoxStyle.Exclamation, "Atencion")
                 Exit Sub
             End If
