@@ -413,6 +413,7 @@ CatchError:
     Private Sub cboSucursal_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSucursal.LostFocus
         ' Runs only while iOpcCbos is 1.
         If iOpcCbos = 1 Then
+            chk_UsaIvaFrontera.Checked = (GLB_IvaFrontera <> 0)
             ValidaIvaFrontera()
         End If
     End Sub
