@@ -951,22 +951,29 @@ Public Class ClientesTests
         Assert.Equal({"000451", ""}, Celdas(Ctl(Of DataGridView)(Forma, "Grid"), "ColIdCliente"))
     End Sub
 
-    ''' <summary>Aplicar on a payment of the customer's history opens frmCliAplicacion, whose rows each
-    ''' keep their own overdue days (12 for the overdue invoice, none for the one not yet due after it)
-    ''' and send them so to Sp_AplicarTeso.</summary>
-    <Fact>
-    Public Sub LaAplicacionDeUnPagoDaACadaFacturaSusDiasVencidos()
+    ''' <summary>Customer 000012's history with its payment TESO0045 of 2000, whose application lists
+    ''' the invoices given (DiasVence, SaldoDocto, Total, Fecha, FechaVence, Cve_documento, ...).</summary>
+    Private Function HistorialConPagoPorAplicar(ParamArray Facturas As Object()()) As Form
         Servidor.ResponderSalida("ExisteCliente", "@iExiste", 1)
         Servidor.Responder("From  CLI_EdoCta Cta ", Tabla({"id_sucursal", "Estatus", "TipoDoc", "Serie", "numero", "Fecha", "Cve_Documento", "Cargo", "abono", "SaldoDocto", "Concepto",
             "Referencia", "importe", "iva", "total", "moneda", "tcambio", "CveDocto", "SerieFiscal", "Vence", "DiasVence", "NumAplicaciones", "TipoServicio", "MovimientoTaller", "Caso"},
             {"MTY", "ACTUALIZAD", "PAGO", "TESO", 45, #12/13/2026#, "TESO0045", 0D, 2000D, 0D, "PAGO", "", 2000D, 0D, 2000D, "MXN", 1D, "M", "", #12/13/2026#, 0, 0, "", "", ""}))
         Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
         Servidor.Responder("From CLI_EdoCta Cta  Inner Join Clientes C", Tabla({"Nombre", "Concepto", "SaldoDocto"}, {"ACME SA", "PAGO", -2000D}))
-        Servidor.Responder("CLI_SP_Listar_Facturas_AplicarPago", Tabla({"DiasVence", "SaldoDocto", "Total", "Fecha", "FechaVence", "Cve_documento", "Concepto", "UUID", "TipoDocto", "Folio", "CveDocto", "Entregado", "Fum", "Id_Usuario"},
-            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"},
-            {-5, 1160D, 1160D, #11/20/2026#, #12/20/2026#, "FAC2", "VENTA", "", "FACTURA", 2, "D", "SI", #11/20/2026#, "ADMIN"}))
+        Servidor.Responder("CLI_SP_Listar_Facturas_AplicarPago", Tabla({"DiasVence", "SaldoDocto", "Total", "Fecha", "FechaVence", "Cve_documento", "Concepto", "UUID", "TipoDocto", "Folio", "CveDocto", "Entregado", "Fum", "Id_Usuario"}, Facturas))
         Dim Forma = Abrir(Principal.MnuClientes, "Historial de documentos y movimientos por cliente")
         Ctl(Of TextBox)(Forma, "TxtCliente").Text = "000012"
+        Return Forma
+    End Function
+
+    ''' <summary>Aplicar on a payment of the customer's history opens frmCliAplicacion, whose rows each
+    ''' keep their own overdue days (12 for the overdue invoice, none for the one not yet due after it)
+    ''' and send them so to Sp_AplicarTeso.</summary>
+    <Fact>
+    Public Sub LaAplicacionDeUnPagoDaACadaFacturaSusDiasVencidos()
+        Dim Forma = HistorialConPagoPorAplicar(
+            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"},
+            {-5, 1160D, 1160D, #11/20/2026#, #12/20/2026#, "FAC2", "VENTA", "", "FACTURA", 2, "D", "SI", #11/20/2026#, "ADMIN"})
         Using A As New Avisos(DialogResult.OK, Luego(Sub(F) Pulsar(F, "CmdAceptar")))
             Clic(Forma, "cmdRefrescar")
             Clic(Forma, "btnAplicar")
@@ -982,16 +989,8 @@ Public Class ClientesTests
     ''' is paid off, not left negative, and Sp_AplicarTeso gets the balance as the amount.</summary>
     <Fact>
     Public Sub UnImporteMayorAlSaldoDeLaFacturaSoloAplicaSuSaldo()
-        Servidor.ResponderSalida("ExisteCliente", "@iExiste", 1)
-        Servidor.Responder("From  CLI_EdoCta Cta ", Tabla({"id_sucursal", "Estatus", "TipoDoc", "Serie", "numero", "Fecha", "Cve_Documento", "Cargo", "abono", "SaldoDocto", "Concepto",
-            "Referencia", "importe", "iva", "total", "moneda", "tcambio", "CveDocto", "SerieFiscal", "Vence", "DiasVence", "NumAplicaciones", "TipoServicio", "MovimientoTaller", "Caso"},
-            {"MTY", "ACTUALIZAD", "PAGO", "TESO", 45, #12/13/2026#, "TESO0045", 0D, 2000D, 0D, "PAGO", "", 2000D, 0D, 2000D, "MXN", 1D, "M", "", #12/13/2026#, 0, 0, "", "", ""}))
-        Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
-        Servidor.Responder("From CLI_EdoCta Cta  Inner Join Clientes C", Tabla({"Nombre", "Concepto", "SaldoDocto"}, {"ACME SA", "PAGO", -2000D}))
-        Servidor.Responder("CLI_SP_Listar_Facturas_AplicarPago", Tabla({"DiasVence", "SaldoDocto", "Total", "Fecha", "FechaVence", "Cve_documento", "Concepto", "UUID", "TipoDocto", "Folio", "CveDocto", "Entregado", "Fum", "Id_Usuario"},
-            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"}))
-        Dim Forma = Abrir(Principal.MnuClientes, "Historial de documentos y movimientos por cliente")
-        Ctl(Of TextBox)(Forma, "TxtCliente").Text = "000012"
+        Dim Forma = HistorialConPagoPorAplicar(
+            {12, 1500D, 1500D, #11/20/2026#, #12/3/2026#, "FAC1", "VENTA", "", "FACTURA", 1, "D", "SI", #11/20/2026#, "ADMIN"})
         Using A As New Avisos(DialogResult.OK, Luego(Sub(F)
                                                          ClicContenido(Ctl(Of DataGridView)(F, "Grid"), "ColPorAplicar", 0)
                                                          Ctl(Of TextBox)(F, "txtSaldoAplicar").Text = "1800"

@@ -124,6 +124,30 @@ Public Class FacturacionTests
         Servidor.Responder("CLI_SP_TraerInfoPedidoVta", Encabezado, ConExistencia, SinExistencia)
     End Sub
 
+    ''' <summary>Answers the service SRV-01 (price 100, IVA 16, the retention rate given) and types its
+    ''' code in the saved quotation's line.</summary>
+    Private Shared Sub TeclearServicio(Forma As torreVio.frmFacturacion, Retencion As Decimal)
+        Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
+            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
+            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+            {0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, Retencion, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
+        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", "NO")
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
+        Forma.TxtCodigoArticulo.Text = "SRV-01"
+    End Sub
+
+    ''' <summary>Adds the typed line, saves the quotation and returns its one detail call.</summary>
+    Private Shared Function AgregarYGuardar(Forma As torreVio.frmFacturacion) As String
+        Assert.Empty(Pulsar(Forma, "cmdAgregaaArt"))
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes)
+            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
+            Assert.Contains(A.Mensajes, Function(M) M.Contains("COT000900  modificado satisfactoriamente"))
+        End Using
+        Return Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
+    End Function
+
     ''' <summary>A new quotation whose header is captured as the customer's lookup leaves it, saved
     ''' with Aceptar; the host gives it movement COT000900. The boxes shown are handed back.</summary>
     Private Shared Function CotizacionGuardada(Mensajes As List(Of String)) As torreVio.frmFacturacion
@@ -164,27 +188,14 @@ Public Class FacturacionTests
         Servidor.Responder("c_TipoFactor", Tabla({"Clave", "Descripcion"}, {"Cuota", "Cuota - Cuota"}, {"Exento", "Exento - Exento"}, {"Tasa", "Tasa - Tasa"}))
         Servidor.Responder("When 'Tasa' Then 1 When 'Cuota' Then 2", Tabla({"Clave", "Descripcion"}, {"Tasa", "Tasa - Tasa"}, {"Cuota", "Cuota - Cuota"}, {"Exento", "Exento - Exento"}))
         Dim Forma = CotizacionGuardada(New List(Of String))
-        Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
-            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
-            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
-            {0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
-        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", "NO")
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
-        Forma.TxtCodigoArticulo.Text = "SRV-01"
+        TeclearServicio(Forma, 0D)
         Using A As New Avisos(DialogResult.OK)
             Salir(Forma.TxtCodigoArticulo)
             Assert.Empty(A.Mensajes)
         End Using
         Assert.Equal("16", Forma.CboTasaImpArt.Text)
         Assert.Equal("16.00", Forma.TxtImpIva.Text)
-        Assert.Empty(Pulsar(Forma, "cmdAgregaaArt"))
-        Servidor.LimpiarRegistro()
-        Using A As New Avisos(DialogResult.Yes)
-            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
-            Assert.Contains(A.Mensajes, Function(M) M.Contains("COT000900  modificado satisfactoriamente"))
-        End Using
-        Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
+        Dim Detalle = AgregarYGuardar(Forma)
         ' The article, its unit, quantity, prices, the rate 16 and its IVA, and its c_Tasa 0.16.
         Assert.Contains("'SRV-01', 'SERVICIO DE MANTENIMIENTO', 1, 0, 1, 'SERVICIO', 100, 100, 16, 16, 100, 0, 0, 0, 0, 116, ", Detalle)
         Assert.Contains("'E48', '72101500', '01', 'Tasa', 0.16, ", Detalle)
@@ -196,14 +207,7 @@ Public Class FacturacionTests
     Public Sub UnRenglonConDescuentoRetieneSobreElImporteDescontado()
         Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.04D, 4.0}, {0.16D, 16.0}))
         Dim Forma = CotizacionGuardada(New List(Of String))
-        Servidor.Responder("SPR_TraerDatosArticulo", Tabla({"Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
-            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
-            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
-            {0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0.04D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
-        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", "NO")
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", 1D)
-        Forma.TxtCodigoArticulo.Text = "SRV-01"
+        TeclearServicio(Forma, 0.04D)
         Using A As New Avisos(DialogResult.OK)
             Salir(Forma.TxtCodigoArticulo)
             Forma.txtPorcDescuento.Text = "10"
@@ -212,13 +216,7 @@ Public Class FacturacionTests
         End Using
         Assert.Equal("14.40", Forma.TxtImpIva.Text)
         Assert.Equal("3.60", Forma.txtRetencion.Text)
-        Assert.Empty(Pulsar(Forma, "cmdAgregaaArt"))
-        Servidor.LimpiarRegistro()
-        Using A As New Avisos(DialogResult.Yes)
-            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
-            Assert.Contains(A.Mensajes, Function(M) M.Contains("COT000900  modificado satisfactoriamente"))
-        End Using
-        Dim Detalle = Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
+        Dim Detalle = AgregarYGuardar(Forma)
         ' Price 100 less 10, IVA 16 % of 90, retention 4 % of 90, total 90 + 14.40 - 3.60.
         Assert.Contains("'SRV-01', 'SERVICIO DE MANTENIMIENTO', 1, 0, 1, 'SERVICIO', 100, 100, 16, 14.4, 100, 10, 10, 4, 3.6, 100.8, ", Detalle)
     End Sub
