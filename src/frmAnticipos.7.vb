@@ -224,8 +224,6 @@ hayerror:
                                         FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                                         FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoANT
                                         FrmCliSolicitaAutorizacion.txtConcepto.Text = Grid.Rows(iRenglon).Cells("ColConcepto").Value
-                                        ' The "HH" format is the 24-hour hour, so 14:05:09 is
-                                        ' written as 14:05:09.
                                         FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                                         FrmCliSolicitaAutorizacion.Opacity = 0.9
                                         FrmCliSolicitaAutorizacion.ShowDialog()

@@ -244,7 +244,6 @@ L2:
                     TiempoEntrega = CInt(myReader("TiempoEntrega").ToString)
                     myRow("tipodocto") = myReader("tipodocto").ToString
                     myRow("folio") = myReader("folio").ToString
-                    ' "HH" is the 24-hour clock, so 14:05 prints as 14:05.
                     myRow("fecha") = Format(myReader("fecha"), "dd/MM/yyyy HH:mm:ss")
                     myRow("movimiento") = myReader("movimiento").ToString
                     myRow("id_cliente") = myReader("id_cliente").ToString

@@ -268,7 +268,6 @@ ErrClick:
                     iTiempoEntrega = dr!TiempoEntrega.ToString
                     drDatos!tipodocto = dr!tipodocto.ToString
                     drDatos!folio = dr!folio.ToString
-                    ' HH is a 24-hour clock, so 14:05:00 prints as 14:05:00.
                     drDatos!fecha = Format(dr!fecha, "dd/MM/yyyy HH:mm:ss")
                     drDatos!movimiento = dr!movimiento.ToString
                     drDatos!id_cliente = dr!id_cliente.ToString

@@ -155,8 +155,6 @@ Partial Public Class frmNotaCredDevEfec
                                         FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "CONTROL"
                                         FrmCliSolicitaAutorizacion.txtMovimiento.Text = Cve_DoctoNCR
                                         FrmCliSolicitaAutorizacion.txtConcepto.Text = Trim(Grid.Rows(iRow).Cells("ColConcepto").Value) & " No. : " & Trim(Cve_DoctoNCR)
-                                        ' "hh" drops AM/PM here, so 14:05:09 is
-                                        ' shown as 02:05:09.
                                         FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                                         FrmCliSolicitaAutorizacion.Opacity = 0.90
                                         Call FrmCliSolicitaAutorizacion.ShowDialog()

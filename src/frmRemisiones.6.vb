@@ -50,7 +50,6 @@ Partial Public Class frmRemisiones
                 fCancelDoctoVta.txtTabla.Text = "FACTURAS"
                 fCancelDoctoVta.txtMovimiento.Text = MovimientoAcancelar
                 fCancelDoctoVta.txtConcepto.Text = Grid.Rows(iFila).Cells("ColConcepto").Value
-                ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
                 fCancelDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
                 ' The type is trimmed here but not upper-cased, so only an exact upper-case
                 ' PEDIDO_VTA in COLOCADO status takes the OMITIR path.
