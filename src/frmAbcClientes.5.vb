@@ -90,13 +90,9 @@ Partial Public Class frmAbcClientes
             Exit Sub
         End If
 
+        ' ValidaInfoSucursal requires the delivery address (its colonia too), so the typed delivery
+        ' address is the one saved.
         If ValidaInfoSucursal() = True Then
-            If Trim(Len(CmbColoniaS.Text)) <= 0 Then
-                ' When the delivery colonia is empty, the delivery fields are filled with the
-                ' fiscal ones here, before the save call below reads them. Moving this after the
-                ' call would save the typed delivery address instead.
-                btnCopiarDirFiscal_Click(sender, e) 'Esta linea no permite que el Domicilio Fiscal quede Vacio
-            End If
             'Para la tabla Clinete_Sucursal_Rel
             vDtosResultado = CLI_SP_Agregar_Info_Rel_Cliente_Sucursal(txtCliente.Text, cmbsucursal.Text, txtDireccionS.Text,
                                                                       txtEntreCallesS.Text, CmbColoniaS.Text, txtCodigoPostalS.Text,

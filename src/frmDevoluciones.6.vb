@@ -173,7 +173,6 @@ MError:
 
         Else
             If Not chk_Dev_SinAcuse.Checked Then
-                chk_Dev_SinAcuse.Checked = False
                 DpFechaIni.Enabled = True
                 DpFechaFin.Enabled = True
             End If
@@ -189,7 +188,6 @@ MError:
             DpFechaFin.Enabled = False
         Else
             If Not chkDevPendTimbrar.Checked Then
-                chkDevPendTimbrar.Checked = False
                 DpFechaIni.Enabled = True
                 DpFechaFin.Enabled = True
             End If
