@@ -232,18 +232,7 @@ L0:
 
 
             Dim dImporteSobrePedido, dIVASobrePedido, dSubTotalSobrePedido As Double
-            dImporteSobrePedido = 0
-
-            For Each dr As DataRow In dtDetallePedidoVta.Select("SobrePedido=1", "")
-                ' Only the missing quantity is charged, unless stock is negative. For example,
-                ' price 100, quantity 10, available 4 and 5% give 100 × 6 × 0.05 = 30. With
-                ' negative stock the full quantity is charged.
-                If dr("disponible") < 0 Then
-                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
-                ElseIf dr("Cantidad") > dr("disponible") Then
-                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * (dr("Cantidad") - dr("disponible"))) * (dr("Porc_Sobre_Pedido") / 100))
-                End If
-            Next
+            dImporteSobrePedido = ImporteSobrePedido()
 
             ' The surcharge line is added only when the total is positive.
             If dImporteSobrePedido > 0 Then
@@ -442,15 +431,7 @@ L0:
 
 
             Dim dImporteSobrePedido, dIVASobrePedido, dSubTotalSobrePedido As Double
-            dImporteSobrePedido = 0
-
-            For Each dr As DataRow In dtDetallePedidoVta.Select("SobrePedido=1", "")
-                If dr("disponible") < 0 Then
-                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
-                ElseIf dr("Cantidad") > dr("disponible") Then
-                    dImporteSobrePedido = dImporteSobrePedido + ((dr("PrecioVta") * (dr("Cantidad") - dr("disponible"))) * (dr("Porc_Sobre_Pedido") / 100))
-                End If
-            Next
+            dImporteSobrePedido = ImporteSobrePedido()
 
             ' This uses the same 16% rate as on add, here as a literal. As on add, only the
             ' missing quantity is charged, or the whole quantity when stock is negative, and the
@@ -510,5 +491,22 @@ L0:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agregar articulo")
 
     End Sub
+
+    ''' <summary>
+    ''' The back-order surcharge of the SobrePedido lines. Only the missing quantity is charged,
+    ''' unless stock is negative. For example, price 100, quantity 10, available 4 and 5% give
+    ''' 100 × 6 × 0.05 = 30. With negative stock the full quantity is charged.
+    ''' </summary>
+    Private Function ImporteSobrePedido() As Double
+        Dim dImporte As Double = 0
+        For Each dr As DataRow In dtDetallePedidoVta.Select("SobrePedido=1", "")
+            If dr("disponible") < 0 Then
+                dImporte = dImporte + ((dr("PrecioVta") * dr("Cantidad")) * (dr("Porc_Sobre_Pedido") / 100))
+            ElseIf dr("Cantidad") > dr("disponible") Then
+                dImporte = dImporte + ((dr("PrecioVta") * (dr("Cantidad") - dr("disponible"))) * (dr("Porc_Sobre_Pedido") / 100))
+            End If
+        Next
+        Return dImporte
+    End Function
 
 End Class

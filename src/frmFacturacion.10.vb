@@ -327,20 +327,21 @@ errores:
         End If
 
         '-- Verificar que el articulo no sea el automatico del servicio de flete, ya que estos no se pueden eliminar
-        If CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Item("CodigoArticulo").ToString.Trim = "---" Then
+        ' The grid's current row is resolved to its bound row in dtDetallePedidoVta.
+        Dim drSel As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If drSel.Item("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", vbInformation, "Atencion")
             Exit Sub
         End If
 
-        ' The grid's current row is resolved to its bound row in dtDetallePedidoVta.
-        If CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Item("PedidoTaller").ToString.Length <= 0 Then
-            CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
+        If drSel.Item("PedidoTaller").ToString.Length <= 0 Then
+            drSel.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
             ' A line with a PedidoTaller value is copied to dtDetallePedidoVtaTempo before it is
             ' deleted, so it can be carried to another quote.
-            dtDetallePedidoVtaTempo.Rows.Add(CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.ItemArray)
-            CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(drSel.ItemArray)
+            drSel.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", vbInformation, "Atencion")
         End If
 

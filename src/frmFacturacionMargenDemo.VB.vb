@@ -426,12 +426,18 @@ Partial Public Class frmFacturacionMargenDemo
         Dim pend = mPendiente
         AplicarRol() : LlenarGrid()
         mPendiente = pend
+        MostrarPendienteORenglon()
+        RecalcularTotales()
+    End Sub
+
+    ''' <summary>Tras reconstruir el grid se vuelve a pintar el renglon pendiente en el panel; si no
+    ''' hay, se carga el renglon actual del grid.</summary>
+    Private Sub MostrarPendienteORenglon()
         If mPendiente IsNot Nothing Then
             PintarPanel(mPendiente)
         ElseIf GridArti.CurrentRow IsNot Nothing Then
             CargarRenglon(GridArti.CurrentRow.Index)
         End If
-        RecalcularTotales()
     End Sub
 
     Private Sub chkSobrePedido_CheckedChanged(sender As Object, e As EventArgs) Handles chkSobrePedido.CheckedChanged
@@ -496,11 +502,7 @@ Partial Public Class frmFacturacionMargenDemo
         Dim pend = mPendiente
         AplicarVisibilidadNuevos()
         mPendiente = pend
-        If mPendiente IsNot Nothing Then
-            PintarPanel(mPendiente)
-        ElseIf GridArti.CurrentRow IsNot Nothing Then
-            CargarRenglon(GridArti.CurrentRow.Index)
-        End If
+        MostrarPendienteORenglon()
     End Sub
     ''' <summary>Al pulsar el botón de la franja, criterio usado:
     ''' - DentroPolitica o Nuevos apagado: pasa solo y se agrega o actualiza
