@@ -18,6 +18,7 @@ Public Class frmFacturasEvidencias
     Private tipeFile As String = ""
     Private mibackWorkIntro As New miBackWorker
     Private iOcupado As Integer = 0
+    Private fntTachado As Font = Nothing
     Private Sub FormateaGrid()
         Grid.Columns("ColEstatusEntrega").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
@@ -56,10 +57,13 @@ Public Class frmFacturasEvidencias
     Private Sub CmdRefrescar_Click(sender As Object, e As EventArgs) Handles cmdRefrescar.Click
         mibackWorkIntro.IniciarModal(2)
         cmdRefrescar.Enabled = False
-        RellenaGrid()
-        mibackWorkIntro.CancelarModal()
+        Try
+            RellenaGrid()
+        Finally
+            mibackWorkIntro.CancelarModal()
 
-        cmdRefrescar.Enabled = True
+            cmdRefrescar.Enabled = True
+        End Try
     End Sub
 
     Private Sub RellenaGrid()
@@ -85,12 +89,12 @@ Public Class frmFacturasEvidencias
 
         End If
 
-        If CboVendedor.SelectedValue = "0" Or CboVendedor.SelectedValue = "TODOS" Or CboVendedor.Text = "" Then
+        If CboRepartidor.SelectedValue = "0" Or CboRepartidor.SelectedValue = "TODOS" Or CboRepartidor.Text = "" Then
 
-            sVendedor = ""
+            sRepartidor = ""
 
         Else
-            sVendedor = CboVendedor.SelectedValue
+            sRepartidor = CboRepartidor.SelectedValue
         End If
 
         If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then
@@ -107,9 +111,9 @@ Public Class frmFacturasEvidencias
         End If
 
 
-        Dim tRs As SqlClient.SqlDataReader = CLI_SP_Listar_Facturas_Evidencia(sSucursal, sCliente, sVendedor, sRepartidor, Trim(txtFactura.Text), IIf(chkTipoCliente.Checked = True, 1, 0), IIf(chkTipoReparto.Checked = True, 1, 0), Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2), iVerFacturas)
-
         Dim iRow As Integer = 0
+
+        Using tRs As SqlClient.SqlDataReader = CLI_SP_Listar_Facturas_Evidencia(sSucursal, sCliente, sVendedor, sRepartidor, Trim(txtFactura.Text), IIf(chkTipoCliente.Checked = True, 1, 0), IIf(chkTipoReparto.Checked = True, 1, 0), Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2), iVerFacturas)
 
         Grid.Rows.Clear()
 
@@ -149,7 +153,8 @@ Public Class frmFacturasEvidencias
                     Case "ENTREGADO"
                         Grid.Rows(Grid.Rows.Count - 1).Cells("ColEstatusEntrega").Style.BackColor = Color.LightGreen
                         Grid.Rows(Grid.Rows.Count - 1).Cells("ColEstatusEntrega").Style.ForeColor = Color.DarkGreen
-                        Grid.Rows(Grid.Rows.Count - 1).Cells("ColEstatusEntrega").Style.Font = New Font(Font.Name, Font.Size, FontStyle.Strikeout)
+                        If fntTachado Is Nothing Then fntTachado = New Font(Font.Name, Font.Size, FontStyle.Strikeout)
+                        Grid.Rows(Grid.Rows.Count - 1).Cells("ColEstatusEntrega").Style.Font = fntTachado
 
                     Case "ENTREGADO-PARC"
                         Grid.Rows(Grid.Rows.Count - 1).Cells("ColEstatusEntrega").Style.BackColor = Color.LightSeaGreen
@@ -173,6 +178,7 @@ Public Class frmFacturasEvidencias
 
             Loop
         End If
+        End Using
 
         ' The row count goes in the window title, so 0 is shown when nothing matches.
         Me.Text = My.Application.Info.ProductName & " (" & iRow & ") Registros Encontrados "
@@ -258,6 +264,7 @@ Public Class frmFacturasEvidencias
 
     Private Sub CboSucursalConsulta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSucursalConsulta.SelectedIndexChanged
         If iOpc = 1 Then
+            If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then sSucursal = "" Else sSucursal = CboSucursalConsulta.Text
             Call pubRellenarCboVendedores(CboVendedor, True, "", sSucursal)
             pubRellenarCboRepartidores(CboRepartidor, True, sSucursal)
         End If
@@ -307,12 +314,17 @@ Public Class frmFacturasEvidencias
             If OFD2.ShowDialog() = DialogResult.OK Then
                 tipeFile = "IMAGE"
                 rutaXMLIMAGE = OFD2.FileName
-                imgFactura.Image = Image.FromFile(OFD2.FileName)  ' Muestra el archivo
+                Dim imgAnterior As Image = imgFactura.Image
+                Using imgTmp As Image = Image.FromFile(OFD2.FileName)
+                    imgFactura.Image = New Bitmap(imgTmp)  ' Muestra el archivo
+                End Using
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 imgFactura.SizeMode = PictureBoxSizeMode.StretchImage  ' Ajusta el tamaño de la imagen al PictureBox
 
                 Dim sMovto As String = Grid.Rows(iFila).Cells("ColMovimiento").Value
                 iOcupado = 1
                 mibackWorkIntro.IniciarModal(2)
+                Try
 
                 Dim blobService As New ABC_Blobs
                 Dim imageBytes() As Byte = File.ReadAllBytes(rutaXMLIMAGE)
@@ -328,10 +340,14 @@ Public Class frmFacturasEvidencias
                 'Actualizamos la ruta del archivo en el SP
                 CLI_SPR_Actualiza_Img_Facturas(sMovto, ruta)
 
-                mibackWorkIntro.CancelarModal()
-                iOcupado = 0
                 ' Reloads so ColVerIMG and ColImg show the path just saved.
                 RellenaGrid() ' Refresca el grid para mostrar la imagen
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                Finally
+                    mibackWorkIntro.CancelarModal()
+                    iOcupado = 0
+                End Try
             End If
         End If
         If Grid.Columns(e.ColumnIndex).Name.Trim = "ColVerIMG" Then
