@@ -69,6 +69,7 @@ Public Class frmFacturasFirmadasXRebate
         Exit Sub
 Error_Handler:
         Cursor = Cursors.Default
+        If rstRebate IsNot Nothing AndAlso Not rstRebate.IsClosed Then rstRebate.Close()
         rstRebate = Nothing
         MsgBox(Err.Description, , "Error ( AsignaFechasPeriodo )")
     End Sub
@@ -127,6 +128,7 @@ Error_Handler:
         Exit Sub
 Error_Handler:
         Cursor = Cursors.Default
+        If rstFacts IsNot Nothing AndAlso Not rstFacts.IsClosed Then rstFacts.Close()
         rstFacts = Nothing
         MsgBox(Err.Description, , "Error ( RellenarGridFacturas )")
 
@@ -140,8 +142,10 @@ Error_Handler:
                 Dim file As New OpenFileDialog()
                 file.Filter = "Imagen |*.jpg;*.jpeg;*.png;"
 
-                If file.ShowDialog() = DialogResult.OK Then
-                    imgFactura.Image = Image.FromFile(file.FileName)
+                If Len(Trim(cmbPeriodo.Text)) = 0 Then
+                    MsgBox("Seleccione un periodo", , "Subir Factura")
+                ElseIf file.ShowDialog() = DialogResult.OK Then
+                    imgFactura.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(file.FileName)))
                     imgFactura.SizeMode = PictureBoxSizeMode.StretchImage
                     Dim Rbt As String = cmbRebate.SelectedValue.ToString
                     Dim move As String = dgvFacturasFirmadas.Rows(RowIndex).Cells("ColFactura").Value
