@@ -73,7 +73,7 @@ Public Class frmFacturasRebates
 
     rst += " Inner Join facturas F on R.Factura =F.movimiento "
     rst += " Where F.id_empresa =@Empresa "
-    If UCase(cmbEstatusConsulta.Text) <> "TODAS" And UCase(cmbEstatusConsulta.Text) <> "TODOS" Then
+    If UCase(cmbSucursales.Text) <> "TODAS" And UCase(cmbSucursales.Text) <> "TODOS" Then
       rst += " and F.id_sucursal =@Sucursal "
     End If
 
@@ -88,7 +88,7 @@ Public Class frmFacturasRebates
     If cmbEstatusConsulta.SelectedValue <> 0 Then
       rst += " and estatus =@Estatus"
     Else
-      rst += " and estatus IN('FINALIZADO')"
+      rst += " and estatus IN('AUTORIZADO','FINALIZADO')"
     End If
 
     EstableceSql = rst
@@ -135,6 +135,7 @@ Public Class frmFacturasRebates
     Exit Sub
 Err_listar:
     Cursor = Cursors.Default
+    If dr IsNot Nothing Then dr.Close()
     dr = Nothing
     MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenadgvRebates )")
   End Sub
@@ -366,6 +367,7 @@ Err_listar:
 
   Private Sub btnFacturas_Click(sender As Object, e As EventArgs) Handles btnFacturas.Click
     AsignarDatosRebate()
+    If dgvRebates.Rows.Count < 1 Then Exit Sub
     txtSucursalF.Text = cmbSucursales.Text
     AsignaFechasPeriodo()
     RellenarGridFacturas()
@@ -439,6 +441,7 @@ Err_listar:
     Exit Sub
 Err_listar:
     Cursor = Cursors.Default
+    If dr IsNot Nothing Then dr.Close()
     dr = Nothing
     MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarGridFacturas )")
   End Sub
@@ -472,6 +475,7 @@ Err_listar:
     Exit Sub
 Err_listar:
     Cursor = Cursors.Default
+    If dr IsNot Nothing Then dr.Close()
     dr = Nothing
     MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( AsignaFechasPeriodo )")
   End Sub
@@ -479,12 +483,11 @@ Err_listar:
 
   ''' <summary>
   ''' Builds one yyyyMM entry per month from start to end. Example: 15/01/2023 to 10/03/2023 gives
-  ''' 202301 and 202302; the next step, 15/03, is past the end, so March is left out. If the start
-  ''' is after the end the list stays empty.
+  ''' 202301, 202302 and 202303. If the start month is after the end the list stays empty.
   ''' </summary>
   Public Sub CalcularPeriodo()
     cmbperiodofactura.Items.Clear()
-    While fechainicioFacturas <= fechafinFacturas
+    While New Date(Year(fechainicioFacturas), Month(fechainicioFacturas), 1) <= fechafinFacturas
       cmbperiodofactura.Items.Add(Year(fechainicioFacturas).ToString & Month(fechainicioFacturas).ToString("00"))
       ' This advances the field itself, so after the loop fechainicioFacturas no longer holds the
       ' contract start.
@@ -553,7 +556,11 @@ Err_listar:
       orgzFile.Filter = "Excel Workbook|*.xls|Excel Workbook 2011|*.xlsx"
       orgzFile.Title = "Save Excel File"
       orgzFile.FileName = "Export " & Now.ToShortDateString & ".xlsx"
-      orgzFile.ShowDialog()
+      If orgzFile.ShowDialog() <> DialogResult.OK Then
+        EXLibro.Close(False)
+        EXapp.Quit()
+        Exit Sub
+      End If
       orgzFile.InitialDirectory = "C:/"
 
       If Not orgzFile.FileName = "" Then
@@ -616,6 +623,7 @@ Err_listar:
       'Guardamos la imagen  en el disco local  
       Imagen = Path.Combine(Ruta, PrefijoFactura + ".JPG")
       'guardamos la imagen en el disco local 
+      If IsDBNull(fila.Cells("ColImg").Value) Then Continue For
       Dim foto() As Byte = fila.Cells("ColImg").Value
 
       If Not System.IO.Directory.Exists(Ruta) Then
@@ -643,8 +651,8 @@ Err_listar:
 
   Private Sub dgvFacturasFirmadas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturasFirmadas.CellClick
     Dim RowIn As Integer = e.RowIndex
-    ' A negative RowIndex means a header click and is ignored.
-    If RowIn < 0 Then Exit Sub
+    ' A negative RowIndex or ColumnIndex means a header click and is ignored.
+    If RowIn < 0 Or e.ColumnIndex < 0 Then Exit Sub
 
     Cursor = Cursors.WaitCursor
 
@@ -652,7 +660,9 @@ Err_listar:
       Dim OpenFD As New OpenFileDialog
       OpenFD.Filter = "Imagen |*.jpg;*.jpeg;*.png;"
       If OpenFD.ShowDialog() = DialogResult.OK Then
-        imgFactura.Image = Image.FromFile(OpenFD.FileName)
+        Dim imgAnterior As Image = imgFactura.Image
+        imgFactura.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(OpenFD.FileName)))
+        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         imgFactura.SizeMode = PictureBoxSizeMode.StretchImage
 
         'guarda imagen caluclado 
