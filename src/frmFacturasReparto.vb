@@ -14,6 +14,7 @@ Public Class frmFacturasReparto
     Dim sCliente As String = ""
     Dim sVendedor As String = ""
     Dim sRepartidor As String = ""
+    Dim fntTachado As Font
 
     Private Sub FormateaGrid()
     End Sub
@@ -138,10 +139,10 @@ Public Class frmFacturasReparto
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.DarkGreen
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Honeydew
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.DarkGreen
-                    ' The strikeout font takes the form font's name and size and is created anew
-                    ' for each delivered row.
-                    Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.Font =
-                        New Font(Font.Name, Font.Size, FontStyle.Strikeout)
+                    ' The strikeout font takes the form font's name and size and is created once,
+                    ' on the first delivered row, then shared.
+                    If fntTachado Is Nothing Then fntTachado = New Font(Font.Name, Font.Size, FontStyle.Strikeout)
+                    Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.Font = fntTachado
 
                     ' Only delivered rows are opened for manual ticking, and cmdLiberar sends the
                     ' ticked rows.
@@ -194,6 +195,7 @@ Public Class frmFacturasReparto
                 Registros = Registros + 1
             Loop
         End If
+        rstMovtos.Close()
 
         Me.Cursor = Cursors.Default
 
@@ -291,9 +293,9 @@ Public Class frmFacturasReparto
 
     Sub SelectAll()
         For Each Row As DataGridViewRow In Grid.Rows
-            ' Assigning Value from code is not blocked by a cell's ReadOnly flag, so this ticks
-            ' every row, including the in-transit and pending rows the user cannot tick by hand.
-            Row.Cells("ColSel").Value = chkSelect.Checked
+            ' Assigning Value from code is not blocked by a cell's ReadOnly flag, so read-only
+            ' rows (in-transit and pending) are skipped here.
+            If Not Row.Cells("ColSel").ReadOnly Then Row.Cells("ColSel").Value = chkSelect.Checked
         Next
     End Sub
 
@@ -343,10 +345,11 @@ Public Class frmFacturasReparto
     Private Sub CboSucursalConsulta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSucursalConsulta.SelectedIndexChanged
 
         If iOpc = 1 Then
-            ' sSucursal still holds the branch from the last refresh or report, not the one just
-            ' picked, and it is empty before the first refresh.
-            pubRellenarCboVendedores(CboVendedor, True, "", sSucursal)
-            pubRellenarCboRepartidores(CboRepartidor, True, sSucursal)
+            ' The lists are filtered by the branch just picked.
+            Dim sSuc As String = CboSucursalConsulta.Text
+            If Trim(UCase(sSuc)) = "TODOS" Or Trim(UCase(sSuc)) = "TODAS" Or Trim(UCase(sSuc)) = "0" Then sSuc = ""
+            pubRellenarCboVendedores(CboVendedor, True, "", sSuc)
+            pubRellenarCboRepartidores(CboRepartidor, True, sSuc)
         End If
 
     End Sub
@@ -365,7 +368,7 @@ Public Class frmFacturasReparto
                 frmSupervisor.ShowDialog()
                 If Supervisor <> "SI" Then
                     MsgBox("No Tienes Permiso de Realizar Esta Operacion (Editar Tipo Entrega Factura) ", MsgBoxStyle.Critical, "Permiso Denegado")
-                    Grid.CurrentRow.Cells("ColCliente").Value = True
+                    Grid.CurrentRow.Cells("ColCliente").Value = Entregado
                     Exit Sub
                 End If
             End If
@@ -563,7 +566,7 @@ L0:
 
         ' The text is wrapped in single quotes so the Crystal formula reads it as a string
         ' literal.
-        Reporte.DataDefinition.FormulaFields.Item("NomEmpresa").Text = "'" + Trim(GLb_NombreEmpresa) + "'"
+        Reporte.DataDefinition.FormulaFields.Item("NomEmpresa").Text = "'" + Replace(Trim(GLb_NombreEmpresa), "'", "''") + "'"
 
 
         Reporte.SetDataSource(dtRel_Doc_Fac_Alm1)
