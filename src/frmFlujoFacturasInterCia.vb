@@ -184,12 +184,14 @@ Public Class frmFlujoFacturasInterCia
         Moneda = UCase(Trim(CboMoneda.SelectedValue))
 
         cmdRefrescar.Enabled = False
-        ' Keep this paired with CancelarModal and the re-enable below, which run only after the
-        ' read loop finishes.
+        ' Keep this paired with CancelarModal and the re-enable below, which run in the Finally
+        ' block once the read loop ends or fails.
         miBackWorker.IniciarModal(2)
 
-        Dim dr As SqlDataReader = Conexiones.Vtas_SPR_Listar_Flujo_FacturasInterCia(dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Cliente, Moneda, Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1), Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2))
+        Dim dr As SqlDataReader = Nothing
         Dim i As Integer = 0
+        Try
+        dr = Conexiones.Vtas_SPR_Listar_Flujo_FacturasInterCia(dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Cliente, Moneda, Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1), Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
         Grid.Rows.Clear()
         Grid.Rows.Clear()
@@ -206,8 +208,11 @@ Public Class frmFlujoFacturasInterCia
         End If
         ' i counts the rows added, so three rows show "(3) Registros Encontrados".
         Me.Text = My.Application.Info.ProductName & " (" & CStr(i) & ") Registros Encontrados "
-        miBackWorker.CancelarModal()
-        cmdRefrescar.Enabled = True
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            miBackWorker.CancelarModal()
+            cmdRefrescar.Enabled = True
+        End Try
     End Sub
 
     Private Sub BtnExporta_a_Excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExporta_a_Excel.Click
