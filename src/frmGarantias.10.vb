@@ -26,16 +26,20 @@ Partial Public Class frmGarantias
                 ' The name is built from the global prefix, so prefix "A" gives
                 ' "rptRepDoctosClientes_A.rpt", loaded from GlbRutaAccesoReportes.
                 NetVariables.NombreReporteCrystal = "rptRepDoctosClientes_" & NetVariables.Glb_Prefijo_Reporte & ".rpt"
-                sFiltro = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value) & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
+                sFiltro = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 2
+                dtTabla = New dsClientes.RptRepVentasDataTable
+
                 NetVariables.NombreReporteCrystal = "rptRepDoctosClientesVend_" & NetVariables.Glb_Prefijo_Reporte & ".rpt"
-                sFiltro = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value) & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
+                sFiltro = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 3
                 dtTabla = New dsClientes.RptRepVentasDataTable
 
                 NetVariables.NombreReporteCrystal = "rptRepDoctosClientesDet_" & NetVariables.Glb_Prefijo_Reporte & ".rpt"
                 sFiltro = "Reporte DETALLADO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 4
+                dtTabla = New dsClientes.RptRepVentasDataTable
+
                 NetVariables.NombreReporteCrystal = "rptRepDoctosClientesDetVend_" & NetVariables.Glb_Prefijo_Reporte & ".rpt"
                 sFiltro = "Reporte DETALLADO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
         End Select
@@ -45,6 +49,7 @@ Partial Public Class frmGarantias
         ' connection unless MARS is enabled.
         Dim Cmd_Tmp As New SqlClient.SqlCommand(qryStr, Conexiones.Glb_cnnServer)
         Drd_Tmp = Cmd_Tmp.ExecuteReader
+        Try
         dtTabla.Rows.Clear()
         If Drd_Tmp.HasRows Then
             Do While Drd_Tmp.Read
@@ -52,7 +57,7 @@ Partial Public Class frmGarantias
 
                 ' Each reader column name must match a column or alias produced by SqlReportes for
                 ' this option. A name the query does not return throws at run time.
-                If iOpt = 1 Or iOpt = 3 Then
+                If iOpt = 1 Or iOpt = 2 Then
                     Row("movimiento") = Trim(Drd_Tmp!movimiento)
                     Row("Folio") = Trim(Drd_Tmp!Folio)
                     ' The date is stored as yyyy/MM/dd text, so sorting it as text still gives
@@ -78,7 +83,7 @@ Partial Public Class frmGarantias
                     Row("Moneda") = Drd_Tmp!Moneda
                     Row("TC") = FormatNumber(Drd_Tmp!TCambio, 2)
                 Else
-                    Row("Movimiento") = Trim(Drd_Tmp!Movimiento)
+                    Row("Movimiento") = Trim(Drd_Tmp!Cve_Documento)
                     Row("Folio") = Trim(Drd_Tmp!Folio)
                     Row("Fecha") = Format(Drd_Tmp!Fecha, "yyyy/MM/dd")
                     Row("Cliente") = Trim(Drd_Tmp!Cliente)
@@ -101,21 +106,23 @@ Partial Public Class frmGarantias
                 dtTabla.Rows.Add(Row)
             Loop
         End If
+        Finally
         Drd_Tmp.Close()
+        End Try
         Drd_Tmp = Nothing
 
         Dim FrmR As New FrmReporte
         Reporte.Load(IO.Path.Combine(NetVariables.GlbRutaAccesoReportes, NetVariables.NombreReporteCrystal))
         ' Crystal formula text must be a string literal, so each value is wrapped in single
         ' quotes.
-        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(NetVariables.Glb_Id_Empresa) & "'"
-        Reporte.DataDefinition.FormulaFields("DetallesEmpresa").Text = "'" & Trim(NetVariables.Glb_DomicilioEmpresa) & "'"
-        Reporte.DataDefinition.FormulaFields("MensajeEmpresa").Text = "'" & Trim(NetVariables.Glb_MensajeEmpresa) & "'"
-        Reporte.DataDefinition.FormulaFields("NombreUsuario").Text = "'" & Trim(NetVariables.Glb_NombreUsuario) & "'"
+        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(NetVariables.Glb_Id_Empresa).Replace("'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("DetallesEmpresa").Text = "'" & Trim(NetVariables.Glb_DomicilioEmpresa).Replace("'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("MensajeEmpresa").Text = "'" & Trim(NetVariables.Glb_MensajeEmpresa).Replace("'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("NombreUsuario").Text = "'" & Trim(NetVariables.Glb_NombreUsuario).Replace("'", "''") & "'"
         ' Only the by-seller reports receive the Filtro formula. The other reports show the filter
         ' only in the viewer's window title.
         If iOpt = 2 Or iOpt = 4 Then
-            Reporte.DataDefinition.FormulaFields("Filtro").Text = "'" & Trim(sFiltro) & "'"
+            Reporte.DataDefinition.FormulaFields("Filtro").Text = "'" & Trim(sFiltro).Replace("'", "''") & "'"
         End If
 
         Reporte.SetDataSource(dtTabla)
