@@ -158,6 +158,7 @@ Partial Public Class frmGarantias
 ' Any failure above lands here. The function returns False and the error text is shown to the
 ' user.
 OEt:
+        If miLector IsNot Nothing Then miLector.Close()
         miLector = Nothing
         TraerDatosPedidoVenta = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosPedidoVenta )")
@@ -280,6 +281,7 @@ OEt:
 ' added before the failure.
 OEt:
         Cursor = Cursors.Default
+        If miLector IsNot Nothing Then miLector.Close()
         miLector = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
 
@@ -331,6 +333,7 @@ OEt:
 
 OEt:
         Cursor = Cursors.Default
+        If miLector IsNot Nothing Then miLector.Close()
         miLector = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
