@@ -177,10 +177,13 @@ Partial Public Class frmGarantias
                     regActializacion = Conexiones.CLI_SP_ModificaDetalleCotizacion(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim)
 
 
-                    ' If the line update returns False, no message is shown and the form still
-                    ' resets below.
+                    ' If the line update returns False, a message is shown and the form keeps its
+                    ' data without resetting.
                     If regActializacion Then
                         MsgBox("La cotizacion " & Trim(txtMovimiento.Text) & "  se ha modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion de Cotizacion")
+                    Else
+                        MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                        Exit Sub
                     End If
 
                 Else
