@@ -60,6 +60,8 @@ Public Class frmMedicionCobertura
 #Region "Carga de datos"
 
     Private Sub CargarDatos()
+        Dim dtAnterior As DataTable = _dtCartera
+        Dim periodoAnterior As Integer = _periodoActual
         Try
             Cursor = Cursors.WaitCursor
             btnCalcular.Enabled = False
@@ -160,6 +162,11 @@ Public Class frmMedicionCobertura
         Catch ex As Exception
             Cursor = Cursors.Default
             btnCalcular.Enabled = True
+            ' If the new table was never bound to the detail view, the previous portfolio stays.
+            If _dvDetalle Is Nothing OrElse _dvDetalle.Table IsNot _dtCartera Then
+                _dtCartera = dtAnterior
+                _periodoActual = periodoAnterior
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al calcular")
         End Try
     End Sub
@@ -290,6 +297,9 @@ Public Class frmMedicionCobertura
             If rv Is Nothing Then Continue For
             ' Uses the same order as the summary, so a row's colour matches the bucket it is
             ' counted in.
+            r.DefaultCellStyle.ForeColor = Color.Empty
+            r.DefaultCellStyle.BackColor = Color.Empty
+            r.DefaultCellStyle.Font = Nothing
             If CBool(rv("NoAplica")) Then
                 ' Marcados como "No aplica": en gris tenue y cursiva
                 r.DefaultCellStyle.ForeColor = Color.Gray
