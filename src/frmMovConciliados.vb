@@ -473,15 +473,17 @@ L0:
 
         ' Book rows use Bisque and bank rows use LemonChiffon, the same colours as the Libros and
         ' Bancos total boxes below the grid.
-        If Grid.Rows(e.RowIndex).Cells("ColClaveBanco").Value = 1 Then
-            Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Bisque
-        Else
-            Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LemonChiffon
-        End If
-        Grid.Rows(e.RowIndex).Cells("ColFolioCon").Style.BackColor = Color.White
-        Grid.Rows(e.RowIndex).Cells("ColFecha").Style.BackColor = Color.White
-        Grid.Rows(e.RowIndex).Cells("ColCargo").Style.BackColor = Color.LightCoral
-        Grid.Rows(e.RowIndex).Cells("ColAbono").Style.BackColor = Color.LightGreen
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            If Grid.Rows(r).Cells("ColClaveBanco").Value = 1 Then
+                Grid.Rows(r).DefaultCellStyle.BackColor = Color.Bisque
+            Else
+                Grid.Rows(r).DefaultCellStyle.BackColor = Color.LemonChiffon
+            End If
+            Grid.Rows(r).Cells("ColFolioCon").Style.BackColor = Color.White
+            Grid.Rows(r).Cells("ColFecha").Style.BackColor = Color.White
+            Grid.Rows(r).Cells("ColCargo").Style.BackColor = Color.LightCoral
+            Grid.Rows(r).Cells("ColAbono").Style.BackColor = Color.LightGreen
+        Next
 
     End Sub
 
@@ -573,8 +575,8 @@ L0:
 
                 Me.Cursor = Cursors.Default
 
-                MessageBox.Show("El documento fue exportado correctamente.", "Mensaje", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 xlWorkBook.SaveAs(SaveFile)
+                MessageBox.Show("El documento fue exportado correctamente.", "Mensaje", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 xlexcel.Workbooks.Open(SaveFile)
                 xlexcel.Visible = True
             Catch ex As Exception
