@@ -7,12 +7,12 @@ Public Class FrmMsgEstatusCFDI
     Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
 
         ' The system value must match "CANCELABLE" exactly, case and spaces included. The portal
-        ' value below only has to contain it, in any case.
+        ' value below only has to start with it, in any case.
         If txtsys_EsCancelable.Text <> "CANCELABLE" Then
             MsgBox("El Documento no es CANCELABLE , revise si tiene aplicaciones o su fecha es de otro periodo", MsgBoxStyle.Exclamation, "Atencion")
             Exit Sub
         End If
-        If InStr(UCase(txtEsCancelable.Text), "CANCELABLE") <= 0 Then
+        If InStr(UCase(Trim(txtEsCancelable.Text)), "CANCELABLE") <> 1 Then
             MsgBox("El Documento no es CANCELABLE , no es posible cancelar el Timbre Fiscal", MsgBoxStyle.Exclamation, "Portal SAT")
             Exit Sub
         End If
