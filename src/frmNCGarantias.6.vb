@@ -113,22 +113,22 @@ Partial Public Class frmNCGarantias
         Exit Sub
 ErrorFunc:
         Cursor = Cursors.Default
+        If dt IsNot Nothing Then dt.Close()
         dt = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error ( RellenaGridDetalle )")
     End Sub
 
     Private Sub chkDevPendTimbrar_CheckedChanged(sender As Object, e As EventArgs) Handles chkDevPendTimbrar.CheckedChanged
         If chkDevPendTimbrar.Checked = True Then
-            ' The two filters exclude each other, and either one disables the date range. Clearing
-            ' this box also clears the other, which runs that box's handler and re-enables the
-            ' dates.
+            ' The two filters exclude each other, and either one disables the date range. Checking
+            ' this box clears the other, whose handler keeps the dates disabled while this box is
+            ' checked.
             chk_Dev_SinAcuse.Checked = False
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chk_Dev_SinAcuse.Checked = False
-            DpFechaIni.Enabled = True
-            DpFechaFin.Enabled = True
+            DpFechaIni.Enabled = Not chk_Dev_SinAcuse.Checked
+            DpFechaFin.Enabled = Not chk_Dev_SinAcuse.Checked
         End If
     End Sub
 
@@ -140,14 +140,13 @@ ErrorFunc:
             DpFechaIni.Enabled = False
             DpFechaFin.Enabled = False
         Else
-            chkDevPendTimbrar.Checked = False
-            DpFechaIni.Enabled = True
-            DpFechaFin.Enabled = True
+            DpFechaIni.Enabled = Not chkDevPendTimbrar.Checked
+            DpFechaFin.Enabled = Not chkDevPendTimbrar.Checked
         End If
     End Sub
 
     Private Sub btnTimbrar_Click(sender As Object, e As EventArgs) Handles btnTimbrar.Click
-        Dim Indice As Integer = Grid.CurrentRow.Index
+        Dim Indice As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If Indice >= 0 Then
             Dim sMovAbono As String = Grid.Rows(Indice).Cells("ColNCRGarantia").Value.ToString.Trim
             Dim sIdCliente As String = Grid.Rows(Indice).Cells("ColCliente").Value.ToString.Trim
