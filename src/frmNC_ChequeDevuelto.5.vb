@@ -135,6 +135,7 @@ Partial Public Class frmNC_ChequeDevuelto
 
 ' On any error the function returns False and the message shows which routine failed.
 L0:
+        If Drd2 IsNot Nothing Then Drd2.Close()
         Drd2 = Nothing
         TraerDatosDocto = False
 
@@ -178,6 +179,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Drd2 IsNot Nothing Then Drd2.Close()
         Drd2 = Nothing
         MsgBox(Err.Description, , "Error ( TraerListCFDIRelacionados )")
     End Sub
