@@ -225,6 +225,7 @@ Partial Public Class frmNotaCargo
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then dtr.Close()
         dtr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
