@@ -140,6 +140,7 @@ Partial Public Class frmNotaCredito
 
         Exit Function
 ErrorTraer:
+        If oDrDir IsNot Nothing AndAlso Not oDrDir.IsClosed Then oDrDir.Close()
         oDrDir = Nothing
         TraerDatosDocto = False
         MsgBox(Err.Description, vbOKOnly + vbInformation, "Error ( TraerDatosDocto )")
@@ -152,8 +153,8 @@ ErrorTraer:
         dtDetNC = NCDetalle.NCD_NuevaTablaDetalle
         GridDetNC.AutoGenerateColumns = True
         GridDetNC.DataSource = dtDetNC
-        ' With no new-row line, each grid row index matches the dtDetNC row index. The remove and
-        ' recalculation handlers use the grid index directly as the table index.
+        ' With no new-row line, the grid has exactly one row per dtDetNC row. The remove and
+        ' recalculation handlers reach the table row through each grid row's bound item.
         GridDetNC.AllowUserToAddRows = False
 
         ' The names below must be columns of NCD_NuevaTablaDetalle; indexing a missing one throws.
@@ -267,12 +268,14 @@ ErrorTraer:
         GridDetNC.ReadOnly = Not chkDesglosarArticulos.Checked
         If Not chkDesglosarArticulos.Checked AndAlso dtDetNC IsNot Nothing AndAlso dtDetNC.Rows.Count > 0 Then
             If MsgBox("Se quitara el desglose por articulo y la nota de credito se timbrara con un solo concepto. Continuar?", vbYesNo + vbQuestion, "Detalle de Nota de Credito") = vbYes Then
-                ' Answering yes deletes the stored detail at once, not on the next save. sErr is
-                ' not examined afterwards.
+                ' Answering yes deletes the stored detail at once, not on the next save. A
+                ' failed delete is shown to the user with sErr.
                 dtDetNC.Rows.Clear()
                 If Len(Trim(txtMovimiento.Text)) > 0 Then
                     Dim sErr As String = ""
-                    Call NCDetalle.NCD_BorraDetalle(Glb_Id_Empresa, txtMovimiento.Text.Trim, sErr)
+                    If Not NCDetalle.NCD_BorraDetalle(Glb_Id_Empresa, txtMovimiento.Text.Trim, sErr) Then
+                        MsgBox("No se pudo borrar el detalle guardado de la nota de credito:" & vbLf & sErr, vbExclamation, "Detalle de Nota de Credito")
+                    End If
                 End If
             Else
                 ' Setting Checked back to True runs this handler again. That re-enables the
@@ -316,8 +319,8 @@ ErrorTraer:
     Private Sub cmdQuitarRenglonNC_Click(sender As Object, e As EventArgs) Handles cmdQuitarRenglonNC.Click
         ' Line numbers are renumbered 1..n after a removal so they stay contiguous.
         If GridDetNC.CurrentRow Is Nothing OrElse GridDetNC.CurrentRow.Index < 0 Then Exit Sub
-        Dim i As Integer = GridDetNC.CurrentRow.Index
-        If i < dtDetNC.Rows.Count Then
+        Dim i As Integer = dtDetNC.Rows.IndexOf(CType(GridDetNC.CurrentRow.DataBoundItem, DataRowView).Row)
+        If i >= 0 AndAlso i < dtDetNC.Rows.Count Then
             dtDetNC.Rows.RemoveAt(i)
             Dim n As Integer = 1
             For Each r As DataRow In dtDetNC.Rows
@@ -334,7 +337,7 @@ ErrorTraer:
         Try
             ' Any edited column triggers a full recalculation of importe, IVA and retention for
             ' that row.
-            NCD_RecalculaRenglon(dtDetNC.Rows(e.RowIndex))
+            NCD_RecalculaRenglon(CType(GridDetNC.Rows(e.RowIndex).DataBoundItem, DataRowView).Row)
             NCD_ActualizaTotalesDetalle()
         Catch ex As Exception
             MsgBox("Valor invalido en el renglon: " & ex.Message, vbExclamation, "Detalle de Nota de Credito")
@@ -424,6 +427,7 @@ ErrorTraer:
         Exit Sub
 ErrorTraer:
         Me.Cursor = Cursors.Default
+        If oDrDir IsNot Nothing AndAlso Not oDrDir.IsClosed Then oDrDir.Close()
         oDrDir = Nothing
         MsgBox(Err.Description, vbOKOnly + vbInformation, "Error ( TraerListCFDIRelacionados )")
     End Sub
