@@ -127,9 +127,14 @@ Partial Public Class frmNotaCredito
                 ArrDatosDevolucion(32) = cboTipoRelacionCFDI.SelectedValue
                 ArrDatosDevolucion(33) = txtMovimiento.Text
                 Dim iRetencion As Double = 0.0
-                ' Text that cannot be converted to a number raises an exception on this implicit
-                ' conversion.
+                ' Text that cannot be converted to a number stops the save with a message before
+                ' this implicit conversion.
                 If txtRetencion.Text <> "" Then
+                    If Not IsNumeric(txtRetencion.Text) Then
+                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
+                        txtRetencion.Focus()
+                        Exit Sub
+                    End If
                     iRetencion = txtRetencion.Text
                 End If
                 vDatosTActualizacion = CLI_SP_InsertaNCR_Captura(ArrDatosDevolucion, iRetencion)
@@ -184,6 +189,11 @@ Partial Public Class frmNotaCredito
                 ArrDatosDevolucion(19) = txtCPCli.Text
                 ArrDatosDevolucion(20) = Trim(txtObservaciones.Text)
                 ArrDatosDevolucion(21) = txtMovimiento.Text
+                If Not IsNumeric(txtRetencion.Text) Then
+                    MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
+                    txtRetencion.Focus()
+                    Exit Sub
+                End If
                 MontoNCR = CDbl(txtRetencion.Text)
                 ' A result of 7 is No, which leaves the document unchanged.
                 If MsgBox("Deseas Modificar el Documento : " & Trim(txtMovimiento.Text) & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar") = 7 Then
