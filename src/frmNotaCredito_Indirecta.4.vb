@@ -351,6 +351,7 @@ Partial Public Class frmNotaCredito_Indirecta
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description(), MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
