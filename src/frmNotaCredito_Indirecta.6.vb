@@ -57,7 +57,7 @@ Partial Public Class frmNotaCredito_Indirecta
                 If Len(RTrim(CboPaisCli.Text)) <= 0 Then
                     MsgBox("El Campo Pais es Obligatorio", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Pais Incorrecto")
                     gBoxDomicilio.Visible = True
-                    txtCPCli.Focus()
+                    CboPaisCli.Focus()
                     Exit Sub
                 End If
 
@@ -112,8 +112,13 @@ Partial Public Class frmNotaCredito_Indirecta
                 DatosGenerales(33) = txtMovimiento.Text
                 Dim retencion As Double = 0.0
                 ' CDbl throws on text that is not a number. This sub has no error handler, so a
-                ' bad withholding value stops the save with an exception.
+                ' bad withholding value is rejected with a message before the conversion.
                 If txtRetencion.Text <> "" Then
+                    If Not IsNumeric(txtRetencion.Text) Then
+                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Retencion Incorrecta")
+                        txtRetencion.Focus()
+                        Exit Sub
+                    End If
                     retencion = CDbl(txtRetencion.Text)
                 End If
                 ResultadoSP = CLI_SP_InsertaNCRI_Captura(DatosGenerales, retencion)
@@ -159,6 +164,11 @@ Partial Public Class frmNotaCredito_Indirecta
                 DatosGenerales(21) = txtMovimiento.Text
                 Dim Retencion As Double = 0.0
                 If txtRetencion.Text <> "" Then
+                    If Not IsNumeric(txtRetencion.Text) Then
+                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Retencion Incorrecta")
+                        txtRetencion.Focus()
+                        Exit Sub
+                    End If
                     Retencion = CDbl(txtRetencion.Text)
                 End If
                 ' Confirmation comes after the data is gathered but before anything is written.
@@ -264,9 +274,9 @@ Salta:
     End Sub
 
     Private Sub BtnBuscarCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBuscarCliente.Click
-        ' Errors from the dialog, lookup or loading are ignored, and the remaining steps still
-        ' run.
-        On Error Resume Next
+        ' An error from the dialog, lookup or loading is reported, and the remaining steps are
+        ' skipped.
+        On Error GoTo Errs
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             frmSelCliente.ShowDialog()
             ' The client code is read from the global only after the modal dialog has closed.
@@ -275,6 +285,9 @@ Salta:
             pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
             CargaDatosCliente()
         End If
+        Exit Sub
+Errs:
+        MsgBox(Err.Number.ToString & Err.Description)
     End Sub
 
     ''' <summary>
