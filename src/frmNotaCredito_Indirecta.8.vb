@@ -92,7 +92,6 @@ Partial Public Class frmNotaCredito_Indirecta
             DpFechaIni.Enabled = 0
             DpFechaFin.Enabled = 0
         Else
-            chk_Fact_SinAcuse.Checked = 0
             DpFechaIni.Enabled = 1
             DpFechaFin.Enabled = 1
         End If
@@ -105,7 +104,6 @@ Partial Public Class frmNotaCredito_Indirecta
             DpFechaIni.Enabled = 0
             DpFechaFin.Enabled = 0
         Else
-            chkFactPendTimbrar.Checked = 0
             DpFechaIni.Enabled = 1
             DpFechaFin.Enabled = 1
         End If
@@ -276,6 +274,9 @@ catcherror:
         dr = Nothing
         Exit Sub
 merror:
+        If Not dr Is Nothing Then
+            If Not dr.IsClosed Then dr.Close()
+        End If
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDevolucion )")
     End Sub
