@@ -332,8 +332,10 @@ TrapError:
         cmdRefrescar.Enabled = False
 
         Me.miBackWorker.IniciarModal(2)
+        Dim reader As SqlDataReader = Nothing
+        Try
         'se cambia la tabla de base de datos de prueba con la nueva obj_por_sucursal
-        Dim reader As SqlDataReader = ROP_SPR_Cobranza_ObjPorVencerSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, criterio, sMoneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
+        reader = ROP_SPR_Cobranza_ObjPorVencerSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, criterio, sMoneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
         Dim vcont As Integer = 0
         ' The grid is cleared on every refresh, so rows from an earlier filter never mix with new
@@ -395,8 +397,11 @@ TrapError:
         cpbCredito.Value = Convert.ToInt32(totalEficienciaCredito)
 
         Me.Text = My.Application.Info.ProductName & " (" & vcont & ") Registros Encontrados "
-        Me.miBackWorker.CancelarModal()
-        cmdRefrescar.Enabled = True
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            Me.miBackWorker.CancelarModal()
+            cmdRefrescar.Enabled = True
+        End Try
 
     End Sub
 
