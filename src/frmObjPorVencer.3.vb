@@ -43,14 +43,15 @@ Partial Public Class frmObjPorVencer
             Next
 
             Dim dt2 As DataTable = dts.Tables(1)
+            If ChartHighSaldoCli.Series.Count > 0 Then ChartHighSaldoCli.Series(0).Points.Clear() ' Mono's Chart takes no Series
 
             If dt2.Rows.Count > 0 AndAlso ChartHighSaldoCli.Series.Count > 0 Then ' Mono's Chart takes no Series
 
-                ' Sorting ascending and taking five charts the five customers with the smallest
+                ' Sorting descending and taking five charts the five customers with the largest
                 ' pending balances in the second result table. If there are fewer than five rows,
                 ' fewer bars are drawn.
                 Dim miCliente = (From r In dt2.AsEnumerable()
-                   Order By Convert.ToDecimal(r.Item("SaldoPendiente")) Ascending
+                   Order By Convert.ToDecimal(r.Item("SaldoPendiente")) Descending
                    Take 5).ToList()
                 ' There is one colour per bar, indexed by bar position. The list must keep at
                 ' least as many entries as the Take count above.
@@ -379,6 +380,7 @@ Partial Public Class frmObjPorVencer
         End If
 NoExporta:
         miBackWorker.CancelarModal()
+        If Err.Number <> 0 Then MsgBox("No se pudo exportar a Excel: " & Err.Description, MsgBoxStyle.Exclamation, "Exportar a Excel")
     End Sub
 
     Private Sub Btn_ExportaDet_Excel_Click(sender As Object, e As EventArgs) Handles Btn_ExportaDet_Excel.Click
@@ -394,6 +396,7 @@ NoExporta:
         End If
 NoExporta:
         miBackWorker.CancelarModal()
+        If Err.Number <> 0 Then MsgBox("No se pudo exportar a Excel: " & Err.Description, MsgBoxStyle.Exclamation, "Exportar a Excel")
     End Sub
 
     ''' <summary>
