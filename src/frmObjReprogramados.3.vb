@@ -112,17 +112,17 @@ Partial Public Class frmObjReprogramados
     End Sub
 
     ''' <summary>
-    ''' The three group captions cover dgGral columns 0 to 6, 7 to 11, and 12 to the grid's right
+    ''' The three group captions cover dgGral columns 0 to 10, 11 to 15, and 16 to the grid's right
     ''' edge. Their widths come from the header cells' current on-screen positions. For example, if
-    ''' column 0 starts at 0 and column 7 at 520, the first caption is 520 wide.
+    ''' column 0 starts at 0 and column 11 at 520, the first caption is 520 wide.
     ''' </summary>
     Private Sub panelEncabezado_Paint(sender As Object, e As PaintEventArgs)
         ' Dibujamos el encabezado combinado en el Panel
 
         Dim g As Graphics = e.Graphics
         Dim rectCol1 As Rectangle = dgGral.GetCellDisplayRectangle(0, -1, True)
-        Dim rectCol2 As Rectangle = dgGral.GetCellDisplayRectangle(7, -1, True)
-        Dim rectCol3 As Rectangle = dgGral.GetCellDisplayRectangle(12, -1, True)
+        Dim rectCol2 As Rectangle = dgGral.GetCellDisplayRectangle(11, -1, True)
+        Dim rectCol3 As Rectangle = dgGral.GetCellDisplayRectangle(16, -1, True)
 
         ' Definimos los rectángulos donde se dibujarán los encabezados combinados
         Dim rect1 As New Rectangle(rectCol1.Left, 0, rectCol2.Left - rectCol1.Left, pnlCabeceraGrid.Height)
@@ -303,9 +303,12 @@ Error_Renamed:
 
         Me.miBackWorker.IniciarModal(TipoModal.Modal_2)
 
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Try
+
         ' CInt of a Boolean in Visual Basic gives -1 for True and 0 for False, so a checked
         ' chkConsolidado is sent as -1, not 1.
-        Dim dr As SqlClient.SqlDataReader = ROP_SPR_Cobranza_ObjReprogramadosSucursal(CInt(chkConsolidado.Checked), dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, _
+        dr = ROP_SPR_Cobranza_ObjReprogramadosSucursal(CInt(chkConsolidado.Checked), dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, _
                                                       vRuta, sMoneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
         Dim cont = 0
@@ -365,8 +368,11 @@ Error_Renamed:
 
         Me.Text = My.Application.Info.ProductName & " (" & cont & ") Registros Encontrados "
 
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         Me.miBackWorker.CancelarModal()
         cmdRefrescar.Enabled = True
+        End Try
 
     End Sub
     ''' <summary>
