@@ -52,10 +52,10 @@ Partial Public Class frmObjReprogramados
 
                 ' === Gráfico Top 5 Saldos ===
                 If DTInfoTop.Rows.Count > 0 AndAlso ChartHighSaldoCli.Series.Count > 0 Then ' Mono's Chart takes no Series
-                    ' Sorts ascending, so the chart shows the five lowest outstanding balances.
+                    ' Sorts descending, so the chart shows the five highest outstanding balances.
                     ' Take(5) also keeps i within the five entries of coloresClaros below; a
                     ' longer colour list or a larger Take must change together.
-                    Dim dtSorted = DTInfoTop.AsEnumerable().OrderBy(Function(r) Convert.ToDecimal(r("SaldoPendiente"))).Take(5).ToList()
+                    Dim dtSorted = DTInfoTop.AsEnumerable().OrderByDescending(Function(r) Convert.ToDecimal(r("SaldoPendiente"))).Take(5).ToList()
                     Dim coloresClaros As New List(Of Color) From {
                         System.Drawing.ColorTranslator.FromHtml("#FFFDD0"),
                         System.Drawing.ColorTranslator.FromHtml("#FFFFCC"),
@@ -360,6 +360,7 @@ Partial Public Class frmObjReprogramados
             End If
 Salir:
             miBackWorker.CancelarModal()
+            If Err.Number <> 0 Then MsgBox("No se pudo exportar a Excel: " & Err.Description, MsgBoxStyle.Exclamation, "Exportar a Excel")
         End If
     End Sub
     Private Sub Btn_ExportaDet_Excel_Click(sender As Object, e As EventArgs) Handles Btn_ExportaDet_Excel.Click
@@ -374,6 +375,7 @@ Salir:
             End If
 Salir:
             miBackWorker.CancelarModal()
+            If Err.Number <> 0 Then MsgBox("No se pudo exportar a Excel: " & Err.Description, MsgBoxStyle.Exclamation, "Exportar a Excel")
         End If
     End Sub
 
