@@ -184,7 +184,7 @@ Public Class frmObjTotales
 
         ' 2) Crear rectángulos combinando columnas
         Dim rectCombined1 As New Rectangle(rectCol0.Left, 0, rectCol8.Left - rectCol0.Left, pnlCabeceraGrid.Height)
-        Dim rectCombined2 As New Rectangle(rectCol8.Left, 0, rectCol8.Left, pnlCabeceraGrid.Height)
+        Dim rectCombined2 As New Rectangle(rectCol8.Left, 0, pnlCabeceraGrid.Width - rectCol8.Left, pnlCabeceraGrid.Height)
 
         Dim style As New StringFormat With {
             .Alignment = StringAlignment.Center,
@@ -892,6 +892,7 @@ Error_exportar:
             End If
 fin:
             miBackWorker.CancelarModal()
+            If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "Error ( Exportar a Excel )")
         End If
     End Sub
 
@@ -908,6 +909,7 @@ fin:
             End If
 fin:
             miBackWorker.CancelarModal()
+            If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "Error ( Exportar a Excel )")
         End If
     End Sub
 
