@@ -95,6 +95,7 @@ Public Class frmOperador
         ' The radio is set before the RFC and NumRegIdTrib text, because CheckedChanged runs
         ' ToggleDatosRfc on the two ID boxes and the text must be written after that.
         rbOperadorMexicano.Checked = _operador.EsTransportistaNacional
+        rbOperadorExtranjero.Checked = _operador.EsTransportistaExtranjero
         txtRfcOperador.Text = _operador.Rfc
         txtNumRegIdTribFiscOperador.Text = _operador.NumRegIdTrib
         txtNombreOperador.Text = _operador.Nombre
@@ -305,6 +306,7 @@ Public Class frmOperador
         AddHandler modal.Cerrar, AddressOf OperadorCerrar
 
         modal.ShowDialog()
+        modal.Dispose()
     End Sub
 
     Public Sub OperadorFormaCargada(ByRef grid As DataGridView, ByRef lblFiltro1 As Label, ByRef cbFiltro1 As ComboBox, ByRef lblFiltro2 As Label, ByRef cbFiltro2 As ComboBox, ByRef lblFiltro3 As Label, ByRef cbFiltro3 As ComboBox, ByRef lblSugerencia As Label, ByRef txtSugerencia As TextBox)
@@ -382,8 +384,8 @@ Public Class frmOperador
             Exit Sub
         End If
 
-        Dim nombre As String = grid.SelectedRows(0).Cells("NombreCompleto").Value
-        Dim rfc As String = grid.SelectedRows(0).Cells("RFC").Value
+        Dim nombre As String = grid.SelectedRows(0).Cells("NombreCompleto").Value.ToString()
+        Dim rfc As String = grid.SelectedRows(0).Cells("RFC").Value.ToString()
 
         txtSeleccionado.Text = String.Format("{0} ({1})", nombre, rfc)
     End Sub
@@ -414,6 +416,7 @@ Public Class frmOperador
         ' calls LimpiaDesactivaTextbox and LimpiaActivaTextbox on both ID boxes, so the RFC and
         ' NumRegIdTrib values are written only after that has run.
         rbOperadorMexicano.Checked = esOperadorMexicano
+        rbOperadorExtranjero.Checked = Not esOperadorMexicano
         txtRfcOperador.Text = rfc
         txtNumRegIdTribFiscOperador.Text = numRegIdTrib
         txtNombreOperador.Text = nombre
