@@ -115,6 +115,7 @@ L0:
 
         Cursor = Cursors.Default
 
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
@@ -239,7 +240,7 @@ L0:
 ' Rolls back every row written so far, so a failed save leaves the stored values as they were.
 L0:
 
-        Transaccion.Rollback()
+        If Transaccion IsNot Nothing Then Transaccion.Rollback()
         Transaccion = Nothing
 
         Cursor = Cursors.Default
