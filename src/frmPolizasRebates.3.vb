@@ -226,6 +226,7 @@ Partial Public Class frmPolizasRebates
 
 SQLError:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, vbOKOnly + vbExclamation, "Error ( RellenadgvRebates )")
     End Sub
@@ -325,6 +326,7 @@ SQLError:
 
 SQLError:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, vbOKOnly + vbExclamation, "Error ( RellenaAplicaRebate )")
     End Sub
