@@ -75,6 +75,7 @@ Partial Public Class frmPolizasRebates
 
 Error_Renamed:
         Cursor = Cursors.Default
+        If drBusca IsNot Nothing Then drBusca.Close()
         drBusca = Nothing
         MsgBox(Err.Description,, "Error ( RellenarGridFacturas )")
 
@@ -110,6 +111,7 @@ Error_Renamed:
 
 Error_Renamed:
         Cursor = Cursors.Default
+        If drBusca IsNot Nothing Then drBusca.Close()
         drBusca = Nothing
         MsgBox(Err.Description,, "Error ( AsignaFechasPeriodo )")
 
@@ -120,9 +122,9 @@ Error_Renamed:
 
         ' This loop advances fechainicioFacturas itself, so afterwards it is past fechafinFacturas
         ' and a second call fills nothing until AsignaFechasPeriodo reloads the dates. Each step
-        ' keeps the start day: 15/01/2024 to 10/03/2024 gives 202401 and 202402 only, because
-        ' 15/03 is after 10/03.
-        While fechainicioFacturas <= fechafinFacturas
+        ' keeps the start day, but only its month is compared with the end: 15/01/2024 to
+        ' 10/03/2024 gives 202401, 202402 and 202403.
+        While New Date(Year(fechainicioFacturas), Month(fechainicioFacturas), 1) <= fechafinFacturas
             ' Periods are the year plus a two-digit month, 202403 for March 2024. This is the same
             ' text the SQL in RellenarGridFacturas builds for Periodo.
             cmbperiodofactura.Items.Add(Year(fechainicioFacturas).ToString + Month(fechainicioFacturas).ToString("00"))
@@ -171,9 +173,8 @@ Error_Renamed:
                         ' The header row is rewritten on every pass. With an empty grid no header
                         ' is written at all.
                         oSheet.Cells(1, k) = Grid2.Columns(k - 1).HeaderText
-                        ' A cell whose Value is Nothing makes ToString throw, ending the export in
-                        ' the catch below.
-                        oSheet.Cells(i + 2, j + 1) = Grid2(j, i).Value.ToString()
+                        ' A cell whose Value is Nothing is written as empty text.
+                        oSheet.Cells(i + 2, j + 1) = Convert.ToString(Grid2(j, i).Value)
                     Next
                 Next
             Next
@@ -186,7 +187,7 @@ Error_Renamed:
                 For j As Integer = 0 To Grid.ColumnCount - 1
                     For k As Integer = 1 To Grid.Columns.Count
                         oSheet2.Cells(1, k) = Grid.Columns(k - 1).HeaderText
-                        oSheet2.Cells(i + 2, j + 1) = Grid(j, i).Value.ToString()
+                        oSheet2.Cells(i + 2, j + 1) = Convert.ToString(Grid(j, i).Value)
                     Next
                 Next
             Next
@@ -207,8 +208,12 @@ Error_Renamed:
             Dim myStream As System.IO.FileStream
             savefile.Filter = "Excel Workbook|*.xls|Excel Workbook 2011|*.xlsx"
             savefile.Title = "Save Excel File"
-            savefile.FileName = "Export " & Now.ToShortDateString & ".xlsx"
-            savefile.ShowDialog()
+            savefile.FileName = "Export " & Now.ToString("yyyy-MM-dd") & ".xlsx"
+            If savefile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                oBooks.Close(False)
+                oExcel.Quit()
+                Exit Sub
+            End If
             savefile.InitialDirectory = "C:/"
 
 
@@ -273,7 +278,9 @@ Error_Renamed:
             ofile.Filter = "Imagen |*.jpg;*.jpeg;*.png;"
 
             If ofile.ShowDialog() = DialogResult.OK Then
-                imgFactura.Image = Image.FromFile(ofile.FileName)
+                Dim imgAnterior As Image = imgFactura.Image
+                imgFactura.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ofile.FileName)))
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 imgFactura.SizeMode = PictureBoxSizeMode.StretchImage
 
                 Dim sNumeroCOntrato As String = NumeroContrato
@@ -361,11 +368,11 @@ Error_Renamed:
 
         If drBusca.HasRows = True Then
 
-            ' The query returns one row per period, and each row read replaces the counts, so only
-            ' the last period read is compared.
+            ' The query returns one row per period, and the counts of every row are added, so all
+            ' periods read are compared.
             While drBusca.Read
-                Total = Trim(drBusca("Total"))
-                Firmadas = Trim(drBusca("Firmadas"))
+                Total = Total + CInt(drBusca("Total"))
+                Firmadas = Firmadas + CInt(drBusca("Firmadas"))
             End While
         End If
 
@@ -387,6 +394,7 @@ Error_Renamed:
 
 Error_Renamed:
         Cursor = Cursors.Default
+        If drBusca IsNot Nothing Then drBusca.Close()
         drBusca = Nothing
         MsgBox(Err.Description,, "Error ( Valida Datos )")
     End Function
@@ -492,7 +500,7 @@ Error_Renamed:
                         'Ponemos en la variable "Documento_Xml" la ruta del archivo seleccionado
                         Documento_Xml = OpenXML.FileName
 
-                        Dim Doc_XML As XmlTextReader 'Variable que contendrá el archivo XML
+                        Dim Doc_XML As XmlTextReader = Nothing 'Variable que contendrá el archivo XML
                         Dim sql_XML As Data.SqlTypes.SqlXml 'Variable que recibe el archivo XML
                         'Ponemos dentro de la variable sql_XML el archivo cargado
                         Try
@@ -509,6 +517,8 @@ Error_Renamed:
                                    "Esto para asegurarse de que su XML tenga un formato correcto." & vbLf & vbLf &
                                    "En caso de no visualizar un XML favor de solicitar nuevamente sus documentos fiscales, ya sea con su proveedor o directamente al SAT." & vbLf, MsgBoxStyle.Critical, "Error de XML")
                             Exit Sub
+                        Finally
+                            If Doc_XML IsNot Nothing Then Doc_XML.Close()
                         End Try
                         'Una vez armado enviamos los parametros al proceso de carga del Xml
                         If GuardarNCRCFDI(sql_XML, NumeroContrato) = True Then
