@@ -136,6 +136,7 @@ Public Class frmPreciosArticulos
                     Dim bitmap As New Bitmap(15, 20)
                     Dim graph As Graphics = Graphics.FromImage(bitmap)
                     graph.DrawImage(img, 0, 0, 15, 20)
+                    graph.Dispose()
                     imgPeque = bitmap
                 Else
                     imgPeque = img
@@ -184,6 +185,7 @@ Public Class frmPreciosArticulos
 
         Exit Sub
 L0:
+        If Not IsNothing(dtReader) Then dtReader.Close()
         dtReader = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (Error al Cargar Grid)")
