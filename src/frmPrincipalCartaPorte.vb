@@ -54,17 +54,20 @@ Public Class frmPrincipalCartaPorte
     Private Sub SustituyeForma(ByRef nuevaForma As Form, ByRef nombreVerificacion As String, ByRef esOrigen As Boolean)
 
         ' Any error in this method, such as a failed access query or an empty result, jumps to the
-        ' end, so the tab that was open stays shown.
+        ' end, where it is shown and the tab that was open is put back.
+        Dim formaAnterior As Form = _frm
         On Error GoTo L2
         ' Until a key exists, only the origin tab may open, because saving the origin is what
         ' creates the document.
         If String.IsNullOrWhiteSpace(_llaveCartaPorte) Then
             If Not esOrigen Then
                 MsgBox("Es necesario crear un origen", vbExclamation, "Error (Cambiar pestaña)")
+                nuevaForma.Dispose()
                 Exit Sub
             End If
         ElseIf Not CBool(_operacionesController.ConsultaAccesos(_llaveCartaPorte).Rows(0)(nombreVerificacion)) Then
             MsgBox("No es posible acceder a esta pestaña todavía.", vbExclamation, "Error (Cambiar pestaña)")
+            nuevaForma.Dispose()
             Exit Sub
         End If
         pnlForma.Controls.Clear()
@@ -75,7 +78,13 @@ Public Class frmPrincipalCartaPorte
         _frm.Dock = DockStyle.Fill
         pnlForma.Controls.Add(nuevaForma)
         _frm.Show()
+        If formaAnterior IsNot Nothing Then formaAnterior.Dispose()
+        Exit Sub
 L2:
+        MsgBox(Err.Description, vbExclamation, "Error (Cambiar pestaña)")
+        nuevaForma.Dispose()
+        _frm = formaAnterior
+        If formaAnterior IsNot Nothing AndAlso Not pnlForma.Controls.Contains(formaAnterior) Then pnlForma.Controls.Add(formaAnterior)
     End Sub
 
     ''' <summary>
@@ -154,9 +163,6 @@ L2:
     End Sub
 
     Private Sub btnOrigen_Click(sender As Object, e As EventArgs) Handles btnOrigen.Click
-        ' All strips are cleared first so that only one tab shows as selected.
-        QuitarTabSeleccionado()
-        PanelSelectedOrigen.BackColor = ColorTabSeleccionado
         Dim llaveUbicacionOrigen As String = String.Empty
         Dim indiceUbicaciones As DataTable = _cartaPorteController.ObtenIndiceUbicaciones()
         ' The first row flagged as origin wins. The key stays empty when no row is flagged.
@@ -168,15 +174,18 @@ L2:
         Next
         Dim nuevaForma As Form = New frmUbicacion(_cartaPorteController, "OR", llaveUbicacionOrigen)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaOrigen", True)
-        ' When the origin saves, CreacionExitosa stores the new keys and builds a new controller.
-        ' The open origin form keeps the controller it was built with, and tabs opened later get
-        ' the new one.
-        AddHandler DirectCast(_frm, frmUbicacion).ModificacionExitosa, AddressOf CreacionExitosa
+        If _frm Is nuevaForma Then
+            ' All strips are cleared first so that only one tab shows as selected.
+            QuitarTabSeleccionado()
+            PanelSelectedOrigen.BackColor = ColorTabSeleccionado
+            ' When the origin saves, CreacionExitosa stores the new keys and builds a new controller.
+            ' The open origin form keeps the controller it was built with, and tabs opened later get
+            ' the new one.
+            AddHandler DirectCast(_frm, frmUbicacion).ModificacionExitosa, AddressOf CreacionExitosa
+        End If
     End Sub
 
     Private Sub btnDestino_Click(sender As Object, e As EventArgs) Handles btnDestino.Click
-        QuitarTabSeleccionado()
-        PanelSelectedDestino.BackColor = ColorTabSeleccionado
         Dim llaveUbicacionDestino As String = String.Empty
         Dim indiceUbicaciones As DataTable = _cartaPorteController.ObtenIndiceUbicaciones()
         ' The first row flagged as final destination wins. The key stays empty when no row is
@@ -189,34 +198,46 @@ L2:
         Next
         Dim nuevaForma As Form = New frmUbicacion(_cartaPorteController, "DE", llaveUbicacionDestino)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinos")
+        If _frm Is nuevaForma Then
+            QuitarTabSeleccionado()
+            PanelSelectedDestino.BackColor = ColorTabSeleccionado
+        End If
     End Sub
 
     Private Sub btnDestinosIntermedios_Click(sender As Object, e As EventArgs) Handles btnDestinosIntermedios.Click
-        QuitarTabSeleccionado()
-        PanelSelectedParadas.BackColor = ColorTabSeleccionado
         Dim nuevaForma As Form = New frmDestinosIntermedios(_cartaPorteController)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinosIntermedios")
+        If _frm Is nuevaForma Then
+            QuitarTabSeleccionado()
+            PanelSelectedParadas.BackColor = ColorTabSeleccionado
+        End If
     End Sub
 
     Private Sub btnCarga_Click(sender As Object, e As EventArgs) Handles btnCarga.Click
-        QuitarTabSeleccionado()
-        PanelSelectedCarga.BackColor = ColorTabSeleccionado
         Dim nuevaForma As Form = New frmMercancia(_cartaPorteController)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaMercancias")
+        If _frm Is nuevaForma Then
+            QuitarTabSeleccionado()
+            PanelSelectedCarga.BackColor = ColorTabSeleccionado
+        End If
     End Sub
 
     Private Sub btnTransporte_Click(sender As Object, e As EventArgs) Handles btnTransporte.Click
-        QuitarTabSeleccionado()
-        PanelSelectedTransporte.BackColor = ColorTabSeleccionado
         Dim nuevaForma As Form = New frmTransporte(_cartaPorteController)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaTransporte")
+        If _frm Is nuevaForma Then
+            QuitarTabSeleccionado()
+            PanelSelectedTransporte.BackColor = ColorTabSeleccionado
+        End If
     End Sub
 
     Private Sub btnOperador_Click(sender As Object, e As EventArgs) Handles btnOperador.Click
-        QuitarTabSeleccionado()
-        PanelSelectedOperador.BackColor = ColorTabSeleccionado
         Dim nuevaForma As Form = New frmOperador(_cartaPorteController)
         SustituyeForma(nuevaForma, "PuedeAccederPestanaOperador")
+        If _frm Is nuevaForma Then
+            QuitarTabSeleccionado()
+            PanelSelectedOperador.BackColor = ColorTabSeleccionado
+        End If
     End Sub
 
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
