@@ -217,6 +217,7 @@ Partial Public Class frmProyeccionCob
         dr = Nothing
         Exit Sub
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -268,7 +269,7 @@ L0:
                     bVerificado = False
                 End If
 
-                GridHistorial.Rows.Add(bVerificado, Format(dr("Fecha"), "dd/MM/yyyy"), Trim(dr("TipoDocumento")), Trim(dr("Documento")), Format(dr("FechaVence"), "dd/MM/yyyy"), Trim(dr("DV")), Format(dr("FechaPago"), "dd/MM/yyyy"), Trim(dr("Reps")), FormatCurrency(dr("Total"), -1), FormatCurrency(dr("SaldoDocto"), -1), FormatCurrency(dr("SaldoProyectado"), -1), Format(dr("FechaCompromiso"), "dd/MM/yyyy"), Trim(dr("Observaciones")), Trim(dr("Cve_Documento")))
+                GridHistorial.Rows.Add(bVerificado, Format(dr("Fecha"), "dd/MM/yyyy"), Trim(dr("TipoDocumento").ToString()), Trim(dr("Documento").ToString()), Format(dr("FechaVence"), "dd/MM/yyyy"), Trim(dr("DV")), Format(dr("FechaPago"), "dd/MM/yyyy"), Trim(dr("Reps")), FormatCurrency(dr("Total"), -1), FormatCurrency(dr("SaldoDocto"), -1), FormatCurrency(dr("SaldoProyectado"), -1), Format(dr("FechaCompromiso"), "dd/MM/yyyy"), Trim(dr("Observaciones")), Trim(dr("Cve_Documento")))
 
                 dSaldo = dSaldo + dr("SaldoDocto")
                 dSaldoProyectado = dSaldoProyectado + dr("SaldoProyectado")
@@ -323,6 +324,7 @@ L0:
 
         Exit Sub
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -417,6 +419,7 @@ L0:
             Me.Cursor = Cursors.Default
             RellenaGridDoctos()
             txtComentarios.Clear()
+            ReprogramarPago = True
         End If
         Exit Function
 L0:
