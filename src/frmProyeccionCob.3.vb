@@ -80,6 +80,7 @@ Partial Public Class frmProyeccionCob
 ' Any runtime error, such as a closed connection or a missing column, lands here and returns
 ' False. The caller then also shows its "not located" message.
 ErrTrae:
+        If Not lodr Is Nothing AndAlso Not lodr.IsClosed Then lodr.Close()
         lodr = Nothing
         TraerDatosProyCob = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosProyCob )")
@@ -293,6 +294,7 @@ ErrTrae:
 ' On error the cursor is restored, but the window title keeps the previous record count.
 ErrRellena:
         Me.Cursor = Cursors.Default
+        If Not idrSerie Is Nothing AndAlso Not idrSerie.IsClosed Then idrSerie.Close()
         idrSerie = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
