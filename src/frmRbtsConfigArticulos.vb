@@ -140,6 +140,7 @@ L0:
         TxtArticuloDet.Text = Trim(rd1.Item("Articulo"))
         txtUVta.Text = rd1.Item("UnidadVta")
         txtNomArticuloDet.Text = rd1.Item("Nombre")
+        txtCodigoProveedor.Text = Trim(rd1.Item("CodigoProveedor"))
         CboCalculoPor.Text = rd1.Item("CalculoPor")
         TraerDatos = True
 
