@@ -300,7 +300,7 @@ ErrCarga:
     ''' Keeps the due date in step with the document date while iOpcEx1 = 1.
     ''' </summary>
     Private Sub DpFecha_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DpFecha.ValueChanged
-        If iOpcEx1 = 1 Then
+        If iOpcEx1 = 1 And IsNumeric(txtPlazo.Text) Then
             txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
     End Sub
@@ -330,20 +330,21 @@ ErrCarga:
             Exit Sub
         End If
 
-        ' The current grid row index is used directly as the row index in dtDetallePedidoVta.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("CodigoArticulo").ToString.Trim = "---" Then
+        ' The table row bound to the current grid row is the one checked and removed.
+        Dim rowSel As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If rowSel.Item("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
 
         ' Rows with a PedidoTaller value are copied into dtDetallePedidoVtaTempo before being
         ' removed; rows without one are simply deleted.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If rowSel.Item("PedidoTaller").ToString.Length <= 0 Then
+            rowSel.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(rowSel.ItemArray)
+            rowSel.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", MsgBoxStyle.Information, "Atencion")
         End If
         ' Every existing freight line is dropped first so that at most one is present after the
