@@ -23,7 +23,7 @@ Partial Public Class frmReFacturacion
                     + " V.direccionfac,   " _
                     + " V.ciudadfac,      " _
                     + " V.edofac,         " _
-                    + " V.PaisFac,Coalesce(V.c_Pais,'MXN') as c_Pais, " _
+                    + " V.PaisFac,Coalesce(V.c_Pais,'MEX') as c_Pais, " _
                     + " V.CPostalFac,     " _
                     + " V.rfc,            " _
                     + " V.NoCtaPago,      " _
@@ -133,6 +133,7 @@ Partial Public Class frmReFacturacion
 
 ' On any error the message is shown and controls already filled keep their new values.
 Err_Carga_Pedido:
+        If tEncabezado IsNot Nothing Then tEncabezado.Close()
         tEncabezado = Nothing
 
         MsgBox(Err.Description, 0, "Error ( TraerDatosDevolucion )")
