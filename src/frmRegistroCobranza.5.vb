@@ -118,6 +118,7 @@ Partial Public Class frmRegistroCobranza
 ' The fill routines called above trap their own errors. A failure inside them still leaves this
 ' function returning True.
 TraerDatosMovimiento_Error:
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         TraerDatosMovimientoCobranza = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosMovimientoCobranza )")
@@ -173,6 +174,7 @@ TraerDatosMovimiento_Error:
 
 _Err:
         Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
@@ -268,6 +270,7 @@ _Err:
 
 tErr:
         Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
 
@@ -348,6 +351,7 @@ tErr:
 
 tErr:
         Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
     End Sub
