@@ -613,6 +613,7 @@ ErrorS:
 
         Exit Function
 ErrorS:
+        If Ador IsNot Nothing AndAlso Not Ador.IsClosed Then Ador.Close()
         Ador = Nothing
         ActualizaDatosMovimientoCobranza = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( ActualizaDatosMovimientoCobranza )")
