@@ -88,6 +88,7 @@ Partial Public Class frmRegistroCobranzaGerente
         dr = Nothing
         Exit Function
 L0:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         TraerDatosMovimientoCobranza = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosMovimientoCobranza )")
@@ -198,6 +199,7 @@ L0:
         Exit Sub
 L0:
         Cursor = Cursors.Default
+        If drD IsNot Nothing AndAlso Not drD.IsClosed Then drD.Close()
         drD = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
     End Sub
