@@ -483,7 +483,9 @@ merr:
             ' The dollar amount is pesos divided by the exchange rate. For example, 1,850.00 at a
             ' rate of 18.50 gives 100.00. CDbl reads the currency-formatted text back into a
             ' number.
-            TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
+            If IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) <> 0 Then
+                TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
+            End If
         End If
 
     End Sub
@@ -494,7 +496,7 @@ merr:
             Dim hoy As Date = Date.Today
             ' After day 3 of the month this only warns. The user can still choose to continue.
             If hoy.Day > 3 Then
-                If MsgBox("Los pagos tardios del cierre son para los primeros " & 3 & " DIAS del mes. Hoy es dia " & Date.Today.Day & ". ¿Aplicar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, "Pagos Gerente - Cierre") = MsgBoxResult.No Then
+                If MsgBox("Los pagos tardios del cierre son para los primeros " & 3 & " DIAS del mes. Hoy es dia " & Date.Today.Day & ". ¿Aplicar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Pagos Gerente - Cierre") = MsgBoxResult.No Then
                     Exit Sub
                 End If
             End If
