@@ -136,6 +136,7 @@ Err_btnDesaplicar_Click:
 
 ' Any error shows its message and returns False.
 Err_ActualizaDatosMovimientoCobranza:
+        If dtDocs IsNot Nothing Then dtDocs.Close()
         dtDocs = Nothing
         ActualizaDatosMovimientoCobranza = False
         MsgBox(Err.Description, vbOKOnly, "Error ( ActualizaDatosMovimientoCobranza )")
@@ -269,11 +270,11 @@ Err_ActualizaDatosMovimientoCobranza:
         ' DOLARES derives pesos from dollars. Any other currency derives dollars as pesos divided
         ' by the rate. Example: 1750 / 17.5 = 100.
         If UCase(Trim(CboMoneda.Text)) = "DOLARES" Then
-            If CDbl(TxtTotalDepositoDolares.Text) > 0 Then
+            If TxtTotalDepositoDolares.Text.Trim.Length > 0 AndAlso CDbl(TxtTotalDepositoDolares.Text) > 0 Then
                 TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(TxtTotalDepositoDolares.Text) * CDbl(txtTipoCambio.Text))
             End If
         Else
-            If CDbl(TxtTotalDepositoPesos.Text) > 0 Then
+            If TxtTotalDepositoPesos.Text.Trim.Length > 0 AndAlso CDbl(TxtTotalDepositoPesos.Text) > 0 Then
                 TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
             End If
         End If
@@ -386,7 +387,7 @@ Err_ActualizaDatosMovimientoCobranza:
         Dim MiCelda2 As String
         Dim ContenidoXML As String
 
-        MiFila = Grid.CurrentRow.Index
+        MiFila = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
 
         If MiFila >= 0 Then
             MiCelda0 = Grid.Rows(MiFila).Cells("ColMovimiento").Value
