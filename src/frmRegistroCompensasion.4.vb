@@ -26,7 +26,7 @@ Partial Public Class frmRegistroCompensasion
                 MsgBox("No es posible registrar una compensacion sin haber especificado el proveedor, " &
                    "Verifica Codigo de Proveedor Para Continuar", MsgBoxStyle.Critical,
                    "Proveedor Incorrecto para Cotizacion")
-                TxtCliente.Focus()
+                TxtProovedor.Focus()
                 Exit Sub
             End If
 
@@ -544,6 +544,7 @@ LLerr:
 
         Exit Function
 LLerr:
+        If Not Dr Is Nothing Then Dr.Close()
         Dr = Nothing
         ' Any error makes the function return False after the message.
         ActualizaDatosMovimientoCobranza = False
