@@ -118,6 +118,7 @@ Partial Public Class frmRemisiones
 
                 Loop
             End If
+            Lector.Close()
             ' The grid is rebound only when rows were added, so on any other answer it keeps
             ' showing the previous data.
             GridArti.DataSource = dtDetallePedidoVta
@@ -130,6 +131,8 @@ Partial Public Class frmRemisiones
 Error_:
         Row(0) = "NO"
         Row(1) = 0
+        If Lector IsNot Nothing AndAlso Not Lector.IsClosed Then Lector.Close()
+        VTAS_SPR_EsArticuloMenudeo = Row
         Cmd = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "VTAS_SPR_EsArticuloMenudeo")
 
@@ -182,8 +185,11 @@ Error_:
         'Aqui checo si tiene promociones 
         If CLI_SP_Tiene_Promocion(Me.TxtCodigoArticulo.Text, CDbl(txtCantidad.Text), Me.cboSucursal.Text) = 1 Then
             Glb_iTienePromocion = 1
-            ' The promotion dialog opens only when no default instance exists. If one does exist,
-            ' it is discarded and nothing is shown this time.
+            ' Any existing default instance is discarded first, so the promotion dialog opens
+            ' with a new instance each time.
+            If My.Forms.m_frmSeleccionarPromo IsNot Nothing Then
+                My.Forms.frmSeleccionarPromo = Nothing
+            End If
             If My.Forms.m_frmSeleccionarPromo Is Nothing Then
 
                 ' The previous choice is cleared, so only what this dialog sets remains in the
@@ -207,6 +213,9 @@ Error_:
 
         ' A special price is in effect only when it differs from the list price. The floor is then
         ' the special price, otherwise the list price.
+        If IsNumeric(TxtPrecio.Text) = False Then
+            TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text)
+        End If
         If CDbl(txtPrecioEspecial.Text) <> CDbl(txtPrecioLista.Text) Then '--- Con precio especial
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioEspecial.Text) Then
                 MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", MsgBoxStyle.Exclamation, "Revisa tu informacion")
@@ -253,9 +262,11 @@ Error_:
             iTieneSolicitudPrecio = 0
             iTienePrecioAutorizado = 0
         End If
+        LectorSQL.Close()
         Exit Sub
 
 Err_drill:
+        If LectorSQL IsNot Nothing AndAlso Not LectorSQL.IsClosed Then LectorSQL.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Sub
 
@@ -316,21 +327,22 @@ Err_Control:
 
         ' "---" marks the generated freight line. It is removed only by the recalculation below,
         ' never by the user.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("CodigoArticulo").ToString.Trim = "---" Then
+        Dim FilaActual As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If FilaActual("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
 
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("PedidoTaller").ToString.Length <= 0 Then
-            ' Table rows are looked up by the grid row's position, so the grid must list the
-            ' table's rows in the same order.
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If FilaActual("PedidoTaller").ToString.Length <= 0 Then
+            ' The table row is taken from the grid row's bound item, so the grid order does
+            ' not matter.
+            FilaActual.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
             ' The row values are copied before Delete, because a deleted row's current values can
             ' no longer be read.
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(FilaActual.ItemArray)
+            FilaActual.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", MsgBoxStyle.Information, "Atencion")
         End If
 
