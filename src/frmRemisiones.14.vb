@@ -5,6 +5,8 @@ Partial Public Class frmRemisiones
     Inherits System.Windows.Forms.Form
 
 #Region "EnTransito"
+    Private _EnTransitoSumado As Decimal
+
     ''' <summary>
     ''' Adds the in-transit quantity to stock and availability when the checkbox is ticked and takes
     ''' it off when unticked. For example, stock 10 with 4 in transit shows 14, then 10 again.
@@ -14,12 +16,15 @@ Partial Public Class frmRemisiones
         On Error Resume Next
         If chkSobrePedido.Checked = True Then
             txt_EnTransito.Enabled = True
-            TxtExistencia.Text = Decimal.Parse(TxtExistencia.Text) + Decimal.Parse(txt_EnTransito.Text)
-            txtDisponible.Text = Decimal.Parse(txtDisponible.Text) + Decimal.Parse(txt_EnTransito.Text)
+            _EnTransitoSumado = 0
+            _EnTransitoSumado = Decimal.Parse(txt_EnTransito.Text)
+            TxtExistencia.Text = Decimal.Parse(TxtExistencia.Text) + _EnTransitoSumado
+            txtDisponible.Text = Decimal.Parse(txtDisponible.Text) + _EnTransitoSumado
         Else
             txt_EnTransito.Enabled = False
-            TxtExistencia.Text = Decimal.Parse(TxtExistencia.Text) - Decimal.Parse(txt_EnTransito.Text)
-            txtDisponible.Text = Decimal.Parse(txtDisponible.Text) - Decimal.Parse(txt_EnTransito.Text)
+            TxtExistencia.Text = Decimal.Parse(TxtExistencia.Text) - _EnTransitoSumado
+            txtDisponible.Text = Decimal.Parse(txtDisponible.Text) - _EnTransitoSumado
+            _EnTransitoSumado = 0
         End If
     End Sub
 
@@ -62,7 +67,7 @@ Partial Public Class frmRemisiones
         txt_EnTransito.Text = Cantidad
     End Sub
     Private Sub BtnGeneraFactura_Click(sender As Object, e As EventArgs) Handles BtnGeneraFactura.Click
-        ' Any error jumps to the end of the handler without a message.
+        ' Any error jumps to the end of the handler, which restores the cursor and shows a message.
         On Error GoTo L0
         Dim Index As Integer = Grid.CurrentRow.Index
         Cursor.Current = Cursors.WaitCursor
@@ -98,7 +103,9 @@ Partial Public Class frmRemisiones
             End If
 
         End If
+        Exit Sub
 L0:
-
+        Cursor.Current = Cursors.Default
+        MsgBox("Error al generar la factura: " & Err.Description, MsgBoxStyle.Critical, "Error al facturar")
     End Sub
 End Class
