@@ -277,10 +277,10 @@ Partial Public Class frmRemisiones
         ' Guarded because SelectedIndex = 0 throws on an empty list.
         If (CboTipoFactorArt.Items.Count > 0) Then
             CboTipoFactorArt.SelectedIndex = 0
+        Else
+            CboTipoFactorArt.Text = 0
         End If
 
-
-        CboTipoFactorArt.Text = 0
         TxtImpIva.Text = 0
         txtPorcDescuento.Text = 0
         TxtDescuento.Text = 0
