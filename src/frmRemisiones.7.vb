@@ -136,6 +136,7 @@ Partial Public Class frmRemisiones
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If RsDetalle IsNot Nothing Then RsDetalle.Close()
         RsDetalle = Nothing
         MsgBox(Err.Description, , "Error ( RellenaGridDetalle )")
     End Sub
@@ -187,6 +188,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If RsCFDI IsNot Nothing Then RsCFDI.Close()
         RsCFDI = Nothing
         MsgBox(Err.Description, , "Error ( TraerListCFDIRelacionados )")
     End Sub
@@ -230,6 +232,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If RsAPlicaciones IsNot Nothing Then RsAPlicaciones.Close()
         RsAPlicaciones = Nothing
         MsgBox(Err.Description, , "Error ( TraerTraerAnticipos )")
     End Sub
