@@ -194,7 +194,7 @@ Partial Public Class frmRemisiones
                 ' row gives 100 * 10 * 0.05 = 50.
                 If wRow.Item("disponible") < 0 Then
                     ImportesSobrePedido = ImportesSobrePedido + (wRow.Item("PrecioVta") * wRow.Item("Cantidad")) * (wRow.Item("Porc_Sobre_Pedido") / 100)
-                Else
+                ElseIf wRow.Item("disponible") < wRow.Item("Cantidad") Then
                     ImportesSobrePedido = ImportesSobrePedido + (wRow.Item("PrecioVta") * (wRow.Item("Cantidad") - wRow.Item("disponible"))) * (wRow.Item("Porc_Sobre_Pedido") / 100)
                 End If
             Next
@@ -289,6 +289,7 @@ L1:
                                      ByVal Sucursal As String, ByVal PrecioVta As Double)
 
         Dim Cmd As SqlClient.SqlCommand = Nothing
+        Dim rdReader As SqlClient.SqlDataReader = Nothing
 
         On Error GoTo L0
 
@@ -337,7 +338,7 @@ L1:
         ' The procedure is executed a second time here to read its rows, so whatever it does runs
         ' twice when @msg is "SI".
         If Cmd.Parameters("@msg").Value = "SI" Then
-            Dim rdReader As SqlClient.SqlDataReader = Cmd.ExecuteReader
+            rdReader = Cmd.ExecuteReader
 
             If rdReader.HasRows Then
                 While rdReader.Read
@@ -400,6 +401,7 @@ L1:
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
                 End While
             End If
+            rdReader.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
 
@@ -407,6 +409,7 @@ L1:
         Exit Function
 ' On failure the message is shown and no further rows are added, but rows already appended stay.
 L0:
+        If rdReader IsNot Nothing Then rdReader.Close()
         Cmd = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
     End Function
