@@ -108,6 +108,7 @@ Partial Public Class frmRemisionesInterCias
 
                 End While
             End If
+            FilaC.Close()
 
             GridArti.DataSource = dtDetallePedidoVta
 
@@ -120,6 +121,8 @@ Err:
         ' On any error the caller gets "NO" and 0, and no rows are added.
         RegresaValor(0) = "NO"
         RegresaValor(1) = 0
+        If FilaC IsNot Nothing Then FilaC.Close()
+        VTAS_SPR_EsArticuloMenudeo = RegresaValor
         cs = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "VTAS_SPR_EsArticuloMenudeo")
     End Function
@@ -205,6 +208,9 @@ Err:
     Private Sub TxtPrecio_LostFocus(sender As Object, e As EventArgs) Handles TxtPrecio.LostFocus
         ' The floor is the special price when it differs from the list price, otherwise the list
         ' price. Every price box must hold numeric text, since CDbl raises on anything else.
+        If IsNumeric(TxtPrecio.Text) = False Then
+            TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text, -1)
+        End If
         If CDbl(txtPrecioEspecial.Text) <> CDbl(txtPrecioLista.Text) Then
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioEspecial.Text) Then
                 MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", 48, "Revisa tu informacion")
@@ -255,9 +261,11 @@ Err:
             iTienePrecioAutorizado = 0
 
         End If
+        Dr.Close()
 
         Exit Sub
 Err:
+        If Dr IsNot Nothing Then Dr.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Sub
 
@@ -320,19 +328,20 @@ Err1:
         End If
         'PARA QUITAR UN ARTICULO SOLO SE TIENE QUE BORRAR DEL DATAGRID
         'SIEMPRE AGARRA EL ACTUAL CELL, PORQUE EL GRID LO TOMA COMO VARIABLE CELL NO CONOCE LA FILA
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("CodigoArticulo").ToString.Trim = "---" Then
+        Dim filaActual As DataRow = DirectCast(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If filaActual("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", 64, "Atencion")
             Exit Sub
         End If
 
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index)("PedidoTaller").ToString.Length > 0 Then 'Si viene de un pedido de taller, los vamos guardando en una tabla temporal
+        If filaActual("PedidoTaller").ToString.Length > 0 Then 'Si viene de un pedido de taller, los vamos guardando en una tabla temporal
             ' The row is copied through ItemArray before Delete because a deleted DataRow no
             ' longer lets its values be read.
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(filaActual.ItemArray)
+            filaActual.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", 64, "Atencion")
         Else 'Si no viene de taller eliminamos normal
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            filaActual.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         End If
 
