@@ -128,12 +128,12 @@ Partial Public Class frmRemisionesInterCias
     ''' "V100C25.xml".
     ''' </summary>
     Private Sub BtnXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim i As Integer
+        Dim i As Integer = -1
         Dim sVenta, sCliente, sMovimiento As String
         Dim Str_XML As String
 
+        If Not IsNothing(Grid.CurrentRow) Then i = Grid.CurrentRow.Index
         If i >= 0 Then
-            i = Grid.CurrentRow.Index
             sVenta = Grid.Rows(i).Cells("ColVenta").Value
             sCliente = Grid.Rows(i).Cells("ColCliente").Value
             sMovimiento = sVenta.Trim + sCliente.Trim
@@ -195,11 +195,11 @@ Partial Public Class frmRemisionesInterCias
                 ' "rptRepDoctosClientes_A.rpt". It is loaded from
                 ' GlbRutaAccesoReportes\Glb_Modulo\.
                 NombreReporteCrystal = "rptRepDoctosClientes_" + Glb_Prefijo_Reporte + ".rpt"
-                Str_Titulo = "Reporte RESUMIDO del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
+                Str_Titulo = "Reporte RESUMIDO del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
             Case 2
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" + Glb_Prefijo_Reporte + ".rpt"
-                Str_Titulo = "Reporte RESUMIDO por VENDEDOR del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
+                Str_Titulo = "Reporte RESUMIDO por VENDEDOR del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
             Case 3
                 Dt = New dsClientes.RptRepVentasDataTable
