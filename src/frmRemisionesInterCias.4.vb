@@ -383,15 +383,14 @@ Partial Public Class frmRemisionesInterCias
                 pnlTipoEntrega.Visible = True
                 btnDomicilioReparto.Visible = True
             Else
-                ' Only the branch id is trimmed and upper-cased; the list entries are not. With
-                ' "S01, S02", branch "s01 " matches but branch "S02" does not, because the entry
-                ' is " S02".
-                If Glb_Sucursales_Reparto.Split(","c).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
+                ' The branch id and each list entry are trimmed and upper-cased. With
+                ' "S01, s02", both branch "s01 " and branch "S02" match.
+                If Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
                     pnlTipoEntrega.Visible = True
                 Else
                     pnlTipoEntrega.Visible = False
                 End If
-                If Glb_Sucursales_Reparto.Split(","c).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
+                If Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
                     btnDomicilioReparto.Visible = True
                 Else
                     btnDomicilioReparto.Visible = False
