@@ -65,7 +65,7 @@ Public Class frmFacturarPedidoVta
         ' abbreviated month in upper case and year. FormateaGrid must run only once, or the
         ' handler is attached again.
         AddHandler GridArtiConExistencia.CellFormatting, Sub(sender, e)
-                                                             If e.ColumnIndex = GridArtiConExistencia.Columns("Col_ETA").Index AndAlso Not e.Value Is Nothing Then
+                                                             If e.ColumnIndex = GridArtiConExistencia.Columns("Col_ETA").Index AndAlso Not e.Value Is Nothing AndAlso Not IsDBNull(e.Value) Then
                                                                  Dim valor As Date = CDate(e.Value)
 
                                                                  e.Value = valor.ToString("dd MMM yyyy").ToUpper
@@ -196,8 +196,9 @@ Public Class frmFacturarPedidoVta
             If GridArtiConExistencia.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected Then
                 ' Drawn after the custom fill so the selection outline stays visible on coloured
                 ' cells too.
-                Dim pen As New Pen(Color.Navy, 2)
-                e.Graphics.DrawRectangle(pen, e.CellBounds)
+                Using pen As New Pen(Color.Navy, 2)
+                    e.Graphics.DrawRectangle(pen, e.CellBounds)
+                End Using
             End If
 
         End If
@@ -263,7 +264,9 @@ Public Class frmFacturarPedidoVta
                             Me.Close()
 
                         ElseIf respuesta(0) = "2" Then 'no tiene existencia
-
+                            MsgBox("No se Cuenta con el Stock suficiente no es posible colocar el Pedido de Venta ", MsgBoxStyle.Information, "Atencion!")
+                        Else
+                            MsgBox("Ha ocurrido un error al intentar colocar el Pedido de Venta :" & lblPedido.Text.Trim, MsgBoxStyle.Exclamation, "Operacion Cancelada ")
                         End If
                     End If
 
@@ -299,18 +302,19 @@ Public Class frmFacturarPedidoVta
             MsgBox("Se ha generado la Factura " & RespuestaFactura(1) & " satisfactoriamente ", MsgBoxStyle.Information, "Cotizacion Facturada ")
             Me.Close()
         ElseIf RespuestaFactura(0) = "5" Or RespuestaFactura(0) = "2" Or RespuestaFactura(0) = "3" Then '<-Hubo error o el clientes usuario y ya no se generó la factura
-            ' For "2" the answer to the question is not used; both answers leave without opening
-            ' the authorisation form.
+            ' For "2" answered No the form is left without opening the authorisation form.
             If RespuestaFactura(0) = "2" Then
                 Dim myResponse2 As Integer
                 myResponse2 = MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida")
-                Me.Cursor = Cursors.Default
-                Exit Sub
+                If myResponse2 = vbNo Then
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
             ElseIf RespuestaFactura(0) = "3" Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
-            ' Only code "5" gets here. This sets fields on the default instance of
+            ' Code "5", and "2" answered Yes, get here. This sets fields on the default instance of
             ' FrmCliSolicitaAutorizacion to request an overdue-debt authorisation from COBRANZA;
             ' ShowDialog blocks until it closes, then this form closes.
             FrmCliSolicitaAutorizacion.txtTipoAutorizacion.Text = "CARTERA_VENCIDA"
@@ -361,8 +365,10 @@ Public Class frmFacturarPedidoVta
                 If respuesta(0) = "2" Then
                     Dim myResponse2 As Integer
                     myResponse2 = MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida")
-                    Me.Cursor = Cursors.Default
-                    Exit Sub
+                    If myResponse2 = vbNo Then
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
                 ElseIf respuesta(0) = "3" Then
                     Me.Cursor = Cursors.Default
                     Exit Sub
