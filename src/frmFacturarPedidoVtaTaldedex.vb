@@ -56,7 +56,7 @@ Public Class frmFacturarPedidoVtaTaldedex
             Sub(sender2, e2)
                 ' The string set here replaces the cell value, so this "dd MMM yyyy" upper-case
                 ' text is what shows, not the format set on Col_ETA above.
-                If e2.ColumnIndex = GridArtiConExistencia.Columns("Col_ETA").Index AndAlso e2.Value IsNot Nothing Then
+                If e2.ColumnIndex = GridArtiConExistencia.Columns("Col_ETA").Index AndAlso e2.Value IsNot Nothing AndAlso Not IsDBNull(e2.Value) Then
                     Dim fecha As Date = CDate(e2.Value)
 
                     e2.Value = fecha.ToString("dd MMM yyyy").ToUpper()
@@ -182,8 +182,9 @@ Public Class frmFacturarPedidoVtaTaldedex
 
             ' Dibuja el borde si la celda está seleccionada
             If GridArtiConExistencia.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected Then
-                Dim highlightPen As New Pen(Color.Navy, 2)
-                e.Graphics.DrawRectangle(highlightPen, e.CellBounds)
+                Using highlightPen As New Pen(Color.Navy, 2)
+                    e.Graphics.DrawRectangle(highlightPen, e.CellBounds)
+                End Using
             End If
         End If
 
@@ -221,18 +222,18 @@ Public Class frmFacturarPedidoVtaTaldedex
         End If
 
 
-        ' Status "0" returns the new invoice number in rst(1); "2" and "3" leave the form open;
-        ' "5" opens the authorization request; any other value is reported as an error.
+        ' Status "0" returns the new invoice number in rst(1); "3", and "2" answered No, leave the
+        ' form open; "5", and "2" answered Yes, open the authorization request; any other value is
+        ' reported as an error.
         If rst(0) = "0" Then
             MsgBox("Se ha generado la Factura " & rst(1) & " satisfactoriamente ", MsgBoxStyle.Information, "Cotizacion Facturada ")
             Me.Close()
         ElseIf rst(0) = "5" Or rst(0) = "2" Or rst(0) = "3" Then
 
             'Si el Cliente tiene Cartera Vencida Para Autorizacion
-            If rst(0) = "2" Then
-                ' Status "2" only shows this question and returns without opening the request
-                ' form.
-                MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida")
+            If rst(0) = "2" AndAlso MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida") = MsgBoxResult.No Then
+                ' Status "2" shows this question and, when answered No, returns without opening
+                ' the request form.
 
                 Me.Cursor = Cursors.Default
                 Exit Sub
@@ -296,8 +297,7 @@ Public Class frmFacturarPedidoVtaTaldedex
             Me.Close()
         ElseIf rst(0) = "5" Or rst(0) = "2" Or rst(0) = "3" Then
             'Si el Cliente tiene Cartera Vencida Para Autorizacion
-            If rst(0) = "2" Then
-                MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida")
+            If rst(0) = "2" AndAlso MsgBox("¿Deseas enviar una nueva solicitud de autorizacion para el pedido" & lblPedido.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Solicitud por Cartera Vencida") = MsgBoxResult.No Then
 
                 Me.Cursor = Cursors.Default
                 Exit Sub
