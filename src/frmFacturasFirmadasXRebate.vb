@@ -24,7 +24,7 @@ Public Class frmFacturasFirmadasXRebate
     ''' </summary>
     Sub CalcularPeriodo()
         cmbPeriodo.Items.Clear()
-        Do While fechainicio <= fechafin
+        Do While New Date(Year(fechainicio), Month(fechainicio), 1) <= fechafin
             cmbPeriodo.Items.Add(Year(fechainicio).ToString & Month(fechainicio).ToString("00"))
             fechainicio = fechainicio.AddMonths(1)
         Loop
@@ -136,7 +136,7 @@ Error_Handler:
     Private Sub dgvFacturasFirmadas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturasFirmadas.CellClick
         Dim RowIndex As Integer = e.RowIndex
         Dim imgbin() As Byte
-        If RowIndex >= 0 Then
+        If RowIndex >= 0 And e.ColumnIndex >= 0 Then
             Cursor = Cursors.WaitCursor
             If dgvFacturasFirmadas.Columns(e.ColumnIndex).Name.Trim = "ColSubirImg" Then
                 Dim file As New OpenFileDialog()
