@@ -264,7 +264,7 @@ Error_Renamed:
         Dim iRow As Integer
         iRow = e.RowIndex
 
-        If iRow < 0 Then
+        If iRow < 0 Or e.ColumnIndex < 0 Then
             Exit Sub
         End If
 
