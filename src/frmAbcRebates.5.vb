@@ -95,6 +95,7 @@ Partial Public Class frmAbcRebates
         Exit Sub
 Err_Lst:
         Me.Cursor = Cursors.Default
+        If Leer IsNot Nothing Then Leer.Close()
         Leer = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarGridFacturas )")
     End Sub
@@ -131,20 +132,21 @@ Err_Lst:
         Exit Sub
 Err_Lst:
         Me.Cursor = Cursors.Default
+        If Leer IsNot Nothing Then Leer.Close()
         Leer = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( AsignaFechasPeriodo )")
     End Sub
 
     ''' <summary>
-    ''' Fills both period combos with one yyyyMM entry per month from contract start to end. The
-    ''' loop compares full dates, so the start's day of month counts. A start on the 15th and an end
-    ''' on the 10th two months later gives only two entries. If start is after end, both combos stay
+    ''' Fills both period combos with one yyyyMM entry per month from contract start to end. Only
+    ''' the start's month is compared with the end, so a start on the 15th and an end on the 10th
+    ''' two months later gives three entries. If start is after end, both combos stay
     ''' empty and no period filter applies.
     ''' </summary>
     Public Sub CalcularPeriodo()
         Me.cmbperiodofactura.Items.Clear()
         Me.CboPeriodoD.Items.Clear()
-        Do While fechainicioFacturas <= fechafinFacturas
+        Do While New Date(Year(fechainicioFacturas), Month(fechainicioFacturas), 1) <= fechafinFacturas
             cmbperiodofactura.Items.Add(Year(fechainicioFacturas).ToString + Month(fechainicioFacturas).ToString("00"))
             Me.CboPeriodoD.Items.Add(Year(fechainicioFacturas).ToString + Month(fechainicioFacturas).ToString("00"))
             fechainicioFacturas = fechainicioFacturas.AddMonths(1)
@@ -340,6 +342,7 @@ Err_Lst:
         Exit Function
 Err_Lst:
         Me.Cursor = Cursors.Default
+        If Leer IsNot Nothing Then Leer.Close()
         Leer = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Valida Datos )")
         Exit Function
