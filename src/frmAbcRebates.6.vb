@@ -93,7 +93,7 @@ Partial Public Class frmAbcRebates
         ' The handler gives up control at the Await, so a second click could start another
         ' download. iOcupado blocks that until the first one ends.
         If iOcupado = 1 Then Exit Sub
-        If e.RowIndex < 0 Then Exit Sub
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         cmdRefrescar.Enabled = False
 
         Dim ColRevisa As String
