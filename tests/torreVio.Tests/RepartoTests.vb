@@ -330,6 +330,32 @@ Public Class RepartoTests
         Assert.Contains("@dtMovimientos=[('FAC-11')]", Assert.Single(Llamadas("CLI_SP_LiberarFacturaReparto")))
         F.Close()
     End Sub
+    ''' <summary>frmFacturasReparto: "select all" ticks only the delivered invoices, so the pending and
+    ''' in-transit ones are not released for collection.</summary>
+    <Fact>
+    Public Sub SeleccionarTodasLiberaSoloLasEntregadas()
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "S01"}))
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V1", "VENDEDOR"}))
+        Servidor.Responder("Nom_Empleados", Tabla({"Id_Empleado", "Nombre"}, {"7", "JUAN"}))
+        Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
+        Using New Avisos(DialogResult.OK)
+            Principal.MnuReparto.DropDownItems.Cast(Of ToolStripItem)().Single(Function(I) I.Text = "Facturas de reparto").PerformClick()
+        End Using
+        Dim F = Principal.MdiChildren.OfType(Of torreVio.frmFacturasReparto)().Single()
+        Servidor.Responder("ALM_SP_Rpt_Facturas_Reparto", Tabla({"iTipoentrega", "iAlmacen", "iReparto", "iCliente", "Id_Sucursal", "Fecha", "Movimiento", "Serie", "Folio", "iE_Fac_Alm", "iR_Fac_Alm", "iE_Alm_Fac", "iR_Alm_Fac", "OrdenReparto", "Repartidor", "Id_Cliente", "Cliente", "Vendedor", "total"},
+            {2, True, False, False, "S01", #5/6/2024#, "FAC-10", "A", "10", False, False, False, False, "", "", "3051", "CLIENTE UNO", "VENDEDOR", 1160D},
+            {2, True, True, False, "S01", #5/6/2024#, "FAC-12", "A", "12", True, False, False, False, "OR-3", "JUAN", "3053", "CLIENTE TRES", "VENDEDOR", 232D},
+            {1, True, True, True, "S01", #5/6/2024#, "FAC-11", "A", "11", False, False, False, False, "OR-2", "JUAN", "3052", "CLIENTE DOS", "VENDEDOR", 580D}))
+        Servidor.ResponderSalida("CLI_SP_LiberarFacturaReparto", "@iError", 0)
+        CartaPorteTests.Ctl(Of Button)(F, "cmdRefrescar").PerformClick()
+        CartaPorteTests.Ctl(Of CheckBox)(F, "chkSelect").Checked = True
+        Servidor.LimpiarRegistro()
+        Using New Avisos(DialogResult.OK)
+            CartaPorteTests.Ctl(Of Button)(F, "cmdLiberar").PerformClick()
+        End Using
+        Assert.Contains("@dtMovimientos=[('FAC-11')]", Assert.Single(Llamadas("CLI_SP_LiberarFacturaReparto")))
+        F.Close()
+    End Sub
     'The main window is closed after each test, so the next test opens it anew.
     Public Sub Dispose() Implements IDisposable.Dispose
         torreVio.My.MyProject.Forms.MdiPrincipal.Close()
