@@ -648,6 +648,24 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>Facturas - Rebates: the PDF of the period passes over an invoice still without its
+    ''' signed image instead of stopping on it.</summary>
+    <Fact>
+    Public Sub ElPdfDeFacturasDelRebatePasaPorLasQueNoTienenImagen()
+        Z5Facturas()
+        Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
+            {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", 1, #1/1/2026#, #1/31/2026#, "FINALIZADO", "ADMIN"}))
+        Dim F = Abrir(Of torreVio.frmFacturasRebates)(Function(P) P.MnuRebates, "Facturas - Rebates")
+        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Z5Pulsar(F, "btnFacturas")
+        Assert.Equal("NO IMG", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(F, "btnPdf")
+            Assert.Equal({"Se Genero el archivo PDF para el Rebate C-100"}, A.Mensajes)
+        End Using
+        F.Close()
+    End Sub
+
     ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
     Private Shared Sub Z5Facturas()
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
