@@ -666,6 +666,29 @@ Public Class RebatesTests
         F.Close()
     End Sub
 
+    ''' <summary>Facturas Firmadas por Rebate: with no month chosen (the contract does not cover the
+    ''' current one), uploading an invoice's image asks for the month instead of failing.</summary>
+    <Fact>
+    Public Sub SubirUnaImagenSinMesPideElMes()
+        Z5Facturas()
+        Servidor.Responder("RbtRebates", Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
+            {"C-100", "C-100 ACEITES", #1/1/2025#, #3/3/2025#}))
+        Dim F = Abrir(Of torreVio.frmFacturasFirmadasXRebate)(Function(P) P.MnuRebates, "Facturas Firmadas por Rebate")
+        Assert.Equal("", Ctl(Of ComboBox)(F, "cmbPeriodo").Text)
+        Dim Imagen = IO.Path.Combine(IO.Path.GetTempPath(), "firmada_" & Guid.NewGuid().ToString("N") & ".jpg")
+        Using B As New Drawing.Bitmap(60, 40)
+            B.Save(Imagen, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK, Sub(D) ElegirArchivo(D, Imagen))
+            Clic(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas"), "ColSubirImg", 0)
+            Assert.Equal({"Seleccione un periodo"}, A.Mensajes)
+        End Using
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.StartsWith("RPC RBT_Actualiza_Img_Facturas"))
+        IO.File.Delete(Imagen)
+        F.Close()
+    End Sub
+
     ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
     Private Shared Sub Z5Facturas()
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
