@@ -232,6 +232,19 @@ Public Class CartaPorteTests
         Assert.Empty(RepartoTests.Llamadas("ccp.OperadorGuarda"))
     End Sub
 
+    ''' <summary>A foreign operator already saved with the waybill opens as foreign, with its tax id
+    ''' box the one to fill.</summary>
+    <Fact>
+    Public Sub ElOperadorExtranjeroGuardadoAbreComoExtranjero()
+        Servidor.Responder("OperadorCarga", Tabla({"TipoFigura", "RfcFiguraTransporte", "NumLicencia", "EsTransportistaExtranjero", "EsTransportistaNacional", "NumRegIdTribTransportista", "Nombre", "ApPaterno", "ApMaterno", "ResidenciaFiscalFigura", "Calle", "NumeroExterior", "NumeroInterior", "SinNumeroInterior", "SinNumeroExterior", "Pais", "Estado", "Municipio", "Localidad", "Colonia", "CodigoPostal", "Referencia", "PartesTransporte"},
+            {"01;1", "", "LIC-900", True, False, "TX-445566", "JOHN", "SMITH", "", "USA", "MAIN", "10", "", True, False, "MEX", "MEX", "MEX", "MEX", "MEX", "MEX", "", ""}))
+        Dim F = CType(Pestana("btnOperador"), torreVio.frmOperador)
+        Assert.True(Ctl(Of RadioButton)(F, "rbOperadorExtranjero").Checked)
+        Assert.False(Ctl(Of RadioButton)(F, "rbOperadorMexicano").Checked)
+        Assert.True(Ctl(Of TextBox)(F, "txtNumRegIdTribFiscOperador").Enabled)
+        Assert.Equal("TX-445566", Ctl(Of TextBox)(F, "txtNumRegIdTribFiscOperador").Text)
+    End Sub
+
     <Fact>
     Public Sub LaMercanciaTecleadaSeValidaYSeGuarda()
         RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
