@@ -93,6 +93,7 @@ Partial Public Class frmNCGarantias
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
         DR = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
@@ -369,6 +370,7 @@ L0:
 
         Exit Function
 L0:
+        If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
         DR = Nothing
         TraerDatosGarantia = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosGarantia )")
@@ -396,7 +398,7 @@ L0:
             If TxtConcepto.Text.Trim.Length <= 0 Then
 
                 MsgBox("El Campo Concepto es obligatorio", vbCritical, "Concepto Incorrecto")
-                TxtConceptoFactura.Focus()
+                TxtConcepto.Focus()
                 Exit Sub
 
             End If
