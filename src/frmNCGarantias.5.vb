@@ -77,9 +77,9 @@ Err_Handler:
             Exit Sub
         End If
 
-        ' The row is deleted from the table by the grid's current index. The grid is then rebound
+        ' The table row bound to the grid's current row is deleted. The grid is then rebound
         ' to the same table.
-        dtDetalleNCRGarantias.Rows(GridArti.CurrentRow.Index).Delete()
+        CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
 
         GridArti.DataSource = dtDetalleNCRGarantias
 
@@ -357,6 +357,7 @@ Err_Handler:
 
         Exit Sub
 Err_Handler:
+        If rstFacturas IsNot Nothing Then rstFacturas.Close()
         rstFacturas = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosNCR )")
@@ -390,7 +391,7 @@ Err_Handler:
         Dim CantFact As Double = 0
 
         'Se Actualiza los datos
-        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLENGARANTIA" And AccionNCRGarantias = 1 Or AccionNCRGarantias = 2 Then
+        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLENGARANTIA" And (AccionNCRGarantias = 1 Or AccionNCRGarantias = 2) Then
 
             'Conversion de variables
             dCantidad = Val(GridArti.Rows(e.RowIndex).Cells("ColFacturado").Value)
@@ -417,15 +418,15 @@ Err_Handler:
             Total = dImporte + iva
 
 
-            ' The grid row index is used directly on dtDetalleNCRGarantias, so grid rows must stay
-            ' in the same order as the table rows.
-            dtDetalleNCRGarantias.Rows(e.RowIndex).Item("Cantidad") = CantFact
-            dtDetalleNCRGarantias.Rows(e.RowIndex).Item("CantFact") = dCantidad
+            ' The table row bound to the edited grid row is updated in dtDetalleNCRGarantias.
+            Dim drFila As DataRow = CType(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            drFila.Item("Cantidad") = CantFact
+            drFila.Item("CantFact") = dCantidad
             ' The "subtotal" column receives the amount including IVA, and "ImporteGarantia" the
             ' amount before IVA. Both are stored as formatted text with two decimals.
-            dtDetalleNCRGarantias.Rows(e.RowIndex).Item("subtotal") = FormatNumber(Total, 2)
-            dtDetalleNCRGarantias.Rows(e.RowIndex).Item("impuesto") = FormatNumber(iva, 2)
-            dtDetalleNCRGarantias.Rows(e.RowIndex).Item("ImporteGarantia") = FormatNumber(dImporte, 2)
+            drFila.Item("subtotal") = FormatNumber(Total, 2)
+            drFila.Item("impuesto") = FormatNumber(iva, 2)
+            drFila.Item("ImporteGarantia") = FormatNumber(dImporte, 2)
 
 
             ' Compute returns DBNull when no row has Cantidad>0, so each total falls back to 0.
