@@ -92,6 +92,7 @@ Partial Public Class frmGarantias
 ' Any failure while reading jumps here, leaving the grid holding whatever rows were already added.
 ErrorS:
         Cursor = Cursors.Default
+        If Reader IsNot Nothing Then Reader.Close()
         Reader = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
