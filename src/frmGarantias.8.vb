@@ -425,6 +425,9 @@ ErrorGrid:
 Error_Reporte:
 
 
+        If Not Reader Is Nothing AndAlso Not Reader.IsClosed Then
+            Reader.Close()
+        End If
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
 
     End Sub
@@ -483,7 +486,7 @@ Error_Reporte:
     ''' </summary>
     Private Sub GridArti_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridArti.CellEndEdit
         Dim iva, subtotal, importe, dImpIva, precioventa, dCantidad, total As Double
-        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
             '12/03/2012. REQ.11336
             dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
             precioventa = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
