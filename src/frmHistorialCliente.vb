@@ -68,7 +68,7 @@ Public Class frmHistorialCliente
         CmbMes.Items.Insert(11, "NOVIEMBRE")
         CmbMes.Items.Insert(12, "DICIEMBRE")
 
-        CmbMes.SelectedValue = Month(Date.Now)
+        CmbMes.SelectedIndex = Month(Date.Now)
         CmbEjercicio.Text = Year(Date.Now)
 
         Call pubRellenarCboSucursales(CboSucursalConsulta, True, Glb_TipoSucursales_Clientes)
@@ -140,8 +140,8 @@ Public Class frmHistorialCliente
             Busca = Busca & " And Cta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & " 00:00:00'"
             Busca = Busca & " And Cta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
         ElseIf rbtnOpt3.Checked Then
-            Busca = Busca & " And year(Cta.Fecha) = " & CmbEjercicio.Text
-            Busca = Busca & " And month(Cta.Fecha) = " & CmbMes.SelectedValue
+            Busca = Busca & " And year(Cta.Fecha) = " & Val(CmbEjercicio.Text)
+            Busca = Busca & " And month(Cta.Fecha) = " & CmbMes.SelectedIndex
         End If
         If Len(Trim(txtFolio.Text)) > 0 Then
             ' Partial match, so folio 12 also finds 112 and 1203. The parameter is bound in
@@ -331,7 +331,7 @@ Public Class frmHistorialCliente
                     Grid.Rows(Grid.Rows.Count - 1).Cells("ColTipoServicio").Style.BackColor = Color.LightSalmon
                     Grid.Rows(Grid.Rows.Count - 1).Cells("ColMovimientoTaller").Style.BackColor = Color.LightSalmon
                 End If
-                If iDiasVencidos >= 1 Then
+                If iDiasVencidos <= -1 Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightPink
                 End If
                 ' Cargo and Abono cells keep their own colours whatever colour the row has.
@@ -354,6 +354,7 @@ L0:
 
         Cursor = Cursors.Default
 
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
 
@@ -677,6 +678,7 @@ L0:
 
         Cursor = Cursors.Default
 
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerAplicaciones )")
 
