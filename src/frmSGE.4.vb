@@ -138,6 +138,7 @@ Partial Public Class frmSGE
 L0:
         Me.Cursor = Cursors.Default
 
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
