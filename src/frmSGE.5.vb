@@ -137,6 +137,7 @@ Partial Public Class frmSGE
         Tabla = Nothing
         Exit Function
 ErrorAlTraerDatos:
+        If Tabla IsNot Nothing Then Tabla.Close()
         Tabla = Nothing
         TraerDatosPedidoVenta = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( " & "TraerDatosPedidoVenta" & " )")
@@ -260,6 +261,7 @@ ErrorAlTraerDatos:
         Exit Sub
 ErrorAlTraerDatos:
         Cursor = Cursors.Default
+        If Tabla IsNot Nothing Then Tabla.Close()
         Tabla = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( " & "RellenaGridDetalle" & " )")
     End Sub
@@ -304,6 +306,7 @@ ErrorAlTraerDatos:
         Exit Sub
 ErrorAlTraerDatos:
         Cursor = Cursors.Default
+        If Tabla IsNot Nothing Then Tabla.Close()
         Tabla = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( " & "TraerListCFDIRelacionados" & " )")
     End Sub
