@@ -427,6 +427,9 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
+        If Not readerRPT Is Nothing AndAlso Not readerRPT.IsClosed Then
+            readerRPT.Close()
+        End If
         MsgBox(Err.Description, vbExclamation + vbOKOnly, "Error al intentar generar el reporte")
     End Sub
 
