@@ -195,11 +195,13 @@ Partial Public Class frmSGE
                 If Val(arrResultado(2)) = 0 Then
 
                     ' The header is updated first and the lines only after it succeeds. If the
-                    ' line update returns False, no message is shown, but the form is still reset
-                    ' below.
+                    ' line update returns False, a message is shown and the form keeps its data
+                    ' without resetting.
                     If CLI_SP_ModificaDetalleCotizacion(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim) = True Then
                         MsgBox("La cotizacion " & Trim(txtMovimiento.Text) & "  se ha modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion de Cotizacion")
-
+                    Else
+                        MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                        Exit Sub
                     End If
                 Else
                     MsgBox("El documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
