@@ -96,27 +96,29 @@ Partial Public Class frmGarantias
 
         ' Cell values are converted to Integer, so fractional quantities are rounded before the
         ' stock comparison.
-        iCantidad = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        iDisponible = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        iInventario = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
-        codDivision = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        codDEpto = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        codFamilia = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            iCantidad = GridArti.Rows(r).Cells("Cantidad").Value
+            iDisponible = GridArti.Rows(r).Cells("ColDisponible").Value
+            iInventario = GridArti.Rows(r).Cells("ColInventariable").Value
+            codDivision = GridArti.Rows(r).Cells("ColDivision").Value
+            codDEpto = GridArti.Rows(r).Cells("ColDepto").Value
+            codFamilia = GridArti.Rows(r).Cells("ColFamilia").Value
 
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
-        ' Stock is flagged only for inventoried articles (flag 1). For example, quantity 5 with 3
-        ' available shows red when the flag is 1 and green-yellow when it is 0.
-        If iCantidad > iDisponible And iInventario = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            ' Stock is flagged only for inventoried articles (flag 1). For example, quantity 5 with 3
+            ' available shows red when the flag is 1 and green-yellow when it is 0.
+            If iCantidad > iDisponible And iInventario = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
 
-        If codDivision.Trim.Length <= 0 Or codDEpto.Trim.Length <= 0 Or codFamilia.Trim.Length <= 0 Then          'Cambiamos de Color el codigo de articulo y descripcion para que el depto lo detecte
-            'cuando este grabando la factura
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            If codDivision.Trim.Length <= 0 Or codDEpto.Trim.Length <= 0 Or codFamilia.Trim.Length <= 0 Then          'Cambiamos de Color el codigo de articulo y descripcion para que el depto lo detecte
+                'cuando este grabando la factura
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
         Exit Sub
 errHandler:
         ' A failed conversion, such as an empty cell, is reported with the error number, and the
