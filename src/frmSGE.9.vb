@@ -86,26 +86,28 @@ Partial Public Class frmSGE
         On Error GoTo Error_Renglon
         ' Cell values are converted to Integer. A decimal quantity is rounded first, so 2.5
         ' becomes 2 and 3.5 becomes 4 before the stock comparison.
-        Dim iCantidad As Integer = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        Dim disponible As Integer = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        Dim inventariable As Integer = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            Dim iCantidad As Integer = GridArti.Rows(r).Cells("Cantidad").Value
+            Dim disponible As Integer = GridArti.Rows(r).Cells("ColDisponible").Value
+            Dim inventariable As Integer = GridArti.Rows(r).Cells("ColInventariable").Value
 
-        Dim division As String = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        Dim depto As String = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        Dim familia As String = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
-        ' Only inventoried items (ColInventariable = 1) are flagged short. A non-inventoried item
-        ' shows green even when the quantity exceeds the stock.
-        If iCantidad > disponible And inventariable = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
-        ' An empty division, department or family marks the code and description red.
-        If division.Trim.Length <= 0 Or depto.Trim.Length <= 0 Or familia.Trim.Length <= 0 Then
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            Dim division As String = GridArti.Rows(r).Cells("ColDivision").Value
+            Dim depto As String = GridArti.Rows(r).Cells("ColDepto").Value
+            Dim familia As String = GridArti.Rows(r).Cells("ColFamilia").Value
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            ' Only inventoried items (ColInventariable = 1) are flagged short. A non-inventoried item
+            ' shows green even when the quantity exceeds the stock.
+            If iCantidad > disponible And inventariable = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
+            ' An empty division, department or family marks the code and description red.
+            If division.Trim.Length <= 0 Or depto.Trim.Length <= 0 Or familia.Trim.Length <= 0 Then
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
         Exit Sub
 Error_Renglon:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, Str(Err.Number) + "Error al Agregar el Renglon")
