@@ -966,6 +966,22 @@ Public Class ClientesTests
         Return Forma
     End Function
 
+    ''' <summary>The customer's history by period: the year and the month picked narrow the statement
+    ''' to that month.</summary>
+    <Fact>
+    Public Sub ElHistorialPorPeriodoTomaElMesElegido()
+        Dim Forma = HistorialConPagoPorAplicar()
+        Ctl(Of RadioButton)(Forma, "rbtnOpt3").Checked = True
+        Ctl(Of ComboBox)(Forma, "CmbEjercicio").SelectedItem = "2020"
+        Ctl(Of ComboBox)(Forma, "CmbMes").SelectedItem = "MARZO"
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.OK)
+            Clic(Forma, "cmdRefrescar")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Contains(" And year(Cta.Fecha) = 2020 And month(Cta.Fecha) = 3 ", Assert.Single(LineasQueContienen("From  CLI_EdoCta Cta ")))
+    End Sub
+
     ''' <summary>Aplicar on a payment of the customer's history opens frmCliAplicacion, whose rows each
     ''' keep their own overdue days (12 for the overdue invoice, none for the one not yet due after it)
     ''' and send them so to Sp_AplicarTeso.</summary>
