@@ -245,6 +245,7 @@ Partial Public Class frmNC_ChequeDevuelto
 
 L0:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description)
     End Sub
