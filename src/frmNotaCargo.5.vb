@@ -238,6 +238,7 @@ SalirError:
 
   Exit Function
 SalirError:
+    If LectorPedidos IsNot Nothing Then LectorPedidos.Close()
     LectorPedidos = Nothing
     TraerDatosDocto = False
     MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosDocto )")
@@ -283,6 +284,7 @@ SalirError:
     Exit Sub
 SalirError:
     Me.Cursor = Cursors.Default
+    If LectorPedidos IsNot Nothing Then LectorPedidos.Close()
     LectorPedidos = Nothing
     MsgBox(Err.Description, vbOKOnly, "Error ( TraerListCFDIRelacionados )")
     Exit Sub
@@ -351,7 +353,7 @@ SalirError:
       If Len(RTrim(CboPaisCli.Text)) <= 0 Then
         MsgBox("El Campo Pais es Obligatorio", MsgBoxStyle.Critical, "Pais Incorrecto")
         gBoxDomicilio.Visible = True
-        txtCPCli.Focus()
+        CboPaisCli.Focus()
         Exit Sub
       End If
 
@@ -383,7 +385,7 @@ SalirError:
         DatosDoc(16) = CboUnidadVta.Text
         DatosDoc(17) = CboImpuestoArt.SelectedValue
         DatosDoc(18) = CboTipoFactorArt.SelectedValue 'Tasa, Cuota, Exento
-        DatosDoc(19) = IIf(CboTasaImpArt.Text = 0, 0, CboTasaImpArt.SelectedValue)
+        DatosDoc(19) = IIf(Val(CboTasaImpArt.Text) = 0, 0, CboTasaImpArt.SelectedValue)
         DatosDoc(20) = ""
         DatosDoc(21) = ""
         DatosDoc(22) = 0
