@@ -437,6 +437,7 @@ Partial Public Class frmNotaCredDevEfec
 
 L0:
         Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
     End Sub
