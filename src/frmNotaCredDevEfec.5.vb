@@ -232,6 +232,7 @@ hayerror:
         Return bRes
 
 hayerror:
+        If BuscarDatosDoctoReader IsNot Nothing Then BuscarDatosDoctoReader.Close()
         BuscarDatosDoctoReader = Nothing
         bRes = False
         MsgBox(Err.Description, , "Error ( TraerDatosDocto )")
@@ -286,6 +287,7 @@ hayerror:
 
 hayerror:
         Me.Cursor = Windows.Forms.Cursors.Default
+        If BuscarCargosRelReader IsNot Nothing Then BuscarCargosRelReader.Close()
         BuscarCargosRelReader = Nothing
         MsgBox(Err.Description, , "Error ( TraerListCFDIRelacionados )")
 
