@@ -215,6 +215,7 @@ Err_Grid:
         Dim dtDatosCotizacion() As String
         Dim sCat As String
         Dim sPoliza As String
+        Dim drReporteFactura As SqlDataReader
 
         iRow = Grid.CurrentRow.Index
 
@@ -230,8 +231,6 @@ Err_Grid:
             ' Printing needs the status category to read exactly "ACTUALIZAD" after trimming and
             ' upper-casing. Every other status only gets the information message.
             If UCase(Trim(sCat)) = "ACTUALIZAD" Then
-
-                Dim drReporteFactura As SqlDataReader
 
                 drReporteFactura = SP_ReporteCFDI_33_B(Cve_DoctoNCR)
                 ' 1. SE REFRESCA EL REPORTE DE FACTURAS POR
@@ -356,6 +355,7 @@ Err_Grid:
         End If
         Exit Sub
 Err_CmdReporte:
+        If drReporteFactura IsNot Nothing AndAlso Not drReporteFactura.IsClosed Then drReporteFactura.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
     End Sub
 
@@ -480,7 +480,7 @@ Err_CmdReporte:
             dtRow("id_vendedor") = drReporteFactura("id_vendedor").ToString
             dtRow("nombrevendedor") = drReporteFactura("nombrevendedor").ToString
             dtRow("emailvendedor") = drReporteFactura("emailvendedor").ToString
-            ' The seller's address is kept in a global because the recipient loop below adds it to
+            ' The seller's address is kept in a global because the recipient code below adds it to
             ' CC.
             Glb_MailVendedor = drReporteFactura("emailvendedor").ToString
 
@@ -546,17 +546,17 @@ Err_CmdReporte:
         correo.To.RemoveAt(0) ' Se necesita eliminar el primer correo que se pasa automaticamente de Nombre de usuario
 
         If iContactosSeleccionados > 0 Then
+            ' The user and the seller are added to CC once, before the contacts.
+            correo.CC.Add(sCuentaCorreoCliente)
+
+            If Len(Trim(Glb_MailVendedor)) > 0 Then
+                correo.CC.Add(Glb_MailVendedor)
+            End If
+
             For iContador = 0 To iContactosSeleccionados - 1
                 ' Every selected contact goes into the confirmation text, but only non-blank ones
                 ' are added to To.
                 sClientesACorreo = sClientesACorreo & Glb_ContactosEmail(iContador).Trim & ";"
-
-                ' The user and the seller are added to CC inside the loop, once for each contact.
-                correo.CC.Add(sCuentaCorreoCliente)
-
-                If Len(Trim(Glb_MailVendedor)) > 0 Then
-                    correo.CC.Add(Glb_MailVendedor)
-                End If
 
                 If Len(Trim(Glb_ContactosEmail(iContador))) > 0 Then
                     correo.To.Add(Glb_ContactosEmail(iContador).Trim)
@@ -565,11 +565,13 @@ Err_CmdReporte:
 
             If Not iContactosSeleccionados <= 0 Then
                 If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & sClientesACorreo, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Deseas Continuar?") = MsgBoxResult.No Then
+                    correo.Dispose()
                     Exit Sub
                 End If
             End If
         ElseIf iContactosSeleccionados = 0 Then 'Se le cuestiona al usuario si no selecciono ningun contacto del cliente. Continuar solo con el.
             If Not MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sNombreDocumentoEnvio & " unicamente al usuario actual ?", vbQuestion + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico") = vbYes Then
+                correo.Dispose()
                 Exit Sub
             End If
         End If
@@ -607,9 +609,14 @@ Err_CmdReporte:
         ' Send runs synchronously and blocks the form until the server answers. Any failure goes
         ' to Err_Enviar, which shows the error text.
         SmtpMail.Send(correo)
+        correo.Dispose()
+        SmtpMail.Dispose()
 
         Exit Sub
 Err_Enviar:
+        If drReporteFactura IsNot Nothing AndAlso Not drReporteFactura.IsClosed Then drReporteFactura.Close()
+        If correo IsNot Nothing Then correo.Dispose()
+        If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al intentar enviar cotizacion por correo")
 
     End Sub
