@@ -142,6 +142,12 @@ Partial Public Class frmNotaCargo
                 mensaje1.To.RemoveAt(0)
                 ' Si Hay Contactos seleccionados que se coloquen como Copia en el Correo
                 If NetVariables.iContactosSeleccionados > 0 Then
+                    ' Agregamos copia a los correos de los contactos
+                    mensaje1.CC.Add(mMailVdedor)
+
+                    If Len(Trim(NetVariables.Glb_MailVendedor)) > 0 Then
+                        mensaje1.CC.Add(NetVariables.Glb_MailVendedor)
+                    End If
 
                     ' Each selected contact with a non-blank address goes to To, and the user and
                     ' vendor addresses go to CC. The confirmation list still shows every contact,
@@ -149,12 +155,6 @@ Partial Public Class frmNotaCargo
                     While contCorreos <= NetVariables.iContactosSeleccionados - 1
 
                         destinatarios = destinatarios & NetVariables.Glb_ContactosEmail(contCorreos).Trim() & ";"
-                        ' Agregamos copia a los correos de los contactos
-                        mensaje1.CC.Add(mMailVdedor)
-
-                        If Len(Trim(NetVariables.Glb_MailVendedor)) > 0 Then
-                            mensaje1.CC.Add(NetVariables.Glb_MailVendedor)
-                        End If
 
                         If Len(Trim(NetVariables.Glb_ContactosEmail(contCorreos))) > 0 Then
                             mensaje1.To.Add(NetVariables.Glb_ContactosEmail(contCorreos).Trim)
