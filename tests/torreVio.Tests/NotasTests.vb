@@ -538,6 +538,24 @@ Public Class NotasTests
         Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCA_Captura"))
     End Sub
 
+    ''' <summary>Nota de Cargo without IVA: the rate box cleared and left gives no IVA, and Aceptar
+    ''' saves the note with the rate 0.</summary>
+    <Fact>
+    Public Sub LaNotaDeCargoConLaTasaEnBlancoSeGuardaSinIva()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@Movimiento", "NCA0008")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCA_Captura", "@iError", 0)
+        Dim Forma = CapturarNotaDeCargo()
+        Dim Tasa = Ctl(Of ComboBox)(Forma, "CboTasaImpArt")
+        Tasa.Text = ""
+        Salir(Tasa)
+        Assert.Equal({"0.00", "100.00"}, {Ctl(Of TextBox)(Forma, "TxtImpIva").Text, Ctl(Of TextBox)(Forma, "txtTotal").Text})
+        Assert.Equal({"El Movimiento NCA0008   Ha Sido Dado De Alta Correctamente"}, Clic(Forma, "CmdAceptar"))
+        Dim Alta = Lineas("RPC CLI_SP_InsertaNCA_Captura").Single()
+        For Each Dato In {"@Param8='100.00'", "@Param9='0.00'", "@Param10='100.00'", "@Param19='0'"}
+            Assert.Contains(Dato, Alta)
+        Next
+    End Sub
+
     ''' <summary>A one-row answer: each column takes its value's type (text, amounts, dates).</summary>
     Private Shared Function Fila(Columnas As String, ParamArray Valores() As Object) As DataTable
         Dim T As New DataTable
