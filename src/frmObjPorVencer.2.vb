@@ -171,11 +171,11 @@ Partial Public Class frmObjPorVencer
 
         ' Obtener los rectángulos de las columnas
         Dim rect1 As Rectangle = dgGral.GetCellDisplayRectangle(0, -1, True) ' Columna de "Sucursales"
-        ' Columns 7 and 12 are where the header groups start. If columns are added or reordered in
+        ' Columns 12 and 17 are where the header groups start. If columns are added or reordered in
         ' the grid, these indexes must move with them. A header cell that is scrolled out of view
         ' gives an empty rectangle, so its Left is 0.
-        Dim rect2 As Rectangle = dgGral.GetCellDisplayRectangle(7, -1, True) ' Columna de "Distribucion en %"
-        Dim rect3 As Rectangle = dgGral.GetCellDisplayRectangle(12, -1, True) ' Columna de "Distribucion en Días"
+        Dim rect2 As Rectangle = dgGral.GetCellDisplayRectangle(12, -1, True) ' Columna de "Distribucion en %"
+        Dim rect3 As Rectangle = dgGral.GetCellDisplayRectangle(17, -1, True) ' Columna de "Distribucion en Días"
 
         ' Each group spans from its first column to the start of the next group.
         Dim rect4 As Rectangle = New Rectangle(rect1.Left, 0, rect2.Left - rect1.Left, pnlCabeceraGrid.Height)
