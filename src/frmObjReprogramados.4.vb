@@ -49,6 +49,7 @@ Partial Public Class frmObjReprogramados
                 ' Reads a second result table whenever the first exists; the query is expected to
                 ' return the chart rows there.
                 Dim DTInfoTop As DataTable = _Datos.Tables(1)
+                If ChartHighSaldoCli.Series.Count > 0 Then ChartHighSaldoCli.Series(0).Points.Clear() ' Mono's Chart takes no Series
 
                 ' === Gráfico Top 5 Saldos ===
                 If DTInfoTop.Rows.Count > 0 AndAlso ChartHighSaldoCli.Series.Count > 0 Then ' Mono's Chart takes no Series
