@@ -346,7 +346,9 @@ Error_exportar:
         ' the UI thread.
         cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
-        Dim ConejTableC = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Sucursal, Moneda,
+        Dim ConejTableC As SqlClient.SqlDataReader = Nothing
+        Try
+        ConejTableC = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Sucursal, Moneda,
                                                   Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1),
                                                   Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
@@ -417,8 +419,11 @@ Error_exportar:
         cpbGral.Value = Convert.ToInt32(totalEficiencia)
 
         Me.Text = My.Application.Info.ProductName & " (" & iCont & ") Registros Encontrados "
-        miBackWorker.CancelarModal()
-        cmdRefrescar.Enabled = True
+        Finally
+            If ConejTableC IsNot Nothing Then ConejTableC.Close()
+            miBackWorker.CancelarModal()
+            cmdRefrescar.Enabled = True
+        End Try
     End Sub
 
     Private Sub dgGral_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgGral.RowsAdded
