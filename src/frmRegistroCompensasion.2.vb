@@ -309,7 +309,7 @@ Partial Public Class frmRegistroCompensasion
         Me.Cursor = Cursors.Default
         ' This summary row is added even when nothing matched, so a successful refresh always
         ' leaves at least one row in the grid.
-        Me.Grid.Rows.Add("", "", "", "", "", "", "", "", "", "", "", "", "", FormatNumber(TotalGeneral, 2), "", "", "", "")
+        Me.Grid.Rows.Add("", "", "", "", "", "", "", "", "", "", "", "", "", "", FormatNumber(TotalGeneral, 2), "", "", "")
         Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
 
         Me.Barra.Value = Me.Barra.Maximum
@@ -322,6 +322,7 @@ Partial Public Class frmRegistroCompensasion
 ' grid.
 L0:
         Me.Cursor = Cursors.Default
+        If DtsLector IsNot Nothing Then DtsLector.Close()
         DtsLector = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
