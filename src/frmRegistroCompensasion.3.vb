@@ -173,6 +173,7 @@ OpcionErrMsg:
         Rs = Nothing
         Exit Function
 OpcionErrMsg:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         TraerDatosMovimientoCobranza = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosMovimientoCobranza )")
@@ -240,6 +241,7 @@ OpcionErrMsg:
         Exit Sub
 OpcionErrMsg:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGridDetalle )")
     End Sub
@@ -300,6 +302,7 @@ OpcionErrMsg:
         Exit Sub
 OpcionErrMsg:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGridDetalle )")
     End Sub
