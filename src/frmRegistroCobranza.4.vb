@@ -180,6 +180,7 @@ Partial Public Class frmRegistroCobranza
 
 L0:
         Me.Cursor = Cursors.Default
+        If MyData IsNot Nothing Then MyData.Close()
         MyData = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
@@ -210,7 +211,7 @@ Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Cl
     Me.Text = My.Application.Info.ProductName & " ( Nuevo DOCUMENTO )"
 End Sub
 Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
-    If Grid.Rows.Count < 1 Then
+    If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
         MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
         Exit Sub
     End If
@@ -250,7 +251,7 @@ Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModi
 End Sub
 
 Private Sub cmdConsultar_Click(sender As Object, e As EventArgs) Handles cmdConsultar.Click
-    If Grid.Rows.Count < 1 Then
+    If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
         MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
         Exit Sub
     End If
