@@ -183,7 +183,7 @@ Err_Renamed:
     End Sub
 
     Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -220,7 +220,7 @@ Err_Renamed:
     End Sub
 
     Private Sub cmdConsultar_Click(sender As Object, e As EventArgs) Handles cmdConsultar.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
