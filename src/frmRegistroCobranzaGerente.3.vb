@@ -155,6 +155,7 @@ Partial Public Class frmRegistroCobranzaGerente
         Exit Sub
 Err_Renamed:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
