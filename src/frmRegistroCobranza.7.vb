@@ -67,6 +67,7 @@ Partial Public Class frmRegistroCobranza
         Cmd.Parameters.AddWithValue("@Poliza", Trim(sPoliza))
         Dim Dr As SqlClient.SqlDataReader
         Dr = Cmd.ExecuteReader()
+        Try
         ' The table is cleared first, so the report only shows the voucher requested now.
         DtPoliza.Rows.Clear()
 
@@ -104,6 +105,7 @@ Partial Public Class frmRegistroCobranza
         End If
 
         Barra.Value = Barra.Maximum
+        Finally
         ' The reader is closed before the method returns because it runs on the shared
         ' Glb_cnnServer connection. Without MARS, SqlClient refuses any other command on that
         ' connection while a reader is open.
@@ -111,6 +113,7 @@ Partial Public Class frmRegistroCobranza
         Dr = Nothing
 
         Me.Cursor = Cursors.Default
+        End Try
 
         Return todoOk
     End Function
@@ -134,11 +137,11 @@ Partial Public Class frmRegistroCobranza
         ' pesos ÷ rate. Example: at a rate of 20, 100 dollars gives 2,000 pesos, and 2,000 pesos
         ' gives 100 dollars.
         If UCase(Trim(CboMoneda.Text)) = "DOLARES" Then
-            If TxtTotalDepositoDolares.Text > 0 Then
+            If IsNumeric(txtTipoCambio.Text) AndAlso IsNumeric(TxtTotalDepositoDolares.Text) AndAlso TxtTotalDepositoDolares.Text > 0 Then
                 TxtTotalDepositoPesos.Text = FormatCurrency(TxtTotalDepositoDolares.Text * txtTipoCambio.Text)
             End If
         Else
-            If TxtTotalDepositoPesos.Text > 0 Then
+            If IsNumeric(txtTipoCambio.Text) AndAlso IsNumeric(TxtTotalDepositoPesos.Text) AndAlso TxtTotalDepositoPesos.Text > 0 Then
                 TxtTotalDepositoDolares.Text = FormatCurrency(TxtTotalDepositoPesos.Text / txtTipoCambio.Text)
             End If
         End If
