@@ -7,9 +7,11 @@ Imports System.Text
 Partial Public Class frmRegistroCobranza
     Inherits Form
 
+    Private bErrorReportePago As Boolean
+
 #Region "Envio de Correo"
     Sub EnviarPago()
-        ' Any failure jumps to L1, which only shows the error. Send is the last risky step, so an
+        ' Any failure jumps to L1, which shows the error and releases the mail. Send is the last risky step, so an
         ' earlier failure means no mail goes out.
         On Error GoTo L1
 
@@ -26,13 +28,14 @@ Partial Public Class frmRegistroCobranza
         Else
             ' This is cleared so the salesperson address can only come from DameReportePago. If
             ' the report returns no rows, it stays empty and no salesperson is copied.
-            ' DameReportePago handles its own errors, so this method goes on even if the table is
-            ' only partly filled.
+            ' DameReportePago handles its own errors; if it fails, this method stops without
+            ' sending.
             Glb_MailVendedor = ""
         End If
 
         'generamos el reporte para acceder al email del vendedor
         DameReportePago()
+        If bErrorReportePago Then Exit Sub
 
         sTo = Glb_MailUsuario
 
@@ -65,15 +68,18 @@ Partial Public Class frmRegistroCobranza
 
             If iContactosSeleccionados > 0 Then
                 If MsgBox("Se enviara el correo a los suiguientes destinatarios: " + sCc, vbYesNo + MsgBoxStyle.Information, "Deseas Continuar?") = vbNo Then
+                    mensaje.Dispose()
                     Exit Sub
                 End If
             End If
         Else
             If iContactosSeleccionados = 0 Then
                 If MsgBox("No seleccionaste ningun contacto,deseas enviar la " + sAsunto + " unicamente al usuario actual ?", vbYesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Envio de Correo Electronico") = vbNo Then
+                    mensaje.Dispose()
                     Exit Sub
                 End If
             Else
+                mensaje.Dispose()
                 Exit Sub
             End If
 
@@ -111,11 +117,15 @@ Partial Public Class frmRegistroCobranza
 
         smtp.Credentials = New Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mensaje)
+        smtp.Dispose()
+        mensaje.Dispose()
         MsgBox("Se envió el Complemento de Pago y el XML al correo " + sTo, MsgBoxStyle.Information, "Correo enviado ")
 
         Exit Sub
 L1:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al intentar enviar Comnplemento de Pago por correo")
+        If smtp IsNot Nothing Then smtp.Dispose()
+        If mensaje IsNot Nothing Then mensaje.Dispose()
 
     End Sub
 #End Region
@@ -127,6 +137,7 @@ L1:
     Sub DameReportePago()
         ' On error the message is shown and the method returns, leaving whatever rows were already
         ' added.
+        bErrorReportePago = False
         On Error GoTo L0
         Dim lComm As SqlClient.SqlDataReader
         Dim SQLstr As String
@@ -230,7 +241,9 @@ L1:
         lComm.Close()
         Exit Sub
 L0:
+        bErrorReportePago = True
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
+        If lComm IsNot Nothing Then lComm.Close()
     End Sub
 #End Region
 
