@@ -17,7 +17,7 @@ Partial Public Class frmRegistroCobranzaGerente
         Dim RenglonF As Integer = Grid.CurrentRow.Index
         If RenglonF < 0 Then Exit Sub
 
-        Dim RsReporte As SqlDataReader
+        Dim RsReporte As SqlDataReader = Nothing
         Dim MontoLetras As String
         Dim Movimiento As String = Grid.Rows(RenglonF).Cells("ColMovimiento").Value
         Dim ClienteProveedor As String = Grid.Rows(RenglonF).Cells("ColId_Cliente").Value
@@ -141,6 +141,7 @@ Partial Public Class frmRegistroCobranzaGerente
         Exit Sub
 errBtn:
         MsgBox(Err.Description, 48, "Error al intentar generar el reporte")
+        If RsReporte IsNot Nothing AndAlso Not RsReporte.IsClosed Then RsReporte.Close()
     End Sub
 
 
@@ -271,6 +272,7 @@ errBtn:
         ' This must run before the PDF export below. It refills dtRptCFDI_PAGO for MovimientoCob
         ' and supplies Glb_MailVendedor for the CC.
         DameReportePago()
+        If bErrorDameReportePago Then Exit Sub
 
         emailCC = Glb_MailUsuario
 
@@ -345,14 +347,17 @@ ErrEnviar:
         MsgBox(Err.Description, vbOKOnly, "Error al intentar enviar Comnplemento de Pago por correo")
     End Sub
 
+    Private bErrorDameReportePago As Boolean
+
     ''' <summary>
     ''' This fills dtRptCFDI_PAGO for MovimientoCob with the same mapping as BtnPDF_Click, plus the
     ''' seller's email. It checks neither status nor document type, so callers do. An error is
-    ''' reported and handled here, so the caller carries on with whatever rows were added.
+    ''' reported here and flagged in bErrorDameReportePago, so the caller can stop.
     ''' </summary>
     Public Sub DameReportePago()
         On Error GoTo ErrDame
-        Dim RsReporte As SqlDataReader
+        bErrorDameReportePago = False
+        Dim RsReporte As SqlDataReader = Nothing
         Dim MontoLetras As String
 
         RsReporte = Conexiones.SP_ReporteCFDI_33_C(MovimientoCob)
@@ -440,6 +445,8 @@ ErrEnviar:
         RsReporte.Close()
         Exit Sub
 ErrDame:
+        bErrorDameReportePago = True
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
+        If RsReporte IsNot Nothing AndAlso Not RsReporte.IsClosed Then RsReporte.Close()
     End Sub
 End Class
