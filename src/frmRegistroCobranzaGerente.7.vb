@@ -303,15 +303,18 @@ errBtn:
                 Dim respuesta As MsgBoxResult
                 respuesta = MsgBox("Se enviara el correo a los suiguientes destinatarios: " & ListaDestinatarios, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Deseas Continuar?")
                 If respuesta = MsgBoxResult.No Then
+                    Mensaje.Dispose()
                     Exit Sub
                 End If
             End If
         ElseIf iContactosSeleccionados = 0 Then
             Dim respuesta = MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Asunto & " unicamente al usuario actual ?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico")
             If respuesta = MsgBoxResult.No Then
+                Mensaje.Dispose()
                 Exit Sub
             End If
         Else
+            Mensaje.Dispose()
             Exit Sub
         End If
 
@@ -338,6 +341,8 @@ errBtn:
         Mensaje.IsBodyHtml = True
         Smtp_Server.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         Smtp_Server.Send(Mensaje)
+        Smtp_Server.Dispose()
+        Mensaje.Dispose()
 
         ' The confirmation names only the user's copy, not the contacts.
         MsgBox("Se envió el Complemento de Pago y el XML al correo " & emailCC, vbInformation, "Correo enviado ")
@@ -345,6 +350,8 @@ errBtn:
         Exit Sub
 ErrEnviar:
         MsgBox(Err.Description, vbOKOnly, "Error al intentar enviar Comnplemento de Pago por correo")
+        If Smtp_Server IsNot Nothing Then Smtp_Server.Dispose()
+        If Mensaje IsNot Nothing Then Mensaje.Dispose()
     End Sub
 
     Private bErrorDameReportePago As Boolean
