@@ -2059,7 +2059,7 @@ Partial Class frmRegistroCobranzaGerente
         Me.txtRfcBanco.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRfcBanco.Location = New System.Drawing.Point(379, 108)
         Me.txtRfcBanco.Margin = New System.Windows.Forms.Padding(5)
-        Me.txtRfcBanco.MaxLength = 6
+        Me.txtRfcBanco.MaxLength = 12
         Me.txtRfcBanco.Name = "txtRfcBanco"
         Me.txtRfcBanco.Size = New System.Drawing.Size(171, 27)
         Me.txtRfcBanco.TabIndex = 5
