@@ -506,7 +506,9 @@ ErrorS:
         If Me.TxtTotalDepositoPesos.Text.Trim.Length > 0 Then
             TxtTotalDepositoPesos.Text = FormatCurrency(TxtTotalDepositoPesos.Text)
             'MULTIMONEDA 
-            TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
+            If IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) <> 0 Then
+                TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
+            End If
         End If
     End Sub
     Private Sub btnAplicar_Click(sender As Object, e As EventArgs) Handles btnAplicar.Click
