@@ -270,11 +270,11 @@ Err_ActualizaDatosMovimientoCobranza:
         ' DOLARES derives pesos from dollars. Any other currency derives dollars as pesos divided
         ' by the rate. Example: 1750 / 17.5 = 100.
         If UCase(Trim(CboMoneda.Text)) = "DOLARES" Then
-            If TxtTotalDepositoDolares.Text.Trim.Length > 0 AndAlso CDbl(TxtTotalDepositoDolares.Text) > 0 Then
+            If IsNumeric(txtTipoCambio.Text) AndAlso IsNumeric(TxtTotalDepositoDolares.Text) AndAlso CDbl(TxtTotalDepositoDolares.Text) > 0 Then
                 TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(TxtTotalDepositoDolares.Text) * CDbl(txtTipoCambio.Text))
             End If
         Else
-            If TxtTotalDepositoPesos.Text.Trim.Length > 0 AndAlso CDbl(TxtTotalDepositoPesos.Text) > 0 Then
+            If IsNumeric(txtTipoCambio.Text) AndAlso IsNumeric(TxtTotalDepositoPesos.Text) AndAlso CDbl(TxtTotalDepositoPesos.Text) > 0 Then
                 TxtTotalDepositoDolares.Text = FormatCurrency(CDbl(TxtTotalDepositoPesos.Text) / CDbl(txtTipoCambio.Text))
             End If
         End If
