@@ -215,6 +215,7 @@ Err_ActualizaDatosMovimientoCobranza:
         Comand.Parameters.AddWithValue("@emp", Trim(NetVariables.Glb_Id_Empresa))
         Comand.Parameters.AddWithValue("@poliza", Trim(sPoliza))
         dtRs = Comand.ExecuteReader
+        Try
 
         DtPoliza.Rows.Clear()
 
@@ -249,9 +250,11 @@ Err_ActualizaDatosMovimientoCobranza:
             GeneraReportePolizaCob = True
         End If
         Barra.Value = Barra.Maximum
+        Finally
         dtRs.Close()
         dtRs = Nothing
         Me.Cursor = Cursors.Default
+        End Try
     End Function
 
     Private Sub TxtTotalDepositoDolares_LostFocus(sender As Object, e As EventArgs) Handles TxtTotalDepositoDolares.LostFocus
