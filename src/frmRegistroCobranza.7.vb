@@ -244,7 +244,7 @@ Partial Public Class frmRegistroCobranza
 
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
         Dim cveDoctoCob As String
-        Dim row_index As Integer = Grid.CurrentRow.Index
+        Dim row_index As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If row_index >= 0 Then
             Dim Movimiento As String = Grid.Rows(row_index).Cells("ColMovimiento").Value
             Dim Id_Cliente As String = Grid.Rows(row_index).Cells("ColId_Cliente").Value
