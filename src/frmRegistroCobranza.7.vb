@@ -296,6 +296,7 @@ Partial Public Class frmRegistroCobranza
 
         Dim vRet As String() = DameEstatusCLI_EdoCta(Movimiento)
         Dim sEstatusDoc = vRet(1)
+        Dim dr As SqlClient.SqlDataReader = Nothing
 
         ' vRet(2) holds the document type. Only PAGO documents print, and any other type exits
         ' without a message.
@@ -307,7 +308,6 @@ Partial Public Class frmRegistroCobranza
         ' first.
         If sEstatusDoc = "ACTUALIZAD" Then
 
-            Dim dr As SqlClient.SqlDataReader
             dr = Conexiones.SP_ReporteCFDI_33_C(Movimiento)
             ' The table is cleared, so the receipt only holds rows for this movement. If the
             ' procedure returns no rows, the report below still opens, empty.
@@ -424,6 +424,7 @@ Partial Public Class frmRegistroCobranza
         Exit Sub
 OcurrioError:
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
     End Sub
 
 
