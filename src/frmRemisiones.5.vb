@@ -329,6 +329,7 @@ Partial Public Class frmRemisiones
 ' Rows added before the failure stay in the grid, and the title keeps its previous count.
 Err_Execute:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
