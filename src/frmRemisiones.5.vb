@@ -287,9 +287,9 @@ Partial Public Class frmRemisiones
                     Grid.Rows.Item(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows.Item(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.DarkGreen
                 Else
-                    ' A status other than VIGENTE is colored only on rows with delivery type 2.
-                    ' Other rows keep the default style.
-                    If (dr("iTipoentrega") = 2) Then
+                    ' Any other non-empty SAT status is colored; an empty one keeps the default
+                    ' style.
+                    If Len(Trim(dr("EstadoSAT"))) > 0 Then
 
                         Grid.Rows.Item(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                         Grid.Rows.Item(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.Maroon
@@ -412,15 +412,11 @@ Err_Execute:
             ActivaControles()
             ResetTABS()
             Me.Text = My.Application.Info.ProductName & " ( Modificar Documento )"
+            txtCantidad.Enabled = True
+            Glb_IdCliente = TxtCliente.Text
         Else
             MsgBox("El Documento Seleccionado No Se Localizo, Refresca Datos e Intenta de Nuevo", vbOKOnly + vbCritical, "DOCUMENTO no Localizado")
         End If
-
-        ' Runs whether or not the document was found.
-        txtCantidad.Enabled = True
-
-        ' The customer is taken from the loaded form, so it is blank or stale when loading failed.
-        Glb_IdCliente = TxtCliente.Text
 
     End Sub
 
