@@ -290,7 +290,7 @@ Partial Public Class frmRemisionesInterCias
                 If UCase(Trim(Rs("EstadoSAT"))) = "VIGENTE" Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.DarkGreen
-                ElseIf Rs("iTipoentrega") = 2 Then
+                ElseIf Len(Trim(Rs("EstadoSAT"))) > 0 Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.BackColor = Color.LightYellow
                     Grid.Rows(Grid.Rows.Count - 1).Cells("Col_SAT_Estado").Style.ForeColor = Color.Maroon
                 End If
@@ -323,6 +323,7 @@ Partial Public Class frmRemisionesInterCias
         Exit Sub
 Falla:
         Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -390,12 +391,12 @@ Falla:
             ActivaControles()
             ResetTABS()
             Me.Text = My.Application.Info.ProductName & " ( Modificar Documento )"
+            txtCantidad.Enabled = True
+            NetVariables.Glb_IdCliente = TxtCliente.Text
         Else
             MsgBox("El Documento Seleccionado No Se Localizo, Refresca Datos e Intenta de Nuevo", MsgBoxStyle.Critical, "DOCUMENTO no Localizado")
         End If
 
-        txtCantidad.Enabled = True
-        NetVariables.Glb_IdCliente = TxtCliente.Text
     End Sub
     Private Sub cmdConsultar_Click(sender As Object, e As EventArgs) Handles cmdConsultar.Click
         If Grid.Rows.Count < 1 Then
