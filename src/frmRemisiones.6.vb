@@ -51,9 +51,9 @@ Partial Public Class frmRemisiones
                 fCancelDoctoVta.txtMovimiento.Text = MovimientoAcancelar
                 fCancelDoctoVta.txtConcepto.Text = Grid.Rows(iFila).Cells("ColConcepto").Value
                 fCancelDoctoVta.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
-                ' The type is trimmed here but not upper-cased, so only an exact upper-case
-                ' PEDIDO_VTA in COLOCADO status takes the OMITIR path.
-                If Trim(sTipoVentaCancelar) = "PEDIDO_VTA" And UCase(Trim(sEstatusPedidoCancelar)) = "COLOCADO" Then
+                ' The type is trimmed and upper-cased here, so PEDIDO_VTA in COLOCADO status
+                ' takes the OMITIR path whatever its case.
+                If UCase(Trim(sTipoVentaCancelar)) = "PEDIDO_VTA" And UCase(Trim(sEstatusPedidoCancelar)) = "COLOCADO" Then
                     fCancelDoctoVta.cmdEjecutar.Text = "OMITIR"
                     fCancelDoctoVta.lbl_Titulo.Text = "Omitir Movimiento en Sistema"
                     fCancelDoctoVta.lbl_Nota.Text = "EL " + sTipoVentaCancelar + " tiene estatus [COLOCADO] " + ControlChars.NewLine + "Este tipo de movimiento no se CANCELA." + ControlChars.NewLine + " Se omite para su revisión por parte de un supervisor."
