@@ -286,6 +286,7 @@ A:
         drd = Nothing
         Exit Function
 A:
+        If drd IsNot Nothing Then drd.Close()
         drd = Nothing
         ' On any error the function reports False and shows the message; the controls keep
         ' whatever was set before the failure.
