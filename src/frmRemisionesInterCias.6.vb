@@ -80,9 +80,9 @@ Partial Public Class frmRemisionesInterCias
             End If
             If sEstatus.Trim.ToUpper <> "CANCELADO" And sEstatus.Trim.ToUpper <> "REVOCADO" Then
 
-                ' If a cancellation request is already pending, the user must confirm before a
+                ' If a revocation request is already pending, the user must confirm before a
                 ' second one is sent. Choosing No stops here.
-                If ExisteCliSolicitudAutorizacion(sMovto, "FACTURAS", "CANCELAR") Then
+                If ExisteCliSolicitudAutorizacion(sMovto, "FACTURAS", "REVOCAR") Then
                     If MsgBox("Ya existe una Solicitud de Cancelacion previa pendiente de revisar. ¿Deseeas enviar otra nuevamente? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Solicitud de Autorizacion ") = MsgBoxResult.No Then
                         Exit Sub
                     End If
@@ -335,6 +335,7 @@ GeneraMovto:
         Exit Function
 
 MuestraErr:
+        If Not DataReader Is Nothing Then DataReader.Close()
         DataReader = Nothing
         TraerDatosPedidoVenta = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosPedidoVenta )")
