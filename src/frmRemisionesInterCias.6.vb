@@ -54,7 +54,7 @@ Partial Public Class frmRemisionesInterCias
 
                 ' A placed sales order is sent to the dialog as "OMITIR" for supervisor review
                 ' instead of being cancelled.
-                If Trim(sConcepto) = "PEDIDO_VTA" And UCase(Trim(sEstatus)) = "COLOCADO" Then
+                If UCase(Trim(sConcepto)) = "PEDIDO_VTA" And UCase(Trim(sEstatus)) = "COLOCADO" Then
                     objCancelaDocto.cmdEjecutar.Text = "OMITIR"
                     objCancelaDocto.lbl_Titulo.Text = "Omitir Movimiento en Sistema"
                     objCancelaDocto.lbl_Nota.Text = "EL " + sConcepto + " tiene estatus [COLOCADO] " + vbCrLf +
