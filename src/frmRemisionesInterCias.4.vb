@@ -270,8 +270,9 @@ Partial Public Class frmRemisionesInterCias
         ' The guard avoids ArgumentOutOfRangeException while TIPOFACTOR is not loaded yet.
         If CboTipoFactorArt.Items.Count > 0 Then
             CboTipoFactorArt.SelectedIndex = 0
+        Else
+            CboTipoFactorArt.Text = 0
         End If
-        CboTipoFactorArt.Text = 0
 
         TxtImpIva.Text = 0
         txtPorcDescuento.Text = 0
