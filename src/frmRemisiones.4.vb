@@ -388,10 +388,9 @@ Partial Public Class frmRemisiones
                 pnlTipoEntrega.Visible = True
                 btnDomicilioReparto.Visible = True
             Else
-                ' List entries are neither trimmed nor upper-cased, while the branch id is. With
-                ' "01,02" and branch "02" the options show; with "01, 02" the entry " 02" does not
-                ' match.
-                Dim aSucursal() As String = Glb_Sucursales_Reparto.Split(",")
+                ' List entries are trimmed and upper-cased, as the branch id is. With "01,02" or
+                ' "01, 02" and branch "02" the options show.
+                Dim aSucursal() As String = Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).ToArray()
 
                 ' Visibility is decided once at load from Glb_Id_Sucursal, not from the
                 ' cboSucursal selection.
