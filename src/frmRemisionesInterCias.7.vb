@@ -182,6 +182,7 @@ Partial Public Class frmRemisionesInterCias
 ' Rows read before the failure stay in the table.
 Errores:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGridDetalle )")
@@ -242,6 +243,7 @@ Errores:
         Exit Sub
 Errores:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerListCFDIRelacionados )")
@@ -295,6 +297,7 @@ Errores:
         Exit Sub
 Errores:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerTraerAnticipos )")
