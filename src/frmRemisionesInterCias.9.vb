@@ -178,6 +178,7 @@ L0:
 
     Public Function CLI_SP_Aplicar_Promocion(ByVal Articulo As String, ByVal Cantidad As Double, ByVal Sucursal As String, ByVal PrecioVta As Double)
         Dim Comando As SqlCommand = Nothing
+        Dim dr As SqlDataReader = Nothing
         On Error GoTo L0
 
         Comando = New SqlCommand("CLI_SP_Aplicar_Promocion", Conexiones.Glb_cnnServer)
@@ -212,8 +213,6 @@ L0:
 
         ' Any answer other than "SI" adds no lines.
         If Comando.Parameters("@msg").Value = "SI" Then
-            Dim dr As SqlDataReader
-
             ' This is a second execution of the procedure; the lines come from its result set, not
             ' from the first call.
             dr = Comando.ExecuteReader
@@ -275,6 +274,7 @@ L0:
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
                 End While
             End If
+            dr.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
 
@@ -282,6 +282,7 @@ L0:
         Exit Function
 L0:
         ' Lines already appended before the error remain in the table.
+        If dr IsNot Nothing Then dr.Close()
         Comando = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
 
