@@ -275,10 +275,8 @@ Partial Public Class frmFacturacion
         txtDisponible.Text = ""
         TxtPrecio.Text = ""
         TxtSubTotal.Text = ""
-        ' Index 0 is selected only when items exist. The Text assignment on the next line then
-        ' runs either way.
-        If CboTipoFactorArt.Items.Count > 0 Then CboTipoFactorArt.SelectedIndex = 0 '01/06/2021
-        CboTipoFactorArt.Text = 0 '01/06/2021
+        ' Index 0 is selected when items exist; only an empty list shows 0.
+        If CboTipoFactorArt.Items.Count > 0 Then CboTipoFactorArt.SelectedIndex = 0 Else CboTipoFactorArt.Text = 0 '01/06/2021
         TxtImpIva.Text = 0
         txtPorcDescuento.Text = 0
         TxtDescuento.Text = 0
@@ -362,9 +360,9 @@ Partial Public Class frmFacturacion
 
 
         ' Rules for Glb_Sucursales_Reparto: blank hides both delivery controls, and the exact,
-        ' case-sensitive "TODAS" shows both. Any other value is read as a comma list and matched
-        ' against the trimmed, upper-cased branch id. List entries are not trimmed. For example,
-        ' "01,05" shows the controls for branch "05", but "01, 05" does not.
+        ' case-sensitive "TODAS" shows both. Any other value is read as a comma list whose
+        ' trimmed, upper-cased entries are matched against the trimmed, upper-cased branch id.
+        ' For example, "01,05" and "01, 05" both show the controls for branch "05".
         If String.IsNullOrWhiteSpace(Glb_Sucursales_Reparto) Then
             pnlTipoEntrega.Visible = False
             btnDomicilioReparto.Visible = False
@@ -373,13 +371,13 @@ Partial Public Class frmFacturacion
                 pnlTipoEntrega.Visible = True
                 btnDomicilioReparto.Visible = True
             Else
-                If Glb_Sucursales_Reparto.Split(",").Contains(UCase(Trim(Glb_Id_Sucursal))) Then
+                If Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
                     pnlTipoEntrega.Visible = True
                 Else
                     pnlTipoEntrega.Visible = False
                 End If
 
-                If Glb_Sucursales_Reparto.Split(",").Contains(UCase(Trim(Glb_Id_Sucursal))) Then
+                If Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).Contains(UCase(Trim(Glb_Id_Sucursal))) Then
                     btnDomicilioReparto.Visible = True
                 Else
                     btnDomicilioReparto.Visible = False
