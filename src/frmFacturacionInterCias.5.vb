@@ -260,8 +260,9 @@ Partial Public Class frmFacturacionInterCias
         ' The guard is needed because setting SelectedIndex on an empty combo throws.
         If CboTipoFactorArt.Items.Count > 0 Then
             CboTipoFactorArt.SelectedIndex = 0
+        Else
+            CboTipoFactorArt.Text = 0
         End If
-        CboTipoFactorArt.Text = 0
 
         TxtImpIva.Text = 0
         txtPorcDescuento.Text = 0
@@ -365,10 +366,9 @@ Partial Public Class frmFacturacionInterCias
 
                 btnDomicilioReparto.Visible = True
             Else
-                ' Only the current branch id is trimmed and uppercased; list items are compared as
-                ' they are. For example, with "S01,S02" branch "s02" matches, but with "S01, S02"
-                ' the item " S02" never matches.
-                Dim todas As String() = NetVariables.Glb_Sucursales_Reparto.Split(",")
+                ' The current branch id and the list items are trimmed and uppercased. For example,
+                ' with "S01,S02" or "S01, S02" branch "s02" matches.
+                Dim todas As String() = NetVariables.Glb_Sucursales_Reparto.Split(","c).Select(Function(s) UCase(Trim(s))).ToArray()
                 Dim strSucursal As String = UCase(Trim(NetVariables.Glb_Id_Sucursal))
                 Dim contiene As Boolean = todas.Contains(strSucursal)
 
