@@ -397,12 +397,12 @@ L0:
             ResetTABS()
 
             Me.Text = My.Application.Info.ProductName & " ( Modificar Documento )"
+            'Se asigna Modo edicion
+            txtCantidad.Enabled = True
+            Glb_IdCliente = TxtCliente.Text
         Else
             MsgBox("El Documento Seleccionado No Se Localizo, Refresca Datos e Intenta de Nuevo", vbCritical + vbOKOnly, "DOCUMENTO no Localizado")
         End If
-        'Se asigna Modo edicion
-        txtCantidad.Enabled = True
-        Glb_IdCliente = TxtCliente.Text
 
     End Sub
 
