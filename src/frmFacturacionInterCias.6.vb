@@ -388,11 +388,11 @@ salida:
             ActivaControles()
             ResetTABS()
             Me.Text = My.Application.Info.ProductName & " ( Modificar Documento )"
+            txtCantidad.Enabled = True
+            Glb_IdCliente = TxtCliente.Text
         Else
             MsgBox("El Documento Seleccionado No Se Localizo, Refresca Datos e Intenta de Nuevo", MsgBoxStyle.Critical, "DOCUMENTO no Localizado")
         End If
-        txtCantidad.Enabled = True
-        Glb_IdCliente = TxtCliente.Text
     End Sub
     Private Sub cmdConsultar_Click(sender As System.Object, e As System.EventArgs) Handles cmdConsultar.Click
 
