@@ -86,7 +86,7 @@ Partial Public Class frmFacturacion
 
                 ' A placed sales order is not cancelled. The same form is relabelled so its button
                 ' omits the movement for supervisor review instead.
-                If Trim(sTipoDocumento) = "PEDIDO_VTA" And UCase(Trim(sStatus)) = "COLOCADO" Then
+                If UCase(Trim(sTipoDocumento)) = "PEDIDO_VTA" And UCase(Trim(sStatus)) = "COLOCADO" Then
 
                     frmCancelaDoctoVta.cmdEjecutar.Text = "OMITIR"
 
