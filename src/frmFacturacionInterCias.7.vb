@@ -47,10 +47,10 @@ Partial Public Class frmFacturacionInterCias
                 FrmCanDocto.txtConcepto.Text = Grid.Rows(Fila).Cells("ColConcepto").Value
 
                 FrmCanDocto.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
-                ' Unlike the check above, the type is compared here without ToUpper. A COLOCADO
+                ' As in the check above, the type is compared upper-cased. A COLOCADO
                 ' sales order is set aside for a supervisor instead of cancelled, so the button
                 ' and labels switch to OMITIR.
-                If Trim(sTipoDocto) = "PEDIDO_VTA" And UCase(Trim(_Fumsalida)) = "COLOCADO" Then
+                If UCase(Trim(sTipoDocto)) = "PEDIDO_VTA" And UCase(Trim(_Fumsalida)) = "COLOCADO" Then
                     FrmCanDocto.cmdEjecutar.Text = "OMITIR"
                     FrmCanDocto.lbl_Titulo.Text = "Omitir Movimiento en Sistema"
                     FrmCanDocto.lbl_Nota.Text = "EL " & sTipoDocto & " tiene estatus [COLOCADO] " & vbNewLine & "Este tipo de movimiento no se CANCELA." & vbNewLine & " Se omite para su revisión por parte de un supervisor."
