@@ -299,6 +299,7 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
     Function CLI_SP_Aplicar_Promocion(ByVal Articulo As String, ByVal Cantidad As Double, ByVal Sucursal As String, ByVal PrecioVta As Double)
 
         Dim C_sql As System.Data.SqlClient.SqlCommand = Nothing
+        Dim dr2 As SqlClient.SqlDataReader = Nothing
 
         On Error GoTo L0
 
@@ -347,7 +348,6 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
         ' line.
         If C_sql.Parameters("@msg").Value = "SI" Then
 
-            Dim dr2 As SqlClient.SqlDataReader
             dr2 = C_sql.ExecuteReader
             If dr2.HasRows Then
                 While dr2.Read
@@ -416,6 +416,7 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
 ' An error here is only shown to the user. Promotional rows added before the failure stay in the
 ' order.
 L0:
+        If dr2 IsNot Nothing Then dr2.Close()
         C_sql = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
     End Function
