@@ -195,7 +195,7 @@ Partial Public Class frmGarantias
                 ' 3 * 0.10 = 30.
                 If artsobre("disponible") < 0 Then
                     iImporteSobrePedido = iImporteSobrePedido + (artsobre("PrecioVta") * artsobre("Cantidad") * (artsobre("Porc_Sobre_Pedido") / 100))
-                Else
+                ElseIf artsobre("disponible") < artsobre("Cantidad") Then
                     iImporteSobrePedido = iImporteSobrePedido + (artsobre("PrecioVta") * (artsobre("Cantidad") - artsobre("disponible")) * (artsobre("Porc_Sobre_Pedido") / 100))
                 End If
 
