@@ -185,7 +185,7 @@ Partial Public Class frmSGE
                     ' available 4, surcharge 5% gives 100 × 6 × 0.05 = 30.
                     If RowDet.Item("disponible") < 0 Then
                         CostoFlete = CostoFlete + (RowDet.Item("PrecioVta") * RowDet.Item("Cantidad") * (RowDet.Item("Porc_Sobre_Pedido") / 100))
-                    Else
+                    ElseIf RowDet.Item("disponible") < RowDet.Item("Cantidad") Then
                         CostoFlete = CostoFlete + (RowDet.Item("PrecioVta") * (RowDet.Item("Cantidad") - RowDet.Item("disponible")) * (RowDet.Item("Porc_Sobre_Pedido") / 100))
                     End If
                 Next
