@@ -407,6 +407,27 @@ Public Class RemisionesTests
         Assert.Contains("(1) Documentos Encontrados", Forma.Text)
     End Sub
 
+    ''' <summary>Eliminar on a cancelable intercompany remission asks for its revocation: a pending
+    ''' revocation request is looked up first and the user is asked before another is sent; No stops
+    ''' there.</summary>
+    <Fact>
+    Public Sub RemisionesInterCiasUnaRevocacionPendienteSeAvisaAntesDeOtra()
+        Dim Remision = Documento("REMISION", "NORMAL", "Facturar", 1, "REM7")
+        Remision(13) = "CANCELABLE"
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Remision))
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {"NORMAL", "REMISION", "0", "NO", ""}))
+        Servidor.ResponderSalida("ExisteCliSolicitudAutorizacion", "@iExiste", 1)
+        Dim Forma = Abrir(Of torreVio.frmRemisionesInterCias)(False, "Remisiones InterCompañías")
+        Pulsar(Forma, "cmdRefrescar")
+        Forma.Grid.CurrentCell = Forma.Grid.Rows(0).Cells("ColVenta")
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.No)
+            Pulsar(Forma, "cmdEliminar")
+            Assert.Contains("Ya existe una Solicitud de Cancelacion previa", Assert.Single(A.Mensajes))
+        End Using
+        Assert.Contains("@Documento='REM7', @Tabla='FACTURAS', @TipoAutorizacion='REVOCAR'", LineasQueContienen("RPC ExisteCliSolicitudAutorizacion").Single())
+    End Sub
+
     ''' <summary>Refrescar of the SGE orders reads the advance sales of the company with the typed
     ''' filters written into the SQL and lists each one, a captured one in gray.</summary>
     <Fact>
