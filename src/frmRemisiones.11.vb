@@ -225,8 +225,7 @@ L1:
 
     Private Sub CmdReporte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReporte.Click
 
-        ' Any failure here shows only the error text. A reader left open by the failure is not
-        ' closed.
+        ' Any failure here shows the error text. A reader left open by the failure is closed.
         On Error GoTo L0
 
         Dim Renglon As Integer
@@ -534,6 +533,7 @@ L1:
         Exit Sub
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
+        If Rec IsNot Nothing AndAlso Not Rec.IsClosed Then Rec.Close()
     End Sub
 
     Private Sub BtnBuscarArticulo_Click_1(sender As Object, e As EventArgs) Handles BtnBuscarArticulo.Click
