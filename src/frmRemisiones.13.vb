@@ -360,7 +360,14 @@ Err_btnDomFiscalCli:
             Exit Sub
         End Try
 
-        Dim objetoImportado As ObjetoExportacion = JsonConvert.DeserializeObject(Of ObjetoExportacion)(contenidoArchivo)
+        Dim objetoImportado As ObjetoExportacion = Nothing
+        Try
+            objetoImportado = JsonConvert.DeserializeObject(Of ObjetoExportacion)(contenidoArchivo)
+        Catch ex As Exception
+
+            MsgBox("No se pudo leer el archivo: " & ex.Message, vbExclamation, "Error (Importar)")
+            Exit Sub
+        End Try
 
         ' The target sale comes from the row of the current cell, not from any multi-row
         ' selection.
