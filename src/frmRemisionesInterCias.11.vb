@@ -323,6 +323,7 @@ Partial Public Class frmRemisionesInterCias
         ' This keeps normal completion from falling into the error handler.
         Exit Sub
 ManError:
+        If objData IsNot Nothing AndAlso Not objData.IsClosed Then objData.Close()
         MsgBox(Err.Description, vbExclamation + vbOKOnly, "Error al intentar generar el reporte")
     End Sub
 
@@ -389,6 +390,7 @@ ManError:
         Exit Function
 ManError:
         ' The table is cleared so a partial fill from a failed read is never left in it.
+        If objData IsNot Nothing AndAlso Not objData.IsClosed Then objData.Close()
         dtRptFormatoArticulosPromo.Rows.Clear()
         MsgBox(Err.Description, vbExclamation + vbOKOnly, "Error al intentar generar el reporte")
     End Function
