@@ -234,15 +234,13 @@ ErrHnd:
         EstatusDocto = Conexiones.DameEstatusPedidoVenta(PedidoVenta)
         UltimoCliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString()
 
-        If EstatusDocto(1).Trim.ToUpper = "ACTUALIZAD" And EstatusDocto(1).Trim().ToUpper() = "COTIZACION" Then
+        If EstatusDocto(1).Trim.ToUpper = "ACTUALIZAD" And EstatusDocto(2).Trim().ToUpper() = "COTIZACION" Then
             FrmSelContactos.txtCodigoCliProv.Text = UltimoCliente.ToString.Trim
             FrmSelContactos.chkTipo.Checked = True
             FrmSelContactos.ShowDialog()
             ' The mail goes out only when the dialog left at least one contact selected.
             If Glb_ContactosEmail.Count > 0 Then EnviarCotizacion()
-        End If
-
-        If EstatusDocto(2).Trim().ToUpper() = "FACTURA" Then
+        ElseIf EstatusDocto(2).Trim().ToUpper() = "FACTURA" Then
             ' Only stamped invoices, the ones with a UUID, can be mailed.
             If Not Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString() = "" Then
                 FrmSelContactos.txtCodigoCliProv.Text = UltimoCliente.ToString.Trim
@@ -552,7 +550,7 @@ ErrHnd:
         Dim TipoDocto As String
 
         'Obtenemos el numero de fila seleccionado
-        r = Grid.CurrentRow.Index
+        r = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         'Si este renglon es Mayor o igual a cero
         If r >= 0 Then
             MovimientoTimbrar = Grid.Rows(r).Cells("ColVenta").Value.ToString().Trim()
