@@ -234,6 +234,7 @@ Partial Public Class frmRemisionesInterCias
         Form.txtNombreArticulo.Text = TxtNombreArticulo.Text
         ' Modal: the caller waits here until the dialog closes.
         Form.ShowDialog()
+        Form.Dispose()
         Form = Nothing
 
     End Sub
