@@ -111,7 +111,12 @@ Partial Public Class frmRemisionesInterCias
         End Try
 
         ' Only LlaveGeneradaCartaPorte from the file is passed on to the import.
-        ObjetoCartaPorte = Newtonsoft.Json.JsonConvert.DeserializeObject(Of CreacionCartaPorte.ObjetoExportacion)(contenido)
+        Try
+            ObjetoCartaPorte = Newtonsoft.Json.JsonConvert.DeserializeObject(Of CreacionCartaPorte.ObjetoExportacion)(contenido)
+        Catch ex As Exception
+            MsgBox("No se pudo leer el archivo: " + ex.Message, MsgBoxStyle.Exclamation, "Error (Importar)")
+            Exit Sub
+        End Try
         ' The target document is the ColVenta value of the row holding the current cell.
         IdDocumento = Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString
         ' Its text is shown to the user whether the import succeeds or fails.
@@ -193,9 +198,9 @@ Partial Public Class frmRemisionesInterCias
     End Sub
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As System.EventArgs) Handles txtTipoCambio.LostFocus
 
-        ' For any currency other than MXN, a rate of 1 or less is refused and focus returns to the
-        ' rate box.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
+        ' For any currency other than MXN, a rate that is missing or not above 1 is refused and
+        ' focus returns to the rate box.
+        If CboMoneda.SelectedValue <> "MXN" And Not (IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) > 1) Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", vbExclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
@@ -358,7 +363,7 @@ Partial Public Class frmRemisionesInterCias
     End Sub
 
     ''' <summary>
-    ''' Any error jumps to L0 and ends the click with no message.
+    ''' Any error jumps to L0, which shows the error and ends the click.
     ''' </summary>
     Private Sub BtnGeneraFactura_Click(sender As Object, e As System.EventArgs) Handles BtnGeneraFactura.Click
         On Error GoTo L0
@@ -404,6 +409,8 @@ Partial Public Class frmRemisionesInterCias
         End If
         Exit Sub
 L0:
+        Cursor.Current = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error")
     End Sub
 
 
