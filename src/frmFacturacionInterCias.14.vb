@@ -282,9 +282,9 @@ Partial Public Class frmFacturacionInterCias
 
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
 
-        Dim iPos As Integer
+        Dim iPos As Integer = -1
+        If Me.Grid.CurrentRow IsNot Nothing Then iPos = Me.Grid.CurrentRow.Index
         If iPos < 0 Then Exit Sub
-        iPos = Me.Grid.CurrentRow.Index
 
         Dim Movimiento As String = Grid.Rows.Item(iPos).Cells("ColVenta").Value
         Dim sCliente As String = Grid.Rows.Item(iPos).Cells("ColCliente").Value
