@@ -334,10 +334,10 @@ Partial Public Class frmFacturacionInterCias
             Case 1 'Resumido
                 dt = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientes_" & Glb_Prefijo_Reporte & ".rpt"
-                sTitulo = "Reporte RESUMIDO del : " & Format((DpFechaIni.Value), "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
+                sTitulo = "Reporte RESUMIDO del : " & Format((DpFechaIni.Value), "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
             Case 2 'Resumido por Vendedor
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" & Glb_Prefijo_Reporte & ".rpt"
-                sTitulo = "Reporte RESUMIDO por VENDEDOR del : " & Format((DpFechaIni.Value), "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
+                sTitulo = "Reporte RESUMIDO por VENDEDOR del : " & Format((DpFechaIni.Value), "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & ""
 
             Case 3 'Detallado
                 dt = New dsClientes.RptRepVentasDataTable
