@@ -523,7 +523,7 @@ ErrTrap:
 
         idcliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString()
 
-        If Sattus(1).Trim.ToUpper = "ACTUALIZAD" And Sattus(1).Trim.ToUpper = "COTIZACION" Then
+        If Sattus(1).Trim.ToUpper = "ACTUALIZAD" And Sattus(2).Trim.ToUpper = "COTIZACION" Then
             FrmSelContactos.txtCodigoCliProv.Text = idcliente.ToString.Trim
             FrmSelContactos.chkTipo.Checked = True
             FrmSelContactos.ShowDialog()
@@ -533,10 +533,8 @@ ErrTrap:
             If Glb_ContactosEmail.Count > 0 Then
                 EnviarCotizacion()
             End If
-        End If
-
         ' An invoice can only be sent once it has a UUID, that is, once it has been stamped.
-        If Sattus(2).Trim.ToUpper = "FACTURA" Then
+        ElseIf Sattus(2).Trim.ToUpper = "FACTURA" Then
             If Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString() <> "" Then
                 FrmSelContactos.txtCodigoCliProv.Text = idcliente.ToString.Trim
                 FrmSelContactos.chkTipo.Checked = True
