@@ -183,10 +183,12 @@ Errores:
         'si no tiene promob aumenat la cantidad o hay un cambio en la cantidad de pedido valida que no tenga promo
 
         If CLI_SP_Tiene_Promocion(TxtCodigoArticulo.Text, CDbl(txtCantidad.Text), cboSucursal.Text) = 1 Then
-            ' The promotion selector opens only when its form instance is Nothing, and the
-            ' previous option and key are cleared first. Otherwise the existing instance is
-            ' discarded and no dialog is shown.
+            ' Any existing instance of the promotion selector is discarded first, so it opens
+            ' anew each time, and the previous option and key are cleared first.
             Glb_iTienePromocion = 1
+            If My.Forms.m_frmSeleccionarPromo IsNot Nothing Then
+                My.Forms.frmSeleccionarPromo = Nothing
+            End If
             If My.Forms.m_frmSeleccionarPromo Is Nothing Then
                 Glb_sPromoOpcion = ""
                 Glb_sClavePromocion = ""
