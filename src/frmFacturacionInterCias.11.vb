@@ -208,6 +208,9 @@ Falla:
     Private Sub TxtPrecio_LostFocus(sender As Object, e As EventArgs) Handles TxtPrecio.LostFocus
         ' When a special price exists (it differs from list), that is the floor. Otherwise the
         ' list price is the floor.
+        If IsNumeric(TxtPrecio.Text) = False Then
+            TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text)
+        End If
         If CDbl(txtPrecioEspecial.Text) <> CDbl(txtPrecioLista.Text) Then
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioEspecial.Text) Then
                 MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Revisa tu informacion")
