@@ -320,21 +320,21 @@ MError:
             Exit Sub
         End If
 
-        ' The grid row index is used as the DataTable row index, so this relies on the grid
-        ' showing dtDetallePedidoVta rows in the same order.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("CodigoArticulo").ToString.Trim = "---" Then
+        ' The grid's current row is resolved to its bound row in dtDetallePedidoVta.
+        Dim drSel As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If drSel.Item("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", vbInformation + vbOKOnly, "Atencion")
             Exit Sub
         End If
 
         ' Workshop lines are not simply dropped. Their values are copied to
         ' dtDetallePedidoVtaTempo before the row is deleted, for loading into another quote.
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If drSel.Item("PedidoTaller").ToString.Length <= 0 Then
+            drSel.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(drSel.ItemArray)
+            drSel.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", vbInformation + vbOKOnly, "Atencion")
         End If
 
