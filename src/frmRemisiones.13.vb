@@ -449,8 +449,9 @@ Err_btnDomFiscalCli:
 
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As EventArgs) Handles txtTipoCambio.LostFocus
 
-        ' A foreign currency may not keep a rate of 1 or less, and MXN is always forced to 1.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
+        ' A foreign currency may not keep a missing rate or one of 1 or less, and MXN is always
+        ' forced to 1.
+        If CboMoneda.SelectedValue <> "MXN" And Not (IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) > 1) Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", MsgBoxStyle.Exclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
