@@ -201,9 +201,9 @@ Partial Public Class frmFacturacion
     End Sub
 
     Private Sub txtTipoCambio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTipoCambio.LostFocus
-        ' For any currency other than MXN, a rate of 1 or less is refused, and the
+        ' For any currency other than MXN, a missing rate or one of 1 or less is refused, and the
         ' recalculation is skipped. MXN always forces the rate to 1.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
+        If CboMoneda.SelectedValue <> "MXN" And Not (IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) > 1) Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", MsgBoxStyle.Exclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
