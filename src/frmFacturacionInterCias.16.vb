@@ -194,9 +194,9 @@ Partial Public Class frmFacturacionInterCias
 
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As EventArgs) Handles txtTipoCambio.LostFocus
 
-        ' CDbl raises an error on non-numeric text. A rate of 1 or less is rejected for a
-        ' foreign currency, and focus returns to the field without recalculating.
-        If CboMoneda.SelectedValue <> "MXN" And CDbl(txtTipoCambio.Text) <= 1 Then
+        ' A missing or non-numeric rate, or one of 1 or less, is rejected for a foreign currency,
+        ' and focus returns to the field without recalculating.
+        If CboMoneda.SelectedValue <> "MXN" And Not (IsNumeric(txtTipoCambio.Text) AndAlso CDbl(txtTipoCambio.Text) > 1) Then
             MsgBox("El Tipo de Cambio para moneda extranjera debera ser mayor a 1", MsgBoxStyle.Exclamation, "Tipo Cambio Incorrecto")
             txtTipoCambio.Focus()
             Exit Sub
