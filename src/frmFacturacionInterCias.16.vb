@@ -111,7 +111,13 @@ Partial Public Class frmFacturacionInterCias
             Exit Sub
         End Try
 
-        Dim jsonImportar As ObjetoExportacion = JsonConvert.DeserializeObject(Of ObjetoExportacion)(Json)
+        Dim jsonImportar As ObjetoExportacion = Nothing
+        Try
+            jsonImportar = JsonConvert.DeserializeObject(Of ObjetoExportacion)(Json)
+        Catch ex As Exception
+            MsgBox("No se pudo leer el archivo: " & ex.Message, MsgBoxStyle.Exclamation, "Error (Importar)")
+            Exit Sub
+        End Try
         ' The order comes from the row of the current cell, so the grid needs a current cell as
         ' well as rows.
         Dim pNo_venta As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString()
