@@ -217,6 +217,7 @@ Partial Public Class frmFacturacionInterCias
         frm.txt_Id_Sucursal.Text = cboSucursal.Text
         frm.txtNombreArticulo.Text = TxtNombreArticulo.Text
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
