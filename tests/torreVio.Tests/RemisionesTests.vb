@@ -624,6 +624,50 @@ Public Class RemisionesTests
                      {"ColId_Maquinaria", "ColSerie", "ColSerieMotor", "ColSerieTransmision", "ColFum", "ColUsuario"}.Select(Function(C) Convert.ToString(Fila.Cells(C).Value)).ToArray())
     End Sub
 
+    ''' <summary>A price emptied on a new delivery note's article and left goes back to the article's
+    ''' price, and the line is worked out again with it.</summary>
+    <Fact>
+    Public Sub RemisionesUnPrecioBorradoVuelveAlDelArticulo()
+        Servidor.Responder("Sucursales", Tabla({"Id", "Descripcion"}, {"01", "UNO"}))
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"7", "VENDEDOR"}))
+        For Each Catalogo In {"c_Moneda:MXN", "c_FormaPago:03", "c_MetodoPago:PPD", "c_UsoCFDI:G01", "c_TipoFactor:Tasa", "c_Impuesto:002"}
+            Dim Partes = Catalogo.Split(":"c)
+            Servidor.Responder(Partes(0), Tabla({"Clave", "Descripcion"}, {Partes(1), Partes(1)}))
+        Next
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.16D, 16.0}))
+        Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
+                {"NombreCliente", "RfcCliente", "PlazoCliente", "ListaPrecioCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
+                 "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
+                {"CLIENTE DE PRUEBA", "CPR990101AAA", "30", "1", "03", "G01", "AV. UNO 100", "MONTERREY", "64000", "MEXICO", "MEX", "601", "7", "VENDEDOR"}))
+            Forma.TxtCliente.Text = "0025"
+            Salir(Forma.TxtCliente)
+            Forma.TxtConcepto.Text = "REMISION DE PRUEBA"
+            Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@MovimientoNuevo", "COT000900")
+            Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@Folio", "900")
+            Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@iError", 0)
+            Servidor.ResponderSalida("CLI_SP_ActualizaCFDI_Relacionados", "@iError", 0)
+            Pulsar(Forma, "CmdAceptar")
+            Servidor.Responder("SPR_TraerDatosArticulo", Tabla(
+                {"Nombre", "Es_ArtRegalo", "TipoSucursal", "Inventariable", "c_ClaveUnidad", "UnidadVenta", "Existencia", "PrecioLista", "CantidadPedida", "ivaFron", "iva",
+                 "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio", "PrecioSolicitud_Autorizacion",
+                 "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+                {"FILTRO DE ACEITE", 0, 0, 1, "H87", "PZA", 10D, 50D, 4D, 8D, 16D, 0D, "25174800", "REFACCIONES", "MOTOR", "FILTROS", "ACME", 0, 0D, 0, 0, 0D, 30D, 28D, 32D}))
+            Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
+            Forma.TxtCodigoArticulo.Text = "ART-01"
+            Salir(Forma.TxtCodigoArticulo)
+            Assert.Equal({"COTIZACION - COT000900    Dado De Alta Correctamente"}, A.Mensajes)
+        End Using
+        Assert.True(Forma.tabRefacciones.Enabled AndAlso Forma.TxtPrecio.Enabled)
+        Assert.Equal("50.00", Forma.TxtPrecio.Text)
+        Forma.TxtPrecio.Text = ""
+        Salir(Forma.TxtPrecio)
+        Assert.Equal("50.00", Forma.TxtPrecio.Text)
+        Assert.Equal(58.0, Val(Forma.TxtSubTotal.Text))
+    End Sub
+
     ''' <summary>Demo of margin: the demo lines read their article, list price and level from the
     ''' price list the program ships (ListaPreciosDemo.tsv).</summary>
     <Fact>
