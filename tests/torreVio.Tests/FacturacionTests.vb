@@ -726,6 +726,16 @@ Public Class FacturacionTests
         Next
     End Sub
 
+    ''' <summary>XML in Facturación Inter Compañías with no document listed has nothing to save:
+    ''' it does nothing and the form stays.</summary>
+    <Fact>
+    Public Sub ElXmlInterCompaniasSinDocumentosNoHaceNada()
+        Dim Forma = Abrir("Facturación Inter Compañías")
+        Assert.Equal(0, Ctl(Of DataGridView)(Forma, "Grid").Rows.Count)
+        Assert.Empty(Pulsar(Forma, "BtnXML"))
+        Assert.True(Forma.Visible)
+    End Sub
+
     ''' <summary>Facturación Inter Compañías prints a quotation in capture as a web page of its lines
     ''' (with the company's logo), handed to the desktop's browser.</summary>
     <Fact>
