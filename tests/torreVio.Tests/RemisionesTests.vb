@@ -428,6 +428,27 @@ Public Class RemisionesTests
         Assert.Contains("@Documento='REM7', @Tabla='FACTURAS', @TipoAutorizacion='REVOCAR'", LineasQueContienen("RPC ExisteCliSolicitudAutorizacion").Single())
     End Sub
 
+    ''' <summary>Remisiones InterCompañías mails an updated quotation (the status lookup gives its
+    ''' type second) to the contact picked, and says nothing of invoices after it.</summary>
+    <Fact>
+    Public Sub RemisionesInterCiasUnaCotizacionActualizadaSeEnviaPorCorreo()
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Documento("COTIZACION", "ACTUALIZAD", "x", 1, "COT7")))
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"ACTUALIZAD", "COTIZACION"}))
+        Dim Forma = Abrir(Of torreVio.frmRemisionesInterCias)(False, "Remisiones InterCompañías")
+        Pulsar(Forma, "cmdRefrescar")
+        Forma.Grid.CurrentCell = Forma.Grid.Rows(0).Cells("ColVenta")
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = CorreoAlPrimerContacto(Forma)
+            Assert.DoesNotContain(Mensajes, Function(M) M.Contains("no es una factura"))
+            Dim Correo = Buzon.Recibidos.Single()
+            Assert.Contains("compras@cliente.local", Correo.Para)
+            Assert.Contains("CotizacionCOT7.pdf", Correo.Texto)
+        End Using
+        Application.OpenForms.OfType(Of torreVio.FrmReporte).SingleOrDefault()?.Close()
+    End Sub
+
     ''' <summary>Refrescar of the SGE orders reads the advance sales of the company with the typed
     ''' filters written into the SQL and lists each one, a captured one in gray.</summary>
     <Fact>
