@@ -58,7 +58,7 @@ Partial Public Class frmNotaCredito
                 ElseIf Trim(Dr.Item("Estatus")).ToString.ToUpper = "CANCELADO" Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
-                ElseIf UCase(Dr.Item("Estatus")) = "ELIMINADO" Then
+                ElseIf UCase(Trim(Dr.Item("Estatus"))) = "ELIMINADO" Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
                 End If
@@ -100,6 +100,7 @@ Partial Public Class frmNotaCredito
 
 ErrFound:
         Cursor = Cursors.Default
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
     End Sub
