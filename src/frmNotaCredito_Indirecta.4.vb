@@ -315,7 +315,7 @@ Partial Public Class frmNotaCredito_Indirecta
                 ElseIf Trim(Dr!Estatus).ToString.ToUpper = "CANCELADO" Then
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
-                ElseIf UCase(Dr!Estatus) = "ELIMINADO" Then
+                ElseIf UCase(Trim(Dr!Estatus)) = "ELIMINADO" Then
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
                 End If
