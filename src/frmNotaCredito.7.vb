@@ -496,14 +496,15 @@ L0:
         correo.Body = "Envio de " & sDocto & " Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
 
         ' The two-argument constructor put the user's own address in To; removing it leaves To
-        ' with only the selected contacts added below, while From still shows the user.
+        ' with only the selected contacts added below, or the user alone when none is picked,
+        ' while From still shows the user.
         correo.To.RemoveAt(0)
 
         If iContactosSeleccionados > 0 Then
+            correo.CC.Add(password)
+            If Len(Trim(Glb_MailVendedor)) > 0 Then correo.CC.Add(Glb_MailVendedor)
             While xPosCorreos <= iContactosSeleccionados - 1
                 sContactos = sContactos & Glb_ContactosEmail(xPosCorreos).Trim & ";"
-                correo.CC.Add(password)
-                If Len(Trim(Glb_MailVendedor)) > 0 Then correo.CC.Add(Glb_MailVendedor)
 
                 ' Blank entries still appear in the confirmation list built above but are not
                 ' added as recipients.
@@ -521,6 +522,7 @@ L0:
         ElseIf iContactosSeleccionados = 0 Then
 
             If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sDocto & " unicamente al usuario actual ?", vbCritical + vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then Exit Sub
+            correo.To.Add(mail)
 
         Else
             Exit Sub
@@ -551,10 +553,14 @@ L0:
         ' Send is synchronous and holds the screen until the server answers; any failure jumps to
         ' L1 and shows the error text.
         smtp.Send(correo)
+        correo.Dispose()
+        smtp.Dispose()
 
         MessageBox.Show("📤 ¡Correo enviado correctamente al cliente! 🎉 " & vbCrLf & "Gracias por usar el sistema. 😊", "Confirmación de Envío", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Exit Sub
 L1:
+        If correo IsNot Nothing Then correo.Dispose()
+        If smtp IsNot Nothing Then smtp.Dispose()
         MsgBox(Err.Description, vbOKOnly, "Error al intentar enviar cotizacion por correo")
     End Sub
 
