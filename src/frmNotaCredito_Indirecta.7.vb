@@ -184,6 +184,7 @@ Err_Grid_CellContentClick:
         Dim sTipo_Documento As String
         Dim cbb As String
         Dim sResp() As String
+        Dim rs As SqlDataReader = Nothing
 
         On Error GoTo Err_cmdPrint_Click
 
@@ -205,8 +206,6 @@ Err_Grid_CellContentClick:
         ' upper-casing; any longer spelling fails this test.
         If UCase(Trim(sTipoDcto)) = "ACTUALIZAD" Then
 
-
-            Dim rs As SqlDataReader
 
             rs = SP_ReporteCFDI_33_B(sCve_Docto)
 
@@ -314,6 +313,7 @@ Err_Grid_CellContentClick:
         Exit Sub
 Err_cmdPrint_Click:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
 
     End Sub
 
@@ -504,7 +504,7 @@ Err_cmdPrint_Click:
 
         ' The MailMessage constructor needs a non-empty To address, so the user's own address
         ' fills it and is removed here; from then on the user receives the mail only through the
-        ' CC added in the loop.
+        ' CC added in the loop, or through To when no contact is selected.
         mensajeCorreo.To.RemoveAt(0)
         ' Each selected contact goes to To. Blank entries are skipped there but still appear in
         ' the confirmation list as a bare ";". A negative count falls to the final Else and sends
@@ -533,9 +533,10 @@ Err_cmdPrint_Click:
                 End If
             End If
         ElseIf iContactosSeleccionados = 0 Then
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTitulo & " unicamente al usuario actual ?", vbYesNo + vbQuestion + vbCritical, "Envio de Correo Electronico") = vbNo Then
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTitulo & " unicamente al usuario actual ?", vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then
                 Exit Sub
             End If
+            mensajeCorreo.To.Add(EmailCliente)
         Else
             Exit Sub
         End If
@@ -561,12 +562,16 @@ Err_cmdPrint_Click:
 
         smtp.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mensajeCorreo)
+        mensajeCorreo.Dispose()
+        smtp.Dispose()
 
         Exit Sub
 Err_EnviarNCR:
         ' Any failure, including SMTP errors, ends here after the report table has already been
         ' refilled.
         MsgBox(Err.Description, vbOKOnly, "Error al intentar enviar cotizacion por correo")
+        If mensajeCorreo IsNot Nothing Then mensajeCorreo.Dispose()
+        If smtp IsNot Nothing Then smtp.Dispose()
 
     End Sub
 
