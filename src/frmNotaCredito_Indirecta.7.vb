@@ -440,8 +440,8 @@ Err_cmdPrint_Click:
             fila("id_vendedor") = rs("id_vendedor").ToString
             fila("nombrevendedor") = rs("nombrevendedor").ToString
             fila("emailvendedor") = rs("emailvendedor").ToString
-            ' The global ends up holding the seller email of the last row, and the loop below adds
-            ' it to CC for each selected contact.
+            ' The global ends up holding the seller email of the last row, and it is added to CC
+            ' once when contacts are selected.
             Glb_MailVendedor = rs("emailvendedor").ToString
             fila("c_claveprodserv") = rs("c_claveprodserv").ToString
             fila("c_claveunidad") = rs("c_claveunidad").ToString
@@ -504,20 +504,19 @@ Err_cmdPrint_Click:
 
         ' The MailMessage constructor needs a non-empty To address, so the user's own address
         ' fills it and is removed here; from then on the user receives the mail only through the
-        ' CC added in the loop, or through To when no contact is selected.
+        ' CC added below, or through To when no contact is selected.
         mensajeCorreo.To.RemoveAt(0)
         ' Each selected contact goes to To. Blank entries are skipped there but still appear in
         ' the confirmation list as a bare ";". A negative count falls to the final Else and sends
         ' nothing.
         If iContactosSeleccionados > 0 Then
+            mensajeCorreo.CC.Add(EmailCliente)
+            If Len(Trim(Glb_MailVendedor)) > 0 Then
+                mensajeCorreo.CC.Add(Glb_MailVendedor)
+            End If
 
             While iCP <= iContactosSeleccionados - 1
                 TextoContactos = TextoContactos & Glb_ContactosEmail(iCP).Trim & ";"
-                mensajeCorreo.CC.Add(EmailCliente)
-
-                If Len(Trim(Glb_MailVendedor)) > 0 Then
-                    mensajeCorreo.CC.Add(Glb_MailVendedor)
-                End If
 
                 If Len(Trim(Glb_ContactosEmail(iCP))) > 0 Then
                     mensajeCorreo.To.Add(Glb_ContactosEmail(iCP).Trim)
