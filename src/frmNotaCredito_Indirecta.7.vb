@@ -288,7 +288,9 @@ Err_Grid_CellContentClick:
                 cbb = rs("cbb").ToString
                 ' The QR is rebuilt for each row, and the visible imgQR ends up showing the last
                 ' row's image.
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = Conexiones.GeneraQR(cbb)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                 fila("qr") = imgToByteConverter(imgQR.Image)
                 fila("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
                 dtRptCFDI_NCR.Rows.Add(fila)
@@ -466,7 +468,9 @@ Err_cmdPrint_Click:
             fila("ImporteconLetra") = MiMonto.Trim
 
             cbb = rs("cbb").ToString
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = Conexiones.GeneraQR(cbb)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             fila("qr") = imgToByteConverter(imgQR.Image)
 
             dtRptCFDI_NCR.Rows.Add(fila)
