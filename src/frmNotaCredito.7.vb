@@ -521,7 +521,7 @@ L0:
             End If
         ElseIf iContactosSeleccionados = 0 Then
 
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sDocto & " unicamente al usuario actual ?", vbCritical + vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then Exit Sub
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sDocto & " unicamente al usuario actual ?", vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then Exit Sub
             correo.To.Add(mail)
 
         Else
