@@ -209,6 +209,7 @@ L0:
 
         Exit Function
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         TraerDatosDocto = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosDocto )")
@@ -259,6 +260,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
