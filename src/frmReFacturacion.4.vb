@@ -331,6 +331,7 @@ Partial Public Class frmReFacturacion
 
 ErrorGrid:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
