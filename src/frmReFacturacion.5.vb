@@ -283,6 +283,7 @@ ErrorCancelar:
 
 ' On error this returns False, so the caller also shows its "not found" message after this one.
 ErrorConsultando:
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         TraerDatosPedidoVenta = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosPedidoVenta )")
@@ -387,6 +388,7 @@ ErrorConsultando:
 
 ErrorLeyendo:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridDetalle )")
     End Sub
@@ -433,6 +435,7 @@ ErrorLeyendo:
         Exit Sub
 ErrorLeyendo:
         Me.Cursor = Cursors.Default
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerListCFDIRelacionados )")
     End Sub
