@@ -153,7 +153,7 @@ ErrorCancelar:
         Sm = Sm & " V.direccionfac,   "
         Sm = Sm & " V.ciudadfac,      "
         Sm = Sm & " V.edofac,         "
-        Sm = Sm & " V.PaisFac,Coalesce(V.c_Pais,'MXN') as c_Pais, "
+        Sm = Sm & " V.PaisFac,Coalesce(V.c_Pais,'MEX') as c_Pais, "
         Sm = Sm & " V.CPostalFac,     "
         Sm = Sm & " V.rfc,            "
         Sm = Sm & " V.NoCtaPago,      "
