@@ -138,8 +138,9 @@ Partial Public Class frmReFacturacion
                             Dim DatosArreglo As String()
                             DatosArreglo = Conexiones.CLI_SP_CancelaReFactura(MovimientoRefact.Trim, resultado.Trim)
 
-                            ' A non-zero result ends the revoke here without showing a message.
+                            ' A non-zero result ends the revoke here after showing a message.
                             If DatosArreglo(0).ToString.Trim <> "0" Then
+                                MsgBox("Ha ocurrido un error al intentar Revocar la Refactura : " & MovimientoRefact.Trim, vbExclamation, "Operacion Cancelada ")
                                 Exit Sub
                             End If
 
@@ -222,6 +223,7 @@ L1:
         Dim Id_Cliente As String
         Dim ColumnaVenta As String
         Dim sTipoDocumento As String = ""
+        Dim drDatosRegenera As SqlDataReader = Nothing
 
         iRenglon = Grid.CurrentRow.Index
 
@@ -239,7 +241,6 @@ L1:
 
         If SdoDocumento.Trim.ToUpper = "REFACTURA" Then
 
-            Dim drDatosRegenera As SqlDataReader = Nothing
             drDatosRegenera = Conexiones.SP_ReporteCFDI_33_A(ColumnaVenta)
 
             ' The table is cleared first, so a second print does not keep the lines of the
@@ -366,6 +367,7 @@ L1:
 
         Exit Sub
 L0:
+        If drDatosRegenera IsNot Nothing AndAlso Not drDatosRegenera.IsClosed Then drDatosRegenera.Close()
         MsgBox(Err.Description, vbExclamation, "Error al intentar generar el reporte")
     End Sub
 
@@ -378,6 +380,7 @@ L0:
         Dim venta As String
         Dim sTXTPAC As String
 
+        If Grid.CurrentRow Is Nothing Then Exit Sub
         renglon = Grid.CurrentRow.Index
 
         If renglon < 0 Then Exit Sub
@@ -408,7 +411,7 @@ L0:
     ''' Recalculates importe, IVA and subtotal of the edited line and then repaints the totals.
     ''' </summary>
     Private Sub GridArti_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles GridArti.CellEndEdit
-        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If GridArti.Rows.Count > 0 And (GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" Or GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "CANTIDAD") And (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
 
 
             ' Grid rows and dtDetallePedidoVta rows are matched by index. The grid must list the
