@@ -338,7 +338,9 @@ L1:
                 rowRegeneraTXT("ImporteconLetra") = ImportTotal.Trim
                 'Se requiere generar el QR por lo que se llama a la funcion requiriendo del Cbb de la FActura anterior
                 cFCTReporte = drDatosRegenera("cbb").ToString
+                Dim imgAnterior As System.Drawing.Image = imgQR.Image
                 imgQR.Image = Conexiones.GeneraQR(cFCTReporte)
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
                 rowRegeneraTXT("qr") = Conexiones.imgToByteConverter(imgQR.Image)
                 rowRegeneraTXT("logo") = Conexiones.imgToByteConverter(MdiPrincipal.PicLogo.Image)
