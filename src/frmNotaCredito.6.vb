@@ -299,9 +299,9 @@ errManage:
     End Sub
 
     Private Sub BtnBuscarCliente_Click(sender As Object, e As System.EventArgs) Handles BtnBuscarCliente.Click
-        ' Any failing step is skipped silently, and the steps after it run with whatever values
-        ' the Glb_ fields hold.
-        On Error Resume Next
+        ' An error from the dialog, lookup or loading is reported, and the remaining steps are
+        ' skipped.
+        On Error GoTo Errs
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             frmSelCliente.ShowDialog()
             TxtCliente.Text = Glb_IdCliente
@@ -309,7 +309,9 @@ errManage:
             pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
             CargaDatosCliente()
         End If
-
+        Exit Sub
+Errs:
+        MsgBox(Err.Number.ToString & Err.Description)
     End Sub
 
     ''' <summary>
