@@ -268,6 +268,38 @@ Public Class NotasTests
         Assert.Equal("TabConsulta", Pestanas.SelectedTab.Name)
     End Sub
 
+    ''' <summary>Quitar takes out the line the user chose, though the user sorted the detail by a
+    ''' column first: the other line is the one saved with the note.</summary>
+    <Fact>
+    Public Sub QuitarUnRenglonDelDetalleOrdenadoQuitaElElegido()
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
+        Servidor.Responder("CLI_SP_TraerRenglonesFacturaParaNCR", Tabla({"renglon", "articulo", "concepto", "cantidad", "unidadvta", "precioventa", "importe", "descuento", "iva",
+            "impRetencion", "c_ClaveProdServ", "c_ClaveUnidad", "c_Impuesto", "c_TipoFactor", "c_Tasa", "c_ImpuestoR", "c_TipoFactorR", "c_TasaR", "cve_documento_fact"},
+            {1, "ART-01", "FILTRO DE ACEITE", 2D, "PZA", 50D, 100D, 0D, 16D, 0D, "25174800", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"},
+            {2, "ART-02", "BANDA DE MOTOR", 1D, "PZA", 80D, 80D, 0D, 12.8D, 0D, "26101700", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"}))
+        Servidor.ResponderSalida("CLI_SP_GuardaNCR_Detalle", "@iError", 0)
+        Dim Forma = CapturarNota()
+        Dim Pestanas = Ctl(Of TabControl)(Forma, "SSTab")
+        Pestanas.SelectedTab = Pestanas.TabPages("TabDetalleArt")
+        Ctl(Of CheckBox)(Forma, "chkDesglosarArticulos").Checked = True
+        Clic(Forma, "cmdTraerArtFactura")
+        Dim Rejilla = Ctl(Of DataGridView)(Forma, "GridDetNC")
+        ' The user clicks the article's header twice: the lines are shown from ART-02 down.
+        Dim Columna = Rejilla.Columns("articulo").Index
+        For i = 1 To 2
+            GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla,
+                {New DataGridViewCellMouseEventArgs(Columna, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        Next
+        Assert.Equal("ART-02", Rejilla.Rows(0).Cells("articulo").Value)
+        Rejilla.CurrentCell = Rejilla.Rows(0).Cells("articulo")
+        Assert.Empty(Clic(Forma, "cmdQuitarRenglonNC"))
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("El Movimiento NCR0002   Ha Sido Dado De Alta"))
+        Dim Guardado = Assert.Single(Lineas("RPC CLI_SP_GuardaNCR_Detalle"))
+        Assert.Contains("@Detalle=[(1, 'ART-01', 'FILTRO DE ACEITE'", Guardado)
+        Assert.DoesNotContain("ART-02", Guardado)
+    End Sub
+
     ''' <summary>When the procedure answers an error the capture stays on screen to be mended,
     ''' and a note without invoice or concept never reaches the host.</summary>
     <Fact>
