@@ -300,6 +300,16 @@ Public Class NotasTests
         Assert.DoesNotContain("ART-02", Guardado)
     End Sub
 
+    ''' <summary>A withholding typed as text that is no number stops Aceptar with a message, and
+    ''' the note never reaches the host.</summary>
+    <Fact>
+    Public Sub UnaRetencionQueNoEsNumeroNoSeGuarda()
+        Dim Forma = CapturarNota()
+        Forma.txtRetencion.Text = "diez" ' the box has no Name to be found by
+        Assert.Equal({"El Campo Retencion debe ser numerico"}, Clic(Forma, "CmdAceptar"))
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCR_Captura"))
+    End Sub
+
     ''' <summary>When the procedure answers an error the capture stays on screen to be mended,
     ''' and a note without invoice or concept never reaches the host.</summary>
     <Fact>
