@@ -700,6 +700,26 @@ Public Class FacturacionTests
         Assert.Equal("RPC DameEstatusPedidoVenta @Id_Empresa='1', @Movimiento='REF000010'", Assert.Single(Lineas("RPC DameEstatusPedidoVenta")))
     End Sub
 
+    ''' <summary>A re-invoice's due date follows its date while the term is a number: with the term
+    ''' box emptied, changing the date keeps the form open and the due date as it was.</summary>
+    <Fact>
+    Public Sub CambiarLaFechaDeUnaRefacturaConElPlazoVacioNoLaCierra()
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla({"NombreCliente", "RfcCliente", "PlazoCliente"}, {"CLIENTE DE PRUEBA", "CPR990101AAA", "30"}))
+        Dim Forma = CType(Abrir("Refacturación"), torreVio.frmReFacturacion)
+        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
+        Dim Cliente = Ctl(Of TextBox)(Forma, "TxtCliente")
+        Cliente.Text = "0025"
+        Salir(Cliente)
+        Dim Plazo = Ctl(Of TextBox)(Forma, "txtPlazo")
+        Assert.True(Plazo.Enabled)
+        Assert.Equal("30", Plazo.Text)
+        Dim Vence = Ctl(Of TextBox)(Forma, "txtFechaVence").Text
+        Plazo.Text = ""
+        Dim Fecha = Ctl(Of DateTimePicker)(Forma, "DpFecha")
+        Fecha.Value = Fecha.Value.AddDays(1)
+        Assert.Equal(Vence, Ctl(Of TextBox)(Forma, "txtFechaVence").Text)
+    End Sub
+
     ''' <summary>The article panels of Facturación Inter Compañías, Facturación and Facturación Clientes
     ''' Indirectos label their boxes as the sister forms' article panel does, each label just before its
     ''' box, and their buttons (..., Agregar, Quitar) show their captions.</summary>
