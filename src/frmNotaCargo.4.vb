@@ -188,7 +188,7 @@ Partial Public Class frmNotaCargo
                 ElseIf Trim(dtr.Item("Estatus")).ToString.ToUpper = "CANCELADO" Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
-                ElseIf UCase(dtr.Item("Estatus")) = "ELIMINADO" Then
+                ElseIf UCase(Trim(dtr.Item("Estatus"))) = "ELIMINADO" Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
                 End If
