@@ -197,7 +197,7 @@ Partial Public Class frmNC_ChequeDevuelto
               Else If Trim(Rs.Item("Estatus")).ToString().ToUpper() = "CANCELADO"
                  Grid.Rows( Grid.Rows.Count - 1 ).DefaultCellStyle.BackColor = Color.Black
                  Grid.Rows( Grid.Rows.Count - 1 ).DefaultCellStyle.ForeColor = Color.White
-              Else If UCase(Rs.Item("Estatus")) = "ELIMINADO"
+              Else If UCase(Trim(Rs.Item("Estatus"))) = "ELIMINADO"
                  Grid.Rows( Grid.Rows.Count - 1 ).DefaultCellStyle.BackColor = Color.Black
                  Grid.Rows( Grid.Rows.Count - 1 ).DefaultCellStyle.ForeColor = Color.White
               End If
