@@ -394,7 +394,7 @@ Partial Public Class frmNotaCredDevEfec
                 ElseIf Trim(dr("Estatus")).ToString.ToUpper = "CANCELADO" Then
                     grid.Rows(grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     grid.Rows(grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
-                ElseIf UCase(dr("Estatus")) = "ELIMINADO" Then
+                ElseIf UCase(Trim(dr("Estatus"))) = "ELIMINADO" Then
                     grid.Rows(grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
                     grid.Rows(grid.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
                 End If
