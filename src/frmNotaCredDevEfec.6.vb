@@ -81,6 +81,11 @@ Partial Public Class frmNotaCredDevEfec
             If Len(Trim(txtRetencion.Text)) <= 0 Then
                 txtRetencion.Text = "0"
             End If
+            If Not IsNumeric(txtRetencion.Text) Then
+                MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
+                txtRetencion.Focus()
+                Exit Sub
+            End If
         End If
 
 
