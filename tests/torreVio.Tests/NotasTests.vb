@@ -975,6 +975,35 @@ Public Class NotasTests
         Assert.Equal("NDE0007", Ctl(Of DataGridView)(Forma, "Grid").Rows(0).Cells("ColCve_Documento").Value)
     End Sub
 
+    ''' <summary>A cash-refund note whose withholding is typed as text that is no number: Aceptar
+    ''' stops with a message, and the note never reaches the host.</summary>
+    <Fact>
+    Public Sub UnaDevolucionEnEfectivoConRetencionQueNoEsNumeroNoSeGuarda()
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Cliente())
+        Servidor.Responder("CLI_TipoDoctos", Fila("Tipo,Descripcion", "FACTURA", "FACTURA"))
+        Servidor.Responder("CLI_EdoCta", Fila("Cve_documento,Fecha,FechaVence,DiasVencidos,Serie,SerieFiscal,Folio,Total,SaldoDocto,PorAplicar,CFDI_UUID,Concepto," &
+                                              "NoCtaPago,c_FormaPago,c_Moneda,tcambio,id_sucursal,id_vendedor",
+                                              "FAC0001", New Date(2025, 3, 1), New Date(2025, 4, 1), -3, "FAC", "A", "101", 580D, 580D, 0D, "FFFFFFFF-0000", "VENTA",
+                                              "0123", "99", "MXN", "1", "MTY", "V01"))
+        Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
+        Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
+        NuevoConCliente(Forma)
+        Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
+                                                                     Dim Rejilla = CType(D, torreVio.frmSelCFDiaRelacionar).Grid
+                                                                     Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
+                                                                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
+                                                                     Ctl(Of Button)(D, "cmdAceptar").PerformClick()
+                                                                 End Sub))
+        Dim Importe = Ctl(Of TextBox)(Forma, "txtImporte")
+        Importe.Focus()
+        Importe.Text = "500"
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Devolucion en efectivo"
+        Forma.txtRetencion.Text = "diez" ' the box has no Name to be found by
+        Servidor.LimpiarRegistro()
+        Assert.Equal({"El Campo Retencion debe ser numerico"}, Clic(Forma, "CmdAceptar"))
+        Assert.DoesNotContain(Servidor.Registro(), Function(L) L.Contains("CLI_SP_InsertaNCR_DEVEFEC_Captura"))
+    End Sub
+
     ''' <summary>A stamped cash-refund note: XML saves its CFDI from SP_GetXML to the file chosen, and
     ''' Email a Contactos sends it, PDF and XML attached, to the contact picked through the local mail host.</summary>
     <Fact>
