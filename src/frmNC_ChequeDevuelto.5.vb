@@ -458,8 +458,9 @@ L0:
 
     Private Sub BtnBuscarCliente_Click(sender As System.Object, e As System.EventArgs) Handles BtnBuscarCliente.Click
 
-        ' Any error in this handler is skipped and execution continues with the next statement.
-        On Error Resume Next
+        ' An error from the dialog, lookup or loading is reported, and the remaining steps are
+        ' skipped.
+        On Error GoTo Errs
 
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
 
@@ -472,7 +473,9 @@ L0:
 
             CargaDatosCliente()
         End If
-
+        Exit Sub
+Errs:
+        MsgBox(Err.Number.ToString & Err.Description)
     End Sub
 
 End Class
