@@ -305,9 +305,9 @@ MErrores:
     End Sub
 
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
-        ' Errors from the dialog or from loading are ignored, and execution continues with the
-        ' next line.
-        On Error Resume Next
+        ' An error from the dialog, lookup or loading is reported, and the remaining steps are
+        ' skipped.
+        On Error GoTo Errs
 
         'True=Cliente nuevo False=Seleccionado
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
@@ -324,7 +324,8 @@ MErrores:
 
         End If
         Exit Sub
-
+Errs:
+        MsgBox(Err.Number.ToString + Err.Description)
     End Sub
 
     ''' <summary>
