@@ -326,7 +326,9 @@ Err_Grid:
                     ' The QR image is built from the cbb text and passed through the on-form
                     ' PictureBox to get its bytes. The PictureBox keeps the last row's code
                     ' afterwards.
+                    Dim imgAnterior As System.Drawing.Image = imgQR.Image
                     imgQR.Image = (GeneraQR(sCadenaQR))
+                    If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
                     nRow("qr") = imgToByteConverter(imgQR.Image)
                     nRow("logo") = imgToByteConverter(MdiPrincipal.PicLogo.Image)
 
@@ -511,7 +513,9 @@ Err_CmdReporte:
 
             Dim sCadenaQR As String = ""
             sCadenaQR = drReporteFactura("cbb").ToString
+            Dim imgAnterior As System.Drawing.Image = imgQR.Image
             imgQR.Image = (GeneraQR(sCadenaQR))
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             dtRow("qr") = imgToByteConverter(imgQR.Image)
 
             dtRptCFDI_NCR.Rows.Add(dtRow)
@@ -570,7 +574,7 @@ Err_CmdReporte:
                 End If
             End If
         ElseIf iContactosSeleccionados = 0 Then 'Se le cuestiona al usuario si no selecciono ningun contacto del cliente. Continuar solo con el.
-            If Not MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sNombreDocumentoEnvio & " unicamente al usuario actual ?", vbQuestion + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico") = vbYes Then
+            If Not MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sNombreDocumentoEnvio & " unicamente al usuario actual ?", vbQuestion + MsgBoxStyle.YesNo, "Envio de Correo Electronico") = vbYes Then
                 correo.Dispose()
                 Exit Sub
             End If
