@@ -155,7 +155,7 @@ Partial Public Class frmNC_ChequeDevuelto
                     End If
                 End If
             ElseIf iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, MsgBoxStyle), "Envio de Correo Electronico") = MsgBoxResult.No Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Envio de Correo Electronico") = MsgBoxResult.No Then
                     Exit Sub
 
                 End If
