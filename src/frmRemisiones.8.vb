@@ -427,7 +427,7 @@ Salir:
     End Sub
     Private Sub DpFecha_ValueChanged(sender As Object, e As EventArgs) Handles DpFecha.ValueChanged
 
-        If iOpcEx1 = 1 Then
+        If iOpcEx1 = 1 And IsNumeric(txtPlazo.Text) Then
             ' The due date follows the document date only while iOpcEx1 is 1.
             txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
         End If
