@@ -40,7 +40,7 @@ Partial Public Class frmGarantias
     End Sub
 
     Private Sub DpFecha_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DpFecha.ValueChanged
-        If iOpcEx1 = 1 Then
+        If iOpcEx1 = 1 And IsNumeric(txtPlazo.Text) Then
             ' A change of sale date moves the due date by the current term so the two stay
             ' consistent.
             txtFechaVence.Text = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
