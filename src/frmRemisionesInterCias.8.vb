@@ -382,7 +382,7 @@ ErrHandler:
     End Sub
     Private Sub DpFecha_ValueChanged(sender As Object, e As EventArgs) Handles DpFecha.ValueChanged
         ' Recomputes the due date from the current term whenever the document date changes.
-        If iOpcEx1 = 1 Then
+        If iOpcEx1 = 1 And IsNumeric(txtPlazo.Text) Then
             Dim dFechaVence As Date
             dFechaVence = DateAdd(DateInterval.Day, CDbl(txtPlazo.Text), DpFecha.Value)
             txtFechaVence.Text = dFechaVence
