@@ -600,31 +600,33 @@ L0:
 
         ' The cell values are converted implicitly. A blank numeric cell fails conversion and
         ' lands in L0, leaving the row partly styled.
-        iCantidad = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        iPedidos = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        iInventariable = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            iCantidad = GridArti.Rows(r).Cells("Cantidad").Value
+            iPedidos = GridArti.Rows(r).Cells("ColDisponible").Value
+            iInventariable = GridArti.Rows(r).Cells("ColInventariable").Value
 
-        sDivision = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        sDepto = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        sFamilia = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
+            sDivision = GridArti.Rows(r).Cells("ColDivision").Value
+            sDepto = GridArti.Rows(r).Cells("ColDepto").Value
+            sFamilia = GridArti.Rows(r).Cells("ColFamilia").Value
 
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = System.Drawing.Color.LightYellow
-        ' Red only when the requested quantity is above availability for an inventoried article
-        ' (1). Example: Cantidad 5 with ColDisponible 3 is red if ColInventariable is 1 and green
-        ' if it is 0.
-        If iCantidad > iPedidos And iInventariable = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = System.Drawing.Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = System.Drawing.Color.GreenYellow
-        End If
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = System.Drawing.Color.LightYellow
+            ' Red only when the requested quantity is above availability for an inventoried article
+            ' (1). Example: Cantidad 5 with ColDisponible 3 is red if ColInventariable is 1 and green
+            ' if it is 0.
+            If iCantidad > iPedidos And iInventariable = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = System.Drawing.Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = System.Drawing.Color.GreenYellow
+            End If
 
-        ' Division, department and family must all be non-blank. If any one is blank, code and
-        ' description turn red.
-        If sDivision.Trim.Length > 0 And sDepto.Trim.Length > 0 And sFamilia.Trim.Length > 0 Then
-        Else
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = System.Drawing.Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = System.Drawing.Color.Red
-        End If
+            ' Division, department and family must all be non-blank. If any one is blank, code and
+            ' description turn red.
+            If sDivision.Trim.Length > 0 And sDepto.Trim.Length > 0 And sFamilia.Trim.Length > 0 Then
+            Else
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = System.Drawing.Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = System.Drawing.Color.Red
+            End If
+        Next
 
         Exit Sub
 L0:
