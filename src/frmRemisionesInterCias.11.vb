@@ -460,29 +460,31 @@ ManError:
 
         ' Assigning cell values to Integer rounds to even, so 2.5 becomes 2 and 3.5 becomes 4. A
         ' null cell raises an error, which is shown with its number.
-        iCant = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        iDisp = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        iInv = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
-        Depar = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        Fam = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        Clase = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            iCant = GridArti.Rows(r).Cells("Cantidad").Value
+            iDisp = GridArti.Rows(r).Cells("ColDisponible").Value
+            iInv = GridArti.Rows(r).Cells("ColInventariable").Value
+            Depar = GridArti.Rows(r).Cells("ColDivision").Value
+            Fam = GridArti.Rows(r).Cells("ColDepto").Value
+            Clase = GridArti.Rows(r).Cells("ColFamilia").Value
 
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
-        ' A row is red only when the quantity asked for exceeds the quantity available and the
-        ' item is inventoried (flag 1). For example, 5 asked with 3 available is red when the flag
-        ' is 1 and green when it is 0.
-        If iCant > iDisp And iInv = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
-        ' All three classification values must be non-blank. `And` evaluates every operand, so a
-        ' null value in any of them raises an error instead of marking the row.
-        If Depar.Trim.Length > 0 And Fam.Trim.Length > 0 And Clase.Trim.Length > 0 Then
-        Else
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            ' A row is red only when the quantity asked for exceeds the quantity available and the
+            ' item is inventoried (flag 1). For example, 5 asked with 3 available is red when the flag
+            ' is 1 and green when it is 0.
+            If iCant > iDisp And iInv = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
+            ' All three classification values must be non-blank. `And` evaluates every operand, so a
+            ' null value in any of them raises an error instead of marking the row.
+            If Depar.Trim.Length > 0 And Fam.Trim.Length > 0 And Clase.Trim.Length > 0 Then
+            Else
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
         Exit Sub
 ErrorRow:
         ' Str puts a leading space before a positive error number in the title.
