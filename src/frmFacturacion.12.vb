@@ -55,30 +55,32 @@ Partial Public Class frmFacturacion
         ' MalAgregado. The row then keeps only the colours set before the failure.
         On Error GoTo MalAgregado
 
-        iCantidad = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        iDisponible = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        iInventariable = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            iCantidad = GridArti.Rows(r).Cells("Cantidad").Value
+            iDisponible = GridArti.Rows(r).Cells("ColDisponible").Value
+            iInventariable = GridArti.Rows(r).Cells("ColInventariable").Value
 
-        sDivision = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        sDepto = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        sFamilia = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value   'agrege esta linea para obtener la familia
+            sDivision = GridArti.Rows(r).Cells("ColDivision").Value
+            sDepto = GridArti.Rows(r).Cells("ColDepto").Value
+            sFamilia = GridArti.Rows(r).Cells("ColFamilia").Value   'agrege esta linea para obtener la familia
 
-        ' Cantidad is tinted on every added row, before any of the checks below can fail.
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            ' Cantidad is tinted on every added row, before any of the checks below can fail.
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
 
-        ' Red only when the article is inventoriable (flag 1) and the quantity exceeds stock, e.g.
-        ' 5 ordered with 3 available. Non-inventoriable articles are always green.
-        If iCantidad > iDisponible And iInventariable = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
+            ' Red only when the article is inventoriable (flag 1) and the quantity exceeds stock, e.g.
+            ' 5 ordered with 3 available. Non-inventoriable articles are always green.
+            If iCantidad > iDisponible And iInventariable = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
 
-        'Modifique el codigo para dejar la familiacomo opcional y que no marque en rojo el codigo de articulo 
-        If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Then
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            'Modifique el codigo para dejar la familiacomo opcional y que no marque en rojo el codigo de articulo 
+            If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Then
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
 
 
         Exit Sub
