@@ -93,29 +93,31 @@ Partial Public Class frmFact_Cli_Indirectos
         Dim inventariable As Integer
         Dim columnaDivision As String, columnaDepto As String, columnaFamilia As String
         ' CInt rounds to the nearest whole number before the stock check, so 2.5 becomes 2.
-        canparti = CInt(GridArti.Rows(e.RowIndex).Cells("Cantidad").Value)
-        existenciaarti = CInt(GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value)
-        inventariable = CInt(GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value)
-        columnaDivision = CStr(GridArti.Rows(e.RowIndex).Cells("ColDivision").Value)
-        columnaDepto = CStr(GridArti.Rows(e.RowIndex).Cells("ColDepto").Value)
-        columnaFamilia = CStr(GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value)
-        With Me.GridArti
-            LiberarCelda(.Rows(e.RowIndex).Cells("Cantidad"), 1)
-            ' Mode 3 applies only when quantity is above available stock and the article is
-            ' inventoriable. For example, quantity 5 against 3 available is mode 3 when
-            ' inventariable is 1, and mode 2 when it is 0.
-            If canparti > existenciaarti And inventariable = 1 Then
-                LiberarCelda(.Rows(e.RowIndex).Cells("ColDisponible"), 3)
-            Else
-                LiberarCelda(.Rows(e.RowIndex).Cells("ColDisponible"), 2)
-            End If
-            'validamos que cada linea del pedido de ventas este bien asignada
-            If columnaDivision.Trim.Length <= 0 Or columnaDepto.Trim.Length <= 0 Or _
-               columnaFamilia.Trim.Length <= 0 Then
-                LiberarCelda(.Rows(e.RowIndex).Cells("CodigoArticulo"), 3)
-                LiberarCelda(.Rows(e.RowIndex).Cells("Descripcion"), 3)
-            End If
-        End With
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            canparti = CInt(GridArti.Rows(r).Cells("Cantidad").Value)
+            existenciaarti = CInt(GridArti.Rows(r).Cells("ColDisponible").Value)
+            inventariable = CInt(GridArti.Rows(r).Cells("ColInventariable").Value)
+            columnaDivision = CStr(GridArti.Rows(r).Cells("ColDivision").Value)
+            columnaDepto = CStr(GridArti.Rows(r).Cells("ColDepto").Value)
+            columnaFamilia = CStr(GridArti.Rows(r).Cells("ColFamilia").Value)
+            With Me.GridArti
+                LiberarCelda(.Rows(r).Cells("Cantidad"), 1)
+                ' Mode 3 applies only when quantity is above available stock and the article is
+                ' inventoriable. For example, quantity 5 against 3 available is mode 3 when
+                ' inventariable is 1, and mode 2 when it is 0.
+                If canparti > existenciaarti And inventariable = 1 Then
+                    LiberarCelda(.Rows(r).Cells("ColDisponible"), 3)
+                Else
+                    LiberarCelda(.Rows(r).Cells("ColDisponible"), 2)
+                End If
+                'validamos que cada linea del pedido de ventas este bien asignada
+                If columnaDivision.Trim.Length <= 0 Or columnaDepto.Trim.Length <= 0 Or _
+                   columnaFamilia.Trim.Length <= 0 Then
+                    LiberarCelda(.Rows(r).Cells("CodigoArticulo"), 3)
+                    LiberarCelda(.Rows(r).Cells("Descripcion"), 3)
+                End If
+            End With
+        Next
         Exit Sub
 ErrAgregaLinea:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, Str(Err.Number) & "Error al Agregar el Renglon")
