@@ -121,28 +121,30 @@ MalEstuvo:
 
         ' The quantity cells are converted to Integer, so a fractional quantity is rounded before
         ' the comparison below.
-        Dim iCantidadArticulo As Integer = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        Dim iCantidadDisponible As Integer = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        Dim iInventariable As Integer = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
-        Dim sDivision As String = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        Dim sDepto As String = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        Dim sFamilia As String = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            Dim iCantidadArticulo As Integer = GridArti.Rows(r).Cells("Cantidad").Value
+            Dim iCantidadDisponible As Integer = GridArti.Rows(r).Cells("ColDisponible").Value
+            Dim iInventariable As Integer = GridArti.Rows(r).Cells("ColInventariable").Value
+            Dim sDivision As String = GridArti.Rows(r).Cells("ColDivision").Value
+            Dim sDepto As String = GridArti.Rows(r).Cells("ColDepto").Value
+            Dim sFamilia As String = GridArti.Rows(r).Cells("ColFamilia").Value
 
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
 
-        ' Only inventoriable articles (flag 1) can be marked red; non-inventoriable rows are
-        ' always green whatever the stock.
-        If iCantidadArticulo > iCantidadDisponible And iInventariable = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
+            ' Only inventoriable articles (flag 1) can be marked red; non-inventoriable rows are
+            ' always green whatever the stock.
+            If iCantidadArticulo > iCantidadDisponible And iInventariable = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
 
-        ' Valida Division Depto y Familia, de tener algun valor " no " pintamos  la Clave del Articulo y la Descripcion de color rojo 
-        If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Or sFamilia.Trim.Length <= 0 Then
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            ' Valida Division Depto y Familia, de tener algun valor " no " pintamos  la Clave del Articulo y la Descripcion de color rojo 
+            If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Or sFamilia.Trim.Length <= 0 Then
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
 
         Exit Sub
 MalAgrego:
