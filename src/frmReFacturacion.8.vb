@@ -61,28 +61,30 @@ Partial Public Class frmReFacturacion
         Dim sDivision As String
         Dim sDepto As String
         Dim sFamilia As String
-        iCant = GridArti.Rows(e.RowIndex).Cells("Cantidad").Value
-        iExis = GridArti.Rows(e.RowIndex).Cells("ColDisponible").Value
-        iInv = GridArti.Rows(e.RowIndex).Cells("ColInventariable").Value
-        sDivision = GridArti.Rows(e.RowIndex).Cells("ColDivision").Value
-        sDepto = GridArti.Rows(e.RowIndex).Cells("ColDepto").Value
-        sFamilia = GridArti.Rows(e.RowIndex).Cells("ColFamilia").Value
+        For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+            iCant = GridArti.Rows(r).Cells("Cantidad").Value
+            iExis = GridArti.Rows(r).Cells("ColDisponible").Value
+            iInv = GridArti.Rows(r).Cells("ColInventariable").Value
+            sDivision = GridArti.Rows(r).Cells("ColDivision").Value
+            sDepto = GridArti.Rows(r).Cells("ColDepto").Value
+            sFamilia = GridArti.Rows(r).Cells("ColFamilia").Value
 
-        GridArti.Rows(e.RowIndex).Cells("Cantidad").Style.BackColor = Color.LightYellow
+            GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
 
-        ' Red means the quantity exceeds the available stock, and this is flagged only for
-        ' inventoried items (ColInventariable = 1).
-        If iCant > iExis And iInv = 1 Then
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.Red
-        Else
-            GridArti.Rows(e.RowIndex).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
-        End If
+            ' Red means the quantity exceeds the available stock, and this is flagged only for
+            ' inventoried items (ColInventariable = 1).
+            If iCant > iExis And iInv = 1 Then
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.Red
+            Else
+                GridArti.Rows(r).Cells("ColDisponible").Style.BackColor = Color.GreenYellow
+            End If
 
-        ' A missing division, department or family marks the article code and description red.
-        If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Or sFamilia.Trim.Length <= 0 Then
-            GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Style.BackColor = Color.Red
-            GridArti.Rows(e.RowIndex).Cells("Descripcion").Style.BackColor = Color.Red
-        End If
+            ' A missing division, department or family marks the article code and description red.
+            If sDivision.Trim.Length <= 0 Or sDepto.Trim.Length <= 0 Or sFamilia.Trim.Length <= 0 Then
+                GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
+                GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
+            End If
+        Next
 
         Exit Sub
 
