@@ -398,7 +398,7 @@ MalCorreo:
             ' Answering No leaves without sending anything.
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & Mail_Destinatarios, vbYesNo + vbInformation, "Deseas Continuar?") = vbNo Then Exit Sub
         ElseIf NetVariables.iContactosSeleccionados = 0 Then
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Mail_Encabezado & " unicamente al usuario actual ?", vbYesNo + vbCritical + vbQuestion, "Envio de Correo Electronico") = vbNo Then
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Mail_Encabezado & " unicamente al usuario actual ?", vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then
                 Exit Sub
             End If
         Else
@@ -550,7 +550,7 @@ MalEnvio:
 
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & Mail_Destinatarios, vbYesNo + vbInformation, "Deseas Continuar?") = vbNo Then Exit Sub
         ElseIf NetVariables.iContactosSeleccionados = 0 Then
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Mail_Encabezado & " unicamente al usuario actual ?", vbYesNo + vbCritical + vbQuestion, "Envio de Correo Electronico") = vbNo Then
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Mail_Encabezado & " unicamente al usuario actual ?", vbYesNo + vbQuestion, "Envio de Correo Electronico") = vbNo Then
                 Exit Sub
             End If
         Else
