@@ -345,7 +345,7 @@ mError:
                 End If
             End If
         Else
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDoc & " unicamente al usuario actual ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical, "Envio de Correo Electronico") = vbNo Then
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDoc & " unicamente al usuario actual ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Envio de Correo Electronico") = vbNo Then
                 Exit Sub
             End If
         End If
@@ -501,7 +501,7 @@ MalEnvio:
                 End If
             End If
         Else
-            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDoc & " unicamente al usuario actual ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical, "Envio de Correo Electronico") = vbNo Then
+            If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDoc & " unicamente al usuario actual ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Envio de Correo Electronico") = vbNo Then
                 Exit Sub
             End If
         End If
