@@ -293,7 +293,7 @@ ErrDameCorreoCliente:
         Else
             ' A negative contact count falls here and leaves without sending or any message.
             If iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTextoMail & " unicamente al usuario actual ?", vbQuestion + vbYesNo + vbCritical, "Envio de Correo Electronico") = vbNo Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTextoMail & " unicamente al usuario actual ?", vbQuestion + vbYesNo, "Envio de Correo Electronico") = vbNo Then
                     Exit Sub
                 End If
             Else
@@ -454,7 +454,7 @@ ErrTrap:
             End If
         Else
             If iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTexto & " unicamente al usuario actual ?", vbQuestion + vbYesNo + vbCritical, "Envio de Correo Electronico") = vbNo Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & sTexto & " unicamente al usuario actual ?", vbQuestion + vbYesNo, "Envio de Correo Electronico") = vbNo Then
                     Exit Sub
                 End If
             Else
