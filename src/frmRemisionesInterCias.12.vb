@@ -373,7 +373,7 @@ ErrHnd:
             '--No se tienen Contactos asociados
         Else
             If iContactosSeleccionados = 0 Then
-                Select Case MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDocto & " unicamente al usuario actual ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico")
+                Select Case MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDocto & " unicamente al usuario actual ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico")
                     Case vbNo
                         Exit Sub
                 End Select
@@ -459,7 +459,7 @@ ErrHnd:
             '--No se tienen Contactos asociados
         Else
             If iContactosSeleccionados = 0 Then
-                Select Case MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDocto & " unicamente al usuario actual ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico")
+                Select Case MsgBox("No seleccionaste ningun contacto,deseas enviar la " & TipoDocto & " unicamente al usuario actual ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico")
                     Case vbNo
                         Exit Sub
                 End Select
