@@ -250,7 +250,7 @@ ErrAgregaLinea:
                     End If
                 End If
             ElseIf iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Envio de Correo Electronico") = MsgBoxResult.No Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico") = MsgBoxResult.No Then
                     Exit Sub
                 End If
                 If vmail.Trim.Length > 0 Then EmailSender.CC.Add(vmail.Trim)
