@@ -242,7 +242,7 @@ errHandler:
         Else
             ' A negative contact count ends the method without sending.
             If iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Facturado & " unicamente al usuario actual ?", vbQuestion + vbYesNo + vbCritical, "Envio de Correo Electronico") = vbNo Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Facturado & " unicamente al usuario actual ?", vbQuestion + vbYesNo, "Envio de Correo Electronico") = vbNo Then
                     Exit Sub
                 End If
             Else
