@@ -282,7 +282,7 @@ errHandler:
                     End If
                 End If
             ElseIf iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Envio de Correo Electronico") = MsgBoxResult.No Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Envio de Correo Electronico") = MsgBoxResult.No Then
                     Exit Sub
                 End If
             Else
