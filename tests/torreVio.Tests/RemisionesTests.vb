@@ -128,6 +128,26 @@ Public Class RemisionesTests
         Assert.DoesNotContain("Documentos Encontrados", Forma.Text)
     End Sub
 
+    ''' <summary>A new remission whose term box the user empties takes a change of date without
+    ''' closing: the due date stays as it was.</summary>
+    <Fact>
+    Public Sub CambiarLaFechaDeUnaRemisionConElPlazoVacioNoLaCierra()
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla({"NombreCliente", "RfcCliente", "PlazoCliente"}, {"CLIENTE UNO", "CUN990101AAA", "30"}))
+        Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "C001"
+            Salir(Forma.TxtCliente)
+            Assert.True(Forma.txtPlazo.Enabled)
+            Assert.Equal("30", Forma.txtPlazo.Text)
+            Dim Vence = Forma.txtFechaVence.Text
+            Forma.txtPlazo.Text = ""
+            Forma.DpFecha.Value = Forma.DpFecha.Value.AddDays(1)
+            Assert.Equal(Vence, Forma.txtFechaVence.Text)
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
     ''' <summary>Modificar Lista de Precios: the customer is picked with frmSelCliente and the form
     ''' shows him with the company and his current list; Guardar assigns the chosen list to him
     ''' through ActualizarListaPrecio, says so and closes.</summary>
