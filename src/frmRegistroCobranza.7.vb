@@ -2,7 +2,7 @@ Partial Public Class frmRegistroCobranza
     Inherits System.Windows.Forms.Form
 
     Private Sub CmdReporte_Click(sender As Object, e As EventArgs) Handles CmdReporte.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
             Return
         End If
@@ -152,7 +152,7 @@ Partial Public Class frmRegistroCobranza
     Private Sub btnTimbrar_Click(sender As Object, e As EventArgs) Handles btnTimbrar.Click
         If Grid.Rows.Count > 0 Then
             Dim row_index As Integer = Grid.CurrentRow.Index
-            If row_index >= 0 Then
+            If row_index >= 0 AndAlso Grid.Rows(row_index).Cells("ColMovimiento").Value IsNot Nothing Then
                 Dim cveDoctoCob As String = Grid.Rows(row_index).Cells("ColMovimiento").Value.ToString().Trim
                 Dim Id_Cliente As String = Grid.Rows(row_index).Cells("ColId_Cliente").Value.ToString().Trim
                 Dim sUUID As String = Grid.Rows(row_index).Cells("ColUUID").Value.ToString().Trim
@@ -186,7 +186,7 @@ Partial Public Class frmRegistroCobranza
             Dim sAcuseCancel As String = ""
 
             Dim row_index As Integer = Grid.CurrentRow.Index
-            If row_index >= 0 Then
+            If row_index >= 0 AndAlso Grid.Rows(row_index).Cells("ColMovimiento").Value IsNot Nothing Then
                 Dim cveDoctoCob As String = Grid.Rows(row_index).Cells("ColMovimiento").Value.ToString.Trim
                 Dim Id_Cliente As String = Grid.Rows(row_index).Cells("ColId_Cliente").Value.ToString().Trim
                 sUUID = Grid.Rows(row_index).Cells("ColUUID").Value.ToString().Trim
@@ -245,7 +245,7 @@ Partial Public Class frmRegistroCobranza
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
         Dim cveDoctoCob As String
         Dim row_index As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
-        If row_index >= 0 Then
+        If row_index >= 0 AndAlso Grid.Rows(row_index).Cells("ColMovimiento").Value IsNot Nothing Then
             Dim Movimiento As String = Grid.Rows(row_index).Cells("ColMovimiento").Value
             Dim Id_Cliente As String = Grid.Rows(row_index).Cells("ColId_Cliente").Value
 
@@ -470,7 +470,7 @@ OcurrioError:
 
 
     Private Sub cmdEnviarEmailContactos_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmailContactos.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
             Return
         End If
