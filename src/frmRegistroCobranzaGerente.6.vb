@@ -144,7 +144,7 @@ Err_ActualizaDatosMovimientoCobranza:
     End Function
 
     Private Sub CmdReporte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReporte.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
         Else
             sPoliza = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value.ToString
@@ -300,7 +300,7 @@ Err_ActualizaDatosMovimientoCobranza:
         If Grid.Rows.Count > 0 Then
             MiFila = Grid.CurrentRow.Index
 
-            If MiFila >= 0 Then
+            If MiFila >= 0 AndAlso Grid.Rows(MiFila).Cells("ColMovimiento").Value IsNot Nothing Then
                 MiCelda0 = Grid.Rows(MiFila).Cells("ColMovimiento").Value.ToString.Trim
                 MiCelda1 = Grid.Rows(MiFila).Cells("ColId_Cliente").Value.ToString.Trim
                 MiCelda2 = Grid.Rows(MiFila).Cells("ColUUID").Value.ToString.Trim
@@ -333,7 +333,7 @@ Err_ActualizaDatosMovimientoCobranza:
         If Grid.Rows.Count > 0 Then
             MiFila = Grid.CurrentRow.Index
 
-            If MiFila >= 0 Then
+            If MiFila >= 0 AndAlso Grid.Rows(MiFila).Cells("ColMovimiento").Value IsNot Nothing Then
                 MiCelda0 = Grid.Rows(MiFila).Cells("ColMovimiento").Value.ToString.Trim
                 MiCelda1 = Grid.Rows(MiFila).Cells("ColId_Cliente").Value.ToString.Trim
                 MiCelda2 = Grid.Rows(MiFila).Cells("ColUUID").Value.ToString.Trim
@@ -392,7 +392,7 @@ Err_ActualizaDatosMovimientoCobranza:
 
         MiFila = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
 
-        If MiFila >= 0 Then
+        If MiFila >= 0 AndAlso Grid.Rows(MiFila).Cells("ColMovimiento").Value IsNot Nothing Then
             MiCelda0 = Grid.Rows(MiFila).Cells("ColMovimiento").Value
             MiCelda1 = Grid.Rows(MiFila).Cells("ColId_Cliente").Value
             MiCelda2 = MiCelda0.Trim
