@@ -308,7 +308,7 @@ errBtn:
                 End If
             End If
         ElseIf iContactosSeleccionados = 0 Then
-            Dim respuesta = MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Asunto & " unicamente al usuario actual ?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico")
+            Dim respuesta = MsgBox("No seleccionaste ningun contacto,deseas enviar la " & Asunto & " unicamente al usuario actual ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Envio de Correo Electronico")
             If respuesta = MsgBoxResult.No Then
                 Mensaje.Dispose()
                 Exit Sub
