@@ -125,7 +125,9 @@ Partial Public Class frmRegistroCobranza
             ' FormatCurrency has already turned both boxes into currency text, so this product
             ' relies on VB converting that text back to numbers under the current culture.
             ' Example: "$1,000.00" * "19.50" = 19500, shown as "$19,500.00".
-            TxtTotalDepositoPesos.Text = FormatCurrency(TxtTotalDepositoDolares.Text * txtTipoCambio.Text)
+            If IsNumeric(txtTipoCambio.Text) Then
+                TxtTotalDepositoPesos.Text = FormatCurrency(TxtTotalDepositoDolares.Text * txtTipoCambio.Text)
+            End If
             ' dt is never assigned, so this line unbinds GridPoliza each time the dollar amount
             ' changes.
             GridPoliza.DataSource = dt
