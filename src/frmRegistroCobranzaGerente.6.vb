@@ -264,7 +264,9 @@ Err_ActualizaDatosMovimientoCobranza:
             TxtTotalDepositoDolares.Text = FormatCurrency(TxtTotalDepositoDolares.Text)
             ' Pesos equal dollars times the exchange rate. Example: 100 × 17.5 = 1750.00. CDbl
             ' reads the currency-formatted text back using the current culture.
-            TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(TxtTotalDepositoDolares.Text) * CDbl(txtTipoCambio.Text))
+            If IsNumeric(txtTipoCambio.Text) Then
+                TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(TxtTotalDepositoDolares.Text) * CDbl(txtTipoCambio.Text))
+            End If
             GridPoliza.DataSource = miTabla
         End If
     End Sub
