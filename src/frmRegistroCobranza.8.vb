@@ -74,7 +74,7 @@ Partial Public Class frmRegistroCobranza
             End If
         Else
             If iContactosSeleccionados = 0 Then
-                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " + sAsunto + " unicamente al usuario actual ?", vbYesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Envio de Correo Electronico") = vbNo Then
+                If MsgBox("No seleccionaste ningun contacto,deseas enviar la " + sAsunto + " unicamente al usuario actual ?", vbYesNo + MsgBoxStyle.Question, "Envio de Correo Electronico") = vbNo Then
                     mensaje.Dispose()
                     Exit Sub
                 End If
