@@ -519,7 +519,7 @@ merr:
             ' A date outside the closed month only warns. Choosing Yes applies the payment with
             ' that date anyway.
             If DpFecha.Value.Date < primerDiaMesAnterior OrElse DpFecha.Value.Date > ultimoDiaMesAnterior Then
-                If MsgBox("La fecha de aplicacion " & DpFecha.Value.ToShortDateString() & " NO cae en el mes cerrado (" & primerDiaMesAnterior.ToShortDateString() & " a " & ultimoDiaMesAnterior.ToShortDateString() & ")." & vbCrLf & "El pago se aplicaria FUERA del cierre. ¿Continuar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Fecha fuera del mes cerrado") = MsgBoxResult.No Then
+                If MsgBox("La fecha de aplicacion " & DpFecha.Value.ToShortDateString() & " NO cae en el mes cerrado (" & primerDiaMesAnterior.ToShortDateString() & " a " & ultimoDiaMesAnterior.ToShortDateString() & ")." & vbCrLf & "El pago se aplicaria FUERA del cierre. ¿Continuar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Fecha fuera del mes cerrado") = MsgBoxResult.No Then
                     Exit Sub
                 End If
             End If
