@@ -243,18 +243,25 @@ Public Class NotasTests
         Assert.Equal("MEX", Ctl(Of ComboBox)(Forma, "CboPaisCli").Text)
     End Sub
 
+    Private ReadOnly FiltroDeAceite As Object() = {1, "ART-01", "FILTRO DE ACEITE", 2D, "PZA", 50D, 100D, 0D, 16D, 0D, "25174800", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"}
+
+    ''' <summary>A note in capture against FAC0001, saved as NCR0002, whose invoice gives the lines
+    ''' given; CLI_SP_GuardaNCR_Detalle takes its detail.</summary>
+    Private Function NotaConRenglonesDeFactura(ParamArray Renglones As Object()()) As torreVio.frmNotaCredito
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
+        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
+        Servidor.Responder("CLI_SP_TraerRenglonesFacturaParaNCR", Tabla({"renglon", "articulo", "concepto", "cantidad", "unidadvta", "precioventa", "importe", "descuento", "iva",
+            "impRetencion", "c_ClaveProdServ", "c_ClaveUnidad", "c_Impuesto", "c_TipoFactor", "c_Tasa", "c_ImpuestoR", "c_TipoFactorR", "c_TasaR", "cve_documento_fact"}, Renglones))
+        Servidor.ResponderSalida("CLI_SP_GuardaNCR_Detalle", "@iError", 0)
+        Return CapturarNota()
+    End Function
+
     ''' <summary>A note's detail by article: while the note is captured its "Detalle por Artículo"
     ''' tab opens, the invoice's lines are brought in, and once Aceptar saves the note they go to
     ''' CLI_SP_GuardaNCR_Detalle under its movement; back on the list that tab stays shut.</summary>
     <Fact>
     Public Sub ElDetallePorArticuloDeLaFacturaSeGuardaConLaNota()
-        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
-        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
-        Servidor.Responder("CLI_SP_TraerRenglonesFacturaParaNCR", Tabla({"renglon", "articulo", "concepto", "cantidad", "unidadvta", "precioventa", "importe", "descuento", "iva",
-            "impRetencion", "c_ClaveProdServ", "c_ClaveUnidad", "c_Impuesto", "c_TipoFactor", "c_Tasa", "c_ImpuestoR", "c_TipoFactorR", "c_TasaR", "cve_documento_fact"},
-            {1, "ART-01", "FILTRO DE ACEITE", 2D, "PZA", 50D, 100D, 0D, 16D, 0D, "25174800", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"}))
-        Servidor.ResponderSalida("CLI_SP_GuardaNCR_Detalle", "@iError", 0)
-        Dim Forma = CapturarNota()
+        Dim Forma = NotaConRenglonesDeFactura(FiltroDeAceite)
         Dim Pestanas = Ctl(Of TabControl)(Forma, "SSTab")
         Dim Detalle = Pestanas.TabPages("TabDetalleArt")
         Pestanas.SelectedTab = Detalle ' the user clicks the tab
@@ -272,25 +279,15 @@ Public Class NotasTests
     ''' column first: the other line is the one saved with the note.</summary>
     <Fact>
     Public Sub QuitarUnRenglonDelDetalleOrdenadoQuitaElElegido()
-        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@Movimiento", "NCR0002")
-        Servidor.ResponderSalida("CLI_SP_InsertaNCR_Captura", "@iError", 0)
-        Servidor.Responder("CLI_SP_TraerRenglonesFacturaParaNCR", Tabla({"renglon", "articulo", "concepto", "cantidad", "unidadvta", "precioventa", "importe", "descuento", "iva",
-            "impRetencion", "c_ClaveProdServ", "c_ClaveUnidad", "c_Impuesto", "c_TipoFactor", "c_Tasa", "c_ImpuestoR", "c_TipoFactorR", "c_TasaR", "cve_documento_fact"},
-            {1, "ART-01", "FILTRO DE ACEITE", 2D, "PZA", 50D, 100D, 0D, 16D, 0D, "25174800", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"},
-            {2, "ART-02", "BANDA DE MOTOR", 1D, "PZA", 80D, 80D, 0D, 12.8D, 0D, "26101700", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"}))
-        Servidor.ResponderSalida("CLI_SP_GuardaNCR_Detalle", "@iError", 0)
-        Dim Forma = CapturarNota()
+        Dim Forma = NotaConRenglonesDeFactura(FiltroDeAceite, {2, "ART-02", "BANDA DE MOTOR", 1D, "PZA", 80D, 80D, 0D, 12.8D, 0D, "26101700", "H87", "002", "Tasa", 0.16D, "", "", 0D, "FAC0001"})
         Dim Pestanas = Ctl(Of TabControl)(Forma, "SSTab")
         Pestanas.SelectedTab = Pestanas.TabPages("TabDetalleArt")
         Ctl(Of CheckBox)(Forma, "chkDesglosarArticulos").Checked = True
         Clic(Forma, "cmdTraerArtFactura")
         Dim Rejilla = Ctl(Of DataGridView)(Forma, "GridDetNC")
         ' The user clicks the article's header twice: the lines are shown from ART-02 down.
-        Dim Columna = Rejilla.Columns("articulo").Index
-        For i = 1 To 2
-            GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla,
-                {New DataGridViewCellMouseEventArgs(Columna, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
-        Next
+        ClicEncabezado(Rejilla, "articulo")
+        ClicEncabezado(Rejilla, "articulo")
         Assert.Equal("ART-02", Rejilla.Rows(0).Cells("articulo").Value)
         Rejilla.CurrentCell = Rejilla.Rows(0).Cells("articulo")
         Assert.Empty(Clic(Forma, "cmdQuitarRenglonNC"))
@@ -837,8 +834,7 @@ Public Class NotasTests
                                                                      Ctl(Of Button)(D, "cmdAceptar").PerformClick()
                                                                  End Sub))
         Dim Articulos = Ctl(Of DataGridView)(Forma, "GridArti")
-        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Articulos,
-            {New DataGridViewCellMouseEventArgs(Articulos.Columns("Descripcion").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        ClicEncabezado(Articulos, "Descripcion")
         Assert.Equal("BOMBA", Articulos.Rows(0).Cells("Descripcion").Value)
         Articulos.CurrentCell = Articulos.Rows(0).Cells("ColEnGarantia")
         Articulos.BeginEdit(True)

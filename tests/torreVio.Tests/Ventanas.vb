@@ -56,6 +56,12 @@ Public Module Ventanas
         GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.Columns(Columna).Index, Fila)})
     End Sub
 
+    ''' <summary>Clicks a column's header, as a user does to sort the grid by it.</summary>
+    Public Sub ClicEncabezado(Grid As DataGridView, Columna As String)
+        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid,
+            {New DataGridViewCellMouseEventArgs(Grid.Columns(Columna).Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+    End Sub
+
     ''' <summary>Leaves the box as the user does when the focus moves on: its LostFocus runs.</summary>
     Public Sub Salir(Caja As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
