@@ -186,22 +186,15 @@ Errores:
             ' Any existing instance of the promotion selector is discarded first, so it opens
             ' anew each time, and the previous option and key are cleared first.
             Glb_iTienePromocion = 1
-            If My.Forms.m_frmSeleccionarPromo IsNot Nothing Then
-                My.Forms.frmSeleccionarPromo = Nothing
-            End If
-            If My.Forms.m_frmSeleccionarPromo Is Nothing Then
-                Glb_sPromoOpcion = ""
-                Glb_sClavePromocion = ""
+            My.Forms.frmSeleccionarPromo = Nothing
+            Glb_sPromoOpcion = ""
+            Glb_sClavePromocion = ""
 
-                frmSeleccionarPromo.txtSucursal.Text = cboSucursal.Text
-                frmSeleccionarPromo.txtArticulo.Text = TxtCodigoArticulo.Text
-                frmSeleccionarPromo.txtCantidad.Text = txtCantidad.Text
+            frmSeleccionarPromo.txtSucursal.Text = cboSucursal.Text
+            frmSeleccionarPromo.txtArticulo.Text = TxtCodigoArticulo.Text
+            frmSeleccionarPromo.txtCantidad.Text = txtCantidad.Text
 
-                frmSeleccionarPromo.ShowDialog()
-
-            Else
-                My.Forms.frmSeleccionarPromo = Nothing
-            End If
+            frmSeleccionarPromo.ShowDialog()
         End If
     End Sub
 

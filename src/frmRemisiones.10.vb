@@ -187,23 +187,16 @@ Error_:
             Glb_iTienePromocion = 1
             ' Any existing default instance is discarded first, so the promotion dialog opens
             ' with a new instance each time.
-            If My.Forms.m_frmSeleccionarPromo IsNot Nothing Then
-                My.Forms.frmSeleccionarPromo = Nothing
-            End If
-            If My.Forms.m_frmSeleccionarPromo Is Nothing Then
+            My.Forms.frmSeleccionarPromo = Nothing
 
-                ' The previous choice is cleared, so only what this dialog sets remains in the
-                ' globals.
-                Glb_sPromoOpcion = ""
-                Glb_sClavePromocion = ""
-                frmSeleccionarPromo.txtSucursal.Text = Me.cboSucursal.Text
-                frmSeleccionarPromo.txtArticulo.Text = Me.TxtCodigoArticulo.Text
-                frmSeleccionarPromo.txtCantidad.Text = txtCantidad.Text
-                frmSeleccionarPromo.ShowDialog()
-
-            Else
-                My.Forms.frmSeleccionarPromo = Nothing
-            End If
+            ' The previous choice is cleared, so only what this dialog sets remains in the
+            ' globals.
+            Glb_sPromoOpcion = ""
+            Glb_sClavePromocion = ""
+            frmSeleccionarPromo.txtSucursal.Text = Me.cboSucursal.Text
+            frmSeleccionarPromo.txtArticulo.Text = Me.TxtCodigoArticulo.Text
+            frmSeleccionarPromo.txtCantidad.Text = txtCantidad.Text
+            frmSeleccionarPromo.ShowDialog()
 
         End If
 
