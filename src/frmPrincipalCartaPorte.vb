@@ -51,7 +51,7 @@ Public Class frmPrincipalCartaPorte
     End Sub
 
     'Refactorizacion
-    Private Sub SustituyeForma(ByRef nuevaForma As Form, ByRef nombreVerificacion As String, ByRef esOrigen As Boolean)
+    Private Sub SustituyeForma(ByRef nuevaForma As Form, ByRef nombreVerificacion As String, Pestana As Panel, ByRef esOrigen As Boolean)
 
         ' Any error in this method, such as a failed access query or an empty result, jumps to the
         ' end, where it is shown and the tab that was open is put back.
@@ -79,6 +79,10 @@ Public Class frmPrincipalCartaPorte
         pnlForma.Controls.Add(nuevaForma)
         _frm.Show()
         If formaAnterior IsNot Nothing Then formaAnterior.Dispose()
+        ' Only the tab whose form is now shown is marked; all strips are cleared first so that only
+        ' one tab shows as selected.
+        QuitarTabSeleccionado()
+        Pestana.BackColor = ColorTabSeleccionado
         Exit Sub
 L2:
         MsgBox(Err.Description, vbExclamation, "Error (Cambiar pestaña)")
@@ -90,8 +94,8 @@ L2:
     ''' <summary>
     ''' Non-origin tabs use this overload, so they are refused until a key exists.
     ''' </summary>
-    Private Sub SustituyeForma(ByRef nuevaForma As Form, ByRef nombreVerificacion As String)
-        SustituyeForma(nuevaForma, nombreVerificacion, False)
+    Private Sub SustituyeForma(ByRef nuevaForma As Form, ByRef nombreVerificacion As String, Pestana As Panel)
+        SustituyeForma(nuevaForma, nombreVerificacion, Pestana, False)
     End Sub
 
 
@@ -173,11 +177,8 @@ L2:
             End If
         Next
         Dim nuevaForma As Form = New frmUbicacion(_cartaPorteController, "OR", llaveUbicacionOrigen)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaOrigen", True)
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaOrigen", PanelSelectedOrigen, True)
         If _frm Is nuevaForma Then
-            ' All strips are cleared first so that only one tab shows as selected.
-            QuitarTabSeleccionado()
-            PanelSelectedOrigen.BackColor = ColorTabSeleccionado
             ' When the origin saves, CreacionExitosa stores the new keys and builds a new controller.
             ' The open origin form keeps the controller it was built with, and tabs opened later get
             ' the new one.
@@ -197,47 +198,27 @@ L2:
             End If
         Next
         Dim nuevaForma As Form = New frmUbicacion(_cartaPorteController, "DE", llaveUbicacionDestino)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinos")
-        If _frm Is nuevaForma Then
-            QuitarTabSeleccionado()
-            PanelSelectedDestino.BackColor = ColorTabSeleccionado
-        End If
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinos", PanelSelectedDestino)
     End Sub
 
     Private Sub btnDestinosIntermedios_Click(sender As Object, e As EventArgs) Handles btnDestinosIntermedios.Click
         Dim nuevaForma As Form = New frmDestinosIntermedios(_cartaPorteController)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinosIntermedios")
-        If _frm Is nuevaForma Then
-            QuitarTabSeleccionado()
-            PanelSelectedParadas.BackColor = ColorTabSeleccionado
-        End If
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaDestinosIntermedios", PanelSelectedParadas)
     End Sub
 
     Private Sub btnCarga_Click(sender As Object, e As EventArgs) Handles btnCarga.Click
         Dim nuevaForma As Form = New frmMercancia(_cartaPorteController)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaMercancias")
-        If _frm Is nuevaForma Then
-            QuitarTabSeleccionado()
-            PanelSelectedCarga.BackColor = ColorTabSeleccionado
-        End If
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaMercancias", PanelSelectedCarga)
     End Sub
 
     Private Sub btnTransporte_Click(sender As Object, e As EventArgs) Handles btnTransporte.Click
         Dim nuevaForma As Form = New frmTransporte(_cartaPorteController)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaTransporte")
-        If _frm Is nuevaForma Then
-            QuitarTabSeleccionado()
-            PanelSelectedTransporte.BackColor = ColorTabSeleccionado
-        End If
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaTransporte", PanelSelectedTransporte)
     End Sub
 
     Private Sub btnOperador_Click(sender As Object, e As EventArgs) Handles btnOperador.Click
         Dim nuevaForma As Form = New frmOperador(_cartaPorteController)
-        SustituyeForma(nuevaForma, "PuedeAccederPestanaOperador")
-        If _frm Is nuevaForma Then
-            QuitarTabSeleccionado()
-            PanelSelectedOperador.BackColor = ColorTabSeleccionado
-        End If
+        SustituyeForma(nuevaForma, "PuedeAccederPestanaOperador", PanelSelectedOperador)
     End Sub
 
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
