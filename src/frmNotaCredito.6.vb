@@ -72,6 +72,11 @@ Partial Public Class frmNotaCredito
             If Len(Trim(txtRetencion.Text)) <= 0 Then
                 txtRetencion.Text = "0"
             End If
+            If Not IsNumeric(txtRetencion.Text) Then
+                MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
+                txtRetencion.Focus()
+                Exit Sub
+            End If
 
         End If
         ' Positions 0 to 33 follow the order listed below, which is the layout passed to the
@@ -127,14 +132,8 @@ Partial Public Class frmNotaCredito
                 ArrDatosDevolucion(32) = cboTipoRelacionCFDI.SelectedValue
                 ArrDatosDevolucion(33) = txtMovimiento.Text
                 Dim iRetencion As Double = 0.0
-                ' Text that cannot be converted to a number stops the save with a message before
-                ' this implicit conversion.
+                ' The text was checked above to be a number, so this implicit conversion holds.
                 If txtRetencion.Text <> "" Then
-                    If Not IsNumeric(txtRetencion.Text) Then
-                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
-                        txtRetencion.Focus()
-                        Exit Sub
-                    End If
                     iRetencion = txtRetencion.Text
                 End If
                 vDatosTActualizacion = CLI_SP_InsertaNCR_Captura(ArrDatosDevolucion, iRetencion)
@@ -189,11 +188,6 @@ Partial Public Class frmNotaCredito
                 ArrDatosDevolucion(19) = txtCPCli.Text
                 ArrDatosDevolucion(20) = Trim(txtObservaciones.Text)
                 ArrDatosDevolucion(21) = txtMovimiento.Text
-                If Not IsNumeric(txtRetencion.Text) Then
-                    MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical, "Retencion Incorrecta")
-                    txtRetencion.Focus()
-                    Exit Sub
-                End If
                 MontoNCR = CDbl(txtRetencion.Text)
                 ' A result of 7 is No, which leaves the document unchanged.
                 If MsgBox("Deseas Modificar el Documento : " & Trim(txtMovimiento.Text) & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar") = 7 Then

@@ -68,6 +68,11 @@ Partial Public Class frmNotaCredito_Indirecta
                     gBoxDomicilio.Visible = True
                     Exit Sub
                 End If
+                If txtRetencion.Text <> "" AndAlso Not IsNumeric(txtRetencion.Text) Then
+                    MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Retencion Incorrecta")
+                    txtRetencion.Focus()
+                    Exit Sub
+                End If
 
         End If
         Select Case AccionPedidoVenta
@@ -112,13 +117,8 @@ Partial Public Class frmNotaCredito_Indirecta
                 DatosGenerales(33) = txtMovimiento.Text
                 Dim retencion As Double = 0.0
                 ' CDbl throws on text that is not a number. This sub has no error handler, so a
-                ' bad withholding value is rejected with a message before the conversion.
+                ' bad withholding value is rejected with a message above, before the conversion.
                 If txtRetencion.Text <> "" Then
-                    If Not IsNumeric(txtRetencion.Text) Then
-                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Retencion Incorrecta")
-                        txtRetencion.Focus()
-                        Exit Sub
-                    End If
                     retencion = CDbl(txtRetencion.Text)
                 End If
                 ResultadoSP = CLI_SP_InsertaNCRI_Captura(DatosGenerales, retencion)
@@ -164,11 +164,6 @@ Partial Public Class frmNotaCredito_Indirecta
                 DatosGenerales(21) = txtMovimiento.Text
                 Dim Retencion As Double = 0.0
                 If txtRetencion.Text <> "" Then
-                    If Not IsNumeric(txtRetencion.Text) Then
-                        MsgBox("El Campo Retencion debe ser numerico", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Retencion Incorrecta")
-                        txtRetencion.Focus()
-                        Exit Sub
-                    End If
                     Retencion = CDbl(txtRetencion.Text)
                 End If
                 ' Confirmation comes after the data is gathered but before anything is written.
