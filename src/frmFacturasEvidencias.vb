@@ -97,13 +97,7 @@ Public Class frmFacturasEvidencias
             sRepartidor = CboRepartidor.SelectedValue
         End If
 
-        If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then
-
-            sSucursal = ""
-        Else
-
-            sSucursal = CboSucursalConsulta.Text
-        End If
+        sSucursal = SucursalConsulta()
         If chkConImagen.Checked = True Then
             iVerFacturas = 1
         Else
@@ -262,9 +256,16 @@ Public Class frmFacturasEvidencias
     End Sub
 
 
+    ''' <summary>The branch picked in the consult combo, or "" when it shows all of them (TODOS,
+    ''' TODAS or 0).</summary>
+    Private Function SucursalConsulta() As String
+        If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then Return ""
+        Return CboSucursalConsulta.Text
+    End Function
+
     Private Sub CboSucursalConsulta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSucursalConsulta.SelectedIndexChanged
         If iOpc = 1 Then
-            If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then sSucursal = "" Else sSucursal = CboSucursalConsulta.Text
+            sSucursal = SucursalConsulta()
             Call pubRellenarCboVendedores(CboVendedor, True, "", sSucursal)
             pubRellenarCboRepartidores(CboRepartidor, True, sSucursal)
         End If

@@ -70,11 +70,7 @@ Public Class frmFacturasReparto
 
         ' The branch filter compares the displayed text, not SelectedValue. "TODAS" is the item
         ' added in the designer.
-        If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then
-            sSucursal = ""
-        Else
-            sSucursal = CboSucursalConsulta.Text
-        End If
+        sSucursal = SucursalConsulta()
 
         ' Flags go as 1 or 0. The date range and the dpFecha parts are always sent, even when
         ' their checkboxes are off.
@@ -342,12 +338,18 @@ Public Class frmFacturasReparto
 
     End Sub
 
+    ''' <summary>The branch picked in the consult combo, or "" when it shows all of them (TODOS,
+    ''' TODAS or 0).</summary>
+    Private Function SucursalConsulta() As String
+        If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then Return ""
+        Return CboSucursalConsulta.Text
+    End Function
+
     Private Sub CboSucursalConsulta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSucursalConsulta.SelectedIndexChanged
 
         If iOpc = 1 Then
             ' The lists are filtered by the branch just picked.
-            Dim sSuc As String = CboSucursalConsulta.Text
-            If Trim(UCase(sSuc)) = "TODOS" Or Trim(UCase(sSuc)) = "TODAS" Or Trim(UCase(sSuc)) = "0" Then sSuc = ""
+            Dim sSuc As String = SucursalConsulta()
             pubRellenarCboVendedores(CboVendedor, True, "", sSuc)
             pubRellenarCboRepartidores(CboRepartidor, True, sSuc)
         End If
@@ -541,11 +543,7 @@ L0:
     Private Function GeneraReporte() As Boolean
         On Error GoTo L0
 
-        If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then
-            sSucursal = ""
-        Else
-            sSucursal = CboSucursalConsulta.Text
-        End If
+        sSucursal = SucursalConsulta()
 
         ' Clearing first keeps a second report from appending to the rows of the previous one.
         dtRel_Doc_Fac_Alm1.Clear()
