@@ -2,7 +2,7 @@ Partial Public Class frmRegistroCobranza
     Inherits System.Windows.Forms.Form
 
     Private Sub CmdReporte_Click(sender As Object, e As EventArgs) Handles CmdReporte.Click
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value Is Nothing Then
+        If SinRenglonValido("ColPoliza") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
             Return
         End If
@@ -472,7 +472,7 @@ OcurrioError:
 
 
     Private Sub cmdEnviarEmailContactos_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmailContactos.Click
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
+        If SinRenglonValido("ColMovimiento") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
             Return
         End If

@@ -183,8 +183,14 @@ Err_Renamed:
         Me.Text = My.Application.Info.ProductName & " ( Nuevo DOCUMENTO )"
     End Sub
 
+    ''' <summary>True when the list is empty, has no current cell, or the current row (the yellow
+    ''' total row, say) has nothing in Columna.</summary>
+    Private Function SinRenglonValido(Columna As String) As Boolean
+        Return Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells(Columna).Value Is Nothing
+    End Function
+
     Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
+        If SinRenglonValido("ColMovimiento") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -221,7 +227,7 @@ Err_Renamed:
     End Sub
 
     Private Sub cmdConsultar_Click(sender As Object, e As EventArgs) Handles cmdConsultar.Click
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
+        If SinRenglonValido("ColMovimiento") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If

@@ -144,7 +144,7 @@ Err_ActualizaDatosMovimientoCobranza:
     End Function
 
     Private Sub CmdReporte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReporte.Click
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value Is Nothing Then
+        If SinRenglonValido("ColPoliza") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
         Else
             sPoliza = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value.ToString

@@ -209,7 +209,7 @@ errBtn:
     Private Sub cmdEnviarEmailContactos_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmailContactos.Click
 
         Dim Estatus As String
-        If Grid.Rows.Count < 1 OrElse Grid.CurrentCell Is Nothing OrElse Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovimiento").Value Is Nothing Then
+        If SinRenglonValido("ColMovimiento") Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", 64, "Celda Invalida")
             Exit Sub
         End If
