@@ -328,7 +328,6 @@ Partial Public Class frmFacturacion
         On Error Resume Next
         If chkSobrePedido.Checked = True Then
             Me.txt_EnTransito.Enabled = True
-            dTransitoSumado = 0
             dTransitoSumado = CType(Me.txt_EnTransito.Text, Decimal)
             Me.TxtExistencia.Text = CType(TxtExistencia.Text, Decimal) + dTransitoSumado
             Me.txtDisponible.Text = CType(Me.txtDisponible.Text, Decimal) + dTransitoSumado

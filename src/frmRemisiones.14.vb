@@ -16,7 +16,6 @@ Partial Public Class frmRemisiones
         On Error Resume Next
         If chkSobrePedido.Checked = True Then
             txt_EnTransito.Enabled = True
-            _EnTransitoSumado = 0
             _EnTransitoSumado = Decimal.Parse(txt_EnTransito.Text)
             TxtExistencia.Text = Decimal.Parse(TxtExistencia.Text) + _EnTransitoSumado
             txtDisponible.Text = Decimal.Parse(txtDisponible.Text) + _EnTransitoSumado
