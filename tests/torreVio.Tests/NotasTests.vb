@@ -68,6 +68,16 @@ Public Class NotasTests
         End Using
     End Function
 
+    ''' <summary>The invoice picker of btnSelFactura: the user clicks its first row and then Aceptar.</summary>
+    Private Shared Function ElegirLaPrimeraFactura(Forma As Form) As List(Of String)
+        Return Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
+                                                                Dim Rejilla = Ctl(Of DataGridView)(D, "Grid")
+                                                                Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
+                                                                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
+                                                                Ctl(Of Button)(D, "cmdAceptar").PerformClick()
+                                                            End Sub)
+    End Function
+
     ''' <summary>Rows of CLI_EdoCta for the credit notes' listing: key, status and total each.</summary>
     Private Shared Function Notas(ParamArray Filas()() As Object) As DataTable
         Dim T As New DataTable
@@ -827,12 +837,7 @@ Public Class NotasTests
         Servidor.ResponderSalida("CLI_SP_InsertaNCRGarantiaCaptura", "@Movimiento", "NCG0009")
         Dim Forma = Abrir(Of torreVio.frmNCGarantias)("Nota de Credito por Garantias")
         NuevoConCliente(Forma)
-        Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
-                                                                     Dim Rejilla = CType(D, torreVio.frmSelFacturas).Grid
-                                                                     Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
-                                                                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
-                                                                     Ctl(Of Button)(D, "cmdAceptar").PerformClick()
-                                                                 End Sub))
+        Assert.Empty(ElegirLaPrimeraFactura(Forma))
         Dim Articulos = Ctl(Of DataGridView)(Forma, "GridArti")
         ClicEncabezado(Articulos, "Descripcion")
         Assert.Equal("BOMBA", Articulos.Rows(0).Cells("Descripcion").Value)
@@ -930,12 +935,7 @@ Public Class NotasTests
         Assert.Equal(1, Pestanas.SelectedIndex)
         TeclearYSalir(Forma, "TxtCliente", "C001")
 
-        Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
-                                                                     Dim Rejilla = CType(D, torreVio.frmSelCFDiaRelacionar).Grid
-                                                                     Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
-                                                                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
-                                                                     Ctl(Of Button)(D, "cmdAceptar").PerformClick()
-                                                                 End Sub))
+        Assert.Empty(ElegirLaPrimeraFactura(Forma))
         Assert.Equal({"A", "101", "FFFFFFFF-0000", "0123"}, {"txtSerieFactura", "txtFolioFactura", "txtUUIDFact", "txtCtaBancaria"}.Select(Function(N) Ctl(Of TextBox)(Forma, N).Text))
 
         ' A subtotal typed at the IVA rate of 16, with no withholding picked.
@@ -984,12 +984,7 @@ Public Class NotasTests
         Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
         NuevoConCliente(Forma)
-        Assert.Empty(Clic(Forma, "btnSelFactura", AlAbrirDialogo:=Sub(D)
-                                                                     Dim Rejilla = CType(D, torreVio.frmSelCFDiaRelacionar).Grid
-                                                                     Rejilla.CurrentCell = Rejilla.Rows(0).Cells(0)
-                                                                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Rejilla, {New DataGridViewCellEventArgs(0, 0)})
-                                                                     Ctl(Of Button)(D, "cmdAceptar").PerformClick()
-                                                                 End Sub))
+        Assert.Empty(ElegirLaPrimeraFactura(Forma))
         Dim Importe = Ctl(Of TextBox)(Forma, "txtImporte")
         Importe.Focus()
         Importe.Text = "500"
