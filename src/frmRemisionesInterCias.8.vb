@@ -389,7 +389,8 @@ ErrHandler:
         End If
     End Sub
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
-        ' Errors in this handler are ignored and execution moves to the next statement.
+        ' Errors in this handler are ignored and execution moves to the next statement, except
+        ' when the client's data cannot be loaded.
         On Error Resume Next
 
         ' The client can only be changed while the action is 1 or 2.
@@ -401,10 +402,15 @@ ErrHandler:
                 frmSelCliente.cmbEstatus.Text = "TODOS"
                 frmSelCliente.txtId_Sucursal.Text = Trim(cboSucursal.Text)
                 frmSelCliente.ShowDialog()
-                TxtCliente.Text = Glb_IdCliente
                 ' Loads the chosen client into the global fields that CargaDatosCliente reads, so
-                ' it must run first.
-                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))
+                ' it must run first; the box takes the client only once its data has loaded.
+                Err.Clear()
+                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+                    Exit Sub
+                End If
+                TxtCliente.Text = Glb_IdCliente
                 ' The salesperson list is filled before CargaDatosCliente selects the client's
                 ' salesperson in it.
                 pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
