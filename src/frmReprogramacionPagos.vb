@@ -286,6 +286,7 @@ Public Class frmReprogramacionPagos
         Exit Sub
 ' Rows added before the error stay in the grid, and the counters keep their previous values.
 MErr:
+        If Not rFacturas Is Nothing Then rFacturas.Close()
         rFacturas = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
@@ -558,6 +559,7 @@ MErr:
         dr = Nothing
         Exit Sub
 MErr:
+        If Not dr Is Nothing Then dr.Close()
         dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
