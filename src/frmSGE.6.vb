@@ -330,9 +330,10 @@ Err_Renamed:
 
 
     ''' <summary>
-    ''' TxtSubTotal holds the amount including tax, and TxtImporte holds the amount before tax. For
-    ''' example, a price of 100, a quantity of 3 and a rate of 16 give 300 before tax, 48 tax and
-    ''' 348 in total. Non-numeric text in any of these boxes raises an error here.
+    ''' TxtSubTotal holds the amount including tax, and TxtImporte holds the amount before discount
+    ''' and tax. For example, a price of 100, a quantity of 3, a discount of 10 % and a rate of 16
+    ''' give 300, a discount of 30, 43.20 tax and 313.20 in total. Non-numeric text in any of these
+    ''' boxes raises an error here.
     ''' </summary>
     Public Sub CalcularTotalArticulo()
 
@@ -345,8 +346,10 @@ Err_Renamed:
         Dim LnTasaIva As Double
         LnTasaIva = CDbl(CboTasaImpArt.Text) 'Tasa de Iva Para el Articulo
 
+        Dim lnPorcDesc As Double
+        lnPorcDesc = Val(txtPorcDescuento.Text) 'Porcentaje de descuento del articulo
+
         Dim lnDesc As Double
-        lnDesc = CDbl(TxtDescuento.Text)
 
         Dim lnSubTotal As Double
         Dim lnIva As Double
@@ -354,9 +357,12 @@ Err_Renamed:
 
 
         lnImporte = lnPrecio * lnCantidad
-        lnIva = lnImporte * (LnTasaIva / 100)
-        lnSubTotal = lnImporte + lnIva
+        ' The discount is taken from the percentage typed, and tax is charged after it.
+        lnDesc = lnImporte * (lnPorcDesc / 100)
+        lnIva = (lnImporte - lnDesc) * (LnTasaIva / 100)
+        lnSubTotal = lnImporte - lnDesc + lnIva
 
+        TxtDescuento.Text = FormatNumber(lnDesc, 2)
         TxtSubTotal.Text = FormatNumber(lnSubTotal, 2)
         TxtImpIva.Text = FormatNumber(lnIva, 2)
         TxtImporte.Text = FormatNumber(lnImporte, 2)
