@@ -9,6 +9,7 @@ Partial Public Class frmSGE
     Private Sub GridArti_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridArti.CellDoubleClick
 
         'LLAMAR FORMULARIO PARA VER LAS EXISTENCIAS EN LAS DIFERENTES SUCURSALES
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDISPONIBLE" Then
             frmArticulosFincados.TxtArticulo.Text = GridArti.Rows(e.RowIndex).Cells("CodigoArticulo").Value
             frmArticulosFincados.txt_Id_Sucursal.Text = Me.cboSucursal.Text
@@ -231,6 +232,7 @@ Error_Renglon:
             End If
 
             sContactosAdicionales = sContactosAdicionales + sMailVendedor.Trim + ";"
+            Mensaje.CC.Add(sMailVendedor.Trim)
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " + sContactosAdicionales, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Deseas Continuar?") = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -254,6 +256,7 @@ Error_Renglon:
                     If MsgBox("No seleccionaste ningun contacto,deseas enviar la cotizacion unicamente al vendedor?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.Question, "Envio de Correo Electronico") = MsgBoxResult.No Then
                         Exit Sub
                     End If
+                    If sMailVendedor.Trim.Length > 0 Then Mensaje.CC.Add(sMailVendedor.Trim)
                 Else
                     ' A negative count ends without sending.
                     Exit Sub
@@ -282,9 +285,13 @@ Error_Renglon:
         Mensaje.IsBodyHtml = True
         SmtpMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim(), sPassDWHMail.Trim())
         SmtpMail.Send(Mensaje)
+        Mensaje.Dispose()
+        SmtpMail.Dispose()
         Exit Sub
 Show_Error:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al intentar enviar cotizacion por correo")
+        If Mensaje IsNot Nothing Then Mensaje.Dispose()
+        If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
     End Sub
 
     Sub ResetTABS()
