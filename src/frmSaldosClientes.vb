@@ -343,6 +343,7 @@ L0:
         Cursor = Cursors.Default
 
         Barra.Value = Barra.Maximum
+        If Mdr IsNot Nothing AndAlso Not Mdr.IsClosed Then Mdr.Close()
         Mdr = Nothing
 
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
