@@ -108,6 +108,14 @@ Public Class frmSelArtMargenDemo
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The price and cost columns hold numbers beside the "--" text, which the default sort cannot
+    ''' compare, so sorting is handed to OrdenaGrid.
+    ''' </summary>
+    Private Sub Grid_SortCompare(sender As Object, e As DataGridViewSortCompareEventArgs) Handles Grid.SortCompare
+        OrdenaGrid(sender, e)
+    End Sub
+
     Private Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Buscar()
     End Sub
