@@ -125,6 +125,7 @@ Public Class frmSelCFDiaRelacionar
         Exit Sub
 L0:
         Cursor = Cursors.Default
+        If olSqlDataReader IsNot Nothing Then olSqlDataReader.Close()
         olSqlDataReader = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
