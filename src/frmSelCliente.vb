@@ -107,6 +107,8 @@ Public Class frmSelCliente
         Grid.Focus()
         Exit Sub
 L0:
+        Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
     End Sub
