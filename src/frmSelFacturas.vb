@@ -71,6 +71,7 @@ Public Class frmSelFacturas
         Exit Sub
 L0:
         Me.Cursor = System.Windows.Forms.Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
