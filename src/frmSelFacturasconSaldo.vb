@@ -85,6 +85,7 @@ Public Class frmSelFacturasconSaldo
         Exit Sub
 ErrorLlenaGrid:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
