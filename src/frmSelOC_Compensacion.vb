@@ -85,29 +85,35 @@ L0:
         Barra.Value = 0
 
         Dim comando As SqlCommand = New SqlCommand(sSql, Conexiones.Glb_cnnServer)
-        comando.Parameters.AddWithValue("@IdEmpresa", CStr(NetVariables.Glb_Id_Empresa))
-        comando.Parameters.AddWithValue("@Proveedor", CDec(TxtProovedor.Text))
-        comando.Parameters.AddWithValue("@IdSucursal", Txt_Id_Sucursal.Text.Trim)
-        comando.Parameters.AddWithValue("@Filtro", txtFiltro.Text)
-        Dim lector As SqlDataReader = comando.ExecuteReader()
+        Dim lector As SqlDataReader = Nothing
+        Try
+            comando.Parameters.AddWithValue("@IdEmpresa", CStr(NetVariables.Glb_Id_Empresa))
+            comando.Parameters.AddWithValue("@Proveedor", CDec(TxtProovedor.Text))
+            comando.Parameters.AddWithValue("@IdSucursal", Txt_Id_Sucursal.Text.Trim)
+            comando.Parameters.AddWithValue("@Filtro", txtFiltro.Text)
+            lector = comando.ExecuteReader()
 
-        If lector.HasRows Then
+            If lector.HasRows Then
 
-            Me.Cursor = Cursors.WaitCursor
-            While lector.Read()
+                Me.Cursor = Cursors.WaitCursor
+                While lector.Read()
 
-                ' Values go in by position: Impiva fills the Iva column, Neto fills Total, and the
-                ' Pagado column is left empty.
-                Grid.Rows.Add(Trim(lector("Pedido")), Trim(lector("Fecha")), Trim(lector("Concepto")), Trim(lector("Impiva")), Trim(lector("Neto")), "", Trim(lector("estatus")), Trim(lector("compensacion")))
-                RegistrosEncontrados = RegistrosEncontrados + 1
-                Barra.Value = RegistrosEncontrados
-            End While
-        End If
+                    ' Values go in by position: Impiva fills the Iva column, Neto fills Total, and the
+                    ' Pagado column is left empty.
+                    Grid.Rows.Add(Trim(lector("Pedido")), Trim(lector("Fecha")), Trim(lector("Concepto")), Trim(lector("Impiva")), Trim(lector("Neto")), "", Trim(lector("estatus")), Trim(lector("compensacion")))
+                    RegistrosEncontrados = RegistrosEncontrados + 1
+                    Barra.Value = RegistrosEncontrados
+                End While
+            End If
 
-        Text = RegistrosEncontrados & " Articulos Encontradas"
-        Me.Cursor = Cursors.Default
+            Text = RegistrosEncontrados & " Articulos Encontradas"
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
+        Finally
+            Me.Cursor = Cursors.Default
+            If lector IsNot Nothing Then lector.Close()
+        End Try
 
-        lector.Close()
         lector = Nothing
         Grid.Focus()
     End Sub
