@@ -34,10 +34,10 @@ Public Class frmSelVendedor
         Sql = Sql + " From Vendedores              "
         Sql = Sql + " Where Id_Empresa = @Id_Empresa"
         If Trim(txtFiltro.Text) <> "" Then
-            Sql = Sql + " And Nombre Like '%' + @Filtro + '%'"
+            Sql = Sql + " And (Nombre Like '%' + @Filtro + '%'"
             ' A numeric filter is also matched against Id_Vendedor.
             If IsNumeric(Trim(txtFiltro.Text)) Then Sql = Sql + " Or Id_Vendedor = @Filtro"
-            Sql = Sql + " Or Clave Like '%' + @Filtro + '%'"
+            Sql = Sql + " Or Clave Like '%' + @Filtro + '%')"
         End If
         If Trim(cmbEstatus.Text) <> "TODOS" Then Sql = Sql + " And Estatus = @Estatus "
         Dim Cmd As New SqlCommand(Sql, Glb_cnnServer())
@@ -59,7 +59,7 @@ Public Class frmSelVendedor
         ' returned as sId_VendedorSel.
         Sql = Sql + " Select id_vendedor,Nombre,Id_Empresa,Email,UPPER(Estatus) As  Estatus  "
         Sql = Sql + " From Vendedores "
-        Sql = Sql + " Where Id_Empresa LIKE '%%' "
+        Sql = Sql + " Where Id_Empresa = @Id_Empresa "
         If Trim(txtFiltro.Text) <> "" Then
             Sql = Sql + " And (Nombre Like '%' + @Filtro + '%'"
             Sql = Sql + " Or Clave Like '%' + @Filtro + '%') "
@@ -80,6 +80,7 @@ Public Class frmSelVendedor
         Me.Text = Reg & " Vendedores Encontradas"
 
         Dim Cmd As New SqlCommand(Sql, Glb_cnnServer())
+        Cmd.Parameters.AddWithValue("@Id_Empresa", "" & Glb_Id_Empresa)
         Cmd.Parameters.AddWithValue("@Filtro", Trim(txtFiltro.Text))
         Cmd.Parameters.AddWithValue("@Estatus", Trim(cmbEstatus.Text))
         Dim Dr As SqlDataReader = Cmd.ExecuteReader
@@ -88,10 +89,10 @@ Public Class frmSelVendedor
             Me.Cursor = Cursors.WaitCursor
 
             While Dr.Read
-                Grid.Rows.Add(Trim(Dr("id_vendedor")), Trim(Dr("Nombre")), Trim(Dr("Id_Empresa")), Trim(Dr("Email")), Trim(Dr("Estatus")))
+                Grid.Rows.Add(Trim(Dr("id_vendedor").ToString()), Trim(Dr("Nombre").ToString()), Trim(Dr("Id_Empresa").ToString()), Trim(Dr("Email").ToString()), Trim(Dr("Estatus").ToString()))
                 ' Grid.Rows(i) is the row just added only because the grid was cleared above and i
                 ' counts every added row, starting from zero.
-                If UCase(Trim(Dr("Estatus"))) = "INACTIVO" Then Grid.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                If UCase(Trim(Dr("Estatus").ToString())) = "INACTIVO" Then Grid.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
                 i += 1
             End While
         End If
