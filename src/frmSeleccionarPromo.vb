@@ -137,7 +137,7 @@ Public Class frmSeleccionarPromo
             ' come from Promociones_Tipos_det, matched on Clave.
             ssql = ssql + " Select 'A' as Opcion, P.Promo_Art Articulo,A.Nombre,P.Promo_Cant As Cantidad "
             ssql = ssql + " From Promociones  P  "
-            ssql = ssql + " inner Join alm.Articulos A on P.Articulo = A.Articulo   "
+            ssql = ssql + " inner Join alm.Articulos A on P.Promo_Art = A.Articulo   "
             ssql = ssql + " Inner Join alm.Divisiones D on D.Division = A.Division "
             ssql = ssql + " where P.Tipo ='SENCILLA'  "
             ' iId_Promo is set by Grid_CellClick before this query runs.
@@ -162,6 +162,8 @@ Public Class frmSeleccionarPromo
             sClave = Grid.Rows.Item(Grid.CurrentCell.RowIndex).Cells("Col_Clave").Value
             sTipoPromo = Grid.Rows.Item(Grid.CurrentCell.RowIndex).Cells("Col_Tipo").Value
             lblClavePromocion.Text = sClave
+            sOpcion = ""
+            lblOpcion.Text = sOpcion
             Call RellenaGridDet()
         End If
     End Sub
