@@ -39,9 +39,9 @@ Public Class frmSeleccionarPromo_Ant
     End Sub
 
     Private Sub CmdCancela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCancela.Click
-        ' The current sClave is written back whether or not a row was chosen; it is empty if none
-        ' was.
-        Glb_sClavePromocion = sClave
+        ' An empty key is written back whether or not a row was chosen, so a cancelled selection
+        ' is not applied.
+        Glb_sClavePromocion = ""
         Me.Close()
     End Sub
 
@@ -122,12 +122,12 @@ Public Class frmSeleccionarPromo_Ant
             ' txtCantidad must hold a number, or CDbl raises before the query runs. A promotion
             ' qualifies when its minimum quantity is at or below the ordered one; ordering 5 lists
             ' promotions with Cantidad 1 through 5.
-            sSelect = sSelect & " And P.Estatus ='Activo' and P.Cantidad<=" & CDbl(txtCantidad.Text)
+            sSelect = sSelect & " And P.Estatus ='Activo' and P.Cantidad<=" & CDbl(txtCantidad.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             sSelect = sSelect & " Order By P.Id_Promo "
         Else
             sSelect = sSelect & " Select  P.Promo_Art Articulo,A.Nombre,P.Promo_Cant As Cantidad "
             sSelect = sSelect & " From Promociones  P "
-            sSelect = sSelect & " inner Join Articulos A on P.Id_Empresa=A.Id_Empresa And P.Articulo = A.Articulo "
+            sSelect = sSelect & " inner Join Articulos A on P.Id_Empresa=A.Id_Empresa And P.Promo_Art = A.Articulo "
             sSelect = sSelect & " where P.Id_Empresa =@Id_Empresa "
             sSelect = sSelect & " And P.Tipo ='SENCILLA'"
             ' iId_Promo comes from the clicked row in Grid_CellClick, so it must be set before
