@@ -287,6 +287,7 @@ Public Class frmUbicacion
         AddHandler frm.Busqueda, New frmModalBusquedaCartaPorte.BusquedaEventHandler(AddressOf UbicacionesBusqueda)
         AddHandler frm.Seleccionado, New frmModalBusquedaCartaPorte.SeleccionadoEventHandler(AddressOf UbicacionesSeleccionado)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Public Sub UbicacionesFormaCargada(ByRef grid As DataGridView, ByRef lblFiltro1 As Label, ByRef cbFiltro1 As ComboBox, ByRef lblFiltro2 As Label, ByRef cbFiltro2 As ComboBox, ByRef lblFiltro3 As Label, ByRef cbFiltro3 As ComboBox, ByRef lblSugerencia As Label, ByRef txtSugerencia As TextBox)
@@ -603,7 +604,7 @@ Public Class frmUbicacion
         End If
         ' Only a blank TipoUbicacion is filled; a loaded value is kept.
         If String.IsNullOrWhiteSpace(_ubicacion.TipoUbicacion) Then
-            If _ubicacion.EsDestino Then
+            If Not _ubicacion.EsOrigen Then
                 _ubicacion.TipoUbicacion = "Destino"
             Else
                 _ubicacion.TipoUbicacion = "Origen"
@@ -725,6 +726,9 @@ Public Class frmUbicacion
         ' MinDate.
         If Date.Today < dtFechaLlegadaSalida.MinDate Then
             dtFechaLlegadaSalida.MinDate = Date.Today
+        End If
+        If Date.Today > dtFechaLlegadaSalida.MaxDate Then
+            dtFechaLlegadaSalida.MaxDate = Date.Today
         End If
         dtFechaLlegadaSalida.Value = Date.Today
         dtFechaLlegadaSalida.Value = Date.Today
