@@ -157,6 +157,7 @@ Public Class frmVentasxSucursal_1
 ERROR_Renamed:
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
+        If datRecordset IsNot Nothing Then datRecordset.Close()
         datRecordset = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -284,6 +285,7 @@ ERROR_Renamed:
 ERROR_Renamed:
                 Me.Cursor = Cursors.Default
                 Barra.Value = Barra.Maximum
+                If datRecordset_Det IsNot Nothing Then datRecordset_Det.Close()
                 datRecordset_Det = Nothing
                 MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
             End If
@@ -431,6 +433,7 @@ ERROR_Renamed:
 ERROR_Renamed:
                 Me.Cursor = Cursors.Default
                 Barra.Value = Barra.Maximum
+                If datRecordset_Det IsNot Nothing Then datRecordset_Det.Close()
                 datRecordset_Det = Nothing
                 MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
             End If
