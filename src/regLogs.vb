@@ -98,7 +98,7 @@ Public Class regLogs
 
         ' Capturar los valores de los parámetros de salida
         For Each param As String In keysExceptFirst
-            If cmd.Parameters(param).Direction = ParameterDirection.Output Then
+            If cmd.Parameters.Contains(param) AndAlso cmd.Parameters(param).Direction = ParameterDirection.Output Then
                 params(param) = cmd.Parameters(param).Value
             End If
         Next
