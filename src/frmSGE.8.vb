@@ -25,22 +25,22 @@ Partial Public Class frmSGE
         End If
 
         ' The freight line is rebuilt from the SobrePedido items on every removal, so it cannot be
-        ' removed by hand. The grid row index is used as the table row index, which holds only
-        ' while both list the same rows in the same order.
-        If DirectCast(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index), DataRow).Item("CodigoArticulo").ToString.Trim = "---" Then
+        ' removed by hand. The table row is taken from the item bound to the current grid row.
+        Dim FilaActual As DataRow = DirectCast(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If FilaActual.Item("CodigoArticulo").ToString.Trim = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", vbInformation, "Atencion")
             Exit Sub
         End If
 
-        If DirectCast(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index), DataRow).Item("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If FilaActual.Item("PedidoTaller").ToString.Length <= 0 Then
+            FilaActual.Delete()
             Me.GridArti.DataSource = dtDetallePedidoVta
         Else
             ' ItemArray is copied before Delete because a row marked Deleted no longer gives
             ' access to its current values. Workshop items are moved to the temporary table rather
             ' than lost.
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(FilaActual.ItemArray)
+            FilaActual.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", vbInformation, "Atencion")
         End If
 
