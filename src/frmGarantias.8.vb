@@ -15,22 +15,22 @@ Partial Public Class frmGarantias
             Exit Sub
         End If
 
-        ' The grid row index is used directly as the DataTable row index, so the grid must show
-        ' the table's rows in the same order, without sorting or filtering.
-        If CStr(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("CodigoArticulo").ToString.Trim) = "---" Then
+        ' The table row is taken from the item bound to the current grid row.
+        Dim FilaActual As DataRow = CType(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
+        If CStr(FilaActual.Item("CodigoArticulo").ToString.Trim) = "---" Then
             MsgBox("El Articulo No se puede eliminar manualmente ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
 
-        If dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Item("PedidoTaller").ToString.Length <= 0 Then
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+        If FilaActual.Item("PedidoTaller").ToString.Length <= 0 Then
+            FilaActual.Delete()
             GridArti.DataSource = dtDetallePedidoVta
         Else
             ' The row is copied into the temporary table before Delete, because a deleted row's
             ' values can no longer be read as current values. Workshop lines are kept aside for
             ' another quote instead of being dropped.
-            dtDetallePedidoVtaTempo.Rows.Add(dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).ItemArray)
-            dtDetallePedidoVta.Rows(GridArti.CurrentRow.Index).Delete()
+            dtDetallePedidoVtaTempo.Rows.Add(FilaActual.ItemArray)
+            FilaActual.Delete()
             MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", MsgBoxStyle.Information, "Atencion")
 
         End If
