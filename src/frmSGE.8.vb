@@ -479,6 +479,7 @@ ErrorHandler:
         Dim dCantidad As Double
         Dim porc_iva As Double
         Dim porc_dscto As Double
+        Dim dscto As Double
         Dim dSubTotal As Double
         Dim iva As Double
         Dim total As Double
@@ -492,13 +493,16 @@ ErrorHandler:
 
             dCantidad = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("Cantidad"), DataGridViewCell).Value()
             porc_iva = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("iva"), DataGridViewCell).Value()
-            porc_dscto = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("Dscto"), DataGridViewCell).Value()
+            porc_dscto = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PorcDscto"), DataGridViewCell).Value()
             ' For example, price 150, quantity 2 and IVA 16 give importe 300.00, ImpIVA 48.00 and
-            ' subtotal 348.00. Here subtotal holds the amount including tax.
+            ' subtotal 348.00. Here subtotal holds the amount including tax. The line's discount
+            ' percentage is taken off before tax, as when the line was added.
             dSubTotal = dPrecioVta * dCantidad
-            iva = (dSubTotal) * (porc_iva / 100) 'En Venta  el IVA se calcula sobre el TOTAL
-            total = (dSubTotal) + iva
+            dscto = dSubTotal * (porc_dscto / 100)
+            iva = (dSubTotal - dscto) * (porc_iva / 100) 'En Venta  el IVA se calcula sobre el TOTAL
+            total = (dSubTotal - dscto) + iva
 
+            dtDetallePedidoVta.Rows(e.RowIndex).Item("dscto") = FormatNumber(dscto, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("subtotal") = FormatNumber(total, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("ImpIVA") = FormatNumber(iva, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("importe") = FormatNumber(dSubTotal, 2)
