@@ -295,26 +295,30 @@ MErr:
     End Sub
 
     ''' <summary>
-    ''' Line totals from price, quantity and tax rate. Price 100, quantity 3, rate 16 gives import
-    ''' 300, tax 48 and subtotal 348.
+    ''' Line totals from price, quantity, discount percentage and tax rate. Price 100, quantity 3,
+    ''' rate 16 gives import 300, tax 48 and subtotal 348; with 10 % off, a discount of 30, tax
+    ''' 43.20 and subtotal 313.20.
     ''' </summary>
     Sub CalcularTotalArticulo()
-        Dim subtotal, iva, importe, sinIva, per_Descto As Double
+        Dim subtotal, iva, importe, sinIva, per_Descto, descto As Double
         Dim cantidad As Decimal
         Dim tasaiva As Double
 
         sinIva = TxtPrecio.Text
         cantidad = CDbl(txtCantidad.Text)
         tasaiva = CDbl(CboTasaImpArt.Text)
-        per_Descto = CDbl(TxtDescuento.Text)
+        per_Descto = Val(txtPorcDescuento.Text)
 
         '-- Calculamos el importe sin Iva ni Descuentos
         importe = sinIva * cantidad
+        descto = importe * (per_Descto / 100)
         '' calculamos el Iva y el subtotal del importe
-        iva = importe * (tasaiva / 100)
-        ' The subtotal box shows the amount with tax. The import box shows it without tax.
-        subtotal = importe + iva
+        iva = (importe - descto) * (tasaiva / 100)
+        ' The subtotal box shows the amount with tax. The import box shows it without discount
+        ' and tax.
+        subtotal = importe - descto + iva
 
+        TxtDescuento.Text = FormatNumber(descto, 2)
         TxtSubTotal.Text = FormatNumber(subtotal, 2)
         TxtImpIva.Text = FormatNumber(iva, 2)
         TxtImporte.Text = FormatNumber(importe, 2)
