@@ -492,11 +492,12 @@ Error_Reporte:
             precioventa = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
             dCantidad = CDbl(GridArti.Rows(e.RowIndex).Cells("Cantidad").Value)
             iva = CDbl(GridArti.Rows(e.RowIndex).Cells("iva").Value)
-            Dim dDscto As Double = CDbl(GridArti.Rows(e.RowIndex).Cells("Dscto").Value)
             importe = CDbl(precioventa * dCantidad)
-            dImpIva = CDbl(importe * (iva / 100))
-            total = CDbl(importe + dImpIva)
+            Dim dDscto As Double = importe * (CDbl(GridArti.Rows(e.RowIndex).Cells("PorcDscto").Value) / 100)
+            dImpIva = CDbl((importe - dDscto) * (iva / 100))
+            total = CDbl(importe - dDscto + dImpIva)
 
+            dtDetallePedidoVta.Rows(e.RowIndex).Item("dscto") = FormatNumber(dDscto, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("subtotal") = FormatNumber(total, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("ImpIVA") = FormatNumber(dImpIva, 2)
             dtDetallePedidoVta.Rows(e.RowIndex).Item("importe") = FormatNumber(importe, 2)
