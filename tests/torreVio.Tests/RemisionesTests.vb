@@ -499,6 +499,56 @@ Public Class RemisionesTests
         Assert.Contains("(1) Documentos Encontrados", Forma.Text)
     End Sub
 
+    ''' <summary>A new SGE quotation: the discount percentage typed on a line is taken off before
+    ''' tax, and Eliminar in the grid sorted by article removes the line picked there.</summary>
+    <Fact>
+    Public Sub PedidosSGEElDescuentoSeAplicaYSeQuitaElRenglonElegidoEnLaRejillaOrdenada()
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}))
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V01", "JUAN PEREZ GARZA"}))
+        For Each Catalogo In {"c_Moneda:MXN", "c_FormaPago:99", "c_MetodoPago:PPD", "c_UsoCFDI:P01", "c_TipoFactor:Tasa", "c_Impuesto:002", "c_Pais:MEX"}
+            Dim Partes = Catalogo.Split(":"c)
+            Servidor.Responder(Partes(0), Tabla({"Clave", "Descripcion"}, {Partes(1), Partes(1)}))
+        Next
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0}, {0.16D, 16}))
+        Servidor.Responder("TraeDatosCliente", Tabla({"Nombre", "Rfc", "Estatus", "Direccion", "EntreCalles", "Colonia", "NoExterior", "Ciudad", "Estado", "CPostal",
+            "Telefono", "Id_Vendedor", "Vendedor", "SaldoActual", "Plazo", "ListaPrecio", "Email", "DiasCredito", "Id_ListaPrecio", "LimiteCredito", "SaldoNormal",
+            "SaldoVencido", "SaldoPorAplicar", "NumCtaPago", "PlazoCliente", "c_FormaPago", "c_Pais"},
+            {"FERRETERA DEL NORTE SA DE CV", "FNO850101AB1", "NORMAL", "AV. INDUSTRIALES", "", "CENTRO", "450", "MONTERREY", "NUEVO LEON", "64000",
+             "", "V01", "JUAN PEREZ GARZA", 0D, 30, 1, "", 30, 1, 150000D, 0D, 0D, 0D, "", "30", "99", "MEX"}))
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT000104")
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Folio", "104")
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@iError", 0)
+        Dim Columnas = {"Nombre", "Articulo", "iva", "UnidadVenta", "Familia", "Depto", "Division", "Existencia", "PrecioLista", "CantidadPedida", "CostoPromedio",
+            "ivaFron", "Inventariable", "TieneSolicitud_AutorizacionPrecio", "EstatusSolicitud_AutorizacionPrecio", "PrecioSolicitud_Autorizacion", "TienePrecioEspecial",
+            "PrecioEspecial", "CostoMin", "CostoMax", "c_ClaveProdServ", "c_ClaveUnidad", "Marca"}
+        Servidor.Responder("@Articulo='LUB-100'", Tabla(Columnas, {"ACEITE MOTOR", "LUB-100", 16D, "CUBETA", "LU-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8D, 1, 0, 0, 0D, 0, 0D, 1080D, 1120D, "15121501", "XBK", ""}))
+        Servidor.Responder("@Articulo='FIL-200'", Tabla(Columnas, {"FILTRO DE ACEITE", "FIL-200", 16D, "PIEZA", "RE-20", "20", "RE", 40D, 185D, 0D, 120D, 8D, 1, 0, 0, 0D, 0, 0D, 115D, 125D, "40161504", "H87", ""}))
+        Servidor.Responder("Sum(e.existencia) From existencias", Tabla({"Disponible"}, {20D}))
+        Servidor.Responder("Select Tipo From Sucursales", Tabla({"Tipo"}, {"2"}))
+        Dim Forma = Abrir(Of torreVio.frmSGE)(False, "Pedidos SGE")
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "000101"
+            Salir(Forma.TxtCliente)
+            Forma.TxtConcepto.Text = "PRUEBA"
+            Pulsar(Forma, "CmdAceptar")
+            For Each Articulo In {"LUB-100", "FIL-200"}
+                Forma.TxtCodigoArticulo.Text = Articulo
+                Salir(Forma.TxtCodigoArticulo)
+                If Articulo = "LUB-100" Then Forma.txtPorcDescuento.Text = "10"
+                Pulsar(Forma, "cmdAgregaaArt")
+            Next
+            Assert.Contains("Ha Sido Dado De Alta Correctamente", Assert.Single(A.Mensajes))
+        End Using
+        ' 1,450 less 10 % is 1,305, with 208.80 of IVA; the filter adds 185 and 29.60.
+        Assert.Equal({"145.00", "238.40", "1,728.40"}, {Forma.txtTotDescuentos.Text, Forma.TxtTotImpIva.Text, Forma.txtTotImporte.Text})
+        ClicEncabezado(Forma.GridArti, "CodigoArticulo")
+        Forma.GridArti.CurrentCell = Forma.GridArti.Rows(0).Cells("CodigoArticulo")
+        Assert.Equal("FIL-200", Forma.GridArti.CurrentCell.Value)
+        Pulsar(Forma, "cmdQuitarArt")
+        Assert.Equal({"LUB-100"}, Forma.GridArti.Rows.Cast(Of DataGridViewRow).Select(Function(F) CStr(F.Cells("CodigoArticulo").Value)).ToArray())
+    End Sub
+
     ''' <summary>Demo of margin: an article code typed with Enter is looked up in the live catalog;
     ''' with no price list behind it the new line asks for authorization, and once the request
     ''' is sent to the manager the line joins the document.</summary>
