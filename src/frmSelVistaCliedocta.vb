@@ -248,6 +248,7 @@ Public Class frmSelVistaCliedocta
         ' This exit keeps the success path from falling into the error handler below.
         Exit Function
 L0:
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         TraerDatos = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatos )")
@@ -390,7 +391,7 @@ L0:
         Cmd.Parameters.AddWithValue("@Fecha", Format((DpFecha.Value), "yyyy/MM/dd"))
         Cmd.Parameters.AddWithValue("@Cliente", Trim(txtCliente.Text))
         Cmd.Parameters.AddWithValue("@NomFac", Trim(txtNombreCliente.Text))
-        Cmd.Parameters.AddWithValue("@Fum", Format(Date.Today, "yyyy/MM/dd HH:mm:ss"))
+        Cmd.Parameters.AddWithValue("@Fum", Format(Date.Now, "yyyy/MM/dd HH:mm:ss"))
         Cmd.Parameters.AddWithValue("@id_Usuario", Trim(Glb_Usuario))
         Cmd.Parameters.AddWithValue("@Cve_Documento", Trim(Cve_Documento))
         Cmd.ExecuteNonQuery()
