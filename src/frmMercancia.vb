@@ -553,6 +553,7 @@ Public Class frmMercancia
         AddHandler catalogo.Cerrar, AddressOf CatalogoArticulosCerrar
 
         catalogo.ShowDialog()
+        catalogo.Dispose()
     End Sub
     Private Sub txtClaveProdServ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtClaveProdServ.KeyPress
         AbreSiEsEnter(txtClaveProdServ, _catalogoController.CATALOGO_SAT_DESCRIPCION_FAMILIA, e, "Claves de producto servicio")
@@ -770,6 +771,7 @@ Public Class frmMercancia
         AddHandler catalogo.Cerrar, AddressOf CatalogoSATCerrar
 
         catalogo.ShowDialog()
+        catalogo.Dispose()
     End Sub
     Public Sub CatalogoSATFormaCargada(ByRef grid As DataGridView, ByRef lblFiltro1 As Label, ByRef cbFiltro1 As ComboBox, ByRef lblFiltro2 As Label, ByRef cbFiltro2 As ComboBox, ByRef lblFiltro3 As Label, ByRef cbFiltro3 As ComboBox, ByRef lblSugerencia As Label, ByRef txtSugerencia As TextBox)
         lblFiltro1.Visible = False
