@@ -424,12 +424,12 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>Commissions' seller search (frmSelVendedor) lists the company's sellers as it opens
-    ''' (Mono enters its first cell before the row is filled) and hands back the one double-clicked
-    ''' as the commissions' seller.</summary>
+    ''' (Mono enters its first cell before the row is filled), those of the current company only and
+    ''' one with no mail too, and hands back the one double-clicked as the commissions' seller.</summary>
     <Fact>
     Public Sub ElVendedorElegidoEnSuBusquedaQuedaEnLasComisiones()
         Anfitrion.Servidor.Responder("Vendedores", Tabla({"id_vendedor", "Nombre", "Id_Empresa", "Email", "Estatus"},
-            {"07", "JUAN LOPEZ", "1", "juan@torrevio.mx", "OPERANDO"}, {"12", "MARIA GARZA", "1", "maria@torrevio.mx", "OPERANDO"}))
+            {"07", "JUAN LOPEZ", "1", Nothing, "OPERANDO"}, {"12", "MARIA GARZA", "1", "maria@torrevio.mx", "OPERANDO"}))
         Dim F = Abrir(Of torreVio.frmComisiones)(Function(P) P.MnuReportes, "Comisiones")
         Anfitrion.Servidor.LimpiarRegistro()
         Dim Listados = 0
@@ -446,6 +446,7 @@ Public Class RebatesTests
         Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("SQL Select id_vendedor,Nombre,Id_Empresa,Email,UPPER(Estatus) As  Estatus   From Vendedores"))
         Assert.Equal("12", Ctl(Of TextBox)(F, "txt_IdVend").Text)
         Assert.Equal("MARIA GARZA", Ctl(Of TextBox)(F, "txt_NomVend").Text)
+        Assert.Contains(Anfitrion.Servidor.Registro(), Function(L) L.StartsWith("SQL Select id_vendedor") AndAlso L.Contains("Where Id_Empresa = @Id_Empresa  Order By Nombre Asc | @Id_Empresa='1'"))
         F.Close()
     End Sub
 
