@@ -435,7 +435,7 @@ Salir:
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
 
         ' Errors anywhere in the search are ignored, and execution goes on with the next
-        ' statement.
+        ' statement, except when the customer's data cannot be loaded.
         On Error Resume Next
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
 
@@ -446,10 +446,15 @@ Salir:
                 frmSelCliente.cmbEstatus.Text = "TODOS"
                 frmSelCliente.txtId_Sucursal.Text = Trim(cboSucursal.Text)
                 frmSelCliente.ShowDialog()
-                TxtCliente.Text = Glb_IdCliente
                 ' This loads the customer globals that CargaDatosCliente reads, so it must run
-                ' first.
-                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))
+                ' first; the box takes the customer only once its data has loaded.
+                Err.Clear()
+                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+                    Exit Sub
+                End If
+                TxtCliente.Text = Glb_IdCliente
                 ' Vendors are listed before CargaDatosCliente selects the customer's vendor in
                 ' this combo.
                 pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
