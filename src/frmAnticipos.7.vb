@@ -79,17 +79,22 @@ hayerror:
     End Sub
 
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
-        ' Errors are skipped, so a failed lookup still goes on to the following steps with
-        ' whatever the globals hold.
+        ' Errors are skipped, except a failed customer lookup, which stops before the
+        ' customer's data is shown.
         On Error Resume Next
         ' Customer search is available only while AccionPedidoVenta is 1 or 2; in other modes the
         ' button does nothing.
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             frmSelCliente.ShowDialog()
-            TxtCliente.Text = Glb_IdCliente
             ' The customer's data goes into the global fields and the salesperson list is filled
             ' before CargaDatosCliente reads those globals and selects the salesperson.
-            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))
+            Err.Clear()
+            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+                Exit Sub
+            End If
+            TxtCliente.Text = Glb_IdCliente
             pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
             CargaDatosCliente()
         End If
