@@ -321,7 +321,7 @@ ErrorS:
     End Sub
     Private Sub BtnBuscarCliente_Click(sender As Object, e As EventArgs) Handles BtnBuscarCliente.Click
         ' With Resume Next, a failed search still copies Glb_IdCliente and reloads the client
-        ' data.
+        ' data; a failed load of that data stops before the form is filled.
         On Error Resume Next
 
         If AccionMovimientoCob = 1 Or AccionMovimientoCob = 2 Then
@@ -332,9 +332,13 @@ ErrorS:
             frmSelCliente.txtId_Sucursal.Text = Trim(cboSucursal.Text)
             frmSelCliente.ShowDialog()
 
+            Err.Clear()
+            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+                Exit Sub
+            End If
             Me.TxtCliente.Text = Glb_IdCliente
-
-            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Me.TxtCliente.Text))
 
             Call CargaDatosCliente()
         End If
