@@ -323,9 +323,13 @@ merr:
             frmSelCliente.txtId_Sucursal.Text = Trim(cboSucursal.Text)
             frmSelCliente.ShowDialog()
 
+            Err.Clear()
+            Conexiones.CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+                Exit Sub
+            End If
             TxtCliente.Text = Glb_IdCliente
-
-            Conexiones.CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))
             CargaDatosCliente()
         End If
 
