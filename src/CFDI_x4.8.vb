@@ -133,7 +133,13 @@ Partial Public Class CFDI_x4
 
 	End Function
 	Private Function SerializarComercioExterior(ine As ComercioExterior) As String
-		Dim NombreRuta = Environment.CurrentDirectory
+		Return SerializarConPrefijo(ine, "cce11", "http://www.sat.gob.mx/ComercioExterior11")
+	End Function
+	''' <summary>
+	''' Serializes a complement into a new temporary file, with its prefix bound to its namespace,
+	''' and returns the file's path. A failure removes the file before the error goes on.
+	''' </summary>
+	Private Function SerializarConPrefijo(Of T)(Complemento As T, Prefijo As String, EspacioNombres As String) As String
 		Dim NombreArchivoTemp = Path.GetTempFileName
 
 		' GetTempFileName reserves a unique name by creating an empty file. Deleting it leaves
@@ -143,10 +149,10 @@ Partial Public Class CFDI_x4
 		Dim writer = New XmlTextWriter(NombreArchivoTemp, System.Text.Encoding.UTF8)
 		Try
 			Dim ns = New XmlSerializerNamespaces()
-			ns.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")
+			ns.Add(Prefijo, EspacioNombres)
 
-			Dim serializer As XmlSerializer = New XmlSerializer(GetType(ComercioExterior))
-			serializer.Serialize(writer, ine, ns)
+			Dim serializer As XmlSerializer = New XmlSerializer(GetType(T))
+			serializer.Serialize(writer, Complemento, ns)
 			writer.Close()
 			writer = Nothing
 			ns = Nothing
@@ -397,28 +403,7 @@ Partial Public Class CFDI_x4
 		Return xmlDoc.DocumentElement
 	End Function
 	Private Function SerializarDetallista(_detallista As detallista) As String
-		Dim NombreRuta = Environment.CurrentDirectory
-		Dim NombreArchivoTemp = Path.GetTempFileName
-
-		If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
-
-		Dim writer = New XmlTextWriter(NombreArchivoTemp, System.Text.Encoding.UTF8)
-		Try
-			Dim ns = New XmlSerializerNamespaces()
-			ns.Add("detallista", "http://www.sat.gob.mx/detallista")
-
-			Dim serializer As XmlSerializer = New XmlSerializer(GetType(detallista))
-			serializer.Serialize(writer, _detallista, ns)
-			writer.Close()
-			writer = Nothing
-			ns = Nothing
-		Catch
-			If writer IsNot Nothing Then writer.Close()
-			If System.IO.File.Exists(NombreArchivoTemp) Then System.IO.File.Delete(NombreArchivoTemp)
-			Throw
-		End Try
-		Return NombreArchivoTemp
-
+		Return SerializarConPrefijo(_detallista, "detallista", "http://www.sat.gob.mx/detallista")
 	End Function
 #End Region
 
