@@ -101,8 +101,6 @@ Partial Public Class CFDI_x4
 		Try
 			Archivo = SerializarComercioExterior(cComercioExterior)
 			xmlDoc.Load(Archivo)
-		Catch ex As Exception
-			Throw
 		Finally
 			If File.Exists(Archivo) Then File.Delete(Archivo)
 		End Try
