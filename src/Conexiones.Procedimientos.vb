@@ -280,6 +280,21 @@ Partial Public Module Conexiones
     End Sub
 
     ''' <summary>
+    ''' CLI_SP_TraerDatosxClientexSucursal for the client a form's search picked: False, with the
+    ''' error shown, when its data could not be loaded, so that the form is not filled from the
+    ''' previous client's fields.
+    ''' </summary>
+    Public Function CargaClientexSucursal(ByVal Sucursal As String, ByVal Cliente As String) As Boolean
+        Try
+            CLI_SP_TraerDatosxClientexSucursal(Sucursal, Cliente)
+            Return True
+        Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' The client's first row as text: element 0 "1" when found and "0" when not, element 1 the
     ''' name, then the other columns. A found client's name is also left in Glb_NombreCliente.
     ''' </summary>

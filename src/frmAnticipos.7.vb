@@ -88,12 +88,7 @@ hayerror:
             frmSelCliente.ShowDialog()
             ' The customer's data goes into the global fields and the salesperson list is filled
             ' before CargaDatosCliente reads those globals and selects the salesperson.
-            Err.Clear()
-            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
-            If Err.Number <> 0 Then
-                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
-                Exit Sub
-            End If
+            If Not CargaClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente)) Then Exit Sub
             TxtCliente.Text = Glb_IdCliente
             pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
             CargaDatosCliente()

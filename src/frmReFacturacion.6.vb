@@ -313,12 +313,7 @@ ErrCarga:
         On Error Resume Next
         If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
             frmSelCliente.ShowDialog()
-            Err.Clear()
-            CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
-            If Err.Number <> 0 Then
-                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
-                Exit Sub
-            End If
+            If Not CargaClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente)) Then Exit Sub
             TxtCliente.Text = Glb_IdCliente
 
             pubRellenarCboVendedores(Me.CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))

@@ -323,12 +323,7 @@ merr:
             frmSelCliente.txtId_Sucursal.Text = Trim(cboSucursal.Text)
             frmSelCliente.ShowDialog()
 
-            Err.Clear()
-            Conexiones.CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
-            If Err.Number <> 0 Then
-                MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
-                Exit Sub
-            End If
+            If Not CargaClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente)) Then Exit Sub
             TxtCliente.Text = Glb_IdCliente
             CargaDatosCliente()
         End If

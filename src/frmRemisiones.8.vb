@@ -448,12 +448,7 @@ Salir:
                 frmSelCliente.ShowDialog()
                 ' This loads the customer globals that CargaDatosCliente reads, so it must run
                 ' first; the box takes the customer only once its data has loaded.
-                Err.Clear()
-                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
-                If Err.Number <> 0 Then
-                    MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
-                    Exit Sub
-                End If
+                If Not CargaClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente)) Then Exit Sub
                 TxtCliente.Text = Glb_IdCliente
                 ' Vendors are listed before CargaDatosCliente selects the customer's vendor in
                 ' this combo.

@@ -404,12 +404,7 @@ ErrHandler:
                 frmSelCliente.ShowDialog()
                 ' Loads the chosen client into the global fields that CargaDatosCliente reads, so
                 ' it must run first; the box takes the client only once its data has loaded.
-                Err.Clear()
-                CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente))
-                If Err.Number <> 0 Then
-                    MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) + " Al traer cliente")
-                    Exit Sub
-                End If
+                If Not CargaClientexSucursal(Trim(cboSucursal.Text), Trim(Glb_IdCliente)) Then Exit Sub
                 TxtCliente.Text = Glb_IdCliente
                 ' The salesperson list is filled before CargaDatosCliente selects the client's
                 ' salesperson in it.
