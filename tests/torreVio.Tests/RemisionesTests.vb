@@ -29,6 +29,14 @@ Public Class RemisionesTests
         Servidor.OlvidarRespuestas()
     End Sub
 
+    ''' <summary>Hands each SAT catalogue ("c_Moneda:MXN") its one key, as key and text.</summary>
+    Private Shared Sub ResponderClaves(ParamArray Catalogos As String())
+        For Each Catalogo In Catalogos
+            Dim Partes = Catalogo.Split(":"c)
+            Servidor.Responder(Partes(0), Tabla({"Clave", "Descripcion"}, {Partes(1), Partes(1)}))
+        Next
+    End Sub
+
     ''' <summary>Opens the form of a menu entry of the main window and hands it back.</summary>
     Private Shared Function Abrir(Of T As Form)(Catalogos As Boolean, Texto As String) As T
         Dim Principal = torreVio.My.MyProject.Forms.MdiPrincipal
@@ -505,10 +513,7 @@ Public Class RemisionesTests
     Public Sub PedidosSGEElDescuentoSeAplicaYSeQuitaElRenglonElegidoEnLaRejillaOrdenada()
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}))
         Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V01", "JUAN PEREZ GARZA"}))
-        For Each Catalogo In {"c_Moneda:MXN", "c_FormaPago:99", "c_MetodoPago:PPD", "c_UsoCFDI:P01", "c_TipoFactor:Tasa", "c_Impuesto:002", "c_Pais:MEX"}
-            Dim Partes = Catalogo.Split(":"c)
-            Servidor.Responder(Partes(0), Tabla({"Clave", "Descripcion"}, {Partes(1), Partes(1)}))
-        Next
+        ResponderClaves("c_Moneda:MXN", "c_FormaPago:99", "c_MetodoPago:PPD", "c_UsoCFDI:P01", "c_TipoFactor:Tasa", "c_Impuesto:002", "c_Pais:MEX")
         Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0}, {0.16D, 16}))
         Servidor.Responder("TraeDatosCliente", Tabla({"Nombre", "Rfc", "Estatus", "Direccion", "EntreCalles", "Colonia", "NoExterior", "Ciudad", "Estado", "CPostal",
             "Telefono", "Id_Vendedor", "Vendedor", "SaldoActual", "Plazo", "ListaPrecio", "Email", "DiasCredito", "Id_ListaPrecio", "LimiteCredito", "SaldoNormal",
@@ -721,10 +726,7 @@ Public Class RemisionesTests
     Public Sub RemisionesUnPrecioBorradoVuelveAlDelArticulo()
         Servidor.Responder("Sucursales", Tabla({"Id", "Descripcion"}, {"01", "UNO"}))
         Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"7", "VENDEDOR"}))
-        For Each Catalogo In {"c_Moneda:MXN", "c_FormaPago:03", "c_MetodoPago:PPD", "c_UsoCFDI:G01", "c_TipoFactor:Tasa", "c_Impuesto:002"}
-            Dim Partes = Catalogo.Split(":"c)
-            Servidor.Responder(Partes(0), Tabla({"Clave", "Descripcion"}, {Partes(1), Partes(1)}))
-        Next
+        ResponderClaves("c_Moneda:MXN", "c_FormaPago:03", "c_MetodoPago:PPD", "c_UsoCFDI:G01", "c_TipoFactor:Tasa", "c_Impuesto:002")
         Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.16D, 16.0}))
         Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
         Using A As New Avisos(DialogResult.OK)
