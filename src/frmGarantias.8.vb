@@ -488,7 +488,9 @@ Error_Reporte:
         Dim iva, subtotal, importe, dImpIva, precioventa, dCantidad, total As Double
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
             '12/03/2012. REQ.11336
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
+            ' The table row is the one bound to the edited grid row, whatever the grid's order.
+            Dim Fila As DataRow = DirectCast(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            Fila.Item("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
             precioventa = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
             dCantidad = CDbl(GridArti.Rows(e.RowIndex).Cells("Cantidad").Value)
             iva = CDbl(GridArti.Rows(e.RowIndex).Cells("iva").Value)
@@ -497,10 +499,10 @@ Error_Reporte:
             dImpIva = CDbl((importe - dDscto) * (iva / 100))
             total = CDbl(importe - dDscto + dImpIva)
 
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("dscto") = FormatNumber(dDscto, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("subtotal") = FormatNumber(total, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("ImpIVA") = FormatNumber(dImpIva, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("importe") = FormatNumber(importe, 2)
+            Fila.Item("dscto") = FormatNumber(dDscto, 2)
+            Fila.Item("subtotal") = FormatNumber(total, 2)
+            Fila.Item("ImpIVA") = FormatNumber(dImpIva, 2)
+            Fila.Item("importe") = FormatNumber(importe, 2)
 
 
             TotalesCotizacion()

@@ -416,9 +416,9 @@ L0:
         If GridArti.Rows.Count > 0 And (GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" Or GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "CANTIDAD") And (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
 
 
-            ' Grid rows and dtDetallePedidoVta rows are matched by index. The grid must list the
-            ' table rows in the same order, with no sorting or filtering.
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
+            ' The table row is the one bound to the edited grid row, whatever the grid's order.
+            Dim Fila As DataRow = DirectCast(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            Fila.Item("preciovta") = GridArti.Rows(e.RowIndex).Cells("preciovta").Value
 
             Dim dPrecio As Double
             Dim dCantidad As Double
@@ -442,9 +442,9 @@ L0:
 
             'Rellenamos el grid con los valores calculados
 
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("subtotal") = FormatNumber(dSubtotal, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("ImpIVA") = FormatNumber(dImpIva, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("importe") = FormatNumber(dImporte, 2)
+            Fila.Item("subtotal") = FormatNumber(dSubtotal, 2)
+            Fila.Item("ImpIVA") = FormatNumber(dImpIva, 2)
+            Fila.Item("importe") = FormatNumber(dImporte, 2)
 
             'Pintamos los totales
             TotalesCotizacion()

@@ -488,7 +488,9 @@ ErrorHandler:
         If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "PRECIOVTA" And (Me.AccionPedidoVenta = 1 Or Me.AccionPedidoVenta = 2) Then
 
             ' The edited value is copied into the table so the totals read the new price.
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("preciovta") = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
+            ' The table row is the one bound to the edited grid row, whatever the grid's order.
+            Dim Fila As DataRow = DirectCast(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            Fila.Item("preciovta") = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
             dPrecioVta = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
 
             dCantidad = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("Cantidad"), DataGridViewCell).Value()
@@ -502,10 +504,10 @@ ErrorHandler:
             iva = (dSubTotal - dscto) * (porc_iva / 100) 'En Venta  el IVA se calcula sobre el TOTAL
             total = (dSubTotal - dscto) + iva
 
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("dscto") = FormatNumber(dscto, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("subtotal") = FormatNumber(total, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("ImpIVA") = FormatNumber(iva, 2)
-            dtDetallePedidoVta.Rows(e.RowIndex).Item("importe") = FormatNumber(dSubTotal, 2)
+            Fila.Item("dscto") = FormatNumber(dscto, 2)
+            Fila.Item("subtotal") = FormatNumber(total, 2)
+            Fila.Item("ImpIVA") = FormatNumber(iva, 2)
+            Fila.Item("importe") = FormatNumber(dSubTotal, 2)
 
             TotalesCotizacion()
             ' The cell becomes read-only and the row is coloured to show the price was edited.
