@@ -95,7 +95,6 @@ Partial Public Class frmFacturacion
                             Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
-                        '' ==> CASA ID: 10708
                         Dim sFechaFactura As String = Grid.Rows(iClickFilaGrid).Cells("ColFecha").Value.ToString().Trim()
                         Dim bPeriodoPasado As Boolean = False
                         Dim dtFechaFact As Date
@@ -130,8 +129,6 @@ Partial Public Class frmFacturacion
                                     Exit Sub
                             End Select
                         End If
-
-                        '' ==> CASA ID: 10708
 
                         '' ***  Una vez confirmado que se revoque la factura entonces ejecutamos el proceso de cancelacion de la Factura
                         '' ***  NOTA: Para revocar la factura eta debe tener estatus ACTUALIZADO para poder revocar de lo contrario Mandar message de estatus Invalido
@@ -357,7 +354,6 @@ ErrClick:
             End If
 
             dtRptCFDI_Factura.Rows.Clear()
-            '' CASA ID: 1190 
             '' Generar el complemento de Carta Porte
             Dim oconCtrl As New torreVio.CreacionCartaPorte.OperacionesController
             ' The Carta Porte complement is built once per invoice, and the same text is copied to
@@ -498,7 +494,7 @@ ErrClick:
 
             Dim bFormatoPromo As Boolean = False
 
-            '11738 Para la impresión de los artículos de regalo 
+            'Para la impresión de los artículos de regalo 
             NombreReporteCrystal = "CFDI33_A.rpt"
             If iConFlete = 1 Then
                 bFormatoPromo = FormatoPromociones(sCotizacion)
