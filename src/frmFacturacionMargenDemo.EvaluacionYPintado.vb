@@ -92,11 +92,10 @@ Partial Public Class frmFacturacionMargenDemo
 
         ' 2) sin precio de la lista -> no hay politica que calcular
         If r.PrecioLista <= 0 Then
-            ' Timeout.Infinite is -1 and serves as the "no level" sentinel. NivelTexto, NivelColor
-            ' and NivelLargo test it by name, but PintarMargen tests the literal -1, so the two
-            ' must stay equal. Margen -999 is a second sentinel that LlenarGrid and PintarMargen
-            ' turn into an empty cell or "--".
-            v.CostoRef = 0 : v.Margen = -999 : v.Nivel = Threading.Timeout.Infinite
+            ' NIVEL_SIN_LISTA (-1) is the "no level" sentinel that NivelTexto, NivelColor,
+            ' NivelLargo and PintarMargen test. Margen -999 is a second sentinel that LlenarGrid
+            ' and PintarMargen turn into an empty cell or "--".
+            v.CostoRef = 0 : v.Margen = -999 : v.Nivel = NIVEL_SIN_LISTA
             v.Autoriza = ListaPreciosDemo.Autoriza.FueraDeLista : v.HayPolitica = False : v.DentroPolitica = False
             v.Nota = "El articulo no esta en la lista de precios de Direccion." : Return v
         End If
@@ -141,7 +140,7 @@ Partial Public Class frmFacturacionMargenDemo
     ''' <summary>Nivel del renglon como se ve en la columna Autoriza del grid.</summary>
     Private Function NivelTexto(v As Evaluacion) As String
         Select Case v.Nivel
-            Case Threading.Timeout.Infinite : Return "Sin lista"
+            Case NIVEL_SIN_LISTA : Return "Sin lista"
             Case NIVEL_ESPECIAL : Return "Especial"
             Case Else : Return "L" & v.Nivel & " - " & AutorizaCorto(v.Autoriza)
         End Select
@@ -159,7 +158,7 @@ Partial Public Class frmFacturacionMargenDemo
 
     Private Function NivelColor(v As Evaluacion) As Color
         Select Case v.Nivel
-            Case Threading.Timeout.Infinite : Return Color.FromArgb(87, 79, 110)
+            Case NIVEL_SIN_LISTA : Return Color.FromArgb(87, 79, 110)
             Case NIVEL_ESPECIAL : Return Color.FromArgb(26, 62, 110)
             Case Else
                 Select Case v.Autoriza
@@ -186,7 +185,7 @@ Partial Public Class frmFacturacionMargenDemo
 
     Private Function NivelLargo(v As Evaluacion) As String
         Select Case v.Nivel
-            Case Threading.Timeout.Infinite : Return "FUERA DE LA LISTA - requiere autorizacion"
+            Case NIVEL_SIN_LISTA : Return "FUERA DE LA LISTA - requiere autorizacion"
             Case NIVEL_ESPECIAL : Return "PRECIO ESPECIAL PACTADO - pasa sin escalar"
             Case Else
                 If v.DentroPolitica Then Return "L" & v.Nivel & " - PASA DIRECTO (tu limite es L" & v.NivelMaxPropio & ")"
@@ -334,7 +333,7 @@ Partial Public Class frmFacturacionMargenDemo
         ' El precio que se usa para calcular el margen segun la politica.
         txtPolPrecioEspecial.Text = If(v.Neto > 0, v.Neto.ToString("N2"), "--")
         ' Nivel del renglon: Lnn / Especial / --
-        If v.Nivel = -1 Then
+        If v.Nivel = NIVEL_SIN_LISTA Then
             txtNivel.Text = "--"                                            'Sin nivel
         ElseIf v.Nivel = NIVEL_ESPECIAL Then
             txtNivel.Text = "Especial"                                      'Especial
