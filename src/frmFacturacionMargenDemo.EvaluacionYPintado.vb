@@ -86,9 +86,9 @@ Partial Public Class frmFacturacionMargenDemo
         ' last-sale comparison both use it.
         v.Neto = Math.Round(v.Base * CDec(1 - r.PorcDscto / 100), 4)
         v.Ultima = ListaPreciosDemo.UltimaVentaA(CLI_ID, ListaPreciosDemo.Buscar(r.Articulo))
-        ' This is set before the early returns, so every Evaluacion carries 17. The same 17 also
-        ' appears as a literal in PintarUltimaVenta and AplicarRol.
-        v.NivelMaxPropio = 17       'limite de la politica propia. Estatico en la demo.
+        ' This is set before the early returns, so every Evaluacion carries the seller's limit
+        ' (17), the same limit that PintarUltimaVenta and AplicarRol read.
+        v.NivelMaxPropio = ListaPreciosDemo.NIVEL_MAX_VENDEDOR       'limite de la politica propia. Estatico en la demo.
 
         ' 2) sin precio de la lista -> no hay politica que calcular
         If r.PrecioLista <= 0 Then
@@ -308,8 +308,8 @@ Partial Public Class frmFacturacionMargenDemo
         txtUltPrecio.ForeColor = SystemColors.ControlText : txtUltFecha.ForeColor = SystemColors.ControlText
         If txtUltPrecioD IsNot Nothing Then txtUltPrecioD.Text = u.Precio.ToString("N2") & "  L" & u.Nivel : txtUltPrecioD.ForeColor = SystemColors.ControlText
         Dim nota = "Salio en L" & u.Nivel & " · " & u.Cantidad.ToString("N0") & " pz"
-        ' The literal 17 has to match NivelMaxPropio. Levels above it show who authorized them.
-        If u.Nivel > 17 Then nota &= " (lo autorizo " & AutorizaCorto(ListaPreciosDemo.QuienAutoriza(u.Nivel)) & ")"
+        ' Levels above the seller's limit (NivelMaxPropio) show who authorized them.
+        If u.Nivel > ListaPreciosDemo.NIVEL_MAX_VENDEDOR Then nota &= " (lo autorizo " & AutorizaCorto(ListaPreciosDemo.QuienAutoriza(u.Nivel)) & ")"
         ' Precio neto de hoy (precio base menos el descuento que se pide)
         If v.Neto > 0 AndAlso u.Precio > 0 Then
             Dim difH = v.Neto - u.Precio
@@ -323,7 +323,7 @@ Partial Public Class frmFacturacionMargenDemo
             End If
         End If
         lblUltNota.Text = nota
-        lblUltNota.ForeColor = If(u.Nivel > 17, Color.FromArgb(168, 118, 10), SystemColors.GrayText)
+        lblUltNota.ForeColor = If(u.Nivel > ListaPreciosDemo.NIVEL_MAX_VENDEDOR, Color.FromArgb(168, 118, 10), SystemColors.GrayText)
     End Sub
 
     Private Sub PintarMargen(r As RenglonDemo, v As Evaluacion)
@@ -410,7 +410,7 @@ Partial Public Class frmFacturacionMargenDemo
         TxtCosto.ReadOnly = vend OrElse Not nuevos
         If lblLeyenda IsNot Nothing Then
             lblLeyenda.Text = If(vend,
-                "DEMO · VENDEDOR: sin costo ni margen. Pasa directo hasta L" & 17 & " de la lista de Direccion.",
+                "DEMO · VENDEDOR: sin costo ni margen. Pasa directo hasta L" & ListaPreciosDemo.NIVEL_MAX_VENDEDOR & " de la lista de Direccion.",
                 "DEMO · DIRECCION: costo de lista, costo promedio y margen. Nunca visible a un vendedor.")
         End If
     End Sub
