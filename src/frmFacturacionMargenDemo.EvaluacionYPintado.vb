@@ -205,7 +205,7 @@ Partial Public Class frmFacturacionMargenDemo
         txtCtaBancaria.Text = ""
         txtSerie.Text = SERIE : txtFolio.Text = FOLIO
         ' The due date is always 30 days after today, formatted dd/MM/yyyy regardless of culture.
-        DpFecha.Value = Date.Today : txtFechaVence.Text = Date.Today.AddDays(30).ToString("dd/MM/yyyy") : txtPlazo.Text = CLI_PLAZO.ToString()
+        DpFecha.Value = Date.Today : txtFechaVence.Text = Date.Today.AddDays(CLI_PLAZO).ToString("dd/MM/yyyy") : txtPlazo.Text = CLI_PLAZO.ToString()
         txtTipoCambio.Text = "1.0000"
         TxtLimiteCreditoCliente.Text = "350,000.00" : TxtSaldoCliente.Text = "128,441.60" : txtSaldoDisponible.Text = "221,558.40"
     End Sub
@@ -389,9 +389,9 @@ Partial Public Class frmFacturacionMargenDemo
 
     ''' <summary>Indica si la pantalla se ve como vendedor (todo indice distinto de Direccion).</summary>
     Private Function EsVendedor() As Boolean
-        ' Only index 1 is the management view. A missing combo or any other index, including -1,
-        ' gives the seller view, which hides cost and margin.
-        Return cboVerComo Is Nothing OrElse cboVerComo.SelectedIndex <> 1
+        ' Only index ROL_DIRECCION (1) is the management view. A missing combo or any other
+        ' index, including -1, gives the seller view, which hides cost and margin.
+        Return cboVerComo Is Nothing OrElse cboVerComo.SelectedIndex <> ROL_DIRECCION
     End Function
 
     Private Sub AplicarRol()
