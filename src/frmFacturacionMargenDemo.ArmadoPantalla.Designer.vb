@@ -107,7 +107,7 @@ Partial Class frmFacturacionMargenDemo
         Me.cboTipoDocumento = NewCb(1291, 0, 192, 32, "FACTURA")
         Me.cboTipoDocumento.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
         Me.txtSerie = NewTb(1301, 31, 59, 21, clrGris, True, System.Windows.Forms.HorizontalAlignment.Center)
-        Me.txtFolio = NewTb(1367, CLI_PLAZO, 108, 21, clrGris, True, System.Windows.Forms.HorizontalAlignment.Center)
+        Me.txtFolio = NewTb(1367, 30, 108, 21, clrGris, True, System.Windows.Forms.HorizontalAlignment.Center)
         '
         'Label9 (Fecha)
         '
@@ -342,8 +342,8 @@ Partial Class frmFacturacionMargenDemo
         '
         'Botones agregar/quitar
         '
-        Me.cmdAgregaaArt = NewBt("Agregar", 1186, 4, 94, CLI_PLAZO, System.Drawing.Color.LightGreen)
-        Me.cmdQuitarArt = NewBt("Eliminar", 1284, 4, 94, CLI_PLAZO, Nothing)
+        Me.cmdAgregaaArt = NewBt("Agregar", 1186, 4, 94, 30, System.Drawing.Color.LightGreen)
+        Me.cmdQuitarArt = NewBt("Eliminar", 1284, 4, 94, 30, Nothing)
         '
         'gbMargen  (precios, costo y margen)
         '
