@@ -19,8 +19,6 @@ Partial Public Class frmFacturacion
             txtEstatusCliente.Text = Glb_EstadoCliente
             TxtSaldoCliente.Text = FormatNumber(Val(GLB_SaldoActual), 2)
             iPlazo = Val(Glb_PlazoCliente)
-            Dim GLb_c_MetodoDePagoCli As String
-            GLb_c_MetodoDePagoCli = Glb_c_MetodoDePagoCliente
             chk_UsaIvaFrontera.Checked = (If(GLB_IvaFrontera = 0, False, True))
 
             txtc_RegimenFiscal.Text = Glb_c_RegimenFiscalCli
