@@ -22,7 +22,6 @@ Partial Public Class frmFacturacionInterCias
             txtEstatusCliente.Text = Glb_EstadoCliente
             TxtSaldoCliente.Text = FormatNumber(Val(GLB_SaldoActual), 2)
             iPlazo = Val(Glb_PlazoCliente)
-            Dim sFormaPago As String = Glb_c_MetodoDePagoCliente
             chk_UsaIvaFrontera.Checked = IIf(GLB_IvaFrontera = 0.0, False, True)
 
             txtc_RegimenFiscal.Text = Glb_c_RegimenFiscalCli
