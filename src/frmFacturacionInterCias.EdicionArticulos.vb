@@ -265,7 +265,7 @@ Falla:
         Exit Sub
 MError:
         If lnrControl IsNot Nothing Then lnrControl.Close()
-        MsgBox(Err.Description, 48, "Error RevizasihayAutorizacion")
+        MsgBox(Err.Description, vbExclamation, "Error RevizasihayAutorizacion")
     End Sub
 
     ''' <summary>
@@ -304,7 +304,7 @@ MError:
 
         Exit Function
 MError:
-        MsgBox(Err.Description, 48, "Error RealizarSolicitudPrecio")
+        MsgBox(Err.Description, vbExclamation, "Error RealizarSolicitudPrecio")
 
     End Function
 
