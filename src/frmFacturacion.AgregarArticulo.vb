@@ -298,108 +298,108 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
     ''' </summary>
     Function CLI_SP_Aplicar_Promocion(ByVal Articulo As String, ByVal Cantidad As Double, ByVal Sucursal As String, ByVal PrecioVta As Double)
 
-        Dim C_sql As System.Data.SqlClient.SqlCommand = Nothing
-        Dim dr2 As SqlClient.SqlDataReader = Nothing
+        Dim cmdPromocion As System.Data.SqlClient.SqlCommand = Nothing
+        Dim drPromocion As SqlClient.SqlDataReader = Nothing
 
         On Error GoTo L0
 
-        C_sql = New SqlClient.SqlCommand("CLI_SP_Aplicar_Promocion", Glb_cnnServer)
-        C_sql.CommandType = System.Data.CommandType.StoredProcedure
+        cmdPromocion = New SqlClient.SqlCommand("CLI_SP_Aplicar_Promocion", Glb_cnnServer)
+        cmdPromocion.CommandType = System.Data.CommandType.StoredProcedure
 
-        C_sql.Parameters.Add("@sEmpresa", SqlDbType.NVarChar, 25)
-        C_sql.Parameters("@sEmpresa").Value = Glb_Id_Empresa
-        C_sql.Parameters("@sEmpresa").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sEmpresa", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sEmpresa").Value = Glb_Id_Empresa
+        cmdPromocion.Parameters("@sEmpresa").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@sSucursal", SqlDbType.NVarChar, 25)
-        C_sql.Parameters("@sSucursal").Value = Sucursal
-        C_sql.Parameters("@sSucursal").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sSucursal", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sSucursal").Value = Sucursal
+        cmdPromocion.Parameters("@sSucursal").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@sIdCliente", SqlDbType.NVarChar, 10)
-        C_sql.Parameters("@sIdCliente").Value = Glb_IdCliente
-        C_sql.Parameters("@sIdCliente").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sIdCliente", SqlDbType.NVarChar, 10)
+        cmdPromocion.Parameters("@sIdCliente").Value = Glb_IdCliente
+        cmdPromocion.Parameters("@sIdCliente").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@sArticulo", SqlDbType.NVarChar, 25)
-        C_sql.Parameters("@sArticulo").Value = Articulo
-        C_sql.Parameters("@sArticulo").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sArticulo", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sArticulo").Value = Articulo
+        cmdPromocion.Parameters("@sArticulo").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@sCantidad", SqlDbType.Decimal)
-        C_sql.Parameters("@sCantidad").Value = Cantidad
-        C_sql.Parameters("@sCantidad").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sCantidad", SqlDbType.Decimal)
+        cmdPromocion.Parameters("@sCantidad").Value = Cantidad
+        cmdPromocion.Parameters("@sCantidad").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@iId_Promocion", SqlDbType.Int)
-        C_sql.Parameters("@iId_Promocion").Value = Glb_iId_Promocion
-        C_sql.Parameters("@iId_Promocion").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@iId_Promocion", SqlDbType.Int)
+        cmdPromocion.Parameters("@iId_Promocion").Value = Glb_iId_Promocion
+        cmdPromocion.Parameters("@iId_Promocion").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@sOpcion", SqlDbType.NVarChar, 5)
-        C_sql.Parameters("@sOpcion").Value = Glb_sPromoOpcion
-        C_sql.Parameters("@sOpcion").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sOpcion", SqlDbType.NVarChar, 5)
+        cmdPromocion.Parameters("@sOpcion").Value = Glb_sPromoOpcion
+        cmdPromocion.Parameters("@sOpcion").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@dPrecioVta", SqlDbType.Money)
-        C_sql.Parameters("@dPrecioVta").Value = PrecioVta
-        C_sql.Parameters("@dPrecioVta").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@dPrecioVta", SqlDbType.Money)
+        cmdPromocion.Parameters("@dPrecioVta").Value = PrecioVta
+        cmdPromocion.Parameters("@dPrecioVta").Direction = ParameterDirection.Input
 
-        C_sql.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
-        C_sql.Parameters("@msg").Direction = ParameterDirection.Output
+        cmdPromocion.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
+        cmdPromocion.Parameters("@msg").Direction = ParameterDirection.Output
 
-        C_sql.ExecuteNonQuery()
+        cmdPromocion.ExecuteNonQuery()
 
         ' When the procedure reports "SI", it is run a second time with ExecuteReader to read the
         ' promotional rows. Those rows are appended to the order after the article and any freight
         ' line.
-        If C_sql.Parameters("@msg").Value = "SI" Then
+        If cmdPromocion.Parameters("@msg").Value = "SI" Then
 
-            dr2 = C_sql.ExecuteReader
-            If dr2.HasRows Then
-                While dr2.Read
+            drPromocion = cmdPromocion.ExecuteReader
+            If drPromocion.HasRows Then
+                While drPromocion.Read
                     RowTemDetalle = dtDetallePedidoVta.NewRow
                     RowTemDetalle("Movimiento") = txtMovimiento.Text.Trim
-                    RowTemDetalle("Division") = Trim(dr2("Division"))
-                    RowTemDetalle("Depto") = Trim(dr2("Depto"))
-                    RowTemDetalle("Familia") = Trim(dr2("Familia"))
-                    RowTemDetalle("Inventariable") = Trim(dr2("Inventariable"))
-                    RowTemDetalle("CodigoArticulo") = Trim(dr2("Articulo"))
-                    RowTemDetalle("Descripcion") = Trim(dr2("Nombre"))
-                    RowTemDetalle("unidadvta") = Trim(dr2("unidadvta"))
+                    RowTemDetalle("Division") = Trim(drPromocion("Division"))
+                    RowTemDetalle("Depto") = Trim(drPromocion("Depto"))
+                    RowTemDetalle("Familia") = Trim(drPromocion("Familia"))
+                    RowTemDetalle("Inventariable") = Trim(drPromocion("Inventariable"))
+                    RowTemDetalle("CodigoArticulo") = Trim(drPromocion("Articulo"))
+                    RowTemDetalle("Descripcion") = Trim(drPromocion("Nombre"))
+                    RowTemDetalle("unidadvta") = Trim(drPromocion("unidadvta"))
                     ' Availability is set equal to the promotional quantity, so a promotional line
                     ' never counts as short of stock.
-                    RowTemDetalle("cantidad") = CDbl(dr2("PromoCantidad"))
-                    RowTemDetalle("cantPendiente") = CDbl(dr2("PromoCantPendiente"))
-                    RowTemDetalle("Disponible") = CDbl(dr2("PromoCantidad"))
-                    RowTemDetalle("preciovta") = dr2("preciovta")
-                    RowTemDetalle("precio") = dr2("preciovta")
-                    RowTemDetalle("iva") = dr2("ivaCal")
-                    RowTemDetalle("impiva") = dr2("impiva")
-                    RowTemDetalle("importe") = dr2("importe")
-                    RowTemDetalle("porcdscto") = CDbl(dr2("porcdscto"))
-                    RowTemDetalle("dscto") = FormatNumber(dr2("dscto"), 2)
+                    RowTemDetalle("cantidad") = CDbl(drPromocion("PromoCantidad"))
+                    RowTemDetalle("cantPendiente") = CDbl(drPromocion("PromoCantPendiente"))
+                    RowTemDetalle("Disponible") = CDbl(drPromocion("PromoCantidad"))
+                    RowTemDetalle("preciovta") = drPromocion("preciovta")
+                    RowTemDetalle("precio") = drPromocion("preciovta")
+                    RowTemDetalle("iva") = drPromocion("ivaCal")
+                    RowTemDetalle("impiva") = drPromocion("impiva")
+                    RowTemDetalle("importe") = drPromocion("importe")
+                    RowTemDetalle("porcdscto") = CDbl(drPromocion("porcdscto"))
+                    RowTemDetalle("dscto") = FormatNumber(drPromocion("dscto"), 2)
                     RowTemDetalle("ret") = CDbl(0)
                     RowTemDetalle("impret") = CDbl(0)
-                    RowTemDetalle("subtotal") = FormatNumber(dr2("subtotal"), 2)
-                    RowTemDetalle("preciolista") = FormatNumber(dr2("preciolista"), 2)
+                    RowTemDetalle("subtotal") = FormatNumber(drPromocion("subtotal"), 2)
+                    RowTemDetalle("preciolista") = FormatNumber(drPromocion("preciolista"), 2)
                     RowTemDetalle("SobrePedido") = False
                     RowTemDetalle("Porc_Sobre_Pedido") = 0
-                    RowTemDetalle("id_precio") = dr2("id_precio")
+                    RowTemDetalle("id_precio") = drPromocion("id_precio")
                     RowTemDetalle("id_empleado") = 0
                     RowTemDetalle("PedidoTaller") = ""
                     RowTemDetalle("costo") = CDbl(0)
 
-                    RowTemDetalle("c_ClaveUnidad") = Trim(dr2("c_ClaveUnidad"))
-                    RowTemDetalle("c_ClaveProdServ") = Trim(dr2("c_ClaveProdServ"))
-                    RowTemDetalle("c_Impuesto") = Trim(dr2("c_Impuesto"))
-                    RowTemDetalle("c_TipoFactor") = Trim(dr2("c_TipoFactor"))
+                    RowTemDetalle("c_ClaveUnidad") = Trim(drPromocion("c_ClaveUnidad"))
+                    RowTemDetalle("c_ClaveProdServ") = Trim(drPromocion("c_ClaveProdServ"))
+                    RowTemDetalle("c_Impuesto") = Trim(drPromocion("c_Impuesto"))
+                    RowTemDetalle("c_TipoFactor") = Trim(drPromocion("c_TipoFactor"))
                     ' ivaCal arrives as a percentage and is stored as a fraction in c_Tasa.
-                    RowTemDetalle("c_Tasa") = CDbl(Trim(dr2("ivaCal"))) / 100
+                    RowTemDetalle("c_Tasa") = CDbl(Trim(drPromocion("ivaCal"))) / 100
                     ' Promotional lines carry retention codes but always with a zero rate and zero
                     ' amount.
                     RowTemDetalle("c_ImpuestoR") = "002"
                     RowTemDetalle("c_TipoFactorR") = "Tasa"
                     RowTemDetalle("c_TasaR") = CDbl(0)
 
-                    RowTemDetalle("iTienePromo") = dr2("TienePromocion")
-                    RowTemDetalle("TipoPromo") = dr2("TipoPromocion")
-                    RowTemDetalle("ClavePromo") = dr2("ClavePromocion")
-                    RowTemDetalle("OpcionPromo") = dr2("OpcionPromocion")
-                    RowTemDetalle("Id_Promo") = dr2("Id_Promocion")
+                    RowTemDetalle("iTienePromo") = drPromocion("TienePromocion")
+                    RowTemDetalle("TipoPromo") = drPromocion("TipoPromocion")
+                    RowTemDetalle("ClavePromo") = drPromocion("ClavePromocion")
+                    RowTemDetalle("OpcionPromo") = drPromocion("OpcionPromocion")
+                    RowTemDetalle("Id_Promo") = drPromocion("Id_Promocion")
 
 
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
@@ -407,17 +407,17 @@ L1:     MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar agre
                 End While
 
             End If
-            dr2.Close()
+            drPromocion.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
-        C_sql = Nothing
+        cmdPromocion = Nothing
         Exit Function
 
 ' An error here is only shown to the user. Promotional rows added before the failure stay in the
 ' order.
 L0:
-        If dr2 IsNot Nothing Then dr2.Close()
-        C_sql = Nothing
+        If drPromocion IsNot Nothing Then drPromocion.Close()
+        cmdPromocion = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
     End Function
 End Class
