@@ -193,143 +193,143 @@ L0:
     ''' totals anyway.
     ''' </summary>
     Function CLI_SP_Aplicar_Promocion(Articulo As String, Cantidad As Double, Sucursal As String, PrecioVta As Double)
-        Dim CmdCb6 As SqlCommand = Nothing
-        Dim reader6 As SqlDataReader = Nothing
+        Dim cmdPromocion As SqlCommand = Nothing
+        Dim drPromocion As SqlDataReader = Nothing
 
         On Error GoTo L0
 
-        CmdCb6 = New SqlCommand("CLI_SP_Aplicar_Promocion", Conexiones.Glb_cnnServer)
-        CmdCb6.CommandType = CommandType.StoredProcedure
+        cmdPromocion = New SqlCommand("CLI_SP_Aplicar_Promocion", Conexiones.Glb_cnnServer)
+        cmdPromocion.CommandType = CommandType.StoredProcedure
 
-        CmdCb6.Parameters.Add("@sEmpresa", SqlDbType.NVarChar, 25)
-        CmdCb6.Parameters("@sEmpresa").Value = NetVariables.Glb_Id_Empresa
-        CmdCb6.Parameters("@sEmpresa").Direction = ParameterDirection.Input
-        CmdCb6.Parameters.Add("@sSucursal", SqlDbType.NVarChar, 25)
-        CmdCb6.Parameters("@sSucursal").Value = Sucursal
-        CmdCb6.Parameters("@sSucursal").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sEmpresa", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sEmpresa").Value = NetVariables.Glb_Id_Empresa
+        cmdPromocion.Parameters("@sEmpresa").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sSucursal", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sSucursal").Value = Sucursal
+        cmdPromocion.Parameters("@sSucursal").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@sIdCliente", SqlDbType.NVarChar, 10)
-        CmdCb6.Parameters("@sIdCliente").Value = NetVariables.Glb_IdCliente
-        CmdCb6.Parameters("@sIdCliente").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sIdCliente", SqlDbType.NVarChar, 10)
+        cmdPromocion.Parameters("@sIdCliente").Value = NetVariables.Glb_IdCliente
+        cmdPromocion.Parameters("@sIdCliente").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@sArticulo", SqlDbType.NVarChar, 25)
-        CmdCb6.Parameters("@sArticulo").Value = Articulo
-        CmdCb6.Parameters("@sArticulo").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sArticulo", SqlDbType.NVarChar, 25)
+        cmdPromocion.Parameters("@sArticulo").Value = Articulo
+        cmdPromocion.Parameters("@sArticulo").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@sCantidad", SqlDbType.Decimal)
-        CmdCb6.Parameters("@sCantidad").Value = Cantidad
-        CmdCb6.Parameters("@sCantidad").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sCantidad", SqlDbType.Decimal)
+        cmdPromocion.Parameters("@sCantidad").Value = Cantidad
+        cmdPromocion.Parameters("@sCantidad").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@iId_Promocion", SqlDbType.Int)
-        CmdCb6.Parameters("@iId_Promocion").Value = NetVariables.Glb_iId_Promocion
-        CmdCb6.Parameters("@iId_Promocion").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@iId_Promocion", SqlDbType.Int)
+        cmdPromocion.Parameters("@iId_Promocion").Value = NetVariables.Glb_iId_Promocion
+        cmdPromocion.Parameters("@iId_Promocion").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@sOpcion", SqlDbType.NVarChar, 5)
-        CmdCb6.Parameters("@sOpcion").Value = NetVariables.Glb_sPromoOpcion
-        CmdCb6.Parameters("@sOpcion").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@sOpcion", SqlDbType.NVarChar, 5)
+        cmdPromocion.Parameters("@sOpcion").Value = NetVariables.Glb_sPromoOpcion
+        cmdPromocion.Parameters("@sOpcion").Direction = ParameterDirection.Input
 
         ' The price goes in as Money, so the database rounds it to four decimals.
-        CmdCb6.Parameters.Add("@dPrecioVta", SqlDbType.Money)
-        CmdCb6.Parameters("@dPrecioVta").Value = PrecioVta
-        CmdCb6.Parameters("@dPrecioVta").Direction = ParameterDirection.Input
+        cmdPromocion.Parameters.Add("@dPrecioVta", SqlDbType.Money)
+        cmdPromocion.Parameters("@dPrecioVta").Value = PrecioVta
+        cmdPromocion.Parameters("@dPrecioVta").Direction = ParameterDirection.Input
 
-        CmdCb6.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
-        CmdCb6.Parameters("@msg").Direction = ParameterDirection.Output
+        cmdPromocion.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
+        cmdPromocion.Parameters("@msg").Direction = ParameterDirection.Output
 
         ' The @msg output value can only be read after this first run has finished.
-        CmdCb6.ExecuteNonQuery()
+        cmdPromocion.ExecuteNonQuery()
 
 
         ' Only the answer "SI" adds lines. Any other message adds nothing, and the grid is not
         ' rebound.
-        If CmdCb6.Parameters("@msg").Value = "SI" Then
+        If cmdPromocion.Parameters("@msg").Value = "SI" Then
 
             ' The procedure runs a second time with the same parameters to read the promotion
             ' rows.
-            reader6 = CmdCb6.ExecuteReader()
+            drPromocion = cmdPromocion.ExecuteReader()
 
-            If reader6.HasRows = True Then
-                While reader6.Read()
+            If drPromocion.HasRows = True Then
+                While drPromocion.Read()
 
                     ' The form-level row variable is reused, so after this loop it points to the
                     ' last promotion line instead of the article line.
                     RowTemDetalle = dtDetallePedidoVta.NewRow
                     'AGREGADOS PROMOCIONES VTAS_DCTOS_ESPECIALES
                     RowTemDetalle("Movimiento") = txtMovimiento.Text.Trim
-                    RowTemDetalle("Division") = Trim(reader6("Division"))
-                    RowTemDetalle("Depto") = Trim(reader6("Depto"))
-                    RowTemDetalle("Familia") = Trim(reader6("Familia"))
-                    RowTemDetalle("Inventariable") = Trim(reader6("Inventariable"))
-                    RowTemDetalle("Id_EmpresaExistencia") = Trim(reader6("Id_EmpresaExistencia"))
+                    RowTemDetalle("Division") = Trim(drPromocion("Division"))
+                    RowTemDetalle("Depto") = Trim(drPromocion("Depto"))
+                    RowTemDetalle("Familia") = Trim(drPromocion("Familia"))
+                    RowTemDetalle("Inventariable") = Trim(drPromocion("Inventariable"))
+                    RowTemDetalle("Id_EmpresaExistencia") = Trim(drPromocion("Id_EmpresaExistencia"))
 
-                    RowTemDetalle("CodigoArticulo") = Trim(reader6("Articulo"))
-                    RowTemDetalle("Descripcion") = Trim(reader6("Nombre"))
-                    RowTemDetalle("unidadvta") = Trim(reader6("unidadvta"))
-                    RowTemDetalle("cantidad") = CDbl(reader6("PromoCantidad"))
-                    RowTemDetalle("cantPendiente") = CDbl(reader6("PromoCantPendiente"))                      'para agregarlo a las canceladas
+                    RowTemDetalle("CodigoArticulo") = Trim(drPromocion("Articulo"))
+                    RowTemDetalle("Descripcion") = Trim(drPromocion("Nombre"))
+                    RowTemDetalle("unidadvta") = Trim(drPromocion("unidadvta"))
+                    RowTemDetalle("cantidad") = CDbl(drPromocion("PromoCantidad"))
+                    RowTemDetalle("cantPendiente") = CDbl(drPromocion("PromoCantPendiente"))                      'para agregarlo a las canceladas
                     ' Availability for a promotion line is set to the promotion quantity itself,
                     ' so the line never counts as short of stock.
-                    RowTemDetalle("Disponible") = CDbl(reader6("PromoCantidad"))
+                    RowTemDetalle("Disponible") = CDbl(drPromocion("PromoCantidad"))
 
-                    RowTemDetalle("preciovta") = reader6("preciovta")
-                    RowTemDetalle("precio") = reader6("preciovta")
-                    RowTemDetalle("iva") = reader6("ivaCal")
-                    RowTemDetalle("impiva") = reader6("impiva")
-                    RowTemDetalle("importe") = reader6("importe")
-                    RowTemDetalle("porcdscto") = CDbl(reader6("porcdscto"))
-                    RowTemDetalle("dscto") = FormatNumber(reader6("dscto"), 2)
+                    RowTemDetalle("preciovta") = drPromocion("preciovta")
+                    RowTemDetalle("precio") = drPromocion("preciovta")
+                    RowTemDetalle("iva") = drPromocion("ivaCal")
+                    RowTemDetalle("impiva") = drPromocion("impiva")
+                    RowTemDetalle("importe") = drPromocion("importe")
+                    RowTemDetalle("porcdscto") = CDbl(drPromocion("porcdscto"))
+                    RowTemDetalle("dscto") = FormatNumber(drPromocion("dscto"), 2)
                     ' Promotion lines carry no retention. The retention tax code is fixed at "002"
                     ' with a rate of 0, so the electronic-invoice retention fields are never
                     ' empty.
                     RowTemDetalle("ret") = 0.0
                     RowTemDetalle("impret") = 0.0
-                    RowTemDetalle("subtotal") = FormatNumber(reader6("subtotal"), 2)
-                    RowTemDetalle("preciolista") = FormatNumber(reader6("preciolista"), 2)     'se recupera el precio de lista que tiene al momento de armar la cotizacion
+                    RowTemDetalle("subtotal") = FormatNumber(drPromocion("subtotal"), 2)
+                    RowTemDetalle("preciolista") = FormatNumber(drPromocion("preciolista"), 2)     'se recupera el precio de lista que tiene al momento de armar la cotizacion
 
                     ' Promotion lines are never back-ordered and have zero cost, whatever the
                     ' stock of the gifted article.
                     RowTemDetalle("SobrePedido") = False
                     RowTemDetalle("Porc_Sobre_Pedido") = 0
 
-                    RowTemDetalle("id_precio") = reader6("id_precio")
+                    RowTemDetalle("id_precio") = drPromocion("id_precio")
                     RowTemDetalle("id_empleado") = 0
 
                     RowTemDetalle("PedidoTaller") = ""
                     RowTemDetalle("costo") = 0.0
 
-                    RowTemDetalle("c_ClaveUnidad") = Trim(reader6("c_ClaveUnidad"))
-                    RowTemDetalle("c_ClaveProdServ") = Trim(reader6("c_ClaveProdServ"))
+                    RowTemDetalle("c_ClaveUnidad") = Trim(drPromocion("c_ClaveUnidad"))
+                    RowTemDetalle("c_ClaveProdServ") = Trim(drPromocion("c_ClaveProdServ"))
 
-                    RowTemDetalle("c_Impuesto") = Trim(reader6("c_Impuesto"))
-                    RowTemDetalle("c_TipoFactor") = Trim(reader6("c_TipoFactor"))
+                    RowTemDetalle("c_Impuesto") = Trim(drPromocion("c_Impuesto"))
+                    RowTemDetalle("c_TipoFactor") = Trim(drPromocion("c_TipoFactor"))
                     ' ivaCal is a percentage, as in the iva column, so it is divided by 100 in the
                     ' same way as on the article line, for example 16 becomes 0.16.
-                    RowTemDetalle("c_Tasa") = CDbl(Trim(reader6("ivaCal"))) / 100
+                    RowTemDetalle("c_Tasa") = CDbl(Trim(drPromocion("ivaCal"))) / 100
                     RowTemDetalle("c_ImpuestoR") = "002"
                     RowTemDetalle("c_TipoFactorR") = "Tasa"
                     RowTemDetalle("c_TasaR") = 0.0
 
 
-                    RowTemDetalle("iTienePromo") = reader6("TienePromocion")
-                    RowTemDetalle("TipoPromo") = reader6("TipoPromocion")
-                    RowTemDetalle("ClavePromo") = reader6("ClavePromocion")
-                    RowTemDetalle("OpcionPromo") = reader6("OpcionPromocion")
-                    RowTemDetalle("Id_Promo") = reader6("Id_Promocion")
+                    RowTemDetalle("iTienePromo") = drPromocion("TienePromocion")
+                    RowTemDetalle("TipoPromo") = drPromocion("TipoPromocion")
+                    RowTemDetalle("ClavePromo") = drPromocion("ClavePromocion")
+                    RowTemDetalle("OpcionPromo") = drPromocion("OpcionPromocion")
+                    RowTemDetalle("Id_Promo") = drPromocion("Id_Promocion")
 
 
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
                 End While
             End If
-            reader6.Close()
+            drPromocion.Close()
             GridArti.DataSource = dtDetallePedidoVta
         End If
 
-        CmdCb6 = Nothing
+        cmdPromocion = Nothing
         Exit Function
 
 L0:
-        If reader6 IsNot Nothing AndAlso Not reader6.IsClosed Then reader6.Close()
-        CmdCb6 = Nothing
+        If drPromocion IsNot Nothing AndAlso Not drPromocion.IsClosed Then drPromocion.Close()
+        cmdPromocion = Nothing
         MsgBox("Error: " & Err.Description, MsgBoxStyle.Exclamation, "CLI_SP_Aplicar_Promocion")
     End Function
 

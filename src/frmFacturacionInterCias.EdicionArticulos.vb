@@ -6,7 +6,7 @@ Partial Public Class frmFacturacionInterCias
 
         Dim msg As String()
 
-        Dim regDICM As SqlClient.SqlDataReader = Nothing
+        Dim dr As SqlClient.SqlDataReader = Nothing
 
         ' Three elements (0 to 2). Only 0 and 1 are filled, so element 2 stays Nothing.
         ReDim msg(2)
@@ -51,70 +51,70 @@ Partial Public Class frmFacturacionInterCias
         If msg(0) = "SI" Then
             ' ExecuteReader runs the same stored procedure a second time with the same inputs; the
             ' output parameters already read come from the first run.
-            regDICM = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
 
-            If regDICM.HasRows Then
+            If dr.HasRows Then
 
-                Do While regDICM.Read
+                Do While dr.Read
                     RowTemDetalle = dtDetallePedidoVta.NewRow
 
                     RowTemDetalle("Movimiento") = Me.txtMovimiento.Text.Trim
-                    RowTemDetalle("Division") = Trim(regDICM.Item("Division"))
-                    RowTemDetalle("Depto") = Trim(regDICM.Item("Depto"))
-                    RowTemDetalle("Familia") = Trim(regDICM.Item("Familia"))
-                    RowTemDetalle("Inventariable") = Trim(regDICM.Item("Inventariable"))
-                    RowTemDetalle("CodigoArticulo") = Trim(regDICM.Item("Articulo"))
-                    RowTemDetalle("Descripcion") = Trim(regDICM.Item("Nombre"))
-                    RowTemDetalle("unidadvta") = Trim(regDICM.Item("unidadvta"))
+                    RowTemDetalle("Division") = Trim(dr.Item("Division"))
+                    RowTemDetalle("Depto") = Trim(dr.Item("Depto"))
+                    RowTemDetalle("Familia") = Trim(dr.Item("Familia"))
+                    RowTemDetalle("Inventariable") = Trim(dr.Item("Inventariable"))
+                    RowTemDetalle("CodigoArticulo") = Trim(dr.Item("Articulo"))
+                    RowTemDetalle("Descripcion") = Trim(dr.Item("Nombre"))
+                    RowTemDetalle("unidadvta") = Trim(dr.Item("unidadvta"))
                     ' Cantidad fills both the ordered and the available quantity, and nothing is
                     ' left pending.
-                    RowTemDetalle("cantidad") = CDbl(regDICM.Item("Cantidad"))
+                    RowTemDetalle("cantidad") = CDbl(dr.Item("Cantidad"))
                     RowTemDetalle("cantPendiente") = 0.0
-                    RowTemDetalle("Disponible") = CDbl(regDICM.Item("Cantidad"))
-                    RowTemDetalle("preciovta") = regDICM.Item("preciovta")
-                    RowTemDetalle("precio") = regDICM.Item("preciovta")
+                    RowTemDetalle("Disponible") = CDbl(dr.Item("Cantidad"))
+                    RowTemDetalle("preciovta") = dr.Item("preciovta")
+                    RowTemDetalle("precio") = dr.Item("preciovta")
 
-                    RowTemDetalle("iva") = (regDICM.Item("ivaCal"))
-                    RowTemDetalle("impiva") = (regDICM.Item("impiva"))
-                    RowTemDetalle("importe") = (regDICM.Item("importe"))
-                    RowTemDetalle("porcdscto") = CDbl(regDICM.Item("porcdscto"))
-                    RowTemDetalle("dscto") = FormatNumber(regDICM.Item("dscto"), 2)
+                    RowTemDetalle("iva") = (dr.Item("ivaCal"))
+                    RowTemDetalle("impiva") = (dr.Item("impiva"))
+                    RowTemDetalle("importe") = (dr.Item("importe"))
+                    RowTemDetalle("porcdscto") = CDbl(dr.Item("porcdscto"))
+                    RowTemDetalle("dscto") = FormatNumber(dr.Item("dscto"), 2)
                     RowTemDetalle("ret") = 0.0
 
                     RowTemDetalle("impret") = 0.0
-                    RowTemDetalle("subtotal") = FormatNumber(regDICM.Item("subtotal"), 2)
-                    RowTemDetalle("preciolista") = FormatNumber(regDICM.Item("preciolista"), 2)
+                    RowTemDetalle("subtotal") = FormatNumber(dr.Item("subtotal"), 2)
+                    RowTemDetalle("preciolista") = FormatNumber(dr.Item("preciolista"), 2)
                     RowTemDetalle("SobrePedido") = False
                     RowTemDetalle("Porc_Sobre_Pedido") = 0
-                    RowTemDetalle("id_precio") = regDICM.Item("id_precio")
+                    RowTemDetalle("id_precio") = dr.Item("id_precio")
                     RowTemDetalle("id_empleado") = 0
                     RowTemDetalle("PedidoTaller") = ""
-                    RowTemDetalle("costo") = regDICM.Item("CostoPromedio")
-                    RowTemDetalle("c_ClaveUnidad") = Trim(regDICM.Item("c_ClaveUnidad"))
-                    RowTemDetalle("c_ClaveProdServ") = Trim(regDICM.Item("c_ClaveProdServ"))
-                    RowTemDetalle("c_Impuesto") = Trim(regDICM.Item("c_Impuesto"))
-                    RowTemDetalle("c_TipoFactor") = Trim(regDICM.Item("c_TipoFactor"))
+                    RowTemDetalle("costo") = dr.Item("CostoPromedio")
+                    RowTemDetalle("c_ClaveUnidad") = Trim(dr.Item("c_ClaveUnidad"))
+                    RowTemDetalle("c_ClaveProdServ") = Trim(dr.Item("c_ClaveProdServ"))
+                    RowTemDetalle("c_Impuesto") = Trim(dr.Item("c_Impuesto"))
+                    RowTemDetalle("c_TipoFactor") = Trim(dr.Item("c_TipoFactor"))
                     ' ivaCal arrives as a percentage and c_Tasa holds it as a fraction, e.g. 16
                     ' becomes 0.16.
-                    RowTemDetalle("c_Tasa") = CDbl(Trim(regDICM.Item("ivaCal"))) / 100
+                    RowTemDetalle("c_Tasa") = CDbl(Trim(dr.Item("ivaCal"))) / 100
                     ' The retention tax columns are fixed on every retail line with a zero rate,
                     ' so these lines carry no retention.
                     RowTemDetalle("c_ImpuestoR") = "002"
                     RowTemDetalle("c_TipoFactorR") = "Tasa"
                     RowTemDetalle("c_TasaR") = CDbl(0.00)
 
-                    RowTemDetalle("iTienePromo") = regDICM.Item("TienePromocion")
-                    RowTemDetalle("TipoPromo") = regDICM.Item("TipoPromocion")
-                    RowTemDetalle("ClavePromo") = regDICM.Item("ClavePromocion")
-                    RowTemDetalle("OpcionPromo") = regDICM.Item("OpcionPromocion")
-                    RowTemDetalle("Id_Promo") = regDICM.Item("Id_Promocion")
+                    RowTemDetalle("iTienePromo") = dr.Item("TienePromocion")
+                    RowTemDetalle("TipoPromo") = dr.Item("TipoPromocion")
+                    RowTemDetalle("ClavePromo") = dr.Item("ClavePromocion")
+                    RowTemDetalle("OpcionPromo") = dr.Item("OpcionPromocion")
+                    RowTemDetalle("Id_Promo") = dr.Item("Id_Promocion")
 
                     dtDetallePedidoVta.Rows.Add(RowTemDetalle)
 
                 Loop
 
             End If
-            regDICM.Close()
+            dr.Close()
 
             GridArti.DataSource = dtDetallePedidoVta
 
@@ -132,7 +132,7 @@ Falla:
         msg(0) = "NO"
         msg(1) = 0
         VTAS_SPR_EsArticuloMenudeo = msg
-        If regDICM IsNot Nothing Then regDICM.Close()
+        If dr IsNot Nothing Then dr.Close()
 
         cmd = Nothing
 
@@ -246,13 +246,13 @@ Falla:
         cmdControl.Parameters.AddWithValue("@Movimiento", txtMovimiento.Text)
         cmdControl.Parameters.AddWithValue("@Articulo", TxtCodigoArticulo.Text.Trim)
 
-        Dim lnrControl As SqlClient.SqlDataReader = cmdControl.ExecuteReader
+        Dim dr As SqlClient.SqlDataReader = cmdControl.ExecuteReader
 
-        If lnrControl.HasRows = True Then
-            While lnrControl.Read = True
+        If dr.HasRows = True Then
+            While dr.Read = True
                 iTieneSolicitudPrecio = 1
-                iTienePrecioAutorizado = lnrControl("Autorizado")
-                dPrecioSolicitudAutorizado = lnrControl("PrecioSolicitado")
+                iTienePrecioAutorizado = dr("Autorizado")
+                dPrecioSolicitudAutorizado = dr("PrecioSolicitado")
 
             End While
 
@@ -260,11 +260,11 @@ Falla:
             iTieneSolicitudPrecio = 0
             iTienePrecioAutorizado = 0
         End If
-        lnrControl.Close()
+        dr.Close()
 
         Exit Sub
 MError:
-        If lnrControl IsNot Nothing Then lnrControl.Close()
+        If dr IsNot Nothing Then dr.Close()
         MsgBox(Err.Description, vbExclamation, "Error RevizasihayAutorizacion")
     End Sub
 
