@@ -62,7 +62,7 @@ Partial Public Class frmFacturacionMargenDemo
 
 #End Region
 
-#Region "Evaluacion de la politica (sin tocar codigo existente)"
+#Region "Evaluacion de la politica"
 
     Private Function Evaluar(r As RenglonDemo) As Evaluacion
         Dim v As New Evaluacion
