@@ -27,7 +27,7 @@ Partial Public Class frmFacturacion
     ''' permission it needs depends on the invoice's age in days.
     ''' </summary>
     Private Sub cmdEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEliminar.Click
-        AccionPedidoVenta = 4
+        AccionPedidoVenta = eTipoAccionVta.CancelaVenta
 
         On Error GoTo Err_
 

@@ -81,7 +81,7 @@ ErrCargaDatosCliente:
 
         RellenaGrid()
         ' With action 0 the client search does nothing until a new action starts.
-        AccionPedidoVenta = 0
+        AccionPedidoVenta = eTipoAccionVta.Nada
 
         ActivaAcciones()
         DesActivaOpciones()
@@ -382,7 +382,7 @@ Err:
         ' Any error stops the remaining steps and is shown to the user.
         On Error GoTo NotificaError
         ' Client selection only works in actions 1 and 2.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
             'Validacion de si ya estan usando tickets de descuento 
             If ValidaSiUsaTicket_Dscto() = False Then
                 frmSelCliente.chkValidaSucursal.Checked = True

@@ -333,7 +333,7 @@ L0:
 
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
         ' AccionPedidoVenta marks the form mode: 1 new, 2 modify, 3 view.
-        AccionPedidoVenta = 1
+        AccionPedidoVenta = eTipoAccionVta.NuevaVenta
         'Desactiva todos los botones de acciones posibles.
         DesActivaAcciones()
         ActivaOpciones()
@@ -362,7 +362,7 @@ L0:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation + vbOKOnly, "Celda Invalida")
             Exit Sub
         End If
-        AccionPedidoVenta = 2
+        AccionPedidoVenta = eTipoAccionVta.ModificaVenta
         ' The form is cleared before the checks, so a rejected document still leaves the edit
         ' fields empty.
         Reset()
@@ -413,7 +413,7 @@ L0:
         End If
 
         ' Viewing has no status check, so any listed document can be opened read-only.
-        AccionPedidoVenta = 3
+        AccionPedidoVenta = eTipoAccionVta.ConsultaVenta
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString
         If TraerDatosPedidoVenta(PedidoVenta) = True Then
 

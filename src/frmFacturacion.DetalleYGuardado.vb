@@ -257,7 +257,7 @@ Err_BuscaAAct:
 
         ' Validation runs only for new (1) and modify (2). Any other value skips the checks,
         ' matches no case below and goes straight to the reset.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
             If cboTipoDocumento.Text.Trim.Length <= 0 Then
                 MsgBox("Debes especificar el tipo de documento Para Continuar", MsgBoxStyle.Critical, "Tipo de Documento no valido")
                 cboTipoDocumento.Focus()
@@ -386,7 +386,7 @@ Err_BuscaAAct:
         arrayParam(26) = IIf(rbCliente.Checked, 1, 2)
         arrayParam(27) = 0
         Select Case AccionPedidoVenta
-            Case 1   'NUEVO
+            Case eTipoAccionVta.NuevaVenta   'NUEVO
                 respuesta = CLI_SP_InsertaDoctoVta(arrayParam)
 
                 ' respuesta(2) of 0 means the insert succeeded. respuesta(0) and respuesta(1) then
@@ -410,14 +410,14 @@ Err_BuscaAAct:
                     ' After a successful insert the form switches to modify mode and returns
                     ' without Reset, leaving the document open with the detail tabs enabled for
                     ' line capture.
-                    AccionPedidoVenta = 2
+                    AccionPedidoVenta = eTipoAccionVta.ModificaVenta
                     Exit Sub
                 Else
                     MsgBox("El Documento no pudo registrarse Correctamente, verifique informacion e intente nuevamente ", MsgBoxStyle.Information, "Registro de Documento")
                     Exit Sub
                 End If
 
-            Case 2      'MODIFICAR
+            Case eTipoAccionVta.ModificaVenta      'MODIFICAR
 
                 '''''''''''''''''''''''BUSCA ARTICULOS DE SOBREPEDIDO EN DETALLE PARA HACER UPDATE
                 Dim iSobrePedido As Integer = 0
@@ -458,7 +458,7 @@ Err_BuscaAAct:
 
         ' Reached after a modify, whether confirmed or not, or when the mode is neither 1 nor 2.
         ' The form goes back to its idle state.
-        AccionPedidoVenta = 0
+        AccionPedidoVenta = eTipoAccionVta.Nada
 
         Reset()
         ActivaAcciones()
@@ -486,7 +486,7 @@ Err_BuscaAAct:
     Private Sub txtCliente_LostFocus(sender As Object, e As EventArgs) Handles TxtCliente.LostFocus
         If TxtCliente.Text.Trim.Length > 0 Then
             If Not ValidaSiUsaTicket_Dscto() Then
-                If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+                If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
                     ' Branch-specific customer data is loaded first, then the agents for that
                     ' customer and branch, then the customer fields.
                     CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))

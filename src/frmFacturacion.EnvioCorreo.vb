@@ -540,7 +540,7 @@ MalEnvio:
     Sub ResetTABS()
         ' Actions 1 to 4 open the capture tab and 0 opens the consultation tab. Any other value
         ' changes no tab and leaves iSelectTab as it was.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or AccionPedidoVenta = 3 Or AccionPedidoVenta = 4 Then
+        If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Or AccionPedidoVenta = eTipoAccionVta.ConsultaVenta Or AccionPedidoVenta = eTipoAccionVta.CancelaVenta Then
             iSelectTab = 1
 
             ' iSelectTab must be set before SelectTab. Otherwise SSTab_Selecting cancels the
@@ -548,7 +548,7 @@ MalEnvio:
             SSTab.SelectTab(TabCaptura)
 
         Else
-            If AccionPedidoVenta = 0 Then
+            If AccionPedidoVenta = eTipoAccionVta.Nada Then
                 iSelectTab = 1
                 SSTab.SelectTab(TabConsulta)
             End If

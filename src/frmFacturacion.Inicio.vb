@@ -441,7 +441,7 @@ Partial Public Class frmFacturacion
     Private Sub ActivaControles()
 
         FrameVenta.Enabled = True
-        If AccionPedidoVenta = 1 Then
+        If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Then
             cboTipoDocumento.Text = "COTIZACION"
             tabDetalle.Enabled = False
             tabRefacciones.Enabled = False
@@ -454,7 +454,7 @@ Partial Public Class frmFacturacion
 
             cboTipoDocumento.Enabled = True
         End If
-        If AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
 
             DpFecha.Enabled = True
             txtPlazo.Enabled = True

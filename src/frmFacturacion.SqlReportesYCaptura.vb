@@ -278,7 +278,7 @@ L0:
         MsgBox("Error al intentar actualizar domicilio fiscal en Clientes  ", MsgBoxStyle.Critical, "Error en Actualizacion ")
     End Sub
     Private Sub btnCtaBancaria_Click(sender As Object, e As EventArgs) Handles btnCtaBancaria.Click
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
             FrmSelCliCtasBancarias.txtId_Cliente.Text = Me.TxtCliente.Text.Trim
             FrmSelCliCtasBancarias.ShowDialog()
             txtCtaBancaria.Text = Glb_CliCtaBancaria
