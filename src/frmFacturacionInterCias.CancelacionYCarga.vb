@@ -12,7 +12,7 @@ Partial Public Class frmFacturacionInterCias
     Inherits Form
 
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
-        AccionPedidoVenta = 4
+        AccionPedidoVenta = AccionesFacturasVta.Cancela
         Dim sTipoCancelacion, _Fumsalida, sTipoDocto As String
         On Error GoTo MError
 

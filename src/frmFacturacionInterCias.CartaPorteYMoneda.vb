@@ -77,14 +77,14 @@ Partial Public Class frmFacturacionInterCias
     Private Sub btnGenerarCfdiTraslado_Click(sender As Object, e As EventArgs) Handles btnGenerarCfdiTraslado.Click
         ' AccionPedidoVenta is set to 5 before the row check, so it stays 5 even when the import
         ' stops early.
-        AccionPedidoVenta = 5
+        AccionPedidoVenta = AccionesFacturasVta.NuevoComplementoCartaPorte
 
         If Grid.Rows.Count <= 0 Then
             MsgBox("No se ha seleccionado ningún registro al que añadir el complemento", MsgBoxStyle.Exclamation, "Error (Importar)")
             Exit Sub
         End If
 
-        AccionPedidoVenta = 5
+        AccionPedidoVenta = AccionesFacturasVta.NuevoComplementoCartaPorte
 
         Dim ruta As String
         Dim archivo As New OpenFileDialog()
@@ -220,7 +220,7 @@ Partial Public Class frmFacturacionInterCias
 
         ' Recalculation runs only when AccionPedidoVenta is 1 or 2, there are detail rows, and the
         ' currency differs from the one last applied.
-        If CboMoneda.Items.Count > 0 AndAlso (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
+        If CboMoneda.Items.Count > 0 AndAlso (AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica) Then
             If GridArti.Rows.Count > 0 Then
                 If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Then
                     ActualizaDetalleporCambioMoneda()
@@ -231,7 +231,7 @@ Partial Public Class frmFacturacionInterCias
     End Sub
 
     Private Sub CboMoneda_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboMoneda.SelectedIndexChanged
-        If iOpcCbos = 1 AndAlso (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2) Then
+        If iOpcCbos = 1 AndAlso (AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica) Then
             ' Moves focus to the rate field so that its LostFocus checks the rate and recalculates
             ' the lines. This happens only when iOpcCbos is 1.
             txtTipoCambio.Focus()

@@ -86,7 +86,7 @@ NotificaError:
         ' Se rellena grid nuevamente
         RellenaGrid()
 
-        AccionPedidoVenta = 0
+        AccionPedidoVenta = AccionesFacturasVta.Nada
         ActivaAcciones()
         DesActivaOpciones()
         DesActivaControles()
@@ -372,7 +372,7 @@ NotificaError:
     Private Sub BtnBuscarCliente_Click(sender As Object, e As System.EventArgs) Handles BtnBuscarCliente.Click
         ' Any error stops the remaining steps and is shown to the user.
         On Error GoTo NotificaError
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica Then
             If ValidaSiUsaTicket_Dscto() = False Then
                 frmSelCliente.chkValidaSucursal.Checked = True
                 frmSelCliente.cmbEstatus.Text = "TODOS"

@@ -328,7 +328,7 @@ salida:
     Private Sub cmdNuevo_Click(sender As System.Object, e As System.EventArgs) Handles cmdNuevo.Click
         ' AccionPedidoVenta is 1 for a new document, 2 for modify and 3 for view, matching the
         ' titles each handler sets.
-        AccionPedidoVenta = 1
+        AccionPedidoVenta = AccionesFacturasVta.Nueva
 
         DesActivaAcciones()
         ActivaOpciones()
@@ -357,7 +357,7 @@ salida:
             Exit Sub
         End If
 
-        AccionPedidoVenta = 2
+        AccionPedidoVenta = AccionesFacturasVta.Modifica
         Reset()
         resetArticulo()
         ' The document key is read from the ColVenta cell of the current row.
@@ -402,7 +402,7 @@ salida:
             Exit Sub
         End If
 
-        AccionPedidoVenta = 3
+        AccionPedidoVenta = AccionesFacturasVta.Consulta
 
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString
 

@@ -277,7 +277,7 @@ L0:
 
         ' Validation runs only for insert (1) or modify (2). The parameter array below is built
         ' whatever the action is.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica Then
             If Me.cboTipoDocumento.Text.Trim.Length <= 0 Then
                 MsgBox("Debes especificar el tipo de documento Para Continuar", MsgBoxStyle.Critical, "Tipo de Documento no valido")
                 cboTipoDocumento.Focus()
@@ -396,7 +396,7 @@ L0:
         Dim rArr(4) As String, rArrRel(2) As String
 
         Select Case AccionPedidoVenta
-            Case 1
+            Case AccionesFacturasVta.Nueva
                 rArr = CLI_SP_InsertaDoctoVta(Parametros)
                 ' Element 2 of the result is the status (0 = success). Elements 0 and 1 are the
                 ' new movement and folio.
@@ -416,7 +416,7 @@ L0:
                     tabRefacciones.Enabled = True
                     ' After an insert the form switches to modify mode and returns early, so the
                     ' detail tabs stay open. The reset below is skipped.
-                    AccionPedidoVenta = 2 'Modificacion de Documento
+                    AccionPedidoVenta = AccionesFacturasVta.Modifica 'Modificacion de Documento
                     cboTipoDocumento.Enabled = False
                     Exit Sub
                 Else
@@ -424,7 +424,7 @@ L0:
                     Exit Sub
                 End If
 
-            Case 2
+            Case AccionesFacturasVta.Modifica
                 rArr = CLI_SP_ModificaDoctoVta(Parametros)
 
                 If Val(rArr(2)) = 0 Then
@@ -482,7 +482,7 @@ L0:
             ' The ticket check runs before the action check, so the previous customer is restored
             ' even outside insert or modify.
             If Not ValidaSiUsaTicket_Dscto() Then
-                If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+                If AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica Then
                     ''Evalua que los datos capturados sean correctos
                     ''Valida la opcion elegida y ejecuta la cadena de insercion o modificacion del documento de Ventas
                     CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))

@@ -602,12 +602,12 @@ MalEnvio:
     Public Sub ResetTABS()
         ' Actions 1 to 4 open the capture tab and 0 opens the query tab; any other value leaves
         ' the selected tab unchanged.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Or AccionPedidoVenta = 3 Or AccionPedidoVenta = 4 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica Or AccionPedidoVenta = AccionesFacturasVta.Consulta Or AccionPedidoVenta = AccionesFacturasVta.Cancela Then
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
         End If
 
-        If AccionPedidoVenta = 0 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nada Then
             iSelectTab = 1
             SSTab.SelectTab(TabConsulta)
         End If

@@ -451,7 +451,7 @@ Partial Public Class frmFacturacionInterCias
 
         FrameVenta.Enabled = True
 
-        If AccionPedidoVenta = 1 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nueva Then
             cboTipoDocumento.Text = "COTIZACION"
             tabDetalle.Enabled = False
             tabRefacciones.Enabled = False
@@ -461,7 +461,7 @@ Partial Public Class frmFacturacionInterCias
             TxtCliente.Enabled = True
             BtnBuscarCliente.Enabled = True
             cboTipoDocumento.Enabled = True
-        ElseIf AccionPedidoVenta = 2 Then
+        ElseIf AccionPedidoVenta = AccionesFacturasVta.Modifica Then
             DpFecha.Enabled = True
             txtPlazo.Enabled = True
             TxtConcepto.Enabled = True

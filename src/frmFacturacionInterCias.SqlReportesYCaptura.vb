@@ -292,7 +292,7 @@ Error_Al_Actualizar_Cliente:
 
         ' A bank account can only be picked when AccionPedidoVenta is 1 or 2. The chosen account
         ' is read from Glb_CliCtaBancaria after the dialog closes.
-        If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
+        If AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica Then
 
             FrmSelCliCtasBancarias.txtId_Cliente.Text = TxtCliente.Text.Trim
             FrmSelCliCtasBancarias.ShowDialog()
