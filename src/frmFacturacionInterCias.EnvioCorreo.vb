@@ -322,12 +322,12 @@ MalAgrego:
         tsql = " select email" _
         & " from clientes where id_empresa = @id_empresa and id_cliente= @id_cliente"
 
-        Dim Sql = New SqlClient.SqlCommand(tsql, Glb_cnnServer())
+        Dim cmd = New SqlClient.SqlCommand(tsql, Glb_cnnServer())
         ' If(x, "") sends an empty string instead of Nothing, because a parameter whose value is
         ' Nothing is not sent to SQL Server.
-        Sql.Parameters.AddWithValue("@id_empresa", If(Glb_Id_Empresa, ""))
-        Sql.Parameters.AddWithValue("@id_cliente", If(id_cliente, ""))
-        Dim regCorreo As SqlClient.SqlDataReader = Sql.ExecuteReader
+        cmd.Parameters.AddWithValue("@id_empresa", If(Glb_Id_Empresa, ""))
+        cmd.Parameters.AddWithValue("@id_cliente", If(id_cliente, ""))
+        Dim regCorreo As SqlClient.SqlDataReader = cmd.ExecuteReader
 
         If regCorreo.HasRows Then
             ' If several rows match, the last email read wins.
