@@ -113,7 +113,7 @@ A:
     End Sub
 
     Public Function TraerDatosPedidoVenta(ByVal PedidoVenta As String) As Boolean
-        Dim RegimenFiscal As String
+        Dim sUsoCfdi As String
         On Error GoTo A
         ' Stays 0 while loading and is set to 1 only after rows were read. With no rows or on
         ' error it remains 0.
@@ -199,9 +199,9 @@ A:
                 txtObservaciones.Text = Trim(drd("Observaciones"))
                 txtc_RegimenFiscal.Text = Trim(drd("c_RegimenFiscal"))
                 txtRegimenFiscal.Text = Trim(drd("RegimenFiscal"))
-                ' RegimenFiscal holds c_UsoCFDI here. It is applied only at the end, after the use
-                ' combo has been refilled for the client's regime.
-                RegimenFiscal = Trim(drd("c_UsoCFDI"))
+                ' sUsoCfdi is applied only at the end, after the use combo has been refilled for the
+                ' client's regime.
+                sUsoCfdi = Trim(drd("c_UsoCFDI"))
                 chk_UsaIvaFrontera.Checked = CBool(drd("Iva_Frontera"))
 
                 txtDirCli.Text = Trim(drd("DireccionFac"))
@@ -275,7 +275,7 @@ A:
             ' The uses offered depend on the client's regime, so the list must be filled before
             ' the stored use is selected.
             CatalogosSAT.pubRellenarCboUsoCFDI(cboUsoCfdi, Trim(txtc_RegimenFiscal.Text))
-            cboUsoCfdi.SelectedValue = Trim(RegimenFiscal)
+            cboUsoCfdi.SelectedValue = Trim(sUsoCfdi)
             RellenaGridDetalle(PedidoVenta)
             TraerListCFDIRelacionados(PedidoVenta)
             TraerAnticipos(PedidoVenta)

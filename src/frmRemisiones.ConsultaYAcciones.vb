@@ -128,8 +128,8 @@ Partial Public Class frmRemisiones
         ' stay on screen.
         Grid.Rows.Clear()
         Dim StatusFact As String = ""
-        Dim Uudi As String = ""
-        Dim uudi_CancAcuse As String = ""
+        Dim Cfdi_uuid As String = ""
+        Dim cfdi_canc_acuse As String = ""
         Dim TipoEntrega As String = ""
         If dr.HasRows Then
             Do While dr.Read
@@ -141,8 +141,8 @@ Partial Public Class frmRemisiones
                 ' These type checks are case-sensitive, unlike the coloring checks below, which
                 ' upper-case the type first.
                 If Trim(dr("CveTipoDocto")) = "FACTURA" Then
-                    Uudi = Trim(dr("cfdi_uuid"))
-                    uudi_CancAcuse = Trim(dr("cfdi_canc_acuse"))
+                    Cfdi_uuid = Trim(dr("cfdi_uuid"))
+                    cfdi_canc_acuse = Trim(dr("cfdi_canc_acuse"))
                 Else
                     If Trim(dr("CveTipoDocto")) = "COTIZACION" Then
                         StatusFact = "Generar Pedido"
@@ -168,8 +168,8 @@ Partial Public Class frmRemisiones
 
                     ' Only invoices carry a UUID and a cancellation acknowledgment. Other types
                     ' show blanks in those columns.
-                    Uudi = ""
-                    uudi_CancAcuse = ""
+                    Cfdi_uuid = ""
+                    cfdi_canc_acuse = ""
                 End If
 
                 ' 1 is shown as CLIENTE, 2 as REPARTO, and any other value as dashes.
@@ -193,10 +193,10 @@ Partial Public Class frmRemisiones
                                              TipoEntrega,
                                             Trim(dr("TipoServicio")), Trim(dr("MovimientoTaller")),
                                             Trim(dr("Caso")), Trim(dr("movimiento")),
-                                            Trim(Uudi), Trim(dr("Estatus")),
+                                            Trim(Cfdi_uuid), Trim(dr("Estatus")),
                                             UCase(Trim(dr("EstadoSAT"))),
                                             Trim(dr("StatusCanc")),
-                                            Trim(uudi_CancAcuse),
+                                            Trim(cfdi_canc_acuse),
                                             Format(dr("Fecha"), "dd/MM/yyyy"),
                                             Trim(dr("Cotizacion")),
                                             Trim(dr("Poliza")),

@@ -506,7 +506,7 @@ ErrTrap:
 
     Private Sub cmdEnviarEmailContactos_Click(sender As System.Object, e As System.EventArgs) Handles cmdEnviarEmailContactos.Click
         Dim Movimiento As String
-        Dim Sattus() As String
+        Dim EstatusDocto() As String
         Dim idcliente As String
 
         If Grid.Rows.Count < 1 Then
@@ -517,13 +517,13 @@ ErrTrap:
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString()
 
         ' dame el estatus
-        Sattus = DameEstatusPedidoVenta(PedidoVenta)
+        EstatusDocto = DameEstatusPedidoVenta(PedidoVenta)
         Dim Actualiazdo As Integer
         Dim sFolio As String
 
         idcliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString()
 
-        If Sattus(1).Trim.ToUpper = "ACTUALIZAD" And Sattus(2).Trim.ToUpper = "COTIZACION" Then
+        If EstatusDocto(1).Trim.ToUpper = "ACTUALIZAD" And EstatusDocto(2).Trim.ToUpper = "COTIZACION" Then
             FrmSelContactos.txtCodigoCliProv.Text = idcliente.ToString.Trim
             FrmSelContactos.chkTipo.Checked = True
             FrmSelContactos.ShowDialog()
@@ -534,7 +534,7 @@ ErrTrap:
                 EnviarCotizacion()
             End If
         ' An invoice can only be sent once it has a UUID, that is, once it has been stamped.
-        ElseIf Sattus(2).Trim.ToUpper = "FACTURA" Then
+        ElseIf EstatusDocto(2).Trim.ToUpper = "FACTURA" Then
             If Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString() <> "" Then
                 FrmSelContactos.txtCodigoCliProv.Text = idcliente.ToString.Trim
                 FrmSelContactos.chkTipo.Checked = True
