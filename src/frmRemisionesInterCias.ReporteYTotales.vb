@@ -454,9 +454,9 @@ ManError:
         Dim iCant As Integer
         Dim iDisp As Integer
         Dim iInv As Integer
-        Dim Depar As String
-        Dim Fam As String
-        Dim Clase As String
+        Dim sDivision As String
+        Dim sDepto As String
+        Dim sFamilia As String
 
         ' Assigning cell values to Integer rounds to even, so 2.5 becomes 2 and 3.5 becomes 4. A
         ' null cell raises an error, which is shown with its number.
@@ -464,9 +464,9 @@ ManError:
             iCant = GridArti.Rows(r).Cells("Cantidad").Value
             iDisp = GridArti.Rows(r).Cells("ColDisponible").Value
             iInv = GridArti.Rows(r).Cells("ColInventariable").Value
-            Depar = GridArti.Rows(r).Cells("ColDivision").Value
-            Fam = GridArti.Rows(r).Cells("ColDepto").Value
-            Clase = GridArti.Rows(r).Cells("ColFamilia").Value
+            sDivision = GridArti.Rows(r).Cells("ColDivision").Value
+            sDepto = GridArti.Rows(r).Cells("ColDepto").Value
+            sFamilia = GridArti.Rows(r).Cells("ColFamilia").Value
 
             GridArti.Rows(r).Cells("Cantidad").Style.BackColor = Color.LightYellow
             ' A row is red only when the quantity asked for exceeds the quantity available and the
@@ -479,7 +479,7 @@ ManError:
             End If
             ' All three classification values must be non-blank. `And` evaluates every operand, so a
             ' null value in any of them raises an error instead of marking the row.
-            If Depar.Trim.Length > 0 And Fam.Trim.Length > 0 And Clase.Trim.Length > 0 Then
+            If sDivision.Trim.Length > 0 And sDepto.Trim.Length > 0 And sFamilia.Trim.Length > 0 Then
             Else
                 GridArti.Rows(r).Cells("CodigoArticulo").Style.BackColor = Color.Red
                 GridArti.Rows(r).Cells("Descripcion").Style.BackColor = Color.Red
