@@ -397,7 +397,7 @@ Err_btnDomFiscalCli:
         ' compares against.
         txtMoneda_A.Text = CboMoneda.SelectedValue
         Dim ldTC As Double = txtTipoCambio.Text
-        Dim ldImpArt, ldDesc, ldPrecio, ldImporte, ldSuma, ldImpIvarArt, ldSumaIva, ldPorcRet, ldSumaRet, ldImpRetArt As Double
+        Dim ldDesc, ldPrecio, ldImporte, ldSuma, ldImpIvarArt, ldPorcRet, ldImpRetArt As Double
         Dim lActualCantidad As Decimal
         Dim Iva As Double = 0
         For Each drDet As DataRow In dtDetallePedidoVta.Rows

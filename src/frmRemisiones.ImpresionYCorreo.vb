@@ -38,9 +38,6 @@ Partial Public Class frmRemisiones
         Dim rowArt As DataRow
 
         Dim rsAux As SqlDataReader
-        Dim rowAux As DataRow
-
-        Dim dtrAux As SqlDataReader
         Dim sMecanico As String = ""
 
         ' A checked historic box reads the stamped invoice through SP_ReporteCFDI_33_H instead of
@@ -505,7 +502,6 @@ ErrTrap:
 
 
     Private Sub cmdEnviarEmailContactos_Click(sender As System.Object, e As System.EventArgs) Handles cmdEnviarEmailContactos.Click
-        Dim Movimiento As String
         Dim EstatusDocto() As String
         Dim idcliente As String
 
@@ -518,8 +514,6 @@ ErrTrap:
 
         ' dame el estatus
         EstatusDocto = DameEstatusPedidoVenta(PedidoVenta)
-        Dim Actualiazdo As Integer
-        Dim sFolio As String
 
         idcliente = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString()
 
