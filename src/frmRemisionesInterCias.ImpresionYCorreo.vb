@@ -218,10 +218,6 @@ ErrHnd:
 
         Dim EstatusDocto() As String
         Dim UltimoCliente As String
-        Dim UltimaOferta As String
-        Dim UUID As String
-        Dim Estatus As String
-        Dim TipoDocto As String
 
         ' Without rows there is no current cell to read.
         If Grid.Rows.Count < 1 Then

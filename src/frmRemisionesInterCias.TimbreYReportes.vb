@@ -15,7 +15,7 @@ Partial Public Class frmRemisionesInterCias
         i = Grid.CurrentRow.Index
 
         If i >= 0 Then
-            Dim sVenta, sSucursal, sCliente, sMovimiento, sEstatusTimbre As String
+            Dim sVenta, sSucursal, sMovimiento As String
             Dim sEsCancelable As String
             Dim sAcuse As String
             Dim arEstatus() As String

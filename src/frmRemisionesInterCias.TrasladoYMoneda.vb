@@ -66,7 +66,6 @@ Partial Public Class frmRemisionesInterCias
 
     Private Sub btnGenerarCfdiTraslado_Click(sender As Object, e As System.EventArgs) Handles btnGenerarCfdiTraslado.Click
         Dim Operaciones As CreacionCartaPorte.OperacionesController
-        Dim ArchivoJson As String
         Dim ObjetoCartaPorte As CreacionCartaPorte.ObjetoExportacion
         Dim IdDocumento, CartaPorteRelacionada As String
 
