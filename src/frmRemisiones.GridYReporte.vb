@@ -217,9 +217,8 @@ L0:
 
 
 L1:
-        ' Style 16 is the critical icon. Every error in this handler ends here and restores the
-        ' cursor.
-        MsgBox(Err.Description, 16, "Error " + Err.Number.ToString)
+        ' Every error in this handler ends here and restores the cursor.
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Error " + Err.Number.ToString)
         Me.Cursor = Cursors.Default
     End Sub
 
