@@ -213,14 +213,14 @@ Err:
         End If
         If CDbl(txtPrecioEspecial.Text) <> CDbl(txtPrecioLista.Text) Then
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioEspecial.Text) Then
-                MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", 48, "Revisa tu informacion")
+                MsgBox("El precio capturado no puede estae por debajo del precio especial asignado", MsgBoxStyle.Exclamation, "Revisa tu informacion")
                 ' FormatNumber with -1 digits uses the regional default number of decimals.
                 TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text, -1)
                 TxtPrecio.Focus()
             End If
         Else
             If CDbl(TxtPrecio.Text) < CDbl(txtPrecioLista.Text) Then
-                MsgBox("El precio capturado no puede estae por debajo del precio de lista", 48, "Revisa tu informacion")
+                MsgBox("El precio capturado no puede estae por debajo del precio de lista", MsgBoxStyle.Exclamation, "Revisa tu informacion")
                 ' In this branch the special price equals the list price, so resetting to the
                 ' special price restores the list price.
                 TxtPrecio.Text = FormatNumber(txtPrecioEspecial.Text, -1)
@@ -281,14 +281,14 @@ Err:
         ' Cancelling the InputBox returns an empty string, so it is handled as a cancelled
         ' request.
         If sConceptoAutorizacion.Trim.Length = 0 Then
-            MsgBox("La solicitud ha sido cancelada ", 64 Or MsgBoxStyle.Information, "Solicitud de Autorizacion de Precios")
+            MsgBox("La solicitud ha sido cancelada ", MsgBoxStyle.Information, "Solicitud de Autorizacion de Precios")
             Exit Function
         End If
 
         ' The length limit is checked on the trimmed text, but the untrimmed text is what gets
         ' sent.
         If sConceptoAutorizacion.Trim.Length > 50 Then
-            MsgBox("La descripcion es demasiado extensa,La solicitud ha sido cancelada ", 64 Or MsgBoxStyle.Information, "Solicitud de Autorizacion de Precios")
+            MsgBox("La descripcion es demasiado extensa,La solicitud ha sido cancelada ", MsgBoxStyle.Information, "Solicitud de Autorizacion de Precios")
             Exit Function
         End If
         Valores(0) = txtMovimiento.Text.Trim
@@ -323,14 +323,14 @@ Err1:
         On Error GoTo Err
 
         If GridArti.Rows.Count < 1 Then
-            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevamente", 64, "No ahi Articulo seleccinado")
+            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevamente", MsgBoxStyle.Information, "No ahi Articulo seleccinado")
             Exit Sub
         End If
         'PARA QUITAR UN ARTICULO SOLO SE TIENE QUE BORRAR DEL DATAGRID
         'SIEMPRE AGARRA EL ACTUAL CELL, PORQUE EL GRID LO TOMA COMO VARIABLE CELL NO CONOCE LA FILA
         Dim filaActual As DataRow = DirectCast(GridArti.CurrentRow.DataBoundItem, DataRowView).Row
         If filaActual("CodigoArticulo").ToString.Trim = "---" Then
-            MsgBox("El Articulo No se puede eliminar manualmente ", 64, "Atencion")
+            MsgBox("El Articulo No se puede eliminar manualmente ", MsgBoxStyle.Information, "Atencion")
             Exit Sub
         End If
 
@@ -339,7 +339,7 @@ Err1:
             ' longer lets its values be read.
             dtDetallePedidoVtaTempo.Rows.Add(filaActual.ItemArray)
             filaActual.Delete()
-            MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", 64, "Atencion")
+            MsgBox("El Articulo sera cargado en otra cotizacion ya que proviene de un servicio de taller y no puedes eliminarlo ", MsgBoxStyle.Information, "Atencion")
         Else 'Si no viene de taller eliminamos normal
             filaActual.Delete()
             GridArti.DataSource = dtDetallePedidoVta
@@ -391,7 +391,7 @@ Err:
         ' BACKORDER).
         Dim strTemp() As String = Conexiones.DameEstatusPedidoVenta(sMovimiento)
         If strTemp(0) = "0" Then
-            MsgBox("No se ha podido localizado informacion para la cotizacion : " & sMovimiento, 48, "Error al verificar datos de cotizacion")
+            MsgBox("No se ha podido localizado informacion para la cotizacion : " & sMovimiento, MsgBoxStyle.Exclamation, "Error al verificar datos de cotizacion")
             Me.Cursor = Cursors.Default
             Exit Sub
 
@@ -459,7 +459,7 @@ Err:
 
                         ' A document can only be revoked once sAutorizado is "SI".
                         If UCase(Trim(sAutorizado)) <> "SI" Then
-                            MsgBox("El movimiento aun no ha sido autorizado para su Cancelacion ", 64, "Revocacion de Movimiento")
+                            MsgBox("El movimiento aun no ha sido autorizado para su Cancelacion ", MsgBoxStyle.Information, "Revocacion de Movimiento")
                             Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
@@ -499,7 +499,7 @@ Err:
                         If Val(strAutoriza(0)) = 0 Then
                             RellenaGrid()
                         Else
-                            MsgBox("No se ha podido Autorizar la " & sMovPolizaIng.Trim.ToUpper, 64, "Error al Autorizar estatus")
+                            MsgBox("No se ha podido Autorizar la " & sMovPolizaIng.Trim.ToUpper, MsgBoxStyle.Information, "Error al Autorizar estatus")
                             Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
