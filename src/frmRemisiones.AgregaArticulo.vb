@@ -170,7 +170,6 @@ Partial Public Class frmRemisiones
         ' The freight line is rebuilt from all on-order rows each time an item is added. The old
         ' "---" row is deleted first, so the table never holds more than one freight line.
         If dtDetallePedidoVta.Compute("count(codigoArticulo)", "SobrePedido=1") > 0 Then
-            Dim PorcSobrepedido As Double
             Dim ImportesSobrePedido As Double
             Dim PorcIVAFlete As Double
             Dim ImporteIVAFlete As Double

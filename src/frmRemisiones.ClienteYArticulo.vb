@@ -26,7 +26,6 @@ Partial Public Class frmRemisiones
             txtEstatusCliente.Text = Glb_EstadoCliente
             TxtSaldoCliente.Text = FormatNumber(Val(GLB_SaldoActual), 2)
             iPlazo = (Val(Glb_PlazoCliente))
-            Dim sMetodoPago As String = Glb_c_MetodoDePagoCliente
 
             If GLB_IvaFrontera <> 0 Then
                 chk_UsaIvaFrontera.Checked = True

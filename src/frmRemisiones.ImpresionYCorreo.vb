@@ -142,7 +142,6 @@ Partial Public Class frmRemisiones
             rowArt.Item("Mecanico") = sMecanico
             rowArt.Item("Caso") = rsAux.Item("Caso")
 
-            Dim sMecanico1 As String = ""
             Dim sImporteLetra As String = ""
 
             ' The total is spelled out in words in the row's own currency (c_Moneda).
