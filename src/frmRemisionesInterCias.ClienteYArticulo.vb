@@ -13,7 +13,6 @@ Partial Public Class frmRemisionesInterCias
             txtEstatusCliente.Text = Glb_EstadoCliente
             TxtSaldoCliente.Text = FormatNumber(Val(GLB_SaldoActual), 2)
             iPlazo = Val(Glb_PlazoCliente)
-            Dim MetodoPagoCliente As String = Glb_c_MetodoDePagoCliente 'PUE o PPD
             If GLB_IvaFrontera = 0 Then
                 chk_UsaIvaFrontera.Checked = False
             Else

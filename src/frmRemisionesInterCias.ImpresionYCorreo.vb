@@ -21,24 +21,13 @@ Partial Public Class frmRemisionesInterCias
 
         Dim rsReporte As SqlDataReader
         Dim rsEmpresa As SqlDataReader
-        Dim NumCertLeido As Boolean = False
 
         Dim row As dsClientes.RptCFDI_33ARow
         Dim rowInfo As dsClientes.RptCFDI_InfoBancariaRow
 
-        Dim NumCert As String = ""
-        Dim NumCertSat As String = ""
-        Dim Vendedor_id As String = ""
-        Dim MailVendedor As String = ""
-        Dim sCodigoTransp As String = ""
-        Dim sNombreTransp As String = ""
-        Dim sGuia As String = ""
-        Dim sCosto As String = ""
         Dim sImporteLetra As String = ""
-        Dim sMoneda As String = ""
         Dim sCBB_QR As String = ""
 
-        Dim dt As Date = Nothing
         Dim CFDI_Rel As String = ""
 
         ' Historic documents are read through SP_ReporteCFDI_33_H instead of the default

@@ -11,7 +11,6 @@ Partial Public Class frmRemisionesInterCias
 
         Dim FilaC As SqlClient.SqlDataReader = Nothing
         Dim RegresaValor(2) As String
-        Dim respuesta As String
 
         On Error GoTo Err
         cs = New SqlClient.SqlCommand("vtas.SPR_EsArticuloMenudeo", Conexiones.Glb_cnnServer)
@@ -317,7 +316,6 @@ Err1:
     End Sub
 
     Private Sub cmdQuitarArt_Click(sender As Object, e As EventArgs) Handles cmdQuitarArt.Click
-        Dim rowBase As DataRowCollection
         Dim Row() As DataRow
 
         On Error GoTo Err
@@ -368,12 +366,7 @@ Err:
         Dim sMovPolizaIng As String
         Dim sPoliza As String
         Dim sTipoDoc As String
-        Dim iResultMuestra2 As Integer
-        Dim iTienePoliza As Integer
         Dim sAutorizadoParaImpresion As String
-        Dim iEstElabora As Integer
-        Dim CostoOperacion As String
-        Dim iImporte As Double
 
         On Error GoTo Err1
 
