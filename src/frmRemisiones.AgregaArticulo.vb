@@ -219,9 +219,9 @@ Partial Public Class frmRemisiones
                 RowTemDetalle.Item("cantidad") = 1
                 RowTemDetalle.Item("cantPendiente") = 0
                 RowTemDetalle.Item("Disponible") = 1
-                RowTemDetalle.Item("preciovta") = CDbl(ImportesSobrePedido)
-                RowTemDetalle.Item("precio") = CDbl(ImportesSobrePedido)
-                RowTemDetalle.Item("iva") = CDbl(PorcIVAFlete)
+                RowTemDetalle.Item("preciovta") = ImportesSobrePedido
+                RowTemDetalle.Item("precio") = ImportesSobrePedido
+                RowTemDetalle.Item("iva") = PorcIVAFlete
                 RowTemDetalle.Item("impiva") = FormatNumber(ImporteIVAFlete, 2)
                 RowTemDetalle.Item("importe") = FormatNumber(ImportesSobrePedido, 2)
                 RowTemDetalle.Item("porcdscto") = 0.0
@@ -242,7 +242,7 @@ Partial Public Class frmRemisiones
                 RowTemDetalle.Item("c_ClaveProdServ") = "72151802"
                 RowTemDetalle.Item("c_Impuesto") = "002"
                 RowTemDetalle.Item("c_TipoFactor") = "Tasa"
-                RowTemDetalle.Item("c_Tasa") = CDbl(PorcIVAFlete / 100)
+                RowTemDetalle.Item("c_Tasa") = PorcIVAFlete / 100
 
                 RowTemDetalle.Item("c_ImpuestoR") = ""
                 RowTemDetalle.Item("c_TipoFactorR") = ""

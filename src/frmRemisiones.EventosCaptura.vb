@@ -419,10 +419,10 @@ Err_btnDomFiscalCli:
             End If
 
             'calculando Iva
-            ldImpIvarArt = ((ldImporte - ldDesc) * CDbl((Iva / 100)))
+            ldImpIvarArt = ((ldImporte - ldDesc) * (Iva / 100))
 
             'calculando Retenciones
-            ldImpRetArt = ((ldImporte - ldDesc) * CDbl((ldPorcRet / 100)))
+            ldImpRetArt = ((ldImporte - ldDesc) * (ldPorcRet / 100))
 
             'Calculando Total por Articulo 
 
