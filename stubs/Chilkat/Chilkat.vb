@@ -1,8 +1,9 @@
 ' Stand-in for Chilkat's licensed ActiveX components CHILKATCERTIFICATELib and CHILKATRSALib, which
-' cannot be had here. Only the members that src/CFDI_x4.2.vb and src/CFDI_x4.3.vb call. Nothing is
-' loaded, signed or verified: ChilkatRsa.UnlockComponent always refuses (the licence check stays in
-' force and no unlock code passes it), and every other member fails plainly, the way Chilkat reports
-' a failure: 0 from the methods, empty values, and the reason in LastErrorText / LastErrorXml.
+' cannot be had here. Only the members that src/CFDI_x4.ConceptosYSellado.vb and
+' src/CFDI_x4.TimbreYNomina.vb call. Nothing is loaded, signed or verified:
+' ChilkatRsa.UnlockComponent always refuses (the licence check stays in force and no unlock code
+' passes it), and every other member fails plainly, the way Chilkat reports a failure: 0 from the
+' methods, empty values, and the reason in LastErrorText / LastErrorXml.
 
 Namespace CHILKATCERTIFICATELib
 

@@ -1,7 +1,7 @@
 ' Stand-in for JavaScience's opensslkey (outside code that no package registry serves). Only the two
-' members that src/CFDI_x4.2.vb calls. It reads a key file in DER form the way opensslkey's
-' DecodeDERKey does and gives the RSA key as .NET's RSAKeyValue XML (RSA.ToXmlString), on
-' Portable.BouncyCastle. A SAT CSD .key is a DER PKCS#8 EncryptedPrivateKeyInfo that the password
+' members that src/CFDI_x4.ConceptosYSellado.vb calls. It reads a key file in DER form the way
+' opensslkey's DecodeDERKey does and gives the RSA key as .NET's RSAKeyValue XML (RSA.ToXmlString),
+' on Portable.BouncyCastle. A SAT CSD .key is a DER PKCS#8 EncryptedPrivateKeyInfo that the password
 ' opens.
 
 Imports System.IO
