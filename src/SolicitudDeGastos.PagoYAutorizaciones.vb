@@ -5,7 +5,7 @@ Partial Public Class SolicitudDeGastos
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Modal "Registrar depósito" (Fase 5). Muestra los datos del beneficiario
+    ''' Modal "Registrar depósito". Muestra los datos del beneficiario
     ''' (incluido el titular de la cuenta bancaria) y la CLABE interbancaria con un
     ''' botón "Copiar" para pegarla en la banca en línea y realizar la transferencia.
     ''' Actualiza la solicitud a PAGADO cuando se confirma el depósito.
@@ -298,7 +298,7 @@ Partial Public Class SolicitudDeGastos
     End Function
 
     ''' <summary>
-    ''' Modal (Fase 3) donde Finanzas autoriza o rechaza la solicitud. Muestra
+    ''' Modal donde Finanzas autoriza o rechaza la solicitud. Muestra
     ''' solicitante y monto y pide un comentario. Devuelve True si se autorizó,
     ''' False si se rechazó o se cerró.
     ''' </summary>
@@ -428,7 +428,7 @@ Partial Public Class SolicitudDeGastos
         frm.Controls.Add(btnRechazar)
         frm.Controls.Add(btnCerrar)
 
-        ' Autorizar: guarda en Comentario_Finanzas (Fase 4)
+        ' Autorizar: guarda en Comentario_Finanzas
         AddHandler btnAutorizar.Click,
             Sub()
                 Try
@@ -451,7 +451,7 @@ Partial Public Class SolicitudDeGastos
                 End Try
             End Sub
 
-        ' Rechazar (Fase 7): devuelve la solicitud a CAPTURA con el motivo
+        ' Rechazar: devuelve la solicitud a CAPTURA con el motivo
         AddHandler btnRechazar.Click,
             Sub()
                 Dim motivo As String = txtComentario.Text.Trim()
@@ -496,7 +496,7 @@ Partial Public Class SolicitudDeGastos
     End Function
 
     ''' <summary>
-    ''' Modal (Fase 4) donde Administración autoriza el gasto. Incluye el comentario
+    ''' Modal donde Administración autoriza el gasto. Incluye el comentario
     ''' de Finanzas, el monto aprobado (default = monto solicitado, editable), los
     ''' datos del pago (cuenta desde la que se pagará y fecha del pago) y comentario;
     ''' el estatus pasa a AUTORIZADA_ADMON. Devuelve True si se
@@ -576,7 +576,7 @@ Partial Public Class SolicitudDeGastos
         frm.Controls.Add(lblMontoLabel)
         frm.Controls.Add(lblMontoSolVal)
 
-        ' Comentario heredado de la autorización de Finanzas (Fase 4)
+        ' Comentario heredado de la autorización de Finanzas
         Dim lblComFin As New Label()
         lblComFin.Text = "Comentario de Finanzas:"
         lblComFin.Location = New Point(24, 134)
