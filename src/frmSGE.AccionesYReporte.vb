@@ -490,12 +490,12 @@ ErrorHandler:
             ' The edited value is copied into the table so the totals read the new price.
             ' The table row is the one bound to the edited grid row, whatever the grid's order.
             Dim Fila As DataRow = DirectCast(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
-            Fila.Item("preciovta") = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
-            dPrecioVta = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta"), DataGridViewCell).Value
+            Fila.Item("preciovta") = Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta").Value
+            dPrecioVta = Me.GridArti.Rows(e.RowIndex).Cells("PrecioVta").Value
 
-            dCantidad = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("Cantidad"), DataGridViewCell).Value()
-            porc_iva = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("iva"), DataGridViewCell).Value()
-            porc_dscto = DirectCast(Me.GridArti.Rows(e.RowIndex).Cells("PorcDscto"), DataGridViewCell).Value()
+            dCantidad = Me.GridArti.Rows(e.RowIndex).Cells("Cantidad").Value()
+            porc_iva = Me.GridArti.Rows(e.RowIndex).Cells("iva").Value()
+            porc_dscto = Me.GridArti.Rows(e.RowIndex).Cells("PorcDscto").Value()
             ' For example, price 150, quantity 2 and IVA 16 give importe 300.00, ImpIVA 48.00 and
             ' subtotal 348.00. Here subtotal holds the amount including tax. The line's discount
             ' percentage is taken off before tax, as when the line was added.
