@@ -98,7 +98,7 @@ Partial Public Class SolicitudDeGastos
                 Exit Sub
             End If
 
-            Comporbante = txtComprobante.Text
+            Comprobante = txtComprobante.Text
 
             If txtIVA8.Text <> "0" Then
                 MsgBox("Tratándose de un depósito bancario el IVA al 8% no puede ser diferente de cero. ", MsgBoxStyle.Information, "Monto Incorrecta")
@@ -155,7 +155,7 @@ Partial Public Class SolicitudDeGastos
                 End If
             End If
 
-            Comporbante = txtComprobante.Text
+            Comprobante = txtComprobante.Text
 
             Cuenta = CmbTipoGasto.SelectedValue.ToString
             TipoGasto = CmbTipoGasto.Text
@@ -168,12 +168,12 @@ Partial Public Class SolicitudDeGastos
         If EsXML = 1 Then
             Try
 
-                ' With EsXML = 1, Comporbante holds the chosen file path on entry. The file is
-                ' read through SqlXml so that Comporbante then carries the XML text itself, not
+                ' With EsXML = 1, Comprobante holds the chosen file path on entry. The file is
+                ' read through SqlXml so that Comprobante then carries the XML text itself, not
                 ' the path. A malformed file throws here and jumps to the reset below.
-                Using XMLfile As New XmlTextReader(Comporbante)
+                Using XMLfile As New XmlTextReader(Comprobante)
                     Dim Xml_read As New Data.SqlTypes.SqlXml(XMLfile)
-                    Comporbante = Xml_read.Value.ToString()
+                    Comprobante = Xml_read.Value.ToString()
                 End Using
 
             Catch ex As Exception
@@ -194,7 +194,7 @@ Partial Public Class SolicitudDeGastos
         ' renglón y debemos auto-ligarlo al sobrante de un depósito origen (si lo hay).
         Dim filasAntes As Integer = dgvComprobante.Rows.Count
 
-        COMP_SP_ABC_Comprobacion_Gastos(txtCompSolicitud.Text, 0, dtComprobacion.Value.ToString("yyyy-MM-dd HH:mm:ss"), Cuenta, TipoGasto, "POR VERIFICAR", txtIVA8.Text, txtIVA16.Text, txtSubtotalACompo.Text, txtTotalAComp.Text, EsXML, Comporbante, TipoCapturaComp)
+        COMP_SP_ABC_Comprobacion_Gastos(txtCompSolicitud.Text, 0, dtComprobacion.Value.ToString("yyyy-MM-dd HH:mm:ss"), Cuenta, TipoGasto, "POR VERIFICAR", txtIVA8.Text, txtIVA16.Text, txtSubtotalACompo.Text, txtTotalAComp.Text, EsXML, Comprobante, TipoCapturaComp)
 
         RellenaGridComprobante(txtCompSolicitud.Text)
 
@@ -270,7 +270,7 @@ SalirTabComprobacion:
 
             ' Deletion is selected by RenglonSel and action 2. The other arguments carry whatever
             ' the form holds at that moment, which after a registration is the reset values.
-            COMP_SP_ABC_Comprobacion_Gastos(txtCompSolicitud.Text, RenglonSel, dtComprobacion.Value.ToString("yyyy-MM-dd HH:mm:ss"), Cuenta, TipoGasto, "POR VERIFICAR", txtIVA8.Text, txtIVA16.Text, txtSubtotalACompo.Text, txtTotalAComp.Text, EsXML, Comporbante, 2)
+            COMP_SP_ABC_Comprobacion_Gastos(txtCompSolicitud.Text, RenglonSel, dtComprobacion.Value.ToString("yyyy-MM-dd HH:mm:ss"), Cuenta, TipoGasto, "POR VERIFICAR", txtIVA8.Text, txtIVA16.Text, txtSubtotalACompo.Text, txtTotalAComp.Text, EsXML, Comprobante, 2)
             RellenaGridComprobante(txtCompSolicitud.Text)
 
         End If

@@ -5,7 +5,7 @@ Partial Public Class SolicitudDeGastos
 
     Dim RenglonComprobacion As Integer = -1
     Dim EsXML As Integer = 1
-    Dim Comporbante As String = "" '1 = factura, aqui se guardara la serie y folio completo, o del boleto
+    Dim Comprobante As String = "" '1 = factura, aqui se guardara la serie y folio completo, o del boleto
     Dim TipoGasto As String = ""
     Dim Cuenta As String = ""
     Dim ctaCargo As String = "1105.01."
