@@ -185,21 +185,21 @@ Partial Public Class SolicitudDeGastos
 
             Dim sbConceptos As String = ""
             For Each c As System.Xml.XmlNode In xml.GetElementsByTagName("cfdi:Concepto")
-                Dim s1 As String = ObtenerAtributoXml(c, "ClaveProdServ")
-                Dim s2 As String = ObtenerAtributoXml(c, "Cantidad")
-                Dim s3 As String = ObtenerAtributoXml(c, "ClaveUnidad")
-                Dim s4 As String = ObtenerAtributoXml(c, "Descripcion")
-                Dim s5 As String = ObtenerAtributoXml(c, "ValorUnitario")
-                Dim s6 As String = ObtenerAtributoXml(c, "Importe")
+                Dim coClaveProdServ As String = ObtenerAtributoXml(c, "ClaveProdServ")
+                Dim coCantidad As String = ObtenerAtributoXml(c, "Cantidad")
+                Dim coClaveUnidad As String = ObtenerAtributoXml(c, "ClaveUnidad")
+                Dim coDescripcion As String = ObtenerAtributoXml(c, "Descripcion")
+                Dim coValorUnitario As String = ObtenerAtributoXml(c, "ValorUnitario")
+                Dim coImporte As String = ObtenerAtributoXml(c, "Importe")
                 ' Amounts are shown as they appear in the XML, prefixed with "$" and not
                 ' reformatted.
                 sbConceptos &= "<tr>" & _
-                    "<td>" & HtmlEnc(s1) & "</td>" & _
-                    "<td style='text-align:center'>" & HtmlEnc(s2) & "</td>" & _
-                    "<td>" & HtmlEnc(s3) & "</td>" & _
-                    "<td>" & HtmlEnc(s4) & "</td>" & _
-                    "<td style='text-align:right'>$" & HtmlEnc(s5) & "</td>" & _
-                    "<td style='text-align:right'>$" & HtmlEnc(s6) & "</td>" & _
+                    "<td>" & HtmlEnc(coClaveProdServ) & "</td>" & _
+                    "<td style='text-align:center'>" & HtmlEnc(coCantidad) & "</td>" & _
+                    "<td>" & HtmlEnc(coClaveUnidad) & "</td>" & _
+                    "<td>" & HtmlEnc(coDescripcion) & "</td>" & _
+                    "<td style='text-align:right'>$" & HtmlEnc(coValorUnitario) & "</td>" & _
+                    "<td style='text-align:right'>$" & HtmlEnc(coImporte) & "</td>" & _
                     "</tr>"
             Next
 

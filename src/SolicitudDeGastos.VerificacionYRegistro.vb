@@ -13,15 +13,15 @@ Partial Public Class SolicitudDeGastos
         LimpiarVerificacion()
         If dgvVerificacion.CurrentCell Is Nothing Then Exit Sub
         If Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_EsXML_VRF").Value.ToString) = "1" Then
-            Dim xml1 As String
+            Dim textoXml As String
             ' The stored text is prefixed with a declaration, so it must start at the root
             ' element. A second declaration makes LoadXml throw into the message below.
-            xml1 = "<?xml version='1.0' encoding='UTF-8'?>" & Trim((dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_XML_VRF").Value.ToString))
+            textoXml = "<?xml version='1.0' encoding='UTF-8'?>" & Trim((dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_XML_VRF").Value.ToString))
 
             dgvConceptos.Rows.Clear()
             Try
                 Dim doc As New XmlDocument
-                doc.LoadXml(xml1)
+                doc.LoadXml(textoXml)
 
                 'Comprobante
                 Dim nodeList As XmlNodeList = doc.GetElementsByTagName("cfdi:Comprobante")
@@ -46,12 +46,12 @@ Partial Public Class SolicitudDeGastos
                     txtvTotal.Text = elem.Attributes.GetNamedItem("Total").InnerText
                     txtVSubtotal.Text = elem.Attributes.GetNamedItem("SubTotal").InnerText
 
-                    Dim fech1 As Date
+                    Dim fechaFactura As Date
                     ' Convert.ToDateTime uses the current culture. The date is shown as
                     ' day/month/year.
-                    fech1 = Convert.ToDateTime(elem.Attributes.GetNamedItem("Fecha").InnerText)
+                    fechaFactura = Convert.ToDateTime(elem.Attributes.GetNamedItem("Fecha").InnerText)
                     Dim formatoFecha As String = "dd/MM/yyyy"
-                    txtVFecha.Text = fech1.ToString(formatoFecha)
+                    txtVFecha.Text = fechaFactura.ToString(formatoFecha)
                 Next
                 'Factura Emisora
                 nodeList = doc.GetElementsByTagName("cfdi:Emisor")
@@ -153,11 +153,11 @@ Partial Public Class SolicitudDeGastos
             MsgBox("Esta comprobación es un GASTOS NO DEDUCIBLES, no hay más información que mostrar.", vbInformation, "GASTOS NO DEDUCIBLES")
 
         Else
-            Dim xml1 As String
+            Dim referenciaDeposito As String
             ' For rows that are neither XML nor non-deductible, Col_XML_VRF holds a deposit
             ' reference instead of XML.
-            xml1 = Trim((dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_XML_VRF").Value.ToString))
-            MsgBox("Para verificar este registro debe comprobar un depósito bancario con referencia " & xml1, vbInformation, "Depósito bancario ")
+            referenciaDeposito = Trim((dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_XML_VRF").Value.ToString))
+            MsgBox("Para verificar este registro debe comprobar un depósito bancario con referencia " & referenciaDeposito, vbInformation, "Depósito bancario ")
         End If
     End Sub
 
@@ -166,27 +166,27 @@ Partial Public Class SolicitudDeGastos
     ''' </summary>
     Private Sub btnCambiarEstatus_Click(sender As Object, e As EventArgs) Handles btnCambiarEstatus.Click
         If dgvVerificacion.CurrentCell Is Nothing Then Exit Sub
-        Dim sol1 As String = txtSolicitud_VRF.Text
-        Dim ren1 As Integer = dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Renglon_VRF").Value.ToString
-        Dim stat1 As String = Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Estatus_VRF").Value.ToString)
+        Dim solicitud As String = txtSolicitud_VRF.Text
+        Dim renglonSel As Integer = dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Renglon_VRF").Value.ToString
+        Dim estatusRenglon As String = Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Estatus_VRF").Value.ToString)
 
         ' Lines of a FINALIZADA request can't change status.
         If txtEstatusSolicitud_VRF.Text <> "FINALIZADA" Then
-            If stat1 = "POR VERIFICAR" Then
-                Call GastoComprobado(sol1, ren1)
+            If estatusRenglon = "POR VERIFICAR" Then
+                Call GastoComprobado(solicitud, renglonSel)
                 Call Sum_dgvVerificagasto()
-            ElseIf stat1 = "APROBADO" Then
+            ElseIf estatusRenglon = "APROBADO" Then
                 estatusverificacion = "RECHAZADO"
-                ActualizaRegistroGastodet(sol1, ren1, estatusverificacion)
-                RellenaGridVerificar(sol1)
+                ActualizaRegistroGastodet(solicitud, renglonSel, estatusverificacion)
+                RellenaGridVerificar(solicitud)
                 Call Sum_dgvVerificagasto()
                 ' The confirmation reads the grid after it is reloaded, so it shows only if the
                 ' current row now reads RECHAZADO.
                 If Trim(dgvVerificacion.Rows(dgvVerificacion.CurrentCell.RowIndex).Cells("Col_Estatus_VRF").Value.ToString) = "RECHAZADO" Then
-                    MsgBox("Registro de la Solicitud " & sol1 & ", fue Rechazado", vbInformation, "Registro Rechazado")
+                    MsgBox("Registro de la Solicitud " & solicitud & ", fue Rechazado", vbInformation, "Registro Rechazado")
                 End If
             Else
-                Call GastoComprobado(sol1, ren1)
+                Call GastoComprobado(solicitud, renglonSel)
                 Call Sum_dgvVerificagasto()
             End If
         Else
@@ -328,12 +328,12 @@ L0:
 
     End Sub
     Private Sub btnAprobarTodo_Click(sender As Object, e As EventArgs) Handles btnAprobarTodo.Click
-        Dim sol1 As String = txtSolicitud_VRF.Text
-        Call ActualizaRegistroGastodetPorComleto(sol1)
+        Dim solicitud As String = txtSolicitud_VRF.Text
+        Call ActualizaRegistroGastodetPorComleto(solicitud)
         ' The screen total is set to match before the grid is reloaded.
-        MsgBox("La solcitud " & sol1 & " Fue Aprobada por completo", vbInformation, "Tasa de Cambio Incorrecta")
+        MsgBox("La solcitud " & solicitud & " Fue Aprobada por completo", vbInformation, "Tasa de Cambio Incorrecta")
         txtComprobado_VRF.Text = txtAprobado_VRF.Text
-        RellenaGridVerificar(sol1)
+        RellenaGridVerificar(solicitud)
 
     End Sub
     Private Sub RdoGtsUsuario_CheckedChanged(sender As Object, e As EventArgs) Handles RdoGtsUsuario.CheckedChanged
