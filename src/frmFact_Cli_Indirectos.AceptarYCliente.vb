@@ -368,8 +368,8 @@ err_h:
             Exit Sub
         End If
         If Len(Trim(TxtCodigoArticulo.Text)) <= 0 Then Exit Sub
-        Dim TIPOSU As Integer
-        TIPOSU = TipoSucursal(Trim(Glb_Id_Empresa), cboSucursal.Text.Trim)
+        Dim iTipoSucursal As Integer
+        iTipoSucursal = TipoSucursal(Trim(Glb_Id_Empresa), cboSucursal.Text.Trim)
 
         Dim CveSucursal As String = pubTraerClaveSucursal(cboSucursal.Text)
 
@@ -379,7 +379,7 @@ err_h:
             MsgBox("El Articulo no ha sido localizado")
 
             Exit Sub
-        ElseIf TIPOSU = 1 And CBool(resp(13)) Then
+        ElseIf iTipoSucursal = 1 And CBool(resp(13)) Then
             MsgBox("No es posible agregar articulos inventariables directamente, su procedencia debe ser de Servicio Taller", MsgBoxStyle.Information, "Error al insertar Articulo")
             Exit Sub
         End If

@@ -16,7 +16,7 @@ Partial Public Class frmFact_Cli_Indirectos
     ''' </summary>
     Private Function EstableceSql() As String
         Dim Sql As String = ""
-        Dim sea As Integer = 0
+        Dim iHaySelectFacturas As Integer = 0
         Dim sql2 As String = ""
 
         ' The list must be emptied first. Because AgregaParametro keeps the first value per name,
@@ -103,14 +103,15 @@ Partial Public Class frmFact_Cli_Indirectos
                 'Filtramos por Fechas
                 sql2 = sql2 & " And vta.Fecha >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & " 00:00:00'"
                 sql2 = sql2 & " And vta.Fecha <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & " 23:59:59'"
-                sea = 1
+                iHaySelectFacturas = 1
             End If
 
             If Trim(cboTipoDoctoConsulta.Text) = "TODOS" Or Trim(cboTipoDoctoConsulta.Text) = "TODAS" Or cboTipoDoctoConsulta.Text.Trim.ToUpper = "COTIZACION" Then
 
                 ' UNION ALL is only written when the invoice branch was emitted, which is recorded
-                ' in sea. With only COTIZACION selected, the quote select stands alone inside X.
-                If sea = 1 Then
+                ' in iHaySelectFacturas. With only COTIZACION selected, the quote select stands
+                ' alone inside X.
+                If iHaySelectFacturas = 1 Then
                     sql2 = sql2 & " union all "
                 End If
 
@@ -459,9 +460,9 @@ Err_RellenaGrid:
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColVenta").Value.ToString
         ' From the returned array, element 1 is read as the status and element 3 as the customer
         ' approval flag.
-        Dim ESTNUE() As String = DameEstatusPedidoVenta(PedidoVenta)
-        EstatusPedidoVenta = ESTNUE(1)
-        Dim Autorizado As String = ESTNUE(3).ToString.Trim
+        Dim DatosEstatusPedido() As String = DameEstatusPedidoVenta(PedidoVenta)
+        EstatusPedidoVenta = DatosEstatusPedido(1)
+        Dim Autorizado As String = DatosEstatusPedido(3).ToString.Trim
 
         ' Only documents still in CAPTURA can be edited.
         If UCase(Trim(EstatusPedidoVenta)) <> "CAPTURA" Then

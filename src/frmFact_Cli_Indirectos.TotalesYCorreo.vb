@@ -88,13 +88,13 @@ Partial Public Class frmFact_Cli_Indirectos
         ' A failed conversion or an empty cell goes to the message box. The marks that were not
         ' yet applied stay unset for that row.
         On Error GoTo ErrAgregaLinea
-        Dim canparti As Integer
+        Dim iCantidad As Integer
         Dim existenciaarti As Integer
         Dim inventariable As Integer
         Dim columnaDivision As String, columnaDepto As String, columnaFamilia As String
         ' CInt rounds to the nearest whole number before the stock check, so 2.5 becomes 2.
         For r As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
-            canparti = CInt(GridArti.Rows(r).Cells("Cantidad").Value)
+            iCantidad = CInt(GridArti.Rows(r).Cells("Cantidad").Value)
             existenciaarti = CInt(GridArti.Rows(r).Cells("ColDisponible").Value)
             inventariable = CInt(GridArti.Rows(r).Cells("ColInventariable").Value)
             columnaDivision = CStr(GridArti.Rows(r).Cells("ColDivision").Value)
@@ -105,7 +105,7 @@ Partial Public Class frmFact_Cli_Indirectos
                 ' Mode 3 applies only when quantity is above available stock and the article is
                 ' inventoriable. For example, quantity 5 against 3 available is mode 3 when
                 ' inventariable is 1, and mode 2 when it is 0.
-                If canparti > existenciaarti And inventariable = 1 Then
+                If iCantidad > existenciaarti And inventariable = 1 Then
                     LiberarCelda(.Rows(r).Cells("ColDisponible"), 3)
                 Else
                     LiberarCelda(.Rows(r).Cells("ColDisponible"), 2)
