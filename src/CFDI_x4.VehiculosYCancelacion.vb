@@ -379,8 +379,7 @@ Partial Public Class CFDI_x4
         Return Convert.FromBase64String(segment)
     End Function
     Private Function ByteArrayToBase64String(ByVal bytes As Byte()) As String
-        Dim base64 As String = Convert.ToBase64String(bytes, 0, bytes.Length)
-        Return base64
+        Return Convert.ToBase64String(bytes, 0, bytes.Length)
     End Function
     Public Function DecodeBase64ToString(valor As String) As String
         ' Throws FormatException on text that is not valid Base64. The decoded bytes are read as
