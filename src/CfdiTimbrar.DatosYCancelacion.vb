@@ -11,7 +11,6 @@ Partial Module CfdiTimbrar
     ''' no row matches, and database errors propagate to the caller.
     ''' </summary>
     Public Function ActualizaDatosFiscalesDeFactura(ByVal sCve_Documento As String, ByVal sUUID As String, ByVal sXML As String, ByVal sat_CodigoEstatus As String, ByVal sat_EsCancelable As String, ByVal sat_Estado As String, ByVal sat_EstatusCancelacion As String) As Boolean
-        Dim x As Boolean
         Dim sSql As String = ""
         sSql += " Update CLI_EdoCta            "
         sSql += " Set CFDI_UUID    = @CFDI_UUID,   "
@@ -35,8 +34,7 @@ Partial Module CfdiTimbrar
         cmd_UpdFact.Parameters.AddWithValue("@Cve_Documento", Trim(sCve_Documento))
 
         cmd_UpdFact.ExecuteNonQuery()
-        x = True
-        Return x
+        Return True
     End Function 'ActualizaDatosFiscalesDeFactura
 
 
