@@ -358,19 +358,19 @@ Partial Public Class frmSGE
         sSql = sSql & " Update clientes "
         sSql = sSql & " set direccion =@direccion,colonia=@colonia,entrecalles=@entrecalles,ciudad =@ciudad,edo=@edo,pais=@pais,cpostal =@cpostal"
         sSql = sSql & " where id_cliente =@id_cliente"
-        Dim cmd5 As SqlCommand
+        Dim cmdDomicilio As SqlCommand
         ' The update runs on the shared connection inside Transa. Committing or rolling back is
         ' not done in this handler.
-        cmd5 = New SqlCommand(sSql, Glb_cnnServer, Transa)
-        cmd5.Parameters.AddWithValue("@direccion", txtDirCli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@colonia", txtColoniaCli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@entrecalles", txtEntreCallesCli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@ciudad", txtCiudadCli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@edo", CmbEstadocli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@pais", CboPaisCli.Text.Trim)
-        cmd5.Parameters.AddWithValue("@cpostal", txtCPCli.Text.ToUpper)
-        cmd5.Parameters.AddWithValue("@id_cliente", TxtCliente.Text.Trim)
-        cmd5.ExecuteNonQuery()
+        cmdDomicilio = New SqlCommand(sSql, Glb_cnnServer, Transa)
+        cmdDomicilio.Parameters.AddWithValue("@direccion", txtDirCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@colonia", txtColoniaCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@entrecalles", txtEntreCallesCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@ciudad", txtCiudadCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@edo", CmbEstadocli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@pais", CboPaisCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@cpostal", txtCPCli.Text.ToUpper)
+        cmdDomicilio.Parameters.AddWithValue("@id_cliente", TxtCliente.Text.Trim)
+        cmdDomicilio.ExecuteNonQuery()
         ' This exit keeps a successful update from falling through into the error message.
         Exit Sub
 L0:
