@@ -391,17 +391,17 @@ Partial Public Class frmFact_Cli_Indirectos
         sSqlB = sSqlB & " where id_cliente =@id_cliente"
         ' The command joins Transa, so it commits or rolls back with whatever transaction that
         ' field holds at click time.
-        Dim Cmd1 As New SqlClient.SqlCommand(sSqlB, Conexiones.Glb_cnnServer, Transa)
-        Cmd1.Parameters.AddWithValue("@direccion", txtDirCli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@colonia", txtColoniaCli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@entrecalles", txtEntreCallesCli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@ciudad", txtCiudadCli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@edo", CmbEstadocli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@pais", CboPaisCli.Text.Trim)
-        Cmd1.Parameters.AddWithValue("@cpostal", txtCPCli.Text.ToUpper)
+        Dim cmdDomicilio As New SqlClient.SqlCommand(sSqlB, Conexiones.Glb_cnnServer, Transa)
+        cmdDomicilio.Parameters.AddWithValue("@direccion", txtDirCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@colonia", txtColoniaCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@entrecalles", txtEntreCallesCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@ciudad", txtCiudadCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@edo", CmbEstadocli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@pais", CboPaisCli.Text.Trim)
+        cmdDomicilio.Parameters.AddWithValue("@cpostal", txtCPCli.Text.ToUpper)
         ' The row is found only by the customer id in TxtCliente.
-        Cmd1.Parameters.AddWithValue("@id_cliente", TxtCliente.Text.Trim)
-        Cmd1.ExecuteNonQuery()
+        cmdDomicilio.Parameters.AddWithValue("@id_cliente", TxtCliente.Text.Trim)
+        cmdDomicilio.ExecuteNonQuery()
         Exit Sub
 Merr:
         MsgBox("Error al intentar actualizar domicilio fiscal en Clientes  ", MsgBoxStyle.Critical, "Error en Actualizacion ")
