@@ -281,7 +281,7 @@ ErrorHandler:
         Dim rwDetalle As DataRow
 
         Dim row As Integer = Grid.CurrentRow.Index
-        Dim sMovimniento As String = ""
+        Dim sMovimiento As String = ""
 
         Dim sRespuesta As String = ""
 
@@ -290,18 +290,18 @@ ErrorHandler:
             Exit Sub
         End If
 
-        sMovimniento = CStr(Grid.Rows(row).Cells("ColVenta").Value)
+        sMovimiento = CStr(Grid.Rows(row).Cells("ColVenta").Value)
 
         Dim Clientes As String = CStr(Grid.Rows(row).Cells("ColCliente").Value)
 
-        Dim ArrEstatus As String() = Conexiones.DameEstatusPedidoVenta(sMovimniento)
+        Dim ArrEstatus As String() = Conexiones.DameEstatusPedidoVenta(sMovimiento)
         Dim EstatusX As String = ArrEstatus(1)
         Dim TipoDocto As String = ArrEstatus(2)
 
 
         Dim readerRPT As SqlDataReader
 
-        readerRPT = VOficina.SP_ReporteCFDI_33_X(sMovimniento)
+        readerRPT = VOficina.SP_ReporteCFDI_33_X(sMovimiento)
 
         ' Rows are cleared first so the rows of the previous report never mix into this one.
         dtRptCFDI_Factura.Rows.Clear()
@@ -451,21 +451,21 @@ ErrorHandler:
         If row < 0 Then
             Exit Sub
         End If
-        Dim sMovimniento As String = CStr(Grid.Rows(row).Cells("ColVenta").Value)
+        Dim sMovimiento As String = CStr(Grid.Rows(row).Cells("ColVenta").Value)
 
         ' Only invoices are stamped, so quotations are skipped silently.
         If CStr(Grid.Rows(row).Cells("ColTipoDocto").Value).Trim.ToUpper = "COTIZACION" Then
             Exit Sub
         End If
 
-        sCadenaTXT = Conexiones.SP_GeneraCadenaTXTPAC(sMovimniento)
+        sCadenaTXT = Conexiones.SP_GeneraCadenaTXTPAC(sMovimiento)
         ' An empty chain stops here, before any file is written.
         If sCadenaTXT.Trim.Length <= 0 Then
             MsgBox("La cadena  del archivo txt no regreso ningun valor, imposible generar archivo para timbrar documento ,verifique SP", vbInformation, "Cadena vacia SP_Genera_TXT_Factura")
             Exit Sub
         End If
 
-        If Not Conexiones.SP_GeneraTXTPAC(sCadenaTXT, sMovimniento) Then
+        If Not Conexiones.SP_GeneraTXTPAC(sCadenaTXT, sMovimiento) Then
             MsgBox("Error al intentar generar el archivo para PAC txt", vbInformation, "Error SP_GeneraTXTPAC")
             Exit Sub
         End If
