@@ -146,22 +146,22 @@ Partial Public Class CFDI_x4
         Dim ArchivoTemp As New XmlTextWriter(fileXml, System.Text.Encoding.UTF8)
         ' A prefix is declared only when its complement is present, so namespace declarations
         ' appear only for data that is actually written.
-        Dim lxntns As New XmlSerializerNamespaces
-        lxntns.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
-        lxntns.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
+        Dim nameSpaces As New XmlSerializerNamespaces
+        nameSpaces.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
+        nameSpaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
         If mTieneLeyenda Then
-            lxntns.Add("leyendasFisc", "http://www.sat.gob.mx/leyendasFiscales")
+            nameSpaces.Add("leyendasFisc", "http://www.sat.gob.mx/leyendasFiscales")
         End If
         If Not cPagos Is Nothing Then
-            lxntns.Add("pago20", "http://www.sat.gob.mx/Pagos20")
+            nameSpaces.Add("pago20", "http://www.sat.gob.mx/Pagos20")
         End If
         If Not cCartaPorte Is Nothing Then
-            lxntns.Add("cartaporte20", "http://www.sat.gob.mx/CartaPorte20")
+            nameSpaces.Add("cartaporte20", "http://www.sat.gob.mx/CartaPorte20")
         End If
         Dim Serializer As New XmlSerializer(GetType(Comprobante))
 
         Try
-            Serializer.Serialize(ArchivoTemp, myXML, lxntns)
+            Serializer.Serialize(ArchivoTemp, myXML, nameSpaces)
         Finally
             ' The writer must be closed before the AgregaSchemaLocation helpers rewrite the same file.
             ' XDocument.Load then reads the file with their changes included.
