@@ -113,7 +113,7 @@ Partial Public Class frmFact_Cli_Indirectos
                 EstatusPedidoVenta = DatosEstatusPedido(1)
                 ' Element 3 equal to "1" means the customer has authorized the document, and
                 ' address changes stop here. The returned array must hold at least four elements.
-                If DatosEstatusPedido(3).ToString.Trim.ToString.Trim = "1" Then
+                If DatosEstatusPedido(3).ToString.Trim = "1" Then
                     MsgBox("El Documento Seleccionado : " + Trim(sMovimientoSel) + " ya fue autorizado por el Cliente, no es Posible Modificarlo. Si desea cambiar la información de entrega, notifique al coordinador de ventas de la sucursal", MsgBoxStyle.Critical, "Estatus Incorrecto")
                     Exit Sub
                 End If
