@@ -107,7 +107,7 @@ Partial Public Class frmReFacturacion
             FrmCliSolicitaAutorizacion.txtTotal.Text = CStr(Grid.Rows(iPos).Cells("ColImporte").Value)
             FrmCliSolicitaAutorizacion.txtTabla.Text = "FACTURAS"
             FrmCliSolicitaAutorizacion.txtDeptoAutoriza.Text = "ALMACEN"
-            FrmCliSolicitaAutorizacion.txtMovimiento.Text = CStr(sMovimiento)
+            FrmCliSolicitaAutorizacion.txtMovimiento.Text = sMovimiento
             FrmCliSolicitaAutorizacion.txtConcepto.Text = CStr(Grid.Rows(iPos).Cells("ColConcepto").Value)
             ' The request timestamp is written as day/month/year.
             FrmCliSolicitaAutorizacion.txtFechaSolicitud.Text = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
