@@ -365,7 +365,7 @@ merr:
                             ' bypass update is called, so that call runs after this disposal.
                             Conexiones.Glb_cnnServer().Dispose()
 
-                            If CLI_SP_ActualizaRegCobranza_BYPASS(CStr(MovimientoDios.Trim))(0) = 0 Then
+                            If CLI_SP_ActualizaRegCobranza_BYPASS(MovimientoDios.Trim)(0) = 0 Then
                                 MsgBox("El Registro de Cobranza se ha actualizado " + MovimientoDios + " satisfactoriamente ", MsgBoxStyle.Information, "Registro Actualizado ")
                                 RellenaGrid()
                             Else
