@@ -334,19 +334,19 @@ merr:
         On Error GoTo merr
         Dim r As Integer
         Dim DatosCobro() As String
-        Dim MovimientoDios As String
+        Dim sMovimiento As String
 
         r = e.RowIndex
         ' A header click gives row index -1, which has no movement.
         If r < 0 Then Exit Sub
 
-        MovimientoDios = CStr(Grid.Rows(r).Cells("ColMovimiento").Value)
+        sMovimiento = CStr(Grid.Rows(r).Cells("ColMovimiento").Value)
 
 
 
         ' The movement's status and authorization are fetched on every click, whichever column was
         ' clicked. The action text is then taken from the cell itself.
-        DatosCobro = Conexiones.DameEstatusCLI_EdoCta(MovimientoDios)
+        DatosCobro = Conexiones.DameEstatusCLI_EdoCta(sMovimiento)
 
         EstatusMovimientoCob = DatosCobro(1)
         sAutorizado = DatosCobro(3)
@@ -358,18 +358,18 @@ merr:
                 Select Case sAccion
 
                     Case "ACTUALIZAR"
-                        If MsgBox("¿Deseas Actualizar el registro de Cobranza " + MovimientoDios + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualizar Movimiento") = MsgBoxResult.Yes Then
+                        If MsgBox("¿Deseas Actualizar el registro de Cobranza " + sMovimiento + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualizar Movimiento") = MsgBoxResult.Yes Then
 
 
                             ' The connection returned by Glb_cnnServer is disposed before the
                             ' bypass update is called, so that call runs after this disposal.
                             Conexiones.Glb_cnnServer().Dispose()
 
-                            If CLI_SP_ActualizaRegCobranza_BYPASS(MovimientoDios.Trim)(0) = 0 Then
-                                MsgBox("El Registro de Cobranza se ha actualizado " + MovimientoDios + " satisfactoriamente ", MsgBoxStyle.Information, "Registro Actualizado ")
+                            If CLI_SP_ActualizaRegCobranza_BYPASS(sMovimiento.Trim)(0) = 0 Then
+                                MsgBox("El Registro de Cobranza se ha actualizado " + sMovimiento + " satisfactoriamente ", MsgBoxStyle.Information, "Registro Actualizado ")
                                 RellenaGrid()
                             Else
-                                MsgBox("Ha ocurrido un error al intentar actualiza el Registro de Cobranza : " + MovimientoDios.Trim, MsgBoxStyle.Exclamation, "Operacion Cancelada ")
+                                MsgBox("Ha ocurrido un error al intentar actualiza el Registro de Cobranza : " + sMovimiento.Trim, MsgBoxStyle.Exclamation, "Operacion Cancelada ")
                             End If
 
                         End If
@@ -381,19 +381,19 @@ merr:
                         ' ends silently, with no message.
                         If UCase(Trim(EstatusMovimientoCob)) = "ACTUALIZAD" Then
                             If UCase(Trim(sAutorizado)) = "SI" Then
-                                If MsgBox("Deseas Cancelar el Movimiento de Cobranza : " + Trim(MovimientoDios) + " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar") = MsgBoxResult.Yes Then
+                                If MsgBox("Deseas Cancelar el Movimiento de Cobranza : " + Trim(sMovimiento) + " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar") = MsgBoxResult.Yes Then
                                     Dim cancelado As Boolean
                                     ' Movements that belong to the prior month go through the _PP
                                     ' cancellation routine. All others use the regular one.
-                                    If Conexiones.EsCancelacionMesAnterior(MovimientoDios.Trim) Then
-                                        cancelado = Conexiones.CLI_SP_CancelaRegistroCobranza_PP(MovimientoDios.Trim, "")
+                                    If Conexiones.EsCancelacionMesAnterior(sMovimiento.Trim) Then
+                                        cancelado = Conexiones.CLI_SP_CancelaRegistroCobranza_PP(sMovimiento.Trim, "")
                                     Else
-                                        cancelado = Conexiones.CLI_SP_CancelaRegistroCobranza(MovimientoDios.Trim, "")
+                                        cancelado = Conexiones.CLI_SP_CancelaRegistroCobranza(sMovimiento.Trim, "")
                                     End If
 
                                     ' A false result leaves the grid untouched and shows nothing.
                                     If cancelado Then
-                                        MsgBox("El movimiento " + MovimientoDios.Trim + " se cancelo satisfactoriamente ", MsgBoxStyle.Exclamation, "Atencion")
+                                        MsgBox("El movimiento " + sMovimiento.Trim + " se cancelo satisfactoriamente ", MsgBoxStyle.Exclamation, "Atencion")
                                         RellenaGrid()
                                     End If
                                 End If
