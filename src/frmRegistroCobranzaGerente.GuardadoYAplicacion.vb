@@ -494,8 +494,8 @@ merr:
         Try
             Dim hoy As Date = Date.Today
             ' After day 3 of the month this only warns. The user can still choose to continue.
-            If hoy.Day > 3 Then
-                If MsgBox("Los pagos tardios del cierre son para los primeros " & 3 & " DIAS del mes. Hoy es dia " & Date.Today.Day & ". ¿Aplicar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Pagos Gerente - Cierre") = MsgBoxResult.No Then
+            If hoy.Day > DIAS_VENTANA_CIERRE Then
+                If MsgBox("Los pagos tardios del cierre son para los primeros " & DIAS_VENTANA_CIERRE & " DIAS del mes. Hoy es dia " & Date.Today.Day & ". ¿Aplicar de todos modos?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Pagos Gerente - Cierre") = MsgBoxResult.No Then
                     Exit Sub
                 End If
             End If

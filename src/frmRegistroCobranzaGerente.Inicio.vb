@@ -87,8 +87,8 @@ Partial Public Class frmRegistroCobranzaGerente
         Text = "Pagos Gerente (Cierre - Bypass de periodo)"
 
         ' The warning appears from day 4 of the month on. Days 1 to 3 open without asking.
-        If Date.Today.Day > 3 Then
-            If MsgBox("Esta pantalla registra PAGOS TARDIOS del cierre y normalmente se usa en los primeros " & 3 & " DIAS del mes." & vbCrLf & "Hoy es dia " & Date.Today.Day & ". ¿Continuar de todos modos?",
+        If Date.Today.Day > DIAS_VENTANA_CIERRE Then
+            If MsgBox("Esta pantalla registra PAGOS TARDIOS del cierre y normalmente se usa en los primeros " & DIAS_VENTANA_CIERRE & " DIAS del mes." & vbCrLf & "Hoy es dia " & Date.Today.Day & ". ¿Continuar de todos modos?",
                       vbYesNo Or vbQuestion, "Pagos Gerente - Cierre") = vbNo Then
                 ' Close is posted to run after Load returns rather than called inside Load. The
                 ' Return skips all later setup, so the catalogs and grids stay unfilled on this
