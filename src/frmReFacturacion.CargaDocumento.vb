@@ -130,7 +130,7 @@ ErrorCancelar:
     ''' It returns True only when the key matched a row.
     ''' </summary>
     Public Function TraerDatosPedidoVenta(ByVal Cve_DoctoReFact As String) As Boolean
-        Dim Sm As String
+        Dim sSql As String
         Dim Dr As SqlClient.SqlDataReader
         Dim cmd As SqlClient.SqlCommand
 
@@ -138,65 +138,65 @@ ErrorCancelar:
 
         iOpcEx1 = 0
 
-        Sm = ""
+        sSql = ""
 
-        Sm = Sm & " Select V.movimiento, "
-        Sm = Sm & " Coalesce(Serie,'') as Serie,    "
-        Sm = Sm & " Folio,    "
-        Sm = Sm & " Fecha,    "
+        sSql = sSql & " Select V.movimiento, "
+        sSql = sSql & " Coalesce(Serie,'') as Serie,    "
+        sSql = sSql & " Folio,    "
+        sSql = sSql & " Fecha,    "
 
-        Sm = Sm & " V.id_sucursal,    "
-        Sm = Sm & " V.ID_Cliente,V.GpoCredito, "
-        Sm = Sm & " V.NomFac,         "
-        Sm = Sm & " V.entrecallesfac, "
-        Sm = Sm & " V.ColoniaFac,     "
-        Sm = Sm & " V.direccionfac,   "
-        Sm = Sm & " V.ciudadfac,      "
-        Sm = Sm & " V.edofac,         "
-        Sm = Sm & " V.PaisFac,Coalesce(V.c_Pais,'MEX') as c_Pais, "
-        Sm = Sm & " V.CPostalFac,     "
-        Sm = Sm & " V.rfc,            "
-        Sm = Sm & " V.NoCtaPago,      "
-        Sm = Sm & " V.tipocredito,    "
-        Sm = Sm & " V.tipodocto,      "
-        Sm = Sm & " V.concepto,       "
-        Sm = Sm & " V.Plazo,          "
+        sSql = sSql & " V.id_sucursal,    "
+        sSql = sSql & " V.ID_Cliente,V.GpoCredito, "
+        sSql = sSql & " V.NomFac,         "
+        sSql = sSql & " V.entrecallesfac, "
+        sSql = sSql & " V.ColoniaFac,     "
+        sSql = sSql & " V.direccionfac,   "
+        sSql = sSql & " V.ciudadfac,      "
+        sSql = sSql & " V.edofac,         "
+        sSql = sSql & " V.PaisFac,Coalesce(V.c_Pais,'MEX') as c_Pais, "
+        sSql = sSql & " V.CPostalFac,     "
+        sSql = sSql & " V.rfc,            "
+        sSql = sSql & " V.NoCtaPago,      "
+        sSql = sSql & " V.tipocredito,    "
+        sSql = sSql & " V.tipodocto,      "
+        sSql = sSql & " V.concepto,       "
+        sSql = sSql & " V.Plazo,          "
         ' Null catalog codes fall back to PPD, '99', P01 and MXN so the combos still receive a
         ' value.
-        Sm = Sm & " Coalesce(V.c_MetodoPago,'PPD') as c_MetodoPago,Coalesce(V.c_FormaPago,'99') as c_FormaPago, "
-        Sm = Sm & " Coalesce(V.c_UsoCFDI,'P01') as c_UsoCFDI,Coalesce(V.c_Moneda,'MXN') as c_Moneda, "
-        Sm = Sm & " V.tcambio,        "
-        Sm = Sm & " V.fechavence,     "
-        Sm = Sm & " V.Renglones,      "
-        Sm = Sm & " V.Articulos,      "
-        Sm = Sm & " V.Subtotal,       "
-        Sm = Sm & " V.impuestoart,    "
-        Sm = Sm & " V.Descuentoart,   "
-        Sm = Sm & " V.neto,           "
-        Sm = Sm & " V.TipoDocto,      "
-        Sm = Sm & " V.Estatus,        "
-        Sm = Sm & " V.Id_Vendedor,    "
-        Sm = Sm & " Coalesce(V.OC,'') as OC,           "
-        Sm = Sm & " Coalesce(V.Observaciones,'') as Observaciones,"
-        Sm = Sm & " V.Fum,            "
-        Sm = Sm & " V.id_Usuario,     "
+        sSql = sSql & " Coalesce(V.c_MetodoPago,'PPD') as c_MetodoPago,Coalesce(V.c_FormaPago,'99') as c_FormaPago, "
+        sSql = sSql & " Coalesce(V.c_UsoCFDI,'P01') as c_UsoCFDI,Coalesce(V.c_Moneda,'MXN') as c_Moneda, "
+        sSql = sSql & " V.tcambio,        "
+        sSql = sSql & " V.fechavence,     "
+        sSql = sSql & " V.Renglones,      "
+        sSql = sSql & " V.Articulos,      "
+        sSql = sSql & " V.Subtotal,       "
+        sSql = sSql & " V.impuestoart,    "
+        sSql = sSql & " V.Descuentoart,   "
+        sSql = sSql & " V.neto,           "
+        sSql = sSql & " V.TipoDocto,      "
+        sSql = sSql & " V.Estatus,        "
+        sSql = sSql & " V.Id_Vendedor,    "
+        sSql = sSql & " Coalesce(V.OC,'') as OC,           "
+        sSql = sSql & " Coalesce(V.Observaciones,'') as Observaciones,"
+        sSql = sSql & " V.Fum,            "
+        sSql = sSql & " V.id_Usuario,     "
         ' This sums the client's open balance over ACTUALIZAD documents in this invoice's
         ' currency. It gives 0 when there are none.
-        Sm = Sm & " (Select CoalEsce(Sum(d.SaldoDocto),0)  "
-        Sm = Sm & " From CLI_EdoCta d where d.id_cliente = C.id_cliente "
-        Sm = Sm & " And d.moneda =V.moneda and d.sEstatus='ACTUALIZAD') as saldoactual,"
-        Sm = Sm & " CoalEsce(c.plazo,0) as plazocli,"
-        Sm = Sm & " CoalEsce(c.limitecredito,0) as limite ,"
-        Sm = Sm & " CoalEsce(c.id_precio,0) as id_precio "
+        sSql = sSql & " (Select CoalEsce(Sum(d.SaldoDocto),0)  "
+        sSql = sSql & " From CLI_EdoCta d where d.id_cliente = C.id_cliente "
+        sSql = sSql & " And d.moneda =V.moneda and d.sEstatus='ACTUALIZAD') as saldoactual,"
+        sSql = sSql & " CoalEsce(c.plazo,0) as plazocli,"
+        sSql = sSql & " CoalEsce(c.limitecredito,0) as limite ,"
+        sSql = sSql & " CoalEsce(c.id_precio,0) as id_precio "
         ' This is an inner join, so an invoice whose client row is missing is reported as not
         ' found.
-        Sm = Sm & " From  Facturas V, Clientes C               "
-        Sm = Sm & " Where V.id_Cliente = C.id_Cliente "
+        sSql = sSql & " From  Facturas V, Clientes C               "
+        sSql = sSql & " Where V.id_Cliente = C.id_Cliente "
         ' This compares against the combined key from cmdConsultar_Click. The parameter is trimmed
         ' too, so trailing blanks on either side do not block a match.
-        Sm = Sm & " And rtrim(movimiento) + rtrim(V.id_Cliente)  = @Cve_DoctoReFact   "
+        sSql = sSql & " And rtrim(movimiento) + rtrim(V.id_Cliente)  = @Cve_DoctoReFact   "
 
-        cmd = New SqlClient.SqlCommand(Sm, Glb_cnnServer)
+        cmd = New SqlClient.SqlCommand(sSql, Glb_cnnServer)
         cmd.Parameters.AddWithValue("@Cve_DoctoReFact", Trim(Cve_DoctoReFact))
         Dr = cmd.ExecuteReader
 
