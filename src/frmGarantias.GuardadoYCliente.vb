@@ -157,14 +157,14 @@ Partial Public Class frmGarantias
                     mensaje = "Teclea el Plazo de entrega : [Dias] "
                     titulo = "Servicio de Flete de Articulos sin Existencia"
                     predeterminado = ""
-                    Dim var = InputBox(mensaje, titulo, predeterminado)
+                    Dim plazoEntrega = InputBox(mensaje, titulo, predeterminado)
                     ' Cancel returns an empty string, which is not numeric, so the prompt repeats
                     ' until a number is typed.
-                    While Not IsNumeric(var)
-                        var = InputBox(mensaje, titulo, predeterminado)
+                    While Not IsNumeric(plazoEntrega)
+                        plazoEntrega = InputBox(mensaje, titulo, predeterminado)
                     End While
 
-                    ListaDatosCotizacion(25) = var
+                    ListaDatosCotizacion(25) = plazoEntrega
                 End If
 
                 aregresos = Conexiones.CLI_SP_ModificaCotizacion(ListaDatosCotizacion)
