@@ -14,7 +14,7 @@ Partial Public Class frmReFacturacion
         ' number.
         On Error GoTo L1
 
-        Dim performance As String
+        Dim sTipoDocto As String
         Dim sPoliza As String
         Dim sStatus As String
         Dim iFilaSeleccionada As Integer
@@ -44,7 +44,7 @@ Partial Public Class frmReFacturacion
             Exit Sub
         Else
             sStatus = datarreglo(1)
-            performance = datarreglo(2)
+            sTipoDocto = datarreglo(2)
             sPoliza = datarreglo(3).ToString.Trim
             sAutorizado = datarreglo(4)
             sAccion = datarreglo(5)
@@ -154,7 +154,7 @@ Partial Public Class frmReFacturacion
 
                 ' A request for authorization is offered only for a REFACTURA document in CAPTURA
                 ' whose flag is still PEND.
-                If performance.Trim.ToUpper = "REFACTURA" Then
+                If sTipoDocto.Trim.ToUpper = "REFACTURA" Then
                     If UCase$(Trim(sStatus)) = "CAPTURA" Then
                         If UCase$(Trim(sAutorizado)) = "PEND" Then
                             ' An earlier pending request is looked up by the sale-and-customer
