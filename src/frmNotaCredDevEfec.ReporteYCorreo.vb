@@ -32,9 +32,9 @@ Partial Public Class frmNotaCredDevEfec
                 Exit Sub
             Else
                 sCat = dtDatosCotizacion(1)
-                sTipoDocto = CStr(dtDatosCotizacion(2))
-                sAutorizado = CStr(dtDatosCotizacion(3))
-                sAccion = CStr(dtDatosCotizacion(4))
+                sTipoDocto = dtDatosCotizacion(2)
+                sAutorizado = dtDatosCotizacion(3)
+                sAccion = dtDatosCotizacion(4)
             End If
 
 
@@ -58,7 +58,7 @@ Partial Public Class frmNotaCredDevEfec
                                 ' "SI" must match exactly here because only surrounding blanks are
                                 ' trimmed. The cancel branch upper-cases the flag before
                                 ' comparing.
-                                If sAutorizado.ToString().Trim = "SI" Then
+                                If sAutorizado.Trim = "SI" Then
                                     If MsgBox("¿Deseas Actualizar la " & sTipoDocto & " " & sCat & "? ", vbYesNo + vbQuestion, "Actualizar " & sTipoDocto) = vbNo Then
                                         Exit Sub
                                     Else
