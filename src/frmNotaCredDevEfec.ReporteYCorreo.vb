@@ -21,20 +21,20 @@ Partial Public Class frmNotaCredDevEfec
         If iRow >= 0 Then
             Cve_DoctoNCR = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCve_Documento").Value.ToString)
 
-            Dim dtDatosCotizacion() As String
+            Dim aStatus() As String
 
-            dtDatosCotizacion = DameEstatusCLI_EdoCta(Cve_DoctoNCR)
+            aStatus = DameEstatusCLI_EdoCta(Cve_DoctoNCR)
             ' A "0" in the first element means no status record exists for this key, so no column
             ' action runs. Elements 1 to 4 hold the category, document type, authorization flag
             ' and action, in that order.
-            If dtDatosCotizacion(0) = "0" Then
+            If aStatus(0) = "0" Then
                 MsgBox("No se ha podido localizar informacion para la cotizacion : " & Cve_DoctoNCR, MsgBoxStyle.Exclamation, "Error al verificar datos de cotizacion")
                 Exit Sub
             Else
-                sCat = dtDatosCotizacion(1)
-                sTipoDocto = dtDatosCotizacion(2)
-                sAutorizado = dtDatosCotizacion(3)
-                sAccion = dtDatosCotizacion(4)
+                sCat = aStatus(1)
+                sTipoDocto = aStatus(2)
+                sAutorizado = aStatus(3)
+                sAccion = aStatus(4)
             End If
 
 
@@ -212,7 +212,7 @@ Err_Grid:
 
         Dim rptFormaPedido As FrmReporte
 
-        Dim dtDatosCotizacion() As String
+        Dim aStatus() As String
         Dim sCat As String
         Dim sPoliza As String
         Dim drReporteFactura As SqlDataReader
@@ -223,9 +223,9 @@ Err_Grid:
             Cve_DoctoNCR = Grid.Rows(iRow).Cells("ColCve_Documento").Value
             sId_Cliente = Grid.Rows(iRow).Cells("ColCliente").Value
 
-            dtDatosCotizacion = DameEstatusCLI_EdoCta(Cve_DoctoNCR)
-            sCat = dtDatosCotizacion(1)
-            sPoliza = dtDatosCotizacion(2)
+            aStatus = DameEstatusCLI_EdoCta(Cve_DoctoNCR)
+            sCat = aStatus(1)
+            sPoliza = aStatus(2)
 
 
             ' Printing needs the status category to read exactly "ACTUALIZAD" after trimming and
