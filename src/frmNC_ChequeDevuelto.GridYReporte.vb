@@ -49,7 +49,7 @@ Partial Public Class frmNC_ChequeDevuelto
             RowTemDetalle("unidadvta") = "N/A"
             RowTemDetalle("cantidad") = 1
             RowTemDetalle("Disponible") = 1
-            RowTemDetalle("preciovta") = CDbl(Subtotal)
+            RowTemDetalle("preciovta") = Subtotal
             RowTemDetalle("iva") = 16.0
             RowTemDetalle("impiva") = FormatNumber(Impuestos, 2)
             RowTemDetalle("importe") = FormatNumber((Subtotal), 2)
@@ -105,7 +105,7 @@ HayError:
                             If EstatusCotizacion.Trim().ToUpper() = "CAPTURA" Then
                                 ' Updating needs both the CAPTURA status and an authorization flag
                                 ' of "SI". Any other flag leaves without a message.
-                                If sAutorizado.ToString().Trim() = "SI" Then
+                                If sAutorizado.Trim() = "SI" Then
                                     Dim response As DialogResult
                                     response = MsgBox("¿Deseas Actualizar la " + EstatusNC + " " + DoctoNCA + "? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Actualizar " + EstatusNC)
                                     If response = DialogResult.No Then
