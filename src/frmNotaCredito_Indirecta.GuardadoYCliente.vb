@@ -325,7 +325,7 @@ Errs:
             RowTemDetalle("unidadvta") = "N/A"
             RowTemDetalle("cantidad") = 1
             RowTemDetalle("Disponible") = 1
-            RowTemDetalle("preciovta") = CDbl(PrecioTot)
+            RowTemDetalle("preciovta") = PrecioTot
             RowTemDetalle("iva") = 16.0
             RowTemDetalle("impiva") = FormatNumber(X, 2)
             RowTemDetalle("importe") = FormatNumber(PrecioTot, 2)
