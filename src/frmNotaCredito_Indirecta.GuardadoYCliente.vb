@@ -291,28 +291,28 @@ Errs:
     ''' </summary>
     Private Sub cmdQuitarArt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error GoTo Salir
-        Dim Z() As DataRow
+        Dim Filas() As DataRow
         ' Deleting an added row removes it, while a row loaded from the database is only marked
         ' Deleted until changes are accepted.
-        Z = dtDetallePedidoVta.Select("CodigoArticulo='---'", "")
-        For i As Integer = 0 To Z.Length - 1
-            Z(i).Delete()
+        Filas = dtDetallePedidoVta.Select("CodigoArticulo='---'", "")
+        For i As Integer = 0 To Filas.Length - 1
+            Filas(i).Delete()
         Next
 
         ' Counts only rows flagged as on order. Without any, no freight line is added.
         If dtDetallePedidoVta.Compute("count(codigoArticulo)", "SobrePedido=1") > 0 Then
 
             Dim PrecioTot As Double = 0
-            Z = dtDetallePedidoVta.Select("SobrePedido=1", "")
-            For Each FilaDetalle In Z
+            Filas = dtDetallePedidoVta.Select("SobrePedido=1", "")
+            For Each FilaDetalle In Filas
                 ' Freight is the surcharge percentage of each on-order line. For example, price
                 ' 200, quantity 3 and 10% give 60. With 16% IVA that is 9.60, for a subtotal of
                 ' 69.60.
                 PrecioTot += FilaDetalle("PrecioVta") * FilaDetalle("Cantidad") * (FilaDetalle("Porc_Sobre_Pedido") / 100)
             Next
             ' The fixed 16% here matches the iva value written to the freight row.
-            Dim X As Double = PrecioTot * 0.16
-            Dim Subtotal As Double = PrecioTot + X
+            Dim Impuestos As Double = PrecioTot * 0.16
+            Dim Subtotal As Double = PrecioTot + Impuestos
 
             RowTemDetalle = dtDetallePedidoVta.NewRow
             RowTemDetalle("Movimiento") = txtMovimiento.Text.Trim
@@ -327,7 +327,7 @@ Errs:
             RowTemDetalle("Disponible") = 1
             RowTemDetalle("preciovta") = PrecioTot
             RowTemDetalle("iva") = 16.0
-            RowTemDetalle("impiva") = FormatNumber(X, 2)
+            RowTemDetalle("impiva") = FormatNumber(Impuestos, 2)
             RowTemDetalle("importe") = FormatNumber(PrecioTot, 2)
             RowTemDetalle("porcdscto") = 0.0
             RowTemDetalle("dscto") = FormatNumber(0, 2)
