@@ -11,7 +11,7 @@ Partial Public Class frmNotaCargo
 
     Public Sub EnviarNCA()
         On Error GoTo L1
-        Dim cn As SqlDataReader
+        Dim dr As SqlDataReader
         Dim correos As String = ""
         Dim destinatarios As String = ""
         Dim contCorreos As Integer = 0
@@ -20,85 +20,85 @@ Partial Public Class frmNotaCargo
         Dim NombreDocto As String
         NombreDocto = "PDF y XML de Nota Cargo"
 
-        cn = SP_ReporteCFDI_33_B(DoctoNCA)
+        dr = SP_ReporteCFDI_33_B(DoctoNCA)
         ' Cleared so the report and the PDF hold only the rows of this note.
         dtRptCFDI_NCR.Rows.Clear()
 
-        While cn.Read
+        While dr.Read
 
             rw = dtRptCFDI_NCR.NewRow
-            rw("uuid") = cn("uuid").ToString()
-            rw("fechatimbrado") = cn("fechatimbrado").ToString()
-            rw("sellocfd") = cn("sellocfd").ToString()
-            rw("sellosat") = cn("sellosat").ToString()
-            rw("nocertificado") = cn("nocertificado").ToString()
-            rw("nocertificadosat") = cn("nocertificadosat").ToString()
-            rw("cadenasat") = cn("cadenasat").ToString()
-            rw("nombreempresa") = cn("nombreempresa").ToString()
-            rw("detalle1") = cn("detalle1").ToString()
-            rw("telefonoempresa") = cn("telefonoempresa").ToString()
-            rw("detalle2") = cn("detalle2").ToString()
-            rw("rfcempresa") = cn("rfcempresa").ToString()
-            rw("lugarexpedicion") = cn("lugarexpedicion").ToString()
-            rw("regimenfiscal") = cn("regimenfiscal").ToString()
-            rw("usocfdi") = cn("usocfdi").ToString()
-            rw("metodopago") = cn("metodopago").ToString()
-            rw("formapago") = cn("formapago").ToString()
-            rw("noctapago") = cn("noctapago").ToString()
-            rw("moneda") = cn("moneda").ToString()
-            rw("tcambio") = cn("tcambio").ToString()
-            rw("observaciones") = cn("observaciones").ToString()
+            rw("uuid") = dr("uuid").ToString()
+            rw("fechatimbrado") = dr("fechatimbrado").ToString()
+            rw("sellocfd") = dr("sellocfd").ToString()
+            rw("sellosat") = dr("sellosat").ToString()
+            rw("nocertificado") = dr("nocertificado").ToString()
+            rw("nocertificadosat") = dr("nocertificadosat").ToString()
+            rw("cadenasat") = dr("cadenasat").ToString()
+            rw("nombreempresa") = dr("nombreempresa").ToString()
+            rw("detalle1") = dr("detalle1").ToString()
+            rw("telefonoempresa") = dr("telefonoempresa").ToString()
+            rw("detalle2") = dr("detalle2").ToString()
+            rw("rfcempresa") = dr("rfcempresa").ToString()
+            rw("lugarexpedicion") = dr("lugarexpedicion").ToString()
+            rw("regimenfiscal") = dr("regimenfiscal").ToString()
+            rw("usocfdi") = dr("usocfdi").ToString()
+            rw("metodopago") = dr("metodopago").ToString()
+            rw("formapago") = dr("formapago").ToString()
+            rw("noctapago") = dr("noctapago").ToString()
+            rw("moneda") = dr("moneda").ToString()
+            rw("tcambio") = dr("tcambio").ToString()
+            rw("observaciones") = dr("observaciones").ToString()
 
-            rw("tipodocto") = cn("tipodocto").ToString()
-            rw("seriefiscal") = cn("seriefiscal").ToString()
-            rw("folio") = cn("folio").ToString()
+            rw("tipodocto") = dr("tipodocto").ToString()
+            rw("seriefiscal") = dr("seriefiscal").ToString()
+            rw("folio") = dr("folio").ToString()
             ' Serie_Folio and the vendor mail keep the values of the last row read. They feed the
             ' subject and the CC list below.
-            Serie_Folio = cn("seriefiscal").ToString() & " " & cn("folio").ToString()
-            rw("fecha") = Format(cn("fecha"), "dd/MM/yyyy HH:mm:ss")
+            Serie_Folio = dr("seriefiscal").ToString() & " " & dr("folio").ToString()
+            rw("fecha") = Format(dr("fecha"), "dd/MM/yyyy HH:mm:ss")
             rw("movimiento") = DoctoNCA
-            rw("id_cliente") = cn("id_cliente").ToString()
-            rw("nombre") = cn("nombre").ToString()
-            rw("rfc") = cn("rfc").ToString()
-            rw("direccion") = cn("direccion").ToString()
-            rw("entrecalles") = cn("entrecalles").ToString()
-            rw("colonia") = cn("colonia").ToString()
-            rw("ciudad") = cn("ciudad").ToString()
-            rw("edo") = cn("edo").ToString()
-            rw("pais") = cn("pais").ToString()
-            rw("cp") = cn("cp").ToString()
-            rw("concepto") = cn("concepto").ToString()
-            rw("id_vendedor") = cn("id_vendedor").ToString()
-            rw("nombrevendedor") = cn("nombrevendedor").ToString()
-            rw("emailvendedor") = cn("emailvendedor").ToString()
-            NetVariables.Glb_MailVendedor = cn("emailvendedor").ToString()
-            rw("c_claveprodserv") = cn("c_claveprodserv").ToString()
-            rw("c_claveunidad") = cn("c_claveunidad").ToString()
-            rw("articulo") = cn("articulo").ToString()
-            rw("descripcion") = cn("descripcion").ToString()
-            rw("unidadvta") = cn("unidadvta").ToString()
-            rw("cantidad") = cn("cantidad").ToString()
-            rw("precioventa") = cn("importe").ToString()
+            rw("id_cliente") = dr("id_cliente").ToString()
+            rw("nombre") = dr("nombre").ToString()
+            rw("rfc") = dr("rfc").ToString()
+            rw("direccion") = dr("direccion").ToString()
+            rw("entrecalles") = dr("entrecalles").ToString()
+            rw("colonia") = dr("colonia").ToString()
+            rw("ciudad") = dr("ciudad").ToString()
+            rw("edo") = dr("edo").ToString()
+            rw("pais") = dr("pais").ToString()
+            rw("cp") = dr("cp").ToString()
+            rw("concepto") = dr("concepto").ToString()
+            rw("id_vendedor") = dr("id_vendedor").ToString()
+            rw("nombrevendedor") = dr("nombrevendedor").ToString()
+            rw("emailvendedor") = dr("emailvendedor").ToString()
+            NetVariables.Glb_MailVendedor = dr("emailvendedor").ToString()
+            rw("c_claveprodserv") = dr("c_claveprodserv").ToString()
+            rw("c_claveunidad") = dr("c_claveunidad").ToString()
+            rw("articulo") = dr("articulo").ToString()
+            rw("descripcion") = dr("descripcion").ToString()
+            rw("unidadvta") = dr("unidadvta").ToString()
+            rw("cantidad") = dr("cantidad").ToString()
+            rw("precioventa") = dr("importe").ToString()
 
-            rw("importeart") = cn("importe").ToString()
-            rw("ivaart") = cn("iva_art").ToString()
-            rw("impuesto") = cn("impuesto").ToString()
+            rw("importeart") = dr("importe").ToString()
+            rw("ivaart") = dr("iva_art").ToString()
+            rw("impuesto") = dr("impuesto").ToString()
 
-            rw("impuestoart") = cn("impuestoArt").ToString()
-            rw("subtotalart") = cn("importe").ToString()
-            rw("subtotal") = cn("importe").ToString()
-            rw("impuestos") = cn("impuestoArt").ToString()
-            rw("total") = cn("total").ToString()
-            rw("Cfdi_TipoRelacion") = cn("Cfdi_TipoRelacion").ToString()
-            rw("CFDI_Rel") = cn("CFDI_Relacionados").ToString()
+            rw("impuestoart") = dr("impuestoArt").ToString()
+            rw("subtotalart") = dr("importe").ToString()
+            rw("subtotal") = dr("importe").ToString()
+            rw("impuestos") = dr("impuestoArt").ToString()
+            rw("total") = dr("total").ToString()
+            rw("Cfdi_TipoRelacion") = dr("Cfdi_TipoRelacion").ToString()
+            rw("CFDI_Rel") = dr("CFDI_Relacionados").ToString()
             Dim sNumeroLetras As String = ""
             Dim cbb As String = ""
 
             ' Amount in words, built from the note total and its currency code.
-            sNumeroLetras = Conexiones.NumeroaPesos(cn("total"), cn("c_Moneda").ToString())
+            sNumeroLetras = Conexiones.NumeroaPesos(dr("total"), dr("c_Moneda").ToString())
             rw("ImporteconLetra") = sNumeroLetras.Trim
             ' Leemos el docuemnto y extraemos sus datos
-            cbb = cn("cbb").ToString
+            cbb = dr("cbb").ToString
 
 
             ' Generamos QR CFDI 3.3
@@ -113,7 +113,7 @@ Partial Public Class frmNotaCargo
 
 
         End While
-        cn.Close()
+        dr.Close()
 
         Dim mMailVdedor As String
 
@@ -511,7 +511,7 @@ L0:
     Public Sub CargaFactura()
         Dim Cmd As SqlClient.SqlCommand
         Dim Sql As String = ""
-        Dim cn As SqlClient.SqlDataReader
+        Dim dr As SqlClient.SqlDataReader
         On Error GoTo L0
         ' Reset first so the amount handlers stay idle when no invoice matches or the query fails.
         ' Only a found row sets it back to 1.
@@ -552,42 +552,42 @@ L0:
 
         Cmd = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
         Cmd.Parameters.AddWithValue("@movimiento", Trim(txtMovimientoFactura.Text))
-        cn = Cmd.ExecuteReader()
+        dr = Cmd.ExecuteReader()
 
-        If cn.HasRows Then
-            While cn.Read
+        If dr.HasRows Then
+            While dr.Read
 
-                lblTipoDocto.Text = Trim(cn("TipoDocto"))
-                txtFolioFactura.Text = Trim(cn("Folio"))
+                lblTipoDocto.Text = Trim(dr("TipoDocto"))
+                txtFolioFactura.Text = Trim(dr("Folio"))
 
-                txtSerieFactura.Text = cn("SerieFiscal").ToString.Trim()
+                txtSerieFactura.Text = dr("SerieFiscal").ToString.Trim()
 
                 If TxtCliente.Text.Trim() = "000000" Then
                     iCambiaCliente = 1
                 End If
 
-                txtObservaciones.Text = Trim(cn("Observaciones"))
-                txtCtaBancaria.Text = Trim(cn("NoCtaPago"))
+                txtObservaciones.Text = Trim(dr("Observaciones"))
+                txtCtaBancaria.Text = Trim(dr("NoCtaPago"))
 
-                CboFormaPago.SelectedValue = cn("c_FormaPago")
-                CboMoneda.SelectedValue = Trim(cn("c_Moneda"))
-                txtTipoCambio.Text = Trim(cn("tcambio"))
+                CboFormaPago.SelectedValue = dr("c_FormaPago")
+                CboMoneda.SelectedValue = Trim(dr("c_Moneda"))
+                txtTipoCambio.Text = Trim(dr("tcambio"))
                 ' The vendor list is refilled for this client and branch before the vendor is
                 ' selected, so the selected value can be found in it.
                 pubRellenarCboVendedores(CboVendedor, False, RTrim(TxtCliente.Text), Trim(cboSucursal.Text))
-                CboVendedor.SelectedValue = cn("id_vendedor")
-                iPlazo = Val(cn("PlazoCli"))
-                iPrecioxCliente = Val(cn("id_precio"))
+                CboVendedor.SelectedValue = dr("id_vendedor")
+                iPlazo = Val(dr("PlazoCli"))
+                iPrecioxCliente = Val(dr("id_precio"))
             End While
 
             iOpcEx1 = 1
 
         End If
-        cn.Close()
-        cn = Nothing
+        dr.Close()
+        dr = Nothing
         Exit Sub
 L0:
-        cn = Nothing
+        dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDevolucion )")
         Exit Sub
 
