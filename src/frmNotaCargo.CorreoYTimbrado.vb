@@ -267,7 +267,7 @@ L1:
 
         ' EnviarNCA reads DoctoNCA, so it is set from the current row before the call.
         DoctoNCA = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCve_Documento").Value.ToString()
-        Dim gg = Conexiones.DameEstatusCLI_EdoCta(DoctoNCA)
+        Dim aStatus = Conexiones.DameEstatusCLI_EdoCta(DoctoNCA)
         ClienteID = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCliente").Value.ToString()
         ' Only stamped documents, those with a UUID, can be sent.
         If Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColUUID").Value.ToString() <> "" Then
