@@ -7,7 +7,7 @@ Partial Public Class frmNCGarantias
         On Error GoTo ErrorFunc
 
         Dim cmd As SqlCommand
-        Dim dt As SqlDataReader
+        Dim dr As SqlDataReader
         Dim sSQL As String
         Dim Contador As Integer
         sSQL = ""
@@ -52,7 +52,7 @@ Partial Public Class frmNCGarantias
             cmd.Parameters.AddWithValue("@Movimiento", Movimiento.Trim)
         End If
         cmd.Parameters.AddWithValue("@MovimientoFact", MovimientoFact.Trim)
-        dt = cmd.ExecuteReader
+        dr = cmd.ExecuteReader
 
         Contador = 0
         Cursor = Cursors.WaitCursor
@@ -61,36 +61,36 @@ Partial Public Class frmNCGarantias
         ' so a movement with no lines leaves an empty grid.
         dtDetalleNCRGarantias.Rows.Clear()
 
-        If dt.HasRows = True Then
-            While dt.Read
+        If dr.HasRows = True Then
+            While dr.Read
                 RowTemDetalle = dtDetalleNCRGarantias.NewRow
 
                 ' Trim on the raw reader value assumes article and line are never DBNull. The
                 ' other columns keep the COALESCE defaults from the query.
-                RowTemDetalle("articulo") = Trim(dt("articulo"))
-                RowTemDetalle("renglon") = Trim(dt("renglon"))
-                RowTemDetalle("Descripcion") = dt("concepto").ToString.Trim
-                RowTemDetalle("CantFact") = dt("CantFact")
-                RowTemDetalle("cantidad") = dt("cantidad")
-                RowTemDetalle("unidadvta") = dt("unidadvta")
-                RowTemDetalle("preciovta") = dt("precioventa")
-                RowTemDetalle("iva") = dt("iva")
-                RowTemDetalle("Porcdscto") = dt("porcdscto")
-                RowTemDetalle("impuesto") = dt("impuesto")
-                RowTemDetalle("impuestofact") = dt("impuestofact")
-                RowTemDetalle("importeFact") = dt("importeFact")
-                RowTemDetalle("importeGarantia") = dt("importe")
-                RowTemDetalle("dsctoFact") = dt("dsctoFact")
-                RowTemDetalle("dscto") = dt("dscto")
-                RowTemDetalle("subtotal") = dt("subtotal")
-                RowTemDetalle("subtotalfact") = dt("subtotalfact")
+                RowTemDetalle("articulo") = Trim(dr("articulo"))
+                RowTemDetalle("renglon") = Trim(dr("renglon"))
+                RowTemDetalle("Descripcion") = dr("concepto").ToString.Trim
+                RowTemDetalle("CantFact") = dr("CantFact")
+                RowTemDetalle("cantidad") = dr("cantidad")
+                RowTemDetalle("unidadvta") = dr("unidadvta")
+                RowTemDetalle("preciovta") = dr("precioventa")
+                RowTemDetalle("iva") = dr("iva")
+                RowTemDetalle("Porcdscto") = dr("porcdscto")
+                RowTemDetalle("impuesto") = dr("impuesto")
+                RowTemDetalle("impuestofact") = dr("impuestofact")
+                RowTemDetalle("importeFact") = dr("importeFact")
+                RowTemDetalle("importeGarantia") = dr("importe")
+                RowTemDetalle("dsctoFact") = dr("dsctoFact")
+                RowTemDetalle("dscto") = dr("dscto")
+                RowTemDetalle("subtotal") = dr("subtotal")
+                RowTemDetalle("subtotalfact") = dr("subtotalfact")
                 RowTemDetalle("MovimientoFact") = MovimientoFact.Trim
                 RowTemDetalle("MovimientoGarantia") = Movimiento.Trim
-                RowTemDetalle("c_ClaveUnidad") = dt("c_ClaveUnidad")
-                RowTemDetalle("c_ClaveProdServ") = dt("c_ClaveProdServ")
-                RowTemDetalle("c_Impuesto") = dt("c_Impuesto")
-                RowTemDetalle("c_TipoFactor") = dt("c_TipoFactor")
-                RowTemDetalle("c_Tasa") = dt("c_Tasa")
+                RowTemDetalle("c_ClaveUnidad") = dr("c_ClaveUnidad")
+                RowTemDetalle("c_ClaveProdServ") = dr("c_ClaveProdServ")
+                RowTemDetalle("c_Impuesto") = dr("c_Impuesto")
+                RowTemDetalle("c_TipoFactor") = dr("c_TipoFactor")
+                RowTemDetalle("c_Tasa") = dr("c_Tasa")
                 dtDetalleNCRGarantias.Rows.Add(RowTemDetalle)
             End While
         End If
@@ -108,13 +108,13 @@ Partial Public Class frmNCGarantias
         ' after three rows.
         Text = My.Application.Info.ProductName + " (" + CStr(Contador) + ") Renglones "
 
-        dt.Close()
-        dt = Nothing
+        dr.Close()
+        dr = Nothing
         Exit Sub
 ErrorFunc:
         Cursor = Cursors.Default
-        If dt IsNot Nothing Then dt.Close()
-        dt = Nothing
+        If dr IsNot Nothing Then dr.Close()
+        dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error ( RellenaGridDetalle )")
     End Sub
 
