@@ -62,7 +62,7 @@ Err_Handler:
         On Error Resume Next
         ' Client search only runs while AccionNCRGarantias is 1 or 2. In any other mode the button
         ' does nothing.
-        If AccionNCRGarantias = 1 Or AccionNCRGarantias = 2 Then
+        If AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Then
             frmSelCliente.ShowDialog()
             TxtCliente.Text = Glb_IdCliente
             CargaDatosCliente()
@@ -261,7 +261,7 @@ Err_Handler:
 
         End If
 
-        If AccionNCRGarantias = 1 Or AccionNCRGarantias = 2 Then
+        If AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Then
 
             ' The selection dialog is filtered by the current client's id.
             frmSelFacturas.txtId_Cliente.Text = TxtCliente.Text.Trim()
@@ -391,7 +391,7 @@ Err_Handler:
         Dim CantFact As Double = 0
 
         'Se Actualiza los datos
-        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLENGARANTIA" And (AccionNCRGarantias = 1 Or AccionNCRGarantias = 2) Then
+        If GridArti.Rows.Count > 0 And GridArti.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLENGARANTIA" And (AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod) Then
 
             'Conversion de variables
             dCantidad = Val(GridArti.Rows(e.RowIndex).Cells("ColFacturado").Value)

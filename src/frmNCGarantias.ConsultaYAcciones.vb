@@ -117,7 +117,7 @@ L0:
     Private Sub cmdNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
         ' The mode values set by these handlers (1 new, 2 modify, 3 view, 4 cancel) decide what
         ' CmdAceptar and txtCliente_LostFocus do.
-        AccionNCRGarantias = 1
+        AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias
 
         DesActivaAcciones()
         ActivaOpciones()
@@ -136,7 +136,7 @@ L0:
             Exit Sub
         End If
 
-        AccionNCRGarantias = 2
+        AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod
 
         ' The form is cleared before the status check, so it is also left empty when the edit is
         ' refused.
@@ -178,7 +178,7 @@ L0:
             Exit Sub
         End If
 
-        AccionNCRGarantias = 3
+        AccionNCRGarantias = evTipoAccionNCRGarantias.InicioNCRGarantias
 
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNCRGarantia").Value.ToString
 
@@ -200,7 +200,7 @@ L0:
         Dim CvePedido As String, Status As String, MovPedido As String
         Dim Fila As Integer
 
-        AccionNCRGarantias = 4
+        AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Eli
 
         ' CurrentRow is Nothing when the grid has no current row, and -1 marks that case for the
         ' check below.
@@ -378,7 +378,7 @@ L0:
     Private Sub CmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAceptar.Click
 
         ' Validation applies only to new (1) and modify (2) modes.
-        If AccionNCRGarantias = 1 Or AccionNCRGarantias = 2 Then
+        If AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Then
 
             If TxtCliente.Text.Trim.Length <= 0 Then
 
@@ -422,7 +422,7 @@ L0:
 
         ' Only mode 1 has a case here. In every other mode the form is simply reset below.
         Select Case AccionNCRGarantias
-            Case 1 'Nuevo
+            Case evTipoAccionNCRGarantias.NuevaNCRGarantias 'Nuevo
 
                 Tabla = CLI_SP_InsertaNCRGarantiaCaptura(dtDetalleNCRGarantias, txtMovimientoFactura.Text, TipoGarantia, TxtConcepto.Text, CStr(DpFecha.Value))
 
@@ -456,7 +456,7 @@ L0:
         ' Client data loads only for non-empty text in new or modify mode, so view mode never
         ' overwrites the loaded values.
         If TxtCliente.Text.Trim.Length > 0 Then
-            If AccionNCRGarantias = 1 Or AccionNCRGarantias = 2 Then
+            If AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Then
                 CargaDatosCliente()
             End If
         End If
