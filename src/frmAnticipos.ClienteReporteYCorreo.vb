@@ -277,7 +277,7 @@ hayerror:
         On Error GoTo hayerror
         ' If there is no current row, CurrentRow is Nothing and the error handler shows the
         ' message instead.
-        iRenglon = CType(Grid.CurrentRow.Index, Integer)
+        iRenglon = Grid.CurrentRow.Index
         If iRenglon < 0 Then
             Exit Sub
         End If
@@ -499,7 +499,7 @@ hayerror:
     Private Sub btnTimbrar_Click(sender As Object, e As EventArgs) Handles btnTimbrar.Click
         Dim iRenglon As Integer, sDocumento As String, sCliente As String
         If Grid.Rows.Count > 0 Then
-            iRenglon = CType(Grid.CurrentRow.Index, Integer)
+            iRenglon = Grid.CurrentRow.Index
             If iRenglon >= 0 Then
                 sDocumento = Grid.Rows(iRenglon).Cells("ColCve_Documento").Value.ToString.Trim
                 sCliente = Grid.Rows(iRenglon).Cells("ColCliente").Value.ToString.Trim

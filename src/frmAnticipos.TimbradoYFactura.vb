@@ -158,7 +158,7 @@ Partial Public Class frmAnticipos
         cmduc.Parameters.AddWithValue("@pais", CboPaisCli.Text.Trim)
         ' The postal code is upper-cased but, unlike the other fields, not trimmed.
         cmduc.Parameters.AddWithValue("@cpostal", txtCPCli.Text.ToUpper)
-        cmduc.Parameters.AddWithValue("@id_empresa", CStr(Glb_Id_Empresa))
+        cmduc.Parameters.AddWithValue("@id_empresa", Glb_Id_Empresa)
         cmduc.Parameters.AddWithValue("@id_cliente", TxtCliente.Text.Trim)
         cmduc.ExecuteNonQuery()
         Exit Sub
