@@ -1,4 +1,4 @@
-' Small working replacement for the few members of iTextSharp that src/frmAbcRebates.6.vb calls
+' Small working replacement for the few members of iTextSharp that src/frmAbcRebates.PdfFacturas.vb calls
 ' (Document, PageSize.A4, PdfWriter.GetInstance, Image.GetInstance(System.Drawing.Image,
 ' ImageFormat), ScaleToFit, Alignment). The served iTextSharp.LGPLv2.Core has the same namespaces
 ' but no Image.GetInstance for a System.Drawing image, so this writes the PDF itself: one or more
