@@ -27,32 +27,32 @@ ManejaError:
     End Sub
 
     Private Sub RellenaGrid_Rel_Cli_Suc(sId_Cliente As String)
-        Dim i As SqlClient.SqlDataReader
+        Dim Dr As SqlClient.SqlDataReader
 
         On Error GoTo ManejaError
 
-        i = CLI_SP_Rel_Suc_Ven_Cli(sId_Cliente)
+        Dr = CLI_SP_Rel_Suc_Ven_Cli(sId_Cliente)
 
         Me.Cursor = Cursors.WaitCursor
         ' Cleared first so that reloading for another customer does not keep earlier rows.
         Me.dgvClienteSucursal.Rows.Clear()
-        If i.HasRows Then
-            Do While i.Read
+        If Dr.HasRows Then
+            Do While Dr.Read
                 ' Values are added by position, so this order must match the column order of
                 ' dgvClienteSucursal: branch, rep id, rep name, then address parts, country code,
                 ' exterior and interior number.
-                Me.dgvClienteSucursal.Rows.Add(Trim(i.Item("Id_Sucursal")), Trim(i.Item("Id_vendedor")), Trim(i.Item("Vendedor")), Trim(i.Item("Direccion")), Trim(i.Item("entrecalles")), Trim(i.Item("colonia")), Trim(i.Item("cpostal")), Trim(i.Item("ciudad")), Trim(i.Item("edo")), Trim(i.Item("pais")), Trim(i.Item("c_pais")), Trim(i.Item("NoExterior")), Trim(i.Item("NoInterior")))
+                Me.dgvClienteSucursal.Rows.Add(Trim(Dr.Item("Id_Sucursal")), Trim(Dr.Item("Id_vendedor")), Trim(Dr.Item("Vendedor")), Trim(Dr.Item("Direccion")), Trim(Dr.Item("entrecalles")), Trim(Dr.Item("colonia")), Trim(Dr.Item("cpostal")), Trim(Dr.Item("ciudad")), Trim(Dr.Item("edo")), Trim(Dr.Item("pais")), Trim(Dr.Item("c_pais")), Trim(Dr.Item("NoExterior")), Trim(Dr.Item("NoInterior")))
             Loop
         End If
-        i.Close()
-        i = Nothing
+        Dr.Close()
+        Dr = Nothing
 
         Me.Cursor = Cursors.Default
         Exit Sub
 ManejaError:
         Me.Cursor = Cursors.Default
-        If i IsNot Nothing Then i.Close()
-        i = Nothing
+        If Dr IsNot Nothing Then Dr.Close()
+        Dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid_Rel_Cli_Suc )")
     End Sub
 
