@@ -313,15 +313,15 @@ Error_Renamed:
                 sFile = Path.Combine(sFile, "Factura.JPG")
                 ' ColImg holds the raw FacturaFirmada bytes loaded by RellenarGridFacturas. The
                 ' text "VER IMG" is only set when those bytes are not null.
-                Dim bytess As Byte() = dgvFacturasFirmadas.Rows(dgvFacturasFirmadas.CurrentCell.RowIndex).Cells("ColImg").Value
+                Dim BytesImagen As Byte() = dgvFacturasFirmadas.Rows(dgvFacturasFirmadas.CurrentCell.RowIndex).Cells("ColImg").Value
                 ' WriteAllBytes is called with append True, so an existing Factura.JPG is deleted
                 ' first. Otherwise the new image bytes would be added after the old ones.
                 If My.Computer.FileSystem.FileExists(sFile) Then
                     My.Computer.FileSystem.DeleteFile(sFile)
-                    My.Computer.FileSystem.WriteAllBytes(sFile, bytess, True)
+                    My.Computer.FileSystem.WriteAllBytes(sFile, BytesImagen, True)
                     AbrirEnNavegador(sFile)
                 Else
-                    My.Computer.FileSystem.WriteAllBytes(sFile, bytess, True)
+                    My.Computer.FileSystem.WriteAllBytes(sFile, BytesImagen, True)
                     AbrirEnNavegador(sFile)
                 End If
             End If
