@@ -190,9 +190,9 @@ Err_Renamed:
 
         If Grid.RowCount > 0 Then
 
-            Dim IdRalacion As Integer = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColId_Autorizacion").Value
+            Dim IdAutorizacion As Integer = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColId_Autorizacion").Value
 
-            If ActualizaAutorizacion(IdRalacion) = True Then
+            If ActualizaAutorizacion(IdAutorizacion) = True Then
                 MsgBox("El estatus de la solicitud de autorizacion se realizo satisfactoriamente ", vbInformation, "Estatus de Solicitud Actualizado")
                 RellenaGrid()
             End If
