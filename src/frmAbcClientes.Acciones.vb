@@ -323,7 +323,7 @@ Partial Public Class frmAbcClientes
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         RellenaGrid()
         cmdSalir.Enabled = True
@@ -345,7 +345,7 @@ b:
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         cmdSalir.Enabled = True
         Me.Text = My.Application.Info.ProductName + " Catalogo de Clientes "
@@ -385,7 +385,7 @@ b:
         If AccionClientes = 1 Or AccionClientes = 2 Or AccionClientes = 3 Or AccionClientes = 4 Or AccionClientes = 5 Then
             iSelectTab = 1
             SStab.SelectTab(TabGeneral)
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionClientes = NetEnum.AccionFormulario.Ninguno Then
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
         End If
