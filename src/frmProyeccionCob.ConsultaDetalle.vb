@@ -45,7 +45,7 @@ Partial Public Class frmProyeccionCob
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
             EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
 
         FormateaGrid()
         CrearDtDetalleArticulos()
