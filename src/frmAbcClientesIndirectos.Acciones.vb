@@ -324,7 +324,7 @@ Errtrap:
         DesActivaOpciones()
         ' AccionClientes must be back to 0 before ResetTABS runs, or ResetTABS would keep the
         ' General tab instead of returning to the index.
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         RellenaGrid()
         cmdSalir.Enabled = True
@@ -349,7 +349,7 @@ Errtrap:
         DesActivaOpciones()
         ' Same order as in cmdAceptar: clear the action first so that ResetTABS selects the index
         ' tab.
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         cmdSalir.Enabled = True
         Me.Text = My.Application.Info.ProductName & " Catalogo de Clientes "
@@ -391,7 +391,7 @@ Errtrap:
             iSelectTab = 1
             SStab.SelectTab(General)
         Else
-            If AccionClientes = 0 Then
+            If AccionClientes = NetEnum.AccionFormulario.Ninguno Then
                 iSelectTab = 1
                 SStab.SelectTab(TabIndice)
             End If

@@ -35,7 +35,7 @@ L0:
         ' end of Load through NetFunciones.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then NetFunciones.EvaluarAcciones(Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
 
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
 
         btnMostrar(cmdRefrescar)
         FormateaGrid()
