@@ -12,7 +12,7 @@ Partial Public Class frmAbcRebates
         dtRebatesConfig.Rows.Clear()
         '-Declarar variables
         Dim fila As Integer = 1
-        Dim columna As Integer
+        Dim FilasVacias As Integer
         Dim Articulo_Prov As String = ""
         Dim Articulo As String = ""
         Dim Descripcion As String = ""
@@ -23,25 +23,25 @@ Partial Public Class frmAbcRebates
         Dim Empresa As String
         Dim Nombre As String
         Dim Primero As Boolean = True
-        Dim checkificar As Boolean = False
-        Dim Imprimir As Boolean = False
+        Dim LeyendoArticulos As Boolean = False
+        Dim LeyendoSucursales As Boolean = False
 
         Me.Cursor = Cursors.WaitCursor
-        columna = 0
-        While columna < 5
-            ' columna counts consecutive rows whose first column is blank, not columns. Any filled
+        FilasVacias = 0
+        While FilasVacias < 5
+            ' FilasVacias counts consecutive rows whose first column is blank. Any filled
             ' row resets it, so up to four blank rows between blocks are tolerated and the fifth
             ' ends the read. For example, if the last data is on row 40, rows 41 to 45 are blank
             ' and the loop stops with fila at 46.
             If String.IsNullOrEmpty(Trim(xlWorkSheet.Cells(fila, 1).Value)) Then
-                columna = columna + 1
+                FilasVacias = FilasVacias + 1
             Else
-                columna = 0
-                Dim TexOptenido As String = ""
-                TexOptenido = Trim(xlWorkSheet.Cells(fila, 1).Value.ToString)
+                FilasVacias = 0
+                Dim TextoObtenido As String = ""
+                TextoObtenido = Trim(xlWorkSheet.Cells(fila, 1).Value.ToString)
                 ' Only the first "Nombre Rebate" row is treated as the header. The next row must
                 ' hold name, number, start date, end date and type in columns 1 to 5.
-                If TexOptenido = "Nombre Rebate" And Primero = True Then
+                If TextoObtenido = "Nombre Rebate" And Primero = True Then
                     fila = fila + 1
                     NumeroContrato = Trim(xlWorkSheet.Cells(fila, 2).Value.ToString)
                     NombreContrato = Trim(xlWorkSheet.Cells(fila, 1).Value.ToString)
@@ -52,12 +52,12 @@ Partial Public Class frmAbcRebates
                     FechaFin = CDate(Trim(xlWorkSheet.Cells(fila, 4).Value.ToString))
                     TipoRebate = Trim(xlWorkSheet.Cells(fila, 5).Value.ToString)
 
-                    checkificar = True
+                    LeyendoArticulos = True
 
                     Primero = False
                 End If
                 '    Articulo_Prov=Column 1,Articulo,Column2  Descripcion Column 3  Cantidad_Prov=Column 4  Cantidad_Interno=Column 5  Rebate=Column 6 
-                If IsNumeric(xlWorkSheet.Cells(fila, 4).Value) And checkificar = True Then
+                If IsNumeric(xlWorkSheet.Cells(fila, 4).Value) And LeyendoArticulos = True Then
                     Articulo_Prov = Trim(xlWorkSheet.Cells(fila, 1).Value.ToString)
                     Articulo = Trim(xlWorkSheet.Cells(fila, 2).Value.ToString)
                     Descripcion = Trim(xlWorkSheet.Cells(fila, 3).Value.ToString)
@@ -76,15 +76,15 @@ Partial Public Class frmAbcRebates
                     dtRebatesDet.Rows.Add(RowTemDetalle)
                 End If
                 ' Dejamos de acumular Columnas
-                If TexOptenido = "Sucursal" Then
-                    checkificar = False
-                    Imprimir = True
+                If TextoObtenido = "Sucursal" Then
+                    LeyendoArticulos = False
+                    LeyendoSucursales = True
 
                     fila = fila + 1
                 End If
                 ' From the row after "Sucursal", every row with a filled first column becomes a
                 ' branch, taking branch, company and name from columns 1 to 3.
-                If Imprimir = True Then
+                If LeyendoSucursales = True Then
                     Sucursal = Trim(xlWorkSheet.Cells(fila, 1).Value.ToString)
                     Empresa = Trim(xlWorkSheet.Cells(fila, 2).Value.ToString)
                     Nombre = Trim(xlWorkSheet.Cells(fila, 3).Value.ToString)
