@@ -36,8 +36,8 @@ Partial Public Class frmAnalisisCliente
     Private Sub frmAnalisisCliente_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dtFechaAnterior As Date
         Dim sMesFechaAnt As String
-        Dim Semana2 As String
-        Dim Semana1 As String
+        Dim Dia As String
+        Dim Anio As String
         ' Reset first so the flag is 1 only when the check below hides the cost section.
         iColInvisible = 0
         Call pubRellenarCboSucursales(cmbSucursales, True, Glb_TipoSucursales_Clientes)
@@ -49,13 +49,13 @@ Partial Public Class frmAnalisisCliente
         dtFechaAnterior = DateAdd("m", -13, Now.Date)
         dtFechaInicio.Value = dtFechaAnterior
         sMesFechaAnt = Now.Date.ToString("MMM")
-        ' Semana2 holds the day of the month and Semana1 holds the year. FirstDayOfWeek and
+        ' Dia holds the day of the month and Anio holds the year. FirstDayOfWeek and
         ' FirstWeekOfYear do not change either value. Both labels read day-MMM-year, with the day
         ' not zero-padded and the month abbreviation taken from the current culture.
-        Semana2 = DatePart(DateInterval.Day, Now.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-        Semana1 = DatePart(DateInterval.Year, Now.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-        lblfecha1.Text = Semana2 + "-" + sMesFechaAnt + "-" + Semana1
-        lblFecha2.Text = Semana2 + "-" + sMesFechaAnt + "-" + Semana1
+        Dia = DatePart(DateInterval.Day, Now.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+        Anio = DatePart(DateInterval.Year, Now.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+        lblfecha1.Text = Dia + "-" + sMesFechaAnt + "-" + Anio
+        lblFecha2.Text = Dia + "-" + sMesFechaAnt + "-" + Anio
 
         ''format  DiasPago
         '  C2
