@@ -401,14 +401,14 @@ b:
     End Sub
 
     Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentClick
-        Dim Id_Prov As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColIdCliente").Value
-        Dim Nom_Prov As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNombre").Value
+        Dim IdCliente As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColIdCliente").Value
+        Dim NombreCliente As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNombre").Value
         If Grid.Rows.Count > 0 Then
             ' Each column opens its own dialog for the clicked row. Contacts opens with the
             ' customer fields locked to that row.
             If Trim(UCase(Grid.Columns(Grid.CurrentCell.ColumnIndex).Name)) = "COLCONTACTOS" Then
-                frmContactos.txtIdClienteConsulta.Text = Id_Prov
-                frmContactos.txtNomClienteConsulta.Text = Nom_Prov
+                frmContactos.txtIdClienteConsulta.Text = IdCliente
+                frmContactos.txtNomClienteConsulta.Text = NombreCliente
                 frmContactos.txtIdClienteConsulta.Enabled = False
                 frmContactos.txtNomClienteConsulta.Enabled = False
                 frmContactos.BtnBuscaClienteConsulta.Enabled = False
@@ -426,7 +426,7 @@ b:
                 ' the credit fields.
                 If Supervisor = "SI" Then
                     Supervisor = "NO"
-                    If TraerDatosCliente(Id_Prov) Then
+                    If TraerDatosCliente(IdCliente) Then
                         DesActivaControles()
                         DesActivaAcciones()
                         ActivaOpciones()
@@ -434,7 +434,7 @@ b:
                         ResetTABS()
                         Me.Text = My.Application.Info.ProductName + " ( Limite de Creditos Clientes )"
                     Else
-                        MsgBox("El Cliente : " + Trim(Id_Prov) + " No Ha Sido Localizado, Refresca Los Datos", MsgBoxStyle.Critical, "Proveedor no Localizado")
+                        MsgBox("El Cliente : " + Trim(IdCliente) + " No Ha Sido Localizado, Refresca Los Datos", MsgBoxStyle.Critical, "Proveedor no Localizado")
                     End If
                 Else
                     MsgBox("No Tienes Permiso de Editar la Informacion de Credito del Cliente ", MsgBoxStyle.Critical, "Permiso Denegado")
@@ -443,13 +443,13 @@ b:
             ' ColCtasBank and ColEstatus are matched case-sensitively, unlike the two upper-cased
             ' checks above.
             If Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "ColCtasBank" Then
-                frmAbcCtasBancariasCli.txtId_Cliente.Text = Id_Prov
+                frmAbcCtasBancariasCli.txtId_Cliente.Text = IdCliente
                 frmAbcCtasBancariasCli.ShowDialog()
             End If
             If Grid.Columns(Grid.CurrentCell.ColumnIndex).Name = "ColEstatus" Then
                 FrmCambiaEstatusCliente.lblEstatusActual.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value
-                FrmCambiaEstatusCliente.TxtClienteConsulta.Text = Id_Prov
-                FrmCambiaEstatusCliente.txtNombre.Text = Nom_Prov
+                FrmCambiaEstatusCliente.TxtClienteConsulta.Text = IdCliente
+                FrmCambiaEstatusCliente.txtNombre.Text = NombreCliente
                 FrmCambiaEstatusCliente.ShowDialog()
             End If
 
