@@ -1,6 +1,7 @@
 ''' <summary>
-''' The values that the shared dialogs of issue 8 leave for the form that opened them, read by the
-''' callers after ShowDialog returns.
+''' The values that the shared selection dialogs (contacts, articles, bank accounts, suppliers,
+''' machinery, salespeople) leave for the form that opened them, read by the callers after
+''' ShowDialog returns.
 ''' </summary>
 Partial Public Module NetVariables
 
