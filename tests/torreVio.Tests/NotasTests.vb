@@ -479,7 +479,7 @@ Public Class NotasTests
         End Using
     End Function
 
-    ''' <summary>Issue 8: a note pending authorisation opens FrmCliSolicitaAutorizacion with its data;
+    ''' <summary>A note pending authorisation opens FrmCliSolicitaAutorizacion with its data;
     ''' the dialog lists the users, files the request in CliHistorialAutorizaciones for the one
     ''' chosen and hands back OK with the request's folio.</summary>
     <Fact>
