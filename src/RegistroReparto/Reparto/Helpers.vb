@@ -6,17 +6,13 @@ Namespace RegistroReparto.Reparto.Helpers
 Public Class Mensajes : Inherits RegRepConexiones
 
    Public Shared Function ObtenerMensaje(ByRef codigo As String) As String
-      Dim con As New Mensajes()
-      Return con.Mensaje(codigo)
+      Return New Mensajes().Mensaje(codigo)
    End Function
 
    Private Function Mensaje(ByRef codigo As String) As String
-      Dim consulta As String = "regrep.ObtenMensaje"
-      CreaSp(consulta)
-      consulta = "@ParCadCodigo"
-      AnadeParametroInput(consulta, codigo)
-      consulta = "@ParCadMensaje"
-      AnadeParametroOutput(consulta, SqlDbType.NVarChar, 4000)
+      CreaSp("regrep.ObtenMensaje")
+      AnadeParametroInput("@ParCadCodigo", codigo)
+      AnadeParametroOutput("@ParCadMensaje", SqlDbType.NVarChar, 4000)
       Cm.ExecuteNonQuery()
 
       Dim texto As String = Cm.Parameters("@ParCadMensaje").Value.ToString()
