@@ -217,7 +217,7 @@ Public Class GastosTests
     ''' COMP_SP_Aprueba_Gasto and closes the form.</summary>
     <Fact>
     Public Sub UnGastoSeApruebaConSuMontoCuentaYFechaDePago()
-        Dim F = Z5AbrirAprobacion()
+        Dim F = AbrirAprobacion()
         Assert.EndsWith("| @nombre='B%', @empresa='1'", LineasQueContienen("from PagoSolcitudesGastosCajaChica").Single())
         Assert.EndsWith("| @s='125'", LineasQueContienen("FROM Gastos g").Single())
         Assert.Equal({"125", "ANA RUIZ", "1,350.00", "1,350.00", "SOLICITUD DE GASTOS"}, {F.txtAprSolicitud.Text, F.txtAprSolicita.Text, F.txtAprMonto.Text, F.txtMontoAprobado.Text, F.lblTpoGastoAprobado.Text})
@@ -239,7 +239,7 @@ Public Class GastosTests
     ''' <summary>An approval without an amount is not sent: the form says so and stays open.</summary>
     <Fact>
     Public Sub UnGastoSinMontoNoSeAprueba()
-        Dim F = Z5AbrirAprobacion()
+        Dim F = AbrirAprobacion()
         F.txtMontoAprobado.Text = ""
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
@@ -253,7 +253,7 @@ Public Class GastosTests
 
     ''' <summary>Opens Aprobar Gasto from the Gastos menu, picking the second of two requests from the
     ''' requests' list, with two paying accounts and the request's finance comment.</summary>
-    Private Shared Function Z5AbrirAprobacion() As torreVio.frmAprSolGasto
+    Private Shared Function AbrirAprobacion() As torreVio.frmAprSolGasto
         Catalogos()
         Servidor.Responder("COMP_SP_Listar_Solicitudes_Origen", Tabla({"EsAbierta", "Solicitud", "Solicitante", "Fecha", "Monto", "Estatus", "Tpo_Gasto"},
                                                                       {0, "124", "JUAN PEREZ", #12/1/2026#, 800D, "AUTORIZADA_FINANZAS", "CAJA CHICA"},
