@@ -482,8 +482,8 @@ Public Class RebatesTests
     Public Sub UnRebateNuevoSeGuardaConSuContratoYSusFechas()
         Dim F = Abrir(Of torreVio.frmNewRebate)(Function(P) P.MnuRebates, "Nuevo Rebate")
         Pulsar(F, "cmdModificar")
-        Z5Capturar(F)
-        Z5Pulsar(F, "CmdAceptar")
+        CapturarContrato(F)
+        PulsarSinAviso(F, "CmdAceptar")
         Dim Alta = Assert.Single(Servidor.Registro(), Function(L) L.StartsWith("RPC RBT_ABC"))
         Assert.StartsWith("RPC RBT_ABC_Rebates @Id_Empresa='1', @NumeroContrato='C-700', @NombreContrato='ACEITES DEL NORTE', @FechaInicio='2026-01-01 00:00:00.000', @FechaFin='2026-12-31 00:00:00.000', @Opcion=1, @TipoRebate='VOLUMEN'", Alta)
         Assert.True(F.insertoRegistro)
@@ -495,7 +495,7 @@ Public Class RebatesTests
     Public Sub UnRebateQueElHostRechazaNoSeCierra()
         Dim F = Abrir(Of torreVio.frmNewRebate)(Function(P) P.MnuRebates, "Nuevo Rebate")
         Pulsar(F, "cmdModificar")
-        Z5Capturar(F)
+        CapturarContrato(F)
         Servidor.ResponderSalida("RBT_ABC_Rebates", "@iError", 1)
         Servidor.ResponderSalida("RBT_ABC_Rebates", "@msg", "El contrato C-700 ya existe")
         Using A As New Avisos(DialogResult.OK)
@@ -518,7 +518,7 @@ Public Class RebatesTests
         Dim F = Abrir(Of torreVio.frmRbtsConfigArticulos)(Function(P) P.MnuRebates, "Catalogo General de Departamentos Para Articulos")
         Ctl(Of TextBox)(F, "TxtFiltro").Text = "ace"
         Servidor.LimpiarRegistro()
-        Z5Pulsar(F, "CmdRefrescar")
+        PulsarSinAviso(F, "CmdRefrescar")
         Dim Consulta = Assert.Single(Servidor.Registro())
         Assert.Contains("And (Articulo Like @Filtro or CodigoProveedor Like @Filtro or Descripcion Like @Filtro)", Consulta)
         Assert.EndsWith("| @Id_Empresa='1', @Filtro='%ace%'", Consulta)
@@ -533,7 +533,7 @@ Public Class RebatesTests
         Assert.True(CalculoPor.Enabled)
         CalculoPor.SelectedIndex = 1
         Servidor.LimpiarRegistro()
-        Z5Pulsar(F, "BtnAgregar")
+        PulsarSinAviso(F, "BtnAgregar")
         Assert.StartsWith("RPC RBT_SP_Inserta_Articulos_Rbts @Id_Empresa='1', @Param0='1', @Param1='ACE-2', @Param2='P-2', @Param3='ACEITE CAJA', @Param4='Litros'", Assert.Single(Servidor.Registro()))
         Assert.Equal("", Ctl(Of TextBox)(F, "txtCodigoProveedor").Text)
 
@@ -561,7 +561,7 @@ Public Class RebatesTests
         Dim F = Abrir(Of torreVio.frmPolizasRebates)(Function(P) P.MnuRebates, "Pólizas de Rebates")
         Ctl(Of TextBox)(F, "txtNumContrato").Text = "C-1"
         Servidor.LimpiarRegistro()
-        Z5Pulsar(F, "cmdRefrescar")
+        PulsarSinAviso(F, "cmdRefrescar")
         Dim Consulta = Assert.Single(Servidor.Registro())
         'By default only the rebates still without their provision policy are listed
         Assert.Contains("R.NombreContrato like '%' + @Contrato + '%' ) and (   estatus ='FINALIZADO' And len(Coalesce(R.poliza,'')) <=0 )", Consulta)
@@ -591,7 +591,7 @@ Public Class RebatesTests
     ''' VER IMG opens a signed one's image.</summary>
     <Fact>
     Public Sub LasFacturasDelRebateSeListanPorPeriodoYSucursal()
-        Z5Facturas()
+        SucursalesYUnaFacturaSinFirmar()
         Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
             {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", 2, #1/1/2026#, #3/3/2026#, "FINALIZADO", "ADMIN"}))
         Servidor.LimpiarRegistro()
@@ -602,7 +602,7 @@ Public Class RebatesTests
 
         Lista.CurrentCell = Lista.Rows(0).Cells(0)
         Servidor.LimpiarRegistro()
-        Z5Pulsar(F, "btnFacturas")
+        PulsarSinAviso(F, "btnFacturas")
         Dim Periodos = Ctl(Of ComboBox)(F, "cmbperiodofactura")
         Assert.Equal({"202601", "202602", "202603"}, Periodos.Items.Cast(Of String)())
         Dim Consulta = Servidor.Registro().Last()
@@ -610,9 +610,9 @@ Public Class RebatesTests
         Assert.EndsWith("| @NumeroContrato='C-100', @Periodo='202601', @Sucursal='MTY'", Consulta)
         Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
         Assert.True(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Visible AndAlso Ctl(Of Button)(F, "btnConsltarFacturas").Visible)
-        Z5Firmada()
-        Z5Pulsar(F, "btnConsltarFacturas")
-        Z5VerImagen(F, "Factura.JPG")
+        UnaFacturaFirmada()
+        PulsarSinAviso(F, "btnConsltarFacturas")
+        VerImagen(F, "Factura.JPG")
         F.Close()
     End Sub
 
@@ -621,7 +621,7 @@ Public Class RebatesTests
     ''' VER IMG opens a signed one's image.</summary>
     <Fact>
     Public Sub LasFacturasFirmadasSeConsultanPorRebateMesYSucursal()
-        Z5Facturas()
+        SucursalesYUnaFacturaSinFirmar()
         Servidor.Responder("RbtRebates", Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
             {"C-100", "C-100 ACEITES", #1/1/2026#, #3/3/2026#}, {"C-200", "C-200 GRASAS", #1/1/2026#, #3/3/2026#}))
         Dim F = Abrir(Of torreVio.frmFacturasFirmadasXRebate)(Function(P) P.MnuRebates, "Facturas Firmadas por Rebate")
@@ -637,15 +637,15 @@ Public Class RebatesTests
         Ctl(Of ComboBox)(F, "cmbSucursales").Text = "MTY"
         Ctl(Of CheckBox)(F, "chkSinImagen").Checked = True
         Servidor.LimpiarRegistro()
-        Z5Pulsar(F, "btnConsultaRebateCobrado")
+        PulsarSinAviso(F, "btnConsultaRebateCobrado")
         Dim Consulta = Assert.Single(Servidor.Registro())
         Assert.Contains("where R.NumeroContrato= @rebate And R.Periodo = @periodo and F.id_sucursal =@sucursal and R.FacturaFirmada is null  order by", Consulta)
         Assert.EndsWith("| @rebate='C-200', @periodo='202602', @sucursal='MTY'", Consulta)
         Assert.Equal("A123", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColFactura").Value)
-        Z5Firmada()
+        UnaFacturaFirmada()
         Ctl(Of CheckBox)(F, "chkSinImagen").Checked = False
-        Z5Pulsar(F, "btnConsultaRebateCobrado")
-        Z5VerImagen(F, "Ticket.JPG")
+        PulsarSinAviso(F, "btnConsultaRebateCobrado")
+        VerImagen(F, "Ticket.JPG")
         F.Close()
     End Sub
 
@@ -653,12 +653,12 @@ Public Class RebatesTests
     ''' signed image instead of stopping on it.</summary>
     <Fact>
     Public Sub ElPdfDeFacturasDelRebatePasaPorLasQueNoTienenImagen()
-        Z5Facturas()
+        SucursalesYUnaFacturaSinFirmar()
         Servidor.Responder("RbtRebates", Tabla({"id_empresa", "NumeroContrato", "NombreContrato", "TipoRebate", "NumFacturas", "fechainicio", "fechafin", "Estatus", "id_usuario"},
             {"1", "C-100", "ACEITES DEL NORTE", "VOLUMEN", 1, #1/1/2026#, #1/31/2026#, "FINALIZADO", "ADMIN"}))
         Dim F = Abrir(Of torreVio.frmFacturasRebates)(Function(P) P.MnuRebates, "Facturas - Rebates")
         Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
-        Z5Pulsar(F, "btnFacturas")
+        PulsarSinAviso(F, "btnFacturas")
         Assert.Equal("NO IMG", Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Rows(0).Cells("ColVerIMG").Value)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "btnPdf")
@@ -671,7 +671,7 @@ Public Class RebatesTests
     ''' current one), uploading an invoice's image asks for the month instead of failing.</summary>
     <Fact>
     Public Sub SubirUnaImagenSinMesPideElMes()
-        Z5Facturas()
+        SucursalesYUnaFacturaSinFirmar()
         Servidor.Responder("RbtRebates", Tabla({"NumeroContrato", "NombreContrato", "fechainicio", "fechafin"},
             {"C-100", "C-100 ACEITES", #1/1/2025#, #3/3/2025#}))
         Dim F = Abrir(Of torreVio.frmFacturasFirmadasXRebate)(Function(P) P.MnuRebates, "Facturas Firmadas por Rebate")
@@ -691,34 +691,34 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
-    Private Shared Sub Z5Facturas()
+    Private Shared Sub SucursalesYUnaFacturaSinFirmar()
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {"1", "MTY"}, {"2", "GDL"}))
         Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
             {"A123", "123", #1/5/2026#, "MTY", "C1", "CLIENTE UNO", Nothing, "NO IMG", "202601"}))
     End Sub
 
     ''' <summary>The image of a signed invoice (rbt.RbtRebateReclamado's FacturaFirmada).</summary>
-    Private Shared ReadOnly Z5Imagen As Byte() = {255, 216, 255, 217}
+    Private Shared ReadOnly ImagenFirmada As Byte() = {255, 216, 255, 217}
 
     ''' <summary>One signed invoice of the rebate, with its image.</summary>
-    Private Shared Sub Z5Firmada()
+    Private Shared Sub UnaFacturaFirmada()
         Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "IMG", "AccionIMG", "Periodo"},
-            {"A124", "124", #1/6/2026#, "MTY", "C1", "CLIENTE UNO", Z5Imagen, "VER IMG", "202601"}))
+            {"A124", "124", #1/6/2026#, "MTY", "C1", "CLIENTE UNO", ImagenFirmada, "VER IMG", "202601"}))
     End Sub
 
     ''' <summary>VER IMG of the first invoice writes its image to that file of Documents and hands it to the desktop's viewer.</summary>
-    Private Shared Sub Z5VerImagen(F As Form, Archivo As String)
+    Private Shared Sub VerImagen(F As Form, Archivo As String)
         Dim Ruta = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), Archivo)
         Using A As New Avisos(DialogResult.OK)
             Clic(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas"), "ColVerIMG", 0)
             Abierto(Ruta)
             Assert.Empty(A.Mensajes)
         End Using
-        Assert.Equal(Z5Imagen, IO.File.ReadAllBytes(Ruta))
+        Assert.Equal(ImagenFirmada, IO.File.ReadAllBytes(Ruta))
     End Sub
 
     ''' <summary>Clicks a button where no message is expected.</summary>
-    Private Shared Sub Z5Pulsar(F As Form, Nombre As String)
+    Private Shared Sub PulsarSinAviso(F As Form, Nombre As String)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, Nombre)
             Assert.Empty(A.Mensajes)
@@ -726,7 +726,7 @@ Public Class RebatesTests
     End Sub
 
     ''' <summary>Types a new rebate's contract and dates.</summary>
-    Private Shared Sub Z5Capturar(F As Form)
+    Private Shared Sub CapturarContrato(F As Form)
         Ctl(Of TextBox)(F, "txtNumContrato").Text = "C-700"
         Ctl(Of TextBox)(F, "txtNombreContrato").Text = "ACEITES DEL NORTE"
         Ctl(Of TextBox)(F, "txtTipoRebate").Text = "VOLUMEN"
