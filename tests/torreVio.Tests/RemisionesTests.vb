@@ -608,10 +608,10 @@ Public Class RemisionesTests
     End Sub
 
     ''' <summary>Columns of the special-price requests that RellenaGrid reads.</summary>
-    Private Shared ReadOnly Z7ColumnasPrecio As String() = {"Id", "Id_Sucursal", "FechaSolicita", "Movimiento", "Id_Cliente", "nombre", "Articulo", "Concepto",
+    Private Shared ReadOnly ColumnasSolicitudPrecio As String() = {"Id", "Id_Sucursal", "FechaSolicita", "Movimiento", "Id_Cliente", "nombre", "Articulo", "Concepto",
         "PrecioLista", "PrecioSolicitado", "Autorizado", "Solicita"}
 
-    Private Shared Function Z7Solicitud(Id As Integer, Estado As String) As Object()
+    Private Shared Function SolicitudDePrecio(Id As Integer, Estado As String) As Object()
         Return {Id, "GDL", New Date(2024, 3, 5), "COT5", "C001", "CLIENTE UNO", "ART1", "VENTA", 150D, 120D, Estado, "VENDEDOR1"}
     End Function
 
@@ -620,7 +620,7 @@ Public Class RemisionesTests
     ''' buttons, an authorized one shows green.</summary>
     <Fact>
     Public Sub PreciosEspecialesRefrescarListaLasSolicitudesDelFiltro()
-        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE"), Z7Solicitud(8, "AUTORIZADO")))
+        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(ColumnasSolicitudPrecio, SolicitudDePrecio(7, "PENDIENTE"), SolicitudDePrecio(8, "AUTORIZADO")))
         Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
         Forma.txtCotizacion.Text = "COT5"
         Forma.txtIdCliente.Text = "C001"
@@ -673,7 +673,7 @@ Public Class RemisionesTests
     ''' says so and lists again; a rejection the host refuses is neither announced nor relisted.</summary>
     <Fact>
     Public Sub PreciosEspecialesAutorizarEnviaLaSolicitudYUnRechazoFallidoNoSeAnuncia()
-        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(Z7ColumnasPrecio, Z7Solicitud(7, "PENDIENTE")))
+        Servidor.Responder("CLI_PrecioxArtxMov", Tabla(ColumnasSolicitudPrecio, SolicitudDePrecio(7, "PENDIENTE")))
         Servidor.ResponderSalida("CLI_Autorizar_PrecioxArtxMov", "@iError", 0)
         Servidor.ResponderSalida("CLI_Rechazar_PrecioxArtxMov", "@iError", 1)
         Dim Forma = Abrir(Of torreVio.frmAutorizaPrecioCliente)(True, "Autorización de Precios Especiales")
