@@ -521,7 +521,7 @@ Public Class FrmRemisionesDiariaDet
         ifrmr.Show()
         Exit Sub
 MError:
-        MsgBox(Err.Description, 48, "Error al intentar generar el reporte")
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
     End Sub
 
 

@@ -352,7 +352,7 @@ Salir:
         Me.Cursor = Cursors.Default
         If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
-        MsgBox(Err.Description, 0, "Error ( RellenaAplicaRebate )")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaAplicaRebate )")
 
     End Sub
 
@@ -422,7 +422,7 @@ Salir:
 Salir:
         Me.Cursor = Cursors.Default
         Dr = Nothing
-        MsgBox(Err.Description, 0, "Error ( RellenarGridConfiguracionRebate )")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarGridConfiguracionRebate )")
     End Sub
 
     Public Sub RellenarGridAutorizacion()
@@ -455,7 +455,7 @@ Salir:
         Me.Cursor = Cursors.Default
         If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
-        MsgBox(Err.Description, 0, "Error ( RellenarGridConfiguracionRebate )")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarGridConfiguracionRebate )")
     End Sub
 
     Private Function EstableceSqlAutorizacionRebate() As String
@@ -510,7 +510,7 @@ Salir:
         Me.Cursor = Cursors.Default
         If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
-        MsgBox(Err.Description, 0, "Error ( RellenadgvRebates )")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenadgvRebates )")
     End Sub
 
     Private Sub btnConsultaRebateCobrado_Click(sender As Object, e As EventArgs)

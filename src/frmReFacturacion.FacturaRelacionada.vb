@@ -136,7 +136,7 @@ Err_Carga_Pedido:
         If tEncabezado IsNot Nothing Then tEncabezado.Close()
         tEncabezado = Nothing
 
-        MsgBox(Err.Description, 0, "Error ( TraerDatosDevolucion )")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDevolucion )")
     End Sub
 
     Private Sub btnSelFactura_Click(sender As Object, e As EventArgs) Handles btnSelFactura.Click

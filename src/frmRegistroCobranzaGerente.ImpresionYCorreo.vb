@@ -140,7 +140,7 @@ Partial Public Class frmRegistroCobranzaGerente
 
         Exit Sub
 errBtn:
-        MsgBox(Err.Description, 48, "Error al intentar generar el reporte")
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error al intentar generar el reporte")
         If RsReporte IsNot Nothing AndAlso Not RsReporte.IsClosed Then RsReporte.Close()
     End Sub
 
@@ -152,7 +152,7 @@ errBtn:
 
 
         If Len(Trim(TxtCliente.Text)) <= 0 Then
-            MsgBox("Debes Especificar el Cliente ", 48, "Cliente no valido")
+            MsgBox("Debes Especificar el Cliente ", MsgBoxStyle.Exclamation, "Cliente no valido")
             Exit Sub
         End If
 
@@ -210,7 +210,7 @@ errBtn:
 
         Dim Estatus As String
         If SinRenglonValido("ColMovimiento") Then
-            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", 64, "Celda Invalida")
+            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
 

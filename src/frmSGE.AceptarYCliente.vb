@@ -14,49 +14,49 @@ Partial Public Class frmSGE
 
 
             If TxtCliente.Text.Trim.Length <= 0 Then
-                MsgBox("No es posible registrar una cotizacion sin haber especificado el cliente, Verifica Codigo de Cliente Para Continuar", 16, "Cliente Incorrecto para Cotizacion")
+                MsgBox("No es posible registrar una cotizacion sin haber especificado el cliente, Verifica Codigo de Cliente Para Continuar", MsgBoxStyle.Critical, "Cliente Incorrecto para Cotizacion")
                 TxtCliente.Focus()
                 Exit Sub
             End If
 
             If Glb_Id_Empresa.Trim.Length <= 0 Then
-                MsgBox("No es posible registrar una cotizacion sin haber especificado la Empresa, Favor de Verificar", 16, "Empresa Incorrecta")
+                MsgBox("No es posible registrar una cotizacion sin haber especificado la Empresa, Favor de Verificar", MsgBoxStyle.Critical, "Empresa Incorrecta")
                 Exit Sub
             End If
 
             If cboSucursal.Text.Trim.Length <= 0 Then
-                MsgBox("No es posible registrar una cotizacion sin haber especificado la sucursal, Favor de Verificar", 16, "Sucursal Incorrecta")
+                MsgBox("No es posible registrar una cotizacion sin haber especificado la sucursal, Favor de Verificar", MsgBoxStyle.Critical, "Sucursal Incorrecta")
                 cboSucursal.Focus()
                 Exit Sub
             End If
 
             If TxtConcepto.Text.Trim.Length <= 0 Then
-                MsgBox("El Campo Concepto es obligatorio", 16, "Concepto Incorrecto")
+                MsgBox("El Campo Concepto es obligatorio", MsgBoxStyle.Critical, "Concepto Incorrecto")
                 TxtConcepto.Focus()
                 Exit Sub
             End If
 
             If CboVendedor.Text.Trim.Length <= 0 Or Len(RTrim(CboVendedor.SelectedValue)) <= 0 Then
-                MsgBox("Debes especificar un Agente de Ventas", 16, "Agente de Ventas Incorrecto")
+                MsgBox("Debes especificar un Agente de Ventas", MsgBoxStyle.Critical, "Agente de Ventas Incorrecto")
                 CboVendedor.Focus()
                 Exit Sub
             End If
 
             If txtFechaVence.Text.Trim.Length <= 0 Then
-                MsgBox("La Fecha de vencimiento no es valida", 16, "Fecha de Vencimiento Incorrecta")
+                MsgBox("La Fecha de vencimiento no es valida", MsgBoxStyle.Critical, "Fecha de Vencimiento Incorrecta")
                 DpFecha.Focus()
                 Exit Sub
             End If
 
             If txtPlazo.Text.Trim.Length <= 0 Then
-                MsgBox("El Plazo no ha sido especificado", 16, "Plazo de Credito Incorrecto")
+                MsgBox("El Plazo no ha sido especificado", MsgBoxStyle.Critical, "Plazo de Credito Incorrecto")
                 DpFecha.Focus()
                 Exit Sub
             End If
 
 
             If CboMetodoPago.Text.Trim.Length <= 0 Or Len(RTrim(CboMetodoPago.SelectedValue)) <= 0 Then
-                MsgBox("El Metodo de Pago no ha sido especificado", 16, "Metodo de Pago Incorrecto")
+                MsgBox("El Metodo de Pago no ha sido especificado", MsgBoxStyle.Critical, "Metodo de Pago Incorrecto")
                 CboMetodoPago.Focus()
                 Exit Sub
             End If
@@ -69,14 +69,14 @@ Partial Public Class frmSGE
             End If
 
             If Len(RTrim(txtCPCli.Text)) <= 0 Then
-                MsgBox("El Codigo Postal es Obligatorio", 16, "Codigo Postal Incorrecto")
+                MsgBox("El Codigo Postal es Obligatorio", MsgBoxStyle.Critical, "Codigo Postal Incorrecto")
                 gBoxDomicilio.Visible = True
                 txtCPCli.Focus()
                 Exit Sub
             End If
 
             If Len(RTrim(CboPaisCli.Text)) <= 0 Then
-                MsgBox("El Campo Pais es Obligatorio", 16, "Pais Incorrecto")
+                MsgBox("El Campo Pais es Obligatorio", MsgBoxStyle.Critical, "Pais Incorrecto")
                 gBoxDomicilio.Visible = True
                 txtCPCli.Focus()
                 Exit Sub
@@ -385,13 +385,13 @@ Err_Renamed:
 
 
         If TxtCliente.Text.Trim.Length <= 0 Then
-            MsgBox("El cliente no ha sido especificado,favor de revizarlo", 48, "El Cliente es obligatorio")
+            MsgBox("El cliente no ha sido especificado,favor de revizarlo", MsgBoxStyle.Exclamation, "El Cliente es obligatorio")
             Exit Sub
         End If
 
         ' Prices come from the customer's price list, so a customer without one cannot be quoted.
         If iPrecioxCliente <= 0 Then
-            MsgBox("El cliente no cuenta con Lista de Precios asignada ", 48, "Lista de Precio incorrecta")
+            MsgBox("El cliente no cuenta con Lista de Precios asignada ", MsgBoxStyle.Exclamation, "Lista de Precio incorrecta")
             Exit Sub
         End If
 
@@ -546,7 +546,7 @@ Err_Renamed:
 ' On any lookup error the code is cleared and focus returns to it.
 Err_Renamed:
 
-        MsgBox(Err.Description, 16, Str(Err.Number) & "Al traer articulo")
+        MsgBox(Err.Description, MsgBoxStyle.Critical, Str(Err.Number) & "Al traer articulo")
         TxtCodigoArticulo.Text = ""
         TxtCodigoArticulo.Focus()
     End Sub
