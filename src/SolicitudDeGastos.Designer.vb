@@ -316,7 +316,7 @@ Partial Class SolicitudDeGastos
         Me.cmdRegSinFiltro.Location = New System.Drawing.Point(492, 11)
         Me.cmdRegSinFiltro.Name = "cmdRegSinFiltro"
         Me.cmdRegSinFiltro.Size = New System.Drawing.Size(120, 57)
-        Me.cmdRegSinFiltro.TabIndex = MIN_PALABRAS_COMENTARIO
+        Me.cmdRegSinFiltro.TabIndex = 25
         Me.cmdRegSinFiltro.Text = "Autorizar Solicitud"
         Me.cmdRegSinFiltro.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.cmdRegSinFiltro.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
@@ -732,7 +732,7 @@ Partial Class SolicitudDeGastos
         Me.DpFecha.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.DpFecha.Location = New System.Drawing.Point(547, 88)
         Me.DpFecha.Name = "DpFecha"
-        Me.DpFecha.Size = New System.Drawing.Size(225, MIN_PALABRAS_COMENTARIO)
+        Me.DpFecha.Size = New System.Drawing.Size(225, 25)
         Me.DpFecha.TabIndex = 590
         '
         'lblClabeDestino
@@ -817,7 +817,7 @@ Partial Class SolicitudDeGastos
         Me.DpFechaSalida.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.DpFechaSalida.Location = New System.Drawing.Point(400, 134)
         Me.DpFechaSalida.Name = "DpFechaSalida"
-        Me.DpFechaSalida.Size = New System.Drawing.Size(115, MIN_PALABRAS_COMENTARIO)
+        Me.DpFechaSalida.Size = New System.Drawing.Size(115, 25)
         Me.DpFechaSalida.TabIndex = 594
         '
         'lblFechaRetorno
@@ -836,7 +836,7 @@ Partial Class SolicitudDeGastos
         Me.DpFechaRetorno.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.DpFechaRetorno.Location = New System.Drawing.Point(660, 134)
         Me.DpFechaRetorno.Name = "DpFechaRetorno"
-        Me.DpFechaRetorno.Size = New System.Drawing.Size(112, MIN_PALABRAS_COMENTARIO)
+        Me.DpFechaRetorno.Size = New System.Drawing.Size(112, 25)
         Me.DpFechaRetorno.TabIndex = 595
         '
         'lblPalabrasComentario
@@ -2445,7 +2445,7 @@ Partial Class SolicitudDeGastos
         Me.txtVFecha.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtVFecha.Enabled = False
         Me.txtVFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtVFecha.Location = New System.Drawing.Point(605, MIN_PALABRAS_COMENTARIO)
+        Me.txtVFecha.Location = New System.Drawing.Point(605, 25)
         Me.txtVFecha.Name = "txtVFecha"
         Me.txtVFecha.ReadOnly = True
         Me.txtVFecha.Size = New System.Drawing.Size(130, 21)
