@@ -896,7 +896,7 @@ Public Class ClientesTests
     ''' name or RFC and the number of rows asked; each found is a row (a suspended one in red), the
     ''' blank row closes the list and the title counts them.</summary>
     <Fact>
-    Public Sub ClientesZ6_LosClientesIndirectosSeListanPorFiltro()
+    Public Sub LosClientesIndirectosSeListanPorFiltro()
         Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Tipo", "RFC", "Estatus", "NombreVendedor1", "NombreVendedor2", "NombreVendedor3", "Dir", "limitecredito", "Plazo", "Fum", "id_Usuario"},
                                              {"000450", "ABARROTES LUPITA", "INDIRECTO", "LUAB800101XY1", "SUSPENDIDO", "ANA TORRES", "", "", "AV. JUAREZ 120 CENTRO C.P. 64000", 15000D, 15, New Date(2024, 5, 2), "ADMIN"}))
         Dim Forma = Abrir(Principal.MnuClientes, "Clientes indirectos")
@@ -924,7 +924,7 @@ Public Class ClientesTests
     ''' is told and saved with the generic RFC, as INDIRECTO under the next number that the host gives,
     ''' with the sellers V00 and the ledger accounts of the company's template; the list is read again.</summary>
     <Fact>
-    Public Sub ClientesZ6_UnClienteIndirectoNuevoSeRegistraConElSiguienteNumero()
+    Public Sub UnClienteIndirectoNuevoSeRegistraConElSiguienteNumero()
         Servidor.Responder("Clientes", Tabla({"Id_Cliente", "Nombre", "Tipo", "RFC", "Estatus", "NombreVendedor1", "NombreVendedor2", "NombreVendedor3", "Dir", "limitecredito", "Plazo", "Fum", "id_Usuario"},
                                              {"000451", "ABARROTES LUPITA", "INDIRECTO", "XAXX010101000", "NORMAL", "", "", "", "AV. JUAREZ 120", 0D, 0, Date.Today, "ADMIN"}))
         Dim Forma = Abrir(Principal.MnuClientes, "Clientes indirectos")

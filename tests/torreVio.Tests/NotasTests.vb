@@ -790,7 +790,7 @@ Public Class NotasTests
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with "Garantia No
     ''' Reembolsable" unchecked the list narrows to one kind.</summary>
     <Fact>
-    Public Sub NotasZ6_RefrescarListaLasGarantiasDeLaEmpresa()
+    Public Sub RefrescarListaLasGarantiasDeLaEmpresa()
         Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,TipoGarantia,id_sucursal,Movimiento,pedido_mov,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,RFC,Concepto,Renglones," &
                                                "cantidad,SubTotal,impuestoart,descuentoart,neto,Moneda,Tcambio,TipoDocto,TipoCredito,Estatus,cfdi_uuid,cfdi_canc_acuse,Fum,id_Usuario",
                                                "", "", "RE", "MTY", "NCG0004", "FAC0011", New Date(2025, 3, 1), "", "", "C001", "ACME SA", "ACM990101XYZ", "GARANTIA DE BOMBA", "1",
@@ -858,7 +858,7 @@ Public Class NotasTests
     ''' <summary>NC Cheque Devuelto, Refrescar: the notes NC_CHQ_DEV of the company, the filters sent as
     ''' parameters (company, seller, customer); the drafts' half of the list takes no dates.</summary>
     <Fact>
-    Public Sub NotasZ6_RefrescarListaLasNotasPorChequeDevuelto()
+    Public Sub RefrescarListaLasNotasPorChequeDevuelto()
         Dim Filas = Notas({"NCH0002", "ACTUALIZAD", 2320D})
         Filas.Rows(0)("Tipo") = "NC_CHQ_DEV"
         Servidor.Responder("CLI_EdoCta", Filas)
@@ -883,7 +883,7 @@ Public Class NotasTests
     ''' <summary>Nota de Crédito Devolución en Efectivo, Refrescar: the company's NCR_DEVEFEC notes of the
     ''' seller and dates, with the reason of cancellation and the UUID that replaces a cancelled one.</summary>
     <Fact>
-    Public Sub NotasZ6_RefrescarListaLasDevolucionesEnEfectivo()
+    Public Sub RefrescarListaLasDevolucionesEnEfectivo()
         Dim Filas = Notas({"NDE0005", "CANCELADO", 348D})
         Filas.Rows(0)("c_ClaveCancelacion") = "01" : Filas.Rows(0)("UUID_RelCANC") = "CCCCCCCC-4444"
         Servidor.Responder("CLI_EdoCta", Filas)
@@ -1114,7 +1114,7 @@ Public Class NotasTests
     ''' <summary>Nota de Crédito Clientes Indirectos, Refrescar: the company's NCI notes of the seller, with
     ''' the invoice each credits and its CFDI version; "NC por anticipo" lists NCRXANTICIPO instead.</summary>
     <Fact>
-    Public Sub NotasZ6_RefrescarListaLasNotasDeClientesIndirectos()
+    Public Sub RefrescarListaLasNotasDeClientesIndirectos()
         Dim Filas = Notas({"NCI0006", "ACTUALIZAD", 116D})
         Filas.Columns.Add("version_cfdi") : Filas.Rows(0)("version_cfdi") = "4.0"
         Servidor.Responder("CLI_EdoCta", Filas)
