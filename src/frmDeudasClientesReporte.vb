@@ -18,7 +18,7 @@ Public Class frmDeudasClientesReporte
         End If
         CmbEstatusPago.SelectedIndex = 0
         CboEstatus.SelectedIndex = 1
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         FormateaGrid()
 
     End Sub
@@ -534,7 +534,7 @@ L0:
             TxtNombreCliente.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(2).Value.ToString
             ' ConsultaLlamada reads TxtIdCliente, so it must run before Reset clears the fields.
             If ConsultaLlamada() = "yes" Then
-                AccionClientes = 0
+                AccionClientes = NetEnum.AccionFormulario.Ninguno
                 Reset()
                 Exit Sub
             End If
@@ -690,7 +690,7 @@ L0:
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         RellenaGrid()
         cmdSalir.Enabled = True
@@ -712,7 +712,7 @@ L0:
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         cmdSalir.Enabled = True
         Me.Text = My.Application.Info.ProductName & " Catalogo de Clientes "
@@ -756,7 +756,7 @@ L0:
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
 
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionClientes = NetEnum.AccionFormulario.Ninguno Then
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
 

@@ -26,7 +26,7 @@ Public Class frmReprogramacionPagos
 
     Dim sAccion As String
     Private Sub frmReprogramacionPagos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        AccionClientes = 0 'Variable de Control de Operaciones de Catalogos
+        AccionClientes = NetEnum.AccionFormulario.Ninguno 'Variable de Control de Operaciones de Catalogos
         FormateaGrid()
         pubRellenarCboSucursales(CboSucursalConsulta, True, Glb_TipoSucursales_Clientes)
         pubRellenarCboCatalogos(CboMoneda, "MONEDA", False)
@@ -311,7 +311,7 @@ MErr:
         DesActivaOpciones()
 
 
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         Me.Text = My.Application.Info.ProductName & " Catalogo de Clientes "
     End Sub
@@ -347,7 +347,7 @@ MErr:
         If AccionClientes = 1 Or AccionClientes = 2 Or AccionClientes = 3 Or AccionClientes = 4 Then
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionClientes = NetEnum.AccionFormulario.Ninguno Then
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
         End If

@@ -39,7 +39,7 @@ Public Class frmbitacoraCobranza
             NetFunciones.EvaluarAcciones(Me.Name, cmdNuevo, cmdModificar, cmdConsultar, cmdEliminar)
         End If
 
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
 
         FormateaGrid()
         If CboTipoConsulta.Items.Count = 0 Then
@@ -557,7 +557,7 @@ L0:
             ' The same-day check runs before the selected customer is validated. If a call already
             ' exists, the form returns to idle.
             If ConsultaLlamada() = "yes" Then
-                AccionClientes = 0
+                AccionClientes = NetEnum.AccionFormulario.Ninguno
                 Reset()
                 ResetTABS()
                 Exit Sub
@@ -716,7 +716,7 @@ L0:
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         RellenaGrid()
         cmdSalir.Enabled = True
@@ -739,7 +739,7 @@ L0:
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
-        AccionClientes = 0
+        AccionClientes = NetEnum.AccionFormulario.Ninguno
         ResetTABS()
         cmdSalir.Enabled = True
         Me.Text = My.Application.Info.ProductName + " Catalogo de Clientes "
@@ -779,7 +779,7 @@ L0:
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
 
-        ElseIf AccionClientes = 0 Then
+        ElseIf AccionClientes = NetEnum.AccionFormulario.Ninguno Then
             iSelectTab = 1
             SStab.SelectTab(TabIndice)
         End If
