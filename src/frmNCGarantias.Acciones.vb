@@ -7,7 +7,7 @@ Partial Public Class frmNCGarantias
     Private Enum evTipoAccionNCRGarantias
         NuevaNCRGarantias = 1
         NCRGarantias_Mod = 2
-        InicioNCRGarantias = 3
+        ConsultaNCRGarantias = 3
         NCRGarantias_Eli = 4
     End Enum
 

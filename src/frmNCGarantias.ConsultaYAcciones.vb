@@ -178,7 +178,7 @@ L0:
             Exit Sub
         End If
 
-        AccionNCRGarantias = evTipoAccionNCRGarantias.InicioNCRGarantias
+        AccionNCRGarantias = evTipoAccionNCRGarantias.ConsultaNCRGarantias
 
         PedidoVenta = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNCRGarantia").Value.ToString
 

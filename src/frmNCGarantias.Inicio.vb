@@ -166,7 +166,7 @@ Partial Public Class frmNCGarantias
 
         ' Any of the four credit-note actions selects the capture tab and returns, so the client
         ' consult check below is reached only for other action values.
-        If AccionNCRGarantias = evTipoAccionNCRGarantias.InicioNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Eli Then
+        If AccionNCRGarantias = evTipoAccionNCRGarantias.ConsultaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NuevaNCRGarantias Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Mod Or AccionNCRGarantias = evTipoAccionNCRGarantias.NCRGarantias_Eli Then
             'tab de captura
             iSelectTab = 1
             SSTab.SelectTab(TabCaptura)
