@@ -11,14 +11,12 @@ Namespace RegistroReparto.Autorizacion
             Dim problema As Problema
             Dim dataRow As DataRow
             Dim dt As DataTable
-            Dim cadena As String
             CreaSp("regrep.ProblemaCarga")
             AnadeParametroInput("@ParIntProblema", idProblema)
             dt = ObtenDataSet().Tables(0)
             dataRow = Nothing
             If dt.Rows.Count = 0 Then
-                cadena = "CARGA_PROBLEMA"
-                Throw New Exception(Mensajes.ObtenerMensaje(cadena))
+                Throw New Exception(Mensajes.ObtenerMensaje("CARGA_PROBLEMA"))
             End If
             dataRow = dt.Rows(0)
             ' Each Parse fails if its column is DBNull or not in the expected form.
