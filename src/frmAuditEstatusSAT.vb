@@ -42,18 +42,18 @@ Public Class frmAuditEstatusSAT
 
         ' --- Consulta al SAT (solo lectura) ---
         Dim estado As String = ""
-        Dim esCan As String = ""
-        Dim pueCan As String = ""
-        Dim codEs As String = ""
+        Dim esCancelable As String = ""
+        Dim estatusCancelacion As String = ""
+        Dim codigoEstatus As String = ""
         Dim consultoSat As Boolean = False
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim sat = SAT_WSDL.ConsultarEstatusCFDI("id=" & UUID.Trim() & "&re=" & RfcEmisor.Trim() & "&rr=" & RfcReceptor.Trim() & "&tt=" & Total.Trim())
             If sat IsNot Nothing Then
                 estado = Trim(sat.Estado)
-                esCan = Trim(sat.EsCancelable)
-                pueCan = Trim(sat.EstatusCancelacion)
-                codEs = Trim(sat.CodigoEstatus)
+                esCancelable = Trim(sat.EsCancelable)
+                estatusCancelacion = Trim(sat.EstatusCancelacion)
+                codigoEstatus = Trim(sat.CodigoEstatus)
                 ' The lookup counts as answered if EFOS validation returned "200" or any Estado
                 ' came back.
                 consultoSat = (Trim(sat.ValidacionEFOS) = "200") OrElse (estado <> "")
@@ -66,9 +66,9 @@ Public Class frmAuditEstatusSAT
         End Try
 
         dt.Rows.Add("Estatus real SAT", If(estado = "", "(sin respuesta)", estado))
-        dt.Rows.Add("¿Es cancelable? (SAT)", esCan)
-        dt.Rows.Add("Estatus cancelación (SAT)", pueCan)
-        dt.Rows.Add("Código SAT", codEs)
+        dt.Rows.Add("¿Es cancelable? (SAT)", esCancelable)
+        dt.Rows.Add("Estatus cancelación (SAT)", estatusCancelacion)
+        dt.Rows.Add("Código SAT", codigoEstatus)
 
         ' This gives the grid its own binding context, separate from the form's.
         gDatos.BindingContext = New BindingContext()
