@@ -72,7 +72,6 @@ Public Class regLogs
         On Error GoTo Err_Renamed
         Glb_cnnServer.Dispose()
         AbrirConexion() 'the shared connection, disposed above, is opened anew for the procedure
-        Dim dtReporte As DataTable
         Dim cmd As SqlClient.SqlCommand = Nothing
         cmd = New SqlClient.SqlCommand(params("nameProcedure").ToString, Glb_cnnServer)
         cmd.CommandType = CommandType.StoredProcedure
