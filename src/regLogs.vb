@@ -33,7 +33,7 @@ Public Class regLogs
             OperacionLogSP(params)
 
         Catch ex As Exception
-            MsgBox("Error en el registro del Log: " & ex.Message.ToString())
+            MsgBox("Error en el registro del Log: " & ex.Message)
         End Try
     End Sub
 
@@ -61,7 +61,7 @@ Public Class regLogs
             End If
 
         Catch ex As Exception
-            MsgBox("Error en la consulta: " & ex.Message.ToString())
+            MsgBox("Error en la consulta: " & ex.Message)
         End Try
     End Function
     ''' <summary>
