@@ -139,7 +139,7 @@ Public Module ArtCatalogoDemo
                         ' take a parameter. The fallback search is not capped.
                         cmd.Parameters.AddWithValue("@tope", TOPE_RESULTADOS)
                         cmd.Parameters.AddWithValue("@emp", EMPRESA)
-                        cmd.Parameters.AddWithValue("@lista", 1) 'Precios CFDI talon = lista P1
+                        cmd.Parameters.AddWithValue("@lista", ID_PRECIO) 'Precios CFDI talon = lista P1
                         cmd.Parameters.AddWithValue("@tienda", SUCURSAL_CLAVE)
                         cmd.Parameters.AddWithValue("@cli", ID_CLIENTE)
                         cmd.Parameters.AddWithValue("@q", q)
