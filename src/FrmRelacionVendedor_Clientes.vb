@@ -203,7 +203,6 @@ Public Class FrmRelacionVendedor_Clientes
 
             ' Nothing is sent when no row is checked.
             If dtMovimientos.Rows.Count > 0 Then
-                Dim Movimientos(4) As String
                 Dim Mensaje As String()
 
                 Mensaje = Conexiones.CLI_SP_LiberarFacturaReparto(dtMovimientos)
