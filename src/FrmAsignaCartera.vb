@@ -27,9 +27,9 @@ Public Class FrmAsignaCartera
                 {"@IdVendedor", "-"}
             }
 
-            Dim dtVendedores As DataTable = consultaGenerica.GetConsultaSP(params)
-            If dtVendedores.Rows.Count > 0 Then
-                CmbSucursalConsulta.DataSource = dtVendedores
+            Dim dtSucursales As DataTable = consultaGenerica.GetConsultaSP(params)
+            If dtSucursales.Rows.Count > 0 Then
+                CmbSucursalConsulta.DataSource = dtSucursales
                 CmbSucursalConsulta.DisplayMember = "Sucursal"
                 CmbSucursalConsulta.ValueMember = "Sucursal"
             End If
