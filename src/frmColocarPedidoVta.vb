@@ -270,7 +270,6 @@ Public Class frmColocarPedidoVta
             MsgBox("El Pedido no  es Valido", vbInformation, "Actualizar Estatus Documento de Venta")
             Exit Sub
         End If
-        Dim ArticulosSE = dtDetallePedidoVtaSE.Rows.Count
 
         ' Placing the order cannot be undone, so the user must confirm it first.
         If MsgBox("¿Deseas colocar el Pedido de Venta " & lblPedido.Text & "?" & vbCrLf & vbCrLf & "Una vez 'COLOCADO' no sera posible modificar la informacion", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualizar estatus Pedido Venta") = vbYes Then
