@@ -177,7 +177,6 @@ Public Class frmAbcCartaPorte
         Dim llaveCartaPorte As String = dgvCartasPorte.SelectedRows(0).Cells("ColLlaveGenerada").Value.ToString()
         Dim ds = _controller.ObtenXmlParaTimbrar(llaveCartaPorte)
         Dim cartas = ds.Tables(0)
-        Dim xml As String = String.Empty
         Dim puedeTimbrar As String = String.Empty
         Dim errorMsg As String = String.Empty
         With cartas.Rows(0)
