@@ -206,8 +206,7 @@ Public Class frmAbcCartaPorte
             newPathXml = Path.Combine(newPathXml, "complementos")
             If (Not Directory.Exists(newPathXml)) Then Directory.CreateDirectory(newPathXml)
             newPathXml = Path.Combine(newPathXml, llaveCartaPorte & ".xml")
-            Dim xmlSinTimbrar As String = xmlEvaluado
-            File.WriteAllText(newPathXml, xmlSinTimbrar)
+            File.WriteAllText(newPathXml, xmlEvaluado)
 
             '3. OBTENER RUTAS DE LOS ARCHIVOS SAT DE LA EMPRESA
             Dim pathArchivosSat As String = Path.Combine(GlbRUTA_ARCHIVOS_SAT.Trim(), Glb_Id_Empresa.Trim())
