@@ -52,11 +52,11 @@ Public Class frmAbcCartaPorte
             ' A non-blank Timbre is expected to hold a UUID="..." attribute, and the first match
             ' is used. For example, text holding UUID="AB12-CD34" becomes AB12-CD34.
             If (renglon("Timbre") IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(renglon("Timbre").ToString())) Then
-                Dim sola As String = renglon("Timbre").ToString()
-                Dim matches1 = Regex.Matches(sola, "UUID=""[A-Z0-9a-z-]+""", RegexOptions.IgnoreCase)
-                If (matches1.Count > 0) Then
-                    Dim x = Regex.Matches(matches1(0).ToString(), """[A-Z0-9a-z-]+""")
-                    Dim uuid = x(0).ToString().Replace("""", "")
+                Dim timbre As String = renglon("Timbre").ToString()
+                Dim atributosUuid = Regex.Matches(timbre, "UUID=""[A-Z0-9a-z-]+""", RegexOptions.IgnoreCase)
+                If (atributosUuid.Count > 0) Then
+                    Dim valoresUuid = Regex.Matches(atributosUuid(0).ToString(), """[A-Z0-9a-z-]+""")
+                    Dim uuid = valoresUuid(0).ToString().Replace("""", "")
                     ' This overwrites the value in the caller's DataTable, so after binding the grid
                     ' and the table hold only the UUID.
                     renglon("Timbre") = uuid
