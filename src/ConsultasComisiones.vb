@@ -129,7 +129,7 @@ MyError:
             exLibro.Worksheets(1).Paste()
 
             ' Sheet column 21 (U) is only checked when the grid has at least 21 columns.
-            If CInt(Grid.ColumnCount - 1) >= 20 Then
+            If Grid.ColumnCount - 1 >= 20 Then
                 Dim Fila As Integer = Grid.Rows.Count
 
                 For i As Integer = 1 To Fila Step 1
