@@ -81,17 +81,17 @@ MiError:
 
         ' The grid must already have at least seven columns. Columns 4 and 5 hold liters and
         ' column 6 holds the reach percentage.
-        Dim Col As DataGridViewColumn = sGrid.Columns.Item(6)
-        Dim Cols As DataGridViewColumn = sGrid.Columns.Item(4)
-        Dim Colss As DataGridViewColumn = sGrid.Columns.Item(5)
+        Dim colAlcance As DataGridViewColumn = sGrid.Columns.Item(6)
+        Dim colLitros As DataGridViewColumn = sGrid.Columns.Item(4)
+        Dim colReal As DataGridViewColumn = sGrid.Columns.Item(5)
 
         ' The quotes make % a literal sign, so the value is not multiplied by 100: 85.5 shows as
         ' "% 85.50".
-        Col.DefaultCellStyle.Format = "'%' 0.00"
+        colAlcance.DefaultCellStyle.Format = "'%' 0.00"
         ' L is not a format specifier and is printed as is: 12345.6 shows as "12,345.60 L" with
         ' comma grouping.
-        Cols.DefaultCellStyle.Format = "#,##0.00 L"
-        Colss.DefaultCellStyle.Format = "#,##0.00 L"
+        colLitros.DefaultCellStyle.Format = "#,##0.00 L"
+        colReal.DefaultCellStyle.Format = "#,##0.00 L"
         cmd = Nothing
 
         Exit Sub
