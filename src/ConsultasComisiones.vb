@@ -113,8 +113,6 @@ MyError:
             exLibro = exApp.Workbooks.Add
             exHoja = exLibro.Worksheets(1)
 
-            Dim r1 As Integer = Grid.Rows.Count
-
             ' Selecting everything replaces the user's grid selection. The next call replaces
             ' whatever was on the clipboard.
             Grid.SelectAll()
