@@ -154,7 +154,7 @@ Public Class frmFactDiariaDet
     Private Sub RellenaGrid()
 
 
-        Dim Sucursal As String = ""
+        Dim sCliente As String = ""
         Dim Moneda As String
         Dim CtaCantidad, CtaLitros As Decimal
         Dim SqlReader As System.Data.SqlClient.SqlDataReader
@@ -171,10 +171,11 @@ Public Class frmFactDiariaDet
 
         'Datos Cliente
         If Len(Trim(txtCliente.Text)) = 0 Then
-            Sucursal = "" 'Todos
+            sCliente = "" 'Todos
         Else
-            ' This variable carries the client code. An empty string asks for all clients.
-            Sucursal = txtCliente.Text 'Un Cliente
+            ' The procedure takes the client code as its @Sucursal parameter. An empty string
+            ' asks for all clients.
+            sCliente = txtCliente.Text 'Un Cliente
         End If
 
         Moneda = UCase(Trim(CboMoneda.SelectedValue))
@@ -185,7 +186,7 @@ Public Class frmFactDiariaDet
         Try
 
         SqlReader = Conexiones.CLI_SP_RPT_VENTAS_DIARIAS_DET(dtVtsSegmentos, dtVtsCanales, dtVtsSucursales,
-            Sucursal, Moneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
+            sCliente, Moneda, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
 
         Dim Reg As Integer
