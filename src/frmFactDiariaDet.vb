@@ -459,9 +459,7 @@ Public Class frmFactDiariaDet
             RowTemDetalle("Mecanico") = Caso
             RowTemDetalle("Caso") = SqlReader("Caso")
 
-            Dim cImporte As String
-            cImporte = Conexiones.NumeroaPesos(CStr(SqlReader("total")), SqlReader("c_Moneda").ToString)
-            RowTemDetalle("ImporteconLetra") = cImporte.Trim
+            RowTemDetalle("ImporteconLetra") = Conexiones.NumeroaPesos(CStr(SqlReader("total")), SqlReader("c_Moneda").ToString).Trim
 
             Dim cCodigo As String
             cCodigo = SqlReader("cbb").ToString
