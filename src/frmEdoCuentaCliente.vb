@@ -508,11 +508,6 @@ L0:
     End Sub
 
     Public Sub GenerarReporte()
-        Dim x As Int32
-        If Grid.CurrentRow IsNot Nothing Then
-            x = Grid.CurrentRow.Index
-        End If
-
         If Grid.Rows.Count < 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
