@@ -262,10 +262,7 @@ Errores:
     ''' weekly set.
     ''' </summary>
     Private Sub EstablecePeriodos(ByVal Periodos As String)
-        Dim Matches As String
-
-        Matches = Trim(UCase(Periodos))
-        Select Case Matches
+        Select Case Trim(UCase(Periodos))
             Case "SEMANAL"
                 Periodo1 = " 1 And 7"
                 Periodo2 = " 8 And 15"
