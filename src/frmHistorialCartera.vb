@@ -489,7 +489,7 @@ Errores:
         ' The overdue share as a percentage. For example, 250 overdue out of 1,000 total gives
         ' 25.00.
         SaldoENCperc = (saldovenc * 100) / saldo
-        Dim st = SP_ReporteInfoCliente(txtCliente.Text.ToString())
+        Dim st = SP_ReporteInfoCliente(txtCliente.Text)
         ' One header row is added for each row SP_ReporteInfoCliente returns. Every header row
         ' carries the same totals.
         While st.Read()
@@ -549,7 +549,7 @@ Errores:
         Dim sCliente As String
         sCliente = txtCliente.Text
 
-        frmSelContactos.txtCodigoCliProv.Text = sCliente.ToString.Trim
+        frmSelContactos.txtCodigoCliProv.Text = sCliente.Trim
         frmSelContactos.chkTipo.Checked = True
         frmSelContactos.ShowDialog()
 
@@ -577,7 +577,7 @@ Errores:
 
         sorigen = Glb_MailUsuario
         'validamos que el correo del usuario no este vacio 
-        If sorigen.ToString.Trim.Length <= 0 Then
+        If sorigen.Trim.Length <= 0 Then
             MsgBox("El usuario actual no tiene una cuenta de correo asignada, no es posible enviar la cotizacion por correo", MsgBoxStyle.Critical, "Imposible Continuar")
             Exit Sub
         End If
@@ -745,7 +745,7 @@ errores:
             End If
         Next
         SaldoENCperc = (saldovenc * 100) / saldo
-        Dim st = SP_ReporteInfoCliente(txtCliente.Text.ToString())
+        Dim st = SP_ReporteInfoCliente(txtCliente.Text)
         While st.Read()
             Dim fila As DataRow = dt.NewRow()
 
