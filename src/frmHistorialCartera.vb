@@ -770,7 +770,6 @@ errores:
         Dim FechaFin = DpFechaFin.Value.ToString("dd-MMMM-yyyy", New System.Globalization.CultureInfo("es-ES"))
         Dim doc = detalle.AsEnumerable().OrderByDescending(Function(row) DateTime.ParseExact(row(2).ToString(), "dd/MM/yyyy", CultureInfo.InvariantCulture)).CopyToDataTable()
         Dim eca As New torreVio.EdoCuenta_Web
-        Dim _html = eca.GenerarReporteRetorno(dt, doc, FechaFin)
-        Return _html
+        Return eca.GenerarReporteRetorno(dt, doc, FechaFin)
     End Function
 End Class
