@@ -644,15 +644,15 @@ Errores:
 
         ' "NA" is the failure value from GenerarReporteRetorno. Any other value is used as the
         ' file path to attach.
-        Dim _html = CorizacionWebRetorno()
-        If _html = "NA" Then
+        Dim rutaPdf = CorizacionWebRetorno()
+        If rutaPdf = "NA" Then
             Cursor = Cursors.Default
             MsgBox("Error al generar PDF.")
             Exit Sub
         End If
         'geneamos los archivos
         Dim attachment1 As System.Net.Mail.Attachment
-        attachment1 = New System.Net.Mail.Attachment(_html)
+        attachment1 = New System.Net.Mail.Attachment(rutaPdf)
         mail.Attachments.Add(attachment1)
 
         'configuración de dominio local
@@ -673,8 +673,8 @@ Errores:
         Cursor = Cursors.Default
         MessageBox.Show("📤 ¡Correo enviado correctamente al cliente! 🎉 " & vbNewLine & "Gracias por usar el sistema. 😊", "Confirmación de Envío", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-        If File.Exists(_html) Then
-            File.Delete(_html)
+        If File.Exists(rutaPdf) Then
+            File.Delete(rutaPdf)
         End If
 
 
