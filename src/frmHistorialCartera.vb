@@ -473,12 +473,12 @@ Errores:
         Dim saldo As Decimal = 0
         Dim saldovenc As Decimal = 0
         Dim SaldoENCperc As Decimal = 0
-        For Each col As DataRow In detalle.Rows
+        For Each renglon As DataRow In detalle.Rows
             ' The offsets count from the end of detalle: Count - 1 is "Saldo a la Fecha" and Count
             ' - 3 is "Dias Vencidos". Adding or reordering detalle columns silently changes which
             ' values are summed.
-            Dim stot As Decimal = Convert.ToDecimal(col(detalle.Columns.Count - 1))
-            Dim dvenc As Decimal = Convert.ToDecimal(col(detalle.Columns.Count - 3))
+            Dim stot As Decimal = Convert.ToDecimal(renglon(detalle.Columns.Count - 1))
+            Dim dvenc As Decimal = Convert.ToDecimal(renglon(detalle.Columns.Count - 3))
             saldo += stot
             ' Only rows with more than zero days overdue count toward the overdue balance.
             If dvenc > 0 Then
@@ -735,9 +735,9 @@ errores:
         Dim saldo As Decimal = 0
         Dim saldovenc As Decimal = 0
         Dim SaldoENCperc As Decimal = 0
-        For Each col As DataRow In detalle.Rows
-            Dim stot As Decimal = Convert.ToDecimal(col(detalle.Columns.Count - 1))
-            Dim dvenc As Decimal = Convert.ToDecimal(col(detalle.Columns.Count - 3))
+        For Each renglon As DataRow In detalle.Rows
+            Dim stot As Decimal = Convert.ToDecimal(renglon(detalle.Columns.Count - 1))
+            Dim dvenc As Decimal = Convert.ToDecimal(renglon(detalle.Columns.Count - 3))
             saldo += stot
             If dvenc > 0 Then
                 saldovenc += stot
