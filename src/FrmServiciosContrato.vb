@@ -474,8 +474,6 @@ Err_Renamed:
     End Sub
 
     Private Sub GridServicios_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridServicios.CellContentClick
-        Dim iStep As Integer
-        iStep = e.RowIndex
     End Sub
     ''' <summary>
     ''' A tab is hidden by setting its Parent to Nothing and shown by parenting it to SSTab, so only
