@@ -144,7 +144,6 @@ L0:
 
         On Error GoTo L2
 
-        Dim Comando As SqlCommand
         Dim DtsGrid As SqlDataReader
         Dim ValorMin As Decimal
         Dim ValorMax As Decimal
@@ -786,11 +785,9 @@ L0:
         Dim CargoLibros As Decimal
         Dim AbonoLibros As Decimal
         Dim CxC As String
-        Dim Fila As Integer
         Dim CargoBancos As Decimal
         Dim AbonoBancos As Decimal
         Dim CxB As String
-        Dim FilaB As Integer
         Dim Clave As String
         Dim PolizaLibros As String
         Dim FechaLibros As Date
@@ -920,17 +917,9 @@ L0:
         Dim CargoLibros As Decimal
         Dim AbonoLibros As Decimal
         Dim CxC As String
-        Dim Fila As Integer
         Dim CargoBancos As Decimal
         Dim AbonoBancos As Decimal
         Dim CxB As String
-        Dim FilaB As Integer
-        Dim ReferenciaLibros As String
-        Dim Clave As String
-        Dim PolizaLibros As String
-
-        Dim FechaLibros As Date
-        Dim FechaBancos As Date
 
         Dim Concilia_Libros As String
         Dim Concilia_Bancos As String
@@ -964,8 +953,6 @@ L0:
         CxB = ""
         I = 0
         J = 0
-        ReferenciaLibros = ""
-        Clave = ""
         Concilia_Libros = ""
         Concilia_Bancos = ""
         Barra.Value = 0
