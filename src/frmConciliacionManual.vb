@@ -527,15 +527,15 @@ L0:
     Private Function ContextoSeleccionLibros(ByRef sClaveSel As String, ByRef sClienteSel As String, ByRef sFormaPagoSel As String) As Integer
 
         Dim cont As Integer = 0
-        Dim vClaveSel As String
+        Dim EstatusConc As String
 
         sClaveSel = ""
         sClienteSel = ""
         sFormaPagoSel = ""
 
         For Each Row As DataGridViewRow In GridLibros.Rows
-            vClaveSel = Trim(Convert.ToString(Row.Cells("ColConciliarLibros").Value))
-            If Trim(vClaveSel) = "SI" Then
+            EstatusConc = Trim(Convert.ToString(Row.Cells("ColConciliarLibros").Value))
+            If Trim(EstatusConc) = "SI" Then
                 If cont = 0 Then
                     sClaveSel = Trim(Convert.ToString(Row.Cells("ColClaveLibros").Value))
                     sClienteSel = Trim(Convert.ToString(Row.Cells("Col_Id_Cliente").Value))
