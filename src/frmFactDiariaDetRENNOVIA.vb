@@ -187,8 +187,7 @@ Public Class frmFactDiariaDetRENNOVIA
     Private Sub BtnExporta_a_Excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExporta_a_Excel.Click
         Dim Razon As Integer
         Razon = MsgBox("Deseas exportar la informacion mostrada en el Grid a Microsoft Excel", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exportar a Excel")
-        ' 6 is the Yes result of MsgBox.
-        If Razon = 6 Then
+        If Razon = MsgBoxResult.Yes Then
             Cursor = Cursors.WaitCursor
             Call Exporta_a_Excel(Grid)
             Cursor = Cursors.Default
