@@ -101,8 +101,6 @@ Public Class frmFactDiariaDetRENNOVIA
 
         tReader = RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET(iSucursal, SqlCliente, SqlMoneda, DpFechaIni.Value, DpFechaFin.Value)
 
-        Dim contador As Integer = 0
-
         Me.Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
         ' Value must stay within Minimum..Maximum. Resetting to 0 first keeps it valid against the
