@@ -75,7 +75,7 @@ Public Class frmFactDiariaDetRENNOVIA
     ''' puts the number of records found in the form title.
     ''' </summary>
     Private Sub RellenaGrid()
-        Dim iSucursal As String
+        Dim sSucursal As String
         Dim SqlCliente As String = ""
         Dim SqlMoneda As String
         Dim TmpReg As Integer = 0
@@ -94,12 +94,12 @@ Public Class frmFactDiariaDetRENNOVIA
         SqlMoneda = UCase(Trim(CboMoneda.SelectedValue))
 
         If Trim(UCase(CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(CboSucursalConsulta.Text)) = "0" Then
-            iSucursal = "0"
+            sSucursal = "0"
         Else
-            iSucursal = CboSucursalConsulta.Text
+            sSucursal = CboSucursalConsulta.Text
         End If
 
-        tReader = RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET(iSucursal, SqlCliente, SqlMoneda, DpFechaIni.Value, DpFechaFin.Value)
+        tReader = RPT_SP_VENTAS_INDIRECTAS_DIARIAS_DET(sSucursal, SqlCliente, SqlMoneda, DpFechaIni.Value, DpFechaFin.Value)
 
         Me.Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
