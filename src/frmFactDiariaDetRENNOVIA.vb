@@ -276,7 +276,7 @@ Public Class frmFactDiariaDetRENNOVIA
         On Error GoTo L0
         Dim oReader As SqlDataReader
         Dim RegActivo As Integer
-        Dim cVendedor As String = ""
+        Dim cMecanico As String = ""
         Dim RowTemDetalle As DataRow
 
         RegActivo = Grid.CurrentRow.Index
@@ -364,24 +364,24 @@ Public Class frmFactDiariaDetRENNOVIA
             RowTemDetalle("CFDI_Rel") = oReader.Item("CFDI_Relacionados").ToString
             ' The first non-blank Mecanico value is kept and written to every later row of the
             ' same invoice.
-            If Len(Trim(cVendedor)) <= 0 Then cVendedor = oReader.Item("Mecanico").ToString
-            RowTemDetalle("Mecanico") = cVendedor
+            If Len(Trim(cMecanico)) <= 0 Then cMecanico = oReader.Item("Mecanico").ToString
+            RowTemDetalle("Mecanico") = cMecanico
 
             ' When there is no exact-case match, DataTable column names are matched ignoring case.
             ' This line and "Mecanico" above therefore write the same columns as "caso" and
             ' "mecanico", replacing the earlier values.
             RowTemDetalle("Caso") = oReader.Item("Caso")
-            Dim Financiem As String = ""
+            Dim cCbb As String = ""
             Dim ImporteconLetra As String = ""
             ' The amount in words uses the total together with the c_Moneda code of the same row.
             ImporteconLetra = NumeroaPesos(oReader.Item("total"), oReader.Item("c_Moneda").ToString)
             RowTemDetalle("ImporteconLetra") = ImporteconLetra.Trim
 
-            Financiem = oReader.Item("cbb").ToString
+            cCbb = oReader.Item("cbb").ToString
             ' A QR image is built from the cbb text into the hidden imgQR box. It is then stored
             ' as bytes in the report's qr column.
             Dim imgAnterior As System.Drawing.Image = imgQR.Image
-            imgQR.Image = GeneraQR(Financiem)
+            imgQR.Image = GeneraQR(cCbb)
             RowTemDetalle("qr") = imgToByteConverter(imgQR.Image)
             If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             'Agrergar el datarow al datatable
