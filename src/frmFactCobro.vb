@@ -71,21 +71,17 @@ Public Class frmFactCobro
 
     Private Sub RellenaGrid()
         On Error GoTo Salir
-        Dim Sql As String
-        Dim Y As Integer
         Dim RepCtes As SqlDataReader
         Dim Rows As Integer
         Dim sFecha1 As String
         Dim sFecha2 As String
         Dim sCliente As String
         Dim MyStr As String, dCred As String
-        Dim idcliente As String
 
         ' Both dates keep the picker's time of day. sFecha2 is reformatted by Pub_FechayHora_Str
         ' with mode 2 before the call.
         sFecha1 = DpFechaIni.Value.ToString("yyyy-MM-dd HH:mm:ss")
         sFecha2 = DpFechaFin.Value.ToString("yyyy-MM-dd HH:mm:ss")
-        idcliente = ""
         ' Empty or "0" is sent as "0", the same value used below for every all choice.
         If (Me.txtCliente.Text = "0" Or Me.txtCliente.Text = "") Then
             sCliente = "0"
@@ -325,7 +321,6 @@ Salir: Me.Cursor = Cursors.Default
             Row2("Mecanico") = nombre
             Row2("Caso") = RepCFDI.Item("Caso")
 
-            Dim ImpLetra As String = ""
             Dim ImpLetra2 As String = ""
             ImpLetra2 = NumeroaPesos(CStr(RepCFDI.Item("total")), RepCFDI.Item("c_Moneda").ToString)
 
