@@ -76,7 +76,7 @@ Public Class frmFactCobro
         Dim sFecha1 As String
         Dim sFecha2 As String
         Dim sCliente As String
-        Dim MyStr As String, dCred As String
+        Dim sSucursal As String, sTipoCredito As String
 
         ' Both dates keep the picker's time of day. sFecha2 is reformatted by Pub_FechayHora_Str
         ' with mode 2 before the call.
@@ -90,17 +90,17 @@ Public Class frmFactCobro
         End If
 
         If Trim(UCase(Me.CboSucursalConsulta.Text)) = "TODOS" Or Trim(UCase(Me.CboSucursalConsulta.Text)) = "TODAS" Or Trim(UCase(Me.CboSucursalConsulta.Text)) = "0" Then
-            MyStr = "0"
+            sSucursal = "0"
         Else
-            MyStr = Me.CboSucursalConsulta.Text
+            sSucursal = Me.CboSucursalConsulta.Text
         End If
         If (Trim(UCase(Me.CboTipoCreditoConsulta.Text)) = "TODOS") Then
-            dCred = "0"
+            sTipoCredito = "0"
         Else
-            dCred = Me.CboTipoCreditoConsulta.Text
+            sTipoCredito = Me.CboTipoCreditoConsulta.Text
         End If
         sFecha2 = Conexiones.Pub_FechayHora_Str(CDate(sFecha2), 2)
-        RepCtes = Conexiones.CLI_SPR_SP_FACT_COBRO(Me.CboTipo.Text, dCred, CStr(Me.CboMoneda.SelectedValue), sFecha1, sFecha2, MyStr, sCliente)
+        RepCtes = Conexiones.CLI_SPR_SP_FACT_COBRO(Me.CboTipo.Text, sTipoCredito, CStr(Me.CboMoneda.SelectedValue), sFecha1, sFecha2, sSucursal, sCliente)
         Rows = 0
         ' The grid is cleared only after the query has returned, so a failing query leaves the
         ' previous results on screen.
@@ -115,11 +115,11 @@ Public Class frmFactCobro
                 ' name, "id_sucursal" FechaFactura, "pendientex" TIMBRE.
                 Me.Grid.Rows.Add(RepCtes.Item("Orden"), RepCtes.Item("id_cliente"), RepCtes.Item("Cliente"), RepCtes.Item("sucursal"), RepCtes.Item("Movimiento"), RepCtes.Item("Cvetipodocto"), RepCtes.Item("Factura"), RepCtes.Item("Serie"), RepCtes.Item("TipoCredito"), RepCtes.Item("DiasPago"), RepCtes.Item("Poliza"), RepCtes.Item("FechaFactura"), RepCtes.Item("Pago"), RepCtes.Item("FechaPago"), RepCtes.Item("TOTALFACTURA"), RepCtes.Item("TOTALPAGO"), RepCtes.Item("SALDOFACTURA"), RepCtes.Item("TIMBRE"))
                 Rows = Rows + 1
-                Dim CveProducto As String
+                Dim sClienteRenglon As String
                 ' A null Cliente makes CStr raise an error and ends the fill in Salir. Rows whose
                 ' Cliente is "-" get a white background, all others AliceBlue.
-                CveProducto = UCase(Trim(CStr(RepCtes.Item("Cliente"))))
-                If CveProducto = "-" Then
+                sClienteRenglon = UCase(Trim(CStr(RepCtes.Item("Cliente"))))
+                If sClienteRenglon = "-" Then
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
                     Me.Grid.Rows(Me.Grid.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Black
                 Else
