@@ -261,13 +261,13 @@ L2:
     Private Sub frmPrincipalCartaPorte_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         ' Six equal tabs share the menu width, for example 1131 / 6 = 188.5. Assigning that to the
         ' Integer Width rounds it to the even value, 188.
-        Dim widthMitad As Double = Me.gpMenu.Size.Width / 6
-        Me.pnlOrigen.Width = widthMitad
-        Me.pnlDestino.Width = widthMitad
-        Me.pnlCarga.Width = widthMitad
-        Me.pnlTransporte.Width = widthMitad
-        Me.pnlOperador.Width = widthMitad
-        Me.pnlParadas.Width = widthMitad
+        Dim anchoPestana As Double = Me.gpMenu.Size.Width / 6
+        Me.pnlOrigen.Width = anchoPestana
+        Me.pnlDestino.Width = anchoPestana
+        Me.pnlCarga.Width = anchoPestana
+        Me.pnlTransporte.Width = anchoPestana
+        Me.pnlOperador.Width = anchoPestana
+        Me.pnlParadas.Width = anchoPestana
     End Sub
 
     ' Managers del menu
