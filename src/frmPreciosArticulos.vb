@@ -33,7 +33,6 @@ Public Class frmPreciosArticulos
     ''' </summary>
     Private Function EstableceSql(ByVal Parametros As List(Of SqlParameter)) As String
 
-        Dim Sql As String
         Dim sSql As String = ""
 
         sSql = sSql & " SELECT a.articulo,a.nombre,coalesce(a.Imagen,'') as Imagen, "
@@ -85,8 +84,7 @@ Public Class frmPreciosArticulos
         sSql = sSql & " order by a.articulo,p.Id_Precio "
 
 
-        Sql = sSql
-        Return Sql
+        Return sSql
     End Function
 
     Private Sub cmdRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefrescar.Click
