@@ -434,9 +434,6 @@ L0:
             TxtRfcCliente.Text = Glb_RfcCliente
             TxtEstatusCliente.Text = Glb_EstadoCliente
 
-            Dim MtdoPg As String
-            MtdoPg = Glb_c_MetodoDePagoCliente
-
             TxtSaldoActual.Text = FormatCurrency(GLB_SaldoActual, 2)
             TxtSaldoNormal.Text = FormatCurrency(GLB_SaldoNormal, 2)
             TxtSaldoVencido.Text = FormatCurrency(GLB_SaldoVencido, 2)
