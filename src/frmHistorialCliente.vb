@@ -594,7 +594,7 @@ L0:
         Sql = Sql & " A.cve_aplico as  Movimiento,A.numero as NoAplicacion,A.Cargo,A.Abono,A.Id_Usuario,A.Fum"
         Sql = Sql & " from cliaplicacion A Inner join CLI_EdoCta C on C.cve_documento = A.cve_documento "
         Sql = Sql & " where A.Estatus<>-1 AND "
-        If sTipo.ToString.Trim.ToUpper = "D" Then
+        If sTipo.Trim.ToUpper = "D" Then
             Sql = Sql & " A.CVE_DOCUMENTO= @Cve_Documento"
         Else
             Sql = Sql & " A.CVE_APLICO= @Cve_Documento"
@@ -602,7 +602,7 @@ L0:
 
 
         Dim cmd As SqlCommand = New SqlCommand(Sql, Glb_cnnServer)
-        cmd.Parameters.AddWithValue("@Cve_Documento", sCve_Documento.ToString.Trim)
+        cmd.Parameters.AddWithValue("@Cve_Documento", sCve_Documento.Trim)
         Dim rs As SqlDataReader
 
         rs = cmd.ExecuteReader
