@@ -162,7 +162,7 @@ Public Class FrmRemisionesDiariaDet
     ''' Returns False when nothing is selected, and then adds nothing.
     ''' </summary>
     Private Function ValoresSelecciones(ByVal dt As DataTable, ByVal lista As ListBox, ByVal opt As Integer, Optional ByVal nLen As Integer = 0) As Boolean
-        Dim x As Boolean = False
+        Dim HayAlgunoSeleccionado As Boolean = False
         For Each item As String In lista.SelectedItems
             RowTemDetalle = dt.NewRow
             If opt = 0 Then
@@ -174,9 +174,9 @@ Public Class FrmRemisionesDiariaDet
             End If
 
             dt.Rows.Add(RowTemDetalle)
-            x = True
+            HayAlgunoSeleccionado = True
         Next
-        Return x
+        Return HayAlgunoSeleccionado
     End Function
 
     Private Sub ChkRegiones_CheckedChanged(sender As Object, e As EventArgs) Handles ChkRegiones.CheckedChanged
