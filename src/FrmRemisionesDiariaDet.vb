@@ -400,7 +400,7 @@ Public Class FrmRemisionesDiariaDet
         ' report. This includes an empty grid with no current row.
         On Error GoTo MError
         Dim iRow As Integer
-        Dim sVendedor As String = ""
+        Dim sMecanico As String = ""
 
         iRow = Grid.CurrentRow.Index
         Cursor.Current = Cursors.WaitCursor
@@ -487,20 +487,20 @@ Public Class FrmRemisionesDiariaDet
             ' The first non-blank Mecanico value is kept and written to every later row. DataRow
             ' column names ignore case, so this overwrites the "mecanico" value set above. The
             ' next statement does the same for Caso, using the raw value.
-            If Len(Trim(sVendedor)) <= 0 Then sVendedor = drTotPag("Mecanico").ToString
-            Row("Mecanico") = sVendedor
+            If Len(Trim(sMecanico)) <= 0 Then sMecanico = drTotPag("Mecanico").ToString
+            Row("Mecanico") = sMecanico
             Row("Caso") = drTotPag("Caso")
 
-            Dim cCadenaQR As String = ""
-            Dim cadena As String = ""
-            cCadenaQR = NumeroaPesos(drTotPag("total"), drTotPag("c_Moneda").ToString)
-            Row("ImporteconLetra") = cCadenaQR.Trim()
+            Dim sImporteLetra As String = ""
+            Dim sCbb As String = ""
+            sImporteLetra = NumeroaPesos(drTotPag("total"), drTotPag("c_Moneda").ToString)
+            Row("ImporteconLetra") = sImporteLetra.Trim()
 
-            cadena = drTotPag("cbb").ToString
+            sCbb = drTotPag("cbb").ToString
             ' imgQR is hidden and only carries each row's QR image, built from the "cbb" text,
             ' into bytes for the report. It keeps the last row's image.
             Dim imgAnterior As System.Drawing.Image = imgQR.Image
-            imgQR.Image = GeneraQR(cadena)
+            imgQR.Image = GeneraQR(sCbb)
             Row("qr") = imgToByteConverter(imgQR.Image)
             If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             dtRptCFDI_Factura.Rows.Add(Row)
