@@ -407,96 +407,96 @@ Public Class FrmRemisionesDiariaDet
         If iRow < 0 Then
             Exit Sub
         End If
-        Dim drTotPag As SqlDataReader
-        drTotPag = SP_ReporteCFDI_33_A(Grid.Rows(iRow).Cells("ColMovimiento").Value)
+        Dim drReporte As SqlDataReader
+        drReporte = SP_ReporteCFDI_33_A(Grid.Rows(iRow).Cells("ColMovimiento").Value)
 
         ' The table is reused between prints, so it is cleared before each movement's rows are
         ' loaded.
         dtRptCFDI_Factura.Rows.Clear()
 
-        While drTotPag.Read
+        While drReporte.Read
             Dim Row As DataRow
             Row = dtRptCFDI_Factura.NewRow
-            Row("uuid") = drTotPag("uuid").ToString
-            Row("fechatimbrado") = drTotPag("fechatimbrado").ToString
-            Row("sellocfd") = drTotPag("sellocfd").ToString
-            Row("sellosat") = drTotPag("sellosat").ToString
-            Row("nocertificado") = drTotPag("nocertificado").ToString
-            Row("nocertificadosat") = drTotPag("nocertificadosat").ToString
-            Row("cadenasat") = drTotPag("cadenasat").ToString
-            Row("nombreempresa") = drTotPag("nombreempresa").ToString
-            Row("detalle1") = drTotPag("detalle1").ToString
-            Row("telefonoempresa") = drTotPag("telefonoempresa").ToString
-            Row("detalle2") = RTrim(drTotPag("detalle2").ToString)
-            Row("rfcempresa") = drTotPag("rfcempresa").ToString
-            Row("lugarexpedicion") = drTotPag("lugarexpedicion").ToString
-            Row("regimenfiscal") = drTotPag("regimenfiscal").ToString
-            Row("usocfdi") = drTotPag("usocfdi").ToString
-            Row("metodopago") = drTotPag("metodopago").ToString
-            Row("formapago") = drTotPag("formapago").ToString
-            Row("noctapago") = drTotPag("noctapago").ToString
-            Row("moneda") = drTotPag("moneda").ToString
-            Row("tcambio") = drTotPag("tcambio").ToString
-            Row("observaciones") = drTotPag("observaciones").ToString
-            Row("tipodocto") = drTotPag("tipodocto").ToString
-            Row("seriefiscal") = drTotPag("seriefiscal").ToString
-            Row("folio") = drTotPag("folio").ToString
-            Row("fecha") = Format(drTotPag("fecha"), "dd/MM/yyyy HH:mm:ss")
-            Row("movimiento") = drTotPag("movimiento").ToString
-            Row("id_cliente") = drTotPag("id_cliente").ToString
-            Row("nombre") = drTotPag("nombre").ToString
-            Row("rfc") = drTotPag("rfc").ToString
-            Row("direccion") = drTotPag("direccion").ToString
-            Row("entrecalles") = drTotPag("entrecalles").ToString
-            Row("colonia") = drTotPag("colonia").ToString
-            Row("ciudad") = drTotPag("ciudad").ToString
-            Row("edo") = drTotPag("edo").ToString
-            Row("pais") = drTotPag("pais").ToString
-            Row("cp") = drTotPag("cp").ToString
-            Row("tipocredito") = drTotPag("tipocredito").ToString
-            Row("plazo") = drTotPag("plazo").ToString
-            Row("fechavence") = Format(drTotPag("fechavence"), "dd/MM/yyyy HH:mm:ss")
-            Row("concepto") = drTotPag("concepto").ToString
-            Row("id_vendedor") = drTotPag("id_vendedor").ToString
-            Row("nombrevendedor") = drTotPag("nombrevendedor").ToString
-            Row("emailvendedor") = drTotPag("emailvendedor").ToString
-            Row("c_claveprodserv") = drTotPag("c_claveprodserv").ToString
-            Row("c_claveunidad") = drTotPag("c_claveunidad").ToString
-            Row("articulo") = drTotPag("articulo").ToString
-            Row("descripcion") = drTotPag("descripcion").ToString
-            Row("unidadvta") = drTotPag("unidadvta").ToString
-            Row("cantidad") = drTotPag("cantidad").ToString
-            Row("precioventa") = drTotPag("precioventa").ToString
-            Row("importeart") = drTotPag("importeart").ToString
-            Row("ivaart") = drTotPag("ivaart").ToString
-            Row("impuesto") = drTotPag("impuesto").ToString
-            Row("impuestoart") = drTotPag("impuestoart").ToString
-            Row("descuentoart") = drTotPag("descuentoart").ToString
-            Row("subtotalart") = drTotPag("subtotalart").ToString
-            Row("subtotal") = drTotPag("subtotal").ToString
-            Row("impuestos") = drTotPag("impuestos").ToString
-            Row("impuestos") = drTotPag("impuestos").ToString
-            Row("descuentos") = drTotPag("descuentos").ToString
-            Row("total") = drTotPag("total").ToString
-            Row("renglones") = drTotPag("renglones").ToString
-            Row("caso") = drTotPag("caso").ToString
-            Row("serviciotaller") = drTotPag("serviciotaller").ToString
-            Row("mecanico") = drTotPag("mecanico").ToString
-            Row("Cfdi_TipoRelacion") = drTotPag("Cfdi_TipoRelacion").ToString
-            Row("CFDI_Rel") = drTotPag("CFDI_Relacionados").ToString
+            Row("uuid") = drReporte("uuid").ToString
+            Row("fechatimbrado") = drReporte("fechatimbrado").ToString
+            Row("sellocfd") = drReporte("sellocfd").ToString
+            Row("sellosat") = drReporte("sellosat").ToString
+            Row("nocertificado") = drReporte("nocertificado").ToString
+            Row("nocertificadosat") = drReporte("nocertificadosat").ToString
+            Row("cadenasat") = drReporte("cadenasat").ToString
+            Row("nombreempresa") = drReporte("nombreempresa").ToString
+            Row("detalle1") = drReporte("detalle1").ToString
+            Row("telefonoempresa") = drReporte("telefonoempresa").ToString
+            Row("detalle2") = RTrim(drReporte("detalle2").ToString)
+            Row("rfcempresa") = drReporte("rfcempresa").ToString
+            Row("lugarexpedicion") = drReporte("lugarexpedicion").ToString
+            Row("regimenfiscal") = drReporte("regimenfiscal").ToString
+            Row("usocfdi") = drReporte("usocfdi").ToString
+            Row("metodopago") = drReporte("metodopago").ToString
+            Row("formapago") = drReporte("formapago").ToString
+            Row("noctapago") = drReporte("noctapago").ToString
+            Row("moneda") = drReporte("moneda").ToString
+            Row("tcambio") = drReporte("tcambio").ToString
+            Row("observaciones") = drReporte("observaciones").ToString
+            Row("tipodocto") = drReporte("tipodocto").ToString
+            Row("seriefiscal") = drReporte("seriefiscal").ToString
+            Row("folio") = drReporte("folio").ToString
+            Row("fecha") = Format(drReporte("fecha"), "dd/MM/yyyy HH:mm:ss")
+            Row("movimiento") = drReporte("movimiento").ToString
+            Row("id_cliente") = drReporte("id_cliente").ToString
+            Row("nombre") = drReporte("nombre").ToString
+            Row("rfc") = drReporte("rfc").ToString
+            Row("direccion") = drReporte("direccion").ToString
+            Row("entrecalles") = drReporte("entrecalles").ToString
+            Row("colonia") = drReporte("colonia").ToString
+            Row("ciudad") = drReporte("ciudad").ToString
+            Row("edo") = drReporte("edo").ToString
+            Row("pais") = drReporte("pais").ToString
+            Row("cp") = drReporte("cp").ToString
+            Row("tipocredito") = drReporte("tipocredito").ToString
+            Row("plazo") = drReporte("plazo").ToString
+            Row("fechavence") = Format(drReporte("fechavence"), "dd/MM/yyyy HH:mm:ss")
+            Row("concepto") = drReporte("concepto").ToString
+            Row("id_vendedor") = drReporte("id_vendedor").ToString
+            Row("nombrevendedor") = drReporte("nombrevendedor").ToString
+            Row("emailvendedor") = drReporte("emailvendedor").ToString
+            Row("c_claveprodserv") = drReporte("c_claveprodserv").ToString
+            Row("c_claveunidad") = drReporte("c_claveunidad").ToString
+            Row("articulo") = drReporte("articulo").ToString
+            Row("descripcion") = drReporte("descripcion").ToString
+            Row("unidadvta") = drReporte("unidadvta").ToString
+            Row("cantidad") = drReporte("cantidad").ToString
+            Row("precioventa") = drReporte("precioventa").ToString
+            Row("importeart") = drReporte("importeart").ToString
+            Row("ivaart") = drReporte("ivaart").ToString
+            Row("impuesto") = drReporte("impuesto").ToString
+            Row("impuestoart") = drReporte("impuestoart").ToString
+            Row("descuentoart") = drReporte("descuentoart").ToString
+            Row("subtotalart") = drReporte("subtotalart").ToString
+            Row("subtotal") = drReporte("subtotal").ToString
+            Row("impuestos") = drReporte("impuestos").ToString
+            Row("impuestos") = drReporte("impuestos").ToString
+            Row("descuentos") = drReporte("descuentos").ToString
+            Row("total") = drReporte("total").ToString
+            Row("renglones") = drReporte("renglones").ToString
+            Row("caso") = drReporte("caso").ToString
+            Row("serviciotaller") = drReporte("serviciotaller").ToString
+            Row("mecanico") = drReporte("mecanico").ToString
+            Row("Cfdi_TipoRelacion") = drReporte("Cfdi_TipoRelacion").ToString
+            Row("CFDI_Rel") = drReporte("CFDI_Relacionados").ToString
             ' The first non-blank Mecanico value is kept and written to every later row. DataRow
             ' column names ignore case, so this overwrites the "mecanico" value set above. The
             ' next statement does the same for Caso, using the raw value.
-            If Len(Trim(sMecanico)) <= 0 Then sMecanico = drTotPag("Mecanico").ToString
+            If Len(Trim(sMecanico)) <= 0 Then sMecanico = drReporte("Mecanico").ToString
             Row("Mecanico") = sMecanico
-            Row("Caso") = drTotPag("Caso")
+            Row("Caso") = drReporte("Caso")
 
             Dim sImporteLetra As String = ""
             Dim sCbb As String = ""
-            sImporteLetra = NumeroaPesos(drTotPag("total"), drTotPag("c_Moneda").ToString)
+            sImporteLetra = NumeroaPesos(drReporte("total"), drReporte("c_Moneda").ToString)
             Row("ImporteconLetra") = sImporteLetra.Trim()
 
-            sCbb = drTotPag("cbb").ToString
+            sCbb = drReporte("cbb").ToString
             ' imgQR is hidden and only carries each row's QR image, built from the "cbb" text,
             ' into bytes for the report. It keeps the last row's image.
             Dim imgAnterior As System.Drawing.Image = imgQR.Image
@@ -506,7 +506,7 @@ Public Class FrmRemisionesDiariaDet
             dtRptCFDI_Factura.Rows.Add(Row)
 
         End While
-        drTotPag.Close()
+        drReporte.Close()
 
         Dim ifrmr As New FrmReporte
         Dim oReporte As New ReportDocument
