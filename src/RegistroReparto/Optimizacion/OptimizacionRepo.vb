@@ -336,7 +336,7 @@ Public Class OptimizacionRepo
         Dim renglonStep As Integer = 1
 
         Dim rutaActual As Route = Nothing
-        Dim kStep As StepRoute = Nothing
+        Dim stepActual As StepRoute = Nothing
         For i As Integer = 0 To resp.routes.Length - 1
             rutaActual = resp.routes(i)
 
@@ -361,26 +361,26 @@ Public Class OptimizacionRepo
             renglonStep = 1
             For j As Integer = 0 To rutaActual.steps.Length - 1
 
-                kStep = rutaActual.steps(j)
+                stepActual = rutaActual.steps(j)
 
                 drStep = dtStep.NewRow
                 drStep("idSolicitud") = req.IdSolicitud
                 drStep("renglonRuta") = renglonRuta
                 drStep("renglonStep") = renglonStep
 
-                drStep("type") = kStep.type
-                drStep("arrivalTimestamp") = kStep.arrival
+                drStep("type") = stepActual.type
+                drStep("arrivalTimestamp") = stepActual.arrival
                 drStep("setup") = 0
                 ' Steps that carry no service, waiting time or job id are stored with 0. An
                 ' idRenglonMovto of 0 therefore means the step is not a delivery row.
-                drStep("service") = IIf(kStep.service Is Nothing, 0, kStep.service)
-                drStep("waitingTime") = IIf(kStep.waiting_time Is Nothing, 0, kStep.waiting_time)
-                drStep("idRenglonMovto") = IIf(kStep.id Is Nothing, 0, kStep.id)
+                drStep("service") = IIf(stepActual.service Is Nothing, 0, stepActual.service)
+                drStep("waitingTime") = IIf(stepActual.waiting_time Is Nothing, 0, stepActual.waiting_time)
+                drStep("idRenglonMovto") = IIf(stepActual.id Is Nothing, 0, stepActual.id)
                 ' Location arrives as [longitude, latitude], the same order that is sent in
                 ' APIRequestJobsCarga.
-                drStep("latitud") = kStep.location(1)
-                drStep("longitud") = kStep.location(0)
-                drStep("load") = JsonConvert.SerializeObject(kStep.load)
+                drStep("latitud") = stepActual.location(1)
+                drStep("longitud") = stepActual.location(0)
+                drStep("load") = JsonConvert.SerializeObject(stepActual.load)
 
                 renglonStep += 1
                 dtStep.Rows.Add(drStep)
