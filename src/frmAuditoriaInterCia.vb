@@ -874,7 +874,7 @@ Err_C:
             '   vigente, ambos confirmados contra el SAT. Si alguna de las dos consultas
             '   no se pudo concluir, el caso se cae: mostrar un "no verificable" como
             '   si fuera un caso real confundiría más que ayudar.
-            Dim noVigentes As Integer = 0
+            Dim noVerificables As Integer = 0
             Dim importeDeclarado As Decimal = 0
             Dim vivos As Integer = 0
             ' Walks the table backwards because rows are removed by index as it goes. A forward
@@ -899,7 +899,7 @@ Err_C:
                 ' whose UUID had no query falls to the Else branch below and is dropped without
                 ' being counted.
                 If satFac.StartsWith("(") OrElse satREP.StartsWith("(") Then
-                    noVigentes += 1
+                    noVerificables += 1
                     Dt.Rows.RemoveAt(i)
                     Continue For
                 End If
@@ -928,14 +928,14 @@ Err_C:
             PintaP5()
             Dim totLinea As String = Dt.Rows.Count & " caso(s)   |   " & Format(importeDeclarado, "N2") _
                                      & " declarados al SAT   |   con el pago aún aplicado: " & vivos
-            ' noVigentes counts rows, not distinct UUIDs. One unreachable invoice shared by three
+            ' noVerificables counts rows, not distinct UUIDs. One unreachable invoice shared by three
             ' receipt rows adds three.
-            If noVigentes > 0 Then totLinea &= "   |   " & noVigentes & " sin respuesta del SAT"
+            If noVerificables > 0 Then totLinea &= "   |   " & noVerificables & " sin respuesta del SAT"
             lblTotP5.Text = totLinea
 
             If Dt.Rows.Count = 0 Then
                 MsgBox("No hay complementos de pago vigentes sobre facturas canceladas." & _
-                       If(noVigentes > 0, vbCrLf & vbCrLf & noVigentes & " CFDI no pudieron confirmarse con el SAT; vuelve a intentar más tarde.", ""), _
+                       If(noVerificables > 0, vbCrLf & vbCrLf & noVerificables & " CFDI no pudieron confirmarse con el SAT; vuelve a intentar más tarde.", ""), _
                        MsgBoxStyle.Information, "REP sobre factura cancelada")
             Else
                 MsgBox(Dt.Rows.Count & " complemento(s) de pago están VIGENTES ante el SAT contra una factura CANCELADA," & vbCrLf & _
