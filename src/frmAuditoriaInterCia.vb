@@ -573,12 +573,12 @@ Err_C:
                                                            Sub(it)
                                                                '   Solo se reintenta cuando el resultado es ambiguo
                                                                '   (error o sin respuesta).
-                                                               Dim satSis As String = ""
+                                                               Dim estado As String = ""
                                                                ' A row without a UUID gets "(sin UUID)" and no call
                                                                ' to the service. It later shows as amber, not
                                                                ' verifiable.
                                                                If it(1) = "" Then
-                                                                   satSis = "(sin UUID)"
+                                                                   estado = "(sin UUID)"
                                                                Else
                                                                    ' The query string is built from positions 1 to 4 of
                                                                    ' the copied array, in the same id/re/rr/tt order as
@@ -589,14 +589,14 @@ Err_C:
                                                                        intento += 1
                                                                        Try
                                                                            Dim cSAT As SAT_ConsultaResult = SAT_WSDL.ConsultarEstatusCFDI(peticion)
-                                                                           satSis = If(cSAT IsNot Nothing AndAlso Trim(cSAT.Estado) <> "", Trim(cSAT.Estado), "(sin respuesta)")
+                                                                           estado = If(cSAT IsNot Nothing AndAlso Trim(cSAT.Estado) <> "", Trim(cSAT.Estado), "(sin respuesta)")
                                                                        Catch
-                                                                           satSis = "(error)"
+                                                                           estado = "(error)"
                                                                        End Try
                                                                        ' Any real answer, including Cancelado, ends the
                                                                        ' loop. Only "(error)" and "(sin respuesta)" are
                                                                        ' retried.
-                                                                       If satSis <> "(error)" AndAlso satSis <> "(sin respuesta)" Then Exit Do
+                                                                       If estado <> "(error)" AndAlso estado <> "(sin respuesta)" Then Exit Do
                                                                        If intento <= 2 Then Threading.Thread.Sleep(300)
                                                                    Loop While intento <= 2
                                                                End If
@@ -604,7 +604,7 @@ Err_C:
                                                                ' candidate rows that share a Movimiento but not a
                                                                ' UUID each read their own value when results are
                                                                ' crossed.
-                                                               resultados(it(0) & "|" & it(1)) = satSis
+                                                               resultados(it(0) & "|" & it(1)) = estado
                                                                ' Several workers increment the counter at once. The
                                                                ' UI thread only reads it for the progress label.
                                                                Threading.Interlocked.Increment(hechos)
