@@ -84,7 +84,7 @@ L3:
         Dim cuenta As String = CmbCTA_ABONO.SelectedValue
         ' Sent as yyyy-MM-dd text, not in the picker's Short display format.
         Dim fechaPago As String = DpFecha.Value.ToString("yyyy-MM-dd")
-        COMP_SP_Aprueba_Gasto(solicitud, monto, cuenta, CStr(Glb_Id_Usuario), fechaPago, Trim(Me.txtComentarioAdmin.Text))
+        COMP_SP_Aprueba_Gasto(solicitud, monto, cuenta, Glb_Id_Usuario, fechaPago, Trim(Me.txtComentarioAdmin.Text))
         Me.Cursor = Cursors.Default
         Me.Close()
         Exit Sub
