@@ -23,7 +23,7 @@ Partial Public Class frmNotaCredito
                 MsgBox("Solo se pueden enviar registros timbrados.", MsgBoxStyle.Information, "Error")
 
             Else
-                FrmSelContactos.txtCodigoCliProv.Text = Cliente.ToString.Trim
+                FrmSelContactos.txtCodigoCliProv.Text = Cliente.Trim
                 FrmSelContactos.chkTipo.Checked = True
                 FrmSelContactos.ShowDialog()
 
