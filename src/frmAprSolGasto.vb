@@ -33,8 +33,8 @@ Public Class frmAprSolGasto
         CmbCTA_ABONO.DataSource = dtsCaja.Tables(0)
         ' Text comes from the second column and the value from the first, so this depends on the
         ' table's column order.
-        CmbCTA_ABONO.DisplayMember = dtsCaja.Tables(0).Columns(1).Caption.ToString
-        CmbCTA_ABONO.ValueMember = dtsCaja.Tables(0).Columns(0).Caption.ToString.Trim
+        CmbCTA_ABONO.DisplayMember = dtsCaja.Tables(0).Columns(1).Caption
+        CmbCTA_ABONO.ValueMember = dtsCaja.Tables(0).Columns(0).Caption.Trim
 
         cmd = Nothing
 
