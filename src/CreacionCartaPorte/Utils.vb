@@ -83,12 +83,12 @@ Public Class Utils
   End Sub
 
   Public Function ObtenPath(ByRef filtro As String) As String
-    Dim flg As New SaveFileDialog
-    flg.Filter = filtro
-    flg.FilterIndex = 0
+    Dim dialogo As New SaveFileDialog
+    dialogo.Filter = filtro
+    dialogo.FilterIndex = 0
 
-    If flg.ShowDialog = DialogResult.OK Then
-      Return flg.FileName
+    If dialogo.ShowDialog = DialogResult.OK Then
+      Return dialogo.FileName
     Else
       Return String.Empty
     End If
