@@ -631,8 +631,8 @@ L0:
             txtIdLlamada.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(1).Value.ToString
             TxtIdCliente.Text = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0).Value.ToString
             ' This is the call ID from the hidden ID column.
-            Dim iFila As Integer = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(1).Value
-            If TraerDatosCliente(iFila) Then
+            Dim IdLlamada As Integer = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(1).Value
+            If TraerDatosCliente(IdLlamada) Then
                 DesActivaControles()
                 ResetTABS()
                 ActivaOpciones()
