@@ -59,9 +59,8 @@ Public Class frmFacturasRebates
 
   Private Function EstableceSql() As String
 
-    Dim rst, strSQL As String
+    Dim rst As String
     rst = ""
-    strSQL = ""
 
     rst += " Select  id_empresa, r.NumeroContrato, NombreContrato, TipoRebate,NumFacturas, FechaInicio, FechaFin, Estatus, id_usuario  "
 
@@ -106,13 +105,11 @@ Public Class frmFacturasRebates
     ' The status parameter gets the display text (e.g. "FINALIZADO"), not the dictionary key.
     cmd.Parameters.AddWithValue("@Estatus", cmbEstatusConsulta.Text)
     Dim dr As SqlDataReader = cmd.ExecuteReader()
-    Dim FilaNombre As String
     Cursor = Cursors.WaitCursor
 
     dgvRebates.Rows.Clear()
     If dr.HasRows Then
       Do While dr.Read = True
-        FilaNombre = ""
         dgvRebates.Rows.Add(Trim(dr("NumeroContrato")), Trim(dr("NombreContrato")), Trim(dr("TipoRebate")), Trim(dr("NumFacturas")), Format(dr("fechainicio"), "dd/MM/yyyy"), Format(dr("fechafin"), "dd/MM/yyyy"), Trim(dr("estatus")), Trim(dr("id_usuario")))
         If Trim(dr("Estatus")).ToString.ToUpper = "CAPTURA" Then
           dgvRebates.Rows(dgvRebates.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightGreen
@@ -416,13 +413,11 @@ Err_listar:
     cmd.Parameters.AddWithValue("@Periodo", cmbperiodofactura.Text)
     cmd.Parameters.AddWithValue("@Sucursal", txtSucursalF.Text)
     Dim dr As SqlDataReader = cmd.ExecuteReader()
-    Dim FilaNombre As String
     Cursor = Cursors.WaitCursor
 
     dgvFacturasFirmadas.Rows.Clear()
     If dr.HasRows Then
       Do While dr.Read = True
-        FilaNombre = ""
         ' The value order must match the designer's column order. ColImg (hidden) carries the
         ' image bytes, ColVerIMG the button text, and ColPeriodoF (hidden) the period.
         dgvFacturasFirmadas.Rows.Add(dr("Factura"), dr("folio"), Format(dr("fecha"), "dd/MM/yyyy"), dr("id_sucursal"), dr("id_cliente"), dr("nomfac"), dr("IMG"), dr("AccionIMG"), "Subir Factura", dr("Periodo"))
