@@ -185,16 +185,16 @@ Err_listar:
     Dim leyendo As Boolean = False
 
     Cursor = Cursors.WaitCursor
-    Dim i As Integer = 0
+    Dim FilasVacias As Integer = 0
 
     ' Reading stops after five consecutive rows with column A blank. A single blank row inside a
     ' block does not end it.
-    While i < 5
+    While FilasVacias < 5
       If String.IsNullOrEmpty(Trim(xlWorkSheet.Cells(lngRenglon, 1).Value)) Then
 
-        i = i + 1
+        FilasVacias = FilasVacias + 1
       Else
-        i = 0
+        FilasVacias = 0
         Dim valorCelda As String = Trim(xlWorkSheet.Cells(lngRenglon, 1).Value.ToString)
         Select Case valorCelda
           Case = "Nombre Rebate"
