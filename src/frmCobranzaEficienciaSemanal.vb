@@ -191,7 +191,7 @@ Salir:
 
 
     Sub CargarDatos()
-        Dim sFamilias, sMoneda, sw As String
+        Dim sFamilias, sMoneda As String
         Dim dt As DataTable
 
         sFamilias = ""
