@@ -233,7 +233,6 @@ L0:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Celda Invalida")
             Exit Sub
         End If
-        Dim ArrResultado() As String = New String(2) {}
 
         ' The delete counts as done only when the first result element is 0; only then is the grid
         ' reloaded.
@@ -425,8 +424,6 @@ L0:
         ' Parameter order: company, article, supplier code, name, calculation basis; the last slot
         ' is left as Nothing.
         Dim arrParams() As String = {Glb_Id_Empresa.Trim, TxtArticuloDet.Text.Trim, txtCodigoProveedor.Text.Trim, txtNomArticuloDet.Text.Trim, CboCalculoPor.Text.Trim, Nothing}
-        Dim ArrResultado() As String = New String(4) {}
-        Dim ArrResultadoDet() As String = New String(2) {}
 
 
         ' Fields are cleared only when the first result is 0. Any other result keeps the input so
