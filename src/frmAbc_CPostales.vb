@@ -133,7 +133,6 @@ Public Class frmAbc_CPostales
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         On Error GoTo L0
         Dim sHf(4) As String
-        Dim Mensaje(2) As String
 
         If Grid.Rows.Count < 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
@@ -202,7 +201,6 @@ L0:
 
         Dim sPar(7) As String
         Dim sHf(4) As String
-        Dim Mensaje(2) As String
 
         ' The country is sent by its SelectedValue key, not its displayed text. The other fields
         ' are sent as typed.
