@@ -125,7 +125,7 @@ Public Class frmFlujoFacturasInterCia
     ''' row was added. Callers clear the table first, so it mirrors the current selection.
     ''' </summary>
     Private Function ValoresSelecciones(dt As DataTable, lista As ListBox, opt As Integer, Optional nLen As Integer = 0) As Boolean
-        Dim data As Boolean = False
+        Dim HayAlgunoSeleccionado As Boolean = False
         For Each Item As String In lista.SelectedItems
             RowTemDetalle = dt.NewRow
             If opt = 0 Then
@@ -137,9 +137,9 @@ Public Class frmFlujoFacturasInterCia
 
             End If
             dt.Rows.Add(RowTemDetalle)
-            data = True
+            HayAlgunoSeleccionado = True
         Next Item
-        Return data
+        Return HayAlgunoSeleccionado
     End Function
 
     Private Sub ChkRegiones_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkRegiones.CheckedChanged
