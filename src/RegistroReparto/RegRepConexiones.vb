@@ -15,36 +15,28 @@ Public Class CatalogoConexiones : Inherits RegRepConexiones
     ByRef sugerencia As String
    ) As DataTable
 
-      Dim err As String
-
       ' CreaSp replaces Cm, so parameters from earlier calls are dropped. Calls on one instance
       ' must not overlap because they share Cm, Ds and sqlDA.
       CreaSp("regrep.Catalogos")
 
-      err = "@ParCadUsuario"
-      AnadeParametroInput(err, usuario)
-      err = "@ParNumOpcion"
-      AnadeParametroInput(err, opcion)
+      AnadeParametroInput("@ParCadUsuario", usuario)
+      AnadeParametroInput("@ParNumOpcion", opcion)
 
       ' Blank keys are not sent at all, so the procedure uses its own defaults for them.
       If Not String.IsNullOrWhiteSpace(claveUno) Then
-         err = "@ParCadClaveUno"
-         AnadeParametroInput(err, claveUno)
+         AnadeParametroInput("@ParCadClaveUno", claveUno)
       End If
 
       If Not String.IsNullOrWhiteSpace(claveDos) Then
-         err = "@ParCadClaveDos"
-         AnadeParametroInput(err, claveDos)
+         AnadeParametroInput("@ParCadClaveDos", claveDos)
       End If
 
       If Not String.IsNullOrWhiteSpace(sugerencia) Then
-         err = "@ParCadSugerencia"
-         AnadeParametroInput(err, sugerencia)
+         AnadeParametroInput("@ParCadSugerencia", sugerencia)
       End If
 
       ' The company always comes from the session global, never from the caller.
-      err = "@ParCadEmpresa"
-      AnadeParametroInput(err, NetVariables.Glb_Id_Empresa)
+      AnadeParametroInput("@ParCadEmpresa", NetVariables.Glb_Id_Empresa)
 
       ' Only the first result set is returned.
       Return ObtenDataSet().Tables(0)
@@ -57,19 +49,13 @@ Public Class CatalogoConexiones : Inherits RegRepConexiones
     ByRef clave As String
   ) As String
 
-      Dim err As String
-
       CreaSp("regrep.CatalogoClave")
 
-      err = "@ParCadUsuario"
-      AnadeParametroInput(err, usuario)
-      err = "@ParCadOpcion"
-      AnadeParametroInput(err, opcion)
-      err = "@ParCadClave"
-      AnadeParametroInput(err, clave)
+      AnadeParametroInput("@ParCadUsuario", usuario)
+      AnadeParametroInput("@ParCadOpcion", opcion)
+      AnadeParametroInput("@ParCadClave", clave)
 
-      err = "@ParCadDescripcion"
-      AnadeParametroOutput(err, SqlDbType.NVarChar, 4000)
+      AnadeParametroOutput("@ParCadDescripcion", SqlDbType.NVarChar, 4000)
       Cm.ExecuteNonQuery()
 
       ' A NULL description comes back as an empty string.
