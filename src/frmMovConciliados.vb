@@ -309,7 +309,7 @@ L0:
         Cmd_DesconciliaTodos.Enabled = True
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub X()
+    Private Sub ColumnasTesMovBancos()
         Dim Sql As String
         Sql = ""
         Sql = Sql & "" & _
