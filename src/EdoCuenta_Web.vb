@@ -430,15 +430,15 @@ Public Class EdoCuenta_Web
             ' with fewer than seven columns throws. Column 4 sits under "Días Vencidos" and drives
             ' the red marking.
             For Each detalle As DataRow In dtDetalle.Rows
-                Dim importe As Decimal
-                ' A failed parse leaves importe at 0, so text that is not a number never marks the
-                ' row red. Parsing uses the current culture.
-                Decimal.TryParse(detalle.Item(4).ToString, importe)
+                Dim diasVencidos As Decimal
+                ' A failed parse leaves diasVencidos at 0, so text that is not a number never marks
+                ' the row red. Parsing uses the current culture.
+                Decimal.TryParse(detalle.Item(4).ToString, diasVencidos)
 
                 ' The leading space lets the attribute splice directly after "<td". For example,
                 ' "15" gives red cells, while "0", "-3" or an empty value give plain ones. Only
                 ' the last three cells take the class.
-                Dim clase As String = If(importe > 0, " class='rojo'", "")
+                Dim clase As String = If(diasVencidos > 0, " class='rojo'", "")
 
                 html &= "<tr>" & vbCrLf
                 html &= "  <td>" & detalle.Item(0).ToString & "</td>" & vbCrLf
@@ -820,9 +820,9 @@ Public Class EdoCuenta_Web
             ' Must stay in step with the loop in ArmaReporte. Column 4 drives the red marking, and
             ' cells 0 to 6 map to the seven headers.
             For Each detalle As DataRow In dtDetalle.Rows
-                Dim importe As Decimal
-                Decimal.TryParse(detalle.Item(4).ToString, importe)
-                Dim clase As String = If(importe > 0, " class='rojo'", "")
+                Dim diasVencidos As Decimal
+                Decimal.TryParse(detalle.Item(4).ToString, diasVencidos)
+                Dim clase As String = If(diasVencidos > 0, " class='rojo'", "")
 
                 html &= "<tr>" & vbCrLf
                 html &= "  <td>" & detalle.Item(0).ToString & "</td>" & vbCrLf
