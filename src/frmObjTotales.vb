@@ -346,9 +346,9 @@ Error_exportar:
         ' the UI thread.
         cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
-        Dim ConejTableC As SqlClient.SqlDataReader = Nothing
+        Dim drSucursales As SqlClient.SqlDataReader = Nothing
         Try
-        ConejTableC = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Sucursal, Moneda,
+        drSucursales = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursal(chkConsolidado.Checked, dtVtsSegmentos, dtVtsCanales, dtVtsSucursales, Sucursal, Moneda,
                                                   Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1),
                                                   Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
@@ -363,15 +363,15 @@ Error_exportar:
         Dim CobranzaContado As Double
         Dim EficienciaCredito As Double
 
-        If ConejTableC.HasRows = True Then
+        If drSucursales.HasRows = True Then
 
-            While ConejTableC.Read()
+            While drSucursales.Read()
 
                 ' These reader fields must match the names the stored procedure returns, or the
                 ' read fails at run time.
-                SaldoObjetivo = ConejTableC!SaldoObjetivo
-                CobranzaContado = ConejTableC!CobranzaContado
-                CobranzaTotal = ConejTableC!CobranzaTotal
+                SaldoObjetivo = drSucursales!SaldoObjetivo
+                CobranzaContado = drSucursales!CobranzaContado
+                CobranzaTotal = drSucursales!CobranzaTotal
                 EficienciaCredito = 0
 
                 ' A zero or negative objective leaves the efficiency at 0, which avoids dividing
@@ -384,19 +384,19 @@ Error_exportar:
                 End If
 
                 Dim Fila = CType(dgGral.RowTemplate.Clone(), DataGridViewRow) ' Mono's Rows.Add(values) raises RowsAdded before it sets them
-                Fila.CreateCells(dgGral, Trim(ConejTableC!Sucursal),
+                Fila.CreateCells(dgGral, Trim(drSucursales!Sucursal),
                                 SaldoObjetivo,
-                                CDbl(ConejTableC!CobranzaCredito),
+                                CDbl(drSucursales!CobranzaCredito),
                                 CobranzaContado,
-                                CDbl(ConejTableC!CobranzaAnticipada),
-                                CDbl(ConejTableC!NCR),
+                                CDbl(drSucursales!CobranzaAnticipada),
+                                CDbl(drSucursales!NCR),
                                 CobranzaTotal,
                                 EficienciaCredito,
-                                CDbl(ConejTableC!SaldoPendiente),
-                                CDbl(ConejTableC!SaldoPendientePorVencer),
-                                CDbl(ConejTableC!PorcSaldoPendientePorVencer),
-                                CDbl(ConejTableC!SaldoPendienteVencido),
-                                CDbl(ConejTableC!PorcSaldoPendienteVencido))
+                                CDbl(drSucursales!SaldoPendiente),
+                                CDbl(drSucursales!SaldoPendientePorVencer),
+                                CDbl(drSucursales!PorcSaldoPendientePorVencer),
+                                CDbl(drSucursales!SaldoPendienteVencido),
+                                CDbl(drSucursales!PorcSaldoPendienteVencido))
                 dgGral.Rows.Add(Fila)
 
                 iCont = iCont + 1
@@ -420,7 +420,7 @@ Error_exportar:
 
         Me.Text = My.Application.Info.ProductName & " (" & iCont & ") Registros Encontrados "
         Finally
-            If ConejTableC IsNot Nothing Then ConejTableC.Close()
+            If drSucursales IsNot Nothing Then drSucursales.Close()
             miBackWorker.CancelarModal()
             cmdRefrescar.Enabled = True
         End Try
@@ -601,7 +601,7 @@ Error_exportar:
 
         cmdRefrescar.Enabled = False
         miBackWorker.IniciarModal(2)
-        Dim ConejTableC = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursalDetalle(chkConsolidado.Checked, Sucursal, Moneda,
+        Dim drDetalle = Conexiones.ROP_SPR_Cobranza_ObjTotalesSucursalDetalle(chkConsolidado.Checked, Sucursal, Moneda,
                                                   Conexiones.Pub_FechayHora_Str(DpFechaIni.Value, 1),
                                                   Conexiones.Pub_FechayHora_Str(DpFechaFin.Value, 2))
 
@@ -610,30 +610,30 @@ Error_exportar:
         ' The detail grid is cleared before each branch load.
         dgDetalle.Rows.Clear()
 
-        If ConejTableC.HasRows = True Then
+        If drDetalle.HasRows = True Then
 
-            While ConejTableC.Read()
+            While drDetalle.Read()
 
-                dgDetalle.Rows.Add(Trim(ConejTableC!Id_Cliente),
-                                Trim(ConejTableC!Nombre),
-                                Trim(ConejTableC!Estatus),
-                                Trim(ConejTableC!Cve_Documento),
-                                Trim(ConejTableC!FechaFactura),
-                                Trim(ConejTableC!FechaVence),
-                                Trim(ConejTableC!FechaPago),
-                                Trim(ConejTableC!EstatusDias),
-                                Trim(ConejTableC!Responsable),
-                                Trim(ConejTableC!Vendedor),
-                                CDbl(ConejTableC!DPV),
-                                CDbl(ConejTableC!DC),
-                                CDbl(ConejTableC!TotalFactura),
-                                CDbl(ConejTableC!SaldoPV),
-                                CDbl(ConejTableC!CobranzaNormal),
-                                CDbl(ConejTableC!CobranzaContado),
-                                CDbl(ConejTableC!CobranzaAnticipada),
-                                CDbl(ConejTableC!NCR),
-                                CDbl(ConejTableC!TotalCobranza),
-                                CDbl(ConejTableC!SaldoPendiente))
+                dgDetalle.Rows.Add(Trim(drDetalle!Id_Cliente),
+                                Trim(drDetalle!Nombre),
+                                Trim(drDetalle!Estatus),
+                                Trim(drDetalle!Cve_Documento),
+                                Trim(drDetalle!FechaFactura),
+                                Trim(drDetalle!FechaVence),
+                                Trim(drDetalle!FechaPago),
+                                Trim(drDetalle!EstatusDias),
+                                Trim(drDetalle!Responsable),
+                                Trim(drDetalle!Vendedor),
+                                CDbl(drDetalle!DPV),
+                                CDbl(drDetalle!DC),
+                                CDbl(drDetalle!TotalFactura),
+                                CDbl(drDetalle!SaldoPV),
+                                CDbl(drDetalle!CobranzaNormal),
+                                CDbl(drDetalle!CobranzaContado),
+                                CDbl(drDetalle!CobranzaAnticipada),
+                                CDbl(drDetalle!NCR),
+                                CDbl(drDetalle!TotalCobranza),
+                                CDbl(drDetalle!SaldoPendiente))
 
                 iCont = iCont + 1
 
