@@ -734,7 +734,6 @@ Error_exportar:
     Private Function ValoresSelecciones(ByVal dt As DataTable, ByVal lista As System.Windows.Forms.ListBox, ByVal opt As Integer, Optional ByVal nLen As Integer = 0) As Boolean
         ' For each selected item, one row is added to dt. The return value is True when at least
         ' one row was added.
-        Dim bEs As Boolean
         Dim band As Boolean = False
         'agreGar los datos seleccionados
         For Each items As String In lista.SelectedItems
@@ -756,8 +755,7 @@ Error_exportar:
             dt.Rows.Add(RowTemDetalle)
             band = True
         Next
-        bEs = band
-        Return bEs
+        Return band
     End Function
     Private Sub ChkRegiones_CheckedChanged(sender As Object, e As EventArgs) Handles ChkRegiones.CheckedChanged
         If Not aminlb Then
