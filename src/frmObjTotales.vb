@@ -493,7 +493,7 @@ Error_exportar:
         If objSucursal IsNot Nothing AndAlso UCase(objSucursal.ToString()) = "TOTAL" Then
             totalRow = dgGral.Rows(e.RowIndex)
 
-            ' The gauge takes the efficiency of the TOTAL row as computed for that row at 1965,
+            ' The gauge takes the efficiency of the TOTAL row as computed for that row in CargarDatos,
             ' not an average of the branch rows.
             totalEficiencia = Convert.ToDecimal(dgGral.Rows(e.RowIndex).Cells("ColEficiencia").Value)
 
@@ -576,7 +576,7 @@ Error_exportar:
                 txtNCRDet.Text = Convert.ToDecimal(SaldoNCR).ToString("C")
                 txtTotalCobradoDet.Text = Convert.ToDecimal(CobranzaTotal).ToString("C")
                 txtSaldoPendienteDet.Text = Convert.ToDecimal(PendienteCobro).ToString("C")
-                ' The detail gauge shows the branch's credit efficiency as computed at 1965.
+                ' The detail gauge shows the branch's credit efficiency as computed in CargarDatos.
                 cpbDet.Value = Convert.ToInt32(Eficiencia)
 
                 ' The summary and the tab caption are filled before the tab switch and the detail
