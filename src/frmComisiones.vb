@@ -380,12 +380,12 @@ L0:
 
         Next
 
-        Dim str As Integer = _consComisiones.Agregar_Actualizar_ObjtXVendedor(dt, Integer.Parse(cmb_Ejercicio_Obj.Text), cmb_Perido_Obj.SelectedIndex + 1)
+        Dim resultado As Integer = _consComisiones.Agregar_Actualizar_ObjtXVendedor(dt, Integer.Parse(cmb_Ejercicio_Obj.Text), cmb_Perido_Obj.SelectedIndex + 1)
 
         BackgroundWorker1.ReportProgress(100)
 
         ' A return value of 1 suppresses the success message; the grid is reloaded either way.
-        If str <> 1 Then
+        If resultado <> 1 Then
             MsgBox("Objetivos agregados con éxito.")
         End If
 
@@ -586,9 +586,9 @@ L0:
         Next
 
         ' A return value of 1 ends without a message; any other value reports success.
-        Dim str As Integer = _consComisiones.Agregar_Factores(dt, opc)
+        Dim resultado As Integer = _consComisiones.Agregar_Factores(dt, opc)
 
-        If str = 1 Then
+        If resultado = 1 Then
             Exit Sub
         Else
             MsgBox("Factores agregados con éxito.")
