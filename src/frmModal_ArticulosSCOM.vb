@@ -71,9 +71,9 @@ Public Class frmModal_ArticulosSCOM
 
         ' A return value of 1 keeps the dialog open with nothing shown; any other value is taken
         ' as success.
-        Dim x_ As Integer = _consComisiones.Agregar_Exlusiones(_dt, 2)
+        Dim resultado As Integer = _consComisiones.Agregar_Exlusiones(_dt, 2)
 
-        If x_ = 1 Then
+        If resultado = 1 Then
             Return
         Else
             MsgBox("Factores agregados con éxito.")
