@@ -410,7 +410,7 @@ L0:
     Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentClick
         On Error GoTo L0
         Dim Movimiento As String
-        Dim PorEntregar As Boolean
+        Dim Entregado As Boolean
         Dim Reparto As Boolean
         Dim E_AlmFac As Boolean
         Dim R_AlmFac As Boolean
@@ -420,9 +420,9 @@ L0:
         If Grid.Rows.Count <= 0 Then Exit Sub
 
         Movimiento = Trim(Grid.CurrentRow.Cells("ColMovimiento").Value)
-        ' PorEntregar takes the ColCliente flag, so it is True once the goods have reached the
-        ' client, whatever the variable name suggests.
-        PorEntregar = Grid.CurrentRow.Cells("ColCliente").Value
+        ' Entregado takes the ColCliente flag, so it is True once the goods have reached the
+        ' client.
+        Entregado = Grid.CurrentRow.Cells("ColCliente").Value
         Reparto = Grid.CurrentRow.Cells("ColReparto").Value
         ' Column names are looked up without regard to case, so "COL_E_FAC_ALM" finds
         ' Col_E_Fac_Alm and "COL_R_ALM_FAC" finds Col_R_Alm_Fac.
@@ -449,7 +449,7 @@ L0:
                     Exit Sub
                 End If
 
-                If PorEntregar = True Then
+                If Entregado = True Then
                     MsgBox("No es posible cambiar el estatus de entrega de documento impreso, una vez Entregada la mercancia", MsgBoxStyle.Information, "Entrega de Documento Impreso")
                     Exit Sub
                 End If
@@ -485,7 +485,7 @@ L0:
 
                 ' Receipt back from the warehouse needs the goods already delivered to the client,
                 ' the opposite of the hand-over rule.
-                If PorEntregar = False Then
+                If Entregado = False Then
                     MsgBox("No es posible cambiar el estatus de recepcion de documento impreso, si aun no se entrega la mercancia al cliente", MsgBoxStyle.Information, "Recepcion de Documento Impreso")
                     Exit Sub
                 End If
