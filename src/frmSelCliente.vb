@@ -118,23 +118,23 @@ L0:
     End Sub
 
     Private Sub Seleccionar()
-        Dim iExisteEnSucOtra As Integer
-        Dim iExisteEnSuc As Integer
+        Dim iEnEstaSucursal As Integer
+        Dim iEnOtrasSucursales As Integer
         If Grid.Rows.Count >= 1 Then
             Glb_iExisteCliente = 1
-            ' Because of that pairing, iExisteEnSucOtra holds the count of links to
-            ' txtId_Sucursal, and iExisteEnSuc holds the count for other branches.
-            iExisteEnSucOtra = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEnOtraSucursal").Value
-            iExisteEnSuc = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEnSucursal").Value
+            ' Because of that pairing, ColEnOtraSucursal holds the count of links to
+            ' txtId_Sucursal, and ColEnSucursal holds the count for other branches.
+            iEnEstaSucursal = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEnOtraSucursal").Value
+            iEnOtrasSucursales = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEnSucursal").Value
             ' With the check on, a customer linked to this branch is accepted. One linked only
             ' elsewhere is rejected. One with no links at all leaves the window open.
             If chkValidaSucursal.Checked = True Then
-                If iExisteEnSucOtra > 0 Then
+                If iEnEstaSucursal > 0 Then
                     Glb_IdCliente = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0).Value.ToString)
                     Glb_NombreCliente = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(1).Value.ToString)
                     Me.Text = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0).Value.ToString) + " - " + Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(1).Value.ToString)
                     Me.Close()
-                ElseIf iExisteEnSuc > 0 Then
+                ElseIf iEnOtrasSucursales > 0 Then
                     Glb_iExisteCliente = 0
                     Glb_IdCliente = 0
                     Glb_NombreCliente = ""
