@@ -253,12 +253,12 @@ Public Class frmFacturarPedidoVta
                             ' respuesta(2) holds the new backorder order number; when blank, no
                             ' extra notice is shown.
                             If Len(Trim(respuesta(2))) > 0 Then
-                                Dim myResp2 As New frmCliMostrarMsg
-                                myResp2.lbl_Titulo.Text = "Nuevo Pedido Venta en BackOrder "
-                                myResp2.lblSubTitulo.Text = respuesta(2)
-                                myResp2.lbl_Nota.Text = "Se ha generado un nuevo Pedido de Venta en BackOrder para los artículos sin existencia." & vbNewLine & vbNewLine &
+                                Dim frmBackOrder As New frmCliMostrarMsg
+                                frmBackOrder.lbl_Titulo.Text = "Nuevo Pedido Venta en BackOrder "
+                                frmBackOrder.lblSubTitulo.Text = respuesta(2)
+                                frmBackOrder.lbl_Nota.Text = "Se ha generado un nuevo Pedido de Venta en BackOrder para los artículos sin existencia." & vbNewLine & vbNewLine &
                             "Podrás darle seguimiento con el depto. Operaciones."
-                                myResp2.ShowDialog()
+                                frmBackOrder.ShowDialog()
                             End If
 
                             Me.Close()
@@ -404,16 +404,16 @@ Public Class frmFacturarPedidoVta
         ' Only a double-click on the Disponible column opens the detail of committed stock for
         ' that article.
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso (GridArtiConExistencia.Rows.Count > 0 And GridArtiConExistencia.Columns(e.ColumnIndex).Name.Trim.ToUpper = "COLDISPONIBLE") Then
-            Dim myResp As New frmArticulosFincados
-            myResp.TxtArticulo.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColArticulo").Value)
+            Dim NewFrm As New frmArticulosFincados
+            NewFrm.TxtArticulo.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColArticulo").Value)
             ' Reads the hidden EmpresaExistencia column, so it must stay in the grid even while
             ' not visible.
-            myResp.txtEmpresaExistencia.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColEmpresaExistencia").Value)
-            myResp.txt_Id_Sucursal.Text = lblSucursal.Text
-            myResp.txtTabla.Text = "FACTURASDET"
-            myResp.txtMovimiento.Text = lblPedido.Text
-            myResp.txtNombreArticulo.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColDescripcion").Value)
-            myResp.ShowDialog()
+            NewFrm.txtEmpresaExistencia.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColEmpresaExistencia").Value)
+            NewFrm.txt_Id_Sucursal.Text = lblSucursal.Text
+            NewFrm.txtTabla.Text = "FACTURASDET"
+            NewFrm.txtMovimiento.Text = lblPedido.Text
+            NewFrm.txtNombreArticulo.Text = CStr(GridArtiConExistencia.Rows(e.RowIndex).Cells("ColDescripcion").Value)
+            NewFrm.ShowDialog()
         End If
     End Sub
 
