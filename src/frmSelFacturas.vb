@@ -39,7 +39,7 @@ Public Class frmSelFacturas
         Dim sSql As String = ""
         sSql = EstableceSql()
         Dim Cmd As New SqlClient.SqlCommand(sSql, Conexiones.Glb_cnnServer())
-        Cmd.Parameters.AddWithValue("@Id_Empresa", CStr(Glb_Id_Empresa))
+        Cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
         Cmd.Parameters.AddWithValue("@Id_Cliente", txtId_Cliente.Text.Trim)
         ' The combo text itself is compared with Vta.Moneda.
         Cmd.Parameters.AddWithValue("@Moneda", CboMoneda.Text.Trim)
