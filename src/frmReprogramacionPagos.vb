@@ -413,10 +413,10 @@ MErr:
         ' it as "GESTIONADA".
         pEncabezado(11) = Trim(sAccion)
 
-        Dim iResp(4) As String
-        iResp = CLI_SPR_Actualizar_ReprogramacionPagos(pEncabezado)
+        Dim strResultados(4) As String
+        strResultados = CLI_SPR_Actualizar_ReprogramacionPagos(pEncabezado)
         ' Val returns 0 for empty or non-numeric text, and that also takes this branch.
-        If Val(iResp(2)) = 0 Then
+        If Val(strResultados(2)) = 0 Then
             MsgBox("La " & Trim(txtTipoDocto.Text) & " - " & Trim(txtDocumento.Text) & "   ha sido Reprogramada Correctamente", MsgBoxStyle.Information, "Reprogramacion de Pagos")
             Me.Cursor = Cursors.Default
             RellenaGridHistorial()
