@@ -94,19 +94,19 @@ Public Class frmFacturasReparto
         ' 0 in the title.
         Grid.Rows.Clear()
 
-        Dim sCbado As String = ""
+        Dim sTipoEntrega As String = ""
         If rstMovtos.HasRows Then
             Do While rstMovtos.Read
                 ' The text written here is what the double-click handler reads back to decide
                 ' which delivery type the dialog may offer.
                 If rstMovtos("iTipoentrega") = 1 Then
-                    sCbado = "CLIENTE"
+                    sTipoEntrega = "CLIENTE"
                 ElseIf rstMovtos("iTipoentrega") = 2 Then
-                    sCbado = "REPARTO"
+                    sTipoEntrega = "REPARTO"
                 Else
-                    sCbado = ""
+                    sTipoEntrega = ""
                 End If
-                Grid.Rows.Add(False, sCbado,
+                Grid.Rows.Add(False, sTipoEntrega,
                               rstMovtos("iAlmacen"),
                               rstMovtos("iReparto"),
                               rstMovtos("iCliente"),
