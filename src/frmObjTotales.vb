@@ -126,7 +126,6 @@ Public Class frmObjTotales
         cb.ProgressColor = color
 
         Dim altoPanel As Integer = panel.ClientSize.Height
-        Dim anchoPanel As Integer = panel.ClientSize.Width
 
         ' The gauge is square, sized to the panel height at load time, and centered vertically at
         ' a fixed x of 180.
