@@ -45,7 +45,7 @@ Public Class frmSelOC_Compensacion
         End If
 
         Dim comando As SqlCommand = New SqlCommand(sSql, Conexiones.Glb_cnnServer)
-        comando.Parameters.AddWithValue("@IdEmpresa", CStr(NetVariables.Glb_Id_Empresa))
+        comando.Parameters.AddWithValue("@IdEmpresa", NetVariables.Glb_Id_Empresa)
         ' An empty or non-numeric supplier box makes CDec throw; here the error handler reports it
         ' and the count falls back to 0.
         comando.Parameters.AddWithValue("@Proveedor", CDec(TxtProovedor.Text))
@@ -87,7 +87,7 @@ L0:
         Dim comando As SqlCommand = New SqlCommand(sSql, Conexiones.Glb_cnnServer)
         Dim lector As SqlDataReader = Nothing
         Try
-            comando.Parameters.AddWithValue("@IdEmpresa", CStr(NetVariables.Glb_Id_Empresa))
+            comando.Parameters.AddWithValue("@IdEmpresa", NetVariables.Glb_Id_Empresa)
             comando.Parameters.AddWithValue("@Proveedor", CDec(TxtProovedor.Text))
             comando.Parameters.AddWithValue("@IdSucursal", Txt_Id_Sucursal.Text.Trim)
             comando.Parameters.AddWithValue("@Filtro", txtFiltro.Text)
