@@ -504,7 +504,7 @@ L0:
         End If
 
         If Valor = 0 Then
-            Grid.Rows(iRow).Cells("ColPorAplicar").Value = CDbl(SaldoPorAplicarEspecificado)
+            Grid.Rows(iRow).Cells("ColPorAplicar").Value = SaldoPorAplicarEspecificado
             ' With nothing left, or a typed amount above the available balance, the row stays
             ' unapplied and neither balance changes.
             If TxtSaldoDisponible.Text <= 0 Or SaldoPorAplicarEspecificado > Pago Then
