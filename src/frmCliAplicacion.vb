@@ -185,33 +185,33 @@ L0:
 
         Dim rsLoc As SqlClient.SqlDataReader
 
-        Dim vcont As Long
-        Dim TxtOpc As Integer
+        Dim lDiasVence As Long
+        Dim iOpcion As Integer
 
         ' "CAPTURA", in any case, is sent to the procedure as 0. Any other text is sent as 1.
         If Trim(txtOpcion.Text.ToUpper) = "CAPTURA" Then
-            TxtOpc = 0
+            iOpcion = 0
         Else
-            TxtOpc = 1
+            iOpcion = 1
         End If
 
         dtDoctos.Rows.Clear()
-        rsLoc = CLI_SP_Listar_Facturas_AplicarPago(txtSucursal.Text.Trim, txtCliente.Text.Trim, TxtCveMovimiento.Text.Trim, TxtOpc)
+        rsLoc = CLI_SP_Listar_Facturas_AplicarPago(txtSucursal.Text.Trim, txtCliente.Text.Trim, TxtCveMovimiento.Text.Trim, iOpcion)
         Me.Cursor = Cursors.WaitCursor
 
-        vcont = 0
+        lDiasVence = 0
         SaldoVencido = 0
         TotSaldoVencido = 0
 
         If rsLoc.HasRows Then
             Do While rsLoc.Read
 
-                vcont = 0
+                lDiasVence = 0
                 ' TotSaldoVencido sums the balances of rows whose DiasVence is positive.
                 If rsLoc!DiasVence > 0 Then
                     SaldoVencido = rsLoc!SaldoDocto
                     TotSaldoVencido = TotSaldoVencido + SaldoVencido
-                    vcont = rsLoc!DiasVence
+                    lDiasVence = rsLoc!DiasVence
                 End If
 
                 RowTemP = dtDoctos.NewRow
@@ -219,7 +219,7 @@ L0:
                 RowTemP("Aplicar") = 0
                 RowTemP("Fecha") = CDate(rsLoc!Fecha)
                 RowTemP("FechaVence") = CDate(rsLoc!FechaVence)
-                RowTemP("DiasVence") = vcont
+                RowTemP("DiasVence") = lDiasVence
                 RowTemP("Cve_documento") = Trim(rsLoc!Cve_documento)
                 RowTemP("PorAplicar") = "0.00"
                 RowTemP("SaldoDocto") = FormatNumber(rsLoc!SaldoDocto, 2)
