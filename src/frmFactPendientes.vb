@@ -322,7 +322,6 @@ L0:
             ' these lines may overwrite the lowercase values set above.
             RowRptCFDI_Factura("Caso") = sqlReaderTem("Caso")
 
-            Dim importeconletra As String = ""
             Dim totaltem As String = ""
             ' The amount in words depends on the invoice currency passed with the total.
             totaltem = Conexiones.NumeroaPesos(sqlReaderTem("total"), sqlReaderTem("c_Moneda").ToString)
