@@ -374,7 +374,6 @@ e1:
             ' DataRow column names are matched without regard to case, so this overwrites the
             ' "caso" value set above. Likewise, "Mecanico" overwrites "mecanico".
             Row("Caso") = Rs("Caso")
-            Dim lsImporte As String = ""
             Dim TotLetra As String = ""
             TotLetra = NumeroaPesos(Rs("total"), Rs("c_Moneda").ToString())
             Row("ImporteconLetra") = TotLetra.Trim
