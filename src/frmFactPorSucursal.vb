@@ -281,7 +281,7 @@ e1:
         ' The table is form-level and reused, so it is cleared first and the report shows only the
         ' selected invoice.
         dtRptCFDI_Factura.Rows.Clear()
-        Dim s As String
+        Dim CadenaQR As String
         While Rs.Read()
             Row = dtRptCFDI_Factura.NewRow()
             Row("uuid") = Rs("uuid").ToString()
@@ -380,9 +380,9 @@ e1:
 
             ' imgQR is hidden and only holds the generated image while it is converted to bytes
             ' for the report's "qr" column. This is repeated for each row.
-            s = Rs("cbb").ToString()
+            CadenaQR = Rs("cbb").ToString()
             Dim imgAnterior As System.Drawing.Image = imgQR.Image
-            imgQR.Image = GeneraQR(s)
+            imgQR.Image = GeneraQR(CadenaQR)
             Row("qr") = imgToByteConverter(imgQR.Image)
             If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
