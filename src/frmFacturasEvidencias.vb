@@ -206,7 +206,7 @@ Public Class frmFacturasEvidencias
 
     Private Sub TxtCliente_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCliente.KeyDown
         If IsNumeric(txtCliente.Text) = True Then
-            If e.KeyCode = 13 And IsNumeric(txtCliente.Text) = True Then
+            If e.KeyCode = Keys.Enter And IsNumeric(txtCliente.Text) = True Then
                 ' Pads the id to four digits, e.g. "25" becomes "0025". MaxLength allows up to
                 ' six.
                 txtCliente.Text = Format(CInt(txtCliente.Text), "0000")
