@@ -159,19 +159,19 @@ L0:
         On Error GoTo L0
         Dim Mensaje As Mensaje
         Dim CorreoEnviado As Boolean
-        Dim sLinkAprueba As String
+        Dim sCuerpoCorreo As String
         Dim RutaServidor As String
 
         RutaServidor = GlbRUTA_LINK_AUT_MOVTOS_CLIENTES
         If RutaServidor.Trim.Length <= 0 Then
             MsgBox("La ruta para Autorizacion por Web no esta establecida", MsgBoxStyle.Exclamation, "RutaServidorweb Autorizaciones Taller")
         End If
-        sLinkAprueba = cuerpoCorreoHTML(RutaServidor)
+        sCuerpoCorreo = cuerpoCorreoHTML(RutaServidor)
 
         ' The subject is cut to its first 70 characters before sending.
         Asunto = Trim(Mid(Asunto, 1, 70))
         Mensaje.eAsunto = Asunto
-        Mensaje.eCuerpo = sLinkAprueba
+        Mensaje.eCuerpo = sCuerpoCorreo
         Mensaje.eReelevancia = Prioridad.Normal
         ' Sender and recipient addresses are looked up from user ids: the logged-in user and the
         ' selected supervisor.
