@@ -96,14 +96,14 @@ Public Class FrmCliSolicitaCancelacion
 
                 ' cve_documento is movement and client id joined with no separator, for example
                 ' "F100" and "25" give "F10025".
-                Dim sMov1 As String = txtMovimiento.Text.Trim & txtId_Cliente.Text.Trim
+                Dim sCveDocumento As String = txtMovimiento.Text.Trim & txtId_Cliente.Text.Trim
                 Dim cmdAuthMotivo As SqlClient.SqlCommand = New SqlClient.SqlCommand("UPDATE CLI_EdoCta SET c_ClaveCancelacion = @motivo, RazonCancelacion = @razon WHERE id_empresa = @empresa AND cve_documento = @cvedoc", Glb_cnnServer)
                 cmdAuthMotivo.Parameters.AddWithValue("@motivo", Trim(sMotivoCancCfdi))
                 ' RazonCancelacion receives the CFDI combo's display text. The key goes to
                 ' c_ClaveCancelacion.
                 cmdAuthMotivo.Parameters.AddWithValue("@razon", cboRazonCancelacionCfdi.Text.Trim)
                 cmdAuthMotivo.Parameters.AddWithValue("@empresa", Glb_Id_Empresa.Trim)
-                cmdAuthMotivo.Parameters.AddWithValue("@cvedoc", sMov1)
+                cmdAuthMotivo.Parameters.AddWithValue("@cvedoc", sCveDocumento)
                 cmdAuthMotivo.ExecuteNonQuery()
 
                 ' Flags every invoice row with this movement in the current company as approved.
