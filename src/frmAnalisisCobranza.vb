@@ -280,8 +280,8 @@ Public Class frmAnalisisCobranza
         GridCC.Rows.Clear()
         Dim dsoTxt As String = "—"
         Dim pue1Txt As String = "—"
-        Dim sudValor As Integer = 0
-        Dim sudEn1Pago As Integer = 0
+        Dim pctCredito As Integer = 0
+        Dim pctContado As Integer = 0
         Dim nATiempo As Integer = 0
         Dim nPagadas As Integer = 0
         While rs.Read()
@@ -308,9 +308,9 @@ Public Class frmAnalisisCobranza
             ' PUE row fills the cash side. If a method has no row, its side stays at 0% and its
             ' days KPI stays at "—". If a method appears twice, the last row wins.
             If metodo = "PPD" Then
-                sudValor = pctM : dsoTxt = IIfDias(dias)
+                pctCredito = pctM : dsoTxt = IIfDias(dias)
             ElseIf metodo = "PUE" Then
-                sudEn1Pago = pctM : pue1Txt = IIfDias(dias)
+                pctContado = pctM : pue1Txt = IIfDias(dias)
             End If
         End While
 
@@ -404,7 +404,7 @@ Public Class frmAnalisisCobranza
         BindCorte(gridTimb, dtTimb, "Día (pago)", "Pagos sin timbrar", "Monto", "")
 
         ' --- KPIs ---
-        kpiValor(0).Text = CStr(sudValor) & "% / " & CStr(sudEn1Pago) & "%"
+        kpiValor(0).Text = CStr(pctCredito) & "% / " & CStr(pctContado) & "%"
         kpiSub(0).Text = "del monto facturado (crédito / contado)"
         kpiValor(1).Text = dsoTxt
         kpiSub(1).Text = "días promedio de cobro (PPD)"
