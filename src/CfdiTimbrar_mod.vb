@@ -360,11 +360,11 @@ Partial Module CfdiTimbrar
             ' from the first row's Num.
             sSQL += " Where R.Cve_Documento = @Cve_Documento"
 
-            Dim DrFactRel As SqlCommand = New SqlCommand(sSQL, Conexiones.Glb_cnnServer)
-            DrFactRel.Parameters.AddWithValue("@Cve_Documento", Trim(sIdDocumento))
-            Dim DRR As SqlDataReader = DrFactRel.ExecuteReader
-            Dim Lbuquetype = False
-            Dim lckeckType = 0
+            Dim CmdFactRel As SqlCommand = New SqlCommand(sSQL, Conexiones.Glb_cnnServer)
+            CmdFactRel.Parameters.AddWithValue("@Cve_Documento", Trim(sIdDocumento))
+            Dim DRR As SqlDataReader = CmdFactRel.ExecuteReader
+            Dim bTipoRelacionLeido = False
+            Dim iRelacionado = 0
             Dim sCFDIType As String = ""
             Dim sErroresTipoRelacion As String = ""
 
@@ -373,7 +373,7 @@ Partial Module CfdiTimbrar
 
             If DRR.HasRows Then
                 While DRR.Read
-                    If lckeckType = 0 Then
+                    If iRelacionado = 0 Then
                         ReDim aCfdiRelacionados(DRR("Num") - 1)
                     End If
 
@@ -384,8 +384,8 @@ Partial Module CfdiTimbrar
                     End If
                     ' Only the first row's c_TipoRelacion is read. Every related UUID is grouped
                     ' under that single relation type when the group is closed after the loop.
-                    If Lbuquetype = False Then
-                        Lbuquetype = True
+                    If bTipoRelacionLeido = False Then
+                        bTipoRelacionLeido = True
                         sCFDIType = DRR("c_TipoRelacion")
                         If (UCase(Trim(sCFDIType))) = "X" Then
                             sErroresTipoRelacion = sErroresTipoRelacion & " * CFDI Relacionado " & Trim(DRR("UUID_Rel")) & " sin c_TipoRelacion *" & vbLf
@@ -393,17 +393,17 @@ Partial Module CfdiTimbrar
                         End If
                     End If
 
-                    aCfdiRelacionados(lckeckType) = Trim(DRR("UUID_Rel"))
+                    aCfdiRelacionados(iRelacionado) = Trim(DRR("UUID_Rel"))
 
                     ' A UUID is added only while no error has been found so far. After the first
                     ' error, later UUIDs are skipped and the group is never closed.
                     If Len(Trim(sErroresTipoRelacion)) <= 0 And Len(Trim(sErroresValidacion)) <= 0 Then
 
-                        oComp.AgregaCFDIRelacionado(aCfdiRelacionados(lckeckType))
+                        oComp.AgregaCFDIRelacionado(aCfdiRelacionados(iRelacionado))
 
 
                     End If
-                    lckeckType = lckeckType + 1
+                    iRelacionado = iRelacionado + 1
                 End While
                 If Len(Trim(sErroresTipoRelacion)) <= 0 And Len(Trim(sErroresValidacion)) <= 0 Then
                     oComp.CFDIRelacionados(sCFDIType)
