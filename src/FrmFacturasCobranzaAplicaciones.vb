@@ -57,8 +57,8 @@ gotoLlena:
 
         Cursor = Cursors.WaitCursor
 
-        Dim LineaStatus As String
-        Dim ColorStatus As Color
+        Dim FacturaAnterior As String
+        Dim ColorFactura As Color
 
         Me.Grid.Rows.Clear()
         Using dR
@@ -68,21 +68,21 @@ gotoLlena:
             If dtLibro.Rows.Count > 0 Then
                 Me.Grid.DataSource = dtLibro
 
-                LineaStatus = String.Empty
-                ColorStatus = Color.AliceBlue
+                FacturaAnterior = String.Empty
+                ColorFactura = Color.AliceBlue
 
                 ' Rows with the same first-column value are treated as one invoice and share a
                 ' shade, which flips whenever that value changes. This only groups rows that sit
                 ' next to each other. For values A, A, B the shades are White, White, AliceBlue.
                 For Each row As DataGridViewRow In Me.Grid.Rows
-                    Dim Status = row.Cells(0).Value.ToString
+                    Dim Factura = row.Cells(0).Value.ToString
 
-                    If Status <> LineaStatus Then
-                        ColorStatus = If(ColorStatus = Color.AliceBlue, Color.White, Color.AliceBlue)
+                    If Factura <> FacturaAnterior Then
+                        ColorFactura = If(ColorFactura = Color.AliceBlue, Color.White, Color.AliceBlue)
                     End If
 
-                    row.DefaultCellStyle.BackColor = ColorStatus
-                    LineaStatus = Status
+                    row.DefaultCellStyle.BackColor = ColorFactura
+                    FacturaAnterior = Factura
                 Next
             End If
         End Using
