@@ -115,15 +115,15 @@ Public Class frmFactCobranzaDiaria
 
         End If
 
-        Dim iEstatus As String
+        Dim sEstatus As String
         If Trim(UCase(CboEstatus.Text)) = "TODOS" Or Trim(UCase(CboEstatus.Text)) = "" Then
-            iEstatus = "0"
+            sEstatus = "0"
         Else
-            iEstatus = CboEstatus.Text
+            sEstatus = CboEstatus.Text
         End If
 
 
-        Rs = RPT_SP_COBRANZADIARIA(Fecha_Ini, Fecha_Fin, sucursal, sCliente, iEstatus)
+        Rs = RPT_SP_COBRANZADIARIA(Fecha_Ini, Fecha_Fin, sucursal, sCliente, sEstatus)
 
         RowData = 0
 
