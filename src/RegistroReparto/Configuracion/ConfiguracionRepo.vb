@@ -19,22 +19,17 @@ Namespace RegistroReparto.Configuracion
         ''' Returns the delivery window, in hours, configured for the given branch.
         ''' </summary>
         Public Function PeriodoEntregaActivo(ByRef empresa As String, ByRef sucursal As String) As Integer
-            ' Declarar nombre del SP
-            Dim consulta As String = "regrep.PeriodoEntregaSucursal"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.PeriodoEntregaSucursal")
             ' Parámetros de entrada
             ' @ParCadEmpresa 
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
             ' @ParCadSucursal
-            consulta = "@ParCadSucursal"
-            AnadeParametroInput(consulta, sucursal)
+            AnadeParametroInput("@ParCadSucursal", sucursal)
             ' @ParIntCantidadHoras
-            consulta = "@ParIntCantidadHoras"
             ' Declared as output so the hour count comes back through the parameter rather than a
             ' result set.
-            AnadeParametroOutput(consulta, SqlDbType.Int, 2)
+            AnadeParametroOutput("@ParIntCantidadHoras", SqlDbType.Int, 2)
             ' Ejecuta el SP
             Cm.ExecuteNonQuery()
             ' Regresa el valor 
@@ -45,17 +40,13 @@ Namespace RegistroReparto.Configuracion
         ''' list when there are no rows.
         ''' </summary>
         Public Function PeriodoEntregaCarga(ByRef empresa As String, ByRef usuario As String) As List(Of PeriodoEntrega)
-            ' Declarar nombre del SP
-            Dim consulta As String = "regrep.PeriodoEntregaCarga"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.PeriodoEntregaCarga")
             ' Parámetros de entrada
             ' @ParCadEmpresa 
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, usuario)
+            AnadeParametroInput("@ParCadUsuario", usuario)
             ' Obtiene resultado del SP
             Dim dt As DataTable = ObtenDataSet().Tables(0)
             Dim dr As DataRow
@@ -98,13 +89,11 @@ Namespace RegistroReparto.Configuracion
 
             ' The table is built before the command is created. Its parameters are added only
             ' after CreaSp, which builds the command they attach to.
-            Dim consulta As String = "regrep.PeriodosEntregaGuarda"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.PeriodosEntregaGuarda")
             ' Parámetros de entrada
             ' @ParTabPeriodoEntrega
-            consulta = "@ParTabPeriodoEntrega"
-            AnadeParametroInput(consulta, dt)
+            AnadeParametroInput("@ParTabPeriodoEntrega", dt)
             ' Parámetros de salida
             AnadeParametrosSalida()
             ' Devuelve el resultado
@@ -114,19 +103,15 @@ Namespace RegistroReparto.Configuracion
         ''' Returns the raw catalogue table; tipo is passed through as the search selector.
         ''' </summary>
         Public Function AbcSkillsMedidas(ByRef tipo As String, ByRef nombre As String, ByVal inactivos As Boolean) As DataTable
-            Dim consulta As String = "regrep.MedidaSkillCarga"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.MedidaSkillCarga")
             ' Parámetros de entrada
             ' @ParCadBusqueda
-            consulta = "@ParCadBusqueda"
-            AnadeParametroInput(consulta, tipo)
+            AnadeParametroInput("@ParCadBusqueda", tipo)
             ' @ParCadNombre
-            consulta = "@ParCadNombre"
-            AnadeParametroInput(consulta, nombre)
+            AnadeParametroInput("@ParCadNombre", nombre)
             ' @ParBitInactivos
-            consulta = "@ParBitInactivos"
-            AnadeParametroInput(consulta, inactivos)
+            AnadeParametroInput("@ParBitInactivos", inactivos)
 
             ' Obtiene resultado
             Return ObtenDataSet.Tables(0)
@@ -136,15 +121,13 @@ Namespace RegistroReparto.Configuracion
         ''' </summary>
         Public Function SkillCarga(ByVal renglon As Integer) As Skill
             ' Nombre del procedimiento almacenado
-            Dim consulta As String = "regrep.SkillCarga"
 
             ' Crea el procedimiento almacenado
-            CreaSp(consulta)
+            CreaSp("regrep.SkillCarga")
 
             ' Parámetro de entrada
             ' @ParIntRenglon
-            consulta = "@ParIntRenglon"
-            AnadeParametroInput(consulta, renglon)
+            AnadeParametroInput("@ParIntRenglon", renglon)
             Dim dt As DataTable = ObtenDataSet().Tables(0)
             Dim dr As DataRow = Nothing
             ' An unknown renglon leaves the table empty, and Rows(0) throws.
@@ -166,11 +149,9 @@ Namespace RegistroReparto.Configuracion
         Public Function SkillActualiza(ByRef sk As Skill, ByRef msgSalida As String) As Boolean
             Dim dt As DataTable = DataTableSkill()
             SkillToDataTable(sk, dt)
-            Dim consulta As String = "regrep.SkillActualiza"
-            CreaSp(consulta)
+            CreaSp("regrep.SkillActualiza")
 
-            consulta = "@ParTabInfo"
-            AnadeParametroInput(consulta, dt)
+            AnadeParametroInput("@ParTabInfo", dt)
             AnadeParametrosSalida()
 
             Return EjecutaObtenSalida(msgSalida)
@@ -181,15 +162,13 @@ Namespace RegistroReparto.Configuracion
         ''' </summary>
         Public Function MedidaCarga(ByVal renglon As Integer) As Medida
             ' Nombre del procedimiento almacenado
-            Dim consulta As String = "regrep.MedidaCarga"
 
             ' Crea el procedimiento almacenado
-            CreaSp(consulta)
+            CreaSp("regrep.MedidaCarga")
 
             ' Parámetro de entrada
             ' @ParIntRenglon
-            consulta = "@ParIntRenglon"
-            AnadeParametroInput(consulta, renglon)
+            AnadeParametroInput("@ParIntRenglon", renglon)
             Dim dt As DataTable = ObtenDataSet().Tables(0)
             Dim dr As DataRow = Nothing
             ' An unknown renglon throws here, because the table has no rows.
@@ -217,11 +196,9 @@ Namespace RegistroReparto.Configuracion
         Public Function MedidaActualiza(ByRef m As Medida, ByRef msgSalida As String) As Boolean
             Dim dt As DataTable = DataTableMedida()
             MedidaToDataTable(m, dt)
-            Dim consulta As String = "regrep.MedidaActualiza"
-            CreaSp(consulta)
+            CreaSp("regrep.MedidaActualiza")
 
-            consulta = "@ParTabInfo"
-            AnadeParametroInput(consulta, dt)
+            AnadeParametroInput("@ParTabInfo", dt)
             AnadeParametrosSalida()
 
             Return EjecutaObtenSalida(msgSalida)
@@ -324,15 +301,13 @@ Namespace RegistroReparto.Configuracion
         ''' </summary>
         Public Function VehiculoCarga(ByRef idActf As Integer) As VehiculoReparto
             ' Nombre del procedimiento almacenado
-            Dim consulta As String = "acf.RepartoVehiculoCarga"
 
             ' Crea el procedimiento almacenado
-            CreaSp(consulta)
+            CreaSp("acf.RepartoVehiculoCarga")
 
             ' Parámetro de entrada
             ' @ParIntId
-            consulta = "@ParIntId"
-            AnadeParametroInput(consulta, idActf)
+            AnadeParametroInput("@ParIntId", idActf)
             ' The procedure returns four result sets, and this code relies on their order: the
             ' vehicle, then schedules, then measures, then skills. A change in the procedure's
             ' output order shifts every table here.
@@ -425,26 +400,17 @@ Namespace RegistroReparto.Configuracion
             Next i
 
             ' Nombre del procedimiento almacenado
-            Dim consulta As String = "acf.RepartoVehiculoActualiza"
 
-            CreaSp(consulta)
-            consulta = "@ParIntId"
-            AnadeParametroInput(consulta, v.Id)
-            consulta = "@ParNumRendimiento"
-            AnadeParametroInput(consulta, v.Rendimiento)
-            consulta = "@ParIntDomicilio"
-            AnadeParametroInput(consulta, v.IdDomicilio)
-            consulta = "@ParBitReparto"
-            AnadeParametroInput(consulta, v.EsVehiculoReparto)
-            consulta = "@ParTabHorarios"
-            AnadeParametroInput(consulta, dthorarios)
-            consulta = "@ParTabMedida"
-            AnadeParametroInput(consulta, dtmedida)
-            consulta = "@ParTabSkill"
-            AnadeParametroInput(consulta, dtSkill)
-            consulta = "@ParCadUsuario"
+            CreaSp("acf.RepartoVehiculoActualiza")
+            AnadeParametroInput("@ParIntId", v.Id)
+            AnadeParametroInput("@ParNumRendimiento", v.Rendimiento)
+            AnadeParametroInput("@ParIntDomicilio", v.IdDomicilio)
+            AnadeParametroInput("@ParBitReparto", v.EsVehiculoReparto)
+            AnadeParametroInput("@ParTabHorarios", dthorarios)
+            AnadeParametroInput("@ParTabMedida", dtmedida)
+            AnadeParametroInput("@ParTabSkill", dtSkill)
             ' The user is taken from the session global, not from the vehicle object.
-            AnadeParametroInput(consulta, NetVariables.Glb_Id_Usuario)
+            AnadeParametroInput("@ParCadUsuario", NetVariables.Glb_Id_Usuario)
             AnadeParametrosSalida()
             Return EjecutaObtenSalida(msgSalida)
 
@@ -455,16 +421,13 @@ Namespace RegistroReparto.Configuracion
         ''' Returns every result set of the filter procedure unchanged, for the caller to bind.
         ''' </summary>
         Public Function VehiculoFiltros(ByRef usuario As String, ByRef empresa As String) As DataSet
-            Dim consulta As String = "acf.RepartoVehiculoFiltros"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("acf.RepartoVehiculoFiltros")
             ' Parámetros de entrada
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, usuario)
+            AnadeParametroInput("@ParCadUsuario", usuario)
             ' @ParCadEmpresa
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
             ' Obtiene el resultado
             Return ObtenDataSet()
         End Function
@@ -476,19 +439,16 @@ Namespace RegistroReparto.Configuracion
         ''' for editing.
         ''' </summary>
         Public Function MotivosEntrega(ByVal esCombo As Boolean) As List(Of MotivoEntregaUrgente)
-            Dim consulta As String = "regrep.MotivosEntregaUrgenteAbc"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.MotivosEntregaUrgenteAbc")
             ' Parámetros de entrada
             ' @ParBitModoCombo
-            consulta = "@ParBitModoCombo"
-            AnadeParametroInput(consulta, esCombo)
+            AnadeParametroInput("@ParBitModoCombo", esCombo)
             Dim lst As New List(Of MotivoEntregaUrgente)()
             Dim dt As DataTable = ObtenDataSet().Tables(0)
             ' An empty catalogue is raised as an exception instead of returning an empty list.
             If dt.Rows.Count = 0 Then
-                consulta = ""
-                Throw New Exception(Mensajes.ObtenerMensaje(consulta))
+                Throw New Exception(Mensajes.ObtenerMensaje(""))
             End If
             Dim dr As DataRow = Nothing
             Dim obj As MotivoEntregaUrgente = Nothing
@@ -510,26 +470,20 @@ Namespace RegistroReparto.Configuracion
         ''' Creates or updates one urgent-delivery reason, depending on its Id.
         ''' </summary>
         Public Function MotivoEntregaGuarda(ByRef m As MotivoEntregaUrgente, ByRef msgSalida As String) As Boolean
-            Dim consulta As String = "regrep.MotivosEntregaUrgenteGuarda"
-            CreaSp(consulta)
+            CreaSp("regrep.MotivosEntregaUrgenteGuarda")
             ' Parámetros de entrada
             ' @ParIntId
             If m.Id > 0 Then
-                consulta = "@ParIntId"
-                AnadeParametroInput(consulta, m.Id)
+                AnadeParametroInput("@ParIntId", m.Id)
             End If
             ' @ParCadDescripcion
-            consulta = "@ParCadDescripcion"
-            AnadeParametroInput(consulta, m.Descripcion)
+            AnadeParametroInput("@ParCadDescripcion", m.Descripcion)
             ' @ParDatFum
-            consulta = "@ParDatFum"
-            AnadeParametroInput(consulta, m.Fum)
+            AnadeParametroInput("@ParDatFum", m.Fum)
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, m.Usuario)
+            AnadeParametroInput("@ParCadUsuario", m.Usuario)
             ' @ParBitActivo
-            consulta = "@ParBitActivo"
-            AnadeParametroInput(consulta, m.Activo)
+            AnadeParametroInput("@ParBitActivo", m.Activo)
             AnadeParametrosSalida()
             Return EjecutaObtenSalida(msgSalida)
         End Function
@@ -540,16 +494,13 @@ Namespace RegistroReparto.Configuracion
         ''' Returns every result set of the rental filter procedure unchanged.
         ''' </summary>
         Public Function VehiculosRentaFiltros(ByRef usuario As String, ByRef empresa As String) As DataSet
-            Dim consulta As String = "regrep.VehiculosRentaFiltros"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculosRentaFiltros")
             ' Parámetros de entrada
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, usuario)
+            AnadeParametroInput("@ParCadUsuario", usuario)
             ' @ParCadEmpresa
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
             ' Obtiene el resultado
             Return ObtenDataSet()
         End Function
@@ -557,22 +508,17 @@ Namespace RegistroReparto.Configuracion
         ''' Lists the rented vehicles for the given company, branch and supplier.
         ''' </summary>
         Public Function VehiculosRenta(ByRef empresa As String, ByRef sucursal As String, ByRef proveedor As Integer, ByRef usuario As String) As DataTable
-            Dim consulta As String = "regrep.VehiculoRentaAbc"
             ' Construir el objeto SqlCommand()
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculoRentaAbc")
             ' Parámetros de entrada
             ' @ParCadEmpresa
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
             ' @ParCadSucursal
-            consulta = "@ParCadSucursal"
-            AnadeParametroInput(consulta, sucursal)
+            AnadeParametroInput("@ParCadSucursal", sucursal)
             ' @ParIntProveedor
-            consulta = "@ParIntProveedor"
-            AnadeParametroInput(consulta, proveedor)
+            AnadeParametroInput("@ParIntProveedor", proveedor)
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, usuario)
+            AnadeParametroInput("@ParCadUsuario", usuario)
             ' Obtiene el resultado
             Return ObtenDataSet.Tables(0)
         End Function
@@ -581,12 +527,10 @@ Namespace RegistroReparto.Configuracion
         ''' </summary>
         Public Function VehiculoRentaCarga(ByVal idRenta As Integer) As VehiculoRenta
             ' Nombre del procedimiento almacenado
-            Dim consulta As String = "regrep.VehiculoRentaCarga"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculoRentaCarga")
             ' Parámetro de entrada
             ' @ParIntRenta
-            consulta = "@ParIntRenta"
-            AnadeParametroInput(consulta, idRenta)
+            AnadeParametroInput("@ParIntRenta", idRenta)
             ' The four result sets are expected in order: the rental, then measures, then skills,
             ' then periods. All four are read before the empty check below, so a missing set fails
             ' first.
@@ -599,8 +543,7 @@ Namespace RegistroReparto.Configuracion
             ' A rental that is not found is raised as an exception instead of returning an empty
             ' object.
             If dtRenta.Rows.Count = 0 Then
-                consulta = ""
-                Throw New Exception(Mensajes.ObtenerMensaje(consulta))
+                Throw New Exception(Mensajes.ObtenerMensaje(""))
             End If
             Dim vh As New VehiculoRenta()
             dr = dtRenta.Rows(0)
@@ -665,31 +608,23 @@ Namespace RegistroReparto.Configuracion
         ''' assigns comes back through folioVehiculo.
         ''' </summary>
         Public Function VehiculosRentaRegistraActualiza(ByRef vh As VehiculoRenta, ByRef folioVehiculo As Integer, ByRef msgSalida As String) As Boolean
-            Dim consulta As String = "regrep.VehiculosRentaRegistraActualiza"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculosRentaRegistraActualiza")
             ' @ParIntIdVehiculo
-            consulta = "@ParIntIdVehiculo"
-            AnadeParametroInput(consulta, vh.Id)
+            AnadeParametroInput("@ParIntIdVehiculo", vh.Id)
             ' @ParCadEmpresa
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, vh.Empresa)
+            AnadeParametroInput("@ParCadEmpresa", vh.Empresa)
             ' @ParCadSucursal
-            consulta = "@ParCadSucursal"
-            AnadeParametroInput(consulta, vh.Sucursal)
+            AnadeParametroInput("@ParCadSucursal", vh.Sucursal)
             ' @ParCadPlacas
-            consulta = "@ParCadPlacas"
-            AnadeParametroInput(consulta, vh.Placas)
+            AnadeParametroInput("@ParCadPlacas", vh.Placas)
             ' @ParIntProveedor
-            consulta = "@ParIntProveedor"
-            AnadeParametroInput(consulta, vh.IdProveedor)
+            AnadeParametroInput("@ParIntProveedor", vh.IdProveedor)
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
             ' This save uses the Glb_Usuario global, while the fleet vehicle save uses
             ' Glb_Id_Usuario.
-            AnadeParametroInput(consulta, NetVariables.Glb_Usuario)
+            AnadeParametroInput("@ParCadUsuario", NetVariables.Glb_Usuario)
             ' @ParIntEmpleado
-            consulta = "@ParIntEmpleado"
-            AnadeParametroInput(consulta, vh.IdEmpleado)
+            AnadeParametroInput("@ParIntEmpleado", vh.IdEmpleado)
             ' TVP con información de Skills
             Dim dtSkill As DataTable = DataTableSkill()
             Dim dtMedida As DataTable = DataTableMedida()
@@ -717,15 +652,12 @@ Namespace RegistroReparto.Configuracion
                 dtMedida.Rows.Add(dr)
             Next i
             ' @ParTabSkills
-            consulta = "@ParTabSkills"
-            AnadeParametroInput(consulta, dtSkill)
+            AnadeParametroInput("@ParTabSkills", dtSkill)
 
             ' @ParTabMedidas
-            consulta = "@ParTabMedidas"
-            AnadeParametroInput(consulta, dtMedida)
-            consulta = "@ParIntFolioVehiculo"
+            AnadeParametroInput("@ParTabMedidas", dtMedida)
             ' This is output only; its value is read once EjecutaObtenSalida has run the command.
-            AnadeParametroOutput(consulta, SqlDbType.Int, 2)
+            AnadeParametroOutput("@ParIntFolioVehiculo", SqlDbType.Int, 2)
             AnadeParametrosSalida()
             Dim resultado As Boolean = EjecutaObtenSalida(msgSalida)
             ' The folio output is read only after execution, because output parameter values are
@@ -738,14 +670,11 @@ Namespace RegistroReparto.Configuracion
         ''' Starts a rental for the vehicle from the given date.
         ''' </summary>
         Public Function VehiculoRentaActiva(ByRef idVehiculo As Integer, ByRef fecha As Date, ByRef msgSalida As String) As Boolean
-            Dim consulta As String = "regrep.VehiculoRentaActiva"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculoRentaActiva")
             ' @ParIntIdVehiculo
-            consulta = "@ParIntIdVehiculo"
-            AnadeParametroInput(consulta, idVehiculo)
+            AnadeParametroInput("@ParIntIdVehiculo", idVehiculo)
             ' @ParDatFechaRenta
-            consulta = "@ParDatFechaRenta"
-            AnadeParametroInput(consulta, fecha)
+            AnadeParametroInput("@ParDatFechaRenta", fecha)
             AnadeParametrosSalida()
             Return EjecutaObtenSalida(msgSalida)
         End Function
@@ -753,17 +682,13 @@ Namespace RegistroReparto.Configuracion
         ''' Ends the vehicle's current rental at the given date and records its purchase order.
         ''' </summary>
         Public Function VehiculoRentaDesactiva(ByRef idVehiculo As Integer, ByRef fechaFin As Date, ByRef ordenCompra As String, ByRef msgSalida As String) As Boolean
-            Dim consulta As String = "regrep.VehiculosRentaDesactiva"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculosRentaDesactiva")
             ' @ParIntIdVehiculo
-            consulta = "@ParIntIdVehiculo"
-            AnadeParametroInput(consulta, idVehiculo)
+            AnadeParametroInput("@ParIntIdVehiculo", idVehiculo)
             ' @ParDatFechaRentaFin
-            consulta = "@ParDatFechaRentaFin"
-            AnadeParametroInput(consulta, fechaFin)
+            AnadeParametroInput("@ParDatFechaRentaFin", fechaFin)
             ' @ParCadOrdenCompra
-            consulta = "@ParCadOrdenCompra"
-            AnadeParametroInput(consulta, ordenCompra)
+            AnadeParametroInput("@ParCadOrdenCompra", ordenCompra)
             AnadeParametrosSalida()
             Return EjecutaObtenSalida(msgSalida)
         End Function
@@ -771,20 +696,15 @@ Namespace RegistroReparto.Configuracion
         ''' Updates the dates and purchase order of one rental period, identified by IdRenta.
         ''' </summary>
         Public Function VehiculoRentaPeriodoActualiza(ByRef periodo As VehiculoRentaPeriodo, ByRef msgSalida As String) As Boolean
-            Dim consulta As String = "regrep.VehiculosRentaPeriodoActualiza"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculosRentaPeriodoActualiza")
             ' @ParIntPeriodo
-            consulta = "@ParIntPeriodo"
-            AnadeParametroInput(consulta, periodo.IdRenta)
+            AnadeParametroInput("@ParIntPeriodo", periodo.IdRenta)
             ' @ParDatFechaInicioRenta
-            consulta = "@ParDatFechaInicioRenta"
-            AnadeParametroInput(consulta, periodo.FechaInicioRenta)
+            AnadeParametroInput("@ParDatFechaInicioRenta", periodo.FechaInicioRenta)
             ' @ParDatFechaFinRenta
-            consulta = "@ParDatFechaFinRenta"
-            AnadeParametroInput(consulta, periodo.FechaFinRenta)
+            AnadeParametroInput("@ParDatFechaFinRenta", periodo.FechaFinRenta)
             ' @ParCadOrdenCompra
-            consulta = "@ParCadOrdenCompra"
-            AnadeParametroInput(consulta, periodo.OrdenCompra)
+            AnadeParametroInput("@ParCadOrdenCompra", periodo.OrdenCompra)
             AnadeParametrosSalida()
             Return EjecutaObtenSalida(msgSalida)
         End Function
@@ -792,32 +712,25 @@ Namespace RegistroReparto.Configuracion
         ''' Searches purchase orders for a branch by concept and date range.
         ''' </summary>
         Public Function VehiculoRentaBuscaOC(ByRef usuario As String, ByRef empresa As String, ByRef sucursal As String, ByRef concepto As String, ByRef fechaInic As Date, ByRef fechaFin As Date) As DataTable
-            Dim consulta As String = "regrep.VehiculosRentaBuscaOC"
-            CreaSp(consulta)
+            CreaSp("regrep.VehiculosRentaBuscaOC")
 
             ' @ParCadUsuario
-            consulta = "@ParCadUsuario"
-            AnadeParametroInput(consulta, usuario)
+            AnadeParametroInput("@ParCadUsuario", usuario)
 
             ' @ParCadEmpresa
-            consulta = "@ParCadEmpresa"
-            AnadeParametroInput(consulta, empresa)
+            AnadeParametroInput("@ParCadEmpresa", empresa)
 
             ' @ParCadSucursal
-            consulta = "@ParCadSucursal"
-            AnadeParametroInput(consulta, sucursal)
+            AnadeParametroInput("@ParCadSucursal", sucursal)
 
             ' @ParCadConcepto
-            consulta = "@ParCadConcepto"
-            AnadeParametroInput(consulta, concepto)
+            AnadeParametroInput("@ParCadConcepto", concepto)
 
             ' @ParDatFechaIni
-            consulta = "@ParDatFechaIni"
-            AnadeParametroInput(consulta, fechaInic)
+            AnadeParametroInput("@ParDatFechaIni", fechaInic)
 
             ' @ParDatFechaFin
-            consulta = "@ParDatFechaFin"
-            AnadeParametroInput(consulta, fechaFin)
+            AnadeParametroInput("@ParDatFechaFin", fechaFin)
 
             Return ObtenDataSet().Tables(0)
         End Function
