@@ -56,7 +56,7 @@ Partial Public Class frmFacturacion
                     ' Val turns a blank or non-numeric code into 0, which this test takes as
                     ' success.
                     If Val(resulGeneraPedido(0)) = 0 Then
-                        MsgBox("Se generó el Pedido de Venta  - " & Trim(resulGeneraPedido(2)) & " Correctamente", vbInformation, "Registro de Documento")
+                        MsgBox("Se generó el Pedido de Venta  - " & Trim(resulGeneraPedido(2)) & " Correctamente", MsgBoxStyle.Information, "Registro de Documento")
                         RellenaGrid()
                     Else
                         ' On failure no message is shown here. The click just ends.
@@ -168,7 +168,7 @@ Partial Public Class frmFacturacion
                         If Val(resp1(0)) = 0 Then
                             RellenaGrid()
                         Else
-                            MsgBox("No se ha podido Autorizar la " & sTipodocto.Trim.ToUpper, vbInformation, "Error al Autorizar estatus")
+                            MsgBox("No se ha podido Autorizar la " & sTipodocto.Trim.ToUpper, MsgBoxStyle.Information, "Error al Autorizar estatus")
                             Me.Cursor = Cursors.Default
                             Exit Sub
                         End If

@@ -265,7 +265,7 @@ Falla:
         Exit Sub
 MError:
         If dr IsNot Nothing Then dr.Close()
-        MsgBox(Err.Description, vbExclamation, "Error RevizasihayAutorizacion")
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Sub
 
     ''' <summary>
@@ -304,7 +304,7 @@ MError:
 
         Exit Function
 MError:
-        MsgBox(Err.Description, vbExclamation, "Error RealizarSolicitudPrecio")
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RealizarSolicitudPrecio")
 
     End Function
 
