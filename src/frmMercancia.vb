@@ -787,7 +787,7 @@ Public Class frmMercancia
         lblSugerencia.Text = "Descripción: "
     End Sub
     Public Sub CatalogoSATBusqueda(ByRef grid As DataGridView, ByRef cbFiltro1 As ComboBox, ByRef cbFiltro2 As ComboBox, ByRef cbFiltro3 As ComboBox, ByRef txtSugerencia As TextBox)
-        Dim sugerencia As String = String.Empty
+        Dim sugerencia As String = _utils.ObtenValorTextbox(txtSugerencia)
 
         If sugerencia.Length > 100 Then
             MsgBox("El campo sugerencia no puede exceder de 100 caracteres", MsgBoxStyle.Exclamation, "Error (Consulta catálogo)")
