@@ -312,6 +312,27 @@ Public Class CartaPorteTests
         Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
     End Sub
 
+    ''' <summary>Enter in the product-service key opens the SAT search: the description typed there is
+    ''' what the search asks for, and a double-click takes the key found into the box.</summary>
+    <Fact>
+    Public Sub LaClaveSatSeBuscaPorLaDescripcionTecleada()
+        Servidor.Responder("CatalogosSat", Tabla({"descripcion"}, {"15121501"}))
+        Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
+        Ctl(Of Button)(F, "btnNuevo").PerformClick()
+        Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked = True
+        Using A As New Avisos(DialogResult.OK, Luego(Sub(D)
+                                                         Ctl(Of TextBox)(D, "txtSugerencia").Text = "ACEITE"
+                                                         Ctl(Of Button)(D, "btnBuscar").PerformClick()
+                                                         DobleClic(Ctl(Of DataGridView)(D, "dgvResultados"), "descripcion", 0)
+                                                     End Sub))
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctl(Of TextBox)(F, "txtClaveProdServ"), {New KeyPressEventArgs(ChrW(13))})
+            Assert.Empty(A.Mensajes)
+        End Using
+        SinFallos()
+        Assert.Equal("RPC ccp.CatalogosSat @ParNumOpcion=2, @ParCadSugerencia='ACEITE'", Assert.Single(RepartoTests.Llamadas("ccp.CatalogosSat")))
+        Assert.Equal("15121501", Ctl(Of TextBox)(F, "txtClaveProdServ").Text)
+    End Sub
+
     <Fact>
     Public Sub ElVehiculoTecleadoSeValidaYSeGuarda()
         RepartoTests.Exito("TransporteGuarda", True, "Transporte guardado")
