@@ -509,9 +509,9 @@ Err_Renamed:
                     Case "TABSERVICIOS"
 
                         AccionPedidos = 0
-                        ' Leaving from the services tab disposes the form, which closes the
-                        ' screen, after clearing AccionPedidos.
-                        MyBase.Dispose()
+                        ' Already on the services tab (after Eliminar), the tabs stay as they
+                        ' are and only the data tab's buttons are hidden.
+                        DesActivaAcciones()
                     Case "TABDATOS"
                         DesActivaAcciones()
                         TabDatos.Parent = Nothing
