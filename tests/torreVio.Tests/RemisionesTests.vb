@@ -720,6 +720,29 @@ Public Class RemisionesTests
                      {"ColId_Maquinaria", "ColSerie", "ColSerieMotor", "ColSerieTransmision", "ColFum", "ColUsuario"}.Select(Function(C) Convert.ToString(Fila.Cells(C).Value)).ToArray())
     End Sub
 
+    ''' <summary>Eliminar on the list, authorised by a supervisor and confirmed, leaves the screen
+    ''' open on its list, with the list's buttons.</summary>
+    <Fact>
+    Public Sub ContratosDeServiciosEliminarDejaLaListaAbierta()
+        Servidor.Responder("From ServiciosContrato S", Tabla({"Movimiento", "Id_Cliente", "Nombre", "Contrato", "FechaContrato", "Concepto", "NMaq", "Estatus", "Fum", "Id_Usuario"},
+            {"SC0001", "C001", "CLIENTE UNO", "CT-01", #11/2/2026#, "MANTENIMIENTO", 1, "ACTIVO", #12/1/2026#, "ADMIN"}))
+        Servidor.Responder("Usuarios", Tabla({"n"}, {1}))
+        Servidor.Responder("XmlParametros", Tabla({"n"}, {1}))
+        Dim Forma = Abrir(Of torreVio.FrmServiciosContrato)(False, "Contratos de Servicios Taller")
+        Pulsar(Forma, "CmdRefrescar")
+        Using A As New Avisos(DialogResult.Yes, Sub(F)
+                                                   Ctl(Of TextBox)(F, "txtUsuario").Text = "SUPER"
+                                                   Ctl(Of TextBox)(F, "txtPassword").Text = "clave"
+                                                   Pulsar(F, "cmdAceptar")
+                                               End Sub)
+            Pulsar(Forma, "CmdEliminar")
+            Assert.Equal(2, A.Mensajes.Count)
+        End Using
+        Assert.False(Forma.IsDisposed)
+        Assert.Same(Forma.TabServicios, Forma.SSTab.SelectedTab)
+        Assert.True(Ctl(Of Button)(Forma, "CmdNuevo").Visible AndAlso Ctl(Of Button)(Forma, "CmdEliminar").Visible)
+    End Sub
+
     ''' <summary>A price emptied on a new delivery note's article and left goes back to the article's
     ''' price, and the line is worked out again with it.</summary>
     <Fact>
