@@ -345,11 +345,11 @@ Partial Public Class frmNCGarantias
         End If
 
         If chkRE.Checked And chkNR.Checked = False Then
-            Sqlcad2 = Sqlcad2 & " And Vta.TipoGarantia ='NR'"
+            Sqlcad2 = Sqlcad2 & " And Vta.TipoGarantia ='RE'"
         End If
 
         If chkNR.Checked And chkRE.Checked = False Then
-            Sqlcad2 = Sqlcad2 & " And Vta.TipoGarantia ='RE'"
+            Sqlcad2 = Sqlcad2 & " And Vta.TipoGarantia ='NR'"
         End If
 
         ' Rows come out by date and then by client, the order the grid shows them in.
