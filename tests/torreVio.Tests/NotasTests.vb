@@ -787,8 +787,8 @@ Public Class NotasTests
     End Sub
 
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
-    ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with "Garantia No
-    ''' Reembolsable" unchecked the list narrows to one kind.</summary>
+    ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with one of "Garantia
+    ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.</summary>
     <Fact>
     Public Sub RefrescarListaLasGarantiasDeLaEmpresa()
         Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,TipoGarantia,id_sucursal,Movimiento,pedido_mov,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,RFC,Concepto,Renglones," &
@@ -810,6 +810,12 @@ Public Class NotasTests
         Assert.Contains("(1) Documentos Encontrados", Forma.Text)
 
         Ctl(Of CheckBox)(Forma, "chkNR").Checked = False
+        Servidor.LimpiarRegistro()
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Contains("And Vta.TipoGarantia ='RE'", Consulta("AND Vta.TipoDocto='GARANTIA'"))
+
+        Ctl(Of CheckBox)(Forma, "chkNR").Checked = True
+        Ctl(Of CheckBox)(Forma, "chkRE").Checked = False
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
         Assert.Contains("And Vta.TipoGarantia ='NR'", Consulta("AND Vta.TipoDocto='GARANTIA'"))
