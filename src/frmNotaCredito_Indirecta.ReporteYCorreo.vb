@@ -563,6 +563,7 @@ Err_cmdPrint_Click:
         smtp.Port = 26
         mensajeCorreo.IsBodyHtml = True
 
+        smtp.EnableSsl = True
         smtp.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mensajeCorreo)
         mensajeCorreo.Dispose()
