@@ -310,6 +310,7 @@ errHandler:
         Dim smtp As New SmtpClient(sDominioMail) 'Create Smtp client to send mail
         smtp.Port = 26                                          'Set Smtp Port
         mmMsg.IsBodyHtml = True                                 'Set true if using HTML 
+        smtp.EnableSsl = True
         smtp.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mmMsg)                                        'Send Mail
         smtp.Dispose()
