@@ -213,6 +213,7 @@ SeguirCorreo:
                     ' declaracion que es un html y no puro texto
                     mensaje1.IsBodyHtml = True
 
+                    cliente.EnableSsl = True
                     'autenticacion de correo nuevo
                     cliente.Credentials = New System.Net.NetworkCredential(NetVariables.sMailDWH.Trim(), NetVariables.sPassDWHMail.Trim())
 
