@@ -549,6 +549,7 @@ L0:
         Dim smtp As New SmtpClient(sDominioMail)
         smtp.Port = 26
         correo.IsBodyHtml = True
+        smtp.EnableSsl = True
         smtp.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         ' Send is synchronous and holds the screen until the server answers; any failure jumps to
         ' L1 and shows the error text.
