@@ -382,6 +382,7 @@ mError:
         Dim smtp As New SmtpClient(sDominioMail)
         smtp.Port = 26
         mail.IsBodyHtml = True
+        smtp.EnableSsl = True
         smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mail)
 
@@ -524,6 +525,7 @@ MalEnvio:
         Dim smtp As New SmtpClient(sDominioMail)
         smtp.Port = 26
         mail.IsBodyHtml = True
+        smtp.EnableSsl = True
         smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mail)
 
