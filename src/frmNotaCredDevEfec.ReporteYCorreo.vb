@@ -609,6 +609,7 @@ Err_CmdReporte:
         SmtpMail.Port = 26 'Siempre sera el puerto 26
         ' The plain-text body is sent marked as HTML.
         correo.IsBodyHtml = True
+        SmtpMail.EnableSsl = True
         SmtpMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         ' Send runs synchronously and blocks the form until the server answers. Any failure goes
         ' to Err_Enviar, which shows the error text.
