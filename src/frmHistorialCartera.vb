@@ -660,6 +660,7 @@ Errores:
         clientMail.Port = 26
         mail.IsBodyHtml = True
 
+        clientMail.EnableSsl = True
         'agregamos la autenticacion
         clientMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
 
