@@ -48,6 +48,7 @@ Public Module Correo
                 If Trim(Adjunto) <> "" Then Correo.Attachments.Add(New Attachment(Trim(Adjunto)))
                 Dim Smtp As New SmtpClient(sDominioMail)
                 Smtp.Port = 26
+                Smtp.EnableSsl = True
                 Smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
                 Smtp.Send(Correo)
             End Using

@@ -95,6 +95,7 @@ Partial Public Class SolicitudDeGastos
             mail.Body = Cuerpo
             Dim clientMail As New SmtpClient(sDominioMail)
             clientMail.Port = 26
+            clientMail.EnableSsl = True
             clientMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
             clientMail.Send(mail)
         End Using

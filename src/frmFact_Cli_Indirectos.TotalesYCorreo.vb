@@ -274,6 +274,7 @@ ErrAgregaLinea:
         Dim smtp As SmtpClient = New SmtpClient(sDominioMail)
         smtp.Port = 26
         EmailSender.IsBodyHtml = True
+        smtp.EnableSsl = True
         ' The same account set as Sender authenticates with the SMTP server.
         smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         ' Send is synchronous, so the form waits until the server answers or fails.

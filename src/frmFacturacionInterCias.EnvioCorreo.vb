@@ -435,6 +435,7 @@ MalCorreo:
             .IsBodyHtml = True
         End With
 
+        Smtp.EnableSsl = True
         ' Authenticates with the same account set as Sender, while From stays the current user's
         ' address.
         Smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
@@ -583,6 +584,7 @@ MalEnvio:
             .IsBodyHtml = True
         End With
 
+        Smtp.EnableSsl = True
         Smtp.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         Smtp.Send(Correo)
         MessageBox.Show(

@@ -187,6 +187,7 @@ Partial Public Class frmNC_ChequeDevuelto
         mailMsg.IsBodyHtml = True
 
 
+        smtp.EnableSsl = True
         smtp.Credentials = New System.Net.NetworkCredential(NetVariables.sMailDWH.Trim, NetVariables.sPassDWHMail.Trim)
         smtp.Send(mailMsg)
 

@@ -281,6 +281,7 @@ errHandler:
 
         oMsg.IsBodyHtml = True
 
+        oClientMail.EnableSsl = True
         oClientMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         oClientMail.Send(oMsg)
 

@@ -115,6 +115,7 @@ Partial Public Class frmRegistroCobranza
         mensaje.IsBodyHtml = True
 
 
+        smtp.EnableSsl = True
         smtp.Credentials = New Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtp.Send(mensaje)
         smtp.Dispose()

@@ -339,6 +339,7 @@ errBtn:
         Smtp_Server.Port = 26
         ' The body is plain text but is sent marked as HTML.
         Mensaje.IsBodyHtml = True
+        Smtp_Server.EnableSsl = True
         Smtp_Server.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         Smtp_Server.Send(Mensaje)
         Smtp_Server.Dispose()

@@ -328,6 +328,7 @@ ErrDameCorreoCliente:
         Dim SmtpC As SmtpClient = New SmtpClient(sDominioMail)
         SmtpC.Port = 26
         Fcontenido.IsBodyHtml = True
+        SmtpC.EnableSsl = True
         SmtpC.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         SmtpC.Send(Fcontenido)
         MsgBox("Se envió la factura y el XML al correo " & sMailVendedor, MsgBoxStyle.Information, "Correo enviado ")
@@ -477,6 +478,7 @@ ErrTrap:
         Dim SmtpC As SmtpClient = New SmtpClient(sDominioMail)
         SmtpC.Port = 26
         Fcontenido.IsBodyHtml = True
+        SmtpC.EnableSsl = True
         SmtpC.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         SmtpC.Send(Fcontenido)
         Exit Sub

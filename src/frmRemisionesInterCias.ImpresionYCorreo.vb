@@ -382,6 +382,7 @@ ErrHnd:
         mailmessage.Attachments.Add(New Attachment(Reporte.ExportToStream(ExportFormatType.PortableDocFormat), "Cotizacion" & PedidoVenta.Trim & ".pdf"))
         Dim smtpMail As New SmtpClient(sDominioMail) With {.Port = 26}  'smtp.ionos.es -- Agrego puerto 26
         mailmessage.IsBodyHtml = True
+        smtpMail.EnableSsl = True
         smtpMail.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtpMail.Send(mailmessage)
 
@@ -476,6 +477,7 @@ ErrHnd:
         mailmessage.Attachments.Add(New Attachment(Reporte.ExportToStream(ExportFormatType.PortableDocFormat), TipoDocto & " " & PedidoVenta.Trim & ".pdf"))
         Dim smtpMail As New SmtpClient(sDominioMail) With {.Port = 26}  'smtp.ionos.es -- Agrego puerto 26
         mailmessage.IsBodyHtml = True
+        smtpMail.EnableSsl = True
         smtpMail.Credentials = New NetworkCredential(sMailDWH.Trim, sPassDWHMail.Trim)
         smtpMail.Send(mailmessage)
 

@@ -283,6 +283,7 @@ Error_Renglon:
         SmtpMail.Port = 26
 
         Mensaje.IsBodyHtml = True
+        SmtpMail.EnableSsl = True
         SmtpMail.Credentials = New System.Net.NetworkCredential(sMailDWH.Trim(), sPassDWHMail.Trim())
         SmtpMail.Send(Mensaje)
         Mensaje.Dispose()
