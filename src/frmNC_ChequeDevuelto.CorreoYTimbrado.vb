@@ -126,12 +126,12 @@ Partial Public Class frmNC_ChequeDevuelto
 
         mailMsg.Body() = "Envio de Refacturacion Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
         If iopc = 1 Then
-            sMailVendedor = "ventas@vendedor.example"
             If sMailVendedor.ToString.Trim.Length <= 0 Then
                 MsgBox("El Vendedor actual no tiene una cuenta de correo asignada, no es posible enviar la cotizacion por correo", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Imposible Continuar")
                 Exit Sub
             Else
                 sCopiaMails = sCopiaMails & sMailVendedor.Trim & ";"
+                mailMsg.CC.Add(sMailVendedor.Trim)
             End If
 
             If MsgBox("Se enviara el correo a los suiguientes destinatarios: " & sCopiaMails, CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "Deseas Continuar?") = MsgBoxResult.No Then
