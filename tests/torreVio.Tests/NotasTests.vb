@@ -886,6 +886,29 @@ Public Class NotasTests
         Assert.Equal(Drawing.Color.DarkBlue, Grid.Rows(0).Cells("ColTipoDocto").Style.ForeColor)
     End Sub
 
+    ''' <summary>NC Cheque Devuelto, Email Vendedor on a listed quotation: the seller's address that its
+    ''' report rows give (SP_ReporteVentas) is the one confirmed, and the mail goes to it.</summary>
+    <Fact>
+    Public Sub ElEmailAlVendedorDelChequeDevueltoVaAlCorreoDeSuVendedor()
+        torreVio.My.MyProject.Forms.MdiPrincipal.Close() ' the start reads the user's address
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_EdoCta", Notas({"NCH0002", "ACTUALIZAD", 2320D}))
+        Servidor.Responder("DameEstatusCLI_EdoCta", Fila("sEstatus,CveTipoDocto", "ACTUALIZAD", "COTIZACION"))
+        Dim Columnas = {"NombreEmpresa", "Detalle1", "Detalle2", "RFCEmpresa", "TelefonoEmpresa", "tipodocto", "folio", "fecha", "movimiento", "id_cliente",
+            "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "rfc", "moneda", "tcambio", "tipocredito", "PLAZO", "fechavence", "concepto",
+            "ID_VENDEDOR", "NombreVendedor", "emailvendedor", "articulo", "Descripcion", "unidadvta", "cantidad", "precioventa", "importeart", "ivaart",
+            "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuesto", "total"}
+        Servidor.Responder("SP_ReporteVentas", Tabla(Columnas, Columnas.Select(Function(C) CObj(If(C = "emailvendedor", "juan.perez@torrevio.local", "1"))).ToArray()))
+        Dim Forma = Abrir(Of torreVio.frmNC_ChequeDevuelto)("NC Cheque Devuelto")
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Using Buzon As New BuzonSmtp(26)
+            Dim Mensajes = Clic(Forma, "cmdEnviarEmailVendedor", DialogResult.Yes)
+            Assert.Equal({"Se enviara el correo a los suiguientes destinatarios: juan.perez@torrevio.local;"}, Mensajes)
+            Assert.Contains("juan.perez@torrevio.local", Buzon.Recibidos.Single().Para)
+        End Using
+        Assert.Contains(Servidor.Registro(), Function(L) L.StartsWith("RPC SP_ReporteVentas") AndAlso L.Contains("@Movimiento='NCH0002'"))
+    End Sub
+
     ''' <summary>Nota de Crédito Devolución en Efectivo, Refrescar: the company's NCR_DEVEFEC notes of the
     ''' seller and dates, with the reason of cancellation and the UUID that replaces a cancelled one.</summary>
     <Fact>
