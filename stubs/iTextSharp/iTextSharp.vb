@@ -3,7 +3,8 @@
 ' ImageFormat), ScaleToFit, Alignment). The served iTextSharp.LGPLv2.Core has the same namespaces
 ' but no Image.GetInstance for a System.Drawing image, so this writes the PDF itself: one or more
 ' pages of the document's size, each image kept as JPEG (DCTDecode), laid from the top margin down
-' and put on a new page when it does not fit.
+' and put on a new page when it does not fit. As iTextSharp, it refuses to close a document to which
+' nothing was added ("The document has no pages.").
 Imports System.IO
 Imports System.Text
 
@@ -126,6 +127,7 @@ Namespace iTextSharp.text
         Public Sub Close()
             If Not _abierto Then Return
             _abierto = False
+            If _paginas(0).Count = 0 Then Throw New IOException("The document has no pages.")
             If Escritor IsNot Nothing Then Escritor.Escribe(Me.PageSize, _paginas)
         End Sub
     End Class
