@@ -79,8 +79,15 @@ Partial Public Class frmAbcRebates
             End If
         Next
 
-        ' Cerrar el documento
-        document.Close()
+        ' Cerrar el documento. With no image added it has no pages, and iTextSharp refuses to
+        ' close it.
+        Try
+            document.Close()
+        Catch ex As IOException
+            miBackWorker.CancelarModal()
+            MsgBox("No se pudo generar el archivo PDF para el Rebate " & NumeroContrato & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Informacion")
+            Exit Sub
+        End Try
 
         ' Abrir el PDF automáticamente
         NetFunciones.AbrirConAplicacion(pdfPath)

@@ -231,6 +231,39 @@ Public Class RebatesTests
         End Try
     End Sub
 
+    ''' <summary>The rebate's PDF when the signed image of its only invoice is not in the blob
+    ''' storage: no page is added, so no PDF is made; the user is told so and the wait dialog
+    ''' closes.</summary>
+    <Fact>
+    Public Sub SinNingunaImagenEnElBlobNoHayPdfYLaEsperaSeCierra()
+        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Carpeta)
+        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck --disableTelemetry") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Threading.Thread.Sleep(2000)
+            torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
+            Catalogos()
+            Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-600", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
+            Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+            Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
+                {"A124", "124", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A124.jpg", "VER IMG"}))
+            Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
+            Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+            Using New Avisos(DialogResult.OK)
+                Pulsar(F, "btnFacturas")
+            End Using
+            Using A As New Avisos(DialogResult.OK, Sub(D) Return)
+                Pulsar(F, "btnPdf")
+                Esperar(Function() A.Mensajes.Any(Function(M) M.StartsWith("No se pudo generar el archivo PDF para el Rebate C-600")) AndAlso EsperaVisible() Is Nothing)
+                Assert.Contains("El blob no se encontró o hubo un error al obtenerlo.", A.Mensajes)
+                Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("Se Genero"))
+            End Using
+        Finally
+            Azurite.Kill()
+            Azurite.WaitForExit()
+        End Try
+    End Sub
+
     ''' <summary>Before the PDF, every invoice of the period must have its signed image.</summary>
     <Fact>
     Public Sub SinTodasLasFirmasNoHayPdf()
