@@ -269,9 +269,9 @@ L1:
     End Sub
 
     Private Sub TxtPrecio_LostFocus(sender As System.Object, e As System.EventArgs) Handles TxtPrecio.LostFocus
-        ' RevizasihayAutorizacion sets iTienePrecioAutorizado to 1 whenever a request row exists
-        ' for this movement and article. After that, this whole check is skipped and the typed
-        ' price is kept.
+        ' RevizasihayAutorizacion sets iTienePrecioAutorizado to 1 when a request for this
+        ' movement and article has been approved. After that, this whole check is skipped and the
+        ' typed price is kept.
         If iTienePrecioAutorizado <> 1 Then
             If RevizasihayAutorizacion() Then
                 ' Status 0 is a pending request and -1 a rejected one. Any other status falls
@@ -329,8 +329,8 @@ CmdSinSolicitud_Click:
         Dim SelectStr As String
         Dim cmd As SqlCommand
         Dim dataReader As SqlDataReader
-        ' Returns False when no row matches or on any error. A True result also marks the form as
-        ' having an authorized price.
+        ' Returns False when no row matches or on any error. An approved request (a status other
+        ' than 0, pending, or -1, rejected) also marks the form as having an authorized price.
         RevizasihayAutorizacion = False
         ArmaWhere = "select estatus from VtasAutorizaPrecios where Movimiento = @Movimiento and Articulo = @Articulo"
         SelectStr = ArmaWhere
@@ -346,7 +346,7 @@ CmdSinSolicitud_Click:
         While dataReader.Read()
             RevizasihayAutorizacion = True
             sEstatusAutorizacion = dataReader("Estatus")
-            iTienePrecioAutorizado = 1
+            If sEstatusAutorizacion <> 0 And sEstatusAutorizacion <> -1 Then iTienePrecioAutorizado = 1
         End While
 
         Exit Function

@@ -786,6 +786,36 @@ Public Class NotasTests
         Assert.Contains("'XBK', '15121501', '002', 'Tasa', 0.16", Detalle)
     End Sub
 
+    ''' <summary>Garantías: while the article's price request is still pending, a price below list
+    ''' is put back to the list price each time it is typed, not only the first.</summary>
+    <Fact>
+    Public Sub ConLaSolicitudDePrecioPendienteElPrecioBajoNoSeQueda()
+        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
+                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
+                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
+                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
+        Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
+                                                        "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
+                                                        "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
+                                                        0D, 0, 1080D, 1120D, "15121501", "XBK", "CHEVRON", "0"))
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT0004")
+        Servidor.Responder("VtasAutorizaPrecios", Fila("estatus", 0))
+        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
+        TeclearYSalir(Forma, "TxtCodigoArticulo", "LUB-100")
+        For Each Vez In {1, 2}
+            Using A As New Avisos(DialogResult.OK)
+                TeclearYSalir(Forma, "TxtPrecio", "1000")
+                Assert.Contains("La Solicitud de precio para este articulo  aun no ha sido autorizada", A.Mensajes)
+            End Using
+            Assert.Equal("1,450.00", Ctl(Of TextBox)(Forma, "TxtPrecio").Text)
+        Next
+        Using New Avisos(DialogResult.OK) 'the price box, left as the form closes, checks the request again
+            Forma.Close()
+        End Using
+    End Sub
+
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with one of "Garantia
     ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.</summary>
