@@ -295,8 +295,7 @@ Partial Public Class frmFacturacion
 
     ''' <summary>
     ''' iOpt 1 = summary, 2 = summary by seller, 3 = detailed, 4 = detailed by seller. Options 1 and
-    ''' 3 read one set of column names and 2 and 4 another, so SqlReportes must return matching
-    ''' names for each option.
+    ''' 2 read the summary's column names and 3 and 4 the detail's, as SqlReportes returns them.
     ''' </summary>
     Public Sub Rpts(iOpt As Integer, sCve_Documento As String)
 
@@ -310,6 +309,7 @@ Partial Public Class frmFacturacion
                 NombreReporteCrystal = "rptRepDoctosClientes_" & Glb_Prefijo_Reporte & ".rpt"
                 TituloReporte = "Reporte RESUMIDO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
             Case 2
+                Tabla = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" & Glb_Prefijo_Reporte & ".rpt"
                 TituloReporte = "Reporte RESUMIDO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
             Case 3
@@ -317,6 +317,7 @@ Partial Public Class frmFacturacion
                 NombreReporteCrystal = "rptRepDoctosClientesDet_" & Glb_Prefijo_Reporte & ".rpt"
                 TituloReporte = "Reporte DETALLADO del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
             Case 4
+                Tabla = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesDetVend_" & Glb_Prefijo_Reporte & ".rpt"
                 TituloReporte = "Reporte DETALLADO por VENDEDOR del : " & Format(DpFechaIni.Value, "dd/MM/yyyy") & " Al " & Format(DpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text)
         End Select
@@ -339,9 +340,9 @@ Partial Public Class frmFacturacion
 
                 Fila = Tabla.NewRow
 
-                ' Options 1 and 3 take the client from id_Cliente, the quantity from Cantidad and
-                ' the tax from impuesto. Options 2 and 4 use Cliente, Pedida and ImpIva instead.
-                If iOpt = 1 Or iOpt = 3 Then
+                ' Options 1 and 2 take the client from id_Cliente, the quantity from Cantidad and
+                ' the tax from impuesto. Options 3 and 4 use Cliente, Pedida and ImpIva instead.
+                If iOpt = 1 Or iOpt = 2 Then
                     Fila.Item("movimiento") = Trim(Rs("movimiento"))
                     Fila.Item("Folio") = Trim(Rs("Folio"))
                     ' Dates become text in yyyy/MM/dd, which still sorts in date order when
@@ -369,7 +370,7 @@ Partial Public Class frmFacturacion
                     Fila.Item("TC") = FormatNumber(Rs("TCambio"), 2)
 
                 Else
-                    Fila.Item("Movimiento") = Trim(Rs("Movimiento"))
+                    Fila.Item("Movimiento") = Trim(Rs("Cve_Documento"))
                     Fila.Item("Folio") = Trim(Rs("Folio"))
                     Fila.Item("Fecha") = Format(Rs("Fecha"), "yyyy/MM/dd")
                     Fila.Item("Cliente") = Trim(Rs("Cliente"))
