@@ -77,9 +77,6 @@ Partial Public Class SolicitudDeGastos
         End If
 
     End Sub
-    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
-        Comprobar_Gasto()
-    End Sub
     Private Sub Grid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
         Comprobar_Gasto()
     End Sub
