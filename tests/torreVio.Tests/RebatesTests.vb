@@ -154,13 +154,8 @@ Public Class RebatesTests
 
     <Fact>
     Public Sub LaEvidenciaSubidaAlBlobEntraAlPdfDelRebate()
-        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(Carpeta)
-        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck --disableTelemetry") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Try
-            Threading.Thread.Sleep(2000)
-            torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
-            Dim Imagen = IO.Path.Combine(Carpeta, "firmada.jpg")
+        Using Blobs As New BlobsLocales()
+            Dim Imagen = IO.Path.Combine(Blobs.Carpeta, "firmada.jpg")
             Using B As New Drawing.Bitmap(60, 40)
                 B.Save(Imagen, Drawing.Imaging.ImageFormat.Jpeg)
             End Using
@@ -193,15 +188,7 @@ Public Class RebatesTests
             Evidencias.Close()
 
             'Rebates: the PDF of the period holds the image read back from the blob
-            Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-400", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
-            Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-            Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
-                {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A123.jpg", "VER IMG"}))
-            Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
-            Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
-            Using New Avisos(DialogResult.OK)
-                Pulsar(F, "btnFacturas")
-            End Using
+            Dim F = FacturasDelRebate("C-400", 1, 1, {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A123.jpg", "VER IMG"})
             'The Facturas tab shows its invoices and its buttons
             Assert.True(Ctl(Of DataGridView)(F, "dgvFacturasFirmadas").Visible AndAlso Ctl(Of Button)(F, "btnPdf").Visible)
             Assert.Equal("202601", Ctl(Of ComboBox)(F, "cmbperiodofactura").Text)
@@ -225,10 +212,7 @@ Public Class RebatesTests
                 Assert.Equal(IO.File.ReadAllBytes(Imagen), IO.File.ReadAllBytes(Abierto(IO.Path.GetTempPath() & "*.jpg")))
                 Esperar(Function() EsperaVisible() Is Nothing)
             End Using
-        Finally
-            Azurite.Kill()
-            Azurite.WaitForExit()
-        End Try
+        End Using
     End Sub
 
     ''' <summary>The rebate's PDF when the signed image of its only invoice is not in the blob
@@ -236,46 +220,23 @@ Public Class RebatesTests
     ''' closes.</summary>
     <Fact>
     Public Sub SinNingunaImagenEnElBlobNoHayPdfYLaEsperaSeCierra()
-        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(Carpeta)
-        Dim Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck --disableTelemetry") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Try
-            Threading.Thread.Sleep(2000)
-            torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
+        Using New BlobsLocales()
             Catalogos()
-            Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-600", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
-            Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-            Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
-                {"A124", "124", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A124.jpg", "VER IMG"}))
-            Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 1}))
-            Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
-            Using New Avisos(DialogResult.OK)
-                Pulsar(F, "btnFacturas")
-            End Using
+            Dim F = FacturasDelRebate("C-600", 1, 1, {"A124", "124", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "Factura/IMAGE/A124.jpg", "VER IMG"})
             Using A As New Avisos(DialogResult.OK, Sub(D) Return)
                 Pulsar(F, "btnPdf")
                 Esperar(Function() A.Mensajes.Any(Function(M) M.StartsWith("No se pudo generar el archivo PDF para el Rebate C-600")) AndAlso EsperaVisible() Is Nothing)
                 Assert.Contains("El blob no se encontró o hubo un error al obtenerlo.", A.Mensajes)
                 Assert.DoesNotContain(A.Mensajes, Function(M) M.StartsWith("Se Genero"))
             End Using
-        Finally
-            Azurite.Kill()
-            Azurite.WaitForExit()
-        End Try
+        End Using
     End Sub
 
     ''' <summary>Before the PDF, every invoice of the period must have its signed image.</summary>
     <Fact>
     Public Sub SinTodasLasFirmasNoHayPdf()
         Catalogos()
-        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-500", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
-        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-        Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {3, 1}))
-        Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"}))
-        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
-        Using New Avisos(DialogResult.OK)
-            Pulsar(F, "btnFacturas")
-        End Using
+        Dim F = FacturasDelRebate("C-500", 3, 1)
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "btnPdf")
             Assert.Equal({"Existen 2 Facturas sin imagen de comprobacion, Favor de verificar antes de continuar"}, A.Mensajes)
@@ -355,15 +316,7 @@ Public Class RebatesTests
     <Fact>
     Public Sub LaDescargaDeXmlCierraLaEsperaConOSinDocumentos()
         Catalogos()
-        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", "C-600", "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
-        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
-        Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"},
-            {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "", "NO IMG"}))
-        Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {1, 0}))
-        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
-        Using New Avisos(DialogResult.OK)
-            Pulsar(F, "btnFacturas")
-        End Using
+        Dim F = FacturasDelRebate("C-600", 1, 0, {"A123", "123", #1/1/2026#, "01", "C1", "CLIENTE UNO", "202601", "", "NO IMG"})
         Dim Carpeta = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Rebates", "C-600")
         If IO.Directory.Exists(Carpeta) Then IO.Directory.Delete(Carpeta, True)
         Dim Xml As New Testigo("<cfdi:Comprobante Folio=""NC-9""/>")
@@ -722,6 +675,41 @@ Public Class RebatesTests
         IO.File.Delete(Imagen)
         F.Close()
     End Sub
+
+    ''' <summary>Opens Rebates from the menu on the contract and goes to its Facturas tab: the host
+    ''' answers the period's invoices and signed ones (Facturas_Evidencias) and the given invoices
+    ''' (Factura, folio, fecha, id_sucursal, id_cliente, nomfac, Periodo, IMG, AccionIMG).</summary>
+    Private Shared Function FacturasDelRebate(Contrato As String, Totales As Integer, Firmadas As Integer, ParamArray Facturas As Object()()) As torreVio.frmAbcRebates
+        Anfitrion.Servidor.Responder("RbtRebates", Rebates({"1", Contrato, "ACEITES", "VOLUMEN", #1/1/2026#, #1/1/2026#, "FINALIZADO", "ADMIN", 1, 116D}))
+        Dim F = Abrir(Of torreVio.frmAbcRebates)(Function(P) P.MnuRebates, "Rebates")
+        Anfitrion.Servidor.Responder("RbtRebateReclamado", Tabla({"Factura", "folio", "fecha", "id_sucursal", "id_cliente", "nomfac", "Periodo", "IMG", "AccionIMG"}, Facturas))
+        Anfitrion.Servidor.Responder("Facturas_Evidencias", Tabla({"FacturasTotales", "FacturasFirmadas"}, {Totales, Firmadas}))
+        Ctl(Of DataGridView)(F, "dgvRebates").CurrentCell = Ctl(Of DataGridView)(F, "dgvRebates").Rows(0).Cells(0)
+        Using New Avisos(DialogResult.OK)
+            Pulsar(F, "btnFacturas")
+        End Using
+        Return F
+    End Function
+
+    ''' <summary>Azurite, the local blob host, up on an empty folder of its own while in use, with the
+    ''' program's blob setting pointed at it.</summary>
+    Private NotInheritable Class BlobsLocales
+        Implements IDisposable
+        Public ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "azurite_" & Guid.NewGuid().ToString("N"))
+        Private ReadOnly Azurite As Process
+
+        Public Sub New()
+            IO.Directory.CreateDirectory(Carpeta)
+            Azurite = Process.Start(New ProcessStartInfo("azurite-blob", "--location " & Carpeta & " --blobPort 10000 --skipApiVersionCheck --disableTelemetry") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Threading.Thread.Sleep(2000)
+            torreVio.My.MySettings.Default("ConexionBlobs") = "UseDevelopmentStorage=true"
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Azurite.Kill()
+            Azurite.WaitForExit()
+        End Sub
+    End Class
 
     ''' <summary>The branches and one unsigned invoice of a rebate (rbt.RbtRebateReclamado).</summary>
     Private Shared Sub SucursalesYUnaFacturaSinFirmar()
