@@ -189,6 +189,25 @@ Public Class NotasTests
         Next
     End Sub
 
+    ''' <summary>Garantías, Nuevo: the document of a customer from its lookup (TraeDatosCliente, read by
+    ''' position) saved with Aceptar as COT0004, and the article LUB-100 (list price 1,450) typed.</summary>
+    Private Function GarantiaConArticulo() As torreVio.frmGarantias
+        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
+                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
+                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
+                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
+        Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
+                                                        "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
+                                                        "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
+                                                        0D, 0, 1080D, 1120D, "15121501", "XBK", "CHEVRON", "0"))
+        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT0004")
+        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
+        TeclearYSalir(Forma, "TxtCodigoArticulo", "LUB-100")
+        Return Forma
+    End Function
+
     ''' <summary>Opens the form, starts a new document and types customer C001 in it; its data come
     ''' from its lookup when the customer box is left.</summary>
     Private Function NuevoDelCliente(Of T As Form)(Texto As String) As T
@@ -764,19 +783,7 @@ Public Class NotasTests
     ''' Agregar goes with the next Aceptar to CLI_SP_ModificaDetalleCotizacion.</summary>
     <Fact>
     Public Sub LaGarantiaSeGuardaConElArticuloAgregado()
-        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
-                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
-                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
-                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
-        Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
-                                                        "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
-                                                        "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
-                                                        0D, 0, 1080D, 1120D, "15121501", "XBK", "CHEVRON", "0"))
-        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT0004")
-        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
-        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
-        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
-        TeclearYSalir(Forma, "TxtCodigoArticulo", "LUB-100")
+        Dim Forma = GarantiaConArticulo()
         TeclearYSalir(Forma, "txtCantidad", "2")
         Assert.Empty(Clic(Forma, "cmdAgregaaArt"))
         Servidor.LimpiarRegistro()
@@ -790,20 +797,8 @@ Public Class NotasTests
     ''' is put back to the list price each time it is typed, not only the first.</summary>
     <Fact>
     Public Sub ConLaSolicitudDePrecioPendienteElPrecioBajoNoSeQueda()
-        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
-                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
-                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
-                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
-        Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
-                                                        "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
-                                                        "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
-                                                        0D, 0, 1080D, 1120D, "15121501", "XBK", "CHEVRON", "0"))
-        Servidor.ResponderSalida("CLI_SP_InsertaCotizacion", "@Movimiento", "COT0004")
         Servidor.Responder("VtasAutorizaPrecios", Fila("estatus", 0))
-        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
-        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
-        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La cotizacion COT0004"))
-        TeclearYSalir(Forma, "TxtCodigoArticulo", "LUB-100")
+        Dim Forma = GarantiaConArticulo()
         For Each Vez In {1, 2}
             Using A As New Avisos(DialogResult.OK)
                 TeclearYSalir(Forma, "TxtPrecio", "1000")
