@@ -17,7 +17,7 @@ Public Class frmSelFacturasconSaldo
                     " Select Vta.Fecha,Vta.Fechavence, datediff(D,Vta.FechaVence,getdate()) as DiasVencidos,  " & _
                     "  Vta.Cve_Documento, Vta.Serie, " & _
                     " coalesce(Vta.SerieFiscal,'') as SerieFiscal,Vta.Numero as Folio  ," & _
-                    " Vta.Total, Vta.Saldodocto,vta.concepto,coalesce(D.CFDI_UUID,'') as CFDI_UUID " & _
+                    " Vta.Total, Vta.Saldodocto,vta.concepto,coalesce(Vta.CFDI_UUID,'') as CFDI_UUID " & _
                     " From CLI_EdoCta Vta inner join Clientes C    on Vta.Id_Cliente = C.Id_Cliente     " & _
                     " Where Vta.sEstatus='ACTUALIZAD' and Vta.Serie='FACT' AND vta.saldodocto > 0 " & _
                     " and vta.id_cliente = @Id_Cliente" & _
