@@ -655,7 +655,7 @@ L0:
         txtIdLlamada.Text = Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells(1).Value.ToString
         TxtIdCliente.Text = Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells(0).Value.ToString
 
-        Dim Id As Integer = Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells(1).Value
+        Dim Id As Integer = Val(Me.Grid.Rows(Me.Grid.CurrentCell.RowIndex).Cells(1).Value.ToString)
         If TraerDatosCliente(Id) Then
             DesActivaControles()
             ResetTABS()
