@@ -42,7 +42,7 @@ Public Class frmbitacoraCobranza
         AccionClientes = NetEnum.AccionFormulario.Ninguno
 
         FormateaGrid()
-        If CboTipoConsulta.Items.Count = 0 Then
+        If CboTipoConsulta.Items.Count > 0 Then
             CboTipoConsulta.SelectedIndex = 0
         End If
     End Sub
