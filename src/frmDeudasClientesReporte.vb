@@ -139,12 +139,12 @@ Public Class frmDeudasClientesReporte
         ' client with no documents into 0.
         MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'MXN') as saldoMXN,  "
         MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'USD') as saldoDLL,  "
-        ' The split uses fechavence > GETDATE() here and < GETDATE() for the NoVen sums. A
+        ' The split uses fechavence < GETDATE() here and > GETDATE() for the NoVen sums. A
         ' document whose fechavence equals GETDATE() falls into neither sum.
-        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
-        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
-        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
-        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
+        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
+        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
+        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
+        MyConsulta += " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
         MyConsulta += " COALESCE(L.atendio,'') as Atendio, "
         MyConsulta += " COALESCE(L.clasificacion,'') as Estado, "
         MyConsulta += " COALESCE(L.observaciones,'') as Obs, COALESCE(L.fechaAlta,'') as Alta, "
