@@ -159,14 +159,14 @@ Public Class frmbitacoraCobranza
         sql = sql & " C.nombre,             "
         ' Calls join on C.id_cli, while balances and filters use C.id_cliente. These six
         ' subqueries are repeated in EstableceSql and must be kept in step. Documents with
-        ' fechavence after GETDATE() go to the saldoVencido pair, those before go to saldoNoVen,
+        ' fechavence before GETDATE() go to the saldoVencido pair, those after go to saldoNoVen,
         ' and one exactly at GETDATE() goes to neither.
         sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'MXN') as saldoMXN,  "
         sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'USD') as saldoDLL,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
         sql = sql & " COALESCE(L.atendio,'') as Atendio, "
         sql = sql & " COALESCE(L.clasificacion,'') as Estado, "
         sql = sql & " COALESCE(L.observaciones,'') as Obs, COALESCE(L.fechaAlta,'') as Alta, "
@@ -241,10 +241,10 @@ L0:
         sql = sql & " C.nombre,             "
         sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'MXN') as saldoMXN,  "
         sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente and d.saldodocto > 0 and d.c_moneda = 'USD') as saldoDLL,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
-        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'MXN') as saldoVencidoMXN,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence < GETDATE() and d.c_moneda = 'USD') as saldoVencidoDLL,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'MXN') as saldoNoVenMXN,  "
+        sql = sql & " (select COALESCE(SUM(saldodocto),0) from CLI_EdoCta d where d.id_empresa=C.id_empresa and d.id_cliente = C.Id_cliente And d.saldodocto > 0 And d.fechavence > GETDATE() and d.c_moneda = 'USD') as saldoNoVenDLL,"
         sql = sql & " COALESCE(L.atendio,'') as Atendio, "
         sql = sql & " COALESCE(L.clasificacion,'') as Estado, "
         ' With no active call, Alta becomes 1900-01-01 and faDia, faMes and faAnio become 1, 1 and
