@@ -2437,15 +2437,6 @@ Partial Public Module Conexiones
         Return Cmd.ExecuteReader()
     End Function
 
-    Public Function Vtas_SP_EliminaTipoPromo(ByVal TipoPromo As String, ByVal Clave As String) As String()
-        Dim Cmd As SqlCommand = NuevoComandoSP("vtas.SP_EliminaTipoPromo")
-        AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)
-        AgregaParametro(Cmd, "@TipoPromo", TipoPromo)
-        AgregaParametro(Cmd, "@Clave", Clave)
-        AgregaParametro(Cmd, "@Usuario", Glb_Usuario)
-        Return EjecutaConResultado(Cmd, "@iError", "@msg", "@Movimiento")
-    End Function
-
     Public Function Vtas_SP_TraerClientesxVendedor(ByVal Id_Vendedor As String, ByVal Sucursal As String, ByVal Cliente As String) As SqlDataReader
         Dim Cmd As SqlCommand = NuevoComandoSP("vtas.SP_TraerClientesxVendedor")
         AgregaParametro(Cmd, "@Id_Empresa", Glb_Id_Empresa)

@@ -218,7 +218,6 @@ L0:
         End If
     End Sub
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs)
-        Dim Resultado As String
         On Error GoTo L0
         If Grid.Rows.Count < 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Celda Invalida")
@@ -234,9 +233,13 @@ L0:
             Exit Sub
         End If
 
-        ' The delete counts as done only when the first result element is 0; only then is the grid
-        ' reloaded.
-        If Vtas_SP_EliminaTipoPromo(Resultado, Clave)(0) = 0 Then
+        ' The selected article is deleted from the company's rebate articles. An error goes to L0
+        ' and a count of 0 rows reports nothing (-1, a server that does not count, is taken as
+        ' done); only a done delete reports success and reloads the grid.
+        Dim cmd3 As New SqlCommand(" Delete Rbt_Articulos_Rebates Where Id_Empresa=@Id_Empresa And Articulo=@Articulo", Glb_cnnServer())
+        cmd3.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa & "")
+        cmd3.Parameters.AddWithValue("@Articulo", Trim(Clave))
+        If cmd3.ExecuteNonQuery() <> 0 Then
             MsgBox("El Registro del articulo para rebates se eliminó satisfactoriamente ", MsgBoxStyle.Exclamation, "Atencion")
             RellenaGrid()
         End If

@@ -495,8 +495,8 @@ Public Class RebatesTests
 
     ''' <summary>Articles of rebates: the filter looks in article, supplier code and description, each value
     ''' under its own column; an added article, with the calculation basis chosen, goes to
-    ''' RBT_SP_Inserta_Articulos_Rbts; Quitar removes the chosen row's article and lists again; Salir
-    ''' closes the form.</summary>
+    ''' RBT_SP_Inserta_Articulos_Rbts; Quitar deletes the chosen row's article from the rebate
+    ''' articles and lists again; Salir closes the form.</summary>
     <Fact>
     Public Sub UnArticuloDeRebatesSeBuscaYSeAgrega()
         Servidor.Responder("Rbt_Articulos_Rebates", Tabla({"Articulo", "Descripcion", "CodigoProveedor", "Id_Usuario", "Fum"},
@@ -524,14 +524,13 @@ Public Class RebatesTests
         Assert.Equal("", Ctl(Of TextBox)(F, "txtCodigoProveedor").Text)
 
         Grid.CurrentCell = Grid.Rows(0).Cells("ColDescripcion")
-        Servidor.ResponderSalida("SP_EliminaTipoPromo", "@iError", 0)
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(F, "BtnQuitar")
             Assert.Equal({"El Registro del articulo para rebates se eliminó satisfactoriamente "}, A.Mensajes)
         End Using
-        Assert.StartsWith("RPC vtas.SP_EliminaTipoPromo @Id_Empresa='1', ", Servidor.Registro()(0))
-        Assert.Contains("@Clave='ACE-1'", Servidor.Registro()(0))
+        Assert.StartsWith("SQL Delete Rbt_Articulos_Rebates Where Id_Empresa=@Id_Empresa And Articulo=@Articulo |", Servidor.Registro()(0))
+        Assert.EndsWith("| @Id_Empresa='1', @Articulo='ACE-1'", Servidor.Registro()(0))
         Assert.Contains("From Rbt_Articulos_Rebates", Servidor.Registro()(1))
         Pulsar(F, "CmdSalir")
         Assert.True(F.IsDisposed)
