@@ -233,7 +233,8 @@ Err_Lst:
             sDialog.Filter = "Excel Workbook|*.xls|Excel Workbook 2011|*.xlsx"
             sDialog.Title = "Save Excel File"
             sDialog.FileName = "Export " & Now.ToShortDateString & ".xlsx"
-            sDialog.ShowDialog()
+            ' Cancel leaves the export unsaved.
+            If sDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             sDialog.InitialDirectory = "C:/"
             If sDialog.FileName <> "" Then
                 Dim fs As System.IO.FileStream = CType(sDialog.OpenFile(), System.IO.FileStream)

@@ -134,6 +134,11 @@ Public Class RebatesTests
         Assert.Contains(Registro, Function(L) L = "RPC RBT_VerDetalle @Id_Empresa='1', @NumeroContrato='C-300'")
         Assert.Equal("$ 116.00", Ctl(Of Label)(F, "lblTotTotalRebate").Text)
 
+        'Cancel in the save dialog ends the export, with no error
+        Using A As New Avisos(DialogResult.Yes)
+            Pulsar(F, "btnExportarExcel")
+            Assert.Equal({"Deseas exportar la informacion mostrada en el Grid a Microsoft Excel"}, A.Mensajes)
+        End Using
         Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "rebate_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Using A As New Avisos(DialogResult.Yes, Sub(D) ElegirArchivo(D, Archivo))
             Pulsar(F, "btnExportarExcel")
