@@ -198,6 +198,7 @@ Partial Public Class frmRemisionesInterCias
                 Str_Titulo = "Reporte RESUMIDO del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
             Case 2
+                Dt = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesVend_" + Glb_Prefijo_Reporte + ".rpt"
                 Str_Titulo = "Reporte RESUMIDO por VENDEDOR del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
@@ -207,6 +208,7 @@ Partial Public Class frmRemisionesInterCias
                 Str_Titulo = "Reporte DETALLADO del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
             Case 4
+                Dt = New dsClientes.RptRepVentasDataTable
                 NombreReporteCrystal = "rptRepDoctosClientesDetVend_" + Glb_Prefijo_Reporte + ".rpt"
                 Str_Titulo = "Reporte DETALLADO por VENDEDOR del : " + Format(DpFechaIni.Value, "dd/MM/yyyy") + " Al " + Format(DpFechaFin.Value, "dd/MM/yyyy") + ", Estatus = " + Trim(CboEstatusConsulta.Text) & ""
 
@@ -221,10 +223,11 @@ Partial Public Class frmRemisionesInterCias
 
                 DtRow = Dt.NewRow
 
-                ' The two result shapes use different column names. Options 1 and 3 read
-                ' id_Cliente, NombreCliente, cotizacion, Cantidad and impuesto. The others read
-                ' Cliente, Nombre, Pedida and ImpIva, plus article columns.
-                If iOpt = 1 Or iOpt = 3 Then
+                ' The two result shapes use different column names. Options 1 and 2 (summary) read
+                ' id_Cliente, NombreCliente, cotizacion, Cantidad and impuesto. Options 3 and 4
+                ' (detail) read Cve_Documento, Cliente, Nombre, Pedida and ImpIva, plus article
+                ' columns.
+                If iOpt = 1 Or iOpt = 2 Then
                     DtRow("movimiento") = Trim(Rdr("movimiento").ToString)
                     DtRow("Folio") = Trim(Rdr("Folio").ToString)
                     ' Dates are stored as "yyyy/MM/dd" text, so 5 March 2024 becomes "2024/03/05".
@@ -251,7 +254,7 @@ Partial Public Class frmRemisionesInterCias
                     DtRow("TC") = FormatNumber(Rdr("TCambio"), 2)
 
                 Else
-                    DtRow("Movimiento") = Trim(Rdr("Movimiento").ToString)
+                    DtRow("Movimiento") = Trim(Rdr("Cve_Documento").ToString)
                     DtRow("Folio") = Trim(Rdr("Folio").ToString)
                     DtRow("Fecha") = Format(Rdr("Fecha"), "yyyy/MM/dd")
                     DtRow("Cliente") = Trim(Rdr("Cliente").ToString)
