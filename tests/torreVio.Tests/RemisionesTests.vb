@@ -507,10 +507,9 @@ Public Class RemisionesTests
         Assert.Contains("(1) Documentos Encontrados", Forma.Text)
     End Sub
 
-    ''' <summary>A new SGE quotation: the discount percentage typed on a line is taken off before
-    ''' tax, and Eliminar in the grid sorted by article removes the line picked there.</summary>
-    <Fact>
-    Public Sub PedidosSGEElDescuentoSeAplicaYSeQuitaElRenglonElegidoEnLaRejillaOrdenada()
+    ''' <summary>Opens Pedidos SGE with the answers of a new quotation of customer 000101 and of
+    ''' its articles LUB-100 (list price 1,450) and FIL-200 (185).</summary>
+    Private Shared Function PedidoSGEConSusRespuestas() As torreVio.frmSGE
         Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}))
         Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V01", "JUAN PEREZ GARZA"}))
         ResponderClaves("c_Moneda:MXN", "c_FormaPago:99", "c_MetodoPago:PPD", "c_UsoCFDI:P01", "c_TipoFactor:Tasa", "c_Impuesto:002", "c_Pais:MEX")
@@ -530,7 +529,14 @@ Public Class RemisionesTests
         Servidor.Responder("@Articulo='FIL-200'", Tabla(Columnas, {"FILTRO DE ACEITE", "FIL-200", 16D, "PIEZA", "RE-20", "20", "RE", 40D, 185D, 0D, 120D, 8D, 1, 0, 0, 0D, 0, 0D, 115D, 125D, "40161504", "H87", ""}))
         Servidor.Responder("Sum(e.existencia) From existencias", Tabla({"Disponible"}, {20D}))
         Servidor.Responder("Select Tipo From Sucursales", Tabla({"Tipo"}, {"2"}))
-        Dim Forma = Abrir(Of torreVio.frmSGE)(False, "Pedidos SGE")
+        Return Abrir(Of torreVio.frmSGE)(False, "Pedidos SGE")
+    End Function
+
+    ''' <summary>A new SGE quotation: the discount percentage typed on a line is taken off before
+    ''' tax, and Eliminar in the grid sorted by article removes the line picked there.</summary>
+    <Fact>
+    Public Sub PedidosSGEElDescuentoSeAplicaYSeQuitaElRenglonElegidoEnLaRejillaOrdenada()
+        Dim Forma = PedidoSGEConSusRespuestas()
         Using A As New Avisos(DialogResult.OK)
             Pulsar(Forma, "cmdNuevo")
             Forma.TxtCliente.Text = "000101"
