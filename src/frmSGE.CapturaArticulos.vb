@@ -399,8 +399,11 @@ Dio_Error:
         cmd_Consulta.Parameters.AddWithValue("@id_usuario", Trim(Glb_Id_Usuario))
         cmd_Consulta.Parameters.AddWithValue("@Fum", Format(Date.Now, "yyyy/MM/dd"))
         dr_Consulta = cmd_Consulta.ExecuteReader()
-        ' Returns True only when the command yields rows, reading Estatus from them.
+        ' The insert returns no rows: the request is made once it runs, and an error goes to
+        ' Dio_Error with False. A row, if one comes back, gives its Estatus.
+        RealizarSolicitudPrecio = True
         If Not dr_Consulta.HasRows Then
+            dr_Consulta.Close()
             Exit Function
         End If
 
@@ -408,6 +411,7 @@ Dio_Error:
             RealizarSolicitudPrecio = True
             Me.sEstatusAutorizacion = dr_Consulta.Item("Estatus")
         Loop
+        dr_Consulta.Close()
 
         Exit Function
 Dio_Error:

@@ -560,6 +560,38 @@ Public Class RemisionesTests
         Assert.Equal({"LUB-100"}, Forma.GridArti.Rows.Cast(Of DataGridViewRow).Select(Function(F) CStr(F.Cells("CodigoArticulo").Value)).ToArray())
     End Sub
 
+    ''' <summary>A new SGE quotation: a price typed under the list price, once the user asks for its
+    ''' authorization with a concept, is stored as a request (VtasAutorizaPrecios), which the user is
+    ''' told was made, and the list price is put back.</summary>
+    <Fact>
+    Public Sub PedidosSGEUnPrecioBajoListaSeSolicitaYSeAvisa()
+        Dim Forma = PedidoSGEConSusRespuestas()
+        'The article has no request yet, and the request's insert gives back no rows
+        Servidor.Responder("from VtasAutorizaPrecios where", Tabla({"Estatus"}))
+        Servidor.Responder("Insert into  VtasAutorizaPrecios", Tabla({"Estatus"}))
+        Using New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "000101"
+            Salir(Forma.TxtCliente)
+            Forma.TxtConcepto.Text = "PRUEBA"
+            Pulsar(Forma, "CmdAceptar")
+            Forma.TxtCodigoArticulo.Text = "LUB-100"
+            Salir(Forma.TxtCodigoArticulo)
+        End Using
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes, Sub(Concepto)
+                                                    Todos(Concepto).OfType(Of TextBox)().Single().Text = "PRECIO DE CAMPAÑA"
+                                                    Todos(Concepto).OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "OK").PerformClick()
+                                                End Sub)
+            Forma.TxtPrecio.Text = "1000"
+            Salir(Forma.TxtPrecio)
+            Assert.Equal({"El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?",
+                          "La Solicitud de precio ha sido realizada satisfactoriamente"}, A.Mensajes)
+        End Using
+        Assert.Contains("@articulo='LUB-100', @preciolista=1450, @preciosolicitado=1000, @concepto='PRECIO DE CAMPAÑA'", LineasQueContienen("Insert into  VtasAutorizaPrecios").Single())
+        Assert.Equal("1,450.00", Forma.TxtPrecio.Text)
+    End Sub
+
     ''' <summary>Demo of margin: an article code typed with Enter is looked up in the live catalog;
     ''' with no price list behind it the new line asks for authorization, and once the request
     ''' is sent to the manager the line joins the document.</summary>
