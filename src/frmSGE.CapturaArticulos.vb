@@ -330,7 +330,10 @@ RestablecerPrecio:
         cmd_Consulta.Parameters.AddWithValue("@Articulo", Me.TxtCodigoArticulo.Text.Trim)
         dr_Consulta = cmd_Consulta.ExecuteReader()
         ' No rows returns False, leaving sEstatusAutorizacion and the approval flag as they were.
+        ' The reader is closed on each way out, so the shared connection is free for the next
+        ' command.
         If Not dr_Consulta.HasRows Then
+            dr_Consulta.Close()
             Exit Function
         End If
 
@@ -343,10 +346,12 @@ RestablecerPrecio:
                 Me.iTienePrecioAutorizado = 1
             End If
         Loop
+        dr_Consulta.Close()
 
         Exit Function
 ' On an error the message is shown and False is returned, so the caller treats it as no request.
 Dio_Error:
+        If dr_Consulta IsNot Nothing AndAlso Not dr_Consulta.IsClosed Then dr_Consulta.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Function
 
