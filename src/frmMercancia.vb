@@ -189,7 +189,7 @@ Public Class frmMercancia
         ' The radio buttons are set before their related text boxes. Their CheckedChanged handlers
         ' clear and enable or disable boxes, and would wipe values written earlier.
         ' ToggleArticuloEnCatalogo writes "N/A" into txtEmpresa, and the next line overwrites it.
-        rbArticuloCatalogo.Checked = _mercancia.EsArticuloEmpresa
+        If _mercancia.EsArticuloEmpresa Then rbArticuloCatalogo.Checked = True Else rbArticuloNoEnCatalogo.Checked = True
         txtEmpresa.Text = _mercancia.IdEmpresa
         txtIdArticulo.Text = _mercancia.Articulo
         txtArticulo.Text = _mercancia.DescripcionArticulo
@@ -199,7 +199,7 @@ Public Class frmMercancia
         txtPeso.Text = _mercancia.Peso
         txtValor.Text = _mercancia.Valor
 
-        rbDimensionesCentimetros.Checked = _mercancia.EsCentimetros
+        If _mercancia.EsPulgadas Then rbDimensionesPulgadas.Checked = True Else rbDimensionesCentimetros.Checked = True
 
         Dim dimensiones As String = _mercancia.Dimensiones
 

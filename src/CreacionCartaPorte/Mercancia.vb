@@ -8,6 +8,7 @@ Public Class Mercancia
   Public Sub New(ByVal llaveGeneradaCartaPorte As String)
     Me.LlaveGeneradaCartaPorte = llaveGeneradaCartaPorte
     IdInterno = 0
+    EsArticuloEmpresa = True
     ClaveProdServ = String.Empty
     DescripcionFamiliaSat = String.Empty
     IdEmpresa = String.Empty

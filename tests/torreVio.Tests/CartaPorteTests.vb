@@ -281,8 +281,8 @@ Public Class CartaPorteTests
         Assert.False(Ctl(Of Button)(F, "btnGuardar").Enabled)
     End Sub
 
-    ''' <summary>A good taken "Del catálogo" (the search lists the catalogue and a double-click takes
-    ''' LUB-100) shows its description in the description box and is saved with it.</summary>
+    ''' <summary>A new good opens "Del catálogo"; one taken from it (the search lists the catalogue and a
+    ''' double-click takes LUB-100) shows its description in the description box and is saved with it.</summary>
     <Fact>
     Public Sub LaMercanciaDelCatalogoSeGuardaConSuDescripcion()
         RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
@@ -291,7 +291,8 @@ Public Class CartaPorteTests
                                                      {"1", "LUB-100", "ACEITE MOTOR 15W40", "15121501", "Aceite de motor", "XBK", True, 17.5D, False, False, 1000D}))
         Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
         Ctl(Of Button)(F, "btnNuevo").PerformClick()
-        Ctl(Of RadioButton)(F, "rbArticuloCatalogo").Checked = True
+        'A new good opens "Del catálogo", in centimetres.
+        Assert.True(Ctl(Of RadioButton)(F, "rbArticuloCatalogo").Checked AndAlso Ctl(Of RadioButton)(F, "rbDimensionesCentimetros").Checked)
         Using A As New Avisos(DialogResult.OK, Luego(Sub(D)
                                                          Ctl(Of Button)(D, "btnBuscar").PerformClick()
                                                          DobleClic(Ctl(Of DataGridView)(D, "dgvResultados"), "Articulo", 0)
@@ -310,6 +311,31 @@ Public Class CartaPorteTests
         Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
         Assert.Contains("@ParBitEsArticuloInterno=1, @ParCadProdServ='15121501'", Linea)
         Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
+    End Sub
+
+    ''' <summary>A good stored off the catalogue and in inches opens in Detalle with those choices and
+    ''' its description open to edit, and is saved so again.</summary>
+    <Fact>
+    Public Sub LaMercanciaFueraDelCatalogoEnPulgadasSeAbreYSeGuardaAsi()
+        RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
+        Servidor.Responder("MercanciasIncluidas", Tabla({"IdInterno", "EsArticuloInterno", "Articulo", "DescripcionInterna", "CadProdServ", "DescripcionFamiliaSat", "ClaveUnidad", "Unidad", "Cantidad", "Peso"},
+                                                        {1022L, False, "", "FILTRO DE MALLA", "40142000", "Descripción SAT", "H87", "Descripción SAT", 2D, 3D}))
+        Servidor.Responder("MercanciaDetalle", Tabla({"LlaveGeneradaCartaPorte", "EsArticuloInterno", "CadProdServ", "DescripcionFamiliaSat", "IdEmpresa", "Articulo", "DescripcionInterna", "Cantidad", "ClaveUnidad", "Unidad", "Dimensiones", "EsPulgadas", "EsCentimetros", "RequiereNodoMaterialPeligroso", "MaterialPeligroso", "CveMaterialPeligroso", "Embalaje", "DescripcionEmbalaje", "PesoEnKg", "ValorMercancia", "MercanciaImportada", "FraccionArancelaria", "Pedimento"},
+                                                     {"CP-1", False, "40142000", "Descripción SAT", "N/A", "", "FILTRO DE MALLA", 2D, "H87", "Descripción SAT", "10/4/4", True, False, False, False, "", "", "", 3D, 900D, False, "", ""}))
+        Dim F = CType(Pestana("btnCarga"), torreVio.frmMercancia)
+        Dim Grid = Ctl(Of DataGridView)(F, "dgvMercanciasMovimiento")
+        Grid.CurrentCell = Grid.Rows(0).Cells("ClmArticulo")
+        Grid.Rows(0).Selected = True
+        Ctl(Of Button)(F, "btnDetalle").PerformClick()
+        Assert.True(Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked AndAlso Ctl(Of RadioButton)(F, "rbDimensionesPulgadas").Checked)
+        Assert.True(Ctl(Of TextBox)(F, "txtArticulo").Enabled)
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(F, "btnGuardar").PerformClick()
+            Assert.Equal({"Mercancía guardada"}, A.Mensajes)
+        End Using
+        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+        Assert.Contains("@ParNumIdInterno=1022, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='FILTRO DE MALLA'", Linea)
+        Assert.Contains("@ParCadDimensiones='10/4/4', @ParBitEsPulgadas=1, @ParBitEsCentimetros=0", Linea)
     End Sub
 
     ''' <summary>Enter in the product-service key opens the SAT search: the description typed there is
