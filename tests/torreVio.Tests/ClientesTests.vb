@@ -246,16 +246,19 @@ Public Class ClientesTests
         Assert.Equal("ROLLBACK TRANSACTION", Servidor.Registro().Last())
     End Sub
 
-    ''' <summary>The suspended customers are searched by name, number or RFC, and their last
-    ''' status change reason is shown; the status cell opens the customer's history of status
-    ''' changes, each value under its header.</summary>
+    ''' <summary>The suspended customers are searched by name, number or RFC, whatever status the
+    ''' combo shows, and their last status change reason is shown; the status cell opens the
+    ''' customer's history of status changes, each value under its header.</summary>
     <Fact>
     Public Sub LosClientesSuspendidosSeBuscanPorFiltro()
         Servidor.Responder("Clientes", Tabla({"Registros"}, {1}))
         Servidor.Responder("CliCambioEstatus", Tabla({"Id_Cliente", "nombre", "Rfc", "Telefono", "Estatus", "Razon", "Email"},
                                                      {"120", "ACME SA", "ACM990101XYZ", "8180000000", "SUSPENDIDO", "ADEUDO VENCIDO", "pagos@acme.mx"}))
+        Servidor.Responder("@Estatus='NORMAL'", Tabla({"Registros"}, {0}))
         Dim Forma = Abrir(Principal.MnuClientes, "Clientes suspendidos")
         Ctl(Of TextBox)(Forma, "txtFiltro").Text = "ACME"
+        'The status chosen has no customers; the suspended ones are still listed and counted.
+        Ctl(Of ComboBox)(Forma, "cmbEstatus").SelectedItem = "NORMAL"
         Using A As New Avisos(DialogResult.OK)
             Clic(Forma, "cmdRefrescar")
             Assert.Empty(A.Mensajes)
