@@ -46,6 +46,7 @@ Partial Public Class frmNotaCredito_Indirecta
                     MsgBox("El documento seleccionado ya ha sido timbrado anteriormente, favor de revizar su informacion", vbExclamation, "Operacion Cancelada")
                     Exit Sub
                 End If
+                CfdiTimbrar.GeneraXML_NCR_NCAv40(sCve_Doc, sCve_Cliente, False)
                 Call RellenaGrid()
             End If
         End If
