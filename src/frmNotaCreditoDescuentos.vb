@@ -378,6 +378,7 @@ L0:
         Exit Sub
 L0:
 
+        If DrFacturas IsNot Nothing Then DrFacturas.Close()
         DrFacturas = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosDevolucion )")
