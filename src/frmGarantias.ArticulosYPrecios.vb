@@ -339,6 +339,7 @@ CmdSinSolicitud_Click:
         cmd.Parameters.AddWithValue("@Articulo", TxtCodigoArticulo.Text.Trim)
         dataReader = cmd.ExecuteReader()
         If dataReader.HasRows = False Then
+            dataReader.Close()
             Exit Function
         End If
 
@@ -348,9 +349,11 @@ CmdSinSolicitud_Click:
             sEstatusAutorizacion = dataReader("Estatus")
             If sEstatusAutorizacion <> 0 And sEstatusAutorizacion <> -1 Then iTienePrecioAutorizado = 1
         End While
+        dataReader.Close()
 
         Exit Function
 L0:
+        If dataReader IsNot Nothing Then dataReader.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
         Exit Function
     End Function
@@ -403,6 +406,7 @@ L0:
         dataReader = cmd.ExecuteReader()
 
         If dataReader.HasRows = False Then
+            dataReader.Close()
             Exit Function
         End If
 
@@ -410,9 +414,11 @@ L0:
             RealizarSolicitudPrecio = True
             sEstatusAutorizacion = dataReader("Estatus")
         End While
+        dataReader.Close()
 
         Exit Function
 L0:
+        If dataReader IsNot Nothing Then dataReader.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
         Exit Function
     End Function
