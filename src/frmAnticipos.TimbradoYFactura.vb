@@ -97,6 +97,7 @@ Partial Public Class frmAnticipos
     Private Sub BtnXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnXML.Click
         Dim CveDocumento As String
 
+        If Grid.CurrentRow Is Nothing Then Exit Sub
         Dim Renglon = Grid.CurrentRow.Index
         If Renglon < 0 Then
             Exit Sub
