@@ -119,8 +119,8 @@ Partial Public Class frmAnticipos
 
                 txtTipoCambio.Text = Trim(DtsAddAuto.Item("tcambio"))
 
-                ' The seller id is kept here because the seller combo is set only after the loop
-                ' (188). The seller list is then refilled for the customer and branch at 197.
+                ' The seller id is kept here because the seller combo is set only after the loop,
+                ' once the seller list has been refilled for the customer and branch.
                 NetVariables.sId_VendedorSel = DtsAddAuto.Item("id_vendedor")
 
                 txtc_RegimenFiscal.Text = Glb_c_RegimenFiscalCli
@@ -129,7 +129,7 @@ Partial Public Class frmAnticipos
 
 
                 ' The local Movimiento shadows the field and keeps the stored use code. It is
-                ' applied to cboUsoCfdi again at 192, after the reader has closed.
+                ' applied to cboUsoCfdi again after the reader has closed and the list is refilled.
                 Movimiento = Trim(DtsAddAuto.Item("c_UsoCFDI"))
 
                 TxtSaldoActual.Text = FormatCurrency$(DtsAddAuto.Item("saldoactual"), 2)
@@ -150,6 +150,10 @@ Partial Public Class frmAnticipos
         ' from a previous document.
         TraerListCFDIRelacionados(Trim(Cve_DoctoANT))
 
+        pubRellenarCboUsoCFDI(cboUsoCfdi, Trim(txtc_RegimenFiscal.Text))                     'Relleno cboUso CFDI
+
+        pubRellenarCboVendedores(CboVendedor, False, RTrim$(TxtCliente.Text), Trim(cboSucursal.Text))
+
         If CboVendedor.Items.Count > 0 Then
             CboVendedor.SelectedValue = Trim(NetVariables.sId_VendedorSel)                  'Vendedor
         End If
@@ -157,10 +161,6 @@ Partial Public Class frmAnticipos
         If cboUsoCfdi.Items.Count > 0 Then
             cboUsoCfdi.SelectedValue = Trim(Movimiento)                                     'Uso CFDI
         End If
-
-        pubRellenarCboUsoCFDI(cboUsoCfdi, Trim(txtc_RegimenFiscal.Text))                     'Relleno cboUso CFDI
-
-        pubRellenarCboVendedores(CboVendedor, False, RTrim$(TxtCliente.Text), Trim(cboSucursal.Text))
 
         Exit Function
 NotificaError:
