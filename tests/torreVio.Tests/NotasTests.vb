@@ -97,6 +97,22 @@ Public Class NotasTests
         Return T
     End Function
 
+    ''' <summary>The note's row with the columns of its CFDI's header (kind E, 500 plus 80 of IVA), which
+    ''' the stamping reads from the same table.</summary>
+    Private Shared Function ConSuCfdi(Nota As DataTable) As DataTable
+        Dim Cfdi = Fila("c_TipoDeComprobante,c_FormaPago,c_MetodoPago,subtotal,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R," &
+                        "c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia,articulo,cantidad,unidadvta,c_ClaveUnidad,c_ClaveProdServ,ImporteArticulo,b_t_Impuesto," &
+                        "impuesto,c_TipoFactor,c_Tasa,c_Impuesto,b_r_Impuesto,impretencion,c_TipoFactorR,c_TasaR,c_ImpuestoR,c_ObjImpuesto",
+                        "E", "01", "PUE", 500D, "64000", "601", "NDE", "MXN", "EKU9003173C9", "ESCUELA KEMPER URGATE", "ACM990101XYZ", "ACME SA",
+                        "601", "G02", "64000", 2025, 4, 1, "000000", 1, "ACTIVIDAD", "ACT", "84111506", 500D, "TRUE",
+                        80D, "Tasa", 0.16D, "002", "FALSE", 0D, "X", 0D, "X", "01")
+        For Each C As DataColumn In Cfdi.Columns
+            Nota.Columns.Add(C.ColumnName, C.DataType)
+            Nota.Rows(0)(C.ColumnName) = Cfdi.Rows(0)(C)
+        Next
+        Return Nota
+    End Function
+
     ''' <summary>What the customer's lookup answers when the customer box is left.</summary>
     Private Shared Function Cliente() As DataTable
         Return Fila("NombreCliente,RfcCliente,CodigoPostalFCliente,c_PaisFCliente,c_FormaDePagoCliente,Id_VendedorCliente,Nom_VendedorCliente",
@@ -1092,18 +1108,7 @@ Public Class NotasTests
     ''' the sealing stops at Chilkat's licence check, whose message is shown.</summary>
     <Fact>
     Public Sub TimbrarLaDevolucionEnEfectivoArmaSuCfdiYChilkatNiegaElSello()
-        Dim Nota = Notas({"NDE0006", "ACTUALIZAD", 580D})
-        Dim Cfdi = Fila("c_TipoDeComprobante,c_FormaPago,c_MetodoPago,subtotal,c_LugarDeExpedicion,c_RegimenFiscal,SerieFiscal,c_Moneda,RFC_E,Nombre_E,RFC_R,Nombre_R," &
-                        "c_RegimenFiscal_R,c_UsoCFDI,c_CPostal_R,anio,mes,dia,articulo,cantidad,unidadvta,c_ClaveUnidad,c_ClaveProdServ,ImporteArticulo,b_t_Impuesto," &
-                        "impuesto,c_TipoFactor,c_Tasa,c_Impuesto,b_r_Impuesto,impretencion,c_TipoFactorR,c_TasaR,c_ImpuestoR,c_ObjImpuesto",
-                        "E", "01", "PUE", 500D, "64000", "601", "NDE", "MXN", "EKU9003173C9", "ESCUELA KEMPER URGATE", "ACM990101XYZ", "ACME SA",
-                        "601", "G02", "64000", 2025, 4, 1, "000000", 1, "ACTIVIDAD", "ACT", "84111506", 500D, "TRUE",
-                        80D, "Tasa", 0.16D, "002", "FALSE", 0D, "X", 0D, "X", "01")
-        For Each C As DataColumn In Cfdi.Columns
-            Nota.Columns.Add(C.ColumnName, C.DataType)
-            Nota.Rows(0)(C.ColumnName) = Cfdi.Rows(0)(C)
-        Next
-        Servidor.Responder("CLI_EdoCta", Nota)
+        Servidor.Responder("CLI_EdoCta", ConSuCfdi(Notas({"NDE0006", "ACTUALIZAD", 580D})))
         Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio.NotasTests." & Guid.NewGuid().ToString("N"))
         Dim Forma = Abrir(Of torreVio.frmNotaCredDevEfec)("Nota de Crédito Devolución en Efectivo")
         torreVio.NetVariables.Glb_URL_COMPROBANTES = Carpeta
@@ -1188,6 +1193,21 @@ Public Class NotasTests
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
         Assert.DoesNotContain("'NCI'", Consulta("Doc.TipoDoc = 'NCRXANTICIPO'"))
+    End Sub
+
+    ''' <summary>Nota de Crédito Clientes Indirectos, Timbrar on a listed note not yet stamped: its CFDI is
+    ''' built from its row of the account statement (GeneraXML_NCR_NCAv40), up to Chilkat's refusal.</summary>
+    <Fact>
+    Public Sub TimbrarLaNotaDeClienteIndirectoArmaSuCfdi()
+        Dim Filas = ConSuCfdi(Notas({"NCI0007", "ACTUALIZAD", 580D}))
+        Filas.Columns.Add("version_cfdi") : Filas.Rows(0)("version_cfdi") = "4.0"
+        Servidor.Responder("CLI_EdoCta", Filas)
+        Dim Forma = Abrir(Of torreVio.frmNotaCredito_Indirecta)("Nota de Crédito Clientes Indirectos")
+        torreVio.NetVariables.Glb_URL_COMPROBANTES = IO.Path.Combine(IO.Path.GetTempPath(), "torreVio.NotasTests." & Guid.NewGuid().ToString("N"))
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
+        Assert.Contains("Chilkat no está instalado", Assert.Single(Clic(Forma, "btnTimbrar")))
+        Assert.Contains(Servidor.Registro(), Function(L) L.Contains("From CLI_EdoCta F") AndAlso L.Contains("@Cve_Documento='NCI0007'"))
     End Sub
 
     ''' <summary>Nota de Cargo, Modificar: the note in capture opens with its rate (as the query types
