@@ -700,7 +700,8 @@ Public Class NotasTests
     End Sub
 
     ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
-    ''' whether each can be cancelled; "pendientes de timbrar" drops the dates.</summary>
+    ''' whether each can be cancelled; "pendientes de timbrar" drops the dates. XML before
+    ''' the list is filled does nothing.</summary>
     <Fact>
     Public Sub RefrescarListaLosAnticiposDeLaEmpresa()
         Dim Anticipos = Notas({"ANT0001", "ACTUALIZAD", 2320D})
@@ -711,6 +712,7 @@ Public Class NotasTests
         Next
         Servidor.Responder("CLI_CFDI_Relacionados", Anticipos)
         Dim Forma = Abrir(Of torreVio.frmAnticipos)("Anticipos")
+        Assert.Empty(Clic(Forma, "BtnXML"))
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
