@@ -733,6 +733,29 @@ Public Class NotasTests
         Assert.DoesNotContain("Doc.Fecha >=", Sql)
     End Sub
 
+    ''' <summary>Anticipos, Consultar on a listed advance: its CFDI use code and seller are shown as stored,
+    ''' not the first rows of their lists, which are filled again for its customer.</summary>
+    <Fact>
+    Public Sub ConsultarElAnticipoMuestraSuUsoCfdiYSuVendedor()
+        Dim Lista = Notas({"ANT0001", "ACTUALIZAD", 2320D})
+        For Each C In {"EstadoSAT", "StatusCanc", "version_cfdi", "MotivoCancelacion"}
+            Lista.Columns.Add(C) : Lista.Rows(0)(C) = ""
+        Next
+        Servidor.Responder("AND Doc.TipoDoc = 'ANTICIPO'", Lista)
+        Servidor.Responder("Doc.TIPODOC ='ANTICIPO'", Fila("Fecha,id_sucursal,cve_documento,Folio,Serie,Concepto,Id_Cliente,Rfc,NombreCliente,Id_CuentaBancos,RfcBancoOrigen,NoCtaPago,BancoOrigen," &
+                                                           "Direccion,Ciudad,entrecalles,Colonia,edo,c_Pais,CPostal,c_MetodoPago,c_UsoCFDI,c_FormaPago,c_Moneda,importe,iva,Total,tcambio,id_vendedor," &
+                                                           "saldoactual,saldoNormal,saldoVencido,saldoafavor",
+                                                           New Date(2025, 3, 1), "MTY", "ANT0001", "1", "ANT", "ANTICIPO", "C001", "ACM990101XYZ", "ACME SA", 1, "", "", "1",
+                                                           "AV. JUAREZ", "MONTERREY", "", "CENTRO", "NUEVO LEON", "MEX", "64000", "PUE", "G03", "99", "MXN", 2000D, 320D, 2320D, 1D, "V02",
+                                                           0D, 0D, 0D, 0D))
+        Servidor.Responder("c_UsoCFDI", Tabla({"Clave", "Descripcion"}, {"G02", "G02 - Devoluciones, descuentos o bonificaciones"}, {"G03", "G03 - Gastos en general"}))
+        Servidor.Responder("Vendedores", Tabla({"Clave", "Descripcion"}, {"V01", "JUAN PEREZ"}, {"V02", "MARIA LOPEZ"}))
+        Dim Forma = Abrir(Of torreVio.frmAnticipos)("Anticipos")
+        Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Assert.Empty(Clic(Forma, "cmdConsultar"))
+        Assert.Equal({"G03", "V02"}, {Ctl(Of ComboBox)(Forma, "cboUsoCfdi").SelectedValue, Ctl(Of ComboBox)(Forma, "CboVendedor").SelectedValue})
+    End Sub
+
     ''' <summary>Anticipos, Nuevo + Aceptar: the advance of a customer from its lookup, with its
     ''' country, goes to CLI_SP_InsertaANT_Captura, and the movement it gives back is shown.</summary>
     <Fact>
