@@ -404,6 +404,9 @@ L0:
         cmd.Parameters.AddWithValue("@id_usuario", Trim(Glb_Id_Usuario))
         cmd.Parameters.AddWithValue("@Fum", Format(Date.Now, "yyyy/MM/dd"))
         dataReader = cmd.ExecuteReader()
+        ' The insert returns no rows: the request is made once it runs, and an error goes to L0
+        ' with False. A row, if one comes back, gives its Estatus.
+        RealizarSolicitudPrecio = True
 
         If dataReader.HasRows = False Then
             dataReader.Close()

@@ -852,6 +852,28 @@ Public Class NotasTests
         End Using
     End Sub
 
+    ''' <summary>Garantías: a price below list, once the user asks for its authorization with a
+    ''' concept, is stored as a request (whose insert gives back no rows), and the user is told it
+    ''' was made.</summary>
+    <Fact>
+    Public Sub UnPrecioBajoListaSeSolicitaYSeAvisa()
+        Servidor.Responder("VtasAutorizaPrecios", Tabla({"Estatus"}))
+        Dim Forma = GarantiaConArticulo()
+        Servidor.LimpiarRegistro()
+        Using A As New Avisos(DialogResult.Yes, Sub(Concepto)
+                                                    Todos(Concepto).OfType(Of TextBox)().Single().Text = "PRECIO DE CAMPAÑA"
+                                                    Todos(Concepto).OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "OK").PerformClick()
+                                                End Sub)
+            TeclearYSalir(Forma, "TxtPrecio", "1000")
+            Assert.Equal({"El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?",
+                          "La Solicitud de precio ha sido realizada satisfactoriamente"}, A.Mensajes)
+        End Using
+        Assert.Contains("@concepto='PRECIO DE CAMPAÑA'", LineasQueContienen("Insert into  VtasAutorizaPrecios").Single())
+        Using New Avisos(DialogResult.OK)
+            Forma.Close()
+        End Using
+    End Sub
+
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with one of "Garantia
     ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.</summary>
