@@ -269,11 +269,7 @@ Public Class CartaPorteTests
         Assert.Empty(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
 
         Ctl(Of TextBox)(F, "txtCantidad").Text = "10"
-        Using A As New Avisos(DialogResult.OK)
-            Ctl(Of Button)(F, "btnGuardar").PerformClick()
-            Assert.Equal({"Mercancía guardada"}, A.Mensajes)
-        End Using
-        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+        Dim Linea = GuardarMercancia(F)
         Assert.Contains("@ParCadLlaveGeneradaCartaPorte='CP-1', @ParNumIdInterno=0, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='TUBO PVC2', @ParNumCantidad=10", Linea)
         Assert.Contains("@ParCadClaveUnidad='H87', @ParCadUnidad='Descripción SAT', @ParCadDimensiones='0/0/0', @ParBitEsPulgadas=1, @ParBitEsCentimetros=0", Linea)
         Assert.Contains("@ParNumPesoEnKg=25, @ParNumValorMercancia=1500", Linea)
@@ -304,14 +300,20 @@ Public Class CartaPorteTests
         Ctl(Of TextBox)(F, "txtCantidad").Text = "2"
         Ctl(Of TextBox)(F, "txtPeso").Text = "18"
         Ctl(Of TextBox)(F, "txtValor").Text = "2000"
+        Dim Linea = GuardarMercancia(F)
+        Assert.Contains("@ParBitEsArticuloInterno=1, @ParCadProdServ='15121501'", Linea)
+        Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
+    End Sub
+
+    ''' <summary>Guardar on the goods form: the form says the good was saved, and its one save
+    ''' call (ccp.MercanciaGuarda) is returned.</summary>
+    Private Shared Function GuardarMercancia(F As Control) As String
         Using A As New Avisos(DialogResult.OK)
             Ctl(Of Button)(F, "btnGuardar").PerformClick()
             Assert.Equal({"Mercancía guardada"}, A.Mensajes)
         End Using
-        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
-        Assert.Contains("@ParBitEsArticuloInterno=1, @ParCadProdServ='15121501'", Linea)
-        Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
-    End Sub
+        Return Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+    End Function
 
     ''' <summary>A good stored off the catalogue and in inches opens in Detalle with those choices and
     ''' its description open to edit, and is saved so again.</summary>
@@ -329,11 +331,7 @@ Public Class CartaPorteTests
         Ctl(Of Button)(F, "btnDetalle").PerformClick()
         Assert.True(Ctl(Of RadioButton)(F, "rbArticuloNoEnCatalogo").Checked AndAlso Ctl(Of RadioButton)(F, "rbDimensionesPulgadas").Checked)
         Assert.True(Ctl(Of TextBox)(F, "txtArticulo").Enabled)
-        Using A As New Avisos(DialogResult.OK)
-            Ctl(Of Button)(F, "btnGuardar").PerformClick()
-            Assert.Equal({"Mercancía guardada"}, A.Mensajes)
-        End Using
-        Dim Linea = Assert.Single(RepartoTests.Llamadas("ccp.MercanciaGuarda"))
+        Dim Linea = GuardarMercancia(F)
         Assert.Contains("@ParNumIdInterno=1022, @ParBitEsArticuloInterno=0, @ParCadProdServ='40142000', @ParCadDescripcionFamiliaSat='Descripción SAT', @ParCadEmpresa='N/A', @ParCadArticulo='', @ParCadDescripcionInterna='FILTRO DE MALLA'", Linea)
         Assert.Contains("@ParCadDimensiones='10/4/4', @ParBitEsPulgadas=1, @ParBitEsCentimetros=0", Linea)
     End Sub
