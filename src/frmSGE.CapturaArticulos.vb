@@ -351,7 +351,7 @@ RestablecerPrecio:
         Exit Function
 ' On an error the message is shown and False is returned, so the caller treats it as no request.
 Dio_Error:
-        If dr_Consulta IsNot Nothing AndAlso Not dr_Consulta.IsClosed Then dr_Consulta.Close()
+        If dr_Consulta IsNot Nothing Then dr_Consulta.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Function
 
@@ -420,6 +420,7 @@ Dio_Error:
 
         Exit Function
 Dio_Error:
+        If dr_Consulta IsNot Nothing Then dr_Consulta.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Error RevizasihayAutorizacion")
     End Function
 
