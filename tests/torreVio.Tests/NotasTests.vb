@@ -860,10 +860,7 @@ Public Class NotasTests
         Servidor.Responder("VtasAutorizaPrecios", Tabla({"Estatus"}))
         Dim Forma = GarantiaConArticulo()
         Servidor.LimpiarRegistro()
-        Using A As New Avisos(DialogResult.Yes, Sub(Concepto)
-                                                    Todos(Concepto).OfType(Of TextBox)().Single().Text = "PRECIO DE CAMPAÑA"
-                                                    Todos(Concepto).OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "OK").PerformClick()
-                                                End Sub)
+        Using A As New Avisos(DialogResult.Yes, Contestar("PRECIO DE CAMPAÑA"))
             TeclearYSalir(Forma, "TxtPrecio", "1000")
             Assert.Equal({"El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?",
                           "La Solicitud de precio ha sido realizada satisfactoriamente"}, A.Mensajes)

@@ -579,10 +579,7 @@ Public Class RemisionesTests
             Salir(Forma.TxtCodigoArticulo)
         End Using
         Servidor.LimpiarRegistro()
-        Using A As New Avisos(DialogResult.Yes, Sub(Concepto)
-                                                    Todos(Concepto).OfType(Of TextBox)().Single().Text = "PRECIO DE CAMPAÑA"
-                                                    Todos(Concepto).OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "OK").PerformClick()
-                                                End Sub)
+        Using A As New Avisos(DialogResult.Yes, Contestar("PRECIO DE CAMPAÑA"))
             Forma.TxtPrecio.Text = "1000"
             Salir(Forma.TxtPrecio)
             Assert.Equal({"El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?",

@@ -87,6 +87,14 @@ Public Module Ventanas
         End Using
     End Function
 
+    ''' <summary>Answers an input box (InputBox) with the text given and its OK button.</summary>
+    Public Function Contestar(Texto As String) As Action(Of Form)
+        Return Sub(Caja)
+                   Todos(Caja).OfType(Of TextBox)().Single().Text = Texto
+                   Todos(Caja).OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "OK").PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>A failure inside a dialog's steps, kept for the test to raise after the dialog closed.</summary>
     Private Fallo As Exception
 
