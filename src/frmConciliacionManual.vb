@@ -260,6 +260,8 @@ L2:
 
         GridLibros.Rows.Clear()
         GridBancos.Rows.Clear()
+        dtBancosTemp.Rows.Clear()
+        dtLibrosTemp.Rows.Clear()
         MostrarTotales()
         ' This unlocks the account combo that CmdRefrescar locked.
         CboCuentaConsulta.Enabled = True
