@@ -487,8 +487,8 @@ Errores:
             End If
         Next
         ' The overdue share as a percentage. For example, 250 overdue out of 1,000 total gives
-        ' 25.00.
-        SaldoENCperc = (saldovenc * 100) / saldo
+        ' 25.00; a zero total leaves it at 0.00.
+        If saldo <> 0 Then SaldoENCperc = (saldovenc * 100) / saldo
         Dim st = SP_ReporteInfoCliente(txtCliente.Text)
         ' One header row is added for each row SP_ReporteInfoCliente returns. Every header row
         ' carries the same totals.
@@ -745,7 +745,7 @@ errores:
 
             End If
         Next
-        SaldoENCperc = (saldovenc * 100) / saldo
+        If saldo <> 0 Then SaldoENCperc = (saldovenc * 100) / saldo
         Dim st = SP_ReporteInfoCliente(txtCliente.Text)
         While st.Read()
             Dim fila As DataRow = dt.NewRow()
