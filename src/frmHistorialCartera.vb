@@ -182,9 +182,7 @@ Public Class frmHistorialCartera
                 TotRemanente = TotRemanente + rsReporte.Item("Remanente")
 
                 TotFactura = TotFactura + rsReporte.Item("TotalFactura")
-                ' Unlike the other totals, this one keeps only the last row's SaldoHoy instead of
-                ' adding it up.
-                TotSaldoHoy = rsReporte.Item("SaldoHoy")
+                TotSaldoHoy = TotSaldoHoy + rsReporte.Item("SaldoHoy")
                 TotSaldoFechaEspecifica = TotSaldoFechaEspecifica + rsReporte.Item("SaldoFechaEspecificada")
                 TotSaldoSinVencer = TotSaldoSinVencer + rsReporte.Item("SinVencer")
                 TotSaldo1 = TotSaldo1 + rsReporte.Item("1_15")
