@@ -635,6 +635,12 @@ L0:
         oCmd.Parameters("@FechaFin").Value = sdatos(5)
         oCmd.Parameters("@FechaFin").Direction = ParameterDirection.Input
 
+        oCmd.Parameters.Add("@iError", SqlDbType.Int)
+        oCmd.Parameters("@iError").Direction = ParameterDirection.Output
+
+        oCmd.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
+        oCmd.Parameters("@msg").Direction = ParameterDirection.Output
+
         oCmd.ExecuteNonQuery()
 
         If oCmd.Parameters("@iError").Value <> 0 Then
