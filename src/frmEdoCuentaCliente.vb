@@ -632,7 +632,7 @@ L0:
         oCmd.Parameters("@FechaIni").Direction = ParameterDirection.Input
 
         oCmd.Parameters.Add("@FechaFin", SqlDbType.DateTime)
-        oCmd.Parameters("@FechaFin").Value = sdatos(5)
+        oCmd.Parameters("@FechaFin").Value = sdatos(6)
         oCmd.Parameters("@FechaFin").Direction = ParameterDirection.Input
 
         oCmd.Parameters.Add("@iError", SqlDbType.Int)
