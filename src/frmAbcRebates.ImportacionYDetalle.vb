@@ -323,6 +323,8 @@ Salir:
         ' Nothing is replaced by an empty string so the parameter always carries a value when the
         ' command runs.
         cmd.Parameters.AddWithValue("@NumeroContrato", If(NumeroContrato, String.Empty))
+        cmd.Parameters.AddWithValue("@FechaInicio", FechaInicio)
+        cmd.Parameters.AddWithValue("@FechaFin", FechaFin)
         Dr = cmd.ExecuteReader
         Me.Cursor = Cursors.WaitCursor
         dgvResumenRebate.Rows.Clear()
@@ -361,14 +363,14 @@ Salir:
         Sql = ""
         ' Each scalar subquery must return at most one row per client or per article and contract,
         ' otherwise SQL Server raises an error. Only lines with a non-zero remaining amount, and
-        ' invoices whose date falls within the fixed range in the query, are listed.
+        ' invoices dated within the contract's period (FechaInicio to FechaFin), are listed.
         Sql = " Select F.id_sucursal,F.movimiento,F.folio,F.fecha,(Select nombre from Clientes C where C.id_cliente=F.id_cliente )'Cliente' " &
             " ,Ar.articulo,(select  Descripcion from rbt.RebatesDet Rd where Rd.articulo=Ar.articulo and Rd.NumeroContrato=Ar.NumeroContrato )'Descripcion'" &
             " ,Ar.CantidadFactura,Ar.CantidadAplica,Ar.CantidadRestante " &
             " From rbt.rbtAplicaRebate Ar " &
             " Join facturas  F on Ar.Factura=F.movimiento " &
             " Where Ar.NumeroContrato = @NumeroContrato and ar.CantidadRestante<>0 " &
-            " and F.fecha between '2022-01-01 00:00:00.000' and " & vbTab & "'2022-01-31 23:59:59.000'" &
+            " and F.fecha >= @FechaInicio and F.fecha < DateAdd(day, 1, @FechaFin)" &
             "  order by F.id_sucursal,F.movimiento,F.folio,Ar.articulo "
         Return Sql
     End Function
