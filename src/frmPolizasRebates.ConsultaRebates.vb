@@ -306,6 +306,8 @@ SQLError:
         ' A Nothing value in AddWithValue would be sent as a missing parameter, so an empty string
         ' is passed instead.
         Cmd.Parameters.AddWithValue("@NumeroContrato", If(NumeroContrato, ""))
+        Cmd.Parameters.AddWithValue("@FechaInicio", FechaInicio)
+        Cmd.Parameters.AddWithValue("@FechaFin", FechaFin)
         Dr = Cmd.ExecuteReader
         Me.Cursor = Cursors.WaitCursor
 
@@ -337,7 +339,7 @@ SQLError:
 " From rbt.rbtAplicaRebate Ar " +
 " Join facturas  F on Ar.Factura=F.movimiento " +
 " Where Ar.NumeroContrato =@NumeroContrato and ar.CantidadRestante<>0 " +
-" and F.fecha between '2022-01-01 00:00:00.000' and 	'2022-01-31 23:59:59.000'" +
+" and F.fecha >= @FechaInicio and F.fecha < DateAdd(day, 1, @FechaFin)" +
 "  order by F.id_sucursal,F.movimiento,F.folio,Ar.articulo "
         Return sSql
     End Function
