@@ -412,13 +412,13 @@ LLerr:
     End Sub
 
     ''' <summary>
-    ''' The pesos text is reformatted as currency, and that formatted text is then divided by the
-    ''' rate. Example: 2000 at a rate of 20 shows $2,000.00 and $100.00.
+    ''' The pesos text is reformatted as currency, and once a rate is typed that formatted text is
+    ''' divided by it. Example: 2000 at a rate of 20 shows $2,000.00 and $100.00.
     ''' </summary>
     Private Sub TxtTotalDeposito_LostFocus(sender As Object, e As EventArgs) Handles TxtTotalDepositoPesos.LostFocus
         If TxtTotalDepositoPesos.Text.Trim.Length > 0 Then
             TxtTotalDepositoPesos.Text = FormatCurrency(TxtTotalDepositoPesos.Text)
-            TxtTotalDepositoDolares.Text = FormatCurrency(TxtTotalDepositoPesos.Text / txtTipoCambio.Text)
+            If txtTipoCambio.Text.Trim.Length > 0 Then TxtTotalDepositoDolares.Text = FormatCurrency(TxtTotalDepositoPesos.Text / txtTipoCambio.Text)
 
         End If
 

@@ -64,8 +64,8 @@ Partial Public Class frmRegistroCompensasion
         Dim dt As DataTable
         If Me.TxtTotalDepositoDolares.Text.Trim.Length > 0 Then
             Me.TxtTotalDepositoDolares.Text = FormatCurrency(Me.TxtTotalDepositoDolares.Text)
-            ' Pesos are always dollars times the rate, e.g. 100 × 17.50 = 1,750.00.
-            Me.TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(Me.TxtTotalDepositoDolares.Text) * CDbl(Me.txtTipoCambio.Text))
+            ' Once a rate is typed, pesos are dollars times the rate, e.g. 100 × 17.50 = 1,750.00.
+            If Me.txtTipoCambio.Text.Trim.Length > 0 Then Me.TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(Me.TxtTotalDepositoDolares.Text) * CDbl(Me.txtTipoCambio.Text))
             ' A DOLARES currency proposes the COMP_DLLS entry with the dollar amount; any other
             ' currency proposes COMP_PESOS with the peso amount.
             If UCase(Trim(Me.CboMoneda.Text)) = "DOLARES" Then
@@ -79,13 +79,14 @@ Partial Public Class frmRegistroCompensasion
     End Sub
 
     Private Sub txtTipoCambio_LostFocus(sender As Object, e As System.EventArgs) Handles txtTipoCambio.LostFocus
+        If Me.txtTipoCambio.Text.Trim.Length = 0 Then Exit Sub
         If UCase(Trim(Me.CboMoneda.Text)) = "DOLARES" Then
-            ' Converts only when an amount is already above zero.
-            If CDbl(Me.TxtTotalDepositoDolares.Text) > 0.0 Then
+            ' Converts only when a rate is typed and an amount is already above zero.
+            If Me.TxtTotalDepositoDolares.Text.Trim.Length > 0 AndAlso CDbl(Me.TxtTotalDepositoDolares.Text) > 0.0 Then
                 Me.TxtTotalDepositoPesos.Text = FormatCurrency(CDbl(Me.TxtTotalDepositoDolares.Text) * CDbl(Me.txtTipoCambio.Text))
             End If
         Else
-            If CDbl(Me.TxtTotalDepositoPesos.Text) > 0.0 Then
+            If Me.TxtTotalDepositoPesos.Text.Trim.Length > 0 AndAlso CDbl(Me.TxtTotalDepositoPesos.Text) > 0.0 Then
                 ' In pesos mode dollars are derived instead, e.g. 1,750.00 / 17.50 = 100.00.
                 Me.TxtTotalDepositoDolares.Text = FormatCurrency((CDbl(Me.TxtTotalDepositoPesos.Text) / CDbl(Me.txtTipoCambio.Text)))
             End If
