@@ -262,8 +262,9 @@ ErrDameCorreoCliente:
         Fcontenido.To.RemoveAt(0)
         Fcontenido.CC.Add(sMailVendedor)
 
-        ' This reads the Glb_MailVendedor left by an earlier report fill. DameReporteFactura,
-        ' which sets it again, runs later in this method.
+        ' DameReporteFactura fills the invoice's rows first, so Glb_MailVendedor is this invoice's
+        ' salesperson and not one left by an earlier report fill.
+        DameReporteFactura(movimiento)
         If Len(Trim(Glb_MailVendedor)) > 0 Then
             Fcontenido.CC.Add(Glb_MailVendedor)
         End If
@@ -307,8 +308,6 @@ ErrDameCorreoCliente:
         Fcontenido.Attachments.Add(New Attachment(mStream, movimiento & ".XML"))
 
         'generar PDF
-        DameReporteFactura(movimiento)
-
         Dim FrmReporte As FrmReporte
         FrmReporte = New FrmReporte
 
