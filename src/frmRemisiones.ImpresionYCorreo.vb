@@ -440,7 +440,9 @@ ErrTrap:
                     Fcontenido.CC.Add(Glb_MailVendedor)
                 End If
 
-                Fcontenido.To.Add(Glb_ContactosEmail(i).Trim)
+                If Len(Trim(Glb_ContactosEmail(i))) > 0 Then
+                    Fcontenido.To.Add(Glb_ContactosEmail(i).Trim)
+                End If
                 i = i + 1
             Loop
             If iContactosSeleccionados > 0 Then
