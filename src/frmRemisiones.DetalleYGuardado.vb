@@ -397,8 +397,8 @@ L0:
                 Respuesta = Conexiones.CLI_SP_ModificaDoctoVta(Datos)
                 If (Val(Respuesta(2)) = 0) Then
                     ' Detail lines are saved only after the header update succeeds, and related
-                    ' CFDI are relinked only when the detail save returns True. In every case that
-                    ' reaches this point, the form resets afterwards.
+                    ' CFDI are relinked only when the detail save returns True. When it returns
+                    ' False, a message is shown and the form keeps its data without resetting.
                     If Conexiones.CLI_SP_ModificaDetalleDoctoVta(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim) Then
                         MsgBox(Trim(cboTipoDocumento.Text) + " - " + Trim(txtMovimiento.Text) + "  modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion del Documento")
                         'Ligar Relacion de CFDI
@@ -407,6 +407,9 @@ L0:
                             MsgBox("Error al intentar Relacionar los CFDI de la lista " + Trim(DatosCfdi(1)), MsgBoxStyle.Information, "Error CFDI Relacionados")
                         End If
 
+                    Else
+                        MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                        Exit Sub
                     End If
                 Else
                     MsgBox("El documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
