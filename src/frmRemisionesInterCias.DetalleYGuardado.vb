@@ -494,13 +494,16 @@ Errores:
 
                     ' The header is saved first, then the lines are reconciled against
                     ' dtDetallePedidoVtaTempo. Relations are only saved when the detail update
-                    ' returns True; otherwise the form still resets below with no message.
+                    ' returns True; otherwise a message is shown and the form keeps its data.
                     If CLI_SP_ModificaDetalleDoctoVtaInterCia(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim) = True Then
                         MsgBox(Trim(cboTipoDocumento.Text) & " - " & Trim(txtMovimiento.Text) & "  modificado satisfactoriamente", vbInformation, "Actualizacion del Documento")
                         resultCia = CLI_SP_ActualizaCFDI_Relacionados(dtRelCfdi, txtMovimiento.Text, cboTipoRelacionCFDI.SelectedValue, dtAplicaciones)
                         If Val(resultCia(0)) <> 0 Then
                             MsgBox("Error al intentar Relacionar los CFDI de la lista " & Trim(resultCia(1)), vbInformation, "Error CFDI Relacionados")
                         End If
+                    Else
+                        MsgBox("El detalle del documento no se actualizo verifique informacion  ", vbInformation, "Error al Actualizar Documento")
+                        Exit Sub
                     End If
 
                 Else
