@@ -425,6 +425,10 @@ ErrHnd:
         mailmessage.Subject = TipoDocto & " " & PedidoVenta
         mailmessage.Body = "Envio de " & TipoDocto & " Solicitada, cualquier duda o aclaracion estamos a sus ordenes ,Saludos "
 
+        ' The invoice's rows are filled before the contacts are read, so the salesperson copied
+        ' below (Glb_MailVendedor) is this invoice's and not one left by an earlier report fill.
+        DameReporteFactura(movimiento)
+
         '--Si se tiene contactos seleccionados para enviar la cotizacion
         If iContactosSeleccionados > 0 Then
             Do While Ciclo <= iContactosSeleccionados - 1
@@ -463,8 +467,6 @@ ErrHnd:
         mailmessage.Attachments.Add(New Attachment(attachmentsStream, movimiento & ".XML"))
 
         'ENVIO DE FACTURA EN PDF
-        DameReporteFactura(movimiento)
-
         Dim fr As New FrmReporte
         NombreReporteCrystal = "CFDI33_A.rpt"
         Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
