@@ -343,7 +343,7 @@ ErrHnd:
                 MailContactos = MailContactos & Glb_ContactosEmail(Ciclo).Trim & ";"
                 mailmessage.CC.Add(Vendedor)
                 If Len(Trim(Glb_MailVendedor)) > 0 Then mailmessage.CC.Add(Glb_MailVendedor)
-                mailmessage.To.Add(Glb_ContactosEmail(Ciclo).Trim)
+                If Len(Trim(Glb_ContactosEmail(Ciclo))) > 0 Then mailmessage.To.Add(Glb_ContactosEmail(Ciclo).Trim)
 
                 Ciclo = Ciclo + 1
             Loop
@@ -435,7 +435,7 @@ ErrHnd:
                 MailContactos = MailContactos & Glb_ContactosEmail(Ciclo).Trim & ";"
                 mailmessage.CC.Add(Vendedor)
                 If Len(Trim(Glb_MailVendedor)) > 0 Then mailmessage.CC.Add(Glb_MailVendedor)
-                mailmessage.To.Add(Glb_ContactosEmail(Ciclo).Trim)
+                If Len(Trim(Glb_ContactosEmail(Ciclo))) > 0 Then mailmessage.To.Add(Glb_ContactosEmail(Ciclo).Trim)
                 Ciclo = Ciclo + 1
             Loop
 
