@@ -156,6 +156,60 @@ Public Class RemisionesTests
         End Using
     End Sub
 
+    ''' <summary>Email a Contactos on a stamped invoice, in Remisiones and in its intercompany twin,
+    ''' mails its XML and PDF to the contact picked with the invoice's own seller in copy: after an
+    ''' invoice of V01, one of another customer's seller V02 copies V02 and not V01.</summary>
+    <Theory>
+    <InlineData("Remisiones")>
+    <InlineData("Remisiones InterCompañías")>
+    Public Sub RemisionesUnaFacturaTimbradaSeEnviaConSuVendedorEnCopia(Menu As String)
+        Servidor.Responder("NombresUsuarioWeb", Tabla({"nombre", "email"}, {"ADMINISTRADOR", "admin@torrevio.local"}))
+        Servidor.Responder("CLI_Contactos", Tabla({"Nombre", "Puesto", "Email"}, {"ANA PEREZ", "COMPRAS", "compras@cliente.local"}))
+        Dim Otra = Documento("FACTURA", "ACTUALIZAD", "", 1, "FAC2")
+        Otra(18) = "C002"
+        Servidor.Responder("CLI_SP_MostrarDoctosRemisiones", Tabla(ColumnasDocumento, Documento("FACTURA", "ACTUALIZAD", "", 1, "FAC1"), Otra))
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"ACTUALIZAD", "FACTURA"}))
+        Servidor.ResponderSalida("SP_GetXML", "@sXml", "<cfdi:Comprobante/>")
+        Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
+        Dim Columnas = {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
+            "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago", "noctapago",
+            "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "movimiento", "id_cliente", "nombre", "cli_RegimenFiscal",
+            "rfc", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "tipocredito", "plazo", "concepto", "id_vendedor", "nombrevendedor",
+            "emailvendedor", "c_claveprodserv", "c_claveunidad", "articulo", "descripcion", "unidadvta", "cantidad", "precioventa", "importeart", "ivaart",
+            "impuesto", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuestos", "impuestosret", "descuentos", "renglones", "caso",
+            "serviciotaller", "mecanico", "Cfdi_TipoRelacion", "CFDI_Relacionados", "cbb", "fecha", "fechavence", "total"}
+        For Each Factura In {({"FAC1", "C001", "V01", "uno@torrevio.local"}), ({"FAC2", "C002", "V02", "dos@torrevio.local"})}
+            Servidor.Responder("SP_ReporteCFDI_33_A @Movimiento='" & Factura(0) & "'", Tabla(Columnas, Columnas.Select(Function(C)
+                Select Case C
+                    Case "movimiento" : Return CObj(Factura(0))
+                    Case "id_cliente" : Return Factura(1)
+                    Case "id_vendedor" : Return Factura(2)
+                    Case "emailvendedor" : Return Factura(3)
+                    Case "c_Moneda" : Return "MXN"
+                    Case "fecha", "fechavence", "fechatimbrado" : Return New Date(2024, 3, 5)
+                    Case "plazo", "renglones" : Return 1
+                    Case "tcambio", "cantidad", "precioventa", "importeart", "ivaart", "impuesto", "impuestoart", "descuentoart", "subtotalart",
+                         "subtotal", "impuestos", "impuestosret", "descuentos", "total" : Return 116D
+                    Case Else : Return ""
+                End Select
+            End Function).ToArray()))
+        Next
+        Dim Forma = Abrir(Of Form)(False, Menu)
+        Pulsar(Forma, "cmdRefrescar")
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Using Buzon As New BuzonSmtp(26)
+            For Each Fila In {0, 1}
+                Grid.CurrentCell = Grid.Rows(Fila).Cells("ColVenta")
+                Assert.Contains("Se envió la factura y el XML al correo admin@torrevio.local", CorreoAlPrimerContacto(Forma).Last())
+            Next
+            Assert.Equal(2, Buzon.Recibidos.Count)
+            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
+            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.Contains("name=FAC2.XML", Buzon.Recibidos(1).Texto)
+        End Using
+    End Sub
+
     ''' <summary>Modificar Lista de Precios: the customer is picked with frmSelCliente and the form
     ''' shows him with the company and his current list; Guardar assigns the chosen list to him
     ''' through ActualizarListaPrecio, says so and closes.</summary>
