@@ -210,6 +210,46 @@ Public Class RemisionesTests
         End Using
     End Sub
 
+    ''' <summary>Aceptar on a document just saved, in Remisiones (which asks first) and in its
+    ''' intercompany twin, modifies it; when the host updates its header but refuses its lines, the
+    ''' host's reason and the lines' failure are shown, and the document stays in capture with its
+    ''' movement, so its lines are not lost.</summary>
+    <Theory>
+    <InlineData("Remisiones", "CLI_SP_ModificaDetalleDoctoVta")>
+    <InlineData("Remisiones InterCompañías", "CLI_SP_ModificaDetalleDoctoVtaInterCia")>
+    Public Sub ModificarUnaRemisionCuyoDetalleNoSeGuardaLaDejaEnCaptura(Menu As String, Detalle As String)
+        Servidor.Responder("Sucursales", Tabla({"Id", "Id_Sucursal"}, {1, "MTY"}))
+        Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"V01", "JUAN PEREZ GARZA"}))
+        ResponderClaves("c_Moneda:MXN", "c_FormaPago:99", "c_MetodoPago:PPD", "c_UsoCFDI:G01")
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
+            {"NombreCliente", "RfcCliente", "PlazoCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
+             "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
+            {"FERRETERA DEL NORTE SA DE CV", "FNO850101AB1", "30", "99", "G01", "AV. INDUSTRIALES 450", "MONTERREY", "64000", "MEXICO", "MEX", "601", "V01", "JUAN PEREZ GARZA"}))
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@MovimientoNuevo", "COT000103")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@Folio", "103")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@iError", 0)
+        Servidor.ResponderSalida("CLI_SP_ModificaDoctoVta", "@iError", 0)
+        Servidor.ResponderSalida(Detalle, "@iError", 1)
+        Servidor.ResponderSalida(Detalle, "@msg", "Renglon bloqueado")
+        Dim Forma = Abrir(Of Form)(False, Menu)
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Ctl(Of TextBox)(Forma, "TxtCliente").Text = "000101"
+            Salir(Ctl(Of TextBox)(Forma, "TxtCliente"))
+            Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "PRUEBA"
+            Pulsar(Forma, "CmdAceptar")
+            Assert.Contains("COTIZACION - COT000103    Dado De Alta Correctamente", A.Mensajes)
+        End Using
+        Using A As New Avisos(DialogResult.Yes)
+            Pulsar(Forma, "CmdAceptar")
+            Dim Esperados = {"Deseas Modificar el Documento : COTIZACION COT000103 ?", "Renglon bloqueado", "El detalle del documento no se actualizo verifique informacion  "}
+            Assert.Equal(Esperados.Skip(If(Menu = "Remisiones", 0, 1)), A.Mensajes)
+        End Using
+        Assert.Single(LineasQueContienen("RPC " & Detalle & " "))
+        Assert.Equal("COT000103", Ctl(Of TextBox)(Forma, "txtMovimiento").Text)
+        Assert.Equal("TabCaptura", Ctl(Of TabControl)(Forma, "SSTab").SelectedTab.Name)
+    End Sub
+
     ''' <summary>Modificar Lista de Precios: the customer is picked with frmSelCliente and the form
     ''' shows him with the company and his current list; Guardar assigns the chosen list to him
     ''' through ActualizarListaPrecio, says so and closes.</summary>
