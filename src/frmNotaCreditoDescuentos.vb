@@ -180,6 +180,7 @@ Partial Public Class frmNotaCredito
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
         Dim Cliente As String = ""
         Dim Documento As String = ""
+        If Grid.CurrentRow Is Nothing Then Exit Sub
         Dim curFila As Integer = Me.Grid.CurrentRow.Index
         Dim folioAt As String
         If curFila >= 0 Then
