@@ -123,9 +123,9 @@ Partial Public Class frmAnticipos
                 ' once the seller list has been refilled for the customer and branch.
                 NetVariables.sId_VendedorSel = DtsAddAuto.Item("id_vendedor")
 
-                txtc_RegimenFiscal.Text = Glb_c_RegimenFiscalCli
+                txtc_RegimenFiscal.Text = Trim(DtsAddAuto.Item("c_RegimenFiscal"))
 
-                txtRegimenFiscal.Text = Glb_RegimenFiscalCli
+                txtRegimenFiscal.Text = Trim(DtsAddAuto.Item("RegimenFiscal"))
 
 
                 ' The local Movimiento shadows the field and keeps the stored use code. It is
