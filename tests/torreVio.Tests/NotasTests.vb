@@ -164,11 +164,12 @@ Public Class NotasTests
 
     ''' <summary>Refrescar lists the company's credit notes (NCREDITO) of the chosen seller and dates from
     ''' CLI_EdoCta, one grid row each, and the title counts them; with "NC por anticipo" checked
-    ''' it lists NCRXANTICIPO instead.</summary>
+    ''' it lists NCRXANTICIPO instead. XML before the list is filled does nothing.</summary>
     <Fact>
     Public Sub RefrescarListaLasNotasDeCreditoDeLaEmpresa()
         Servidor.Responder("CLI_EdoCta", Notas({"NCR0001", "ACTUALIZAD", 1160D}))
         Dim Forma = Abrir(Of torreVio.frmNotaCredito)("Nota de Crédito")
+        Assert.Empty(Clic(Forma, "BtnXML"))
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
@@ -734,7 +735,8 @@ Public Class NotasTests
     End Sub
 
     ''' <summary>Anticipos, Consultar on a listed advance: its CFDI use code and seller are shown as stored,
-    ''' not the first rows of their lists, which are filled again for its customer.</summary>
+    ''' not the first rows of their lists, which are filled again for its customer; its customer's tax
+    ''' regime is shown and filters the use codes, not that of a customer looked up before.</summary>
     <Fact>
     Public Sub ConsultarElAnticipoMuestraSuUsoCfdiYSuVendedor()
         Dim Lista = Notas({"ANT0001", "ACTUALIZAD", 2320D})
@@ -744,16 +746,23 @@ Public Class NotasTests
         Servidor.Responder("AND Doc.TipoDoc = 'ANTICIPO'", Lista)
         Servidor.Responder("Doc.TIPODOC ='ANTICIPO'", Fila("Fecha,id_sucursal,cve_documento,Folio,Serie,Concepto,Id_Cliente,Rfc,NombreCliente,Id_CuentaBancos,RfcBancoOrigen,NoCtaPago,BancoOrigen," &
                                                            "Direccion,Ciudad,entrecalles,Colonia,edo,c_Pais,CPostal,c_MetodoPago,c_UsoCFDI,c_FormaPago,c_Moneda,importe,iva,Total,tcambio,id_vendedor," &
-                                                           "saldoactual,saldoNormal,saldoVencido,saldoafavor",
+                                                           "saldoactual,saldoNormal,saldoVencido,saldoafavor,c_RegimenFiscal,RegimenFiscal",
                                                            New Date(2025, 3, 1), "MTY", "ANT0001", "1", "ANT", "ANTICIPO", "C001", "ACM990101XYZ", "ACME SA", 1, "", "", "1",
                                                            "AV. JUAREZ", "MONTERREY", "", "CENTRO", "NUEVO LEON", "MEX", "64000", "PUE", "G03", "99", "MXN", 2000D, 320D, 2320D, 1D, "V02",
-                                                           0D, 0D, 0D, 0D))
+                                                           0D, 0D, 0D, 0D, "601", "General de Ley Personas Morales"))
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Fila("NombreCliente,c_RegimenFiscalCli,RegimenFiscalCli", "PUBLICO EN GENERAL", "616", "Sin obligaciones fiscales"))
         Servidor.Responder("c_UsoCFDI", Tabla({"Clave", "Descripcion"}, {"G02", "G02 - Devoluciones, descuentos o bonificaciones"}, {"G03", "G03 - Gastos en general"}))
         Servidor.Responder("Vendedores", Tabla({"Clave", "Descripcion"}, {"V01", "JUAN PEREZ"}, {"V02", "MARIA LOPEZ"}))
         Dim Forma = Abrir(Of torreVio.frmAnticipos)("Anticipos")
+        Assert.Empty(Clic(Forma, "cmdNuevo"))
+        TeclearYSalir(Forma, "TxtCliente", "C002")
+        Assert.Empty(Clic(Forma, "CmdCancela"))
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
+        Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdConsultar"))
         Assert.Equal({"G03", "V02"}, {Ctl(Of ComboBox)(Forma, "cboUsoCfdi").SelectedValue, Ctl(Of ComboBox)(Forma, "CboVendedor").SelectedValue})
+        Assert.Equal({"601", "General de Ley Personas Morales"}, {Ctl(Of TextBox)(Forma, "txtc_RegimenFiscal").Text, Ctl(Of TextBox)(Forma, "txtRegimenFiscal").Text})
+        Assert.EndsWith("@Regimen='601'", Consulta("From sat.c_UsoCFDI"))
     End Sub
 
     ''' <summary>Anticipos, Nuevo + Aceptar: the advance of a customer from its lookup, with its
