@@ -168,7 +168,7 @@ ErrorFunc:
     Private Sub btnCancelaTimbre_Click(sender As Object, e As EventArgs) Handles btnCancelaTimbre.Click
         Dim sUUID As String = ""
         Dim sAcuseCANC As String = ""
-        Dim Indice As Integer = Grid.CurrentRow.Index
+        Dim Indice As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If Indice >= 0 Then
             Dim sMovAbono As String = Grid.Rows(Indice).Cells("ColNCRGarantia").Value.ToString.Trim
             Dim sIdCliente As String = Grid.Rows(Indice).Cells("ColCliente").Value.ToString.Trim
@@ -200,7 +200,7 @@ ErrorFunc:
     End Sub
 
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
-        Dim Indice As Integer = Grid.CurrentRow.Index
+        Dim Indice As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If Indice >= 0 Then
 
             Dim sMovimiento As String = CStr(Grid.Rows(Indice).Cells("ColNCRGarantia").Value)
