@@ -882,7 +882,8 @@ Public Class NotasTests
 
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with one of "Garantia
-    ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.</summary>
+    ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.
+    ''' XML and Cancelar Timbre before the list is filled do nothing.</summary>
     <Fact>
     Public Sub RefrescarListaLasGarantiasDeLaEmpresa()
         Servidor.Responder("FacturasDet", Fila("Accion,Autorizado,TipoGarantia,id_sucursal,Movimiento,pedido_mov,Fecha,Poliza,CPoliza,Id_Cliente,NombreCliente,RFC,Concepto,Renglones," &
@@ -890,6 +891,8 @@ Public Class NotasTests
                                                "", "", "RE", "MTY", "NCG0004", "FAC0011", New Date(2025, 3, 1), "", "", "C001", "ACME SA", "ACM990101XYZ", "GARANTIA DE BOMBA", "1",
                                                1D, 500D, 80D, 0D, 580D, "MXN", "1", "NOTA GARANTIA", "CREDITO", "CAPTURA", "", "", New Date(2025, 3, 1), "ADMIN"))
         Dim Forma = Abrir(Of torreVio.frmNCGarantias)("Nota de Credito por Garantias")
+        Assert.Empty(Clic(Forma, "BtnXML"))
+        Assert.Empty(Clic(Forma, "btnCancelaTimbre"))
         Ctl(Of ComboBox)(Forma, "CboVendedorConsulta").SelectedValue = "V01"
         Servidor.LimpiarRegistro()
         Assert.Empty(Clic(Forma, "cmdRefrescar"))
