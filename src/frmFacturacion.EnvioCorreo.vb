@@ -325,6 +325,9 @@ mError:
 
         mail.CC.Add(sCopiaVendedor) 'Aqui se agrega el mail de la persona a la que se dirige
 
+        ' Must run before the report is loaded, since it fills both tables bound below, and before
+        ' the CC reads Glb_MailVendedor, which it sets to this invoice's salesperson.
+        Call DameReporteFactura(movimiento)
         If Len(Trim(Glb_MailVendedor)) > 0 Then
             mail.CC.Add(Glb_MailVendedor)  'aqui se agrega el mail del Vendedor
         End If
@@ -365,10 +368,6 @@ mError:
         'Esto es para obtener el pdf
 
         Dim Frm As New FrmReporte
-
-
-        ' Must run before the report is loaded, since it fills both tables bound below.
-        Call DameReporteFactura(movimiento)
 
         NombreReporteCrystal = "CFDI33_A.rpt"
         Reporte.Load(Path.Combine(GlbRutaAccesoReportes, Glb_Modulo, NombreReporteCrystal))
