@@ -380,6 +380,9 @@ MalCorreo:
         ' line.
         Correo.To.RemoveAt(0)
         Correo.CC.Add(Mail_Emisor)
+        ' The invoice's rows are filled before the seller is read, so the seller copied below
+        ' (Glb_MailVendedor) is this invoice's and not one left by an earlier report fill.
+        DameReporteFactura(movimiento)
         If Len(Trim(NetVariables.Glb_MailVendedor)) > 0 Then
             Correo.CC.Add(NetVariables.Glb_MailVendedor) ' Mandamos Copia al Correo del Vendedor
         End If
@@ -414,7 +417,6 @@ MalCorreo:
         Correo.Attachments.Add(New System.Net.Mail.Attachment(Archivo_mem, movimiento & ".XML"))
 
         ' Descargamos el PDF y lo enviamos adjunto
-        DameReporteFactura(movimiento)
         Dim FormaReporte As New FrmReporte
 
         NetVariables.NombreReporteCrystal = "CFDI33_A.rpt"
