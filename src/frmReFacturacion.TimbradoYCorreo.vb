@@ -215,6 +215,10 @@ errHandler:
         ' Drops that placeholder, so To holds only the selected contacts.
         oMsg.To.RemoveAt(0)
 
+        ' Fills dtRptCFDI_Factura for this folio. It must run before SetDataSource, or the PDF
+        ' shows the previously loaded invoice, and before the contacts' loop reads
+        ' Glb_MailVendedor, which it sets to this invoice's salesperson.
+        DameReporteFactura(movimiento)
 
         If (iContactosSeleccionados > 0) Then
 
@@ -258,10 +262,6 @@ errHandler:
         Dim bytes() As Byte = System.Text.Encoding.UTF8.GetBytes(EstadoCfdi)
         Dim fileStream As New MemoryStream(bytes)
         oMsg.Attachments.Add(New Attachment(fileStream, movimiento & ".XML"))
-
-        ' Fills dtRptCFDI_Factura for this folio. It must run before SetDataSource, or the PDF
-        ' shows the previously loaded invoice.
-        DameReporteFactura(movimiento)
 
         Dim Frm As New FrmReporte
 
