@@ -440,7 +440,8 @@ Err_BuscaAAct:
                     respuesta = CLI_SP_ModificaDoctoVta(arrayParam)
                     If Val(respuesta(2)) = 0 Then
                         ' The current and the temporary detail tables are passed together. The
-                        ' related CFDIs are saved only when the detail update returns True.
+                        ' related CFDIs are saved only when the detail update returns True; when it
+                        ' returns False, a message is shown and the form keeps its data.
                         If CLI_SP_ModificaDetalleDoctoVta(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim) = True Then
                             MsgBox(Trim(cboTipoDocumento.Text) & " - " & Trim(txtMovimiento.Text) & "  modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion del Documento")
                             'Enviar a guardar los CFDI Relacionados
@@ -448,6 +449,9 @@ Err_BuscaAAct:
                             If Val(doctosRel(0)) <> 0 Then
                                 MsgBox("Error al intentar Relacionar los CFDI de la lista " & Trim(doctosRel(1)), MsgBoxStyle.Information, "Error CFDI Relacionados")
                             End If
+                        Else
+                            MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                            Exit Sub
                         End If
                     Else
                         MsgBox("El documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
@@ -456,7 +460,7 @@ Err_BuscaAAct:
                 End If
         End Select
 
-        ' Reached after a modify, whether confirmed or not, or when the mode is neither 1 nor 2.
+        ' Reached after a saved modify, or when the mode is neither 1 nor 2.
         ' The form goes back to its idle state.
         AccionPedidoVenta = eTipoAccionVta.Nada
 
