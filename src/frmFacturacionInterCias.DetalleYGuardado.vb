@@ -430,13 +430,16 @@ L0:
                 If Val(rArr(2)) = 0 Then
                     ' Header first, then the detail is compared against dtDetallePedidoVtaTempo.
                     ' Related CFDI are saved only if the detail update returns True. If it returns
-                    ' False, no message is shown and the form is still reset below.
+                    ' False, a message is shown and the form keeps its data without resetting.
                     If CLI_SP_ModificaDetalleDoctoVtaInterCia(dtDetallePedidoVta, dtDetallePedidoVtaTempo, txtMovimiento.Text.Trim) = True Then
                         MsgBox(Trim(cboTipoDocumento.Text) & " - " & Trim(txtMovimiento.Text) & "  modificado satisfactoriamente", MsgBoxStyle.Information, "Actualizacion del Documento")
                         rArrRel = CLI_SP_ActualizaCFDI_Relacionados(dtRelCfdi, txtMovimiento.Text, cboTipoRelacionCFDI.SelectedValue, dtAplicaciones)
                         If Val(rArrRel(0)) <> 0 Then
                             MsgBox("Error al intentar Relacionar los CFDI de la lista " & Trim(rArrRel(1)), MsgBoxStyle.Information, "Error CFDI Relacionados")
                         End If
+                    Else
+                        MsgBox("El detalle del documento no se actualizo verifique informacion  ", MsgBoxStyle.Information, "Error al Actualizar Documento")
+                        Exit Sub
                     End If
 
 
