@@ -607,7 +607,8 @@ Public Class FacturacionTests
     End Sub
     ''' <summary>Saving a new quotation: its header reaches CLI_SP_InsertaDoctoVta in order, the new
     ''' movement is shown and its related CFDIs are saved under it; the form stays on the document
-    ''' with the article tab open for its lines.</summary>
+    ''' with the article tab open for its lines. Aceptar again modifies it: when the host takes the
+    ''' header but refuses the lines, the failure is shown and the quotation stays in capture.</summary>
     <Fact>
     Public Sub UnaCotizacionNuevaSeGuardaYQuedaAbiertaParaSusArticulos()
         Dim Mensajes As New List(Of String)
@@ -625,6 +626,45 @@ Public Class FacturacionTests
         Assert.Equal("900", Forma.txtFolio.Text)
         Assert.True(Forma.tabRefacciones.Enabled)
         Assert.True(Ctl(Of Button)(Forma, "CmdAceptar").Enabled)
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVta", "@iError", 1)
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVta", "@msg", "Renglon bloqueado")
+        Using A As New Avisos(DialogResult.Yes)
+            Ctl(Of Button)(Forma, "CmdAceptar").PerformClick()
+            Assert.Equal({"Deseas Modificar el Documento : COTIZACION COT000900 ?", "Renglon bloqueado", "El detalle del documento no se actualizo verifique informacion  "}, A.Mensajes)
+        End Using
+        Assert.Equal("COT000900", Forma.txtMovimiento.Text)
+        Assert.True(Forma.tabRefacciones.Enabled)
+    End Sub
+
+    ''' <summary>Facturación Inter Compañías saves a new quotation with Aceptar and modifies it with
+    ''' Aceptar again: when the host takes the header but refuses the lines, the failure is shown and
+    ''' the quotation stays in capture with its movement and its article tab.</summary>
+    <Fact>
+    Public Sub UnaCotizacionInterCompaniasCuyoDetalleNoSeGuardaQuedaEnCaptura()
+        Servidor.Responder("c_MetodoPago", Tabla({"Id", "Descripcion"}, {"PUE", "PAGO EN UNA EXHIBICION"}, {"PPD", "PAGO EN PARCIALIDADES"}))
+        Servidor.Responder("c_FormaPago", Tabla({"Id", "Descripcion"}, {"03", "TRANSFERENCIA"}, {"99", "POR DEFINIR"}))
+        Servidor.Responder("c_UsoCFDI", Tabla({"Id", "Descripcion"}, {"G01", "ADQUISICION DE MERCANCIAS"}, {"G03", "GASTOS EN GENERAL"}))
+        Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "MXN"}, {"USD", "USD"}))
+        Dim Forma = Abrir("Facturación Inter Compañías")
+        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
+        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
+            {"NombreCliente", "RfcCliente", "PlazoCliente", "ListaPrecioCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
+             "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
+            {"CLIENTE DE PRUEBA", "CPR990101AAA", "30", "1", "03", "G01", "AV. UNO 100", "MONTERREY", "64000", "MEXICO", "MEX", "601", "7", "VENDEDOR"}))
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of TextBox)(Forma, "TxtCliente").Text = "0025"
+            Salir(Ctl(Of TextBox)(Forma, "TxtCliente"))
+            Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Cotizacion de prueba"
+        End Using
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@MovimientoNuevo", "COT000900")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@Folio", "900")
+        Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@iError", 0)
+        Assert.Equal({"COTIZACION - COT000900    Dado De Alta Correctamente"}, Pulsar(Forma, "CmdAceptar"))
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@iError", 1)
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@msg", "Renglon bloqueado")
+        Assert.Equal({"Renglon bloqueado", "El detalle del documento no se actualizo verifique informacion  "}, Pulsar(Forma, "CmdAceptar"))
+        Assert.Equal("COT000900", Ctl(Of TextBox)(Forma, "txtMovimiento").Text)
+        Assert.True(Ctl(Of TabPage)(Forma, "tabRefacciones").Enabled)
     End Sub
 
     ''' <summary>The user's and the contact's addresses and the quotation's lines that mailing it reads.</summary>
@@ -674,6 +714,71 @@ Public Class FacturacionTests
             Assert.Contains("Subject: COTIZACION FAC000123", Correo.Texto)
         End Using
         Application.OpenForms.OfType(Of torreVio.FrmReporte).SingleOrDefault()?.Close()
+    End Sub
+
+    ''' <summary>Email a Contactos on a stamped invoice, in Facturación, Facturación Inter Compañías and
+    ''' Refacturación, mails it to the contact picked with the invoice's own seller in copy: after an
+    ''' invoice of V01, one of another customer's seller V02 copies V02 and not V01.</summary>
+    <Theory>
+    <InlineData("Facturación")>
+    <InlineData("Facturación Inter Compañías")>
+    <InlineData("Refacturación")>
+    Public Sub UnaFacturaTimbradaSeEnviaConSuVendedorEnCopia(Menu As String)
+        CorreoDeCotizacion()
+        If Menu = "Refacturación" Then
+            Servidor.Responder("RecepcionMaquinaria", Tabla({"Accion", "Autorizado", "TipoDocto", "id_sucursal", "TipoServicio", "MovimientoTaller", "Caso", "movimiento",
+                "cfdi_uuid", "Estatus", "cfdi_canc_acuse", "Fecha", "Cotizacion", "cfdi_uuid_Fact", "cfdi_canc_acuse_Fact", "Poliza", "CPoliza", "Id_Cliente", "NombreCliente",
+                "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart", "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
+                {"", "SI", "REFACTURA", "01", "", "", 0, "FAC000123", "6F9A3C1E-0000-4000-8000-000000000001", "ACTUALIZAD", "", #3/15/2024#, "", "", "", "", "",
+                 "0025", "CLIENTE DE PRUEBA", "REFACTURA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "CPR990101AAA"},
+                {"", "SI", "REFACTURA", "01", "", "", 0, "FAC000124", "6F9A3C1E-0000-4000-8000-000000000002", "ACTUALIZAD", "", #3/15/2024#, "", "", "", "", "",
+                 "0026", "OTRO CLIENTE", "REFACTURA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "OCL990101AAA"}))
+        Else
+            Dim Docs = Documento("FACTURA", "ACTUALIZAD", "6F9A3C1E-0000-4000-8000-000000000001")
+            Docs.Rows.Add(Docs.Rows(0).ItemArray)
+            Docs.Rows(1)("movimiento") = "FAC000124" : Docs.Rows(1)("Id_Cliente") = "0026" : Docs.Rows(1)("cfdi_uuid") = "6F9A3C1E-0000-4000-8000-000000000002"
+            Servidor.Responder("CLI_SP_MostrarDoctosFacturacion", Docs)
+        End If
+        Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {"ACTUALIZAD", "FACTURA", "0", "NO", ""}))
+        Servidor.ResponderSalida("SP_GetXML", "@sXml", "<cfdi:Comprobante/>")
+        Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
+        Dim Columnas = {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
+            "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago", "noctapago",
+            "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "movimiento", "id_cliente", "nombre", "cli_RegimenFiscal",
+            "rfc", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "tipocredito", "plazo", "concepto", "id_vendedor", "nombrevendedor",
+            "emailvendedor", "c_claveprodserv", "c_claveunidad", "articulo", "descripcion", "unidadvta", "cantidad", "precioventa", "importeart", "ivaart",
+            "impuesto", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuestos", "impuestosret", "descuentos", "renglones", "caso",
+            "serviciotaller", "mecanico", "Cfdi_TipoRelacion", "CFDI_Relacionados", "cbb", "fecha", "fechavence", "total"}
+        For Each Factura In {({"FAC000123", "0025", "V01", "uno@torrevio.local"}), ({"FAC000124", "0026", "V02", "dos@torrevio.local"})}
+            Servidor.Responder("SP_ReporteCFDI_33_A @Movimiento='" & Factura(0) & "'", Tabla(Columnas, Columnas.Select(Function(C)
+                Select Case C
+                    Case "movimiento" : Return CObj(Factura(0))
+                    Case "id_cliente" : Return Factura(1)
+                    Case "id_vendedor" : Return Factura(2)
+                    Case "emailvendedor" : Return Factura(3)
+                    Case "c_Moneda" : Return "MXN"
+                    Case "fecha", "fechavence", "fechatimbrado" : Return New Date(2024, 3, 5)
+                    Case "plazo", "renglones" : Return 1
+                    Case "tcambio", "cantidad", "precioventa", "importeart", "ivaart", "impuesto", "impuestoart", "descuentoart", "subtotalart",
+                         "subtotal", "impuestos", "impuestosret", "descuentos", "total" : Return 116D
+                    Case Else : Return ""
+                End Select
+            End Function).ToArray()))
+        Next
+        Dim Forma = Abrir(Menu)
+        Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Using Buzon As New BuzonSmtp(26)
+            For Each Fila In {0, 1}
+                Grid.CurrentCell = Grid.Rows(Fila).Cells("ColVenta")
+                Assert.Matches("Correo enviado correctamente|Se envió la factura y el XML", CorreoAlPrimerContacto(Forma).Last())
+            Next
+            Assert.Equal(2, Buzon.Recibidos.Count)
+            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
+            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.Contains("name=FAC000124.XML", Buzon.Recibidos(1).Texto)
+        End Using
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
