@@ -171,29 +171,8 @@ Public Class RemisionesTests
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"ACTUALIZAD", "FACTURA"}))
         Servidor.ResponderSalida("SP_GetXML", "@sXml", "<cfdi:Comprobante/>")
         Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
-        Dim Columnas = {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
-            "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago", "noctapago",
-            "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "movimiento", "id_cliente", "nombre", "cli_RegimenFiscal",
-            "rfc", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "tipocredito", "plazo", "concepto", "id_vendedor", "nombrevendedor",
-            "emailvendedor", "c_claveprodserv", "c_claveunidad", "articulo", "descripcion", "unidadvta", "cantidad", "precioventa", "importeart", "ivaart",
-            "impuesto", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuestos", "impuestosret", "descuentos", "renglones", "caso",
-            "serviciotaller", "mecanico", "Cfdi_TipoRelacion", "CFDI_Relacionados", "cbb", "fecha", "fechavence", "total"}
-        For Each Factura In {({"FAC1", "C001", "V01", "uno@torrevio.local"}), ({"FAC2", "C002", "V02", "dos@torrevio.local"})}
-            Servidor.Responder("SP_ReporteCFDI_33_A @Movimiento='" & Factura(0) & "'", Tabla(Columnas, Columnas.Select(Function(C)
-                Select Case C
-                    Case "movimiento" : Return CObj(Factura(0))
-                    Case "id_cliente" : Return Factura(1)
-                    Case "id_vendedor" : Return Factura(2)
-                    Case "emailvendedor" : Return Factura(3)
-                    Case "c_Moneda" : Return "MXN"
-                    Case "fecha", "fechavence", "fechatimbrado" : Return New Date(2024, 3, 5)
-                    Case "plazo", "renglones" : Return 1
-                    Case "tcambio", "cantidad", "precioventa", "importeart", "ivaart", "impuesto", "impuestoart", "descuentoart", "subtotalart",
-                         "subtotal", "impuestos", "impuestosret", "descuentos", "total" : Return 116D
-                    Case Else : Return ""
-                End Select
-            End Function).ToArray()))
-        Next
+        ResponderReporteDeFactura("FAC1", "C001", "V01", "uno@torrevio.local")
+        ResponderReporteDeFactura("FAC2", "C002", "V02", "dos@torrevio.local")
         Dim Forma = Abrir(Of Form)(False, Menu)
         Pulsar(Forma, "cmdRefrescar")
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")

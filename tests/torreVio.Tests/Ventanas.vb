@@ -131,6 +131,32 @@ Public Module Ventanas
         Return Principal.MdiChildren.OfType(Of T)().Single()
     End Function
 
+    ''' <summary>Answers SP_ReporteCFDI_33_A for a stamped invoice, as the host gives its CFDI rows to print or
+    ''' mail it: one row with the invoice's customer, its seller and the seller's address.</summary>
+    Public Sub ResponderReporteDeFactura(Movimiento As String, Cliente As String, Vendedor As String, CorreoVendedor As String)
+        Dim Columnas = {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
+            "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago", "noctapago",
+            "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "movimiento", "id_cliente", "nombre", "cli_RegimenFiscal",
+            "rfc", "direccion", "entrecalles", "colonia", "ciudad", "edo", "pais", "cp", "tipocredito", "plazo", "concepto", "id_vendedor", "nombrevendedor",
+            "emailvendedor", "c_claveprodserv", "c_claveunidad", "articulo", "descripcion", "unidadvta", "cantidad", "precioventa", "importeart", "ivaart",
+            "impuesto", "impuestoart", "descuentoart", "subtotalart", "subtotal", "impuestos", "impuestosret", "descuentos", "renglones", "caso",
+            "serviciotaller", "mecanico", "Cfdi_TipoRelacion", "CFDI_Relacionados", "cbb", "fecha", "fechavence", "total"}
+        Servidor.Responder("SP_ReporteCFDI_33_A @Movimiento='" & Movimiento & "'", Tabla(Columnas, Columnas.Select(Function(C)
+            Select Case C
+                Case "movimiento" : Return CObj(Movimiento)
+                Case "id_cliente" : Return Cliente
+                Case "id_vendedor" : Return Vendedor
+                Case "emailvendedor" : Return CorreoVendedor
+                Case "c_Moneda" : Return "MXN"
+                Case "fecha", "fechavence", "fechatimbrado" : Return New Date(2024, 3, 5)
+                Case "plazo", "renglones" : Return 1
+                Case "tcambio", "cantidad", "precioventa", "importeart", "ivaart", "impuesto", "impuestoart", "descuentoart", "subtotalart",
+                     "subtotal", "impuestos", "impuestosret", "descuentos", "total" : Return 116D
+                Case Else : Return ""
+            End Select
+        End Function).ToArray()))
+    End Sub
+
     ''' <summary>Lets the window run until the condition holds (30 s at most).</summary>
     Public Sub Esperar(Listo As Func(Of Boolean))
         Dim Limite = Now.AddSeconds(30)
