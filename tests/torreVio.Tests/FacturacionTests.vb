@@ -148,19 +148,24 @@ Public Class FacturacionTests
         Return Assert.Single(Lineas("RPC CLI_SP_ModificaDetalleDoctoVta"))
     End Function
 
-    ''' <summary>A new quotation whose header is captured as the customer's lookup leaves it, saved
-    ''' with Aceptar; the host gives it movement COT000900. The boxes shown are handed back.</summary>
-    Private Shared Function CotizacionGuardada(Mensajes As List(Of String)) As torreVio.frmFacturacion
+    ''' <summary>The SAT catalogues that a new quotation's combos read, and customer 0025's lookup.</summary>
+    Private Shared Sub ResponderCatalogosYCliente()
         Servidor.Responder("c_MetodoPago", Tabla({"Id", "Descripcion"}, {"PUE", "PAGO EN UNA EXHIBICION"}, {"PPD", "PAGO EN PARCIALIDADES"}))
         Servidor.Responder("c_FormaPago", Tabla({"Id", "Descripcion"}, {"03", "TRANSFERENCIA"}, {"99", "POR DEFINIR"}))
         Servidor.Responder("c_UsoCFDI", Tabla({"Id", "Descripcion"}, {"G01", "ADQUISICION DE MERCANCIAS"}, {"G03", "GASTOS EN GENERAL"}))
         Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "MXN"}, {"USD", "USD"}))
-        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
-        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
         Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
             {"NombreCliente", "RfcCliente", "PlazoCliente", "ListaPrecioCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
              "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
             {"CLIENTE DE PRUEBA", "CPR990101AAA", "30", "1", "03", "G01", "AV. UNO 100", "MONTERREY", "64000", "MEXICO", "MEX", "601", "7", "VENDEDOR"}))
+    End Sub
+
+    ''' <summary>A new quotation whose header is captured as the customer's lookup leaves it, saved
+    ''' with Aceptar; the host gives it movement COT000900. The boxes shown are handed back.</summary>
+    Private Shared Function CotizacionGuardada(Mensajes As List(Of String)) As torreVio.frmFacturacion
+        ResponderCatalogosYCliente()
+        Dim Forma = CType(Abrir("Facturación"), torreVio.frmFacturacion)
+        Assert.Empty(Pulsar(Forma, "cmdNuevo"))
         Using A As New Avisos(DialogResult.OK)
             Forma.DpFecha.Value = #3/15/2024#
             Forma.TxtCliente.Text = "0025"
@@ -641,16 +646,9 @@ Public Class FacturacionTests
     ''' the quotation stays in capture with its movement and its article tab.</summary>
     <Fact>
     Public Sub UnaCotizacionInterCompaniasCuyoDetalleNoSeGuardaQuedaEnCaptura()
-        Servidor.Responder("c_MetodoPago", Tabla({"Id", "Descripcion"}, {"PUE", "PAGO EN UNA EXHIBICION"}, {"PPD", "PAGO EN PARCIALIDADES"}))
-        Servidor.Responder("c_FormaPago", Tabla({"Id", "Descripcion"}, {"03", "TRANSFERENCIA"}, {"99", "POR DEFINIR"}))
-        Servidor.Responder("c_UsoCFDI", Tabla({"Id", "Descripcion"}, {"G01", "ADQUISICION DE MERCANCIAS"}, {"G03", "GASTOS EN GENERAL"}))
-        Servidor.Responder("c_Moneda", Tabla({"Id", "Descripcion"}, {"MXN", "MXN"}, {"USD", "USD"}))
+        ResponderCatalogosYCliente()
         Dim Forma = Abrir("Facturación Inter Compañías")
         Assert.Empty(Pulsar(Forma, "cmdNuevo"))
-        Servidor.Responder("CLI_SP_TraerDatosxClientexSucursal", Tabla(
-            {"NombreCliente", "RfcCliente", "PlazoCliente", "ListaPrecioCliente", "c_FormaDePagoCliente", "c_UsoCFDI", "DireccionFCliente", "CiudadFCliente",
-             "CodigoPostalFCliente", "PaisFCliente", "c_PaisFCliente", "c_RegimenFiscalCli", "Id_VendedorCliente", "Nom_VendedorCliente"},
-            {"CLIENTE DE PRUEBA", "CPR990101AAA", "30", "1", "03", "G01", "AV. UNO 100", "MONTERREY", "64000", "MEXICO", "MEX", "601", "7", "VENDEDOR"}))
         Using A As New Avisos(DialogResult.OK)
             Ctl(Of TextBox)(Forma, "TxtCliente").Text = "0025"
             Salir(Ctl(Of TextBox)(Forma, "TxtCliente"))
@@ -746,18 +744,7 @@ Public Class FacturacionTests
         ResponderReporteDeFactura("FAC000124", "0026", "V02", "dos@torrevio.local")
         Dim Forma = Abrir(Menu)
         Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
-        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
-        Using Buzon As New BuzonSmtp(26)
-            For Each Fila In {0, 1}
-                Grid.CurrentCell = Grid.Rows(Fila).Cells("ColVenta")
-                Assert.Matches("Correo enviado correctamente|Se envió la factura y el XML", CorreoAlPrimerContacto(Forma).Last())
-            Next
-            Assert.Equal(2, Buzon.Recibidos.Count)
-            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
-            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.Contains("name=FAC000124.XML", Buzon.Recibidos(1).Texto)
-        End Using
+        MandarDosFacturasConSuVendedor(Forma, "Correo enviado correctamente|Se envió la factura y el XML", "FAC000124")
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's

@@ -175,18 +175,7 @@ Public Class RemisionesTests
         ResponderReporteDeFactura("FAC2", "C002", "V02", "dos@torrevio.local")
         Dim Forma = Abrir(Of Form)(False, Menu)
         Pulsar(Forma, "cmdRefrescar")
-        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
-        Using Buzon As New BuzonSmtp(26)
-            For Each Fila In {0, 1}
-                Grid.CurrentCell = Grid.Rows(Fila).Cells("ColVenta")
-                Assert.Contains("Se envió la factura y el XML al correo admin@torrevio.local", CorreoAlPrimerContacto(Forma).Last())
-            Next
-            Assert.Equal(2, Buzon.Recibidos.Count)
-            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
-            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.Contains("name=FAC2.XML", Buzon.Recibidos(1).Texto)
-        End Using
+        MandarDosFacturasConSuVendedor(Forma, "Se envió la factura y el XML al correo admin@torrevio.local", "FAC2")
     End Sub
 
     ''' <summary>Aceptar on a document just saved, in Remisiones (which asks first) and in its

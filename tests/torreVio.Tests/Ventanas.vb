@@ -157,6 +157,24 @@ Public Module Ventanas
         End Function).ToArray()))
     End Sub
 
+    ''' <summary>Email a Contactos on the grid's first two invoices, one after the other, each mailed to
+    ''' the first contact: each copies its own seller (uno@, then dos@torrevio.local), not the one of
+    ''' the invoice mailed before, and the second carries its own XML.</summary>
+    Public Sub MandarDosFacturasConSuVendedor(Forma As Form, Aviso As String, Segunda As String)
+        Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
+        Using Buzon As New BuzonSmtp(26)
+            For Each Fila In {0, 1}
+                Grid.CurrentCell = Grid.Rows(Fila).Cells("ColVenta")
+                Assert.Matches(Aviso, CorreoAlPrimerContacto(Forma).Last())
+            Next
+            Assert.Equal(2, Buzon.Recibidos.Count)
+            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
+            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
+            Assert.Contains("name=" & Segunda & ".XML", Buzon.Recibidos(1).Texto)
+        End Using
+    End Sub
+
     ''' <summary>Lets the window run until the condition holds (30 s at most).</summary>
     Public Sub Esperar(Listo As Func(Of Boolean))
         Dim Limite = Now.AddSeconds(30)
