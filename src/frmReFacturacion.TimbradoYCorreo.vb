@@ -591,7 +591,7 @@ errHandler:
 
     Private Sub BtnXML_Click(sender As Object, e As EventArgs) Handles BtnXML.Click
 
-        Dim index As Integer = Grid.CurrentRow.Index
+        Dim index As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If index >= 0 Then
             Dim row_value As String = Grid.Rows(index).Cells.Item("ColVenta").Value
             Dim row_value2 As String = Grid.Rows(index).Cells.Item("ColCliente").Value

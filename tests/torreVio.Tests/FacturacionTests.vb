@@ -748,7 +748,8 @@ Public Class FacturacionTests
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
-    ''' action reads that row's movement: Eliminar asks to cancel it by its number.</summary>
+    ''' action reads that row's movement: Eliminar asks to cancel it by its number. XML on the list
+    ''' before it is filled does nothing.</summary>
     <Fact>
     Public Sub LasAccionesDeUnaRefacturacionTomanElMovimientoDeSuRenglon()
         Dim Forma = CType(Abrir("Refacturación"), torreVio.frmReFacturacion)
@@ -757,6 +758,7 @@ Public Class FacturacionTests
             "Concepto", "Renglones", "cantidad", "SubTotal", "impuestoart", "descuentoart", "neto", "Moneda", "Tcambio", "TipoCredito", "Fum", "id_Usuario", "RFC"},
             {"Timbrar", "SI", "REFACTURA", "01", "", "", 0, "REF000010", "", "CAPTURA", "", #3/15/2024#, "FAC000123", "6F9A3C1E-0000-4000-8000-000000000001", "", "", "",
              "0025", "CLIENTE DE PRUEBA", "REFACTURA DE PRUEBA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "CPR990101AAA"}))
+        Assert.Empty(Pulsar(Forma, "BtnXML")) ' the list is empty until Refrescar: XML does nothing
         Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
         Dim Fila = Forma.Grid.Rows(0)
         Assert.Equal({"REF000010", "0025", "SI", "6F9A3C1E-0000-4000-8000-000000000001", "CPR990101AAA"},
