@@ -740,11 +740,9 @@ Public Class FacturacionTests
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto", "Pedido_AV", "Autorizado", "Accion"}, {"ACTUALIZAD", "FACTURA", "0", "NO", ""}))
         Servidor.ResponderSalida("SP_GetXML", "@sXml", "<cfdi:Comprobante/>")
         Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
-        ResponderReporteDeFactura("FAC000123", "0025", "V01", "uno@torrevio.local")
-        ResponderReporteDeFactura("FAC000124", "0026", "V02", "dos@torrevio.local")
         Dim Forma = Abrir(Menu)
         Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
-        MandarDosFacturasConSuVendedor(Forma, "Correo enviado correctamente|Se envió la factura y el XML", "FAC000124")
+        MandarDosFacturasConSuVendedor(Forma, "Correo enviado correctamente|Se envió la factura y el XML", {"FAC000123", "0025", "V01", "uno@torrevio.local"}, {"FAC000124", "0026", "V02", "dos@torrevio.local"})
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's

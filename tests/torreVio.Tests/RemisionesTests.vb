@@ -171,11 +171,9 @@ Public Class RemisionesTests
         Servidor.Responder("DameEstatusPedidoVenta", Tabla({"Estatus", "TipoDocto"}, {"ACTUALIZAD", "FACTURA"}))
         Servidor.ResponderSalida("SP_GetXML", "@sXml", "<cfdi:Comprobante/>")
         Servidor.ResponderSalida("SP_GetXML", "@iError", 0)
-        ResponderReporteDeFactura("FAC1", "C001", "V01", "uno@torrevio.local")
-        ResponderReporteDeFactura("FAC2", "C002", "V02", "dos@torrevio.local")
         Dim Forma = Abrir(Of Form)(False, Menu)
         Pulsar(Forma, "cmdRefrescar")
-        MandarDosFacturasConSuVendedor(Forma, "Se envió la factura y el XML al correo admin@torrevio.local", "FAC2")
+        MandarDosFacturasConSuVendedor(Forma, "Se envió la factura y el XML al correo admin@torrevio.local", {"FAC1", "C001", "V01", "uno@torrevio.local"}, {"FAC2", "C002", "V02", "dos@torrevio.local"})
     End Sub
 
     ''' <summary>Aceptar on a document just saved, in Remisiones (which asks first) and in its

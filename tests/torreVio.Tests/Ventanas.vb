@@ -133,7 +133,7 @@ Public Module Ventanas
 
     ''' <summary>Answers SP_ReporteCFDI_33_A for a stamped invoice, as the host gives its CFDI rows to print or
     ''' mail it: one row with the invoice's customer, its seller and the seller's address.</summary>
-    Public Sub ResponderReporteDeFactura(Movimiento As String, Cliente As String, Vendedor As String, CorreoVendedor As String)
+    Private Sub ResponderReporteDeFactura(Movimiento As String, Cliente As String, Vendedor As String, CorreoVendedor As String)
         Dim Columnas = {"version_cfdi", "uuid", "fechatimbrado", "sellocfd", "sellosat", "nocertificado", "nocertificadosat", "cadenasat", "nombreempresa",
             "detalle1", "telefonoempresa", "detalle2", "rfcempresa", "lugarexpedicion", "regimenfiscal", "usocfdi", "metodopago", "formapago", "noctapago",
             "moneda", "c_Moneda", "tcambio", "observaciones", "tipodocto", "seriefiscal", "folio", "movimiento", "id_cliente", "nombre", "cli_RegimenFiscal",
@@ -158,9 +158,13 @@ Public Module Ventanas
     End Sub
 
     ''' <summary>Email a Contactos on the grid's first two invoices, one after the other, each mailed to
-    ''' the first contact: each copies its own seller (uno@, then dos@torrevio.local), not the one of
-    ''' the invoice mailed before, and the second carries its own XML.</summary>
-    Public Sub MandarDosFacturasConSuVendedor(Forma As Form, Aviso As String, Segunda As String)
+    ''' the first contact. Each invoice ({movement, customer, seller, seller's address}) answers its
+    ''' CFDI rows; each mail copies its own seller, not the one of the invoice mailed before, and the
+    ''' second carries its own XML.</summary>
+    Public Sub MandarDosFacturasConSuVendedor(Forma As Form, Aviso As String, ParamArray Facturas As String()())
+        For Each Factura In Facturas
+            ResponderReporteDeFactura(Factura(0), Factura(1), Factura(2), Factura(3))
+        Next
         Dim Grid = Ctl(Of DataGridView)(Forma, "Grid")
         Using Buzon As New BuzonSmtp(26)
             For Each Fila In {0, 1}
@@ -168,10 +172,10 @@ Public Module Ventanas
                 Assert.Matches(Aviso, CorreoAlPrimerContacto(Forma).Last())
             Next
             Assert.Equal(2, Buzon.Recibidos.Count)
-            Assert.Contains("uno@torrevio.local", Buzon.Recibidos(0).Para)
-            Assert.Contains("dos@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.DoesNotContain("uno@torrevio.local", Buzon.Recibidos(1).Para)
-            Assert.Contains("name=" & Segunda & ".XML", Buzon.Recibidos(1).Texto)
+            Assert.Contains(Facturas(0)(3), Buzon.Recibidos(0).Para)
+            Assert.Contains(Facturas(1)(3), Buzon.Recibidos(1).Para)
+            Assert.DoesNotContain(Facturas(0)(3), Buzon.Recibidos(1).Para)
+            Assert.Contains("name=" & Facturas(1)(0) & ".XML", Buzon.Recibidos(1).Texto)
         End Using
     End Sub
 
