@@ -215,6 +215,7 @@ Public Class frmbitacoraCobranza
                     Supervisor = "NO"
                 Else
                     MsgBox("dia anterior", MsgBoxStyle.OkOnly, "Error (TraerDatosCliente)")
+                    dr.Close()
                     Exit Function
                 End If
             End If
@@ -226,6 +227,7 @@ Public Class frmbitacoraCobranza
         Me.Text = My.Application.Info.ProductName + " (" & FilasAfetadas & ") " & "Llamada cliente Encontrada "
         Exit Function
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (TraerDatosCliente)")
     End Function
@@ -346,6 +348,7 @@ L0:
         dr = Nothing
         Exit Sub
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
@@ -374,6 +377,7 @@ L0:
                     If dr(0) > 0 Then
                         MsgBox("Este cliente ya tiene una llamada de cobro en curso.", MsgBoxStyle.Critical, Me.Text)
                         ConsultaLlamada = "yes"
+                        dr.Close()
                         Exit Function
                     End If
                 End While
