@@ -206,6 +206,7 @@ L0:
         Cursor = Cursors.Default
         Exit Sub
 L2:
+        If DtsGrid IsNot Nothing Then DtsGrid.Close()
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
@@ -518,6 +519,7 @@ L1:
         DpFechaFin.Value = Format(CDate(fecha), "yyyy/MM/dd")
         Exit Sub
 L0:
+        If DtsCuenta IsNot Nothing Then DtsCuenta.Close()
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( TraerDatosCuenta )")
     End Sub
