@@ -262,7 +262,7 @@ L0:
         sql = sql & " Where C.id_empresa =@Id_Empresa"
         ' The weekday name is built into the SQL text from DtpDe's date. It is the current
         ' culture's full day name, so diaconsulta values must be stored the same way.
-        sql = sql & " and diaconsulta = '" & WeekdayName(Weekday(DtpDe.Value.Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System) & "'"
+        sql = sql & " and diaconsulta = '" & WeekdayName(Weekday(DtpDe.Value.Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) & "'"
         If Trim(TxtClienteConsulta.Text) <> "" Then
             sql = sql & " And C.id_cliente =@Id_Cliente "
         End If
