@@ -552,6 +552,7 @@ Err_Renamed:
         Call Reset()
         ResetTABS(1)
         DpFechaContrato.Value = Date.Now
+        cmbEstatus.Text = "ACTIVO"
         Me.Text = My.Application.Info.ProductName & " ( Nuevo Regsitro de Servicio por Contrato)"
 
 
@@ -624,7 +625,7 @@ Err_Renamed:
 
                 Txt_Movto.Text = Trim(Tabla.Item("Movimiento"))
 
-                CboEstatus.Text = (Trim(Tabla.Item("Estatus"))).ToUpper
+                cmbEstatus.Text = (Trim(Tabla.Item("Estatus"))).ToUpper
                 DpFechaContrato.Value = Tabla.Item("FechaContrato")
                 ' This refreshes the shared sMovimiento with the trimmed value from the database.
                 sMovimiento = Trim(Tabla.Item("Movimiento"))
@@ -741,9 +742,9 @@ Err_Renamed:
                 MsgBox("El Contrato no ha sido especificado y es necesario para continuar , Verifica la informacion", MsgBoxStyle.Information, "Contrato Obligatorio")
                 Exit Sub
             End If
-            ' This requires a status filter value, which can only be empty if no item of
-            ' CboEstatus is selected.
-            If Len(Trim(CboEstatus.Text)) <= 0 Then
+            ' This requires the data tab's status, which Nuevo sets to ACTIVO and TraerDatos to
+            ' the record's.
+            If Len(Trim(cmbEstatus.Text)) <= 0 Then
                 MsgBox("El Contrato no ha sido especificado y es necesario para continuar , Verifica la informacion", MsgBoxStyle.Information, "Contrato Obligatorio")
                 Exit Sub
             End If
@@ -757,7 +758,7 @@ Err_Renamed:
         ' The Date is converted to text in the current culture's date format when stored in the
         ' string array.
         ParamEnc(4) = DpFechaContrato.Value
-        ParamEnc(5) = CboEstatus.Text
+        ParamEnc(5) = cmbEstatus.Text
         Select Case Accion
             Case 1
                 resParamEnc = SP_InsertaServicioContrato(ParamEnc)

@@ -388,7 +388,8 @@ Public Class RemisionesTests
 
     ''' <summary>Nuevo shows the contract's data tab with its boxes; Aceptar on a new contract sends it to
     ''' SP_InsertaServicioContrato (company, contract, client, concept in capitals, date, status) and
-    ''' shows the movement the host gives it.</summary>
+    ''' shows the movement the host gives it; its status is the data tab's ACTIVO, whatever status
+    ''' the list is filtered by.</summary>
     <Fact>
     Public Sub ContratosDeServiciosGuardaUnContratoNuevo()
         Servidor.ResponderSalida("SP_InsertaServicioContrato", "@Movimiento", "SC0001")
@@ -404,6 +405,20 @@ Public Class RemisionesTests
         Assert.Contains("@Param5='ACTIVO'", Llamada)
         Assert.Equal("SC0001", Forma.Txt_Movto.Text)
         Assert.True(Forma.FrameArticulos.Enabled)
+
+        ' Back on the list, which now shows every status, the next new contract is still ACTIVO.
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "CmdCancela")
+            Forma.CboEstatus.SelectedIndex = 0
+            Pulsar(Forma, "CmdNuevo")
+            Forma.TxtId_Cliente.Text = "C001"
+            Forma.txtContrato.Text = "CT-02"
+            Forma.TxtConcepto.Text = "REVISION"
+            Pulsar(Forma, "CmdAceptar")
+        End Using
+        Assert.Equal("TODOS", Forma.CboEstatus.Text)
+        Assert.Contains("@Param1='CT-02', @Param2='C001', @Param3='REVISION', @Param4=", LineasQueContienen("RPC SP_InsertaServicioContrato").Last())
+        Assert.Contains("@Param5='ACTIVO'", LineasQueContienen("RPC SP_InsertaServicioContrato").Last())
     End Sub
 
     ''' <summary>A contract with no concept is refused before anything is sent; one the host
