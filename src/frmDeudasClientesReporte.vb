@@ -235,7 +235,7 @@ L0:
             MyConsulta += " And L.clasificacion =@Clasificacion "
         End If
         ' Both bounds of the between come from DtpDe; DtpA is not read here.
-        MyConsulta += " and diaconsulta between " & "'" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' and '" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.System) & "' "
+        MyConsulta += " and diaconsulta between " & "'" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.Sunday) & "' and '" & WeekdayName(Weekday(DtpDe.Value.Date), False, FirstDayOfWeek.Sunday) & "' "
 
         If Trim(TxtClienteConsulta.Text) <> "" Then
             MyConsulta += " And C.id_cliente =@Cliente "
