@@ -448,11 +448,12 @@ Errores:
             Precio = Val(GridArti.Rows(e.RowIndex).Cells("PrecioVta").Value)
             iImpto = Val(GridArti.Rows(e.RowIndex).Cells("ColIva").Value)
             sDesc = Val(GridArti.Rows(e.RowIndex).Cells("colPorcDscto").Value)
-            ' Line amounts for 3 units at 100 with ColIva 16 are 300 before tax, 48 tax and 348
-            ' total.
+            ' Line amounts for 3 units at 100 with 10 % off and ColIva 16 are 300 before the
+            ' discount, 30 discount, 43.20 tax and 313.20 total.
             sImporte = Precio * sCantDevuelta
-            iImpto = sImporte * (iImpto / 100)
-            total = sImporte + iImpto
+            sDesc = sImporte * (sDesc / 100)
+            iImpto = (sImporte - sDesc) * (iImpto / 100)
+            total = sImporte - sDesc + iImpto
 
             Dim drSel As DataRow = CType(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
             drSel.Item("Cantidad") = sCantDevuelta
@@ -462,6 +463,7 @@ Errores:
             ' computed over these stored values.
             drSel.Item("subtotal") = FormatNumber(total, 2)
             drSel.Item("impuesto") = FormatNumber(iImpto, 2)
+            drSel.Item("dscto") = FormatNumber(sDesc, 2)
             drSel.Item("ImporteDevo") = FormatNumber(sImporte, 2)
 
             ' Compute returns DBNull when no row passes the filter, so each sum falls back to 0.
@@ -474,8 +476,8 @@ Errores:
 
             iTotDevuelto = IIf(IsDBNull(dtDetalleDevolucion.Compute("count(Articulo)", "Cantidad>0")), 0, dtDetalleDevolucion.Compute("count(Articulo)", "Cantidad>0"))
             sImporte = IIf(IsDBNull(dtDetalleDevolucion.Compute("sum(ImporteDevo)", "Cantidad>0")), 0, dtDetalleDevolucion.Compute("sum(ImporteDevo)", "Cantidad>0"))
-            ' The "subtotal" column holds each line's price plus tax, so its sum is the grand
-            ' total. The pre-tax amount comes from the ImporteDevo sum instead.
+            ' The "subtotal" column holds each line's discounted price plus tax, so its sum is the
+            ' grand total. The amount before discount and tax comes from the ImporteDevo sum instead.
             total = IIf(IsDBNull(dtDetalleDevolucion.Compute("sum(subtotal)", "Cantidad>0")), 0, dtDetalleDevolucion.Compute("sum(subtotal)", "Cantidad>0"))
 
             TxtTotArticulos.Text = FormatNumber(iTotCantFact, 0)

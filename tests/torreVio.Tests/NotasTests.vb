@@ -700,6 +700,40 @@ Public Class NotasTests
         Assert.Contains("And C.Id_Cliente ='C001'", Consulta("From Facturas Vta"))
     End Sub
 
+    ''' <summary>Devoluciones, Nuevo: the invoice picked in frmSelCFDiaRelacionar gives its lines; the
+    ''' quantity returned of a line sold with 10 % off takes that discount off its amount before its IVA,
+    ''' in the totals and in the line that CLI_SP_InsertaDevolucionCaptura gets.</summary>
+    <Fact>
+    Public Sub LaDevolucionDeUnaLineaConDescuentoLlevaSuDescuento()
+        Servidor.Responder("CLI_SP_TraerDatosxCliente", Cliente())
+        Servidor.Responder("CLI_TipoDoctos", Fila("Tipo,Descripcion", "FACTURA", "FACTURA"))
+        Servidor.Responder("From CLI_EdoCta D", Fila("Cve_documento,Fecha,FechaVence,DiasVencidos,Serie,SerieFiscal,Folio,Total,SaldoDocto,PorAplicar,CFDI_UUID,Concepto",
+                                                     "FAC0011C001", New Date(2025, 3, 1), New Date(2025, 4, 1), -3, "FAC", "A", "11", 417.6D, 417.6D, 0D, "FFFFFFFF-0011", "VENTA"))
+        Servidor.Responder("From  Facturas Fact", Fila("movimiento,Serie,Folio,Fecha,id_sucursal,ID_Cliente,NomFac,rfc,concepto,moneda,tcambio,Renglones,cantidad,Subtotal,impuestoart,Descuentoart,neto,Estatus",
+                                                       "FAC0011", "FACT", "11", New Date(2025, 3, 1), "MTY", "C001", "ACME SA", "ACM990101XYZ", "VENTA", "MXN", 1D, 1, 4D, 400D, 57.6D, 40D, 417.6D, "ACTUALIZAD"))
+        Servidor.Responder("WHERE f.movimiento = @MovimientoFact", Tabla(
+            {"articulo", "renglon", "concepto", "CantFact", "cantidad", "unidadvta", "precioventa", "importe", "importefact", "iva", "impuesto", "impuestofact", "porcdscto", "dscto", "dsctofact",
+             "subtotal", "subtotalfact", "c_ClaveUnidad", "c_ClaveProdServ", "c_Impuesto", "c_TipoFactor", "c_Tasa"},
+            {"BOM-100", 1, "BOMBA", 4D, 4D, "PZA", 100D, 400D, 400D, 16D, 57.6D, 57.6D, 10D, 40D, 40D, 417.6D, 417.6D, "H87", "40151500", "002", "Tasa", 0.16D}))
+        Servidor.ResponderSalida("CLI_SP_InsertaDevolucionCaptura", "@iError", 0)
+        Servidor.ResponderSalida("CLI_SP_InsertaDevolucionCaptura", "@Movimiento", "DEV0009")
+        Dim Forma = Abrir(Of torreVio.frmDevoluciones)("Devoluciones")
+        NuevoConCliente(Forma)
+        Assert.Empty(ElegirLaPrimeraFactura(Forma))
+        Dim Articulos = Ctl(Of DataGridView)(Forma, "GridArti")
+        Articulos.CurrentCell = Articulos.Rows(0).Cells("ColDevuelto")
+        Articulos.BeginEdit(True)
+        Articulos.EditingControl.Text = "2"
+        Articulos.EndEdit()
+        Assert.Equal({"200.00", "20.00", "28.80", "208.80"}, {"TxtTotSubTotal", "txtTotDescuentos", "TxtTotImpIva", "txtTotImporte"}.Select(Function(N) Ctl(Of TextBox)(Forma, N).Text))
+
+        Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Devolucion de bomba"
+        Servidor.LimpiarRegistro()
+        Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La Devolucion DEV0009"))
+        Assert.Contains("'BOM-100', 1, 'BOMBA', 4, 2, 'PZA', 100, 16, 57.6, 28.8, 10, 40, 20, 400, 200, 417.6, 208.8, ", Assert.Single(Lineas("RPC CLI_SP_InsertaDevolucionCaptura")))
+    End Sub
+
+
     ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
     ''' whether each can be cancelled; "pendientes de timbrar" drops the dates. XML before
     ''' the list is filled does nothing.</summary>
