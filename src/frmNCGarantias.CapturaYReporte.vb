@@ -412,20 +412,23 @@ Err_Handler:
             Dim iva As Double = 0
             Dim Total As Double = 0
 
-            ' ColIva holds a percentage. For example, price 100 × 3 units gives 300, and IVA 16
-            ' adds 48, so Total is 348.
-            iva = dImporte * (dImpIva / 100)
-            Total = dImporte + iva
+            ' ColIva holds a percentage. For example, price 100 × 3 units gives 300, 10 % off
+            ' takes 30, and IVA 16 adds 43.20, so Total is 313.20.
+            Dim dDscto As Double = dImporte * (dPorcDscto / 100)
+            iva = (dImporte - dDscto) * (dImpIva / 100)
+            Total = dImporte - dDscto + iva
 
 
             ' The table row bound to the edited grid row is updated in dtDetalleNCRGarantias.
             Dim drFila As DataRow = CType(GridArti.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
             drFila.Item("Cantidad") = CantFact
             drFila.Item("CantFact") = dCantidad
-            ' The "subtotal" column receives the amount including IVA, and "ImporteGarantia" the
-            ' amount before IVA. Both are stored as formatted text with two decimals.
+            ' The "subtotal" column receives the discounted amount including IVA, and
+            ' "ImporteGarantia" the amount before discount and IVA. Both are stored as formatted
+            ' text with two decimals.
             drFila.Item("subtotal") = FormatNumber(Total, 2)
             drFila.Item("impuesto") = FormatNumber(iva, 2)
+            drFila.Item("dscto") = FormatNumber(dDscto, 2)
             drFila.Item("ImporteGarantia") = FormatNumber(dImporte, 2)
 
 

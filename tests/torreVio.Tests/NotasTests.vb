@@ -733,7 +733,6 @@ Public Class NotasTests
         Assert.Contains("'BOM-100', 1, 'BOMBA', 4, 2, 'PZA', 100, 16, 57.6, 28.8, 10, 40, 20, 400, 200, 417.6, 208.8, ", Assert.Single(Lineas("RPC CLI_SP_InsertaDevolucionCaptura")))
     End Sub
 
-
     ''' <summary>Anticipos, Refrescar: the company's advances of the dates plus those in capture, with
     ''' whether each can be cancelled; "pendientes de timbrar" drops the dates. XML before
     ''' the list is filled does nothing.</summary>
@@ -954,18 +953,19 @@ Public Class NotasTests
 
     ''' <summary>Nota de Credito por Garantias, Nuevo: the invoice picked gives its lines; after the user
     ''' sorts them by description, the warranty quantity typed on a line recalculates that line only,
-    ''' and CLI_SP_InsertaNCRGarantiaCaptura gets each article with its own quantity and amount.</summary>
+    ''' its 10 % off taken before its IVA, and CLI_SP_InsertaNCRGarantiaCaptura gets each article with
+    ''' its own quantity and amount.</summary>
     <Fact>
     Public Sub LaGarantiaTomaLaCantidadDeLaLineaOrdenada()
         Servidor.Responder("vta.cotizacion <> vta.movimiento", Fila("Fecha,Fechavence,DiasVencidos,Movimiento,Serie,SerieFiscal,Folio,Total,concepto",
-                                                                    New Date(2025, 3, 1), New Date(2025, 4, 1), 0, "FAC0011", "FACT", "A", "11", 2320D, "VENTA"))
+                                                                    New Date(2025, 3, 1), New Date(2025, 4, 1), 0, "FAC0011", "FACT", "A", "11", 2111.2D, "VENTA"))
         Servidor.Responder("From  Facturas Fact", Fila("movimiento,Serie,Folio,Fecha,id_sucursal,ID_Cliente,NomFac,rfc,concepto,moneda,tcambio,Renglones,cantidad,Subtotal,impuestoart,Descuentoart,neto,Estatus",
-                                                       "FAC0011", "FACT", "11", New Date(2025, 3, 1), "MTY", "C001", "ACME SA", "ACM990101XYZ", "VENTA", "MXN", 1D, 2, 4D, 2000D, 320D, 0D, 2320D, "ACTUALIZAD"))
+                                                       "FAC0011", "FACT", "11", New Date(2025, 3, 1), "MTY", "C001", "ACME SA", "ACM990101XYZ", "VENTA", "MXN", 1D, 2, 4D, 2000D, 291.2D, 180D, 2111.2D, "ACTUALIZAD"))
         Servidor.Responder("WHERE f.movimiento = @MovimientoFact", Tabla(
             {"articulo", "renglon", "concepto", "CantFact", "cantidad", "unidadvta", "precioventa", "importe", "importefact", "iva", "impuesto", "impuestofact", "porcdscto", "dscto", "dsctofact",
              "subtotal", "subtotalfact", "c_ClaveUnidad", "c_ClaveProdServ", "c_Impuesto", "c_TipoFactor", "c_Tasa"},
             {"ZAP-200", 1, "ZAPATA", 2D, 2D, "PZA", 100D, 200D, 200D, 16D, 32D, 32D, 0D, 0D, 0D, 232D, 232D, "H87", "25101501", "002", "Tasa", 0.16D},
-            {"BOM-100", 2, "BOMBA", 2D, 2D, "PZA", 900D, 1800D, 1800D, 16D, 288D, 288D, 0D, 0D, 0D, 2088D, 2088D, "H87", "40151500", "002", "Tasa", 0.16D}))
+            {"BOM-100", 2, "BOMBA", 2D, 2D, "PZA", 900D, 1800D, 1800D, 16D, 259.2D, 259.2D, 10D, 180D, 180D, 1879.2D, 1879.2D, "H87", "40151500", "002", "Tasa", 0.16D}))
         Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
                                                     "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
                                                     "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
@@ -982,14 +982,14 @@ Public Class NotasTests
         Articulos.BeginEdit(True)
         Articulos.EditingControl.Text = "1"
         Articulos.EndEdit()
-        Assert.Equal("1,276.00", Ctl(Of TextBox)(Forma, "txtTotImporte").Text)
+        Assert.Equal("1,171.60", Ctl(Of TextBox)(Forma, "txtTotImporte").Text)
 
         Ctl(Of TextBox)(Forma, "TxtConcepto").Text = "Garantia de bomba"
         Servidor.LimpiarRegistro()
         Assert.Contains(Clic(Forma, "CmdAceptar"), Function(M) M.StartsWith("La NCR por Garantia  NCG0009"))
         Dim Alta = Assert.Single(Lineas("RPC CLI_SP_InsertaNCRGarantiaCaptura"))
         Assert.Contains("'ZAP-200', 1, 'ZAPATA', 2.000000, 2.000000, 'PZA', 100, 16, 32, 32, 0, 0, 0, 200, 200, 232, 232, ", Alta)
-        Assert.Contains("'BOM-100', 2, 'BOMBA', 2.000000, 1.000000, 'PZA', 900, 16, 288, 144, 0, 0, 0, 1800, 900, 2088, 1044, ", Alta)
+        Assert.Contains("'BOM-100', 2, 'BOMBA', 2.000000, 1.000000, 'PZA', 900, 16, 259.2, 129.6, 10, 180, 90, 1800, 900, 1879.2, 939.6, ", Alta)
     End Sub
 
     ''' <summary>NC Cheque Devuelto, Refrescar: the notes NC_CHQ_DEV of the company, the filters sent as
