@@ -164,6 +164,7 @@ Partial Public Class frmAnticipos
 
         Exit Function
 NotificaError:
+        If DtsAddAuto IsNot Nothing Then DtsAddAuto.Close()
         DtsAddAuto = Nothing
         TraerDatosDocto = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDocto )")
