@@ -538,6 +538,7 @@ L0:
 
         Exit Sub
 L0:
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, CType(MsgBoxStyle.OkOnly, MsgBoxStyle), "Error ( TraerDatosDevolucion )")
     End Sub
