@@ -588,6 +588,7 @@ L0:
         dr = Nothing
         Exit Sub
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosDevolucion )")
         Exit Sub
