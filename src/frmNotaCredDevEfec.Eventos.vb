@@ -260,6 +260,7 @@ hayerror:
         Exit Sub
 
 hayerror:
+        If BuscarFacturaReader IsNot Nothing Then BuscarFacturaReader.Close()
         BuscarFacturaReader = Nothing
         MsgBox(Err.Description, , "Error ( CargaFactura )")
     End Sub
