@@ -303,13 +303,13 @@ Partial Public Class frmObjPorVencer
         End Using
     End Sub
     Private Sub btn_exportar_Click(sender As Object, e As EventArgs)
-        BackgroundWorker1.RunWorkerAsync()
+        Me.miBackWorker.IniciarModal(2)
         On Error GoTo TrapError
         Me.Cursor = Cursors.Default
-        BackgroundWorker1.ReportProgress(100)
+        Me.miBackWorker.CancelarModal()
         Exit Sub
 TrapError:
-        BackgroundWorker1.ReportProgress(100)
+        Me.miBackWorker.CancelarModal()
         Me.Cursor = Cursors.Default
         Dim intResponse As Integer = MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Exporta_a_Excel_ObjetivosPorVencerPorSucursal )")
     End Sub
