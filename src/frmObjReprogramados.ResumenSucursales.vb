@@ -266,14 +266,14 @@ Partial Public Class frmObjReprogramados
     End Sub
     Private Sub btn_exportar_Click(sender As Object, e As EventArgs)
 
-        BackgroundWorker1.RunWorkerAsync()
+        Me.miBackWorker.IniciarModal(TipoModal.Modal_2)
 
         On Error GoTo Error_Renamed
         Me.Cursor = Cursors.Default
-        BackgroundWorker1.ReportProgress(100)
+        Me.miBackWorker.CancelarModal()
         Exit Sub
 Error_Renamed:
-        BackgroundWorker1.ReportProgress(100)
+        Me.miBackWorker.CancelarModal()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Exporta_a_Excel_ObjetivosPorVencerPorSucursal )")
 
