@@ -308,16 +308,16 @@ Public Class frmObjTotales
     End Sub
     Private Sub btn_exportar_Click(sender As Object, e As EventArgs)
 
-        BackgroundWorker1.RunWorkerAsync()
+        miBackWorker.IniciarModal(2)
 
         On Error GoTo Error_exportar
 
         Me.Cursor = Cursors.Default
-        BackgroundWorker1.ReportProgress(100)
+        miBackWorker.CancelarModal()
 
         Exit Sub
 Error_exportar:
-        BackgroundWorker1.ReportProgress(100)
+        miBackWorker.CancelarModal()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error ( Exporta_a_Excel_ObjetivosPorVencerPorSucursal )")
 
