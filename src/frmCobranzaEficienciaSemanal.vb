@@ -171,16 +171,16 @@ Public Class frmCobranzaEficienciaSemanal
     End Sub
 
     Private Sub btn_exportar_Click(sender As Object, e As EventArgs)
-        BackgroundWorker1.RunWorkerAsync()
+        miBackWorker.IniciarModal(2)
 
         On Error GoTo Salir
 
         Cursor = Cursors.Default
-        BackgroundWorker1.ReportProgress(100)
+        miBackWorker.CancelarModal()
         Exit Sub
 
 Salir:
-        BackgroundWorker1.ReportProgress(100)
+        miBackWorker.CancelarModal()
         Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error ( Exporta_a_Excel_ObjetivosPorVencerPorSucursal )")
     End Sub
