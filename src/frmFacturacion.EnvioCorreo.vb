@@ -285,6 +285,7 @@ MalAgregado:
 
 mError:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Correo )")
         Return Correocliente
