@@ -185,7 +185,7 @@ Partial Public Class frmFacturacionInterCias
 
     Private Sub btnCancelaTimbre_Click(sender As Object, e As EventArgs) Handles btnCancelaTimbre.Click
 
-        Dim iPos = Me.Grid.CurrentRow.Index
+        Dim iPos = If(Me.Grid.CurrentRow Is Nothing, -1, Me.Grid.CurrentRow.Index)
         If iPos < 0 Then Exit Sub
 
         Dim Venta, Sucursal As String

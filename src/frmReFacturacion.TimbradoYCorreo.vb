@@ -448,7 +448,7 @@ errHandler:
 
         Dim CCANCELADO As String = ""
 
-        Dim index As Integer = Grid.CurrentRow.Index
+        Dim index As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If index >= 0 Then
             Dim row_value = Grid.Rows(index).Cells.Item("ColVenta").Value.ToString().Trim()
 
@@ -510,7 +510,7 @@ errHandler:
         Dim cUUID As String = ""
         Dim CACUSE_CAnc As String = ""
 
-        Dim index As Integer = Grid.CurrentRow.Index
+        Dim index As Integer = If(Grid.CurrentRow Is Nothing, -1, Grid.CurrentRow.Index)
         If index >= 0 Then
             Dim row_value = Grid.Rows(index).Cells.Item("Colventa").Value.ToString().Trim()
 
