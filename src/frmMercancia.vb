@@ -738,8 +738,9 @@ Public Class frmMercancia
         _mercancia.MaterialPeligroso = CBool(dataRow.Cells("RegistradoMatPel").Value)
         _mercancia.Valor = Decimal.Parse(CStr(dataRow.Cells("Valor").Value))
 
-        ' The three codes and the article's description go to the form. The codes' TextChanged
-        ' handlers then look up the family and unit descriptions.
+        ' The company, the three codes and the article's description go to the form. The codes'
+        ' TextChanged handlers then look up the family and unit descriptions.
+        txtEmpresa.Text = _mercancia.IdEmpresa
         txtIdArticulo.Text = _mercancia.Articulo
         txtArticulo.Text = _mercancia.DescripcionArticulo
         txtClaveProdServ.Text = _mercancia.ClaveProdServ
