@@ -38,6 +38,8 @@ Partial Public Class frmFacturacionInterCias
         cmd.Parameters("@iCantidad").Direction = ParameterDirection.Input
 
         cmd.Parameters.Add("@iCantidadN", SqlDbType.Decimal)
+        cmd.Parameters("@iCantidadN").Precision = 18
+        cmd.Parameters("@iCantidadN").Scale = 4
         cmd.Parameters("@iCantidadN").Direction = ParameterDirection.Output
 
         cmd.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
