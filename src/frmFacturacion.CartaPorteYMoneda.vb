@@ -132,9 +132,10 @@ Partial Public Class frmFacturacion
     End Sub
 
     Sub ActualizaDetalleporCambioMoneda()
-        ' txtMoneda_A records the currency just applied, so Validar_CambioMoneda_TC sees the two
-        ' values as equal and does not recalculate again.
+        ' txtMoneda_A and txtTC_A record the currency and rate just applied, so
+        ' Validar_CambioMoneda_TC sees them as equal and does not recalculate again.
         txtMoneda_A.Text = CboMoneda.SelectedValue
+        txtTC_A.Text = txtTipoCambio.Text
         Dim dTipoCambio As Double
         Dim dPrecio_A As Double
         Dim dPrecio_DEC As Double
@@ -216,14 +217,14 @@ Partial Public Class frmFacturacion
 
     ''' <summary>
     ''' The detail is recalculated only for a new or modified sale that has article rows, and only
-    ''' when the selected currency differs from txtMoneda_A. Trailing spaces are ignored in that
-    ''' comparison.
+    ''' when the selected currency differs from txtMoneda_A, or a foreign currency's rate from
+    ''' txtTC_A. Trailing spaces are ignored in those comparisons.
     ''' </summary>
     Sub Validar_CambioMoneda_TC()
         If CboMoneda.Items.Count > 0 Then
             If AccionPedidoVenta = eTipoAccionVta.NuevaVenta Or AccionPedidoVenta = eTipoAccionVta.ModificaVenta Then
                 If GridArti.Rows.Count > 0 Then
-                    If Not RTrim(CboMoneda.SelectedValue) = RTrim(txtMoneda_A.Text) Then
+                    If Not RTrim(CboMoneda.SelectedValue) = RTrim(txtMoneda_A.Text) Or (CboMoneda.SelectedValue <> "MXN" And RTrim(txtTipoCambio.Text) <> RTrim(txtTC_A.Text)) Then
                         ActualizaDetalleporCambioMoneda()
                     End If
                 End If

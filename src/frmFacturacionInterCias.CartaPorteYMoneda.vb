@@ -144,9 +144,10 @@ Partial Public Class frmFacturacionInterCias
     ''' changes of currency or rate never stack on each other.
     ''' </summary>
     Public Sub ActualizaDetalleporCambioMoneda()
-        ' Records the currency now applied, so Validar_CambioMoneda_TC does not recalculate again
-        ' until the currency changes.
+        ' Records the currency and rate now applied, so Validar_CambioMoneda_TC does not
+        ' recalculate again until one of them changes.
         txtMoneda_A.Text = CboMoneda.SelectedValue
+        txtTC_A.Text = txtTipoCambio.Text
 
         Dim dTipoCambio As Double = CDbl(txtTipoCambio.Text)
         Dim dImporteIVA As Double
@@ -219,10 +220,10 @@ Partial Public Class frmFacturacionInterCias
     Public Sub Validar_CambioMoneda_TC()
 
         ' Recalculation runs only when AccionPedidoVenta is 1 or 2, there are detail rows, and the
-        ' currency differs from the one last applied.
+        ' currency, or the rate of a foreign currency, differs from the one last applied.
         If CboMoneda.Items.Count > 0 AndAlso (AccionPedidoVenta = AccionesFacturasVta.Nueva Or AccionPedidoVenta = AccionesFacturasVta.Modifica) Then
             If GridArti.Rows.Count > 0 Then
-                If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Then
+                If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Or (CboMoneda.SelectedValue <> "MXN" And RTrim(txtTipoCambio.Text) <> RTrim(txtTC_A.Text)) Then
                     ActualizaDetalleporCambioMoneda()
                 End If
             End If
