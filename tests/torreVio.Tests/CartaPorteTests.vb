@@ -278,7 +278,8 @@ Public Class CartaPorteTests
     End Sub
 
     ''' <summary>A new good opens "Del catálogo"; one taken from it (the search lists the catalogue and a
-    ''' double-click takes LUB-100) shows its description in the description box and is saved with it.</summary>
+    ''' double-click takes LUB-100) shows its description in the description box and is saved with it
+    ''' and with the company the catalogue gives it.</summary>
     <Fact>
     Public Sub LaMercanciaDelCatalogoSeGuardaConSuDescripcion()
         RepartoTests.Exito("MercanciaGuarda", True, "Mercancía guardada")
@@ -302,7 +303,7 @@ Public Class CartaPorteTests
         Ctl(Of TextBox)(F, "txtValor").Text = "2000"
         Dim Linea = GuardarMercancia(F)
         Assert.Contains("@ParBitEsArticuloInterno=1, @ParCadProdServ='15121501'", Linea)
-        Assert.Contains("@ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
+        Assert.Contains("@ParCadEmpresa='1', @ParCadArticulo='LUB-100', @ParCadDescripcionInterna='ACEITE MOTOR 15W40', @ParNumCantidad=2", Linea)
     End Sub
 
     ''' <summary>Guardar on the goods form: the form says the good was saved, and its one save

@@ -646,7 +646,19 @@ Public Class FacturacionTests
     ''' the quotation stays in capture with its movement and its article tab.</summary>
     <Fact>
     Public Sub UnaCotizacionInterCompaniasCuyoDetalleNoSeGuardaQuedaEnCaptura()
+        Dim Forma = CotizacionInterCompanias()
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@iError", 1)
+        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@msg", "Renglon bloqueado")
+        Assert.Equal({"Renglon bloqueado", "El detalle del documento no se actualizo verifique informacion  "}, Pulsar(Forma, "CmdAceptar"))
+        Assert.Equal("COT000900", Ctl(Of TextBox)(Forma, "txtMovimiento").Text)
+        Assert.True(Ctl(Of TabPage)(Forma, "tabRefacciones").Enabled)
+    End Sub
+
+    ''' <summary>A new Facturación Inter Compañías quotation for customer 0025, saved with Aceptar; the
+    ''' host gives it movement COT000900. Its rate combos offer IVA 0 and 16.</summary>
+    Private Shared Function CotizacionInterCompanias() As Form
         ResponderCatalogosYCliente()
+        Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.16D, 16.0}))
         Dim Forma = Abrir("Facturación Inter Compañías")
         Assert.Empty(Pulsar(Forma, "cmdNuevo"))
         Using A As New Avisos(DialogResult.OK)
@@ -658,11 +670,53 @@ Public Class FacturacionTests
         Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@Folio", "900")
         Servidor.ResponderSalida("CLI_SP_InsertaDoctoVta", "@iError", 0)
         Assert.Equal({"COTIZACION - COT000900    Dado De Alta Correctamente"}, Pulsar(Forma, "CmdAceptar"))
-        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@iError", 1)
-        Servidor.ResponderSalida("CLI_SP_ModificaDetalleDoctoVtaInterCia", "@msg", "Renglon bloqueado")
-        Assert.Equal({"Renglon bloqueado", "El detalle del documento no se actualizo verifique informacion  "}, Pulsar(Forma, "CmdAceptar"))
-        Assert.Equal("COT000900", Ctl(Of TextBox)(Forma, "txtMovimiento").Text)
-        Assert.True(Ctl(Of TabPage)(Forma, "tabRefacciones").Enabled)
+        Return Forma
+    End Function
+
+    ''' <summary>Types service SRV-01 (price 100, IVA 16) in the Inter Compañías quotation and adds it;
+    ''' the retail check answers whether it is retail and the quantity to take.</summary>
+    Private Shared Sub AgregarServicioInterCompanias(Forma As Form, Menudeo As String, Cantidad As Decimal)
+        Servidor.Responder("SPR_TraerDatosArticuloInterCia", Tabla({"Id_EmpresaExistencia", "Es_ArtRegalo", "TipoSucursal", "Inventariable", "Nombre", "c_ClaveUnidad", "UnidadVenta", "Existencia",
+            "PrecioLista", "CantidadPedida", "ivaFron", "iva", "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio",
+            "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
+            {"1", 0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
+        Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", Menudeo)
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", Cantidad)
+        Dim Codigo = Ctl(Of TextBox)(Forma, "TxtCodigoArticulo")
+        Codigo.Text = "SRV-01"
+        Using A As New Avisos(DialogResult.OK)
+            Salir(Codigo)
+            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
+    ''' <summary>A retail article in Facturación Inter Compañías takes the quantity that the retail
+    ''' check gives back, a fraction as well: 2.5 stays 2.5.</summary>
+    <Fact>
+    Public Sub UnArticuloDeMenudeoInterCompaniasTomaSuCantidadConDecimales()
+        Dim Forma = CotizacionInterCompanias()
+        AgregarServicioInterCompanias(Forma, "SI", 2.5D)
+        Assert.Equal(2.5, CDbl(Ctl(Of DataGridView)(Forma, "GridArti").Rows(0).Cells("cantidad").Value))
+    End Sub
+
+    ''' <summary>Facturación Inter Compañías in dollars: the lines are priced at the rate typed, and a
+    ''' rate corrected afterwards prices them again (100 pesos: 5 dollars at 20, then 10 at 10).</summary>
+    <Fact>
+    Public Sub ElTipoDeCambioCorregidoInterCompaniasVuelveAPreciarLosRenglones()
+        Dim Forma = CotizacionInterCompanias()
+        AgregarServicioInterCompanias(Forma, "NO", 1D)
+        Dim Precio = Function() CDbl(Ctl(Of DataGridView)(Forma, "GridArti").Rows(0).Cells("preciovta").Value)
+        Assert.Equal(100.0, Precio())
+        Dim Cambio = Ctl(Of TextBox)(Forma, "txtTipoCambio")
+        Ctl(Of ComboBox)(Forma, "CboMoneda").SelectedValue = "USD"
+        Cambio.Text = "20"
+        Salir(Cambio)
+        Assert.Equal(5.0, Precio())
+        Cambio.Text = "10"
+        Salir(Cambio)
+        Assert.Equal(10.0, Precio())
     End Sub
 
     ''' <summary>The user's and the contact's addresses and the quotation's lines that mailing it reads.</summary>
@@ -746,8 +800,8 @@ Public Class FacturacionTests
     End Sub
 
     ''' <summary>Refacturación shows each re-invoice's values under their own headers, so a row's
-    ''' action reads that row's movement: Eliminar asks to cancel it by its number. XML on the list
-    ''' before it is filled does nothing.</summary>
+    ''' action reads that row's movement: Eliminar asks to cancel it by its number. XML, Timbrar and
+    ''' the stamp's cancellation on the list before it is filled do nothing.</summary>
     <Fact>
     Public Sub LasAccionesDeUnaRefacturacionTomanElMovimientoDeSuRenglon()
         Dim Forma = CType(Abrir("Refacturación"), torreVio.frmReFacturacion)
@@ -757,6 +811,8 @@ Public Class FacturacionTests
             {"Timbrar", "SI", "REFACTURA", "01", "", "", 0, "REF000010", "", "CAPTURA", "", #3/15/2024#, "FAC000123", "6F9A3C1E-0000-4000-8000-000000000001", "", "", "",
              "0025", "CLIENTE DE PRUEBA", "REFACTURA DE PRUEBA", 1, 2D, 100D, 16D, 0D, 116D, "MXN", 1D, "CREDITO", #3/15/2024#, "ADMIN", "CPR990101AAA"}))
         Assert.Empty(Pulsar(Forma, "BtnXML")) ' the list is empty until Refrescar: XML does nothing
+        Assert.Empty(Pulsar(Forma, "btnTimbrar")) ' nor do stamping and its cancellation
+        Assert.Empty(Pulsar(Forma, "btnCancelaTimbre"))
         Assert.Empty(Pulsar(Forma, "cmdRefrescar"))
         Dim Fila = Forma.Grid.Rows(0)
         Assert.Equal({"REF000010", "0025", "SI", "6F9A3C1E-0000-4000-8000-000000000001", "CPR990101AAA"},
@@ -817,13 +873,14 @@ Public Class FacturacionTests
         Next
     End Sub
 
-    ''' <summary>XML in Facturación Inter Compañías with no document listed has nothing to save:
-    ''' it does nothing and the form stays.</summary>
+    ''' <summary>XML in Facturación Inter Compañías with no document listed has nothing to save, nor
+    ''' the stamp's cancellation anything to cancel: they do nothing and the form stays.</summary>
     <Fact>
     Public Sub ElXmlInterCompaniasSinDocumentosNoHaceNada()
         Dim Forma = Abrir("Facturación Inter Compañías")
         Assert.Equal(0, Ctl(Of DataGridView)(Forma, "Grid").Rows.Count)
         Assert.Empty(Pulsar(Forma, "BtnXML"))
+        Assert.Empty(Pulsar(Forma, "btnCancelaTimbre"))
         Assert.True(Forma.Visible)
     End Sub
 
