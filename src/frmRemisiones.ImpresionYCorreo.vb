@@ -213,6 +213,7 @@ Partial Public Class frmRemisiones
 ' After an error the message is shown and the function returns Nothing.
 ErrDameCorreoCliente:
         Cursor = Cursors.Default
+        If dtrAux IsNot Nothing Then dtrAux.Close()
         dtrAux = Nothing
 
         MsgBox(Err.Description, vbOKOnly, "Error ( Correo )")

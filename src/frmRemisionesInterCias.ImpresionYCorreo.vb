@@ -199,6 +199,7 @@ Partial Public Class frmRemisionesInterCias
         Exit Function
 ErrHnd:
         Me.Cursor = Cursors.Default
+        If rsCorreo IsNot Nothing Then rsCorreo.Close()
         rsCorreo = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Correo )")
     End Function
