@@ -9,14 +9,14 @@ Partial Public Class frmGarantias
             If IsNumeric(txtPlazo.Text) Then
 
                 ' A term above the credit limit in iPlazo is reset to the limit. Assigning
-                ' txtPlazo.Text raises this handler again with that value before the lines after
-                ' it run.
+                ' txtPlazo.Text raises this handler again with that value, which sets the sale
+                ' type, payment method and due date from it.
                 If Val(txtPlazo.Text) > Val(iPlazo) Then
                     MsgBox("El plazo de " + txtPlazo.Text + " No puede ser mayor al establecido por el departamento de credito " & Trim(iPlazo) & " dias.", MsgBoxStyle.Exclamation, "Plazo de Cliente ")
-                    txtPlazo.Text = iPlazo
-                    txtPlazo.Focus()
                     CmbTipoVenta.Text = "CONTADO"
                     CboMetodoPago.SelectedValue = "PUE"
+                    txtPlazo.Text = iPlazo
+                    txtPlazo.Focus()
                     Return
                 Else
                     ' A term above zero means credit; zero or less means cash. Both set the

@@ -11,12 +11,11 @@ Partial Public Class frmSGE
                 If Val(txtPlazo.Text) > Val(iPlazo) Then
                     MsgBox("El plazo de " & Me.txtPlazo.Text & " No puede ser mayor al establecido por el departamento de credito " & Trim(iPlazo) & " dias.", MsgBoxStyle.Exclamation, "Plazo de Cliente ")
                     ' Assigning Text raises this handler again with the capped value, which
-                    ' recomputes the due date. The CONTADO/PUE set just below runs after that
-                    ' re-entry and is what remains.
-                    Me.txtPlazo.Text = iPlazo
-                    Me.txtPlazo.Focus()
+                    ' sets the sale type, payment method and due date from it.
                     CmbTipoVenta.Text = "CONTADO"
                     CboMetodoPago.SelectedValue = "PUE"
+                    Me.txtPlazo.Text = iPlazo
+                    Me.txtPlazo.Focus()
                     Exit Sub
                 End If
                 ' A positive term means credit sale paid in instalments (PPD). Zero or negative

@@ -913,6 +913,22 @@ Public Class NotasTests
         End Using
     End Sub
 
+    ''' <summary>Garantías, Nuevo: a term typed above the customer's 30 days of credit goes back to 30,
+    ''' and the document stays on credit, as that term says.</summary>
+    <Fact>
+    Public Sub UnPlazoMayorAlDelClienteVuelveASuPlazoACredito()
+        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
+                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
+                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 30,
+                                                    1, "", 30, 1, 50000D, 0D, 0D, 0D, "", "30", "99", "MEX"))
+        Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of TextBox)(Forma, "txtPlazo").Text = "45"
+            Assert.Equal({"El plazo de 45 No puede ser mayor al establecido por el departamento de credito 30 dias."}, A.Mensajes)
+        End Using
+        Assert.Equal({"30", "CREDITO"}, {Ctl(Of TextBox)(Forma, "txtPlazo").Text, Ctl(Of ComboBox)(Forma, "CmbTipoVenta").Text})
+    End Sub
+
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of
     ''' type GARANTIA) of the chosen seller and dates, a row each, coloured by kind; with one of "Garantia
     ''' Reembolsable" (RE) and "Garantia No Reembolsable" (NR) unchecked the list narrows to the other kind.

@@ -664,6 +664,21 @@ Public Class RemisionesTests
         Assert.Equal("1,450.00", Forma.TxtPrecio.Text)
     End Sub
 
+    ''' <summary>A new SGE quotation: a term typed above the customer's 30 days goes back to 30, and
+    ''' the quotation stays on credit, as that term says.</summary>
+    <Fact>
+    Public Sub PedidosSGEUnPlazoMayorAlDelClienteVuelveASuPlazoACredito()
+        Dim Forma = PedidoSGEConSusRespuestas()
+        Using A As New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "000101"
+            Salir(Forma.TxtCliente)
+            Forma.txtPlazo.Text = "45"
+            Assert.Equal({"El plazo de 45 No puede ser mayor al establecido por el departamento de credito 30 dias."}, A.Mensajes)
+        End Using
+        Assert.Equal({"30", "CREDITO"}, {Forma.txtPlazo.Text, Forma.CmbTipoVenta.Text})
+    End Sub
+
     ''' <summary>Demo of margin: an article code typed with Enter is looked up in the live catalog;
     ''' with no price list behind it the new line asks for authorization, and once the request
     ''' is sent to the manager the line joins the document.</summary>
