@@ -269,6 +269,10 @@ L1:
     End Sub
 
     Private Sub TxtPrecio_LostFocus(sender As System.Object, e As System.EventArgs) Handles TxtPrecio.LostFocus
+        ' With no article's list price there is nothing to check the price against. An empty or
+        ' non-numeric price goes back to the list price.
+        If Not IsNumeric(txtPrecioLista.Text) Then Return
+        If Not IsNumeric(TxtPrecio.Text) Then GoTo CmdSinSolicitud_Click
         ' RevizasihayAutorizacion sets iTienePrecioAutorizado to 1 when a request for this
         ' movement and article has been approved. After that, this whole check is skipped and the
         ' typed price is kept.
@@ -311,8 +315,8 @@ L1:
         CalcularTotalArticulo()
         Return
 
-' Every pending, rejected or below-list path lands here. It puts the list price back into the
-' price box and recalculates, so a lower price is never kept without an authorization.
+' Every empty, pending, rejected or below-list path lands here. It puts the list price back into
+' the price box and recalculates, so a lower price is never kept without an authorization.
 CmdSinSolicitud_Click:
         TxtPrecio.Text = FormatNumber(txtPrecioLista.Text)
 

@@ -258,6 +258,10 @@ L1:
     End Sub
 
     Private Sub TxtPrecio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPrecio.LostFocus
+        ' With no article's list price there is nothing to check the price against. An empty or
+        ' non-numeric price goes back to the list price.
+        If Not IsNumeric(txtPrecioLista.Text) Then Exit Sub
+        If Not IsNumeric(TxtPrecio.Text) Then GoTo RestablecerPrecio
         ' While this flag is 1, any price is accepted without looking at request status or list
         ' price.
         If iTienePrecioAutorizado = 1 Then

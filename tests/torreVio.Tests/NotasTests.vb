@@ -908,6 +908,9 @@ Public Class NotasTests
                           "La Solicitud de precio ha sido realizada satisfactoriamente"}, A.Mensajes)
         End Using
         Assert.Contains("@concepto='PRECIO DE CAMPAÑA'", LineasQueContienen("Insert into  VtasAutorizaPrecios").Single())
+        'The price box emptied and left gets the list price back
+        TeclearYSalir(Forma, "TxtPrecio", "")
+        Assert.Equal("1,450.00", Ctl(Of TextBox)(Forma, "TxtPrecio").Text)
         Using New Avisos(DialogResult.OK)
             Forma.Close()
         End Using

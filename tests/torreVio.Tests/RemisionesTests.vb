@@ -662,6 +662,10 @@ Public Class RemisionesTests
         End Using
         Assert.Contains("@articulo='LUB-100', @preciolista=1450, @preciosolicitado=1000, @concepto='PRECIO DE CAMPAÑA'", LineasQueContienen("Insert into  VtasAutorizaPrecios").Single())
         Assert.Equal("1,450.00", Forma.TxtPrecio.Text)
+        'The price box emptied and left also gets the list price back
+        Forma.TxtPrecio.Text = ""
+        Salir(Forma.TxtPrecio)
+        Assert.Equal("1,450.00", Forma.TxtPrecio.Text)
     End Sub
 
     ''' <summary>A new SGE quotation: a term typed above the customer's 30 days goes back to 30, and
