@@ -278,8 +278,8 @@ L1:
         ' typed price is kept.
         If iTienePrecioAutorizado <> 1 Then
             If RevizasihayAutorizacion() Then
-                ' Status 0 is a pending request and -1 a rejected one. Any other status falls
-                ' through to the list-price comparison below.
+                ' Status 0 is a pending request and -1 a rejected one. Any other status is an
+                ' approval, and the list-price comparison below is skipped.
                 If sEstatusAutorizacion = 0 Then
                     MsgBox("La Solicitud de precio para este articulo  aun no ha sido autorizada", MsgBoxStyle.Information, "Solicitud en estatus Pendiente")
                     GoTo CmdSinSolicitud_Click
@@ -303,7 +303,7 @@ L1:
 
             ' Prices below list trigger an authorization request offer, and the price goes back to
             ' list whatever the answer.
-            If CDbl(TxtPrecio.Text) < CDbl(txtPrecioLista.Text) Then
+            If iTienePrecioAutorizado <> 1 And CDbl(TxtPrecio.Text) < CDbl(txtPrecioLista.Text) Then
                 If MsgBox("El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?", MsgBoxStyle.Question + vbYesNo, "Solictud de Autorizacion de Precio") = MsgBoxResult.Yes Then
                     If RealizarSolicitudPrecio() = True Then MsgBox("La Solicitud de precio ha sido realizada satisfactoriamente", MsgBoxStyle.Information, "Solicitud de Autorizacion de Precio")
                 End If

@@ -269,8 +269,7 @@ L1:
             Exit Sub
         End If
         ' Status 0 means pending and -1 means rejected. Any other value means approved, which sets
-        ' iTienePrecioAutorizado. On the lookup that first finds approval, the below-list check
-        ' below still runs this time.
+        ' iTienePrecioAutorizado, and the price is then accepted as above.
         If RevizasihayAutorizacion() = True Then
             'Tiene Solicitud de Autorizacion
             If sEstatusAutorizacion = 0 Then
@@ -294,7 +293,7 @@ L1:
         End If
         ' Every path that does not accept the price goes to RestablecerPrecio. So a price under
         ' list is kept only after an approved request.
-        If CDbl(TxtPrecio.Text) < CDbl(txtPrecioLista.Text) Then
+        If iTienePrecioAutorizado <> 1 And CDbl(TxtPrecio.Text) < CDbl(txtPrecioLista.Text) Then
             If MsgBox("El precio capturado esta por debajo del precio de lista, deseas solicitar una autorizacion de precio para esta cotizacion?", vbYesNo + vbQuestion, "Solictud de Autorizacion de Precio") = vbYes Then
                 If RealizarSolicitudPrecio() = True Then
                     Call MsgBox("La Solicitud de precio ha sido realizada satisfactoriamente", MsgBoxStyle.Information, "Solicitud de Autorizacion de Precio")

@@ -916,6 +916,22 @@ Public Class NotasTests
         End Using
     End Sub
 
+    ''' <summary>Garantías: a price below list, typed for an article whose request was approved, is
+    ''' kept without asking for a new request.</summary>
+    <Fact>
+    Public Sub ConLaSolicitudDePrecioAutorizadaElPrecioBajoSeQueda()
+        Servidor.Responder("VtasAutorizaPrecios", Fila("estatus", 1))
+        Dim Forma = GarantiaConArticulo()
+        Using A As New Avisos(DialogResult.No)
+            TeclearYSalir(Forma, "TxtPrecio", "1000")
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal({"1000", "1,000.00"}, {Ctl(Of TextBox)(Forma, "TxtPrecio").Text, Ctl(Of TextBox)(Forma, "TxtImporte").Text})
+        Using New Avisos(DialogResult.OK)
+            Forma.Close()
+        End Using
+    End Sub
+
     ''' <summary>Garantías, Nuevo: a term typed above the customer's 30 days of credit goes back to 30,
     ''' and the document stays on credit, as that term says.</summary>
     <Fact>

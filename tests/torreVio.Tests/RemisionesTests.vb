@@ -668,6 +668,29 @@ Public Class RemisionesTests
         Assert.Equal("1,450.00", Forma.TxtPrecio.Text)
     End Sub
 
+    ''' <summary>A new SGE quotation: a price under the list price, typed for an article whose request
+    ''' was approved, is kept without asking for a new request.</summary>
+    <Fact>
+    Public Sub PedidosSGEUnPrecioBajoListaYaAutorizadoSeQueda()
+        Dim Forma = PedidoSGEConSusRespuestas()
+        Servidor.Responder("from VtasAutorizaPrecios where", Tabla({"Estatus"}, {1}))
+        Using New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "000101"
+            Salir(Forma.TxtCliente)
+            Forma.TxtConcepto.Text = "PRUEBA"
+            Pulsar(Forma, "CmdAceptar")
+            Forma.TxtCodigoArticulo.Text = "LUB-100"
+            Salir(Forma.TxtCodigoArticulo)
+        End Using
+        Using A As New Avisos(DialogResult.No)
+            Forma.TxtPrecio.Text = "1000"
+            Salir(Forma.TxtPrecio)
+            Assert.Empty(A.Mensajes)
+        End Using
+        Assert.Equal({"1000", "1,000.00"}, {Forma.TxtPrecio.Text, Forma.TxtImporte.Text})
+    End Sub
+
     ''' <summary>A new SGE quotation: a term typed above the customer's 30 days goes back to 30, and
     ''' the quotation stays on credit, as that term says.</summary>
     <Fact>
