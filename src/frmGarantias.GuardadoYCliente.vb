@@ -297,9 +297,10 @@ MErr:
     ''' <summary>
     ''' Line totals from price, quantity, discount percentage and tax rate. Price 100, quantity 3,
     ''' rate 16 gives import 300, tax 48 and subtotal 348; with 10 % off, a discount of 30, tax
-    ''' 43.20 and subtotal 313.20.
+    ''' 43.20 and subtotal 313.20. With no price yet (no article typed) nothing is worked out.
     ''' </summary>
     Sub CalcularTotalArticulo()
+        If Not IsNumeric(TxtPrecio.Text) Then Return
         Dim subtotal, iva, importe, sinIva, per_Descto, descto As Double
         Dim cantidad As Decimal
         Dim tasaiva As Double

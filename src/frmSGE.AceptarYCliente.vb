@@ -332,10 +332,11 @@ Err_Renamed:
     ''' <summary>
     ''' TxtSubTotal holds the amount including tax, and TxtImporte holds the amount before discount
     ''' and tax. For example, a price of 100, a quantity of 3, a discount of 10 % and a rate of 16
-    ''' give 300, a discount of 30, 43.20 tax and 313.20 in total. Non-numeric text in any of these
-    ''' boxes raises an error here.
+    ''' give 300, a discount of 30, 43.20 tax and 313.20 in total. With no price yet (no article
+    ''' typed) nothing is worked out; non-numeric text in the other boxes raises an error here.
     ''' </summary>
     Public Sub CalcularTotalArticulo()
+        If Not IsNumeric(TxtPrecio.Text) Then Exit Sub
 
         Dim lnPrecio As Double
         lnPrecio = CDbl(TxtPrecio.Text)

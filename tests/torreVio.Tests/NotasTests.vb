@@ -933,7 +933,8 @@ Public Class NotasTests
     End Sub
 
     ''' <summary>Garantías, Nuevo: a term typed above the customer's 30 days of credit goes back to 30,
-    ''' and the document stays on credit, as that term says.</summary>
+    ''' and the document stays on credit, as that term says; the quantity left before any article is
+    ''' typed gives no line total.</summary>
     <Fact>
     Public Sub UnPlazoMayorAlDelClienteVuelveASuPlazoACredito()
         Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
@@ -946,6 +947,8 @@ Public Class NotasTests
             Assert.Equal({"El plazo de 45 No puede ser mayor al establecido por el departamento de credito 30 dias."}, A.Mensajes)
         End Using
         Assert.Equal({"30", "CREDITO"}, {Ctl(Of TextBox)(Forma, "txtPlazo").Text, Ctl(Of ComboBox)(Forma, "CmbTipoVenta").Text})
+        TeclearYSalir(Forma, "txtCantidad", "2")
+        Assert.Equal("", Ctl(Of TextBox)(Forma, "TxtSubTotal").Text)
     End Sub
 
     ''' <summary>Nota de Credito por Garantias, Refrescar: the company's warranty documents (Facturas of

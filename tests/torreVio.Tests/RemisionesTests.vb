@@ -618,6 +618,9 @@ Public Class RemisionesTests
             Salir(Forma.TxtCliente)
             Forma.TxtConcepto.Text = "PRUEBA"
             Pulsar(Forma, "CmdAceptar")
+            'The quantity left before any article is typed gives no line total
+            Salir(Forma.txtCantidad)
+            Assert.Equal("", Forma.TxtSubTotal.Text)
             For Each Articulo In {"LUB-100", "FIL-200"}
                 Forma.TxtCodigoArticulo.Text = Articulo
                 Salir(Forma.TxtCodigoArticulo)
