@@ -607,6 +607,19 @@ Public Class RemisionesTests
         Return Abrir(Of torreVio.frmSGE)(False, "Pedidos SGE")
     End Function
 
+    ''' <summary>Nuevo for customer 000101, saved with a concept, and LUB-100 typed as its article.</summary>
+    Private Shared Sub NuevoConLub100(Forma As torreVio.frmSGE)
+        Using New Avisos(DialogResult.OK)
+            Pulsar(Forma, "cmdNuevo")
+            Forma.TxtCliente.Text = "000101"
+            Salir(Forma.TxtCliente)
+            Forma.TxtConcepto.Text = "PRUEBA"
+            Pulsar(Forma, "CmdAceptar")
+            Forma.TxtCodigoArticulo.Text = "LUB-100"
+            Salir(Forma.TxtCodigoArticulo)
+        End Using
+    End Sub
+
     ''' <summary>A new SGE quotation: the discount percentage typed on a line is taken off before
     ''' tax, and Eliminar in the grid sorted by article removes the line picked there.</summary>
     <Fact>
@@ -647,15 +660,7 @@ Public Class RemisionesTests
         'The article has no request yet, and the request's insert gives back no rows
         Servidor.Responder("from VtasAutorizaPrecios where", Tabla({"Estatus"}))
         Servidor.Responder("Insert into  VtasAutorizaPrecios", Tabla({"Estatus"}))
-        Using New Avisos(DialogResult.OK)
-            Pulsar(Forma, "cmdNuevo")
-            Forma.TxtCliente.Text = "000101"
-            Salir(Forma.TxtCliente)
-            Forma.TxtConcepto.Text = "PRUEBA"
-            Pulsar(Forma, "CmdAceptar")
-            Forma.TxtCodigoArticulo.Text = "LUB-100"
-            Salir(Forma.TxtCodigoArticulo)
-        End Using
+        NuevoConLub100(Forma)
         Servidor.LimpiarRegistro()
         Using A As New Avisos(DialogResult.Yes, Contestar("PRECIO DE CAMPAÑA"))
             Forma.TxtPrecio.Text = "1000"
@@ -677,15 +682,7 @@ Public Class RemisionesTests
     Public Sub PedidosSGEUnPrecioBajoListaYaAutorizadoSeQueda()
         Dim Forma = PedidoSGEConSusRespuestas()
         Servidor.Responder("from VtasAutorizaPrecios where", Tabla({"Estatus"}, {1}))
-        Using New Avisos(DialogResult.OK)
-            Pulsar(Forma, "cmdNuevo")
-            Forma.TxtCliente.Text = "000101"
-            Salir(Forma.TxtCliente)
-            Forma.TxtConcepto.Text = "PRUEBA"
-            Pulsar(Forma, "CmdAceptar")
-            Forma.TxtCodigoArticulo.Text = "LUB-100"
-            Salir(Forma.TxtCodigoArticulo)
-        End Using
+        NuevoConLub100(Forma)
         Using A As New Avisos(DialogResult.No)
             Forma.TxtPrecio.Text = "1000"
             Salir(Forma.TxtPrecio)
