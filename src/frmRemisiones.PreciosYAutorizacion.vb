@@ -48,6 +48,8 @@ Partial Public Class frmRemisiones
         Cmd.Parameters("@iCantidad").Direction = ParameterDirection.Input
 
         Cmd.Parameters.Add("@iCantidadN", SqlDbType.Decimal)
+        Cmd.Parameters("@iCantidadN").Precision = 18
+        Cmd.Parameters("@iCantidadN").Scale = 4
         Cmd.Parameters("@iCantidadN").Direction = ParameterDirection.Output
 
         Cmd.Parameters.Add("@msg", SqlDbType.NVarChar, 250)

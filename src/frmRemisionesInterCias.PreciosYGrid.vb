@@ -33,6 +33,8 @@ Partial Public Class frmRemisionesInterCias
         cs.Parameters("@iCantidad").Value = Cantidad
         cs.Parameters("@iCantidad").Direction = ParameterDirection.Input
         cs.Parameters.Add("@iCantidadN", SqlDbType.Decimal)
+        cs.Parameters("@iCantidadN").Precision = 18
+        cs.Parameters("@iCantidadN").Scale = 4
         cs.Parameters("@iCantidadN").Direction = ParameterDirection.Output
         cs.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
         cs.Parameters("@msg").Direction = ParameterDirection.Output
