@@ -393,9 +393,10 @@ Err_btnDomFiscalCli:
 
     Sub ActualizaDetalleporCambioMoneda()
 
-        ' This records the currency the lines are now expressed in, which Validar_CambioMoneda_TC
-        ' compares against.
+        ' This records the currency and rate the lines are now expressed in, which
+        ' Validar_CambioMoneda_TC compares against.
         txtMoneda_A.Text = CboMoneda.SelectedValue
+        txtTC_A.Text = txtTipoCambio.Text
         Dim ldTC As Double = txtTipoCambio.Text
         Dim ldDesc, ldPrecio, ldImporte, ldSuma, ldImpIvarArt, ldPorcRet, ldImpRetArt As Double
         Dim lActualCantidad As Decimal
@@ -469,9 +470,9 @@ Err_btnDomFiscalCli:
             If AccionPedidoVenta = 1 Or AccionPedidoVenta = 2 Then
                 If GridArti.Rows.Count > 0 Then
                     ' This recalculates only when the chosen currency differs from txtMoneda_A,
-                    ' the currency the lines were last converted to. Changing just the rate with
-                    ' the same currency leaves the lines untouched.
-                    If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Then
+                    ' the currency the lines were last converted to, or a foreign currency's rate
+                    ' from txtTC_A, the rate they were converted at.
+                    If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Or (CboMoneda.SelectedValue <> "MXN" And RTrim(txtTipoCambio.Text) <> RTrim(txtTC_A.Text)) Then
                         ActualizaDetalleporCambioMoneda()
                     End If
                 End If

@@ -142,9 +142,10 @@ Partial Public Class frmRemisionesInterCias
     ''' = 4.32; ret 4 gives (30-3)*0.04 = 1.08; subtotal is 27 + 4.32 - 1.08 = 30.24.
     ''' </summary>
     Sub ActualizaDetalleporCambioMoneda()
-        ' Records the currency the detail is now in, so Validar_CambioMoneda_TC converts again
-        ' only when the combo differs from this value.
+        ' Records the currency and rate the detail is now in, so Validar_CambioMoneda_TC converts
+        ' again only when the combo or a foreign currency's rate differs from these values.
         txtMoneda_A.Text = CboMoneda.SelectedValue
+        txtTC_A.Text = txtTipoCambio.Text
         Dim dTipoCambio As Double = txtTipoCambio.Text
 
         Dim Cantidad As Decimal
@@ -212,13 +213,13 @@ Partial Public Class frmRemisionesInterCias
 
     ''' <summary>
     ''' Recalculates only for actions 1 and 2 (new or modified document), only when the detail grid
-    ''' has rows, and only when the currency actually changed.
+    ''' has rows, and only when the currency, or the rate of a foreign currency, actually changed.
     ''' </summary>
     Sub Validar_CambioMoneda_TC()
         If (CboMoneda.Items.Count > 0 AndAlso (AccionPedidoVenta = 1 Or AccionPedidoVenta = 2)) Then
             '-------Solo si se esta dando de Alta o modificacion de Documentos
             If GridArti.Rows.Count > 0 Then  '--Solo si Existe información en el dtDetallePedidoVta
-                If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Then ActualizaDetalleporCambioMoneda()
+                If RTrim(CboMoneda.SelectedValue) <> RTrim(txtMoneda_A.Text) Or (CboMoneda.SelectedValue <> "MXN" And RTrim(txtTipoCambio.Text) <> RTrim(txtTC_A.Text)) Then ActualizaDetalleporCambioMoneda()
             End If
         End If
     End Sub
