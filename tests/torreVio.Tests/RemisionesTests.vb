@@ -728,7 +728,7 @@ Public Class RemisionesTests
                                                           Visto = D.txtMovimiento.Text & "|" & D.cmbCorreoPara.Text
                                                           D.cmdSend.PerformClick()
                                                       End Sub))
-            Forma.cmdAgregaaArt.PerformClick()
+            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
             Application.DoEvents()
             Assert.Equal({"La Solicitud de Autorizacion  se ha registrado Correctamente"}, A.Mensajes)
             SinFallos()
@@ -895,13 +895,14 @@ Public Class RemisionesTests
         Assert.True(Ctl(Of Button)(Forma, "CmdNuevo").Visible AndAlso Ctl(Of Button)(Forma, "CmdEliminar").Visible)
     End Sub
 
-    ''' <summary>A price emptied on a new delivery note's article and left goes back to the article's
-    ''' price, and the line is worked out again with it.</summary>
-    <Fact>
-    Public Sub RemisionesUnPrecioBorradoVuelveAlDelArticulo()
+    ''' <summary>A new delivery note for customer 0025 (the host gives it COT000900) with article ART-01
+    ''' (price 50, IVA 16) typed in its article tab, of the inventory or not; it may be billed in pesos
+    ''' or dollars.</summary>
+    Private Shared Function RemisionConArticulo(Inventariable As Integer) As torreVio.frmRemisiones
         Servidor.Responder("Sucursales", Tabla({"Id", "Descripcion"}, {"01", "UNO"}))
         Servidor.Responder("Vendedores", Tabla({"Id_Vendedor", "Nombre"}, {"7", "VENDEDOR"}))
-        ResponderClaves("c_Moneda:MXN", "c_FormaPago:03", "c_MetodoPago:PPD", "c_UsoCFDI:G01", "c_TipoFactor:Tasa", "c_Impuesto:002")
+        ResponderClaves("c_FormaPago:03", "c_MetodoPago:PPD", "c_UsoCFDI:G01", "c_TipoFactor:Tasa", "c_Impuesto:002")
+        Servidor.Responder("c_Moneda", Tabla({"Clave", "Descripcion"}, {"MXN", "MXN"}, {"USD", "USD"}))
         Servidor.Responder("c_TasaOCuota", Tabla({"Clave", "Descripcion"}, {0D, 0.0}, {0.16D, 16.0}))
         Dim Forma = Abrir(Of torreVio.frmRemisiones)(False, "Remisiones")
         Using A As New Avisos(DialogResult.OK)
@@ -922,18 +923,63 @@ Public Class RemisionesTests
                 {"Nombre", "Es_ArtRegalo", "TipoSucursal", "Inventariable", "c_ClaveUnidad", "UnidadVenta", "Existencia", "PrecioLista", "CantidadPedida", "ivaFron", "iva",
                  "c_TasaOCuotaR", "c_ClaveProdServ", "Division", "Depto", "Familia", "Marca", "EstatusSolicitud_AutorizacionPrecio", "PrecioSolicitud_Autorizacion",
                  "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
-                {"FILTRO DE ACEITE", 0, 0, 1, "H87", "PZA", 10D, 50D, 4D, 8D, 16D, 0D, "25174800", "REFACCIONES", "MOTOR", "FILTROS", "ACME", 0, 0D, 0, 0, 0D, 30D, 28D, 32D}))
+                {"FILTRO DE ACEITE", 0, 0, Inventariable, "H87", "PZA", 10D, 50D, 4D, 8D, 16D, 0D, "25174800", "REFACCIONES", "MOTOR", "FILTROS", "ACME", 0, 0D, 0, 0, 0D, 30D, 28D, 32D}))
             Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
             Forma.TxtCodigoArticulo.Text = "ART-01"
             Salir(Forma.TxtCodigoArticulo)
             Assert.Equal({"COTIZACION - COT000900    Dado De Alta Correctamente"}, A.Mensajes)
         End Using
+        Return Forma
+    End Function
+
+    ''' <summary>A price emptied on a new delivery note's article and left goes back to the article's
+    ''' price, and the line is worked out again with it.</summary>
+    <Fact>
+    Public Sub RemisionesUnPrecioBorradoVuelveAlDelArticulo()
+        Dim Forma = RemisionConArticulo(1)
         Assert.True(Forma.tabRefacciones.Enabled AndAlso Forma.TxtPrecio.Enabled)
         Assert.Equal("50.00", Forma.TxtPrecio.Text)
         Forma.TxtPrecio.Text = ""
         Salir(Forma.TxtPrecio)
         Assert.Equal("50.00", Forma.TxtPrecio.Text)
         Assert.Equal(58.0, Val(Forma.TxtSubTotal.Text))
+    End Sub
+
+    ''' <summary>Adds the article typed in the delivery note; the retail check answers whether it is
+    ''' retail and the quantity to take.</summary>
+    Private Shared Sub AgregarArticulo(Forma As torreVio.frmRemisiones, Menudeo As String, Cantidad As Decimal)
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", Menudeo)
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", Cantidad)
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
+
+    ''' <summary>A retail article in a delivery note takes the quantity that the retail check gives
+    ''' back, a fraction as well: 2.5 stays 2.5.</summary>
+    <Fact>
+    Public Sub RemisionesUnArticuloDeMenudeoTomaSuCantidadConDecimales()
+        Dim Forma = RemisionConArticulo(0)
+        AgregarArticulo(Forma, "SI", 2.5D)
+        Assert.Equal(2.5, CDbl(Forma.GridArti.Rows(0).Cells("cantidad").Value))
+    End Sub
+
+    ''' <summary>A delivery note in dollars: the lines are priced at the rate typed, and a rate corrected
+    ''' afterwards prices them again (50 pesos: 2.5 dollars at 20, then 5 at 10).</summary>
+    <Fact>
+    Public Sub RemisionesElTipoDeCambioCorregidoVuelveAPreciarLosRenglones()
+        Dim Forma = RemisionConArticulo(0)
+        AgregarArticulo(Forma, "NO", 1D)
+        Dim Precio = Function() CDbl(Forma.GridArti.Rows(0).Cells("preciovta").Value)
+        Assert.Equal(50.0, Precio())
+        Forma.CboMoneda.SelectedValue = "USD"
+        Forma.txtTipoCambio.Text = "20"
+        Salir(Forma.txtTipoCambio)
+        Assert.Equal(2.5, Precio())
+        Forma.txtTipoCambio.Text = "10"
+        Salir(Forma.txtTipoCambio)
+        Assert.Equal(5.0, Precio())
     End Sub
 
     ''' <summary>Demo of margin: the demo lines read their article, list price and level from the
