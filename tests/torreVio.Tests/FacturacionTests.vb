@@ -681,15 +681,13 @@ Public Class FacturacionTests
             "PrecioSolicitud_Autorizacion", "TieneSolicitud_AutorizacionPrecio", "TienePrecioEspecial", "PrecioEspecial", "CostoPromedio", "CostoMin", "CostoMax"},
             {"1", 0, 2, 0, "SERVICIO DE MANTENIMIENTO", "E48", "SERVICIO", 0D, 100D, 0D, 8D, 16D, 0D, "72101500", "SE", "10", "10", "", 0, 0D, 0, 0, 0D, 50D, 40D, 60D}))
         Servidor.Responder("SPR_TraerPedidosArticuloEnTransito", Tabla({"EnTransito"}, {0D}))
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", Menudeo)
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", Cantidad)
         Dim Codigo = Ctl(Of TextBox)(Forma, "TxtCodigoArticulo")
         Codigo.Text = "SRV-01"
         Using A As New Avisos(DialogResult.OK)
             Salir(Codigo)
-            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
             Assert.Empty(A.Mensajes)
         End Using
+        AgregarArticuloConMenudeo(Forma, Menudeo, Cantidad)
     End Sub
 
     ''' <summary>A retail article in Facturación Inter Compañías takes the quantity that the retail

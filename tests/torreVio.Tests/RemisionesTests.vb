@@ -945,23 +945,12 @@ Public Class RemisionesTests
         Assert.Equal(58.0, Val(Forma.TxtSubTotal.Text))
     End Sub
 
-    ''' <summary>Adds the article typed in the delivery note; the retail check answers whether it is
-    ''' retail and the quantity to take.</summary>
-    Private Shared Sub AgregarArticulo(Forma As torreVio.frmRemisiones, Menudeo As String, Cantidad As Decimal)
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", Menudeo)
-        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", Cantidad)
-        Using A As New Avisos(DialogResult.OK)
-            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
-            Assert.Empty(A.Mensajes)
-        End Using
-    End Sub
-
     ''' <summary>A retail article in a delivery note takes the quantity that the retail check gives
     ''' back, a fraction as well: 2.5 stays 2.5.</summary>
     <Fact>
     Public Sub RemisionesUnArticuloDeMenudeoTomaSuCantidadConDecimales()
         Dim Forma = RemisionConArticulo(0)
-        AgregarArticulo(Forma, "SI", 2.5D)
+        AgregarArticuloConMenudeo(Forma, "SI", 2.5D)
         Assert.Equal(2.5, CDbl(Forma.GridArti.Rows(0).Cells("cantidad").Value))
     End Sub
 
@@ -970,7 +959,7 @@ Public Class RemisionesTests
     <Fact>
     Public Sub RemisionesElTipoDeCambioCorregidoVuelveAPreciarLosRenglones()
         Dim Forma = RemisionConArticulo(0)
-        AgregarArticulo(Forma, "NO", 1D)
+        AgregarArticuloConMenudeo(Forma, "NO", 1D)
         Dim Precio = Function() CDbl(Forma.GridArti.Rows(0).Cells("preciovta").Value)
         Assert.Equal(50.0, Precio())
         Forma.CboMoneda.SelectedValue = "USD"

@@ -198,4 +198,15 @@ Public Module Ventanas
     Public Function LineasQueContienen(Texto As String) As List(Of String)
         Return Servidor.Registro().Where(Function(L) L.Contains(Texto)).ToList()
     End Function
+
+    ''' <summary>Adds the article typed in a sale form (Agregar); the retail check answers whether it is
+    ''' retail and the quantity to take.</summary>
+    Public Sub AgregarArticuloConMenudeo(Forma As Form, Menudeo As String, Cantidad As Decimal)
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@msg", Menudeo)
+        Servidor.ResponderSalida("SPR_EsArticuloMenudeo", "@iCantidadN", Cantidad)
+        Using A As New Avisos(DialogResult.OK)
+            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
+            Assert.Empty(A.Mensajes)
+        End Using
+    End Sub
 End Module
