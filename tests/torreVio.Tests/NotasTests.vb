@@ -206,13 +206,18 @@ Public Class NotasTests
         Next
     End Sub
 
+    ''' <summary>Customer C001's lookup (TraeDatosCliente, read by position), with its credit term in days.</summary>
+    Private Shared Sub ResponderDatosCliente(Plazo As Integer)
+        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
+                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
+                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, Plazo,
+                                                    1, "", Plazo, 1, 50000D, 0D, 0D, 0D, "", CStr(Plazo), "99", "MEX"))
+    End Sub
+
     ''' <summary>Garantías, Nuevo: the document of a customer from its lookup (TraeDatosCliente, read by
     ''' position) saved with Aceptar as COT0004, and the article LUB-100 (list price 1,450) typed.</summary>
     Private Function GarantiaConArticulo() As torreVio.frmGarantias
-        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
-                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
-                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
-                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
+        ResponderDatosCliente(0)
         Servidor.Responder("TraeDatosArticuloVta", Fila("Nombre,Articulo,iva,UnidadVenta,Familia,Depto,Division,Existencia,PrecioLista,CantidadPedida,CostoPromedio,ivaFron,Inventariable," &
                                                         "PrecioAutorizado,TienePrecioAutorizado,CostoMin,CostoMax,c_ClaveProdServ,c_ClaveUnidad,Marca,EditaNombre",
                                                         "ACEITE MOTOR 15W40", "LUB-100", 16.0, "CUBETA", "LU-10-10", "10", "LU", 24D, 1450D, 0D, 1100D, 8.0, 0,
@@ -937,10 +942,7 @@ Public Class NotasTests
     ''' typed gives no line total.</summary>
     <Fact>
     Public Sub UnPlazoMayorAlDelClienteVuelveASuPlazoACredito()
-        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
-                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
-                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 30,
-                                                    1, "", 30, 1, 50000D, 0D, 0D, 0D, "", "30", "99", "MEX"))
+        ResponderDatosCliente(30)
         Dim Forma = NuevoDelCliente(Of torreVio.frmGarantias)("Garantías")
         Using A As New Avisos(DialogResult.OK)
             Ctl(Of TextBox)(Forma, "txtPlazo").Text = "45"
@@ -1004,10 +1006,7 @@ Public Class NotasTests
              "subtotal", "subtotalfact", "c_ClaveUnidad", "c_ClaveProdServ", "c_Impuesto", "c_TipoFactor", "c_Tasa"},
             {"ZAP-200", 1, "ZAPATA", 2D, 2D, "PZA", 100D, 200D, 200D, 16D, 32D, 32D, 0D, 0D, 0D, 232D, 232D, "H87", "25101501", "002", "Tasa", 0.16D},
             {"BOM-100", 2, "BOMBA", 2D, 2D, "PZA", 900D, 1800D, 1800D, 16D, 259.2D, 259.2D, 10D, 180D, 180D, 1879.2D, 1879.2D, "H87", "40151500", "002", "Tasa", 0.16D}))
-        Servidor.Responder("TraeDatosCliente", Fila("Nombre,Rfc,Estatus,Direccion,EntreCalles,Colonia,NoExterior,Ciudad,Estado,CPostal,Telefono,Id_Vendedor,Vendedor,SaldoActual,Plazo," &
-                                                    "ListaPrecio,Email,DiasCredito,Id_ListaPrecio,LimiteCredito,SaldoNormal,SaldoVencido,SaldoPorAplicar,NumCtaPago,PlazoCliente,c_FormaPago,c_Pais",
-                                                    "ACME SA", "ACM990101XYZ", "NORMAL", "AV. JUAREZ", "", "CENTRO", "100", "MONTERREY", "NUEVO LEON", "64000", "", "V01", "JUAN PEREZ", 0D, 0,
-                                                    1, "", 0, 1, 50000D, 0D, 0D, 0D, "", "0", "99", "MEX"))
+        ResponderDatosCliente(0)
         Servidor.ResponderSalida("CLI_SP_InsertaNCRGarantiaCaptura", "@iError", 0)
         Servidor.ResponderSalida("CLI_SP_InsertaNCRGarantiaCaptura", "@Movimiento", "NCG0009")
         Dim Forma = Abrir(Of torreVio.frmNCGarantias)("Nota de Credito por Garantias")
