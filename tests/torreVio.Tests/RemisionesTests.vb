@@ -728,7 +728,7 @@ Public Class RemisionesTests
                                                           Visto = D.txtMovimiento.Text & "|" & D.cmbCorreoPara.Text
                                                           D.cmdSend.PerformClick()
                                                       End Sub))
-            Ctl(Of Button)(Forma, "cmdAgregaaArt").PerformClick()
+            Forma.cmdAgregaaArt.PerformClick()
             Application.DoEvents()
             Assert.Equal({"La Solicitud de Autorizacion  se ha registrado Correctamente"}, A.Mensajes)
             SinFallos()
